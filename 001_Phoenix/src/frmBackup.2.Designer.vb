@@ -1,0 +1,59 @@
+Partial Class frmBackup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tabsBackup As System.Windows.Forms.TabControl
+    Friend WithEvents tabWhat As System.Windows.Forms.TabPage
+    Friend WithEvents tabWhere As System.Windows.Forms.TabPage
+    Friend WithEvents lblWhat As System.Windows.Forms.Label
+    Friend WithEvents tabWhen As System.Windows.Forms.TabPage
+    Friend WithEvents tabCompress As System.Windows.Forms.TabPage
+    Friend WithEvents optBackupSelected As System.Windows.Forms.RadioButton
+    Friend WithEvents optBackupAll As System.Windows.Forms.RadioButton
+    Friend WithEvents optBackupTrxOnly As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdNavigate As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdNoneDatabases As System.Windows.Forms.Button
+    Friend WithEvents cmdAllDatabases As System.Windows.Forms.Button
+    Friend WithEvents lstDatabases As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lblWhere As System.Windows.Forms.Label
+    Friend WithEvents txtFullPath As System.Windows.Forms.TextBox
+    Friend WithEvents tvwFiles As System.Windows.Forms.TreeView
+    Friend WithEvents imgstvwFiles As System.Windows.Forms.ImageList
+    Friend WithEvents tabCopy As System.Windows.Forms.TabPage
+    Friend WithEvents tabNotify As System.Windows.Forms.TabPage
+    Friend WithEvents optCompressSingleZipFile As System.Windows.Forms.RadioButton
+    Friend WithEvents optCompressMultipleZipFile As System.Windows.Forms.RadioButton
+    Friend WithEvents ckCompress As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCompressEncryptZipFile As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCompressPassword As System.Windows.Forms.TextBox
+    Friend WithEvents ckCompressNameZipFile As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCompressRemoveOriginalFiles As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCopyFolderName As System.Windows.Forms.TextBox
+    Friend WithEvents ckCopyBackupToAlternateFolder As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdFTPTest As System.Windows.Forms.Button
+    Friend WithEvents ckFTP As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cboFTPType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents cboKeyAlgorithm As System.Windows.Forms.ComboBox
+    Friend WithEvents lblKeyAlgorithm As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtFTPAddress As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtFTPUser As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txtFTPPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtFTPUploadPath As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtFTPPort As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCopyFolderBrowse As System.Windows.Forms.Button
+    Friend WithEvents txtNotifyEmailTo As System.Windows.Forms.TextBox
+
+End Class

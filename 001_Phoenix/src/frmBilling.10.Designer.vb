@@ -1,0 +1,55 @@
+Partial Class frmBilling
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents udDetailUnits As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lciDetailDx As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailM1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailM2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailM3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailM4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailPOS As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailAmount As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailUnits As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDetailNote As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDetailNDCCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents udDetailNDCUnits As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents cboDetailNDCUnitType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciDetailNote As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailNDCCode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailNDCUnits As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailNDCUnitType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgDetailNDC As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgDetailMoreDetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtDetailCheckNumber As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents lciDetailCheckNumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtBilling As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lciBilling As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tmrLoadExpensiveTables As Timer
+    Friend WithEvents txtPatientPayments As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciPatientPayments As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtPrimaryPayments As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciPrimaryPayments As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtSecondaryPayments As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTertiaryPayments As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciSecondaryPayments As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciTertiaryPayments As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgAccountingSummary As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtAdjustments As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAdjutments As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtCharges As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciCharges As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents dtpBillCreatedDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciBillCreatedDate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtSecondaryBalance As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTertiaryBalance As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciSeconaryBalance As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciITertiaryBalance As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtCoPay As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciCoPay As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDetailCPT As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDetailCPTDescription As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciDetailCPT As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailCPTDescription As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDetailRevenueCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDetailCPTUB04 As DevExpress.XtraEditors.TextEdit
+End Class

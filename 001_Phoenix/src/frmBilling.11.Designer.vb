@@ -1,0 +1,51 @@
+Partial Class frmBilling
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDetailExtended As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDetailExpected As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ckDetailTaxable As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckDetailIncludeOnCMSClaims As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckDetailsIncludeOnUB04Claims As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents udDetailAnesthesiaMinutes As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtDetailPatientPortion As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboDetailPaymentMethod As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciDetailRevenueCode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailCPTUB04 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailExtended As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailExpected As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailTaxable As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailIncludeOnCMSClaims As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailIncludeOnUB04Claims As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailAnesthesiaMinutes As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailPatientPortion As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailPaymentMethod As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDetailReasonCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ckDetailPrintNoteOnStatement As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckDetailPrintNoteOnClaim As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckDetailsChargePatientOnly As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciDetailReasonCode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailPrintNoteOnStatement As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailPrintNoteClaims As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailChargePatientOnly As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDetailRVU As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDetailNDCUnitPrice As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDetailNDCRxNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtpDetailNDCRxDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciDetailNDCUnitPrice As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailNDCRXNumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailNDCRxDate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailRVU As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDetailNDCBatchNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboDetailNDCRxType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciDetailNDCBatchNumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDetailNDCRxType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgDetailPayments As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgDetailOptions As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtDetailModifyingRow As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciDetailModifyingRow As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents popupForPrintDropDown As DevExpress.XtraBars.PopupControlContainer
+    Friend WithEvents barMgrForPrintDropdown As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmEDIConnection
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbrPatients As ToolStrip
+    Friend WithEvents cmdFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtQCode As ToolStripTextBox
+    Friend WithEvents cmdLayout As ToolStripDropDownButton
+    Friend WithEvents mnuCustomizeLayout As ToolStripMenuItem
+    Friend WithEvents mnuSaveLayout As ToolStripMenuItem
+    Friend WithEvents mnuLoadLayout As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents cmdSave As ToolStripButton
+    Friend WithEvents cmdNext As ToolStripButton
+    Friend WithEvents cmdLast As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents cmdLookup As ToolStripButton
+    Friend WithEvents cmdDelete As ToolStripButton
+    Friend WithEvents cmdAdd As ToolStripButton
+    Friend WithEvents layoutControlEDI As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents txtSubmitterID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtConnectionName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSubmitterLast As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSubmitterFIrst As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtContactPhone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtContactEmail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lcgEDIConnections As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciConnectionName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtContactName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboTestProd As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboCommMethod As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtCommunicationsAddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtUserName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboKeyAlgorithm As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtUploadPath As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCommunicationsPort As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRename As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCompress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtEncryptionPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents colInsPayerID As DataGridViewTextBoxColumn
+    Friend WithEvents cmdTestConnect As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cboSubmitterType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cdlImportPayerIDs As OpenFileDialog
+    Friend WithEvents gridPayerIDs As DevExpress.XtraGrid.GridControl
+    Friend WithEvents viewPayerIDs As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents tabsEDIConnections As TabControl
+    Friend WithEvents tabGeneral As TabPage
+    Friend WithEvents tabCompanionGuide As TabPage
+    Friend WithEvents tabPayerIDs As TabPage
+    Friend WithEvents flxCompanionGuideP As DataGridView
+    Friend WithEvents colUID As DataGridViewTextBoxColumn
+    Friend WithEvents colSegmentIndex As DataGridViewTextBoxColumn
+    Friend WithEvents colLoop As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmFeeSchedules
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LayoutControlFeeSchedules As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtFeeScheduleName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciFeeScheduleName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tbrTop As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtQCode As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents cmdLayout As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuCustomizeLayout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveLayout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadLayout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdLookup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lcgFeeSchedule As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents flxInsurances As DataGridView
+    Friend WithEvents lcgInsurances As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciInsurances As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgName As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents flxFeeScheduleDetails As DataGridView
+    Friend WithEvents dteStart As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dteEnd As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents cmdDateEditCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdDateEditOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciStart As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciEnd As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDateEditCancel As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDateEditOk As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgEffectiveDates As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents splitDates As System.Windows.Forms.SplitContainer
+    Friend WithEvents flxDates As System.Windows.Forms.DataGridView
+    Friend WithEvents lciDateSplit As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlDateDetails As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents splitFeeSchedule As System.Windows.Forms.SplitContainer
+    Friend WithEvents LayoutControlFeeScheduleDetails As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroupFeeScheduleDetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciSplitFeeSchedule As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupPOS As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lupTransactionCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents txtCPT As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRevenueCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtM1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtM2 As DevExpress.XtraEditors.TextEdit
+End Class

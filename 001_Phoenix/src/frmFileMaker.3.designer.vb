@@ -1,0 +1,57 @@
+Partial Class frmFileMaker
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdImportExport As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuImport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrGo As System.Windows.Forms.Timer
+    Friend WithEvents ckExpandSelected As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciExpandSelected As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tmrExpandSections As System.Windows.Forms.Timer
+    Friend WithEvents cboConditionalField As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboConditionalOption As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lcgSectionConditional As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciConditionalField As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCondition As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgSectionGroupBy As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgFormulas As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgFunctions As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents flyPanelForMemoEdits As DevExpress.Utils.FlyoutPanel
+    Friend WithEvents flyControlForMemoEdits As DevExpress.Utils.FlyoutPanelControl
+    Friend WithEvents txtFlyoutSelection As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents flxFunctions As System.Windows.Forms.DataGridView
+    Friend WithEvents flxFormulas As System.Windows.Forms.DataGridView
+    Friend WithEvents lciFlxFormulas As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFlxFunctions As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents colFunctionUID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFunction As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFunctionDescription As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFunctionFormat As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFormulaUID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFormulaName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFormulaText As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents flyoutPanelForFormulas As DevExpress.Utils.FlyoutPanel
+    Friend WithEvents flyoutPanelControlForFormulas As DevExpress.Utils.FlyoutPanelControl
+    Friend WithEvents cmdOKFormula As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdCancelFormula As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblFormulaName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFormula As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtFormulaName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboConditionalAndOr As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboConditionalField2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboConditionalOption2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciConditionalAndOr As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciConditionalField2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCondtionalOption2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboConditionalValue1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboConditionalValue2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciConditionalValue1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciConditionalValue2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupFileType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lciFileType As DevExpress.XtraLayout.LayoutControlItem
+End Class

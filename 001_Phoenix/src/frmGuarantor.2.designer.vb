@@ -1,0 +1,56 @@
+Partial Class frmGuarantor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbrPatients As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtQCode As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents cmdLayout As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuCustomizeLayout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveLayout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadLayout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdLookup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents layoutControlMain As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents txtFirstName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLastName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtState As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtZip As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtEmail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkInactive As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lcgInsurance As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciLastName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciInactive As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFirstName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtMiddleName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSuffix As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciMiddle As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciSuffix As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents dtpDOB As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciDOB As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboGender As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciSex As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtHomePhone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtWorkPhone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtWorkExt As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMobilePhone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciHomePhone As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciWorkPhone As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmInsurance
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbrPatients As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtQCode As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents cmdLayout As ToolStripDropDownButton
+    Friend WithEvents mnuCustomizeLayout As ToolStripMenuItem
+    Friend WithEvents mnuSaveLayout As ToolStripMenuItem
+    Friend WithEvents mnuLoadLayout As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdLookup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents layoutControlInsurance As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents lcgInsurance As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtInsName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciInsuranceName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtInsAddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsAddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsCity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsState As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsZip As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsPhone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsFax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupFeeSchedule As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents txtInsEmail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFeeSchedule As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupInsCat1 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupInsCat2 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupInsCat3 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciFeeScheduleType1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFeeScheduleType2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFeeScheduleType3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgReceiver As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgCategories As DevExpress.XtraLayout.LayoutControlGroup
+End Class

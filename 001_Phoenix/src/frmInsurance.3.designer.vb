@@ -1,0 +1,53 @@
+Partial Class frmInsurance
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkInactive As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciInactive As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtInsAppealDays As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInsTimelyFilingDays As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciTimelyFilingDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAppealDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupInsType As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciInsType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtGroupName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciGroupName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupEligConnection As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lupClaimConnection As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lciClaimConnection As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciEigConnection As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupRTEligConnection As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lciRTEigConnection As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtPayerID As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lciPayerID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtEliPayerID As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtRTPayerID As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lciEliPayerID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciRTPayerID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgPlans As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents flxPlans As System.Windows.Forms.DataGridView
+    Friend WithEvents lciPlans As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents flxPlanParticipatingProviders As System.Windows.Forms.DataGridView
+    Friend WithEvents lciPlanParticipatingProviders As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents colPPPUID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPPPSelect As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents colPPPQCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPPPName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPlanUID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPlanName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPlanParticipating As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPlanSelectPP As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents colPlanProviderUIDs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents sluDefaultReport3 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit2View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents sluDefaultReport2 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents sluDefaultReport1 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lcgPrintedClaims As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciDefaultReport1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDefaultReport2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDefaultReport3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluXmit3 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+End Class

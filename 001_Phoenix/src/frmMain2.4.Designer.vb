@@ -1,0 +1,49 @@
+Partial Class frmMain2
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents mnuUIMacOffice As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents mnuUIUniversal As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents mnuUIOffice2019 As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents BarStaticItem4 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents mnuUIOffice2013 As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents mnuSkin As DevExpress.XtraBars.SkinBarSubItem
+    Friend WithEvents BarButtonItem5 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdAddresses As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuOutsideProviders As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuFacilities As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuAttorneys As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgAddresses As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents mnuEmployers As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuOtherAddresses As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuDatabaseOptions As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem6 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuOpenPractice As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuClosePractice As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuNewPractice As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarSubItem13 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents rpgClinicalPicklists As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgPatientTools As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgCustomReports As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdPicklists As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroup1 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdImportNPIDB As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem14 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents dlgOpen As Windows.Forms.OpenFileDialog
+    Friend WithEvents cmdDBOptions As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdOpenPractice As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdClosePractice As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents popMenuPhoenix As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents cmdPreferences As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdUserPreferences As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdUsers As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdSecurityTemplates As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdCustomFields As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ribAdmin As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents RibbonPageGroup2 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgUsers As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgCustomFields As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdNewPractice As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem11 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdRemoteAssistance As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgRemoteAssistance As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmMain2
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents cmdResources As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdAppointmentTypes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdApptStatusCodes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgApptCodes As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdTodaysAppointments As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdVForm As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdEDIConnections As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgInteroperability As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdGuarantors As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdTestChart As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPatientNotes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgPatientNotes As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents mnuImportExportReport As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem7 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem8 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdExportReport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdImportReport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdLocations As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdFeeScedules As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdTaskManager As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdQuotes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgQuotes As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents BarButtonItem13 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdFileMaker As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgFileMaker As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgImportantAddresses As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdPractice As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgPractice As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents BarButtonItem14 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents lblCurrentAction As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblCurrentActivity As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents flyPanelInterop As DevExpress.Utils.FlyoutPanel
+    Friend WithEvents flyControlInterop As DevExpress.Utils.FlyoutPanelControl
+    Friend WithEvents cmdDeleteFile As System.Windows.Forms.Button
+    Friend WithEvents txtRemoteDir As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmdUpload As System.Windows.Forms.Button
+    Friend WithEvents lsvRemoteFiles As System.Windows.Forms.ListView
+    Friend WithEvents colFileName As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colSize As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colDate As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colPermissions As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmdDownload As System.Windows.Forms.Button
+    Friend WithEvents cmdLookupLocalDir As System.Windows.Forms.Button
+    Friend WithEvents txtLocalDir As System.Windows.Forms.TextBox
+    Friend WithEvents lblLocalFiles As System.Windows.Forms.Label
+    Friend WithEvents lsvLocalFiles As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents toolStripManualMode As System.Windows.Forms.ToolStrip
+    Friend WithEvents lblServer As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cboServer As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents cmdConnect As System.Windows.Forms.ToolStripButton
+
+End Class

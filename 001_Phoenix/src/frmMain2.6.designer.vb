@@ -1,0 +1,53 @@
+Partial Class frmMain2
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents lstStatus As System.Windows.Forms.ListBox
+    Friend WithEvents splitFTPManualMode As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents splitFTPSettings As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents layoutControlFTPServerSettings As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents txtFTPAddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFTPPort As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFTPUser As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFTPPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciFTPAddress As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFTPPort As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFTPUser As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFTPPassword As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboFTPKeyExchange As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciFTPKeyExchange As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cmdInterop As ToolStripDropDownButton
+    Friend WithEvents mnuFTPShowLargeStatus As ToolStripMenuItem
+    Friend WithEvents mnuFTPShowStatus As ToolStripMenuItem
+    Friend WithEvents cmdFTPMenu As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuFTPShowSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFTPShowFileTransfer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboFTPType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciFTPType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtFTPKeyFile As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lciFTPKeyFile As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents imgFiles As ImageList
+    Friend WithEvents cmdPatientCategories As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPatientWarningCodes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdTableMaker As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpreadSheetReports As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgFavoriteReports As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdTransmit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdSheets As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdAutoPost As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgPayments As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdERAReasonCodes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdTransactionCodes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdChargesAndPayments As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdReportDesigner As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrintReports As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgAllReports As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmdRegistrationInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdCheckForUpdates As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents lblHeaderResetUser As DevExpress.XtraBars.BarHeaderItem
+    Friend WithEvents cmdClearUIPreferences As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdVertical As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdHorizontal As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ribWindow As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgTile As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+End Class

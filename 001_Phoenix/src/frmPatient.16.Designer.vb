@@ -1,0 +1,51 @@
+Partial Class frmPatient
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lupCasePrimarySubscriberPatient As Phoenix.phxLookupEdit
+    Friend WithEvents GridView7 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cboCasePrimarySubscriberIs As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboCaseSecondarySubscriberIs As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lupCaseSecondarySubscriberPatient As Phoenix.phxLookupEdit
+    Friend WithEvents GridView71 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupCaseSecondarySubscriberGuarantor As Phoenix.phxLookupEdit
+    Friend WithEvents GridView81 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciCaseSecSubscriberGuarantor As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCaseSecSubscriberIs As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCaseSecSubscriberPatient As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupCaseTertiarySubscriberGuarantor As Phoenix.phxLookupEdit
+    Friend WithEvents GridView811 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cboCaseTertiarySubscriberIs As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lupCaseTertiarySubscriberPatient As Phoenix.phxLookupEdit
+    Friend WithEvents GridView711 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciCaseTerSubscriberGuarantor As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCaseTerSubscriberPatient As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCaseTerSubscriberIs As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlAuthDetails As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents txtAuthNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAuthNote As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtpAuthExpires As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents udAuthVisitsAllowed As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciAuthNumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthNote As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthExpires As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciVisitsAllowed As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboAuthInsurance As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciAuthInsurance As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtAuthAllowedAmount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAuthAllowedAmount As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtAuthAmountUsed As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAuthAmountRemaining As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAuthAmountUsed As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthAmountRemaining As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtAuthVisitsUsed As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAuthVisitsRemaining As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAuthBillingsUsed As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAuthBillingsRemaining As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAuthApptsRemaining As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAuthVisitsUsed As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthVisitsRemaining As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthBillingsRemaining As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthApptsRemaining As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAuthBillingsUsed As DevExpress.XtraLayout.LayoutControlItem
+End Class

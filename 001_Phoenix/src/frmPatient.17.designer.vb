@@ -1,0 +1,64 @@
+Partial Class frmPatient
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAuthApptsUsed As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAuthApptsUsed As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cmdAuthCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lciAuthCancel As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cmdAuthOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lciAuthOK As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents flxEligibility As DataGridView
+    Public WithEvents cdlDocsOpen As OpenFileDialog
+
+    Friend WithEvents flxPatientNotes As DataGridView
+    Friend WithEvents colNoteUID As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteTitle As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteCreatedOn As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteCreatedBy As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteModifiedOn As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteModifiedBy As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteBilling As DataGridViewTextBoxColumn
+    Friend WithEvents colNoteApptIID As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityUID As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityEligible As DataGridViewImageColumn
+    Friend WithEvents colEligibilityCheckedBy As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityCheckedOn As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityInsurance As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityHomePlan As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityCoPay As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityCoInsurance As DataGridViewTextBoxColumn
+    Friend WithEvents colEligibilityDeductible As DataGridViewTextBoxColumn
+    Friend WithEvents ckAutoBill As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciAutoBill As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents flxWarnings As DataGridView
+    Friend WithEvents lupCaseoperatingProvider As phxLookupEdit
+    Friend WithEvents SearchLookUpEdit4View1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupCaseOrderingProvider As phxLookupEdit
+    Friend WithEvents SearchLookUpEdit4View2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupCasePurchasedServiceProvider As phxLookupEdit
+    Friend WithEvents SearchLookUpEdit4View3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cboCasePrimaryPlan As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboCaseSecondaryPlan As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboCaseTertiaryPlan As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciCaseSecPlan As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCaseTerPlan As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents colDateUID As DataGridViewTextBoxColumn
+    Friend WithEvents colDateType As DataGridViewComboBoxColumn
+    Friend WithEvents colDateQualifiers As DataGridViewTextBoxColumn
+    Friend WithEvents colDateFrom As DataGridViewTextBoxColumn
+    Friend WithEvents colDateFromLookup As DataGridViewButtonColumn
+    Friend WithEvents colDateTo As DataGridViewTextBoxColumn
+    Friend WithEvents colDateToLookup As DataGridViewButtonColumn
+    Friend WithEvents colDateDelete As DataGridViewButtonColumn
+    Friend WithEvents cmdClearPicture As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents colWarningUID As DataGridViewTextBoxColumn
+    Friend WithEvents colWarningCaseUID As DataGridViewTextBoxColumn
+    Friend WithEvents colWarningCodeUID As DataGridViewTextBoxColumn
+    Friend WithEvents colWarningCode As DataGridViewTextBoxColumn
+    Friend WithEvents colWarningCodeLoaded As DataGridViewTextBoxColumn
+    Friend WithEvents colWarningLookup As DataGridViewButtonColumn
+    Friend WithEvents colWarningType As DataGridViewTextBoxColumn
+    Friend WithEvents colWarningOnPatient As DataGridViewCheckBoxColumn
+    Friend WithEvents colWarningOnAppt As DataGridViewCheckBoxColumn
+    Friend WithEvents colWarningOnBill As DataGridViewCheckBoxColumn
+End Class

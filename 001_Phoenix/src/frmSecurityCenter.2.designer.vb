@@ -1,0 +1,57 @@
+Partial Class frmSecurityCenter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LayoutControlMain As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ckPWNumbers As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciPasswordMustContainNumbers As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ckPWChars As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cboPasswordCase As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciPasswordMustContainCharacters As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciPasswordCase As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblUnsuccessfulLoginAttempts As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents lblMinutes As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents ckPWHxDays As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckPWHxCount As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents udPasswordLength As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lciDoNotAllowLastXPasswords As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCkPWHistoryDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciMinimumPasswordLength As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents udReUsePassCount As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents udReUsePassDays As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents udInValidAttempts As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lciReUsePassCount As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciReUsePassDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciInvalidAttempts As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents udInValidAttemptsSA As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents udPwExpiresDays As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents udWarnPWExpires As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lciInvalidAttempts1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciPaswordExpiresDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciWarnPasswordExpiresDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ckPasswordExpires As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckWarnPassExp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciCkWarnDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tabsTop As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents lcgPasswordPolicy As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciCkPasswordExpires As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceRightOfPP As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ckWarnAccountExp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents udAcctDays As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lciWarnUserAccountDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAcctExpireDays As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupUser As phxLookupEdit
+    Friend WithEvents lcgTabPracticesForUser As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciSelectUser As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgTabUsersForPractice As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lupPractice As phxLookupEdit
+    Friend WithEvents lciSelectPractice As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents udInvitesExpire As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lciInvitesExpireAfter As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents gridPractices As DevExpress.XtraGrid.GridControl
+    Friend WithEvents viewPractices As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciGridPractices As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents splitUsers As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gridUsers As DevExpress.XtraGrid.GridControl
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmTaskCenter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LayoutControlTasks As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgTasks As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents splitTaskDetails As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents LayoutControlTaskDetails As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents lcgTaskDetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents dtpLastBilledTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpLastBilledFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpCreatedTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpCreatedFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpDOSTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpDOSFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciDOSFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDOSTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDateCreatedFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDateCreatedTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciLastBilledFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciLastBilledTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtAgeTo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAgeFrom As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAgeFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAgeTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboPriClaimStatus As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents txtTaskDescription As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciTaskDescription As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciClaimStatus As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluBillingCat1From As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewBillingCat1From As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciBSC1From As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluBillingCat1To As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewBillingCat1To As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciBSC1To As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluBillingCat2To As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewBillingCat2To As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents sluBillingCat2From As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewBillingCat2From As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciBSC2From As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciBSC2To As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluIns1To As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewIns1To As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents sluIns1From As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewIns1From As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciIns1From As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciPrimaryInsuranceTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluPatientTo As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents viewPatientTo As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents sluPatientFrom As DevExpress.XtraEditors.SearchLookUpEdit
+End Class

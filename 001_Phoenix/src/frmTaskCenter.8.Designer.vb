@@ -1,0 +1,54 @@
+Partial Class frmTaskCenter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lciTertiaryInsuranceTo1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciTertiaryInsuranceTo2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciTertiaryInsuranceTo3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tmrSetupForm As Windows.Forms.Timer
+    Friend WithEvents cboSecClaimStatus As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cboTerClaimStatus As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents lciClaimStatus1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciClaimStatus2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboInsType1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboInsType2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciInsuranceType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciInsType2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboInsType3 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboInsCatType1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboInsCatType2 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboInsCatType3 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciInsType3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciInsCatType1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciInsCatType2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciInsCatType3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgTaskGeneral As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents dtpFirstBilledTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpFirstBilledFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciFirstBilledFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFirstBilledTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents tmrColorText As Windows.Forms.Timer
+    Friend WithEvents splitTasksAndResults As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents LayoutControlResults As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents lcgResultsRoot As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgResults As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents cboShowTasksAssignedTo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboShowTasksOfType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciShowTasksAssignedTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciShowTasksOfType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtTaskNote As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciTaskNote As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboTaskType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciTaskType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboAssignTo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lcicboAssignTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtCheckNumberFrom As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCheckAmountFrom As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboCheckPosted As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciCheckNumberFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCheckAmountFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCheckPosted As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgCheckOptions As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtCheckAmountTo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciCheckAmountTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluCheckPayerIDFrom As DevExpress.XtraEditors.SearchLookUpEdit
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmTaskCenter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SearchLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciCheckPayerID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtCheckNumberTo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciCheckNumberTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboCheckPaymentMethod As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents lciCheckPaymentMethod As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents sluCheckPayerIDTo As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciCheckPayerIDTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtCheckAgeFrom As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCheckAgeTo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciAgeFrom1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAgeTo1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents dtpCheckDateFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpCheckDateTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciCheckDateFrom As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciCheckDateTo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboCheckAgeBy As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciCheckAgeBy As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents splitAdvancedEditFields As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents flxFields As DataGridView
+    Friend WithEvents LayoutControlFields As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents lcgAdvancedFieldEditors As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents cmdFieldsCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdFieldsOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cboTable As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboFields As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboFieldOperator As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtFieldMin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFieldMax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciFieldsCancel As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFieldsOK As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciTablesReferenced As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFields As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFieldsIs As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciMinValue As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciMaxValue As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItemInFields As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents cmdCancelTask As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSaveTask As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents dtpMinDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpMaxDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lciMinDate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciMaxDate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtMinAmount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMaxAmount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciMinAmount As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciMaxAmount As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtMinInt As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmTransactionCodes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents layoutControlTransactionCode As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents lcgInsurance As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtDescription As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lciInsuranceName As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupCodeCat1 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupCodeCat2 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lupCodeCat3 As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lciFeeScheduleType1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFeeScheduleType2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciFeeScheduleType3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgCategories As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents chkInactive As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciInactive As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboCodeType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciCodeType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboPaymentType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lciPaymentType As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ckSendClia As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lciSendClia As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDefaultCPT As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDefaultCharge As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ckTaxable As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckChargePatientOnly As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lcgDefaults As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciDefaultCharge As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciDefaultCPT As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciTaxable As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciChargePatientOnly As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lupPOS As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lciPOS As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cboAutoRecallUnits As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ckAutoRecall As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lcgAppointments As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciAutoRecallUnits As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciAutoRecall As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents flxFeeSchedules As System.Windows.Forms.DataGridView
+    Friend WithEvents txtRetailPrice As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtWholesalePrice As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtQOH As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtReorderPoint As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ckWarnReorder As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lcgInventory As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciRetailPrice As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciWholeSalePrice As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciQOH As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciReorder As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciWarnReorder As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgFeeSchedules As DevExpress.XtraLayout.LayoutControlGroup
+End Class

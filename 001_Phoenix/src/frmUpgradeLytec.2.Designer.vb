@@ -1,0 +1,57 @@
+Partial Class frmUpgradeLytec
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblReady As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblWelcome As System.Windows.Forms.Label
+    Friend WithEvents tbrBottom As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdCancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdGetStarted As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdUpgrade As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdSelectAll As System.Windows.Forms.Button
+    Friend WithEvents cmdSelectNone As System.Windows.Forms.Button
+    Friend WithEvents prgBar As DevExpress.XtraEditors.MarqueeProgressBarControl
+    Friend WithEvents ckAddresses As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAppts As System.Windows.Forms.CheckBox
+    Friend WithEvents ckWarnings As System.Windows.Forms.CheckBox
+    Friend WithEvents ckInsurance As System.Windows.Forms.CheckBox
+    Friend WithEvents ckLocations As System.Windows.Forms.CheckBox
+    Friend WithEvents ckUsers As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGuarantors As System.Windows.Forms.CheckBox
+    Friend WithEvents ckDiagnosis As CheckBox
+    Friend WithEvents ckBilling As System.Windows.Forms.CheckBox
+    Friend WithEvents ckPatientType As System.Windows.Forms.CheckBox
+    Friend WithEvents ckPatientCode As System.Windows.Forms.CheckBox
+    Friend WithEvents ckPatients As System.Windows.Forms.CheckBox
+    Friend WithEvents ckPatientImages As System.Windows.Forms.CheckBox
+    Friend WithEvents ckPatientNotes As CheckBox
+    Friend WithEvents ckPractice As System.Windows.Forms.CheckBox
+    Friend WithEvents ckProviders As System.Windows.Forms.CheckBox
+    Friend WithEvents ckTransactionCodes As System.Windows.Forms.CheckBox
+    Friend WithEvents llAddresses As System.Windows.Forms.LinkLabel
+    Friend WithEvents llAppointment As System.Windows.Forms.LinkLabel
+    Friend WithEvents llBillingDetails As System.Windows.Forms.LinkLabel
+    Friend WithEvents llDiagnosis As System.Windows.Forms.LinkLabel
+    Friend WithEvents llGuarantors As System.Windows.Forms.LinkLabel
+    Friend WithEvents llInsurance As System.Windows.Forms.LinkLabel
+    Friend WithEvents llPatientNotes As System.Windows.Forms.LinkLabel
+    Friend WithEvents llPatientImages As System.Windows.Forms.LinkLabel
+    Friend WithEvents llPatientType As System.Windows.Forms.LinkLabel
+    Friend WithEvents llPatientCode As System.Windows.Forms.LinkLabel
+    Friend WithEvents llPatient As System.Windows.Forms.LinkLabel
+    Friend WithEvents llLocations As System.Windows.Forms.LinkLabel
+    Friend WithEvents llWarnings As System.Windows.Forms.LinkLabel
+    Friend WithEvents llUsers As System.Windows.Forms.LinkLabel
+    Friend WithEvents llTransactionCodes As System.Windows.Forms.LinkLabel
+    Friend WithEvents llProviders As System.Windows.Forms.LinkLabel
+    Friend WithEvents llPractice As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtPhxPracticeName As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents gbTables As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLytecPractice As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents gbPractice As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class
