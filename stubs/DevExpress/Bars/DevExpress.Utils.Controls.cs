@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+namespace DevExpress.Utils.Controls
+{
+    public enum ExpandButtonMode { Inverted = 0 }
+}

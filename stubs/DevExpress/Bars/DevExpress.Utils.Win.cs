@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+namespace DevExpress.Utils.Win
+{
+    public enum PopupToolWindowAnchor { TopRight = 0 }
+
+    public enum PopupToolWindowAnimation { Slide = 0 }
+}

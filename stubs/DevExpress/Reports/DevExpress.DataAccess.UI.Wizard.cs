@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+namespace DevExpress.DataAccess.UI.Wizard
+{
+    public enum SqlDataProviders { AdoNetProviders = 0, OdbcProviders = 1 }
+
+    public enum WizardDataSourceType { Sql = 0 }
+}

@@ -1,0 +1,32 @@
+using System;
+using System.IO;
+using Xunit;
+
+namespace PhoenixAgent.Tests
+{
+    public class UpdateJobTests
+    {
+        // The job's folder is fixed by the code: <CommonApplicationData>\SELRABEX\Phoenix\Updates.
+        private static readonly string sUpdateFolder = Path.Combine(modAgentConfig.gloLocalDataFolder, "Updates");
+
+        [Fact]
+        public void PendingStatusWithoutSetupFileFinishesWithExitCodeMinusOne()
+        {
+            string sStatusFile = Path.Combine(sUpdateFolder, "update_status.txt");
+            string sSetupFile = Path.Combine(sUpdateFolder, "PhoenixSetup.exe");
+            Assert.False(File.Exists(sSetupFile), "a real setup file stands in the job's folder");
+            Directory.CreateDirectory(sUpdateFolder);
+            File.WriteAllText(sStatusFile, "STATE=PENDING" + Environment.NewLine + "VERSION=9.9.9" + Environment.NewLine);
+            try
+            {
+                modAgentUpdateJob.CheckAndRunPendingUpdate();
+                string[] arrLines = File.ReadAllLines(sStatusFile);
+                Assert.Equal(new[] { "STATE=PENDING", "VERSION=9.9.9", "STATE=AGENT_STARTED", "STATE=INSTALL_FINISHED", "EXITCODE=-1" }, arrLines);
+            }
+            finally
+            {
+                File.Delete(sStatusFile);
+            }
+        }
+    }
+}
