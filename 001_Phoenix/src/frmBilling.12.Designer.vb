@@ -36,7 +36,7 @@ Partial Class frmBilling
 
     Friend WithEvents txtPrimaryGroupID As DevExpress.XtraEditors.TextEdit
 
-    Friend WithEvents lupPrimaryInsType As Phoenix.lanvemexLookupEdit
+    Friend WithEvents lupPrimaryInsType As Phoenix.phxLookupEdit
 
     Friend WithEvents txtSecondaryID As DevExpress.XtraEditors.TextEdit
 
@@ -52,9 +52,9 @@ Partial Class frmBilling
 
     Friend WithEvents dtpSecondaryIssueDate As DevExpress.XtraEditors.DateEdit
 
-    Friend WithEvents lupMSPReason As Phoenix.lanvemexLookupEdit
+    Friend WithEvents lupMSPReason As Phoenix.phxLookupEdit
 
-    Friend WithEvents lupSecondaryInsType As Phoenix.lanvemexLookupEdit
+    Friend WithEvents lupSecondaryInsType As Phoenix.phxLookupEdit
 
     Friend WithEvents txtTertiaryID As DevExpress.XtraEditors.TextEdit
 
@@ -66,6 +66,6 @@ Partial Class frmBilling
 
     Friend WithEvents dtpTertiaryIssueDate As DevExpress.XtraEditors.DateEdit
 
-    Friend WithEvents lupTertiaryInsType As Phoenix.lanvemexLookupEdit
+    Friend WithEvents lupTertiaryInsType As Phoenix.phxLookupEdit
 #End Region
 End Class

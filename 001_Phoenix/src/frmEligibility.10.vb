@@ -497,13 +497,5 @@ Partial Public Class frmEligibility
 
     End Function
 
-    ''' <summary>
-    ''' Every database value passes through here before entering the markup. Convert.ToString turns
-    ''' DBNull and Nothing into "", and HtmlEncode escapes characters such as &lt; and &amp; so
-    ''' stored text cannot change the page structure.
-    ''' </summary>
-    Private Shared Function HtmlText(ByVal value As Object) As String
-        Return WebUtility.HtmlEncode(Convert.ToString(value))
-    End Function
 
 End Class

@@ -36,7 +36,7 @@ Partial Public Class frmProvider
     ''' </summary>
     Public Sub New(Optional iCallingUID As Integer = (-1),
                Optional frmCalling As System.Windows.Forms.Form = Nothing,
-               Optional ByRef ctrlCallingControl As lanvemexLookupEdit = Nothing,
+               Optional ByRef ctrlCallingControl As phxLookupEdit = Nothing,
                Optional iRowHandle As Integer = -2)
 
         ' This call is required by the designer.

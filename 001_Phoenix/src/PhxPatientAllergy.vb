@@ -1,0 +1,2 @@
+Public Class PhxPatientAllergy
+End Class
