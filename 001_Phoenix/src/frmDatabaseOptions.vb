@@ -22,6 +22,7 @@ Public Class frmDatabaseOptions
     End Sub
 
     Private Sub frmDatabaseOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        gloLookupResult = ""
 
         LoadConfigFile()
 
@@ -356,6 +357,7 @@ Public Class frmDatabaseOptions
         ' Save is disabled only after a successful write, so the form closes only when the file
         ' was written.
         If cmdSaveChanges.Enabled = False Then
+            gloLookupResult = "TRYAGAIN"
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If

@@ -43,7 +43,7 @@ Public Class frmLogin
         Dim strActiveStaff As String = ""
         Dim blUser As New DataTable
 
-        Using CMDSEL As New SqlClient.SqlCommand("SELECT [USERS].* FROM LANVEMEX_SHARED.DBO.[USERS] WHERE USERS.QCODE=@QCODE", cnLocal)
+        Using CMDSEL As New SqlClient.SqlCommand("SELECT [USERS].* FROM PHX_SHARED.DBO.[USERS] WHERE USERS.QCODE=@QCODE", cnLocal)
             CMDSEL.Parameters.AddWithValue("@QCODE", txtUserName.Text)
             Using sselser As New SqlClient.SqlDataAdapter(CMDSEL)
                 sselser.Fill(blUser)
@@ -158,7 +158,7 @@ Public Class frmLogin
             Dim lwPWExpDays As Integer = -1
             Dim lwAcctExpDays As Integer = -1
             Dim lDaysDiff As Integer ' number of days until account expires
-            Using CMDSEL As New SqlClient.SqlCommand("Select * FROM [LANVEMEX_SHARED].[dbo].[SITE_SECURITY_POLICY]", cnLocal)
+            Using CMDSEL As New SqlClient.SqlCommand("Select * FROM [PHX_SHARED].[dbo].[SITE_SECURITY_POLICY]", cnLocal)
                 Try
                     Using sSelser As SqlClient.SqlDataReader = CMDSEL.ExecuteReader()
                         Do While sSelser.Read()
@@ -220,7 +220,7 @@ Public Class frmLogin
 
     Private Sub RunSecurityMaintenance()
         Try
-            Using cmdUpdate As New SqlCommand("LANVEMEX_SHARED.dbo.usp_ProcessSecurityMaintenance", cnLocal)
+            Using cmdUpdate As New SqlCommand("PHX_SHARED.dbo.usp_ProcessSecurityMaintenance", cnLocal)
                 cmdUpdate.CommandType = CommandType.StoredProcedure
                 cmdUpdate.ExecuteNonQuery()
             End Using
@@ -233,7 +233,7 @@ Public Class frmLogin
         Dim blnIsCaseSensitive As Boolean = False
 
         Try
-            Using cmdSelect As New SqlCommand("SELECT PW_CASE_SENSITIVE FROM LANVEMEX_SHARED.dbo.SITE_SECURITY_POLICY", cnLocal)
+            Using cmdSelect As New SqlCommand("SELECT PW_CASE_SENSITIVE FROM PHX_SHARED.dbo.SITE_SECURITY_POLICY", cnLocal)
                 Dim result As Object = cmdSelect.ExecuteScalar()
                 If result IsNot Nothing AndAlso Not IsDBNull(result) Then
                     blnIsCaseSensitive = CInt(result) <> 0
@@ -248,7 +248,7 @@ Public Class frmLogin
 
     Private Sub IncrementInvalidLoginCount(iUID As Integer)
         Try
-            Using cmdUpdate As New SqlCommand("UPDATE LANVEMEX_SHARED.dbo.USERS SET INVALID_LOGIN_COUNT = ISNULL(INVALID_LOGIN_COUNT, 0) + 1 WHERE UID = @UID", cnLocal)
+            Using cmdUpdate As New SqlCommand("UPDATE PHX_SHARED.dbo.USERS SET INVALID_LOGIN_COUNT = ISNULL(INVALID_LOGIN_COUNT, 0) + 1 WHERE UID = @UID", cnLocal)
                 cmdUpdate.Parameters.AddWithValue("@UID", iUID)
                 cmdUpdate.ExecuteNonQuery()
             End Using
@@ -260,7 +260,7 @@ Public Class frmLogin
 
     Private Sub ResetInvalidLoginCount(iUID As Integer)
         Try
-            Using cmdUpdate As New SqlCommand("UPDATE LANVEMEX_SHARED.dbo.USERS SET INVALID_LOGIN_COUNT = 0 WHERE UID = @UID", cnLocal)
+            Using cmdUpdate As New SqlCommand("UPDATE PHX_SHARED.dbo.USERS SET INVALID_LOGIN_COUNT = 0 WHERE UID = @UID", cnLocal)
                 cmdUpdate.Parameters.AddWithValue("@UID", iUID)
                 cmdUpdate.ExecuteNonQuery()
             End Using
@@ -295,7 +295,7 @@ Public Class frmLogin
 
         Me.CenterToParent()
 
-        cnLocal.ChangeDatabase("LANVEMEX_SHARED")
+        cnLocal.ChangeDatabase("PHX_SHARED")
 
         'Cleanly put form on screen
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None  'after creating this form, remove its default border
@@ -382,7 +382,7 @@ Public Class frmLogin
         lblQuoteOfTheDay.Text = strQuote
 
         'across ALL practices is the current user licensed to access the system? Do they have an account?
-        Using CMDSEL As New SqlClient.SqlCommand("SELECT QCODE, UID FROM [LANVEMEX_SHARED].DBO.[USERS] WHERE WINDOWS_USERNAME = @WUSER and USE_WINDOWS_LOGIN = 'True'", cnLocal)
+        Using CMDSEL As New SqlClient.SqlCommand("SELECT QCODE, UID FROM [PHX_SHARED].DBO.[USERS] WHERE WINDOWS_USERNAME = @WUSER and USE_WINDOWS_LOGIN = 'True'", cnLocal)
             CMDSEL.Parameters.AddWithValue("@WUSER", Environment.UserName)
             Try
                 Using ssel As SqlClient.SqlDataReader = CMDSEL.ExecuteReader()

@@ -399,8 +399,8 @@ Partial Public Class frmMain2
             Return
         End If
 
-        ' If any of server, login or password is empty, the options dialog is shown. Only a
-        ' gloLookupResult of "TRYAGAIN" retries; anything else ends the application.
+        ' If any of server, login or password is empty, the options dialog is shown. Saving there
+        ' sets gloLookupResult to "TRYAGAIN", which retries; anything else ends the application.
         If sLogin = "" Or sPassword = "" Or sServer = "" Then
             frmDatabaseOptions.ShowDialog()
             If gloLookupResult = "TRYAGAIN" Then
@@ -421,6 +421,7 @@ Partial Public Class frmMain2
         LoginConn.UserID = sLogin
         LoginConn.Password = sPassword
         LoginConn.InitialCatalog = "Master"
+        LoginConn.ApplicationName = "Phoenix"
 
         gloConnectionString = LoginConn.ConnectionString
 

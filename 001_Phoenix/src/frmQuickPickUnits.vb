@@ -4,9 +4,9 @@ Friend Class frmQuickPickUnits
     ''' Permissions are read once, when the form is created; the fields are set before the designer
     ''' code runs, so Me.Name is read before InitializeComponent assigns it.
     ''' </summary>
-    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, Permissions.SavePerm)
-    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, Permissions.NewPerm)
-    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, Permissions.DelPerm)
+    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
+    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
+    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
 
 
     Private Sub cmdAddItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAdd.Click

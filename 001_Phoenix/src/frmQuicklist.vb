@@ -1,10 +1,10 @@
 Public Class frmQuicklist
     ''' <summary>
-    ''' Permissions are read once, when the form is created. Save is gated by Create and New by Add.
+    ''' Permissions are read once, when the form is created. Save is gated by Edit and New by Add.
     ''' </summary>
-    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, modSecurityToken.Access.Create)
-    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, modSecurityToken.Access.Add)
-    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, modSecurityToken.Access.Delete)
+    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
+    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
+    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
