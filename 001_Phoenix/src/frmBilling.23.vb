@@ -239,34 +239,6 @@ Partial Public Class frmBilling
 
         Return False
     End Function
-    Private Function SortGroupsByVisualOrder(ByVal groups As List(Of DevExpress.XtraLayout.LayoutControlGroup)) As List(Of DevExpress.XtraLayout.LayoutControlGroup)
-
-        ' Groups are ordered by X, then by Y, so columns come first. A group at (0,100) sorts
-        ' before one at (200,0).
-        Return groups.OrderBy(Function(g) g.Bounds.X).ThenBy(Function(g) g.Bounds.Y).ToList()
-
-    End Function
-    Private Function GetAllGroups(root As DevExpress.XtraLayout.LayoutControlGroup) As List(Of DevExpress.XtraLayout.LayoutControlGroup)
-        Dim result As New List(Of DevExpress.XtraLayout.LayoutControlGroup)
-        ' Depth-first: each group comes before the groups nested in it. Items that are not
-        ' LayoutControlGroups are skipped and not searched.
-        For Each item As DevExpress.XtraLayout.BaseLayoutItem In root.Items
-            If TypeOf item Is DevExpress.XtraLayout.LayoutControlGroup Then
-                Dim group = DirectCast(item, DevExpress.XtraLayout.LayoutControlGroup)
-                result.Add(group)
-                result.AddRange(GetAllGroups(group))
-            End If
-        Next
-        Return result
-    End Function
-    Private Function FindParentGroup(item As DevExpress.XtraLayout.BaseLayoutItem) As DevExpress.XtraLayout.LayoutControlGroup
-        Dim parent = item.Parent
-        ' Returns Nothing when no ancestor is a LayoutControlGroup.
-        While parent IsNot Nothing AndAlso Not TypeOf parent Is DevExpress.XtraLayout.LayoutControlGroup
-            parent = parent.Parent
-        End While
-        Return TryCast(parent, DevExpress.XtraLayout.LayoutControlGroup)
-    End Function
 
     Private Sub layoutControlMain_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles layoutcontrolMain.PreviewKeyDown
         ' Marking Down as an input key sends it to KeyDown instead of letting it be handled as a

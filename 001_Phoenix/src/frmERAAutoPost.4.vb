@@ -105,6 +105,65 @@ Partial Public Class frmERAAutoPost
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes the chosen codes back to ERA_DEFAULTS for the payer in lblPayerID.Tag, the
+    ''' counterpart of LoadERADefaults: a new row when none was loaded (iERADefaultUID = -1),
+    ''' otherwise an update of that row. Returns False when the write fails.
+    ''' </summary>
+    Public Function SaveERADefaults() As Boolean
+        If Convert.ToString(lblPayerID.Tag) = "" Then Return True
+        Dim sSQL As String
+        If iERADefaultUID = -1 Then
+            sSQL = "INSERT INTO ERA_DEFAULTS (PAYER_ID,PIP,SIP,TIP,PPIP,PSIP,PTIP,WO1,WO2,Note1,Note2,ICB,ACB,Mark_Secondary,Ignore_Chargebacks) " &
+                   "VALUES (@PAYER_ID,@PIP,@SIP,@TIP,@PPIP,@PSIP,@PTIP,@WO1,@WO2,@Note1,@Note2,@ICB,@ACB,@Mark_Secondary,@Ignore_Chargebacks); SELECT SCOPE_IDENTITY()"
+        Else
+            sSQL = "UPDATE ERA_DEFAULTS SET PAYER_ID=@PAYER_ID,PIP=@PIP,SIP=@SIP,TIP=@TIP,PPIP=@PPIP,PSIP=@PSIP,PTIP=@PTIP,WO1=@WO1,WO2=@WO2,Note1=@Note1,Note2=@Note2," &
+                   "ICB=@ICB,ACB=@ACB,Mark_Secondary=@Mark_Secondary,Ignore_Chargebacks=@Ignore_Chargebacks WHERE UID=@UID"
+        End If
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            cmd.Parameters.AddWithValue("@PAYER_ID", Convert.ToString(lblPayerID.Tag))
+            For Each cbo As DevExpress.XtraEditors.ComboBoxEdit In {cboPIP, cboSIP, cboTIP, cboPPIP, cboPSIP, cboPTIP, cboWO1, cboWO2, cboNote1, cboNote2, cboICB, cboACB}
+                cmd.Parameters.AddWithValue("@" & cbo.Name.Substring(3), cbo.Text)
+            Next
+            cmd.Parameters.AddWithValue("@Mark_Secondary", If(ckMarkNextInsPrinted.Checked, 1, 0))
+            cmd.Parameters.AddWithValue("@Ignore_Chargebacks", If(ckIgnoreChargeBacks.Checked, 1, 0))
+            Try
+                If iERADefaultUID = -1 Then
+                    iERADefaultUID = CInt(cmd.ExecuteScalar())
+                Else
+                    cmd.Parameters.AddWithValue("@UID", iERADefaultUID)
+                    cmd.ExecuteNonQuery()
+                End If
+            Catch ex As Exception
+                Return False
+            End Try
+        End Using
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Binds an empty tblPaymentDetails with the ERA_DETAILS columns, so the grid is set up before
+    ''' any ERA is loaded.
+    ''' </summary>
+    Private Sub LoadEmptyPaymentDetails()
+        tblPaymentDetails = New DataTable("ERA_DETAILS")
+        Using cmdGetTable As New SqlCommand("SELECT * FROM ERA_DETAILS WHERE BILLING = -999", cnLocal)
+            Try
+                Using readerDetails As SqlDataReader = cmdGetTable.ExecuteReader
+                    tblPaymentDetails.Load(readerDetails)
+                End Using
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+        End Using
+        gridPaymentDetails.DataSource = tblPaymentDetails
+        ConfigureGridColumns()
+        ConfigureGridFormatting()
+        ConfigureRepositoryItems()
+        viewPaymentDetails.OptionsSelection.CheckBoxSelectorField = "SELECTED"
+    End Sub
+
     Private Sub lblPayer_Click(sender As Object, e As EventArgs) Handles lblPayerIs.Click
 
     End Sub

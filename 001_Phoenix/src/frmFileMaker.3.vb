@@ -209,6 +209,18 @@ Partial Public Class frmFileMaker
 
     End Sub
     ''' <summary>
+    ''' Keeps the shown fields panel 250 px wide as the form is resized, where cmdFields places it.
+    ''' </summary>
+    Private Sub splitFields_Panel1_ClientSizeChanged(sender As Object, e As EventArgs)
+        If Not splitFields.Collapsed AndAlso Me.Width > 1000 Then splitFields.SplitterPosition = Me.Width - 250
+    End Sub
+    ''' <summary>
+    ''' Keeps the shown sections panel at 226 px, where cmdSections places it.
+    ''' </summary>
+    Private Sub splitSections_Panel1_ClientSizeChanged(sender As Object, e As EventArgs)
+        If Not splitSections.Collapsed AndAlso Me.Width > 300 Then splitSections.SplitterPosition = 226
+    End Sub
+    ''' <summary>
     ''' The move is based on CurrentCell, not on SelectedRows. The row is taken out and put back in
     ''' at rowIndex + i only when that index is between 0 and Count - 1, and the same column is then
     ''' made current again. Any exception is swallowed, and the grid stays as it was.

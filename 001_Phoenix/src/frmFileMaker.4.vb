@@ -205,6 +205,49 @@ Partial Public Class frmFileMaker
         cmdSave.Enabled = False
     End Sub
     ''' <summary>
+    ''' Empties the header fields, the sections (grid rows and their layout groups) and the lists.
+    ''' </summary>
+    Private Sub ClearFields()
+        For Each objRow As DataGridViewRow In flxSections.Rows
+            If IsNumeric(objRow.Cells(colSectionKey.Index).Value) Then RemoveSection(CInt(objRow.Cells(colSectionKey.Index).Value))
+        Next
+        flxSections.Rows.Clear()
+        flxFormulas.Rows.Clear()
+        txtReportName.Text = ""
+        txtSQL.Text = ""
+        cboReportAppliesTo.EditValue = Nothing
+        lupFileType.EditValue = Nothing
+        lupEDIConnections.EditValue = Nothing
+        lstTables.Items.Clear()
+        lstFields.Items.Clear()
+    End Sub
+    ''' <summary>
+    ''' Lists in lstTables the table named after each FROM or JOIN of txtSQL, as frmTaskCenter does
+    ''' for its auto SQL.
+    ''' </summary>
+    Private Sub GetTableNamesForAutoSQL()
+        Dim bFromFound As Boolean = False
+        Dim sTableName As String = ""
+        Dim sSQL As String = txtSQL.Text.Replace(vbCrLf, " ").Replace(vbTab, " ").Replace(vbCr, " ").Replace(vbLf, " ")
+        sSQL = sSQL.Replace(")", " ) ").Replace("(", " ( ").Replace("'@PracticeName'", " ").Replace("@PracticeName", " ")
+        sSQL = sSQL.Replace("[@PracticeDBName].dbo.", " ").Replace("@PracticeDBName.dbo.", " ").ToUpper
+        lstTables.Items.Clear()
+        For Each sWord As String In sSQL.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+            If sWord = "FROM" Or sWord = "JOIN" Then
+                bFromFound = True
+            ElseIf bFromFound Then
+                sTableName = If(sTableName = "", sWord, sTableName & " " & sWord)
+                ' A bracketed name with spaces comes as several words, joined up to the closing "]".
+                If sTableName.StartsWith("[") And Not sTableName.EndsWith("]") Then Continue For
+                bFromFound = False
+                sTableName = sTableName.TrimStart("["c).Replace("]", "")
+                If Not lstTables.Items.Contains(sTableName) Then lstTables.Items.Add(sTableName)
+                sTableName = ""
+            End If
+        Next
+        If lstTables.Items.Count = 1 Then lciListSQL1Tables.Text = "1 Table Referenced" Else If lstTables.Items.Count > 0 Then lciListSQL1Tables.Text = lstTables.Items.Count & " Tables Referenced" Else lciListSQL1Tables.Text = "No Tables Referenced"
+    End Sub
+    ''' <summary>
     ''' The memo's Tag holds the section key. Its text is copied into the grid row with the same
     ''' key, which is where SaveFields reads it.
     ''' </summary>

@@ -513,7 +513,7 @@ Partial Public Class frmGuarantor
 
         ' Tries 100,000 candidates, 00000 to 99999; if all are taken, the function returns an
         ' empty string.
-        For i = 0 To 99999
+        For i As Integer = 0 To 99999
             sCurrentQCode = i.ToString.PadLeft(5, "0")
             If Not lstCodes.Contains(sQCodeBase & sCurrentQCode) Then Return sQCodeBase & sCurrentQCode
         Next

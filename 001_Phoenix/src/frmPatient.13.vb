@@ -124,7 +124,7 @@ Partial Public Class frmPatient
                         cbo.Name = dr("CONTROL_NAME").ToString
                         ' With the text editor disabled, the user can only pick one of the listed
                         ' items.
-                        cbo.Properties.TextEditStyle = Controls.TextEditStyles.DisableTextEditor
+                        cbo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
                         AddHandler cbo.SelectedIndexChanged, AddressOf CustomFieldChanged
                         If dr("ITEMS").ToString <> "" Then
                             Dim sItems As String = dr("ITEMS").ToString

@@ -21,6 +21,17 @@ Partial Public Class frmPatientNotes
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Sets the patient, the note (-1 for none), the mode ("N" new, "E" edit) and the form to
+    ''' refresh after a save; Load acts on them.
+    ''' </summary>
+    Public Sub InitializeValues(ByVal iPtUID As Integer, ByVal iNoteUID As Integer, ByVal sEditMode As String, ByVal frmCalling As Form)
+        iPassedInPtUID = iPtUID
+        iPassedInNoteUID = iNoteUID
+        sPassedInEditMode = sEditMode
+        frmCallingForm = frmCalling
+    End Sub
+
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try

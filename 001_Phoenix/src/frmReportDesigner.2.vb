@@ -46,7 +46,7 @@ Partial Public Class frmReportDesigner
     ''' One session per open report: the report, its design tab and its options form, keyed by
     ''' UID.
     ''' </summary>
-    Private dicOpenReports As New Dictionary(Of Integer, OpenReportSession)
+    Friend dicOpenReports As New Dictionary(Of Integer, OpenReportSession)
 
     Public Sub New(Optional iCallingUID As Integer = -1, Optional frmCalling As Form = Nothing)
 

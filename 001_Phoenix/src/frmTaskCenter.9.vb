@@ -590,33 +590,6 @@ Partial Public Class frmTaskCenter
             End If
         End If
     End Sub
-
-    ''' <summary>
-    ''' Opens the billing record for a double-clicked row, only when the loaded view has a BILLING
-    ''' column.
-    ''' </summary>
-    Private Sub GridViewResults_DoubleClick(sender As Object, e As EventArgs) Handles ViewResults.DoubleClick
-        'Get the column in which they clicked and, if it's a billing number then show that number in a new window:
-        If tblResults.Columns.Contains("BILLING") Then
-            Dim ea As DXMouseEventArgs = TryCast(e, DXMouseEventArgs)
-            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = TryCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
-            ' The hit test makes double-clicks on headers, group rows or empty grid space do
-            ' nothing.
-            Dim info As GridHitInfo = view.CalcHitInfo(ea.Location)
-            If info.InRow Then
-                If IsNumeric(ViewResults.GetRowCellValue(info.RowHandle, "BILLING")) Then
-                    ' The value comes from the clicked row, not the focused row.
-                    Dim iNewUID As Integer = ViewResults.GetRowCellValue(info.RowHandle, "BILLING")
-                    Dim frmNew As New frmBilling(iNewUID)
-                    ' Every double-click opens a new window inside frmMain2, even for a billing
-                    ' number that is already open.
-                    frmNew.MdiParent = frmMain2
-                    frmNew.Show()
-                End If
-            End If
-        End If
-    End Sub
-
 #End Region
 
 End Class

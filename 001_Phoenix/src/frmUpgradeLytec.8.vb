@@ -53,7 +53,7 @@ Partial Public Class frmUpgradeLytec
 
 
             If Me.ckPractice.Checked = True Then
-                Await Task.Run(Sub() Me.TransferPracticeInfo())
+                Await Task.Run(Sub() Me.UpgradePractice())
             End If
 
 
@@ -95,11 +95,11 @@ Partial Public Class frmUpgradeLytec
             End If
 
             If Me.ckPatientCode.Checked = True Then
-                Await Task.Run(Sub() Me.UpgradePatientCodes())
+                Await Task.Run(Sub() Me.UpgradePatientCode())
             End If
 
             If Me.ckPatientType.Checked = True Then
-                Await Task.Run(Sub() Me.UpgradePatientTypes())
+                Await Task.Run(Sub() Me.UpgradePatientType())
             End If
 
             If Me.ckPatients.Checked = True Then
@@ -119,9 +119,8 @@ Partial Public Class frmUpgradeLytec
             End If
 
             If Me.ckBilling.Checked Then
-                ' Claims are always moved before transactions.
-                Await Task.Run(Sub() Me.UpgradeClaims())
-                Await Task.Run(Sub() Me.UpgradeTransactions())
+                ' Headers (claims) are moved before detail lines (transactions).
+                Await Task.Run(Sub() Me.UpgradeBillingDetails())
             End If
 
 
@@ -129,12 +128,12 @@ Partial Public Class frmUpgradeLytec
             If Me.ckProviders.Checked Or Me.ckPractice.Checked Or Me.ckAddresses.Checked Then
                 ' Runs only after providers, practice and addresses have been handled.
                 If Me.ckIDExceptions.Checked Then
-                    Await Task.Run(Sub() Me.UpgradeExceptions())
+                    Await Task.Run(Sub() Me.UpgradeEDIExceptions())
                 End If
             End If
 
             ' Runs whatever boxes are ticked, after every selected step.
-            Await Task.Run(Sub() Me.EstablishLinks())
+            Await Task.Run(Sub() Me.UpgradeRecalculateBalances())
 
         Finally
             ' Also reached when a step throws; the remaining steps are skipped and the exception

@@ -44,11 +44,11 @@ Public Class phxLookupEdit
 
     <ComponentModel.Category("phxLookupOptions")>
     <ComponentModel.Description("Fired when Insert is pressed or the Insert button is clicked.")>
-    Public Event QuickAdd(sender As Object, e As EventArgs)
+    Public Event QuickAdd(sender As Object, e As AddNewValueEventArgs)
 
     <ComponentModel.Category("phxLookupOptions")>
     <ComponentModel.Description("Fired when Ctrl+E is pressed or the Edit button is clicked.")>
-    Public Event QuickEdit(sender As Object, e As EventArgs)
+    Public Event QuickEdit(sender As Object, e As ButtonPressedEventArgs)
 
     <ComponentModel.Category("phxLookupOptions")>
     <ComponentModel.Description("Fired after EditValueChanged so the host form can refresh cmdSave.")>
@@ -147,11 +147,11 @@ Public Class phxLookupEdit
                 Me.ShowPopup()
 
             Case Keys.Insert
-                RaiseEvent QuickAdd(Me, EventArgs.Empty)
+                RaiseEvent QuickAdd(Me, New AddNewValueEventArgs())
 
             Case Keys.E
                 If e.Control Then
-                    RaiseEvent QuickEdit(Me, EventArgs.Empty)
+                    RaiseEvent QuickEdit(Me, Nothing)
                 End If
 
             ' Marking the key handled stops the arrows from acting on the closed editor.
@@ -213,13 +213,13 @@ Public Class phxLookupEdit
 
         Select Case e.Button.Caption
             Case "Insert"
-                RaiseEvent QuickAdd(Me, EventArgs.Empty)
+                RaiseEvent QuickAdd(Me, New AddNewValueEventArgs())
 
             Case "Edit"
                 ' Edit needs a numeric value above -1, so there is a selected record to edit;
                 ' the Ctrl+E key path raises QuickEdit without this check.
                 If IsNumeric(Me.EditValue) AndAlso Me.EditValue > -1 Then
-                    RaiseEvent QuickEdit(Me, EventArgs.Empty)
+                    RaiseEvent QuickEdit(Me, e)
                 End If
         End Select
 

@@ -1,122 +1,146 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.Utils (appearance, tooltips, shortcuts, flyout panels, shared enums) over Windows Forms.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+using System.Reflection;
+using System.Windows.Forms;
+
 namespace DevExpress.Utils
 {
-    public enum BeakPanelBeakLocation { Left = 0 }
+    public enum BeakPanelBeakLocation { Default = 0, Left = 1, Right = 2, Top = 3, Bottom = 4 }
+    public enum DefaultBoolean { True = 0, False = 1, Default = 2 }
+    public enum EditorShowMode { Default = 0, MouseDown = 1, MouseUp = 2, Click = 3 }
+    public enum FormatType { None = 0, Numeric = 1, DateTime = 2, Custom = 3 }
+    public enum GroupElementLocation { Default = 0, BeforeText = 1, AfterText = 2 }
+    public enum HorzAlignment { Default = 0, Near = 1, Center = 2, Far = 3 }
+    public enum VertAlignment { Default = 0, Top = 1, Center = 2, Bottom = 3 }
+    public enum Locations { Default = 0, Left = 1, Top = 2, Right = 3, Bottom = 4 }
+    public enum OptionsLayoutBase { FullLayout = 0 }
+    public enum ToolTipAnchor { Default = 0, Object = 1, Cursor = 2 }
+    public enum ToolTipType { Default = 0, Standard = 1, SuperTip = 2 }
+    public enum Trimming { Default = 0, None = 1, Character = 2, Word = 3, EllipsisCharacter = 4 }
+    public enum WordWrap { Default = 0, Wrap = 1, NoWrap = 2 }
 
-    public class DXMouseEventArgs : System.Windows.Forms.MouseEventArgs
+    public class SerializableAppearanceObject : AppearanceObject { }
+
+    public class ToolTipItem
     {
-        public DXMouseEventArgs() : base(System.Windows.Forms.MouseButtons.None, 0, 0, 0, 0) { }
-        public object Location { get; set; }
+        public string Text { get; set; }
+        public int LeftIndent { get; set; }
     }
 
-    public enum DefaultBoolean { False = 0, True = 1 }
+    public class ToolTipTitleItem : ToolTipItem { }
 
-    public class DeserializationSettings
+    public class SuperToolTip
     {
-        public DeserializationSettings() { }
-        public static object InvokeTrusted(params object[] args) { return null; }
-        public static object RegisterTrustedAssembly(params object[] args) { return null; }
+        public List<ToolTipItem> Items { get; } = new List<ToolTipItem>();
+        public bool FixedTooltipWidth { get; set; }
+        public int MaxWidth { get; set; }
+        public override string ToString() { return string.Join(Environment.NewLine, Items.ConvertAll(i => i.Text)); }
     }
 
-    public enum EditorShowMode { MouseUp = 0 }
-
-    public class FlyoutPanel : System.Windows.Forms.Panel, System.ComponentModel.ISupportInitialize
+    /// <summary>Shows and hides hint text at a screen point (a Windows Forms ToolTip on the active form).</summary>
+    public class ToolTipController : Component
     {
-        public FlyoutPanel() { }
-        public virtual void BeginInit() { }
-        public virtual void EndInit() { }
-        public object HideBeakForm(params object[] args) { return null; }
-        public event System.EventHandler<DevExpress.Utils.FlyoutPanelEventArgs> Hiding;
-        public object Options { get; set; }
-        public object OptionsBeakPanel { get; set; }
-        public object OwnerControl { get; set; }
-        public object ShowBeakForm(params object[] args) { return null; }
-        public event System.EventHandler<DevExpress.Utils.FlyoutPanelEventArgs> Showing;
-    }
+        readonly ToolTip tip = new ToolTip();
+        IWin32Window shownOn;
+        public ToolTipController() { }
+        public ToolTipController(IContainer container) : this() { container?.Add(this); }
+        public AppearanceObject Appearance { get; } = new AppearanceObject();
+        public ToolTipType ToolTipType { get; set; }
 
-    public class FlyoutPanelControl : System.Windows.Forms.Panel, System.ComponentModel.ISupportInitialize
-    {
-        public FlyoutPanelControl() { }
-        public virtual void BeginInit() { }
-        public virtual void EndInit() { }
-        public object FlyoutPanel { get; set; }
-    }
+        public void ShowHint(object text, Point screenPoint)
+        {
+            var form = Form.ActiveForm;
+            if (form == null) return;
+            HideHint();
+            shownOn = form;
+            var p = form.PointToClient(screenPoint);
+            tip.Show(Convert.ToString(text), form, p.X + 12, p.Y + 12);
+        }
 
-    public class FlyoutPanelEventArgs : System.EventArgs
-    {
-        public FlyoutPanelEventArgs() { }
-    }
-
-    public enum FormatType { DateTime = 0, Numeric = 1 }
-
-    public enum GroupElementLocation { AfterText = 0, BeforeText = 1 }
-
-    public enum HorzAlignment { Center = 0, Far = 1, Near = 2 }
-
-    public class ImageCollectionStreamer
-    {
-        public ImageCollectionStreamer() { }
+        public void HideHint() { if (shownOn != null) tip.Hide(shownOn); shownOn = null; }
     }
 
     public class KeyShortcut
     {
-        public KeyShortcut() { }
-        public KeyShortcut(object arg0, params object[] args) : this() { }
+        public KeyShortcut(Keys key) { Key = key; }
+        public Keys Key { get; }
     }
-
-    public enum Locations { Bottom = 0, Default = 1, Left = 2, Right = 3, Top = 4 }
-
-    public enum OptionsLayoutBase { FullLayout = 0 }
 
     public class PointFloat
     {
-        public PointFloat() { }
-        public PointFloat(object arg0, params object[] args) : this() { }
+        public PointFloat(float x, float y) { X = x; Y = y; }
+        public float X { get; set; }
+        public float Y { get; set; }
     }
 
-    public class SerializableAppearanceObject
+    public class DXMouseEventArgs : MouseEventArgs
     {
-        public SerializableAppearanceObject() { }
+        public DXMouseEventArgs(MouseButtons buttons, int clicks, int x, int y, int delta) : base(buttons, clicks, x, y, delta) { }
+        public bool Handled { get; set; }
     }
 
-    public class SuperToolTip
+    public static class DeserializationSettings
     {
-        public SuperToolTip() { }
-        public object FixedTooltipWidth { get; set; }
-        public object Items { get; set; }
-        public object MaxWidth { get; set; }
+        public static void RegisterTrustedAssembly(Assembly assembly) { }
+        public static void InvokeTrusted(Action action) { action(); }
     }
 
-    public enum ToolTipAnchor { Default = 0 }
+    public class FlyoutPanelEventArgs : CancelEventArgs { }
 
-    public class ToolTipController : System.ComponentModel.Component
+    public class FlyoutPanelOptions { public DevExpress.Utils.Win.PopupToolWindowAnchor AnchorType { get; set; } }
+
+    public class FlyoutPanelBeakPanelOptions
     {
-        public ToolTipController() { }
-        public ToolTipController(object arg0, params object[] args) : this() { }
-        public object Appearance { get; set; }
-        public object HideHint(params object[] args) { return null; }
-        public object ShowHint(params object[] args) { return null; }
-        public object ToolTipType { get; set; }
+        public DevExpress.Utils.Win.PopupToolWindowAnimation AnimationType { get; set; }
+        public BeakPanelBeakLocation BeakLocation { get; set; }
+        public double Opacity { get; set; } = 1;
     }
 
-    public class ToolTipItem
+    /// <summary>A panel kept hidden until ShowBeakForm shows it as a drop-down beside its owner (or at a point).</summary>
+    public class FlyoutPanel : Panel, ISupportInitialize
     {
-        public ToolTipItem() { }
-        public object LeftIndent { get; set; }
-        public object Text { get; set; }
+        ToolStripDropDown drop;
+        public FlyoutPanel() { Visible = false; }
+        public void BeginInit() { }
+        public void EndInit() { }
+        public Control OwnerControl { get; set; }
+        public FlyoutPanelOptions Options { get; } = new FlyoutPanelOptions();
+        public FlyoutPanelBeakPanelOptions OptionsBeakPanel { get; } = new FlyoutPanelBeakPanelOptions();
+        public event EventHandler<FlyoutPanelEventArgs> Showing;
+        public event EventHandler<FlyoutPanelEventArgs> Hiding;
+
+        public void ShowBeakForm() { ShowBeakForm(OwnerControl != null ? OwnerControl.PointToScreen(Point.Empty) : Cursor.Position); }
+        public void ShowBeakForm(bool immediate) { ShowBeakForm(); }
+        public void ShowBeakForm(Point screenPoint)
+        {
+            var e = new FlyoutPanelEventArgs();
+            Showing?.Invoke(this, e);
+            if (e.Cancel) return;
+            if (drop == null)
+            {
+                var size = Size;
+                Parent?.Controls.Remove(this);
+                drop = new ToolStripDropDown { Padding = Padding.Empty };
+                drop.Items.Add(new ToolStripControlHost(this) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = size });
+                drop.Closed += (s, a) => Hiding?.Invoke(this, new FlyoutPanelEventArgs());
+            }
+            Visible = true;
+            drop.Show(screenPoint);
+        }
+
+        public void HideBeakForm() { drop?.Close(); }
+        public void HideBeakForm(bool immediate) { HideBeakForm(); }
     }
 
-    public class ToolTipTitleItem
+    public class FlyoutPanelControl : Panel, ISupportInitialize
     {
-        public ToolTipTitleItem() { }
-        public object Text { get; set; }
+        public void BeginInit() { }
+        public void EndInit() { }
+        public FlyoutPanel FlyoutPanel { get; set; }
     }
 
-    public enum ToolTipType { Standard = 0 }
-
-    public enum Trimming { EllipsisCharacter = 0 }
-
-    public enum VertAlignment { Center = 0, Top = 1 }
-
-    public enum WordWrap { NoWrap = 0 }
+    public class ImageCollectionStreamer { }
 }

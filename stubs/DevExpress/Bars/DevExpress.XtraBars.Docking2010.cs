@@ -1,11 +1,14 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraBars.Docking2010: button styles and the button event arguments of group buttons.
+using System;
+
 namespace DevExpress.XtraBars.Docking2010
 {
-    public class BaseButtonEventArgs : System.EventArgs
-    {
-        public BaseButtonEventArgs() { }
-        public object Button { get; set; }
-    }
+    public enum ButtonStyle { PushButton = 0, CheckButton = 1 }
 
-    public enum ButtonStyle { CheckButton = 0, PushButton = 1 }
+    public class BaseButtonEventArgs : EventArgs
+    {
+        public BaseButtonEventArgs(object button) { Button = button; }
+        /// <summary>The button clicked (its Properties carry Caption, Checked, GroupIndex).</summary>
+        public object Button { get; }
+    }
 }

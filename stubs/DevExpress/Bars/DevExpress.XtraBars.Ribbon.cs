@@ -1,113 +1,297 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraBars.Ribbon over Windows Forms: the ribbon is a header ToolStrip (application
+// button, quick and page-header links) above a TabControl with one tab per visible page; each page group is a
+// captioned box holding a ToolStrip of its item links, in order.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraBars;
+
 namespace DevExpress.XtraBars.Ribbon
 {
-    public class ApplicationMenu : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize
-    {
-        public ApplicationMenu() { }
-        public ApplicationMenu(object arg0, params object[] args) : this() { }
-        public virtual void BeginInit() { }
-        public virtual void EndInit() { }
-        public object ItemLinks { get; set; }
-        public object MenuDrawMode { get; set; }
-        public object Name { get; set; }
-        public object Ribbon { get; set; }
-    }
+    public enum RibbonControlStyle { Default = 0, Office2007 = 1, Office2010 = 2, Office2013 = 3, MacOffice = 4, Office365 = 5, OfficeUniversal = 6, Office2019 = 7 }
+    public enum RibbonItemStyles { Default = 0, Large = 1, SmallWithText = 2, SmallWithoutText = 3 }
+    public enum RibbonPageGroupAlignment { Default = 0, Near = 1, Far = 2 }
+    public enum RibbonPageGroupItemsLayout { Default = 0, OneRow = 1, TwoRows = 2, ThreeRows = 3, Flow = 4 }
+    public enum RibbonQuickAccessToolbarLocation { Default = 0, Above = 1, Below = 2, Hidden = 3 }
+
+    public class RibbonStyleChangedEventArgs : EventArgs { }
 
     public class Gallery
     {
-        public Gallery() { }
-        public static object ItemCheckMode { get; set; }
+        public enum ItemCheckMode { None = 0, SingleCheck = 1, Multiple = 2 }
     }
 
-    public class RibbonControl : System.Windows.Forms.Control, System.ComponentModel.ISupportInitialize
+    public class RibbonExpandCollapseItem : BarItem { }
+
+    public class RibbonOptionsExpandCollapseMenu
     {
-        public RibbonControl() { }
-        public virtual void BeginInit() { }
-        public virtual void EndInit() { }
-        public object ApplicationButtonAccessibleName { get; set; }
-        public object ApplicationButtonDropDownControl { get; set; }
-        public object ApplicationButtonText { get; set; }
-        public object AutoHideEmptyItems { get; set; }
-        public object AutoSizeItems { get; set; }
-        public object ExpandCollapseItem { get; set; }
-        public object Items { get; set; }
-        public object MaxItemId { get; set; }
-        public object OptionsExpandCollapseMenu { get; set; }
-        public object PageCategories { get; set; }
-        public object PageHeaderItemLinks { get; set; }
-        public object Pages { get; set; }
-        public object QuickToolbarItemLinks { get; set; }
-        public object RepositoryItems { get; set; }
-        public object RibbonStyle { get; set; }
-        public event System.EventHandler<DevExpress.XtraBars.Ribbon.RibbonStyleChangedEventArgs> RibbonStyleChanged;
-        public object ShowApplicationButton { get; set; }
-        public object ShowItemCaptionsInPageHeader { get; set; }
-        public object StatusBar { get; set; }
-        public object ToolbarLocation { get; set; }
-        public object TransparentEditorsMode { get; set; }
+        public DevExpress.Utils.DefaultBoolean ShowQuickAccessToolbarItem { get; set; }
     }
 
-    public enum RibbonControlStyle { Default = 0, MacOffice = 1, Office2007 = 2, Office2010 = 3, Office2013 = 4, Office2019 = 5, Office365 = 6, OfficeUniversal = 7 }
+    public class RibbonPageCollection : BarCollectionBase<RibbonPage>
+    {
+        readonly Action changed;
+        internal RibbonPageCollection(Action changed) { this.changed = changed; }
+        protected override void InsertItem(int index, RibbonPage item) { base.InsertItem(index, item); item.Changed = changed; changed(); }
+    }
 
+    public class RibbonPageGroupCollection : BarCollectionBase<RibbonPageGroup>
+    {
+        readonly RibbonPage page;
+        internal RibbonPageGroupCollection(RibbonPage page) { this.page = page; }
+        protected override void InsertItem(int index, RibbonPageGroup item) { base.InsertItem(index, item); page.RebuildGroups(); }
+    }
+
+    public class RibbonPageCategoryCollection : BarCollectionBase<RibbonPageCategory>
+    {
+        readonly Action changed;
+        internal RibbonPageCategoryCollection(Action changed) { this.changed = changed; }
+        protected override void InsertItem(int index, RibbonPageCategory item) { base.InsertItem(index, item); item.Changed = changed; item.Pages.Changed = changed; changed(); }
+    }
+
+    /// <summary>One tab of the ribbon; its groups side by side. Hidden (Visible = False) pages have no tab.</summary>
+    public class RibbonPage : Component
+    {
+        string text = "";
+        bool visible = true;
+        internal Action Changed;
+        internal TabPage Tab;
+        readonly FlowLayoutPanel panel = new FlowLayoutPanel { Dock = DockStyle.Fill, WrapContents = false, AutoScroll = true };
+
+        public RibbonPage() { Groups = new RibbonPageGroupCollection(this); }
+        public RibbonPage(string text) : this() { Text = text; }
+        public string Name { get; set; }
+        public string Text { get { return text; } set { text = value ?? ""; if (Tab != null) Tab.Text = text; } }
+        public bool Visible { get { return visible; } set { if (visible == value) return; visible = value; Changed?.Invoke(); } }
+        public RibbonPageGroupCollection Groups { get; }
+
+        internal TabPage GetTab()
+        {
+            if (Tab == null)
+            {
+                Tab = new TabPage(text);
+                Tab.Controls.Add(panel);
+                RebuildGroups();
+            }
+            return Tab;
+        }
+
+        internal void RebuildGroups()
+        {
+            if (Tab == null) return;
+            panel.SuspendLayout();
+            panel.Controls.Clear();
+            foreach (var g in Groups) panel.Controls.Add(g.GetView());
+            panel.ResumeLayout();
+        }
+    }
+
+    public class RibbonPageCategoryPages : BarCollectionBase<RibbonPage>
+    {
+        internal Action Changed;
+        protected override void InsertItem(int index, RibbonPage item) { base.InsertItem(index, item); item.Changed = () => Changed?.Invoke(); Changed?.Invoke(); }
+    }
+
+    /// <summary>A set of contextual pages: their tabs show while the category is Visible.</summary>
+    public class RibbonPageCategory : Component
+    {
+        bool visible = true;
+        internal Action Changed;
+        public string Name { get; set; }
+        public string Text { get; set; }
+        public bool Visible { get { return visible; } set { if (visible == value) return; visible = value; Changed?.Invoke(); } }
+        public bool AutoStretchPageHeaders { get; set; }
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public RibbonPageCategoryPages Pages { get; } = new RibbonPageCategoryPages();
+    }
+
+    /// <summary>A captioned box holding a ToolStrip of the group's item links.</summary>
+    public class RibbonPageGroup : Component
+    {
+        string text = "";
+        bool enabled = true;
+        GroupBox box;
+        ToolStrip strip;
+
+        public RibbonPageGroup() { ItemLinks.Changed += (s, e) => FillStrip(); }
+        public RibbonPageGroup(string text) : this() { Text = text; }
+        public string Name { get; set; }
+        public string Text { get { return text; } set { text = value ?? ""; if (box != null) box.Text = text; } }
+        public bool Enabled { get { return enabled; } set { enabled = value; if (box != null) box.Enabled = value; } }
+        public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        public RibbonPageGroupAlignment Alignment { get; set; }
+        public bool AllowTextClipping { get; set; }
+        public DevExpress.Utils.DefaultBoolean CaptionButtonVisible { get; set; }
+        public RibbonPageGroupItemsLayout ItemsLayout { get; set; }
+
+        internal Control GetView()
+        {
+            if (box == null)
+            {
+                box = new GroupBox { Text = text, Enabled = enabled, Padding = new Padding(3, 0, 3, 3), Margin = new Padding(2) };
+                strip = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.Fill, CanOverflow = false, BackColor = Color.Transparent };
+                box.Controls.Add(strip);
+                FillStrip();
+            }
+            return box;
+        }
+
+        void FillStrip()
+        {
+            if (strip == null) return;
+            ItemLinks.FillStrip(strip.Items, false);
+            strip.PerformLayout();
+            box.Width = Math.Max(strip.PreferredSize.Width, TextRenderer.MeasureText(text, box.Font).Width + 10) + 10;
+        }
+    }
+
+    /// <summary>The ribbon: application button, quick-access and page-header links, and one tab per visible page.</summary>
+    public class RibbonControl : Control, ISupportInitialize
+    {
+        readonly ToolStrip header = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.Top };
+        readonly ToolStripDropDownButton appButton = new ToolStripDropDownButton { ShowDropDownArrow = false, Font = new Font(Control.DefaultFont, FontStyle.Bold) };
+        readonly TabControl tabs = new TabControl { Dock = DockStyle.Fill };
+        bool initializing;
+        RibbonControlStyle ribbonStyle;
+        RibbonStatusBar statusBar;
+
+        public RibbonControl()
+        {
+            Dock = DockStyle.Top;
+            Height = 150;
+            Items = new BarManagerItems(this);
+            Pages = new RibbonPageCollection(RebuildTabs);
+            PageCategories = new RibbonPageCategoryCollection(RebuildTabs);
+            Items.Add(ExpandCollapseItem);
+            header.Items.Add(appButton);
+            appButton.DropDownItems.Add(new ToolStripMenuItem());
+            appButton.DropDownOpening += (s, e) =>
+            {
+                if (ApplicationButtonDropDownControl is PopupMenu menu) menu.ItemLinks.FillStrip(appButton.DropDownItems, true);
+            };
+            QuickToolbarItemLinks.Changed += (s, e) => RebuildHeader();
+            PageHeaderItemLinks.Changed += (s, e) => RebuildHeader();
+            Controls.Add(tabs);
+            Controls.Add(header);
+        }
+
+        public void BeginInit() { initializing = true; }
+        public void EndInit() { initializing = false; RebuildHeader(); RebuildTabs(); }
+
+        public BarManagerItems Items { get; }
+        public RibbonPageCollection Pages { get; }
+        public RibbonPageCategoryCollection PageCategories { get; }
+        public BarRepositoryItems RepositoryItems { get; } = new BarRepositoryItems();
+        public BarItemLinkCollection QuickToolbarItemLinks { get; } = new BarItemLinkCollection();
+        public BarItemLinkCollection PageHeaderItemLinks { get; } = new BarItemLinkCollection();
+        public RibbonExpandCollapseItem ExpandCollapseItem { get; } = new RibbonExpandCollapseItem();
+        public RibbonOptionsExpandCollapseMenu OptionsExpandCollapseMenu { get; } = new RibbonOptionsExpandCollapseMenu();
+        public object ApplicationButtonDropDownControl { get; set; }
+        public string ApplicationButtonText { get { return appButton.Text; } set { appButton.Text = value; } }
+        public string ApplicationButtonAccessibleName { get { return appButton.AccessibleName; } set { appButton.AccessibleName = value; } }
+        public DevExpress.Utils.DefaultBoolean ShowApplicationButton
+        {
+            get { return appButton.Available ? DevExpress.Utils.DefaultBoolean.Default : DevExpress.Utils.DefaultBoolean.False; }
+            set { appButton.Available = value != DevExpress.Utils.DefaultBoolean.False; }
+        }
+        public bool AutoHideEmptyItems { get; set; }
+        public bool AutoSizeItems { get; set; }
+        public bool ShowItemCaptionsInPageHeader { get; set; }
+        public DevExpress.Utils.DefaultBoolean TransparentEditorsMode { get; set; }
+        public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
+        public int MaxItemId { get; set; }
+        public object MenuManager { get { return this; } }
+        public RibbonStatusBar StatusBar
+        {
+            get { return statusBar; }
+            set { statusBar = value; if (value != null && value.Ribbon != this) value.Ribbon = this; }
+        }
+
+        /// <summary>The chosen style is kept (the program saves it); the look stays the same.</summary>
+        public RibbonControlStyle RibbonStyle
+        {
+            get { return ribbonStyle; }
+            set
+            {
+                if (ribbonStyle == value) return;
+                ribbonStyle = value;
+                RibbonStyleChanged?.Invoke(this, new RibbonStyleChangedEventArgs());
+            }
+        }
+
+        public RibbonPage SelectedPage
+        {
+            get
+            {
+                foreach (var p in Pages) if (p.Tab != null && p.Tab == tabs.SelectedTab) return p;
+                return null;
+            }
+            set { if (value?.Tab != null && tabs.TabPages.Contains(value.Tab)) tabs.SelectedTab = value.Tab; }
+        }
+
+        public event EventHandler<RibbonStyleChangedEventArgs> RibbonStyleChanged;
+        public event EventHandler<ItemClickEventArgs> ItemClick;
+        internal void RaiseItemClick(ItemClickEventArgs e) { ItemClick?.Invoke(this, e); }
+
+        void RebuildHeader()
+        {
+            if (initializing) return;
+            var views = QuickToolbarItemLinks.CreateViews(false);
+            foreach (var v in PageHeaderItemLinks.CreateViews(false)) { v.Alignment = ToolStripItemAlignment.Right; views.Add(v); }
+            while (header.Items.Count > 1) header.Items[1].Dispose();
+            header.Items.AddRange(views.ToArray());
+        }
+
+        /// <summary>Shows a tab for each visible page (and each visible category's visible pages), in order.</summary>
+        void RebuildTabs()
+        {
+            if (initializing) return;
+            var selected = tabs.SelectedTab;
+            tabs.SuspendLayout();
+            tabs.TabPages.Clear();
+            foreach (var p in Pages) if (p.Visible) tabs.TabPages.Add(p.GetTab());
+            foreach (var c in PageCategories)
+                if (c.Visible) foreach (var p in c.Pages) if (p.Visible) tabs.TabPages.Add(p.GetTab());
+            if (selected != null && tabs.TabPages.Contains(selected)) tabs.SelectedTab = selected;
+            tabs.ResumeLayout();
+        }
+    }
+
+    /// <summary>The application menu: a popup menu of links opened by the application button.</summary>
+    public class ApplicationMenu : PopupMenu
+    {
+        public ApplicationMenu() { }
+        public ApplicationMenu(IContainer container) : base(container) { }
+        public MenuDrawMode MenuDrawMode { get; set; }
+    }
+
+    /// <summary>The ribbon's status bar: a ToolStrip of its item links at the bottom of the form.</summary>
+    public class RibbonStatusBar : Control
+    {
+        readonly ToolStrip strip = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.Fill };
+        RibbonControl ribbon;
+
+        public RibbonStatusBar()
+        {
+            Dock = DockStyle.Bottom;
+            Height = 27;
+            Controls.Add(strip);
+            ItemLinks.Changed += (s, e) => ItemLinks.FillStrip(strip.Items, false);
+        }
+        public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        public RibbonControl Ribbon
+        {
+            get { return ribbon; }
+            set { ribbon = value; if (value != null && value.StatusBar != this) value.StatusBar = this; }
+        }
+    }
+
+    /// <summary>A form with a ribbon. Its look and feel is the application's default one.</summary>
     public class RibbonForm : DevExpress.XtraEditors.XtraForm
     {
         public RibbonForm() { }
-        public object Appearance { get; set; }
-        public object IconOptions { get; set; }
-        public object LookAndFeel { get; set; }
-        public object Ribbon { get; set; }
-    }
-
-    public enum RibbonItemStyles { SmallWithText = 0 }
-
-    public class RibbonPage : System.ComponentModel.Component
-    {
-        public RibbonPage() { }
-        public object Groups { get; set; }
-        public object Name { get; set; }
-        public object Text { get; set; }
-        public object Visible { get; set; }
-    }
-
-    public class RibbonPageCategory : System.ComponentModel.Component
-    {
-        public RibbonPageCategory() { }
-        public object Appearance { get; set; }
-        public object AutoStretchPageHeaders { get; set; }
-        public object Name { get; set; }
-        public object Pages { get; set; }
-        public object Text { get; set; }
-        public object Visible { get; set; }
-    }
-
-    public class RibbonPageGroup : System.ComponentModel.Component
-    {
-        public RibbonPageGroup() { }
-        public object Alignment { get; set; }
-        public object AllowTextClipping { get; set; }
-        public object CaptionButtonVisible { get; set; }
-        public object Enabled { get; set; }
-        public object ItemLinks { get; set; }
-        public object ItemsLayout { get; set; }
-        public object Name { get; set; }
-        public object Text { get; set; }
-    }
-
-    public enum RibbonPageGroupAlignment { Far = 0 }
-
-    public enum RibbonPageGroupItemsLayout { Flow = 0, OneRow = 1, TwoRows = 2 }
-
-    public enum RibbonQuickAccessToolbarLocation { Hidden = 0 }
-
-    public class RibbonStatusBar : System.Windows.Forms.Control
-    {
-        public RibbonStatusBar() { }
-        public object ItemLinks { get; set; }
-        public object Ribbon { get; set; }
-    }
-
-    public class RibbonStyleChangedEventArgs : System.EventArgs
-    {
-        public RibbonStyleChangedEventArgs() { }
+        public RibbonControl Ribbon { get; set; }
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get { return DevExpress.LookAndFeel.UserLookAndFeel.Default; } }
     }
 }

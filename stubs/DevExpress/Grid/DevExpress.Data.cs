@@ -1,25 +1,29 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for the DevExpress data layer (not to be had here): the sort, unbound-column and selection
+// types the grid hands to the code.
 namespace DevExpress.Data
 {
-    public enum ColumnSortOrder { Ascending = 0 }
+    public enum ColumnSortOrder { None = 0, Ascending = 1, Descending = 2 }
 
     public class RowDeletedEventArgs : System.EventArgs
     {
-        public RowDeletedEventArgs() { }
+        public RowDeletedEventArgs(int rowHandle, object row) { RowHandle = rowHandle; Row = row; }
+        public int RowHandle { get; }
+        public object Row { get; }
     }
 
     public class SelectionChangedEventArgs : System.EventArgs
     {
-        public SelectionChangedEventArgs() { }
-        public object Action { get; set; }
-        public object ControllerRow { get; set; }
+        public SelectionChangedEventArgs(System.ComponentModel.CollectionChangeAction action, int controllerRow) { Action = action; ControllerRow = controllerRow; }
+        public System.ComponentModel.CollectionChangeAction Action { get; }
+        public int ControllerRow { get; }
     }
 
-    public class SelectionChangingEventArgs : System.EventArgs
+    public class SelectionChangingEventArgs : System.ComponentModel.CancelEventArgs
     {
-        public SelectionChangingEventArgs() { }
-        public object Cancel { get; set; }
+        public SelectionChangingEventArgs(System.ComponentModel.CollectionChangeAction action, int controllerRow) { Action = action; ControllerRow = controllerRow; }
+        public System.ComponentModel.CollectionChangeAction Action { get; }
+        public int ControllerRow { get; }
     }
 
-    public enum UnboundColumnType { Object = 0 }
+    public enum UnboundColumnType { Bound = 0, Object = 1 }
 }

@@ -1,24 +1,123 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for the DevExpress WinForms grid (not to be had here): GridControl, a control holding a
+// DataGridView (and a find panel above it) that its main GridView binds to the DataSource.
+using System;
+using System.Collections.Generic;
+using System.Windows.Forms;
+using DevExpress.XtraGrid.Views.Base;
+using DevExpress.XtraGrid.Views.Grid;
+
 namespace DevExpress.XtraGrid
 {
-    public class GridControl : System.Windows.Forms.Control, System.ComponentModel.ISupportInitialize
+    public class GridControl : Control, System.ComponentModel.ISupportInitialize
     {
-        public GridControl() { }
+        public const int InvalidRowHandle = -2147483648;
+        public const int NewItemRowHandle = -2147483647;
+        internal readonly GridTable Table;
+        internal readonly Panel FindPanel = new Panel { Dock = DockStyle.Top, Height = 28, Visible = false };
+        internal readonly TextBox FindBox = new TextBox { Location = new System.Drawing.Point(40, 4), Width = 220 };
+        private object dataSource;
+        private BaseView mainView;
+        private int updating;
+
+        public GridControl()
+        {
+            Table = new GridTable(this);
+            var lbl = new Label { Text = "Find", Location = new System.Drawing.Point(4, 7), AutoSize = true };
+            var btn = new Button { Text = "Clear", Location = new System.Drawing.Point(266, 3), Width = 60, Height = 22 };
+            btn.Click += (s, e) => FindBox.Text = "";
+            FindBox.TextChanged += (s, e) => (mainView as GridView)?.ApplyFilter(false);
+            FindPanel.Controls.AddRange(new Control[] { lbl, FindBox, btn });
+            Controls.Add(Table);
+            Controls.Add(FindPanel);
+            Table.Click += (s, e) => OnClick(e);
+            Table.DoubleClick += (s, e) => OnDoubleClick(e);
+            Table.KeyDown += (s, e) => { ProcessGridKey?.Invoke(this, e); if (!e.Handled) OnKeyDown(e); };
+            Table.KeyUp += (s, e) => OnKeyUp(e);
+            Table.KeyPress += (s, e) => OnKeyPress(e);
+            Table.MouseDown += (s, e) => OnMouseDown(Shift(e));
+            Table.MouseUp += (s, e) => OnMouseUp(Shift(e));
+            Table.MouseMove += (s, e) => OnMouseMove(Shift(e));
+            Table.MouseLeave += (s, e) => OnMouseLeave(e);
+            Table.Enter += (s, e) => OnEnter(e);
+            Table.Leave += (s, e) => OnLeave(e);
+        }
+
+        internal MouseEventArgs Shift(MouseEventArgs e) { return new MouseEventArgs(e.Button, e.Clicks, e.X + Table.Left, e.Y + Table.Top, e.Delta); }
+
         public virtual void BeginInit() { }
         public virtual void EndInit() { }
-        public object BeginUpdate(params object[] args) { return null; }
-        public object DataSource { get; set; }
-        public object EndUpdate(params object[] args) { return null; }
-        public object ExportToXlsx(params object[] args) { return null; }
-        public object ForceInitialize(params object[] args) { return null; }
-        public object MainView { get; set; }
+        public void BeginUpdate() { updating++; Table.SuspendLayout(); }
+        public void EndUpdate() { if (updating > 0) updating--; Table.ResumeLayout(); Table.Invalidate(); }
+        public void ForceInitialize() { (mainView as GridView)?.Bind(); }
+        public void RefreshDataSource() { (mainView as GridView)?.Bind(); }
+
+        public object DataSource
+        {
+            get { return dataSource; }
+            set { dataSource = value; (mainView as GridView)?.Bind(); }
+        }
+
+        public BaseView MainView
+        {
+            get { return mainView; }
+            set
+            {
+                mainView = value;
+                if (value != null && !ViewCollection.Contains(value)) ViewCollection.Add(value);
+                var gv = value as GridView;
+                if (gv != null) { gv.GridControl = this; gv.Bind(); }
+            }
+        }
+
+        public List<BaseView> ViewCollection { get; } = new List<BaseView>();
+        public List<BaseView> Views { get { return ViewCollection; } }
+        public List<DevExpress.XtraEditors.Repository.RepositoryItem> RepositoryItems { get; } = new List<DevExpress.XtraEditors.Repository.RepositoryItem>();
         public object MenuManager { get; set; }
-        public static object NewItemRowHandle { get; set; }
-        public event System.EventHandler<System.Windows.Forms.KeyEventArgs> ProcessGridKey;
-        public object RefreshDataSource(params object[] args) { return null; }
-        public object RepositoryItems { get; set; }
-        public object ShowPrintPreview(params object[] args) { return null; }
-        public object ViewCollection { get; set; }
-        public object Views { get; set; }
+        public event EventHandler<KeyEventArgs> ProcessGridKey;
+
+        public new bool Focus() { return Table.Focus(); }
+
+        public void ExportToXlsx(string path) { (mainView as GridView)?.ExportToXlsx(path); }
+        public void ExportToCsv(string path) { (mainView as GridView)?.ExportToCsv(path); }
+        public void ShowPrintPreview() { (mainView as GridView)?.ShowPrintPreview(); }
+    }
+
+    // The DataGridView the view drives; it hands clicks on the check-box selector column to the view.
+    internal class GridTable : DataGridView
+    {
+        internal readonly GridControl Owner;
+        internal bool Leaving;
+
+        public GridTable(GridControl owner)
+        {
+            Owner = owner;
+            Dock = DockStyle.Fill;
+            AutoGenerateColumns = false;
+            SelectionMode = DataGridViewSelectionMode.FullRowSelect;
+            MultiSelect = false;
+            AllowUserToAddRows = false;
+            AllowUserToDeleteRows = false;
+            AllowUserToResizeRows = false;
+            RowHeadersWidth = 24;
+            BackgroundColor = System.Drawing.SystemColors.Window;
+            EnableHeadersVisualStyles = false;
+            EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2;
+        }
+
+        internal GridView View { get { return Owner.MainView as GridView; } }
+
+        protected override void OnCellMouseDown(DataGridViewCellMouseEventArgs e)
+        {
+            var v = View;
+            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex))
+            {
+                if (e.RowIndex >= 0) v.ToggleSelected(e.RowIndex); else v.ToggleAllSelected();
+                return;
+            }
+            base.OnCellMouseDown(e);
+        }
+
+        protected override void OnLeave(EventArgs e) { Leaving = true; try { base.OnLeave(e); } finally { Leaving = false; } }
+        protected override void OnValidating(System.ComponentModel.CancelEventArgs e) { Leaving = true; try { base.OnValidating(e); } finally { Leaving = false; } }
     }
 }

@@ -1,0 +1,27 @@
+Imports System.IO
+
+''' <summary>
+''' A stored PDF document: the link opens it in the system's PDF program.
+''' </summary>
+Public Class frmPDFViewer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnkFile As New LinkLabel With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
+    Private sFile As String = ""
+
+    Public Sub New()
+        Name = "frmPDFViewer"
+        Size = New Size(500, 200)
+        Controls.Add(lnkFile)
+    End Sub
+
+    Public Sub InitializeValues(ByVal iDocumentUID As Object)
+        sFile = frmDocumentViewer.SavePatientDocument(iDocumentUID)
+        lnkFile.Text = If(sFile = "", "No document stored", Path.GetFileName(sFile))
+    End Sub
+
+    Private Sub lnkFile_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkFile.LinkClicked
+        If sFile <> "" Then Process.Start(New ProcessStartInfo(sFile) With {.UseShellExecute = True})
+    End Sub
+
+End Class
