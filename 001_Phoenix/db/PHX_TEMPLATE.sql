@@ -979,6 +979,8 @@ CREATE TABLE [dbo].[ERA_REASON_CODES](
 	[Payment_Action] [int] NULL,
 	[Print_On_Statement] [int] NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[Reason_Code] [nvarchar](255) NULL,
+	[Remark_Code] [nvarchar](255) NULL,
 	[Short_Description] [nvarchar](255) NULL,
 	[Transaction_Code] [nvarchar](255) NULL,
 	[BSC] [nvarchar](255) NULL,
@@ -989,6 +991,12 @@ GO
 /****** Object:  Table [dbo].[ERA_REASON_EXCEPTIONS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ERA_REASON_EXCEPTIONS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[REASON_CODE_UID] [int] NULL,
+	[Remark_Code] [nvarchar](255) NULL,
+	[INSURANCE_CODE] [nvarchar](255) NULL,
+	[BC1] [int] NULL,
+	[BC2] [int] NULL,
+	[BSC] [nvarchar](255) NULL,
 	[ACCEPT_ASSIGNMENT] [nvarchar](255) NULL,
 	[ADJUSTMENT_ACTION] [int] NULL,
 	[AR] [nvarchar](255) NULL,
@@ -1001,7 +1009,6 @@ CREATE TABLE [dbo].[ERA_REASON_EXCEPTIONS](
 	[PAYMENT_ACTION] [int] NULL,
 	[PAYMENT_TYPE] [nvarchar](255) NULL,
 	[PRINT_ON_STATEMENT] [int] NULL,
-	[REASON_CODE_UID] [int] NULL,
 	[TRANSACTION_CODE] [nvarchar](255) NULL,
  CONSTRAINT [PK_ERA_REASON_EXCEPTIONS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
@@ -1891,7 +1898,8 @@ GO
 
 /****** Object:  Table [dbo].[Smartfills]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[Smartfills](
-	[IDX] [nvarchar](255) NULL
+	[IDX] [nvarchar](255) NULL,
+	[AUTO] [nvarchar](255) NULL
 ) ON [PRIMARY]
 GO
 

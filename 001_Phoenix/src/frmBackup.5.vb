@@ -110,6 +110,7 @@ Partial Public Class frmBackup
         sshparams.Compression = False
 
         Try
+            SSL_Client.Connect(Me.txtFTPAddress.Text, intPort)
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False

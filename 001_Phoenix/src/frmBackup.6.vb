@@ -391,6 +391,9 @@ Partial Public Class frmBackup
                         If dr("FTPUploadPath").ToString <> "" Then
                             ftpsFTP.ChangeDirectory(dr("FTPUploadPath"))
                         End If
+                        For x = 0 To UBound(sBackups)
+                            ftpsFTP.PutFile(sBackups(x), sBackups(x))
+                        Next
                     Catch ex As Exception
                         Me.lstCurrentActivity.Items.Add("Error With SFTP: " & ex.Message)
                         Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
@@ -429,6 +432,9 @@ Partial Public Class frmBackup
                         If dr("FTPUploadPath").ToString <> "" Then
                             ftp.ChangeDirectory(dr("FTPUploadPath"))
                         End If
+                        For x = 0 To UBound(sBackups)
+                            ftp.PutFile(sBackups(x), sBackups(x))
+                        Next
                     Catch ex As Exception
                         Me.lstCurrentActivity.Items.Add("Error with FTP" & ex.Message)
                         Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1

@@ -628,9 +628,9 @@ Partial Public Class frmBackup
             For Each taskFound As Microsoft.Win32.TaskScheduler.Task In ts.RootFolder.Tasks
                 For Each ta As Microsoft.Win32.TaskScheduler.Action In taskFound.Definition.Actions
                     ' The action's text must match exactly, ignoring case, so the task for job 1
-                    ' ("-B1") is never taken for job 12 ("-B12"). The executable is matched by the
-                    ' literal name V6.EXE, and only the root folder is searched.
-                    If ta.ToString.ToUpper = modNotepad.EndingSlash(My.Application.Info.DirectoryPath.ToUpper) & "V6.EXE -B" & Me.lblID.Text Then
+                    ' ("-B1") is never taken for job 12 ("-B12"). The executable is the one
+                    ' AddScheduledTask registers, and only the root folder is searched.
+                    If ta.ToString.ToUpper = Application.ExecutablePath.ToUpper & " -B" & Me.lblID.Text Then
                         ts.RootFolder.DeleteTask(taskFound.Name)
                     End If
                 Next

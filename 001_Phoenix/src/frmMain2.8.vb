@@ -467,7 +467,7 @@ Partial Public Class frmMain2
 
         Dim objStartupCheckResult = modPhxStartup.RunStartupChecks()
 
-        ' After the wizard the checks are re-run. Only StartupFailed stops
+        ' After the wizard the checks are re-run. Only EnvironmentError or StartupFailed stop
         ' startup; every other result continues without entering the other cases.
         Select Case objStartupCheckResult.eDecision
             Case StartupDecision.ShowWizard
@@ -481,7 +481,7 @@ Partial Public Class frmMain2
                 objStartupCheckResult = modPhxStartup.RunStartupChecks
 
 
-                If objStartupCheckResult.eDecision = StartupDecision.StartupFailed Then
+                If objStartupCheckResult.eDecision = StartupDecision.EnvironmentError OrElse objStartupCheckResult.eDecision = StartupDecision.StartupFailed Then
                     MsgBox("Registration could not be completed. Please contact support.", vbCritical, "Phoenix")
                     Me.Close()
                     Return

@@ -40,6 +40,7 @@ Module modPhxStartup
         ProvisionalAccess    ' Unregistered but within grace period
         RestrictedAccess     ' Expired, retired, or tampered
         StartupFailed        ' Database could not be initialized or read
+        EnvironmentError     ' The machine or server environment is unusable
     End Enum
 
     ' -------------------------------------------------------------------------

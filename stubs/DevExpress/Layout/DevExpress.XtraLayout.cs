@@ -50,8 +50,8 @@ namespace DevExpress.XtraLayout
         public Size MaxSize { get; set; }
         public SizeConstraintsType SizeConstraintsType { get; set; }
         public OptionsTableLayoutItem OptionsTableLayoutItem { get; } = new OptionsTableLayoutItem();
-        public LayoutAppearance AppearanceItemCaption { get; } = new LayoutAppearance();
-        public LayoutAppearance AppearanceItemCaptionDisabled { get; } = new LayoutAppearance();
+        public DevExpress.Utils.AppearanceObject AppearanceItemCaption { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceItemCaptionDisabled { get; } = new DevExpress.Utils.AppearanceObject();
         public LayoutVisibility Visibility { get { return visibility; } set { visibility = value; Changed(); } }
         public bool Visible { get { Owner?.EnsureArranged(); return shown; } }
         public bool IsHidden { get { return hidden; } }
@@ -193,7 +193,7 @@ namespace DevExpress.XtraLayout
 
     public class OptionsPrintItem
     {
-        public LayoutAppearance AppearanceItemText { get; } = new LayoutAppearance();
+        public DevExpress.Utils.AppearanceObject AppearanceItemText { get; } = new DevExpress.Utils.AppearanceObject();
     }
 
     public class OptionsCustomization
@@ -203,28 +203,6 @@ namespace DevExpress.XtraLayout
     }
 
     public enum ItemDragDropMode { Default = 0, AllowDragAndAllowDrop = 1 }
-
-    // Caption look of an item or group (ForeColor/Font used when their Use... option is set, as the designer sets them).
-    public class LayoutAppearance
-    {
-        public Color ForeColor { get; set; }
-        public Font Font { get; set; }
-        public LayoutAppearanceOptions Options { get; } = new LayoutAppearanceOptions();
-        public LayoutTextOptions TextOptions { get; } = new LayoutTextOptions();
-    }
-
-    public class LayoutAppearanceOptions
-    {
-        public bool UseForeColor { get; set; }
-        public bool UseFont { get; set; }
-        public bool UseTextOptions { get; set; }
-    }
-
-    public class LayoutTextOptions
-    {
-        public object HAlignment { get; set; }
-        public object VAlignment { get; set; }
-    }
 
     public class OptionsTableLayoutItem
     {
@@ -309,7 +287,7 @@ namespace DevExpress.XtraLayout
         public HeaderButtonCollection CustomHeaderButtons { get; } = new HeaderButtonCollection();
         public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
         public OptionsTableLayoutGroup OptionsTableLayoutGroup { get; } = new OptionsTableLayoutGroup();
-        public LayoutAppearance AppearanceGroup { get; } = new LayoutAppearance();
+        public DevExpress.Utils.AppearanceObject AppearanceGroup { get; } = new DevExpress.Utils.AppearanceObject();
         public LayoutMode LayoutMode { get; set; }
         public LayoutType DefaultLayoutType { get; set; }
         public Utils.Padding Padding { get; set; }
@@ -708,7 +686,7 @@ namespace DevExpress.XtraLayout
         }
     }
 
-    public class LayoutControl : Panel, ISupportInitialize
+    public class LayoutControl : Panel, ISupportInitialize, DevExpress.XtraEditors.IStyleController
     {
         LayoutControlGroup root;
         int updates;
@@ -784,6 +762,7 @@ namespace DevExpress.XtraLayout
                 dirty = false;
                 root.Measure();
                 root.Place(root.Location, true);
+                foreach (var h in HiddenItems.Where(h => h.Parent == null)) { h.owner = this; h.Measure(); h.Place(Point.Empty, false); }
                 AutoScrollMinSize = new Size(root.Width, root.effHeight);
             }
             finally { ResumeLayout(false); arranging = false; }
@@ -814,12 +793,12 @@ namespace DevExpress.XtraLayout
             if (root != null && root.ClickAt(p, dbl)) Invalidate();
         }
 
-        internal void DrawCaption(Graphics g, string text, Rectangle r, LayoutAppearance app, bool enabled, string hAlign)
+        internal void DrawCaption(Graphics g, string text, Rectangle r, DevExpress.Utils.AppearanceObject app, bool enabled, string hAlign)
         {
             var font = app.Options.UseFont && app.Font != null ? app.Font : Font;
             var fore = !enabled ? SystemColors.GrayText : !app.ForeColor.IsEmpty ? app.ForeColor : ForeColor;
             var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis | TextFormatFlags.WordBreak;
-            string h = app.Options.UseTextOptions ? app.TextOptions.HAlignment?.ToString() : hAlign;
+            string h = app.Options.UseTextOptions ? app.TextOptions.HAlignment.ToString() : hAlign;
             if (h == "Center") flags |= TextFormatFlags.HorizontalCenter; else if (h == "Far") flags |= TextFormatFlags.Right;
             if (text.Length > 0 && r.Height < font.Height * 2) flags &= ~TextFormatFlags.WordBreak;
             TextRenderer.DrawText(g, text, font, r, fore, flags);
