@@ -997,7 +997,7 @@ CREATE TABLE [dbo].[ERA_REASON_EXCEPTIONS](
 	[BC1] [int] NULL,
 	[BC2] [int] NULL,
 	[BSC] [nvarchar](255) NULL,
-	[ACCEPT_ASSIGNMENT] [nvarchar](255) NULL,
+	[ACCEPT_ASSIGNMENT] [int] NULL,
 	[ADJUSTMENT_ACTION] [int] NULL,
 	[AR] [nvarchar](255) NULL,
 	[BCC] [nvarchar](255) NULL,
@@ -1007,7 +1007,7 @@ CREATE TABLE [dbo].[ERA_REASON_EXCEPTIONS](
 	[INSURANCE_CATEGORY3] [int] NULL,
 	[PARTICIPATING] [int] NULL,
 	[PAYMENT_ACTION] [int] NULL,
-	[PAYMENT_TYPE] [nvarchar](255) NULL,
+	[PAYMENT_TYPE] [int] NULL,
 	[PRINT_ON_STATEMENT] [int] NULL,
 	[TRANSACTION_CODE] [nvarchar](255) NULL,
  CONSTRAINT [PK_ERA_REASON_EXCEPTIONS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
@@ -2063,7 +2063,7 @@ CREATE TABLE [dbo].[TRANSACTION_CODE](
 	[NDCUnitCount] [decimal](18, 4) NULL,
 	[NDCUnitMeasurement] [nvarchar](255) NULL,
 	[On_Hand] [int] NULL,
-	[Payment_Type] [nvarchar](255) NULL,
+	[Payment_Type] [int] NULL,
 	[POS] [nvarchar](255) NULL,
 	[QCODE] [nvarchar](255) NULL,
 	[Recall] [int] NULL,
@@ -2252,16 +2252,14 @@ CREATE PROCEDURE [dbo].[usp_UnpostERAs] @ERA_UIDs nvarchar(max)
 AS
 BEGIN
 	SET NOCOUNT ON
-	DECLARE @Bills TABLE (BILLING int)
 	DECLARE @Billing int
-	INSERT INTO @Bills (BILLING) SELECT DISTINCT BILLING FROM BILLING_DETAIL WHERE N',' + REPLACE(@ERA_UIDs, N' ', N'') + N',' LIKE N'%,' + CAST(ERA_UID AS nvarchar(20)) + N',%'
-	DELETE FROM BILLING_DETAIL WHERE N',' + REPLACE(@ERA_UIDs, N' ', N'') + N',' LIKE N'%,' + CAST(ERA_UID AS nvarchar(20)) + N',%'
 	UPDATE ERAS SET POSTED_ON = NULL, POSTED_BY = NULL WHERE N',' + REPLACE(@ERA_UIDs, N' ', N'') + N',' LIKE N'%,' + CAST(UID AS nvarchar(20)) + N',%'
-	SELECT @Billing = MIN(BILLING) FROM @Bills
+	SELECT @Billing = MIN(BILLING) FROM BILLING_DETAIL WHERE N',' + REPLACE(@ERA_UIDs, N' ', N'') + N',' LIKE N'%,' + CAST(ERA_UID AS nvarchar(20)) + N',%'
 	WHILE @Billing IS NOT NULL
 	BEGIN
+		DELETE FROM BILLING_DETAIL WHERE BILLING = @Billing AND N',' + REPLACE(@ERA_UIDs, N' ', N'') + N',' LIKE N'%,' + CAST(ERA_UID AS nvarchar(20)) + N',%'
 		EXEC usp_RecalculateBilling @BillingNumber = @Billing
-		SELECT @Billing = MIN(BILLING) FROM @Bills WHERE BILLING > @Billing
+		SELECT @Billing = MIN(BILLING) FROM BILLING_DETAIL WHERE N',' + REPLACE(@ERA_UIDs, N' ', N'') + N',' LIKE N'%,' + CAST(ERA_UID AS nvarchar(20)) + N',%'
 	END
 END
 GO

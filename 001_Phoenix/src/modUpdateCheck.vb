@@ -4,8 +4,8 @@ Imports Newtonsoft.Json.Linq
 
 Module modUpdateCheck
 
-	Private Const STR_VERSION_CHECK_URL As String = "https://updates.example/updates/version-check.php"
-	Private Const STR_UPDATE_BASE_URL As String = "https://updates.example/updates/"
+	Private ReadOnly STR_VERSION_CHECK_URL As String = My.Settings.UpdateVersionCheckUrl
+	Private ReadOnly STR_UPDATE_BASE_URL As String = My.Settings.UpdateBaseUrl
 	Private ReadOnly STR_UPDATE_FOLDER As String = Path.Combine(gloLocalDataFolder, "Updates")
 	Private Const STR_LAST_CHECK_MARKER_FILE As String = "last_update_check.txt"
 	Private Const INT_CHECK_INTERVAL_DAYS As Integer = 1

@@ -61,7 +61,7 @@ namespace PhxSqlServer
                     : ci != null && ci.sName.ToLowerInvariant() == sPg ? ci.sName : sPg;
                 if (ci != null)
                 {
-                    t.bNullable = !ci.bNotNull; t.bIdentity = ci.bIdentity; t.bKey = ci.bKey; t.bExpression = false;
+                    t.bNullable = !ci.bNotNull || rs.aRows.Any(row => row[i] == null); t.bIdentity = ci.bIdentity; t.bKey = ci.bKey; t.bExpression = false;
                     t.sBaseColumn = ci.sName;
                     if (!aTables.Contains(ci.sTable)) aTables.Add(ci.sTable);
                     t.iTable = aTables.IndexOf(ci.sTable) + 1;

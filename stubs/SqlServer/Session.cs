@@ -63,7 +63,7 @@ namespace PhxSqlServer
             finally { Close(); try { oClient.Close(); } catch { } }
         }
 
-        void Send() { if (w.Length > 0) oTds.WriteMessage(4, w.ToArray()); }
+        void Send() { if (w.Length > 0) oTds.WriteMessage(4, w.ToArray()); if (Environment.GetEnvironmentVariable("PHX_TDS_DEBUG") != null) Console.Error.WriteLine(Convert.ToHexString(w.ToArray())); }
 
         public void Close()
         {

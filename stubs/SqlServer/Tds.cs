@@ -97,6 +97,22 @@ namespace PhxSqlServer
         public int iTable;      // 1-based index into the TABNAME list, 0 none
         public string sBaseColumn;
         public ushort iUserType;
+        // Non-nullable int/bit/float/money/datetime go as SQL Server's fixed-length types (no length prefix).
+        public bool IsFixed { get { return !bNullable && (iType == 0x26 || iType == 0x68 || iType == 0x6D || iType == 0x6E || iType == 0x6F); } }
+        public byte FixedToken
+        {
+            get
+            {
+                switch (iType)
+                {
+                    case 0x26: return iMaxLen == 1 ? (byte)0x30 : iMaxLen == 2 ? (byte)0x34 : iMaxLen == 4 ? (byte)0x38 : (byte)0x7F;
+                    case 0x68: return 0x32;
+                    case 0x6D: return iMaxLen == 4 ? (byte)0x3B : (byte)0x3E;
+                    case 0x6E: return 0x3C;
+                    default: return 0x3D;
+                }
+            }
+        }
         public bool IsMax { get { return iMaxLen == 0xFFFF && (iType == 0xE7 || iType == 0xA5 || iType == 0xA7); } }
 
         public static TdsType Int(int n) { return new TdsType { iType = 0x26, iMaxLen = n }; }
@@ -163,6 +179,7 @@ namespace PhxSqlServer
 
         public void TypeInfo(TdsType t)
         {
+            if (t.IsFixed) { U8(t.FixedToken); return; }
             U8(t.iType);
             switch (t.iType)
             {
@@ -231,6 +248,14 @@ namespace PhxSqlServer
         public void Value(TdsType t, object o)
         {
             bool bNull = o == null || o is DBNull;
+            if (t.IsFixed)
+            {
+                TdsWriter x = new TdsWriter();
+                x.Value(new TdsType { iType = t.iType, iMaxLen = t.iMaxLen }, o);
+                byte[] b = x.ToArray();
+                ms.Write(b, 1, b.Length - 1);
+                return;
+            }
             switch (t.iType)
             {
                 case 0x26:

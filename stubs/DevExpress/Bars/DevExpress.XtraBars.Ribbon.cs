@@ -57,7 +57,7 @@ namespace DevExpress.XtraBars.Ribbon
         bool visible = true;
         internal Action Changed;
         internal TabPage Tab;
-        readonly FlowLayoutPanel panel = new FlowLayoutPanel { Dock = DockStyle.Fill, WrapContents = false, AutoScroll = true };
+        readonly FlowLayoutPanel panel = new FlowLayoutPanel { Dock = DockStyle.Fill, WrapContents = false };
 
         public RibbonPage() { Groups = new RibbonPageGroupCollection(this); }
         public RibbonPage(string text) : this() { Text = text; }
@@ -129,7 +129,7 @@ namespace DevExpress.XtraBars.Ribbon
         {
             if (box == null)
             {
-                box = new GroupBox { Text = text, Enabled = enabled, Padding = new Padding(3, 0, 3, 3), Margin = new Padding(2) };
+                box = new GroupBox { Text = text, Enabled = enabled, Padding = new Padding(3, 0, 3, 3), Margin = new Padding(2), Height = 84 };
                 strip = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.Fill, CanOverflow = false, BackColor = Color.Transparent };
                 box.Controls.Add(strip);
                 FillStrip();

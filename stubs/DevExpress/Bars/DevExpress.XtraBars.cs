@@ -608,7 +608,6 @@ namespace DevExpress.XtraBars
     {
         public StandaloneBarDockControl() { TabStop = false; }
         public BarManager Manager { get; set; }
-        public bool AutoSize { get; set; }
     }
 
     public class BarCollectionBase<T> : System.Collections.ObjectModel.Collection<T>

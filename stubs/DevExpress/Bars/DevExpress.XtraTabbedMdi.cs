@@ -1,5 +1,5 @@
 // Stand-in for DevExpress.XtraTabbedMdi: while MdiParent is set, the parent's MDI children are shown maximized
-// with a strip of tabs (one per child) under the parent's other top-docked controls; MdiParent = Nothing gives
+// with a strip of tabs (one per child) below the parent's other top-docked controls (the ribbon); MdiParent = Nothing gives
 // plain MDI windows back.
 using System;
 using System.ComponentModel;
@@ -41,6 +41,7 @@ namespace DevExpress.XtraTabbedMdi
                 if (parent != null)
                 {
                     parent.Controls.Add(tabs);
+                    tabs.BringToFront();
                     parent.MdiChildActivate += OnChildActivate;
                     foreach (var f in parent.MdiChildren) f.WindowState = FormWindowState.Maximized;
                 }

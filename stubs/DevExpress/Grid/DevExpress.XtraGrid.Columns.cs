@@ -106,6 +106,12 @@ namespace DevExpress.XtraGrid.Columns
             set { sortOrder = value; if (View != null) View.ApplySort(this); }
         }
 
+        internal void SortOrderSilently()
+        {
+            sortOrder = DevExpress.Data.ColumnSortOrder.None;
+            if (GridCol != null && GridCol.SortMode != System.Windows.Forms.DataGridViewColumnSortMode.NotSortable) GridCol.HeaderCell.SortGlyphDirection = System.Windows.Forms.SortOrder.None;
+        }
+
         public ColumnFilterInfo FilterInfo
         {
             get { return filterInfo; }

@@ -531,7 +531,15 @@ namespace DevExpress.XtraGrid.Views.Grid
             var rows = ExportRows(out var cols);
             var values = new List<object[]> { rows[0] };
             for (int h = 0; h < RowCount; h++)
-                values.Add(cols.Select((c, i) => { object v = GetRowCellValue(h, c.FieldName); return v is IConvertible && !(v is string) && !(v is DateTime) && !(v is bool) && CustomColumnDisplayText == null && !(c.ColumnEdit != null) ? v : (object)rows[h + 1][i]; }).ToArray());
+            {
+                int row = h;
+                values.Add(cols.Select((c, i) =>
+                {
+                    object v = GetRowCellValue(row, c.FieldName);
+                    bool number = v is IConvertible && !(v is string || v is DateTime || v is bool || v is char) && c.ColumnEdit == null && CustomColumnDisplayText == null;
+                    return number ? v : rows[row + 1][i];
+                }).ToArray());
+            }
             DevExpress.Export.XlsxWriter.Write(stream, values);
         }
 

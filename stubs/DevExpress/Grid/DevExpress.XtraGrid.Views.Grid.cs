@@ -254,7 +254,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             }
         }
 
-        private DataGridView Table { get { return grid?.Table; } }
+        private GridTable Table { get { return grid?.Table; } }
         internal bool IsEditable { get { return OptionsBehavior.Editable && !OptionsBehavior.ReadOnly; } }
 
         // ---- events ----
@@ -573,17 +573,19 @@ namespace DevExpress.XtraGrid.Views.Grid
             {
                 DataColumn dcol = drv.Row.Table.Columns[field];
                 object v = value ?? DBNull.Value;
+                muted++;
                 try
                 {
                     if (v != DBNull.Value && !dcol.DataType.IsInstanceOfType(v)) v = Convert.ChangeType(v, dcol.DataType);
                     drv[field] = v;
                 }
                 catch (Exception) { return; }
+                finally { muted--; }
             }
             else
             {
                 var p = row is DataRowView ? null : TypeDescriptor.GetProperties(row).Find(field, true);
-                if (p != null) p.SetValue(row, value);
+                if (p != null) { muted++; try { p.SetValue(row, value); } finally { muted--; } }
                 else
                 {
                     if (!unbound.TryGetValue(row, out var d)) unbound[row] = d = new Dictionary<string, object>();

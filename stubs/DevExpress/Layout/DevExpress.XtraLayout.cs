@@ -34,13 +34,14 @@ namespace DevExpress.XtraLayout
         public string CustomizationFormText { get; set; }
         public LayoutGroup Parent { get; internal set; }
         public virtual string Text { get { return text; } set { text = value ?? ""; Changed(); } }
-        public Point Location { get { return location; } set { location = value; Changed(); } }
-        public Size Size { get { return size; } set { size = value; Changed(); } }
+        public Point Location { get { return location; } set { if (location != value) { location = value; Changed(); } } }
+        public Size Size { get { return size; } set { if (size != value) { size = value; Changed(); } } }
         public int X { get { return location.X; } set { Location = new Point(value, location.Y); } }
         public int Y { get { return location.Y; } set { Location = new Point(location.X, value); } }
         public int Width { get { return size.Width; } set { Size = new Size(value, size.Height); } }
         public int Height { get { return size.Height; } set { Size = new Size(size.Width, value); } }
-        public Rectangle Bounds { get { return new Rectangle(location, size); } }
+        // Where the item is shown, in layout coordinates (its stored place until it belongs to a LayoutControl).
+        public Rectangle Bounds { get { var lc = Owner; lc?.EnsureArranged(); return lc != null ? bounds : new Rectangle(location, size); } }
         public bool TextVisible { get { return textVisible; } set { textVisible = value; Changed(); } }
         public Size TextSize { get; set; }
         public object TextLocation { get; set; }
@@ -86,6 +87,8 @@ namespace DevExpress.XtraLayout
         internal LayoutControl Owner { get { return owner ?? Parent?.Owner; } }
         internal bool HiddenSelf { get { return hidden || visibility == LayoutVisibility.Never; } }
         internal void Changed() { Owner?.RequestArrange(); }
+
+        protected override void Dispose(bool disposing) { Parent?.Items.Remove(this); base.Dispose(disposing); }
 
         internal virtual void Measure() { effHeight = HiddenSelf ? 0 : size.Height; }
 
@@ -359,7 +362,7 @@ namespace DevExpress.XtraLayout
         // Puts item against another item of this group, pushing what lies on that side further away.
         internal void InsertBeside(BaseLayoutItem item, BaseLayoutItem rel, InsertType type)
         {
-            var r = rel.Bounds;
+            var r = new Rectangle(rel.Location, rel.Size);
             if (type == InsertType.Bottom || type == InsertType.Top)
             {
                 int y = type == InsertType.Bottom ? r.Bottom : r.Y, h = item.Height;
@@ -746,6 +749,7 @@ namespace DevExpress.XtraLayout
 
         internal void RequestArrange()
         {
+            if (arranging) return;
             dirty = true;
             if (updates > 0 || !IsHandleCreated || posted) return;
             posted = true;
