@@ -29,6 +29,18 @@ DO $$ BEGIN
     CREATE OPERATOR public.- (LEFTARG = timestamp, RIGHTARG = int4, FUNCTION = public.phx_ts_sub);
   END IF;
 END $$;
+DO $$ DECLARE o text; n text; BEGIN
+  FOREACH o IN ARRAY ARRAY['=', '<>', '<', '>', '<=', '>='] LOOP
+    n := CASE o WHEN '=' THEN 'eq' WHEN '<>' THEN 'ne' WHEN '<' THEN 'lt' WHEN '>' THEN 'gt' WHEN '<=' THEN 'le' ELSE 'ge' END;
+    IF NOT EXISTS (SELECT 1 FROM pg_operator WHERE oprname = o AND oprleft = 'public.citext'::regtype AND oprright = 'int4'::regtype) THEN
+      -- SQL Server compares a string with a number as numbers
+      EXECUTE format('CREATE FUNCTION public.phx_ci_%s(a public.citext, b int) RETURNS bool LANGUAGE sql IMMUTABLE AS ''SELECT a::text::numeric %s b''', n, o);
+      EXECUTE format('CREATE FUNCTION public.phx_ic_%s(a int, b public.citext) RETURNS bool LANGUAGE sql IMMUTABLE AS ''SELECT a %s b::text::numeric''', n, o);
+      EXECUTE format('CREATE OPERATOR public.%s (LEFTARG = public.citext, RIGHTARG = int, FUNCTION = public.phx_ci_%s)', o, n);
+      EXECUTE format('CREATE OPERATOR public.%s (LEFTARG = int, RIGHTARG = public.citext, FUNCTION = public.phx_ic_%s)', o, n);
+    END IF;
+  END LOOP;
+END $$;
 CREATE OR REPLACE FUNCTION public.getdate() RETURNS timestamp(3) LANGUAGE sql VOLATILE AS 'SELECT localtimestamp(3)';
 CREATE OR REPLACE FUNCTION public.getutcdate() RETURNS timestamp(3) LANGUAGE sql VOLATILE AS 'SELECT (now() at time zone ''utc'')::timestamp(3)';
 CREATE OR REPLACE FUNCTION public.sysdatetime() RETURNS timestamp LANGUAGE sql VOLATILE AS 'SELECT localtimestamp';

@@ -90,6 +90,7 @@ namespace PhxSqlServer
             }
             else if (!(ex is NpgsqlException)) Console.Error.WriteLine(ex);
             sLastError = iNum + ": " + sMsg;
+            if (Environment.GetEnvironmentVariable("PHX_SQL_LOG") != null && ex is PostgresException pex) Console.Error.WriteLine("error " + iSpid + ": " + sMsg + "\n  in: " + sLastPg);
             w.Message(true, iNum, iClass, sMsg);
         }
 
@@ -111,7 +112,7 @@ namespace PhxSqlServer
         {
             using (NpgsqlCommand cmd = new NpgsqlCommand("SELECT " + T(c).Sql(e), pg))
             {
-                object o = PgRun(() => cmd.ExecuteScalar());
+                object o = PgRun(() => cmd.ExecuteScalar(), cmd.CommandText);
                 return o is DBNull ? null : o;
             }
         }
@@ -119,12 +120,14 @@ namespace PhxSqlServer
         public bool Test(BooleanExpression e, Exec c)
         {
             using (NpgsqlCommand cmd = new NpgsqlCommand("SELECT CASE WHEN " + T(c).Sql(e) + " THEN 1 ELSE 0 END", pg))
-                return System.Convert.ToInt32(PgRun(() => cmd.ExecuteScalar())) == 1;
+                return System.Convert.ToInt32(PgRun(() => cmd.ExecuteScalar(), cmd.CommandText)) == 1;
         }
 
         // Runs PostgreSQL work; inside a transaction a savepoint keeps a failed statement from ending it.
-        public R PgRun<R>(Func<R> f)
+        string sLastPg;
+        public R PgRun<R>(Func<R> f, string sSql = null)
         {
+            sLastPg = sSql ?? sLastPg;
             if (iTranCount == 0) return f();
             Catalog.Exec(pg, "SAVEPOINT phx_stmt");
             try { R r = f(); Catalog.Exec(pg, "RELEASE SAVEPOINT phx_stmt"); return r; }
@@ -133,7 +136,7 @@ namespace PhxSqlServer
 
         public int NonQuery(string sSql)
         {
-            using (NpgsqlCommand cmd = new NpgsqlCommand(sSql, pg)) return PgRun(() => cmd.ExecuteNonQuery());
+            using (NpgsqlCommand cmd = new NpgsqlCommand(sSql, pg)) return PgRun(() => cmd.ExecuteNonQuery(), sSql);
         }
 
         bool Run(TSqlStatement s, Exec c)
@@ -411,8 +414,9 @@ namespace PhxSqlServer
             string sOldDb = sDatabase;
             bool bSwitch = !string.Equals(Catalog.SchemaOf(sDatabase), sDb, StringComparison.Ordinal);
             if (bSwitch) SetDatabase(sDb);
+            bool[] aKeep = { bFmtOnly, bNoBrowse, bNoCount };
             try { RunStatements(body.StatementList.Statements, c); }
-            finally { if (bSwitch) SetDatabase(sOldDb); }
+            finally { if (bSwitch) SetDatabase(sOldDb); bFmtOnly = aKeep[0]; bNoBrowse = aKeep[1]; bNoCount = aKeep[2]; }
             for (int i = 0; i < body.Parameters.Count; i++)
             {
                 string sParam = body.Parameters[i].VariableName.Value;
@@ -428,7 +432,9 @@ namespace PhxSqlServer
         {
             if (aArgs.Count == 0) return 0;
             foreach (Variable v in aArgs.Skip(2)) c.aVars[v.sName] = v;
-            s.RunStatementsOf(System.Convert.ToString(aArgs[0].oValue), c);
+            bool[] aKeep = { s.bFmtOnly, s.bNoBrowse, s.bNoCount };
+            try { s.RunStatementsOf(System.Convert.ToString(aArgs[0].oValue), c); }
+            finally { s.bFmtOnly = aKeep[0]; s.bNoBrowse = aKeep[1]; s.bNoCount = aKeep[2]; }
             return 0;
         }
 

@@ -41,7 +41,7 @@ namespace PhxSqlServer
                             aSets.Add(rs);
                         } while (r.NextResult());
                     return 0;
-                });
+                }, sSql);
             foreach (ResultSet rs in aSets) Send(rs, aNames, c);
         }
 

@@ -3,6 +3,7 @@
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;
+using System.Linq;
 using System.Net.Sockets;
 using System.Text;
 using Npgsql;
@@ -63,7 +64,7 @@ namespace PhxSqlServer
             finally { Close(); try { oClient.Close(); } catch { } }
         }
 
-        void Send() { if (w.Length > 0) oTds.WriteMessage(4, w.ToArray()); if (Environment.GetEnvironmentVariable("PHX_TDS_DEBUG") != null) Console.Error.WriteLine(Convert.ToHexString(w.ToArray())); }
+        void Send() { if (w.Length > 0) oTds.WriteMessage(4, w.ToArray()); }
 
         public void Close()
         {
@@ -174,6 +175,7 @@ namespace PhxSqlServer
             TdsReader r = new TdsReader(a);
             r.SkipAllHeaders();
             string sSql = Encoding.Unicode.GetString(a, r.i, a.Length - r.i);
+            if (Environment.GetEnvironmentVariable("PHX_SQL_LOG") != null) Console.Error.WriteLine("batch " + iSpid + ": " + sSql);
             RunBatch(sSql, new Dictionary<string, Variable>(StringComparer.OrdinalIgnoreCase), false);
             w.Done(0xFD, bBatchError ? 2 : 0, 0, 0);
         }
@@ -240,6 +242,7 @@ namespace PhxSqlServer
                 }
                 bBatchError = false;
                 int iStatus = 0;
+                if (Environment.GetEnvironmentVariable("PHX_SQL_LOG") != null) Console.Error.WriteLine("rpc " + iSpid + ": " + sProc + " " + string.Join(", ", aArgs.Select(v => v.sName + "=" + v.oValue)));
                 try { iStatus = CallProcedure(sProc, aArgs, true); }
                 catch (Exception ex) { ReportError(ex); }
                 w.U8(0x79); w.I32(iStatus);

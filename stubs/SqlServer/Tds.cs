@@ -199,7 +199,7 @@ namespace PhxSqlServer
             foreach (TdsType t in aCols)
             {
                 I32(t.iUserType);
-                int iFlags = (t.bNullable ? 1 : 0) | (t.bIdentity ? 0x10 : 0) | (t.bExpression ? 0 : 0x04) | (t.bHidden ? 0x2000 : 0) | (t.bKey ? 0x4000 : 0);
+                int iFlags = (t.bNullable ? 1 : 0) | (t.bIdentity ? 0x10 : 0) | (t.bExpression ? 0 : 0x08) | (t.bHidden ? 0x2000 : 0) | (t.bKey ? 0x4000 : 0);
                 U16(iFlags);
                 TypeInfo(t);
                 BVarChar(t.sName);

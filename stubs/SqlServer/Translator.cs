@@ -150,6 +150,7 @@ namespace PhxSqlServer
                 case SelectStarExpression st when st.Qualifier != null && st.Qualifier.Identifiers.Count >= 2:
                     return MultiPart(st.Qualifier.Identifiers) + ".*";
                 case QuerySpecification q: return Query(q);
+                case BinaryQueryExpression bq: return BinaryQuery(bq);
                 case SelectScalarExpression e: return SelectElement(e);
                 case ExpressionWithSortOrder o:
                     return R(o.Expression) + (o.SortOrder == SortOrder.Descending ? " DESC NULLS LAST" : " ASC NULLS FIRST");
@@ -181,6 +182,8 @@ namespace PhxSqlServer
                 case AlterViewStatement av: return "DROP VIEW IF EXISTS " + Name(av.SchemaObjectName) + "; CREATE VIEW " + Name(av.SchemaObjectName) + ViewColumns(av.Columns) + " AS " + R(av.SelectStatement);
                 case CreateOrAlterViewStatement cav: return "DROP VIEW IF EXISTS " + Name(cav.SchemaObjectName) + "; CREATE VIEW " + Name(cav.SchemaObjectName) + ViewColumns(cav.Columns) + " AS " + R(cav.SelectStatement);
                 case TruncateTableStatement tt: return "TRUNCATE TABLE " + Name(tt.TableName) + " RESTART IDENTITY";
+                case OverClause oc:
+                    return "OVER (" + (oc.Partitions.Count > 0 ? "PARTITION BY " + Join(oc.Partitions) : "") + " " + R(oc.OrderByClause) + " " + R(oc.WindowFrameClause) + ")";
                 case BinaryLiteral bl: return "'\\x" + bl.Value.Substring(2) + "'::bytea";
             }
             return null;
@@ -232,6 +235,16 @@ namespace PhxSqlServer
                 sb.Append(" LIMIT (").Append(R(q.TopRowFilter.Expression)).Append(')');
             }
             return sb.ToString();
+        }
+
+        // UNION/EXCEPT/INTERSECT: each side in parentheses, so a side's TOP (LIMIT) or ORDER BY stays its own.
+        string BinaryQuery(BinaryQueryExpression bq)
+        {
+            string sOp = bq.BinaryQueryExpressionType == BinaryQueryExpressionType.Union ? "UNION" : bq.BinaryQueryExpressionType == BinaryQueryExpressionType.Except ? "EXCEPT" : "INTERSECT";
+            string s = "(" + R(bq.FirstQueryExpression) + ") " + sOp + (bq.All ? " ALL" : "") + " (" + R(bq.SecondQueryExpression) + ")";
+            if (bq.OrderByClause != null) s += " " + R(bq.OrderByClause);
+            if (bq.OffsetClause != null) s += " " + R(bq.OffsetClause);
+            return s;
         }
 
         // (SELECT x FROM ... FOR XML PATH('')) concatenates the values: string_agg.

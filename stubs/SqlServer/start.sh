@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the SQL Server stand-in: a PostgreSQL 15 cluster of its own (as the postgres user) and the
 # TDS server (SqlServer.dll) in the background; waits until its port answers. Run as root.
-# Settings: PHX_PG_DIR (cluster folder), PHX_SQL_PORT (1433), PHX_SA_PASSWORD, PHX_BACKUP_DIR.
+# Settings: PHX_PG_DIR (cluster folder), PHX_SQL_PORT (1433), PHX_SA_PASSWORD, PHX_BACKUP_DIR; more in README.
 set -e
 cd "$(dirname "$0")"
 PGBIN=/usr/lib/postgresql/15/bin
@@ -12,13 +12,15 @@ if [ ! -f "$PGDIR/PG_VERSION" ]; then
   su postgres -s /bin/bash -c "$PGBIN/initdb -D $PGDIR -A trust -U postgres -E UTF8 >/dev/null"
 fi
 if ! su postgres -s /bin/bash -c "$PGBIN/pg_ctl -D $PGDIR status" >/dev/null 2>&1; then
+  pg_ctlcluster 15 main stop >/dev/null 2>&1 || true   # the Debian package's own cluster would hold the port
   su postgres -s /bin/bash -c "$PGBIN/pg_ctl -D $PGDIR -l $PGDIR/log -w -o '-h 127.0.0.1 -p 5432 -k /tmp' start" >/dev/null
 fi
 su postgres -s /bin/bash -c "$PGBIN/psql -h 127.0.0.1 -tAc \"SELECT 1 FROM pg_database WHERE datname='phx'\" | grep -q 1 || $PGBIN/createdb -h 127.0.0.1 phx"
-DLL=bin/Debug/net10.0/SqlServer.dll
-[ -f "$DLL" ] || dotnet build SqlServer.csproj -v q -nologo >/dev/null
+# runs from a copy, so that rebuilds of the project don't touch the running program
+[ -f bin/Debug/net10.0/SqlServer.dll ] || dotnet build SqlServer.csproj -v q -nologo >/dev/null
 if ! (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; then
-  nohup dotnet "$DLL" --port "$PORT" ${PHX_SA_PASSWORD:+--sa-password "$PHX_SA_PASSWORD"} \
+  rm -rf /var/tmp/phx-sqlserver && cp -r bin/Debug/net10.0 /var/tmp/phx-sqlserver
+  nohup dotnet /var/tmp/phx-sqlserver/SqlServer.dll --port "$PORT" ${PHX_SA_PASSWORD:+--sa-password "$PHX_SA_PASSWORD"} \
     ${PHX_BACKUP_DIR:+--backup-dir "$PHX_BACKUP_DIR"} >/var/tmp/phx-sqlserver.log 2>&1 &
   for i in $(seq 1 60); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 fi

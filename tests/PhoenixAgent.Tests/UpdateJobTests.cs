@@ -28,5 +28,29 @@ namespace PhoenixAgent.Tests
                 File.Delete(sStatusFile);
             }
         }
+
+        [Fact]
+        public void PendingStatusRunsSetupSilentlyAndAppendsItsExitCode()
+        {
+            string sStatusFile = Path.Combine(sUpdateFolder, "update_status.txt");
+            string sSetupFile = Path.Combine(sUpdateFolder, "PhoenixSetup.exe");
+            string sInstallLog = Path.Combine(sUpdateFolder, "install_log.txt");
+            Directory.CreateDirectory(sUpdateFolder);
+            // The stand-in installer (stubs/PhoenixSetup) writes its log to the /LOG= path and exits 0.
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PhoenixSetup.exe"), sSetupFile);
+            File.WriteAllText(sStatusFile, "STATE=PENDING" + Environment.NewLine);
+            try
+            {
+                modAgentUpdateJob.CheckAndRunPendingUpdate();
+                Assert.Equal(new[] { "STATE=PENDING", "STATE=AGENT_STARTED", "STATE=INSTALLING", "STATE=INSTALL_FINISHED", "EXITCODE=0" }, File.ReadAllLines(sStatusFile));
+                Assert.Contains("/VERYSILENT /SUPPRESSMSGBOXES /NORESTART", File.ReadAllText(sInstallLog));
+            }
+            finally
+            {
+                File.Delete(sStatusFile);
+                File.Delete(sSetupFile);
+                File.Delete(sInstallLog);
+            }
+        }
     }
 }

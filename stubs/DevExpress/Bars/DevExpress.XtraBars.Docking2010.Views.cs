@@ -7,8 +7,9 @@ namespace DevExpress.XtraBars.Docking2010.Views
     public class BaseDocument
     {
         public BaseDocument(Form form) { Form = form; }
-        public Form Form { get; }
-        public string Caption { get { return Form?.Text; } }
+        /// <summary>The document's form (object: the code TryCasts it to the form type it hosts).</summary>
+        public object Form { get; }
+        public string Caption { get { return (Form as Form)?.Text; } }
     }
 
     public class DocumentEventArgs : EventArgs

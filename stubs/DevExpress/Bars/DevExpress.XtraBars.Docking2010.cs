@@ -7,8 +7,9 @@ namespace DevExpress.XtraBars.Docking2010
 
     public class BaseButtonEventArgs : EventArgs
     {
+        public BaseButtonEventArgs() { }
         public BaseButtonEventArgs(object button) { Button = button; }
         /// <summary>The button clicked (its Properties carry Caption, Checked, GroupIndex).</summary>
-        public object Button { get; }
+        public object Button { get; set; }
     }
 }

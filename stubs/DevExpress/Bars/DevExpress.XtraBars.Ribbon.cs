@@ -201,7 +201,6 @@ namespace DevExpress.XtraBars.Ribbon
         public DevExpress.Utils.DefaultBoolean TransparentEditorsMode { get; set; }
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
         public int MaxItemId { get; set; }
-        public object MenuManager { get { return this; } }
         public RibbonStatusBar StatusBar
         {
             get { return statusBar; }

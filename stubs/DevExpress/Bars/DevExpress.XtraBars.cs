@@ -369,8 +369,8 @@ namespace DevExpress.XtraBars
             var editor = CreateEditor();
             editor.Width = EditWidth;
             if (EditHeight > 0) editor.Height = EditHeight;
-            var label = new Label { AutoSize = true, Margin = new Padding(0, 5, CaptionToEditorIndent, 0) };
-            var panel = new FlowLayoutPanel { AutoSize = true, WrapContents = false, Padding = Padding.Empty, BackColor = Color.Transparent };
+            var label = new Label { AutoSize = true, Location = new Point(0, 3) };
+            var panel = new Panel { Height = editor.Height, BackColor = Color.Transparent };
             panel.Controls.Add(label);
             panel.Controls.Add(editor);
             var host = new ToolStripControlHost(panel);
@@ -395,7 +395,8 @@ namespace DevExpress.XtraBars
             var editor = host.Control.Controls[1];
             label.Text = Caption;
             label.Visible = Caption.Length > 0;
-            host.Text = "";
+            editor.Left = label.Visible ? label.PreferredSize.Width + CaptionToEditorIndent + 4 : 0;
+            host.Size = new Size(editor.Right, editor.Height);
             syncing = true;
             try
             {
@@ -415,7 +416,7 @@ namespace DevExpress.XtraBars
     }
 
     /// <summary>A context/drop-down menu of item links, shown as a ContextMenuStrip.</summary>
-    public class PopupMenu : Component, ISupportInitialize
+    public class PopupMenu : Component, ISupportInitialize, DevExpress.XtraEditors.IDXDropDownControl
     {
         ContextMenuStrip menu;
         public PopupMenu() { LinksPersistInfo = new LinksPersistInfoCollection(ItemLinks); }
@@ -451,7 +452,7 @@ namespace DevExpress.XtraBars
     }
 
     /// <summary>A panel shown as a drop-down (ToolStripDropDown) under a button.</summary>
-    public class PopupControlContainer : Panel, ISupportInitialize
+    public class PopupControlContainer : Panel, ISupportInitialize, DevExpress.XtraEditors.IDXDropDownControl
     {
         ToolStripDropDown drop;
         public PopupControlContainer() { Visible = false; }

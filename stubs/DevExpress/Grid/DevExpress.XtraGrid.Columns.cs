@@ -22,7 +22,7 @@ namespace DevExpress.XtraGrid.Columns
 
     public class GridColumnSortInfoCollection : List<GridColumnSortInfo>
     {
-        public new void Add(GridColumnSortInfo info) { info.Column.SortOrder = info.SortOrder; }
+        public new void Add(GridColumnSortInfo info) { if (info.Column != null) info.Column.SortOrder = info.SortOrder; }
     }
 
     public class ColumnFormatInfo

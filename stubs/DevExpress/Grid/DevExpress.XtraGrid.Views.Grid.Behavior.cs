@@ -17,6 +17,8 @@ namespace DevExpress.XtraGrid.Views.Grid
     public partial class GridView
     {
         private int updatedRow = -1;
+        private string lastSelection = "";
+        private bool selPending;
 
         private void Hook(DataGridView t)
         {
@@ -103,6 +105,11 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (c == null) return;
             var dc = Table.Columns[e.ColumnIndex];
             if (string.IsNullOrEmpty(dc.DataPropertyName) && h >= 0) e.Value = GetRowCellValue(h, c.FieldName);
+            if (dc is DataGridViewTextBoxColumn && c.ColumnEdit != null && c.ColumnEdit.GetType().Name.Contains("LookUp"))
+            {
+                var m = c.ColumnEdit.GetType().GetMethod("GetDisplayText", new[] { typeof(object) });
+                if (m != null) { try { e.Value = Convert.ToString(m.Invoke(c.ColumnEdit, new[] { e.Value })); e.FormattingApplied = true; } catch (Exception) { } }
+            }
             if (CustomColumnDisplayText != null && !(dc is DataGridViewCheckBoxColumn) && !(dc is DataGridViewComboBoxColumn))
             {
                 object v = e.Value;
@@ -159,6 +166,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         private void OnCurrentCellChanged(object sender, EventArgs e)
         {
             var t = Table;
+            // The grid drops its current cell while the list resets (sort, filter); that is no move.
+            if (t.CurrentCell == null && RowCount > 0) return;
             int h = t.CurrentCell == null ? GridControl.InvalidRowHandle : HandleOf(t.CurrentCell.RowIndex);
             if (h == lastRow) return;
             int prev = lastRow;
@@ -167,17 +176,24 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (muted == 0) FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, h));
         }
 
+        internal bool AllowLeaveRow(int gridRow)
+        {
+            if (muted > 0) return true;
+            int h = HandleOf(gridRow);
+            if (BeforeLeaveRow != null)
+            {
+                var a = new RowAllowEventArgs(h);
+                BeforeLeaveRow(this, a);
+                if (!a.Allow) return false;
+            }
+            return true;
+        }
+
         private void OnRowValidating(object sender, DataGridViewCellCancelEventArgs e)
         {
             var t = Table;
             if (muted > 0 || t.Leaving) return;
             int h = HandleOf(e.RowIndex);
-            if (BeforeLeaveRow != null)
-            {
-                var a = new RowAllowEventArgs(h);
-                BeforeLeaveRow(this, a);
-                if (!a.Allow) { e.Cancel = true; return; }
-            }
             var drv = GetRow(h) as DataRowView;
             if (t.IsCurrentRowDirty || drv != null && (drv.IsEdit || drv.IsNew))
             {
@@ -194,9 +210,24 @@ namespace DevExpress.XtraGrid.Views.Grid
             RowUpdated?.Invoke(this, new RowObjectEventArgs(h, GetRow(h)));
         }
 
+        // The grid passes through empty selections while it moves its current row, so the news is
+        // given once the move is done, and only when the selected rows differ.
         private void OnGridSelectionChanged(object sender, EventArgs e)
         {
             if (muted > 0 || selectorCol != null) return;
+            var t = Table;
+            if (!t.IsHandleCreated) { CheckSelection(); return; }
+            if (selPending) return;
+            selPending = true;
+            t.BeginInvoke((Action)CheckSelection);
+        }
+
+        private void CheckSelection()
+        {
+            selPending = false;
+            string now = string.Join(",", GetSelectedRows());
+            if (now == lastSelection) return;
+            lastSelection = now;
             RaiseSelectionChanged(CollectionChangeAction.Refresh, FocusedRowHandle);
         }
 
@@ -208,6 +239,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (c == null) return;
             var t = Table;
             int h = HandleOf(e.RowIndex);
+            if (editRow == e.RowIndex && editCol == e.ColumnIndex && Equals(editStart, t.Rows[e.RowIndex].Cells[e.ColumnIndex].Value)) return;
             if (string.IsNullOrEmpty(t.Columns[e.ColumnIndex].DataPropertyName))
             {
                 object row = GetRow(h);
@@ -227,8 +259,13 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (t.CurrentCell is DataGridViewCheckBoxCell || t.CurrentCell is DataGridViewComboBoxCell) t.CommitEdit(DataGridViewDataErrorContexts.Commit);
         }
 
+        private int editRow = -1, editCol = -1;
+        private object editStart;
+
         private void OnCellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
         {
+            editRow = e.RowIndex; editCol = e.ColumnIndex;
+            editStart = Table.Rows[e.RowIndex].Cells[e.ColumnIndex].Value;
             if (ShowingEditor == null) return;
             var a = new CancelEventArgs();
             ShowingEditor(this, a);
@@ -299,7 +336,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             var t = Table;
             if (e.RowIndex < 0 || e.ColumnIndex < 0 || t.IsCurrentCellInEditMode || t.CurrentCell == null) return;
-            if (t.CurrentCell.RowIndex == e.RowIndex && t.CurrentCell.ColumnIndex == e.ColumnIndex && !t.CurrentCell.ReadOnly && !t.ReadOnly) t.BeginEdit(false);
+            if (t.WasCurrent && t.CurrentCell.RowIndex == e.RowIndex && t.CurrentCell.ColumnIndex == e.ColumnIndex && !t.CurrentCell.ReadOnly && !t.ReadOnly) t.BeginEdit(false);
         }
 
         private void OnGridClick(object sender, EventArgs e) { Click?.Invoke(this, e); }
@@ -327,7 +364,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             var t = Table;
             var hit = CalcHitInfo(grid.Shift(e).Location);
             if (hit.InRow && hit.RowHandle != GridControl.InvalidRowHandle && !IsRowSelected(hit.RowHandle)) FocusedRowHandle = hit.RowHandle;
-            var actions = new Dictionary<DevExpress.Utils.Menu.DXMenuItem, Action>();
+            var actions = new Dictionary<object, Action>();
             var menu = new GridViewMenu();
             GridMenuType type = hit.InColumn ? GridMenuType.Column : hit.InRow ? GridMenuType.Row : GridMenuType.User;
             if (type == GridMenuType.Column && OptionsMenu.EnableColumnMenu)

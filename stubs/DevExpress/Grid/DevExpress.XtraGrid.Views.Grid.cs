@@ -142,10 +142,10 @@ namespace DevExpress.XtraGrid.Views.Grid
         public CellAppearance SelectedRow { get; } = new CellAppearance();
     }
 
-    // The items of a grid menu; the code hides, renames or adds items before it is shown.
+    // The items (DXMenuItem) of a grid menu; the code hides, renames or adds items before it is shown.
     public class GridViewMenu
     {
-        public List<DevExpress.Utils.Menu.DXMenuItem> Items { get; } = new List<DevExpress.Utils.Menu.DXMenuItem>();
+        public List<object> Items { get; } = new List<object>();
     }
 
     public class PopupMenuShowingEventArgs : EventArgs
@@ -716,7 +716,12 @@ namespace DevExpress.XtraGrid.Views.Grid
             try
             {
                 t.CurrentCell = t.Rows[r].Cells[dc.Index];
-                if (!t.MultiSelect && selectorCol == null) { t.ClearSelection(); t.Rows[r].Selected = true; }
+                if (!t.MultiSelect && selectorCol == null && !t.Rows[r].Selected)
+                {
+                    muted++;
+                    try { t.ClearSelection(); t.Rows[r].Selected = true; } finally { muted--; }
+                    OnGridSelectionChanged(t, EventArgs.Empty);
+                }
             }
             catch (InvalidOperationException) { return false; }
             return true;
@@ -760,6 +765,9 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public int[] GetSelectedRows()
         {
+            var t = Table;
+            if (string.IsNullOrEmpty(SelectorField) && t != null && t.Rows.Count > 0)
+                return t.SelectedRows.Cast<DataGridViewRow>().Select(r => HandleOf(r.Index)).Where(h => h >= 0).OrderBy(h => h).ToArray();
             var res = new List<int>();
             for (int i = 0; i < RowCount; i++) if (IsRowSelected(i)) res.Add(i);
             return res.ToArray();

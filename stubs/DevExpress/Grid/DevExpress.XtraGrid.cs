@@ -86,7 +86,7 @@ namespace DevExpress.XtraGrid
     internal class GridTable : DataGridView
     {
         internal readonly GridControl Owner;
-        internal bool Leaving;
+        internal bool Leaving, WasCurrent;
 
         public GridTable(GridControl owner)
         {
@@ -102,6 +102,7 @@ namespace DevExpress.XtraGrid
             BackgroundColor = System.Drawing.SystemColors.Window;
             EnableHeadersVisualStyles = false;
             EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2;
+            SetStyle(ControlStyles.StandardClick | ControlStyles.StandardDoubleClick, true);
         }
 
         internal GridView View { get { return Owner.MainView as GridView; } }
@@ -114,7 +115,17 @@ namespace DevExpress.XtraGrid
                 if (e.RowIndex >= 0) v.ToggleSelected(e.RowIndex); else v.ToggleAllSelected();
                 return;
             }
+            WasCurrent = CurrentCell != null && CurrentCell.RowIndex == e.RowIndex && CurrentCell.ColumnIndex == e.ColumnIndex;
             base.OnCellMouseDown(e);
+        }
+
+        // A move to another row asks the view first (BeforeLeaveRow may keep the row).
+        protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
+        {
+            var v = View;
+            int from = CurrentCellAddress.Y;
+            if (v != null && from >= 0 && rowIndex >= 0 && rowIndex != from && !v.AllowLeaveRow(from)) return false;
+            return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
         }
 
         protected override void OnLeave(EventArgs e) { Leaving = true; try { base.OnLeave(e); } finally { Leaving = false; } }

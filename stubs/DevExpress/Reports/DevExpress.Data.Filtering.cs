@@ -1,11 +1,13 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.Data.Filtering: a criteria operator keeps the filter text it was parsed from.
 namespace DevExpress.Data.Filtering
 {
     public class CriteriaOperator
     {
-        public CriteriaOperator() { }
-        public static object Parse(params object[] args) { return null; }
+        readonly string text;
+        protected CriteriaOperator(string text) { this.text = text ?? ""; }
+        public static CriteriaOperator Parse(string criteria, params object[] parameters) { return new CriteriaOperator(criteria); }
+        public override string ToString() { return text; }
     }
 
-    public enum FilterCondition { Contains = 0 }
+    public enum FilterCondition { Contains = 0, StartsWith = 1, Equals = 2 }
 }

@@ -1,34 +1,41 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.DataAccess.Sql: a report's SQL data source keeps its connection name and queries.
+using System.Collections.ObjectModel;
+using System.ComponentModel;
+
 namespace DevExpress.DataAccess.Sql
 {
-    public class CustomSqlQuery : DevExpress.DataAccess.Sql.SqlQuery
+    public class SqlQuery { public string Name { get; set; } = ""; }
+
+    public class CustomSqlQuery : SqlQuery
     {
-        public CustomSqlQuery() { }
-        public object Name { get; set; }
-        public object Parameters { get; set; }
-        public object Sql { get; set; }
+        public string Sql { get; set; } = "";
+        public QueryParameterCollection Parameters { get; } = new QueryParameterCollection();
     }
 
     public class QueryParameter
     {
-        public QueryParameter() { }
-        public object Name { get; set; }
-        public object Type { get; set; }
+        public string Name { get; set; } = "";
+        public System.Type Type { get; set; }
         public object ValueInfo { get; set; }
     }
 
-    public class SqlDataSource
+    public class QueryParameterCollection : Collection<QueryParameter>
     {
-        public SqlDataSource() { }
-        public SqlDataSource(object arg0, params object[] args) : this() { }
-        public object ConnectionName { get; set; }
-        public object Name { get; set; }
-        public object Queries { get; set; }
-        public object ResultSchemaSerializable { get; set; }
+        public void AddRange(QueryParameter[] items) { foreach (var i in items) Add(i); }
     }
 
-    public class SqlQuery
+    public class SqlQueryCollection : Collection<SqlQuery>
     {
-        public SqlQuery() { }
+        public void AddRange(SqlQuery[] items) { foreach (var i in items) Add(i); }
+    }
+
+    public class SqlDataSource : Component
+    {
+        public SqlDataSource() { }
+        public SqlDataSource(IContainer container) { container?.Add(this); }
+        public string ConnectionName { get; set; } = "";
+        public string Name { get; set; } = "";
+        public SqlQueryCollection Queries { get; } = new SqlQueryCollection();
+        public string ResultSchemaSerializable { get; set; } = "";
     }
 }

@@ -1,10 +1,13 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraReports.Design: adding and removing components of a designer's container.
+using System.ComponentModel;
+using System.ComponentModel.Design;
+
 namespace DevExpress.XtraReports.Design
 {
-    public class DesignToolHelper
+    public static class DesignToolHelper
     {
-        public DesignToolHelper() { }
-        public static object AddToContainer(params object[] args) { return null; }
-        public static object RemoveFromContainer(params object[] args) { return null; }
+        public static void AddToContainer(IDesignerHost host, IComponent component) { host?.Container.Add(component); }
+        public static void AddToContainer(IDesignerHost host, IComponent component, string name) { host?.Container.Add(component, name); }
+        public static void RemoveFromContainer(IDesignerHost host, IComponent component) { host?.Container.Remove(component); }
     }
 }

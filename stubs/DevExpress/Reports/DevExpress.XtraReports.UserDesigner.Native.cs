@@ -1,14 +1,15 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraReports.UserDesigner.Native: the window that holds one report's design panel.
 namespace DevExpress.XtraReports.UserDesigner.Native
 {
-    public class RibbonReportDesigner
-    {
-        public RibbonReportDesigner() { }
-    }
+    public class RibbonReportDesigner { }
 
-    public class XRDesignPanelForm
+    public class XRDesignPanelForm : System.Windows.Forms.Form
     {
-        public XRDesignPanelForm() { }
-        public object DesignPanel { get; set; }
+        public XRDesignPanelForm()
+        {
+            DesignPanel = new XRDesignPanel { Dock = System.Windows.Forms.DockStyle.Fill };
+            Controls.Add(DesignPanel);
+        }
+        public XRDesignPanel DesignPanel { get; }
     }
 }

@@ -1,4 +1,5 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraReports.UserDesigner (the report designer): its ribbon, panels and command items are
+// plain bar items and dock panels; a report opened by XRDesignMdiController is shown as its preview in a child window.
 namespace DevExpress.XtraReports.UserDesigner
 {
     public class BarDockPanelsListItem : DevExpress.XtraBars.BarButtonItem
@@ -227,7 +228,7 @@ namespace DevExpress.XtraReports.UserDesigner
         public object Visibility { get; set; }
     }
 
-    public enum ReportState { Changed = 0 }
+    public enum ReportState { None = 0, Opened = 1, Changed = 2, Saved = 3 }
 
     public class ReportStateEventArgs : System.EventArgs
     {
@@ -285,31 +286,66 @@ namespace DevExpress.XtraReports.UserDesigner
         public object TopZIndexControls { get; set; }
     }
 
+    /// <summary>Opens each report in a child window of Form (an MDI parent) that shows its preview.</summary>
     public class XRDesignMdiController : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize
     {
         public XRDesignMdiController() { }
-        public XRDesignMdiController(object arg0, params object[] args) : this() { }
+        public XRDesignMdiController(System.ComponentModel.IContainer container) : this() { container?.Add(this); }
         public virtual void BeginInit() { }
         public virtual void EndInit() { }
-        public object ActiveDesignPanel { get; set; }
+        public XRDesignPanel ActiveDesignPanel { get; set; }
         public event System.EventHandler<DevExpress.XtraBars.Docking2010.Views.DocumentEventArgs> AnyDocumentActivated;
         public object ContainerControl { get; set; }
         public object DataSourceWizardSettings { get; set; }
         public object DesignPanelListeners { get; set; }
-        public event System.EventHandler DesignPanelLoaded;
+        public event System.EventHandler<DesignerLoadedEventArgs> DesignPanelLoaded;
         public object Form { get; set; }
-        public object OpenReport(params object[] args) { return null; }
-        public object SetCommandVisibility(params object[] args) { return null; }
         public object XtraTabbedMdiManager { get; set; }
+        public void SetCommandVisibility(ReportCommand command, CommandVisibility visibility) { }
+        public void SetCommandVisibility(ReportCommand[] commands, CommandVisibility visibility) { }
+
+        public void OpenReport(DevExpress.XtraReports.UI.XtraReport report)
+        {
+            var form = new Native.XRDesignPanelForm();
+            form.DesignPanel.Report = report;
+            form.Text = report.DisplayName;
+            if (Form is System.Windows.Forms.Form parent && parent.IsMdiContainer) form.MdiParent = parent;
+            form.Activated += (s, e) => ActiveDesignPanel = form.DesignPanel;
+            ActiveDesignPanel = form.DesignPanel;
+            DesignPanelLoaded?.Invoke(form.DesignPanel, new DesignerLoadedEventArgs());
+            form.Show();
+        }
     }
 
-    public class XRDesignPanel
+    /// <summary>Shows its report's pages (the layout itself is not edited here).</summary>
+    public class XRDesignPanel : DevExpress.XtraPrinting.Preview.DocumentViewer
     {
-        public XRDesignPanel() { }
-        public T GetService<T>(params object[] args) { return default(T); }
-        public object Report { get; set; }
-        public object ReportState { get; set; }
-        public event System.EventHandler ReportStateChanged;
+        DevExpress.XtraReports.UI.XtraReport report;
+        ReportState state;
+        readonly ChangeService changes = new ChangeService();
+        public T GetService<T>() where T : class { return changes as T; }
+        public new object GetService(System.Type type) { return type.IsInstanceOfType(changes) ? changes : null; }
+        public DevExpress.XtraReports.UI.XtraReport Report
+        {
+            get { return report; }
+            set { report = value; DocumentSource = value; value?.CreateDocument(); }
+        }
+        public ReportState ReportState
+        {
+            get { return state; }
+            set { state = value; ReportStateChanged?.Invoke(this, new ReportStateEventArgs()); }
+        }
+        public event System.EventHandler<ReportStateEventArgs> ReportStateChanged;
+
+        class ChangeService : System.ComponentModel.Design.IComponentChangeService
+        {
+            public event System.ComponentModel.Design.ComponentEventHandler ComponentAdded, ComponentAdding, ComponentRemoved, ComponentRemoving;
+            public event System.ComponentModel.Design.ComponentChangedEventHandler ComponentChanged;
+            public event System.ComponentModel.Design.ComponentChangingEventHandler ComponentChanging;
+            public event System.ComponentModel.Design.ComponentRenameEventHandler ComponentRename;
+            public void OnComponentChanged(object component, System.ComponentModel.MemberDescriptor member, object oldValue, object newValue) { }
+            public void OnComponentChanging(object component, System.ComponentModel.MemberDescriptor member) { }
+        }
     }
 
     public class XRDesignPanelListener

@@ -1,9 +1,11 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraReports: swapping a report's data source.
 namespace DevExpress.XtraReports
 {
-    public class DataSourceManager
+    public static class DataSourceManager
     {
-        public DataSourceManager() { }
-        public static object ReplaceDataSource(params object[] args) { return null; }
+        public static void ReplaceDataSource(DevExpress.XtraReports.UI.XtraReport report, object oldDataSource, object newDataSource, bool replaceBindings)
+        {
+            if (report.DataSource == oldDataSource) report.DataSource = newDataSource;
+        }
     }
 }

@@ -1,439 +1,142 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraRichEdit.UI: the rich-text toolbars (bars and bar items of the BarManager stand-in).
+// A click runs the item's command on the RichEditControl of its RichEditBarController (bold, cut, align, font...);
+// items with no plain RichTextBox counterpart do nothing.
+using System;
+using System.Collections.ObjectModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraBars;
+
 namespace DevExpress.XtraRichEdit.UI
 {
-    public class AddSpacingAfterParagraphItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public AddSpacingAfterParagraphItem() { }
-    }
-
-    public class AddSpacingBeforeParagraphItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public AddSpacingBeforeParagraphItem() { }
-    }
-
-    public class CapitalizeEachWordCaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public CapitalizeEachWordCaseItem() { }
-    }
-
-    public class ChangeFontColorItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeFontColorItem() { }
-    }
-
-    public class ChangeFontHighlightColorItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeFontHighlightColorItem() { }
-    }
-
-    public class ChangeFontNameItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeFontNameItem() { }
-    }
-
-    public class ChangeFontSizeItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeFontSizeItem() { }
-    }
-
-    public class ChangeParagraphBackColorItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeParagraphBackColorItem() { }
-    }
-
-    public class ChangeParagraphLineSpacingItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeParagraphLineSpacingItem() { }
-    }
-
-    public class ChangeStyleItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeStyleItem() { }
-    }
-
-    public class ChangeTextCaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ChangeTextCaseItem() { }
-    }
-
-    public class ClearFormattingItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ClearFormattingItem() { }
-    }
-
-    public class CopyItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public CopyItem() { }
-    }
-
-    public class CutItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public CutItem() { }
-    }
-
-    public class DecreaseIndentItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public DecreaseIndentItem() { }
-    }
-
-    public class EditPageFooterItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public EditPageFooterItem() { }
-    }
-
-    public class EditPageHeaderItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public EditPageHeaderItem() { }
-    }
-
-    public class FindItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public FindItem() { }
-    }
-
-    public class FontBar
-    {
-        public FontBar() { }
-    }
-
-    public class FontSizeDecreaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public FontSizeDecreaseItem() { }
-    }
-
-    public class FontSizeIncreaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public FontSizeIncreaseItem() { }
-    }
-
-    public class IncreaseIndentItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public IncreaseIndentItem() { }
-    }
-
-    public class InsertBookmarkItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertBookmarkItem() { }
-    }
-
-    public class InsertFloatingPictureItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertFloatingPictureItem() { }
-    }
-
-    public class InsertHyperlinkItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertHyperlinkItem() { }
-    }
-
-    public class InsertObjectItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertObjectItem() { }
-    }
-
-    public class InsertPageBreakItem2
-    {
-        public InsertPageBreakItem2() { }
-    }
-
-    public class InsertPageCountItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertPageCountItem() { }
-    }
-
-    public class InsertPageNumberItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertPageNumberItem() { }
-    }
-
-    public class InsertSymbolItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertSymbolItem() { }
-    }
-
-    public class InsertTableItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertTableItem() { }
-    }
-
-    public class InsertTextBoxItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public InsertTextBoxItem() { }
-    }
-
-    public class MakeTextLowerCaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public MakeTextLowerCaseItem() { }
-    }
-
-    public class MakeTextUpperCaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public MakeTextUpperCaseItem() { }
-    }
-
-    public class ParagraphBar
-    {
-        public ParagraphBar() { }
-    }
-
-    public class PasteItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public PasteItem() { }
-    }
-
-    public class PasteSpecialItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public PasteSpecialItem() { }
-    }
-
-    public class RemoveSpacingAfterParagraphItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RemoveSpacingAfterParagraphItem() { }
-    }
-
-    public class RemoveSpacingBeforeParagraphItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RemoveSpacingBeforeParagraphItem() { }
-    }
-
-    public class ReplaceItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ReplaceItem() { }
-    }
-
-    public class RepositoryItemFontEditRichEdit
-    {
-        public RepositoryItemFontEditRichEdit() { }
-    }
-
-    public class RichEditBarController : System.ComponentModel.Component
-    {
-        public RichEditBarController() { }
-        public RichEditBarController(object arg0, params object[] args) : this() { }
-    }
-
-    public class RtlDecreaseIndentItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RtlDecreaseIndentItem() { }
-    }
-
-    public class RtlIncreaseIndentItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RtlIncreaseIndentItem() { }
-    }
-
-    public class RtlToggleBulletedListItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RtlToggleBulletedListItem() { }
-    }
-
-    public class RtlToggleMultiLevelListItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RtlToggleMultiLevelListItem() { }
-    }
-
-    public class RtlToggleNumberingListItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public RtlToggleNumberingListItem() { }
-    }
-
-    public class SetDoubleParagraphSpacingItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public SetDoubleParagraphSpacingItem() { }
-    }
-
-    public class SetSesquialteralParagraphSpacingItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public SetSesquialteralParagraphSpacingItem() { }
-    }
-
-    public class SetSingleParagraphSpacingItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public SetSingleParagraphSpacingItem() { }
-    }
-
-    public class ShowEditStyleFormItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ShowEditStyleFormItem() { }
-    }
-
-    public class ShowFontFormItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ShowFontFormItem() { }
-    }
-
-    public class ShowLineSpacingFormItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ShowLineSpacingFormItem() { }
-    }
-
-    public class ShowParagraphFormItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ShowParagraphFormItem() { }
-    }
-
-    public class SwitchToDraftViewItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public SwitchToDraftViewItem() { }
-    }
-
-    public class SwitchToPrintLayoutViewItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public SwitchToPrintLayoutViewItem() { }
-    }
-
-    public class SwitchToSimpleViewItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public SwitchToSimpleViewItem() { }
-    }
-
-    public class ToggleBulletedListItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleBulletedListItem() { }
-    }
-
-    public class ToggleFontBoldItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontBoldItem() { }
-    }
-
-    public class ToggleFontDoubleStrikeoutItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontDoubleStrikeoutItem() { }
-    }
-
-    public class ToggleFontDoubleUnderlineItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontDoubleUnderlineItem() { }
-    }
-
-    public class ToggleFontItalicItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontItalicItem() { }
-    }
-
-    public class ToggleFontStrikeoutItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontStrikeoutItem() { }
-    }
-
-    public class ToggleFontSubscriptItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontSubscriptItem() { }
-    }
-
-    public class ToggleFontSuperscriptItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontSuperscriptItem() { }
-    }
-
-    public class ToggleFontUnderlineItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleFontUnderlineItem() { }
-    }
-
-    public class ToggleMultiLevelListItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleMultiLevelListItem() { }
-    }
-
-    public class ToggleNumberingListItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleNumberingListItem() { }
-    }
-
-    public class ToggleParagraphAlignmentArabicJustifyGroupItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentArabicJustifyGroupItem() { }
-    }
-
-    public class ToggleParagraphAlignmentArabicJustifyItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentArabicJustifyItem() { }
-    }
-
-    public class ToggleParagraphAlignmentCenterItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentCenterItem() { }
-    }
-
-    public class ToggleParagraphAlignmentDistributeItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentDistributeItem() { }
-    }
-
-    public class ToggleParagraphAlignmentJustifyHighItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentJustifyHighItem() { }
-    }
-
-    public class ToggleParagraphAlignmentJustifyItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentJustifyItem() { }
-    }
-
-    public class ToggleParagraphAlignmentJustifyLowItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentJustifyLowItem() { }
-    }
-
-    public class ToggleParagraphAlignmentJustifyMediumItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentJustifyMediumItem() { }
-    }
-
-    public class ToggleParagraphAlignmentLeftItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentLeftItem() { }
-    }
-
-    public class ToggleParagraphAlignmentRightItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentRightItem() { }
-    }
-
-    public class ToggleParagraphAlignmentThaiDistributeItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphAlignmentThaiDistributeItem() { }
-    }
-
-    public class ToggleParagraphLeftToRightItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphLeftToRightItem() { }
-    }
-
-    public class ToggleParagraphRightToLeftItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleParagraphRightToLeftItem() { }
-    }
-
-    public class ToggleShowHorizontalRulerItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleShowHorizontalRulerItem() { }
-    }
-
-    public class ToggleShowVerticalRulerItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleShowVerticalRulerItem() { }
-    }
-
-    public class ToggleShowWhitespaceItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleShowWhitespaceItem() { }
-    }
-
-    public class ToggleTextCaseItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ToggleTextCaseItem() { }
-    }
-
-    public class ZoomInItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ZoomInItem() { }
-    }
-
-    public class ZoomOutItem : DevExpress.XtraBars.BarButtonItem
-    {
-        public ZoomOutItem() { }
-    }
+    public class FontBar : Bar { public RichEditControl Control { get; set; } }
+    public class ParagraphBar : Bar { public RichEditControl Control { get; set; } }
+
+    public class RepositoryItemFontEditRichEdit : DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    {
+        public RepositoryItemFontEditRichEdit() { foreach (var f in FontFamily.Families) Items.Add(f.Name); }
+    }
+
+    /// <summary>Ties the bar items to one RichEditControl.</summary>
+    public class RichEditBarController : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize
+    {
+        public RichEditBarController(System.ComponentModel.IContainer container) : this() { container?.Add(this); }
+        public void BeginInit() { }
+        public void EndInit() { }
+        public RichEditControl Control { get; set; }
+        public RichEditBarItems BarItems { get; }
+        public RichEditBarController() { BarItems = new RichEditBarItems(this); }
+    }
+
+    public class RichEditBarItems : Collection<BarItem>
+    {
+        readonly RichEditBarController owner;
+        internal RichEditBarItems(RichEditBarController owner) { this.owner = owner; }
+        protected override void InsertItem(int index, BarItem item)
+        {
+            base.InsertItem(index, item);
+            if (item is RichEditCommandItem ci) ci.Controller = owner;
+            if (item is RichEditEditItem ei) ei.Controller = owner;
+        }
+    }
+
+    public class RichEditCommandItem : BarButtonItem
+    {
+        internal override void OnItemClick() { base.OnItemClick(); var c = Controller?.Control; if (c != null) Run(c); }
+        internal RichEditBarController Controller;
+        internal virtual void Run(RichEditControl c) { }
+    }
+
+    public class RichEditSubItem : BarSubItem { }
+
+    public class RichEditEditItem : BarEditItem
+    {
+        internal RichEditBarController Controller;
+        public RichEditEditItem() { EditValueChanged += (s, e) => { var c = Controller?.Control; if (c != null && EditValue != null) Run(c); }; }
+        internal virtual void Run(RichEditControl c) { }
+    }
+
+    public class AddSpacingAfterParagraphItem : RichEditCommandItem { }
+    public class AddSpacingBeforeParagraphItem : RichEditCommandItem { }
+    public class CapitalizeEachWordCaseItem : RichEditCommandItem { }
+    public class ChangeFontColorItem : RichEditCommandItem { internal override void Run(RichEditControl c) { using (var d = new ColorDialog()) if (d.ShowDialog() == DialogResult.OK) c.SelectionColor = d.Color; } }
+    public class ChangeFontHighlightColorItem : RichEditCommandItem { }
+    public class ChangeFontNameItem : RichEditEditItem { internal override void Run(RichEditControl c) { c.SetSelectionFont(Convert.ToString(EditValue), 0); } }
+    public class ChangeFontSizeItem : RichEditEditItem { internal override void Run(RichEditControl c) { c.SetSelectionFont(null, Convert.ToSingle(EditValue)); } }
+    public class ChangeParagraphBackColorItem : RichEditCommandItem { }
+    public class ChangeParagraphLineSpacingItem : RichEditSubItem { }
+    public class ChangeStyleItem : RichEditEditItem { }
+    public class ChangeTextCaseItem : RichEditSubItem { }
+    public class ClearFormattingItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionFont = c.Font; } }
+    public class CopyItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.Copy(); } }
+    public class CutItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.Cut(); } }
+    public class DecreaseIndentItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionIndent = Math.Max(0, c.SelectionIndent - 20); } }
+    public class EditPageFooterItem : RichEditCommandItem { }
+    public class EditPageHeaderItem : RichEditCommandItem { }
+    public class FindItem : RichEditCommandItem { }
+    public class FontSizeDecreaseItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SetSelectionFont(null, Math.Max(1, (c.SelectionFont ?? c.Font).Size - 1)); } }
+    public class FontSizeIncreaseItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SetSelectionFont(null, (c.SelectionFont ?? c.Font).Size + 1); } }
+    public class IncreaseIndentItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionIndent += 20; } }
+    public class InsertBookmarkItem : RichEditCommandItem { }
+    public class InsertFloatingPictureItem : RichEditCommandItem { }
+    public class InsertHyperlinkItem : RichEditCommandItem { }
+    public class InsertObjectItem : RichEditCommandItem { }
+    public class InsertPageBreakItem2 : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectedText = "\f"; } }
+    public class InsertPageCountItem : RichEditCommandItem { }
+    public class InsertPageNumberItem : RichEditCommandItem { }
+    public class InsertSymbolItem : RichEditCommandItem { }
+    public class InsertTableItem : RichEditCommandItem { }
+    public class InsertTextBoxItem : RichEditCommandItem { }
+    public class MakeTextLowerCaseItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectedText = c.SelectedText.ToLower(); } }
+    public class MakeTextUpperCaseItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectedText = c.SelectedText.ToUpper(); } }
+    public class PasteItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.Paste(); } }
+    public class PasteSpecialItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.Paste(); } }
+    public class RemoveSpacingAfterParagraphItem : RichEditCommandItem { }
+    public class RemoveSpacingBeforeParagraphItem : RichEditCommandItem { }
+    public class ReplaceItem : RichEditCommandItem { }
+    public class RtlDecreaseIndentItem : RichEditCommandItem { }
+    public class RtlIncreaseIndentItem : RichEditCommandItem { }
+    public class RtlToggleBulletedListItem : RichEditCommandItem { }
+    public class RtlToggleMultiLevelListItem : RichEditCommandItem { }
+    public class RtlToggleNumberingListItem : RichEditCommandItem { }
+    public class SetDoubleParagraphSpacingItem : RichEditCommandItem { }
+    public class SetSesquialteralParagraphSpacingItem : RichEditCommandItem { }
+    public class SetSingleParagraphSpacingItem : RichEditCommandItem { }
+    public class ShowEditStyleFormItem : RichEditCommandItem { }
+    public class ShowFontFormItem : RichEditCommandItem { }
+    public class ShowLineSpacingFormItem : RichEditCommandItem { }
+    public class ShowParagraphFormItem : RichEditCommandItem { }
+    public class SwitchToDraftViewItem : RichEditCommandItem { }
+    public class SwitchToPrintLayoutViewItem : RichEditCommandItem { }
+    public class SwitchToSimpleViewItem : RichEditCommandItem { }
+    public class ToggleBulletedListItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionBullet = !c.SelectionBullet; } }
+    public class ToggleFontBoldItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.ToggleStyle(FontStyle.Bold); } }
+    public class ToggleFontDoubleStrikeoutItem : RichEditCommandItem { }
+    public class ToggleFontDoubleUnderlineItem : RichEditCommandItem { }
+    public class ToggleFontItalicItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.ToggleStyle(FontStyle.Italic); } }
+    public class ToggleFontStrikeoutItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.ToggleStyle(FontStyle.Strikeout); } }
+    public class ToggleFontSubscriptItem : RichEditCommandItem { }
+    public class ToggleFontSuperscriptItem : RichEditCommandItem { }
+    public class ToggleFontUnderlineItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.ToggleStyle(FontStyle.Underline); } }
+    public class ToggleMultiLevelListItem : RichEditCommandItem { }
+    public class ToggleNumberingListItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentArabicJustifyGroupItem : RichEditSubItem { }
+    public class ToggleParagraphAlignmentArabicJustifyItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentCenterItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionAlignment = HorizontalAlignment.Center; } }
+    public class ToggleParagraphAlignmentDistributeItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentJustifyHighItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentJustifyItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentJustifyLowItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentJustifyMediumItem : RichEditCommandItem { }
+    public class ToggleParagraphAlignmentLeftItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionAlignment = HorizontalAlignment.Left; } }
+    public class ToggleParagraphAlignmentRightItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.SelectionAlignment = HorizontalAlignment.Right; } }
+    public class ToggleParagraphAlignmentThaiDistributeItem : RichEditCommandItem { }
+    public class ToggleParagraphLeftToRightItem : RichEditCommandItem { }
+    public class ToggleParagraphRightToLeftItem : RichEditCommandItem { }
+    public class ToggleShowHorizontalRulerItem : RichEditCommandItem { }
+    public class ToggleShowVerticalRulerItem : RichEditCommandItem { }
+    public class ToggleShowWhitespaceItem : RichEditCommandItem { }
+    public class ToggleTextCaseItem : RichEditCommandItem { }
+    public class ZoomInItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.ZoomFactor = Math.Min(5f, c.ZoomFactor + 0.1f); } }
+    public class ZoomOutItem : RichEditCommandItem { internal override void Run(RichEditControl c) { c.ZoomFactor = Math.Max(0.2f, c.ZoomFactor - 0.1f); } }
 }

@@ -1,10 +1,12 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraScheduler.Drawing: what an appointment is drawn with (its images, its appearance).
 namespace DevExpress.XtraScheduler.Drawing
 {
-    public class AppointmentImageInfo
+    public class AppointmentImageInfo { public System.Drawing.Image Image { get; set; } }
+
+    public class AppointmentViewInfo
     {
-        public AppointmentImageInfo() { }
-        public AppointmentImageInfo(object arg0, params object[] args) : this() { }
-        public object Image { get; set; }
+        public AppointmentViewInfo(Appointment appointment) { Appointment = appointment; }
+        public Appointment Appointment { get; }
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
     }
 }

@@ -1,36 +1,12 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for DevExpress.XtraScheduler.Printing: the print styles a scheduler holds (its preview prints the view).
 namespace DevExpress.XtraScheduler.Printing
 {
-    public class CalendarDetailsPrintStyle
-    {
-        public CalendarDetailsPrintStyle() { }
-    }
-
-    public class DailyPrintStyle
-    {
-        public DailyPrintStyle() { }
-        public object CalendarHeaderVisible { get; set; }
-    }
-
-    public class MemoPrintStyle
-    {
-        public MemoPrintStyle() { }
-    }
-
-    public class MonthlyPrintStyle
-    {
-        public MonthlyPrintStyle() { }
-    }
-
+    public class SchedulerPrintStyle { }
+    public class CalendarDetailsPrintStyle : SchedulerPrintStyle { }
+    public class DailyPrintStyle : SchedulerPrintStyle { public bool CalendarHeaderVisible { get; set; } = true; }
+    public class MemoPrintStyle : SchedulerPrintStyle { }
+    public class MonthlyPrintStyle : SchedulerPrintStyle { }
+    public class TriFoldPrintStyle : SchedulerPrintStyle { }
+    public class WeeklyPrintStyle : SchedulerPrintStyle { }
     public enum PrintPreviewFormKind { Standard = 0 }
-
-    public class TriFoldPrintStyle
-    {
-        public TriFoldPrintStyle() { }
-    }
-
-    public class WeeklyPrintStyle
-    {
-        public WeeklyPrintStyle() { }
-    }
 }
