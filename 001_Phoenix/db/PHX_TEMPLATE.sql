@@ -1792,7 +1792,7 @@ GO
 /****** Object:  Table [dbo].[REPORT_HEADER]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[REPORT_HEADER](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[AVAILABILITY] [int] NULL,
+	[AVAILABILITY] [nvarchar](255) NULL,
 	[CORE] [int] NULL,
 	[CREATED_BY] [nvarchar](255) NULL,
 	[CREATED_ON] [datetime] NULL,
@@ -1803,7 +1803,7 @@ CREATE TABLE [dbo].[REPORT_HEADER](
 	[Modified_By] [nvarchar](255) NULL,
 	[MODIFIED_ON] [datetime] NULL,
 	[NAME] [nvarchar](255) NULL,
-	[REPORT_TYPE] [int] NULL,
+	[REPORT_TYPE] [nvarchar](255) NULL,
 	[SQL] [nvarchar](max) NULL,
  CONSTRAINT [PK_REPORT_HEADER_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]

@@ -209,10 +209,12 @@ Partial Public Class frmFileMaker
 
     End Sub
     ''' <summary>
-    ''' Keeps the shown fields panel 250 px wide as the form is resized, where cmdFields places it.
+    ''' Keeps the shown fields panel at iFieldsWidth as the form is resized. A drag of the splitter
+    ''' leaves the form's width as it was, so it stands and splitFields_SplitterMoved keeps it.
     ''' </summary>
     Private Sub splitFields_Panel1_ClientSizeChanged(sender As Object, e As EventArgs)
-        If Not splitFields.Collapsed AndAlso Me.Width > 1000 Then splitFields.SplitterPosition = Me.Width - 250
+        If Not splitFields.Collapsed AndAlso Me.Width > 1000 AndAlso Me.Width <> iFormWidth Then splitFields.SplitterPosition = Me.Width - iFieldsWidth
+        iFormWidth = Me.Width
     End Sub
     ''' <summary>
     ''' Keeps the shown sections panel at 226 px, where cmdSections places it.
@@ -250,7 +252,7 @@ Partial Public Class frmFileMaker
         ' blnLoading skips the settings write, so a state set by code during load is not saved
         ' back. The panel still opens or closes below.
         If Not blnLoading Then
-            If ckExpandSelected.Checked Then
+            If cmdSections.Checked Then
                 ' A row for this user, area and selection records the choice. Deleting that row
                 ' clears it.
                 Using cmdInsert As New SqlCommand("INSERT INTO [USER_SETTINGS] ([USER_CODE],[AREA],[SELECTION],[INT_VALUE],[STR_VALUE]) VALUES (@USER_CODE,@AREA,@SELECTION,1,'')", cnLocal)
@@ -293,7 +295,7 @@ Partial Public Class frmFileMaker
     cmdFields.CheckStateChanged
 
         If Not blnLoading Then
-            If ckExpandSelected.Checked Then
+            If cmdFields.Checked Then
                 Using cmdInsert As New SqlCommand("INSERT INTO [USER_SETTINGS] ([USER_CODE],[AREA],[SELECTION],[INT_VALUE],[STR_VALUE]) VALUES (@USER_CODE,@AREA,@SELECTION,1,'')", cnLocal)
                     cmdInsert.Parameters.AddWithValue("@USER_CODE", frmMain2.lblCurrentUser.Text)
                     cmdInsert.Parameters.AddWithValue("@AREA", "File Maker")
@@ -320,10 +322,11 @@ Partial Public Class frmFileMaker
 
         If cmdFields.Checked Then
             splitFields.Collapsed = False
-            ' This leaves about 250 px for the fields panel. For example, a 1200 px wide form puts
+            ' This leaves iFieldsWidth (250 px until a drag) for the fields panel. For example, a
+            ' 1200 px wide form puts
             ' the splitter at 950. It is only done when the form is wider than 1000 px.
             If Me.Width > 1000 Then
-                splitFields.SplitterPosition = Me.Width - 250
+                splitFields.SplitterPosition = Me.Width - iFieldsWidth
             End If
         Else
             splitFields.Collapsed = True

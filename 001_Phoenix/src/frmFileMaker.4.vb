@@ -122,6 +122,8 @@ Partial Public Class frmFileMaker
                             txtSQL.Text = reader("SQL").ToString
                             cboReportAppliesTo.EditValue = reader("Availability").ToString
                             txtReportName.Text = reader(conDescField).ToString
+                            lupFileType.EditValue = reader("FILE_TYPE")
+                            lupEDIConnections.EditValue = reader("EDI_CONNECTION")
                         End If
                     End While
 
@@ -336,6 +338,9 @@ Partial Public Class frmFileMaker
         frmLookup2.InitializeValues("SELECT [Name],[Availability],[Created_On],[Created_By],[Modified_On],[Modified_By],UID FROM [REPORT_HEADER] WHERE REPORT_TYPE = 'FILE' ORDER BY NAME", Me, "UID", "Please Select a Report", "")
 
         If frmLookup2.ShowDialog = DialogResult.OK Then
+            ' SaveFields and cmdDelete work on the tblData row at iCurrentRow.
+            Dim row As DataRow = tblData.Rows.Find(CInt(gloLookupResult))
+            If row IsNot Nothing Then iCurrentRow = tblData.Rows.IndexOf(row)
             LoadReport(gloLookupResult)
         End If
     End Sub
@@ -386,6 +391,7 @@ Partial Public Class frmFileMaker
                 Dim drNew As DataRow = tblData.NewRow
                 drNew("UID") = iUID
                 drNew(conDescField) = txtReportName.Text
+                drNew("REPORT_TYPE") = "FILE"
                 drNew("Availability") = cboReportAppliesTo.EditValue
                 drNew("FILE_TYPE") = lupFileType.EditValue
                 ' A non-numeric or empty connection is stored as -1.

@@ -178,6 +178,7 @@ namespace Rebex.Net
         public SftpItemCollection EndGetList(IAsyncResult asyncResult) { return Net.End<SftpItemCollection>(asyncResult); }
 
         public long PutFile(Stream sourceStream, string remotePath) { long l = sourceStream.Position; C.UploadFile(sourceStream, remotePath, true); return sourceStream.Position - l; }
+        public long PutFile(string localPath, string remotePath) { using (Stream s = File.OpenRead(localPath)) return PutFile(s, remotePath); }
         public long GetFile(string remotePath, Stream outputStream) { long l = outputStream.Position; C.DownloadFile(remotePath, outputStream); return outputStream.Position - l; }
         public void DeleteFile(string remotePath) { C.DeleteFile(remotePath); }
         public DateTime GetFileDateTime(string remotePath) { return C.GetLastWriteTime(remotePath); }

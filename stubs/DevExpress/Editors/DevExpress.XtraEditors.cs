@@ -202,6 +202,7 @@ namespace DevExpress.XtraEditors
             box.Leave += (s, e) => OnBoxLeave();
             box.KeyPress += (s, e) => { if (!e.Handled && mask != null && !mask.Accepts(e.KeyChar)) e.Handled = true; };
             box.MouseWheel += (s, e) => OnMouseWheel(e);
+            box.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter && !e.Handled) CommitText(); };
             Size = new Size(100, 20);
             OnPropertiesChanged();
         }
@@ -269,6 +270,7 @@ namespace DevExpress.XtraEditors
                     updating = false;
                 }
             }
+            if (mask.Kind == DevExpress.Data.Mask.MaskKind.Date) return; // a date is read when the box is left
             bool ok;
             object v = mask.Parse(box.Text, out ok);
             if (ok) SetEditValue(v, true, false);
@@ -276,13 +278,16 @@ namespace DevExpress.XtraEditors
         protected virtual void OnBoxEnter() { if (mask != null && mask.Kind == DevExpress.Data.Mask.MaskKind.Numeric) UpdateDisplay(); }
         protected virtual void OnBoxLeave()
         {
-            if (mask != null)
-            {
-                bool ok;
-                object v = mask.Parse(box.Text, out ok);
-                if (ok) SetEditValue(v, true, false);
-            }
+            CommitText();
             BeginInvoke((Action)UpdateDisplay);
+        }
+        /// <summary>Reads a masked text into EditValue (on leaving the box or Enter).</summary>
+        void CommitText()
+        {
+            if (mask == null) return;
+            bool ok;
+            object v = mask.Parse(box.Text, out ok);
+            if (ok) SetEditValue(v, true, false);
         }
 
         public override string Text
@@ -386,7 +391,7 @@ namespace DevExpress.XtraEditors
         protected override void OnPropertiesChanged()
         {
             base.OnPropertiesChanged();
-            if (buttons == null || !(base.Properties is RepositoryItemButtonEdit p)) return;
+            if (buttons == null || box == null || !(base.Properties is RepositoryItemButtonEdit p)) return;
             buttons.SuspendLayout();
             foreach (Control c in buttons.Controls) c.Dispose();
             buttons.Controls.Clear();
@@ -406,8 +411,9 @@ namespace DevExpress.XtraEditors
             }
             buttons.Width = w;
             buttons.ResumeLayout();
-            box.Visible = p.TextEditStyle != TextEditStyles.HideTextEditor;
-            if (!box.Visible) buttons.Dock = DockStyle.Fill; else buttons.Dock = DockStyle.Right;
+            bool showBox = p.TextEditStyle != TextEditStyles.HideTextEditor;
+            box.Visible = showBox;
+            buttons.Dock = showBox ? DockStyle.Right : DockStyle.Fill;
         }
         internal virtual void AddExtraButtons(System.Collections.Generic.List<EditorButton> list) { }
         internal virtual void OnEditorButtonDown(EditorButton b) { }

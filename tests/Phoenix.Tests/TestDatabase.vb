@@ -1,0 +1,73 @@
+Imports System.Data.SqlClient
+Imports Phoenix
+
+''' <summary>
+''' A practice database for the tests that touch data, made once per run through 001's own start
+''' (shared GUIDE, "The licence check"): the seeded SQL Server stand-in on 127.0.0.1 (its start.sh is
+''' run when nothing answers), modPhxStartup.RunStartupChecks (restores PHX_SHARED and PHX_TEMPLATE
+''' from the seed backups), a provisional serial through modPhxStartup.WriteProvisionalSerial when
+''' none is there, then a new practice through frmNewPractice.CreatePracticeDatabase. cnLocal is
+''' left open on that practice with the seed administrator as the current user. PHX_SQL_PORT and
+''' PHX_SA_PASSWORD are read as start.sh reads them.
+''' </summary>
+Public Module TestDatabase
+
+    Private sPracticeDbName As String = ""
+
+    ''' <summary>Opens the test practice (made on the first call) and returns its database name.</summary>
+    Public Function OpenPractice() As String
+        If sPracticeDbName <> "" Then Return sPracticeDbName
+        Dim iPort As Integer = CInt(If(Environment.GetEnvironmentVariable("PHX_SQL_PORT"), "1433"))
+        If Not ServerAnswers(iPort) Then
+            Dim sStart As String = IO.Path.Combine(RepositoryFolder(), "stubs", "SqlServer", "start.sh")
+            Using oStart As Process = Process.Start("bash", """" & sStart & """")
+                oStart.WaitForExit()
+            End Using
+        End If
+
+        Dim csb As New SqlConnectionStringBuilder
+        csb.DataSource = "127.0.0.1," & iPort
+        csb.UserID = "sa"
+        csb.Password = If(Environment.GetEnvironmentVariable("PHX_SA_PASSWORD"), "Phx!Sa2026")
+        csb.InitialCatalog = "Master"
+        csb.ApplicationName = "Phoenix"
+        cnLocal = New SqlConnection(csb.ConnectionString)
+        cnLocal.Open()
+
+        Dim oResult As modPhxStartup.clsStartupResult = modPhxStartup.RunStartupChecks()
+        If oResult.eDecision = modPhxStartup.StartupDecision.ShowWizard Then
+            Assert.Equal("", modPhxStartup.WriteProvisionalSerial("TEST-" & Guid.NewGuid().ToString("N").Substring(0, 12).ToUpper, "UNREGISTERED", "", Date.Today.AddYears(1)))
+            oResult = modPhxStartup.RunStartupChecks()
+        End If
+        Assert.True(oResult.eDecision = modPhxStartup.StartupDecision.ProvisionalAccess, oResult.eDecision.ToString & ": " & oResult.sMessage & " " & oResult.sException)
+
+        Dim sName As String = "PHXTEST_" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper
+        Using frm As New frmNewPractice
+            Assert.True(frm.CreatePracticeDatabase(sName))
+        End Using
+        cnLocal.ChangeDatabase(sName)
+        frmMain2.lblCurrentUser.Text = "ADMIN"
+        sPracticeDbName = sName
+        Return sPracticeDbName
+    End Function
+
+    Private Function ServerAnswers(iPort As Integer) As Boolean
+        Try
+            Using oClient As New Net.Sockets.TcpClient("127.0.0.1", iPort)
+                Return True
+            End Using
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>The folder that holds Phoenix.sln, found upward from the test assembly.</summary>
+    Private Function RepositoryFolder() As String
+        Dim sFolder As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.File.Exists(IO.Path.Combine(sFolder, "Phoenix.sln"))
+            sFolder = IO.Path.GetDirectoryName(sFolder.TrimEnd(IO.Path.DirectorySeparatorChar))
+        Loop
+        Return sFolder
+    End Function
+
+End Module
