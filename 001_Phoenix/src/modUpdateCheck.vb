@@ -4,8 +4,6 @@ Imports Newtonsoft.Json.Linq
 
 Module modUpdateCheck
 
-	Private ReadOnly STR_VERSION_CHECK_URL As String = My.Settings.UpdateVersionCheckUrl
-	Private ReadOnly STR_UPDATE_BASE_URL As String = My.Settings.UpdateBaseUrl
 	Private ReadOnly STR_UPDATE_FOLDER As String = Path.Combine(gloLocalDataFolder, "Updates")
 	Private Const STR_LAST_CHECK_MARKER_FILE As String = "last_update_check.txt"
 	Private Const INT_CHECK_INTERVAL_DAYS As Integer = 1
@@ -61,7 +59,7 @@ Module modUpdateCheck
 			If Not Directory.Exists(STR_UPDATE_FOLDER) Then
 				Directory.CreateDirectory(STR_UPDATE_FOLDER)
 			End If
-			Dim strSourceUrl As String = STR_UPDATE_BASE_URL & objManifest.strFilename
+			Dim strSourceUrl As String = My.Settings.UpdateBaseUrl & objManifest.strFilename
 			Dim strFolderFull As String = Path.GetFullPath(STR_UPDATE_FOLDER).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
 			Dim strLocalPath As String = Path.GetFullPath(Path.Combine(STR_UPDATE_FOLDER, objManifest.strFilename))
 			If Not strLocalPath.StartsWith(strFolderFull, StringComparison.OrdinalIgnoreCase) Then Return ""
@@ -104,7 +102,7 @@ Module modUpdateCheck
 				objClient.Timeout = TimeSpan.FromSeconds(10)
 				objClient.DefaultRequestHeaders.Add("User-Agent", "Phoenix/" & My.Application.Info.Version.ToString())
 				objClient.DefaultRequestHeaders.Add("Accept", "application/json")
-				strResponse = Await objClient.GetStringAsync(STR_VERSION_CHECK_URL)
+				strResponse = Await objClient.GetStringAsync(My.Settings.UpdateVersionCheckUrl)
 			End Using
 			Dim objRoot As JObject = JObject.Parse(strResponse)
 			Dim objResult As New clsUpdateManifestInfo()

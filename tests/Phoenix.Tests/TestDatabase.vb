@@ -46,7 +46,7 @@ Public Module TestDatabase
             Assert.True(frm.CreatePracticeDatabase(sName))
         End Using
         cnLocal.ChangeDatabase(sName)
-        frmMain2.lblCurrentUser.Text = "ADMIN"
+        Global.Phoenix.My.MyProject.Forms.frmMain2.lblCurrentUser.Text = "ADMIN"
         sPracticeDbName = sName
         Return sPracticeDbName
     End Function
