@@ -2,7 +2,7 @@
 # Builds the solution and runs every test project under Mono with xunit.runner.console.
 # Last line: "N passed, N failed" (the runners' counts); exits non-zero on a build error or a failed test.
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=${LANG:-en_US.UTF-8}
 dotnet build Phoenix.sln -c Debug -v q -nologo || { echo "0 passed, 1 failed"; exit 1; }
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 # The forms need a display: without one, each runner gets its own Xvfb.

@@ -133,7 +133,9 @@ Partial Public Class frmFileMaker
                 MsgBox(ex.Message)
             End Try
         End Using
+        ' The query's tables and fields are read once the header's reader is closed.
         GetTableNamesForAutoSQL()
+        GetFieldNamesForSQL()
         ' Rows arrive in SECTION_ORDER, so the grid's row order is the section order. SaveFields
         ' writes it back from the row index.
         Dim cmdDetails As New SqlCommand("SELECT * FROM REPORT_DETAILS WHERE REPORT_UID=@UID ORDER BY SECTION_ORDER", cnLocal)
@@ -363,8 +365,9 @@ Partial Public Class frmFileMaker
             ' CheckFieldNames returning False stops the save before anything is written.
             If CheckFieldNames() = False Then Exit Sub
             If iUID = -1 Then
-                ' The new UID is MAX(UID) + 1, or 1 when the table is empty. Example: a highest
-                ' UID of 41 gives 42.
+                ' The new row first gets MAX(UID) + 1, or 1 when the table is empty. Example: a
+                ' highest UID of 41 gives 42. UID is an identity, so the insert reads back the one the
+                ' server gives (tmrGo_Tick) and iUID takes it after da.Update.
                 Using cmdRepUID As New SqlCommand("SELECT MAX(UID) as LASTUID FROM REPORT_HEADER", cnLocal)
                     Try
                         Using reader As SqlDataReader = cmdRepUID.ExecuteReader()
@@ -424,6 +427,7 @@ Partial Public Class frmFileMaker
             End If
             ' The header is written before any section, and iUID is already final by then.
             da.Update(tblData)
+            iUID = CInt(tblData.Rows(iCurrentRow)("UID"))
             For Each objRow As DataGridViewRow In flxSections.Rows
                 ' A numeric UID cell means the row came from the database or was inserted by an
                 ' earlier save. Any other row is inserted.

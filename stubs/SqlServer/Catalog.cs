@@ -156,7 +156,18 @@ CREATE OR REPLACE FUNCTION public.isnumeric(s text) RETURNS int LANGUAGE sql IMM
             sPg = sConnection;
             for (int i = 0; ; i++)
             {
-                try { using (NpgsqlConnection c = Open()) { Exec(c, "SET client_min_messages = warning;" + sSetupSql); c.ReloadTypes(); } return; }
+                try
+                {
+                    // the PostgreSQL database is made when absent (a stand-in of its own for each)
+                    string sDb = new NpgsqlConnectionStringBuilder(sPg).Database;
+                    using (NpgsqlConnection c = new NpgsqlConnection(new NpgsqlConnectionStringBuilder(sPg) { Database = "postgres" }.ConnectionString))
+                    using (NpgsqlCommand cmd = new NpgsqlCommand("SELECT 1 FROM pg_database WHERE datname = $1", c))
+                    {
+                        c.Open();
+                        cmd.Parameters.AddWithValue(sDb);
+                        if (cmd.ExecuteScalar() == null) Exec(c, "CREATE DATABASE \"" + sDb.Replace("\"", "\"\"") + "\"");
+                    }
+                    using (NpgsqlConnection c = Open()) { Exec(c, "SET client_min_messages = warning;" + sSetupSql + ServerCatalog.SetupSql(Program.oSettings)); c.ReloadTypes(); } return; }
                 catch (NpgsqlException) when (i < 30) { System.Threading.Thread.Sleep(1000); }
             }
         }

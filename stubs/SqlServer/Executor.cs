@@ -14,7 +14,7 @@ using Npgsql;
 namespace PhxSqlServer
 {
     // Marks a static method (Session s, Exec c, List<Variable> args) -> int as the server procedure of that name.
-    [AttributeUsage(AttributeTargets.Method)]
+    [AttributeUsage(AttributeTargets.Method, AllowMultiple = true)]
     public class ServerProcAttribute : Attribute { public string sName; public ServerProcAttribute(string s) { sName = s; } }
 
     // The scope of a batch or a procedure: its variables and whether its DONE tokens are DONEINPROC.
@@ -30,6 +30,7 @@ namespace PhxSqlServer
         public bool bBatchError;
         public long iLastRowCount;
         static Dictionary<string, MethodInfo> aProcs;
+        public string sCurrentProc;
 
         public static TSqlScript Parse(string sSql)
         {
@@ -229,6 +230,9 @@ namespace PhxSqlServer
                 case DropFunctionStatement df:
                     foreach (SchemaObjectName n in df.Objects) DropRoutine(n);
                     break;
+                case BackupDatabaseStatement bd: if (!bFmtOnly) BackupDatabase(bd, c); break;
+                case RestoreStatement rs: Restore(rs, c); break;
+                case InsertBulkStatement ib: InsertBulk(ib, c); break;
                 default:
                     if (bFmtOnly) break;
                     {
@@ -388,6 +392,7 @@ namespace PhxSqlServer
             Exec c = new Exec { bInProc = true };
             if (aProcs.TryGetValue(sName, out MethodInfo mi))
             {
+                sCurrentProc = sName;
                 try { return (int)mi.Invoke(null, new object[] { this, c, aArgs }); }
                 catch (TargetInvocationException ex) { throw ex.InnerException; }
             }

@@ -21,6 +21,7 @@ namespace PhxSqlServer
             oSettings = Settings.Load(args);
             Catalog.Setup(oSettings.sPgConnection);
             if (oSettings.sSeedDir != "") Catalog.RunSeedScripts(oSettings.sSeedDir);
+            if (oSettings.sSeedBackups != "") Session.MakeSeedBackups(oSettings.sSeedBackups);
             TcpListener oListener = new TcpListener(IPAddress.Loopback, oSettings.iPort);
             oListener.Start();
             Console.WriteLine("SQL Server stand-in listening on 127.0.0.1:" + oSettings.iPort);

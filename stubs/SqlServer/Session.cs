@@ -69,6 +69,7 @@ namespace PhxSqlServer
         public void Close()
         {
             aSessions.TryRemove(iSpid, out _);
+            Unregister();
             try { pg?.Dispose(); } catch { }
             pg = null;
         }
@@ -136,6 +137,7 @@ namespace PhxSqlServer
             w.Done(0xFD, 0, 0, 0);
             dtLogin = DateTime.Now;
             aSessions[iSpid] = this;
+            Register();
             return true;
         }
 

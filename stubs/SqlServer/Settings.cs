@@ -12,6 +12,8 @@ namespace PhxSqlServer
         public string sBackupDir = "/var/tmp/phx-backup";
         public string sPgConnection = "Host=127.0.0.1;Port=5432;Username=postgres;Database=phx;Pooling=false";
         public string sSeedDir = "";
+        public string sDataDir = "/var/tmp/phx-data";
+        public string sSeedBackups = "";
 
         public static Settings Load(string[] args)
         {
@@ -38,6 +40,8 @@ namespace PhxSqlServer
                 case "backup-dir": sBackupDir = sValue; break;
                 case "pg": sPgConnection = sValue; break;
                 case "seed-dir": sSeedDir = sValue; break;
+                case "data-dir": sDataDir = sValue; break;
+                case "seed-backups": sSeedBackups = sValue; break;
             }
         }
     }

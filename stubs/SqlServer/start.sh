@@ -1,12 +1,15 @@
 #!/bin/bash
 # Starts the SQL Server stand-in: a PostgreSQL 15 cluster of its own (as the postgres user) and the
 # TDS server (SqlServer.dll) in the background; waits until its port answers. Run as root.
-# Settings: PHX_PG_DIR (cluster folder), PHX_SQL_PORT (1433), PHX_SA_PASSWORD, PHX_BACKUP_DIR; more in README.
+# Settings: PHX_PG_DIR (cluster folder), PHX_SQL_PORT (1433), PHX_SA_PASSWORD, PHX_BACKUP_DIR (/var/tmp/phx-backup); more in README.
+# The first start makes the seed backups PHX_SHARED_SEED.bak and PHX_TEMPLATE.bak in the backup folder from 001_Phoenix/db.
 set -e
 cd "$(dirname "$0")"
 PGBIN=/usr/lib/postgresql/15/bin
 PGDIR=${PHX_PG_DIR:-/var/tmp/phx-pg}
 PORT=${PHX_SQL_PORT:-1433}
+BACKUP=${PHX_BACKUP_DIR:-/var/tmp/phx-backup}
+DB=$(cd ../../001_Phoenix/db && pwd)   # the seed backups are made from the program's own schema scripts
 if [ ! -f "$PGDIR/PG_VERSION" ]; then
   mkdir -p "$PGDIR" && chown postgres "$PGDIR"
   su postgres -s /bin/bash -c "$PGBIN/initdb -D $PGDIR -A trust -U postgres -E UTF8 >/dev/null"
@@ -21,7 +24,8 @@ su postgres -s /bin/bash -c "$PGBIN/psql -h 127.0.0.1 -tAc \"SELECT 1 FROM pg_da
 if ! (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; then
   rm -rf /var/tmp/phx-sqlserver && cp -r bin/Debug/net10.0 /var/tmp/phx-sqlserver
   nohup dotnet /var/tmp/phx-sqlserver/SqlServer.dll --port "$PORT" ${PHX_SA_PASSWORD:+--sa-password "$PHX_SA_PASSWORD"} \
-    ${PHX_BACKUP_DIR:+--backup-dir "$PHX_BACKUP_DIR"} >/var/tmp/phx-sqlserver.log 2>&1 &
-  for i in $(seq 1 60); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
+    --backup-dir "$BACKUP" --seed-backups "PHX_SHARED_SEED.bak=$DB/PHX_SHARED.sql;PHX_TEMPLATE.bak=$DB/PHX_TEMPLATE.sql" \
+    >/var/tmp/phx-sqlserver.log 2>&1 &
+  for i in $(seq 1 240); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 fi
 (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null || { echo "stand-in did not start; see /var/tmp/phx-sqlserver.log"; exit 1; }

@@ -53,7 +53,7 @@ Public Class FileMakerTests
         TestDatabase.OpenPractice()
         Using cmd As New SqlCommand("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL) VALUES ('FM Load B', 'FILE', 'Transmit Claims', 'SELECT QCODE FROM EDI_HEADER'); " &
                                     "INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL) VALUES ('FM Load A', 'FILE', 'Transmit Claims', 'SELECT UID, CX_NAME FROM EDI_HEADER'); " &
-                                    "INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, SECTION_TEXT) VALUES (@@IDENTITY, 'Header', 0, '[CX_NAME]'); " &
+                                    "INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, SECTION_TEXT) VALUES ((SELECT UID FROM REPORT_HEADER WHERE NAME = 'FM Load A'), 'Header', 0, '[CX_NAME]'); " &
                                     "INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL) VALUES ('FM Load Other Type', 'XML', '', '')", cnLocal)
             cmd.ExecuteNonQuery()
         End Using
@@ -88,6 +88,7 @@ Public Class FileMakerTests
             frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
             Assert.Contains("[NAME]", frm.lstFields.Items.Cast(Of Object).Select(Function(o) o.ToString))
             frm.cmdAddSection.PerformClick()
+            Application.DoEvents()
             Dim memo As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0)
             memo.Text = "[NAME]"
             frm.cmdSave.PerformClick()

@@ -25,7 +25,7 @@ Public Class FormResourcesTests
         For Each sName As String In aFormNames
             Try
                 Dim tForm As Type = asmPhoenix.GetType("Phoenix." & sName, True)
-                Using frm As IDisposable = CType(Activator.CreateInstance(tForm, True), IDisposable)
+                Using frm As IDisposable = CreateAsCallersDo(sName, tForm)
                 End Using
             Catch ex As Exception
                 lstFailed.Add(sName & ": " & ex.GetBaseException().GetType().Name & ": " & ex.GetBaseException().Message)
@@ -33,5 +33,24 @@ Public Class FormResourcesTests
         Next
         Assert.True(lstFailed.Count = 0, String.Join(Environment.NewLine, lstFailed))
     End Sub
+
+    ''' <summary>
+    ''' Each form is made as its callers make it: those needing an argument with the fewest the code
+    ''' passes, the others through their constructor with its optional parameters left at their defaults.
+    ''' </summary>
+    Private Shared Function CreateAsCallersDo(sName As String, tForm As Type) As IDisposable
+        Select Case sName
+            Case "frmAddresses" : Return New Global.Phoenix.frmAddresses("R", -1, Nothing, Nothing)
+            Case "frmCase" : Return New Global.Phoenix.frmCase(-1, -1)
+            Case "frmPrintEOB" : Return New Global.Phoenix.frmPrintEOB("", -1)
+            Case "frmPrintSuperbills" : Return New Global.Phoenix.frmPrintSuperbills(Today, -1, "", "", Nothing)
+        End Select
+        Dim oCtor As Reflection.ConstructorInfo = tForm.GetConstructors(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)(0)
+        Dim aArgs As New List(Of Object)
+        For Each oParam As Reflection.ParameterInfo In oCtor.GetParameters()
+            aArgs.Add(oParam.DefaultValue)
+        Next
+        Return CType(oCtor.Invoke(aArgs.ToArray()), IDisposable)
+    End Function
 
 End Class

@@ -51,7 +51,7 @@ Public Module TestDatabase
         Return sPracticeDbName
     End Function
 
-    Private Function ServerAnswers(iPort As Integer) As Boolean
+    Public Function ServerAnswers(iPort As Integer) As Boolean
         Try
             Using oClient As New Net.Sockets.TcpClient("127.0.0.1", iPort)
                 Return True
@@ -62,7 +62,7 @@ Public Module TestDatabase
     End Function
 
     ''' <summary>The folder that holds Phoenix.sln, found upward from the test assembly.</summary>
-    Private Function RepositoryFolder() As String
+    Public Function RepositoryFolder() As String
         Dim sFolder As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.File.Exists(IO.Path.Combine(sFolder, "Phoenix.sln"))
             sFolder = IO.Path.GetDirectoryName(sFolder.TrimEnd(IO.Path.DirectorySeparatorChar))

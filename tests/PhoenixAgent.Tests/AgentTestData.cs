@@ -14,7 +14,7 @@ namespace PhoenixAgent.Tests
         private readonly string sOld;
 
         // sServer null: no phx.cfg at all.
-        public PhxCfgScope(string sServer, string sUser = "sa", string sPassword = "Phx!Sa2026")
+        public PhxCfgScope(string sServer)
         {
             sOld = File.Exists(sPath) ? File.ReadAllText(sPath) : null;
             File.Delete(sPath);
@@ -23,8 +23,10 @@ namespace PhoenixAgent.Tests
             // As PHX.exe's frmDatabaseOptions.CreatePhxConfigFile writes it: SELECTED, NICKNAME, SERVER, USER,
             // PASSWORD joined by Chr(30), through modMain.AES_Encrypt with the pass phrase both programs share.
             string sPass = (string)typeof(modAgentConfig).GetField("STR_AES_PASSWORD", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Static).GetRawConstantValue();
-            File.WriteAllText(sPath, AES_Encrypt("True\u001ETest\u001E" + sServer + "\u001E" + sUser + "\u001E" + sPassword, sPass) + Environment.NewLine);
+            File.WriteAllText(sPath, AES_Encrypt("True\u001ETest\u001E" + sServer + "\u001Esa\u001E" + SaPassword, sPass) + Environment.NewLine);
         }
+
+        public static readonly string SaPassword = Environment.GetEnvironmentVariable("PHX_SA_PASSWORD") ?? "Phx!Sa2026";
 
         // The algorithm of PHX.exe's modMain.AES_Encrypt (the counterpart of the agent's AES_Decrypt).
         private static string AES_Encrypt(string sInput, string sPass)

@@ -44,7 +44,7 @@ namespace PhoenixAgent.Tests
         [Fact]
         public void OnTheDatabaseHostStaleSeatsGoLiveSeatsStayAndMessagesLandInAgentLog()
         {
-            const string sMaster = "Data Source=127.0.0.1;Initial Catalog=master;User ID=sa;Password=Phx!Sa2026;Application Name=Phoenix";
+            string sMaster = "Data Source=127.0.0.1;Initial Catalog=master;User ID=sa;Application Name=Phoenix;Password=" + PhxCfgScope.SaPassword;
             bool blnCreated = false;
             using (SqlConnection cnMaster = new SqlConnection(sMaster))
             {

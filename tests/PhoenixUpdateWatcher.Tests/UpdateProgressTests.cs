@@ -77,6 +77,28 @@ namespace PhoenixUpdateWatcher.Tests
             Assert.True(frm.IsDisposed, "the window is still open");
         }
 
+        // Started with the status file only (a PHX.exe path missing): the error box, no watching.
+        [Fact]
+        public void WithFewerThanTwoArgumentsItShowsTheErrorBox()
+        {
+            File.WriteAllText(sStatusFile, "STATE=PENDING\n");
+            ProcessStartInfo psi = new ProcessStartInfo("mono", "\"" + typeof(frmUpdateProgress).Assembly.Location + "\" \"" + sStatusFile + "\"") { UseShellExecute = false };
+            string sWindows = "";
+            using (Process p = Process.Start(psi))
+            {
+                for (int i = 0; i < 100 && !p.HasExited && !sWindows.Contains("\"Phoenix Update Watcher\""); i++)
+                {
+                    Thread.Sleep(100);
+                    Process x = Process.Start(new ProcessStartInfo("xwininfo", "-root -tree") { UseShellExecute = false, RedirectStandardOutput = true });
+                    sWindows = x.StandardOutput.ReadToEnd();
+                    x.WaitForExit();
+                }
+                if (!p.HasExited) p.Kill();
+            }
+            Assert.Contains("\"Phoenix Update Watcher\"", sWindows);
+            Assert.DoesNotContain("\"Phoenix Update\"", sWindows);
+        }
+
         [Fact]
         public void ShowsEachStateThenRelaunchesPhoenixOnExitCodeZeroAndDeletesTheStatusFile()
         {

@@ -4,9 +4,11 @@ using Xunit;
 
 namespace PhxInstallHelper.Tests
 {
-    // Against the SQL Server stand-in (stubs/SqlServer/start.sh: 127.0.0.1, sa password Phx!Sa2026).
+    // Against the SQL Server stand-in on 127.0.0.1 (stubs/SqlServer/start.sh), sa password as README gives it.
     public class BackupDirAndInstancesTests
     {
+        static readonly string sSaPassword = Environment.GetEnvironmentVariable("PHX_SA_PASSWORD") ?? "Phx!Sa2026";
+
         private static int RunMain(string[] arrArgs, out string sError)
         {
             TextWriter oOldError = Console.Error;
@@ -31,7 +33,7 @@ namespace PhxInstallHelper.Tests
             try
             {
                 string sError;
-                int iCode = RunMain(new[] { "--get-backup-dir", "--instance", "127.0.0.1", "--sa-password", "Phx!Sa2026", "--output-file", sOutput }, out sError);
+                int iCode = RunMain(new[] { "--get-backup-dir", "--instance", "127.0.0.1", "--sa-password", sSaPassword, "--output-file", sOutput }, out sError);
                 Assert.True(iCode == 0, sError);
                 Assert.True(Directory.Exists(File.ReadAllText(sOutput)), File.ReadAllText(sOutput));
             }
@@ -47,7 +49,7 @@ namespace PhxInstallHelper.Tests
             string sOutput = Path.GetTempFileName();
             File.Delete(sOutput);
             string sError;
-            int iCode = RunMain(new[] { "--get-backup-dir", "--instance", "127.0.0.1", "--sa-password", "wrong", "--output-file", sOutput }, out sError);
+            int iCode = RunMain(new[] { "--get-backup-dir", "--instance", "127.0.0.1", "--sa-password", sSaPassword + "x", "--output-file", sOutput }, out sError);
             Assert.Equal((int)InstallResultCode.ConnectionFailed, iCode);
             Assert.Contains("Login failed for user 'sa'", sError);
             Assert.False(File.Exists(sOutput));
