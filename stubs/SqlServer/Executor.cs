@@ -132,7 +132,7 @@ namespace PhxSqlServer
             if (iTranCount == 0) return f();
             Catalog.Exec(pg, "SAVEPOINT phx_stmt");
             try { R r = f(); Catalog.Exec(pg, "RELEASE SAVEPOINT phx_stmt"); return r; }
-            catch (PostgresException) { Catalog.Exec(pg, "ROLLBACK TO SAVEPOINT phx_stmt"); throw; }
+            catch (PostgresException) { Catalog.Exec(pg, "ROLLBACK TO SAVEPOINT phx_stmt"); KeepDatabase(); throw; }
         }
 
         public int NonQuery(string sSql)
@@ -193,7 +193,7 @@ namespace PhxSqlServer
                 case BeginTransactionStatement _: BeginTran(); break;
                 case CommitTransactionStatement _: EndTran(true); break;
                 case RollbackTransactionStatement rt:
-                    if (rt.Name != null && iTranCount > 0) Catalog.Exec(pg, "ROLLBACK TO SAVEPOINT " + Translator.Q(rt.Name.Value));
+                    if (rt.Name != null && iTranCount > 0) { Catalog.Exec(pg, "ROLLBACK TO SAVEPOINT " + Translator.Q(rt.Name.Value)); KeepDatabase(); }
                     else EndTran(false);
                     break;
                 case SaveTransactionStatement st: Catalog.Exec(pg, "SAVEPOINT " + Translator.Q(st.Name.Value)); break;
@@ -303,11 +303,15 @@ namespace PhxSqlServer
                 if (f != null) sSql += " " + t.Sql(f);
             if (q.TopRowFilter != null) sSql += " LIMIT (" + t.Sql(q.TopRowFilter.Expression) + ")";
             using (NpgsqlCommand cmd = new NpgsqlCommand(sSql, pg))
-            using (NpgsqlDataReader r = cmd.ExecuteReader())
-                while (r.Read())
-                    for (int i = 0; i < a.Count; i++)
-                        if (c.aVars.TryGetValue(a[i].Variable.Name, out Variable v)) v.oValue = r.IsDBNull(i) ? null : r.GetValue(i);
-                        else throw new SqlError(137, "Must declare the scalar variable \"" + a[i].Variable.Name + "\".", 15);
+                PgRun(() =>
+                {
+                    using (NpgsqlDataReader r = cmd.ExecuteReader())
+                        while (r.Read())
+                            for (int i = 0; i < a.Count; i++)
+                                if (c.aVars.TryGetValue(a[i].Variable.Name, out Variable v)) v.oValue = r.IsDBNull(i) ? null : r.GetValue(i);
+                                else throw new SqlError(137, "Must declare the scalar variable \"" + a[i].Variable.Name + "\".", 15);
+                    return 0;
+                }, sSql);
         }
 
         public static TdsType TdsTypeOf(DataTypeReference dt)

@@ -32,12 +32,12 @@ CREATE OR REPLACE FUNCTION public.phx_xtype(t text) RETURNS int LANGUAGE sql IMM
    WHEN 'smalldatetime' THEN 58 WHEN 'real' THEN 59 WHEN 'money' THEN 60 WHEN 'datetime' THEN 61 WHEN 'float' THEN 62 WHEN 'ntext' THEN 99
    WHEN 'bit' THEN 104 WHEN 'decimal' THEN 106 WHEN 'numeric' THEN 108 WHEN 'smallmoney' THEN 122 WHEN 'bigint' THEN 127 WHEN 'varbinary' THEN 165
    WHEN 'varchar' THEN 167 WHEN 'binary' THEN 173 WHEN 'char' THEN 175 WHEN 'timestamp' THEN 189 WHEN 'nchar' THEN 239 WHEN 'xml' THEN 241 ELSE 231 END $$;
-DROP VIEW IF EXISTS sys.databases, sys.phx_objects, sys.phx_columns, sys.extended_properties, sys.dm_exec_sessions CASCADE;
+DROP VIEW IF EXISTS sys.databases, sys.sysdatabases, sys.phx_objects, sys.phx_columns, sys.extended_properties, sys.dm_exec_sessions CASCADE;
 CREATE VIEW sys.databases AS SELECT coalesce(obj_description(n.oid, 'pg_namespace'), n.nspname)::public.citext AS name, n.oid::int AS database_id,
   pg_postmaster_start_time()::timestamp(3) AS create_date, 160 AS compatibility_level, 'SQL_Latin1_General_CP1_CI_AS'::text AS collation_name,
   0::smallint AS state, 'ONLINE'::text AS state_desc, 3::smallint AS recovery_model, 'SIMPLE'::text AS recovery_model_desc
   FROM pg_namespace n WHERE n.nspname NOT IN ('public', 'sys', 'information_schema') AND n.nspname NOT LIKE 'pg\_%';
-CREATE VIEW sys.sysdatabases AS SELECT name, database_id::smallint AS dbid, create_date AS crdate, 160 AS cmptlevel FROM sys.databases;
+CREATE VIEW sys.sysdatabases AS SELECT name, database_id AS dbid, create_date AS crdate, 160 AS cmptlevel FROM sys.databases;
 CREATE VIEW sys.phx_objects AS
   SELECT coalesce(obj_description(c.oid, 'pg_class'), c.relname)::public.citext AS name, c.oid::int AS object_id,
    (CASE c.relkind WHEN 'v' THEN 'V' ELSE 'U' END)::public.citext AS type, CASE c.relkind WHEN 'v' THEN 'VIEW' ELSE 'USER_TABLE' END AS type_desc

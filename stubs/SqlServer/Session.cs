@@ -165,10 +165,16 @@ namespace PhxSqlServer
             }
         }
 
+        // A rollback in PostgreSQL also undoes SET: the database's search path is set again after one.
+        public void KeepDatabase()
+        {
+            if (pg != null) Catalog.Exec(pg, "SET search_path TO \"" + Catalog.SchemaOf(sDatabase).Replace("\"", "\"\"") + "\", public");
+        }
+
         void ResetConnection()
         {
             bFmtOnly = bNoBrowse = bNoCount = false;
-            if (iTranCount > 0) { try { Catalog.Exec(pg, "ROLLBACK"); } catch { } iTranCount = 0; }
+            if (iTranCount > 0) { try { Catalog.Exec(pg, "ROLLBACK"); KeepDatabase(); } catch { } iTranCount = 0; }
             if (pg != null && !string.Equals(sDatabase, sLoginDatabase, StringComparison.OrdinalIgnoreCase)) SetDatabase(sLoginDatabase);
         }
 
@@ -194,6 +200,7 @@ namespace PhxSqlServer
                 {
                     byte[] aOld = BitConverter.GetBytes(iTranId);
                     if (iTranCount > 0) Catalog.Exec(pg, iReq == 7 ? "COMMIT" : "ROLLBACK");
+                    if (iTranCount > 0 && iReq == 8) KeepDatabase();
                     iTranCount = 0;
                     w.EnvChangeBytes(iReq == 7 ? 9 : 10, new byte[0], aOld);
                     r.BVarChar();
@@ -221,6 +228,7 @@ namespace PhxSqlServer
             if (iTranCount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
             if (bCommit && iTranCount > 1) { iTranCount--; return; }
             Catalog.Exec(pg, bCommit ? "COMMIT" : "ROLLBACK");
+            if (!bCommit) KeepDatabase();
             iTranCount = 0;
             w.EnvChangeBytes(bCommit ? 9 : 10, new byte[0], BitConverter.GetBytes(iTranId));
         }

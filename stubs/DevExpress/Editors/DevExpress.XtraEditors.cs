@@ -860,7 +860,7 @@ namespace DevExpress.XtraEditors
         void ApplyAppearance()
         {
             Appearance.ApplyTo(this);
-            if (Appearance.Options.UseBorderColor) { FlatAppearance.BorderColor = Appearance.BorderColor; }
+            if (Appearance.Options.UseBorderColor && Appearance.BorderColor.A == 255) { FlatAppearance.BorderColor = Appearance.BorderColor; }
             TextAlign = Appearance.TextOptions.ToContentAlignment(ContentAlignment.MiddleCenter);
         }
     }
