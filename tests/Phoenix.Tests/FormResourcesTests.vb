@@ -24,6 +24,7 @@ Public Class FormResourcesTests
         Dim lstFailed As New List(Of String)
         For Each sName As String In aFormNames
             Try
+                Console.Error.WriteLine("TMP14 " & sName)
                 Dim tForm As Type = asmPhoenix.GetType("Phoenix." & sName, True)
                 Using frm As IDisposable = CreateAsCallersDo(sName, tForm)
                 End Using
