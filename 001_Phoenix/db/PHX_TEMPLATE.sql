@@ -106,6 +106,8 @@ GO
 CREATE TABLE [dbo].[Appointment_Status](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
 	[DESCRIPTION] [nvarchar](max) NULL,
+	[DisplayName] [nvarchar](255) NULL,
+	[StatusColor] [nvarchar](50) NULL,
  CONSTRAINT [PK_Appointment_Status_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -203,7 +205,7 @@ CREATE TABLE [dbo].[BACKUP_JOBS](
 	[BackupFolder] [nvarchar](255) NULL,
 	[BackupType] [nvarchar](255) NULL,
 	[Description] [nvarchar](max) NULL,
-	[Append] [nvarchar](255) NULL,
+	[Append] [int] NULL,
 	[BackupFile1] [nvarchar](255) NULL,
 	[BackupFile2] [nvarchar](255) NULL,
 	[BackupFile3] [nvarchar](255) NULL,
@@ -212,9 +214,9 @@ CREATE TABLE [dbo].[BACKUP_JOBS](
 	[BackupFile6] [nvarchar](255) NULL,
 	[COMPRESS] [int] NULL,
 	[CopyLocalFolder] [nvarchar](255) NULL,
-	[CopyToAlternate] [nvarchar](255) NULL,
+	[CopyToAlternate] [int] NULL,
 	[Databases] [nvarchar](255) NULL,
-	[FTP] [nvarchar](255) NULL,
+	[FTP] [int] NULL,
 	[FTPAddress] [nvarchar](255) NULL,
 	[FTPAlgorythm] [nvarchar](255) NULL,
 	[FTPPassword] [nvarchar](255) NULL,
@@ -222,8 +224,8 @@ CREATE TABLE [dbo].[BACKUP_JOBS](
 	[FTPType] [nvarchar](255) NULL,
 	[FTPUploadPath] [nvarchar](255) NULL,
 	[FTPUser] [nvarchar](255) NULL,
-	[MultipleBackupFiles] [nvarchar](255) NULL,
-	[Notify] [nvarchar](255) NULL,
+	[MultipleBackupFiles] [int] NULL,
+	[Notify] [int] NULL,
 	[NotifyEmails] [nvarchar](255) NULL,
 	[NotifyEmailsOnError] [nvarchar](255) NULL,
 	[NotifyOutboundPassword] [nvarchar](255) NULL,
@@ -232,12 +234,12 @@ CREATE TABLE [dbo].[BACKUP_JOBS](
 	[NotifyPort] [nvarchar](255) NULL,
 	[NotifySender] [nvarchar](255) NULL,
 	[RemoteFolder] [nvarchar](255) NULL,
-	[RemoveBackup] [nvarchar](255) NULL,
+	[RemoveBackup] [int] NULL,
 	[RemoveBackupCopyCount] [nvarchar](255) NULL,
 	[RemoveBackupDayCount] [nvarchar](255) NULL,
 	[RemoveBackupOpt] [nvarchar](255) NULL,
-	[RenameZip] [nvarchar](255) NULL,
-	[ZipEncrypt] [nvarchar](255) NULL,
+	[RenameZip] [int] NULL,
+	[ZipEncrypt] [int] NULL,
 	[ZipName1] [nvarchar](255) NULL,
 	[ZipName2] [nvarchar](255) NULL,
 	[ZipName3] [nvarchar](255) NULL,
@@ -245,7 +247,32 @@ CREATE TABLE [dbo].[BACKUP_JOBS](
 	[ZipName5] [nvarchar](255) NULL,
 	[ZipName6] [nvarchar](255) NULL,
 	[ZipPassword] [nvarchar](255) NULL,
-	[ZipRemove] [nvarchar](255) NULL,
+	[ZipRemove] [int] NULL,
+	[Schedule] [int] NULL,
+	[TaskCPU] [nvarchar](255) NULL,
+	[Login] [int] NULL,
+	[UserName] [nvarchar](255) NULL,
+	[Password] [nvarchar](255) NULL,
+	[TaskStart] [nvarchar](255) NULL,
+	[TaskStartTime] [nvarchar](255) NULL,
+	[TaskEnd] [nvarchar](255) NULL,
+	[Occurance] [int] NULL,
+	[DailyOpt] [int] NULL,
+	[DailyDays] [int] NULL,
+	[WeeklyWeeks] [int] NULL,
+	[WeeklyWeekdays] [nvarchar](255) NULL,
+	[MonthlyOpt] [int] NULL,
+	[MonthlyMonths] [nvarchar](255) NULL,
+	[MonthlyDays] [nvarchar](255) NULL,
+	[MonthlyWeekNumbers] [nvarchar](255) NULL,
+	[MonthlyWeekDays] [nvarchar](255) NULL,
+	[CompressMulti] [int] NULL,
+	[ZipAppend] [int] NULL,
+	[NotifySubject] [nvarchar](255) NULL,
+	[RemoveAlternate] [int] NULL,
+	[RemoveAlternateOpt] [int] NULL,
+	[RemoveAlternateCopyCount] [int] NULL,
+	[RemoveAlternateDayCount] [int] NULL,
  CONSTRAINT [PK_BACKUP_JOBS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -941,7 +968,8 @@ CREATE TABLE [dbo].[ERA_DETAILS](
 	[SUBSCRIBER_ID] [nvarchar](255) NULL,
 	[SUBSCRIBER_FIRST] [nvarchar](255) NULL,
 	[SUBSCRIBER_MIDDLE] [nvarchar](255) NULL,
-	[SUBSCRIBER_LAST] [nvarchar](255) NULL
+	[SUBSCRIBER_LAST] [nvarchar](255) NULL,
+	[UID] [int] NULL
 ) ON [PRIMARY]
 GO
 
@@ -972,8 +1000,8 @@ CREATE TABLE [dbo].[ERA_REASON_CODES](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
 	[Adjustment_Action] [int] NULL,
 	[AR] [nvarchar](255) NULL,
-	[BC1] [int] NULL,
-	[BC2] [int] NULL,
+	[BC1] [nvarchar](255) NULL,
+	[BC2] [nvarchar](255) NULL,
 	[BCC] [nvarchar](255) NULL,
 	[Long_Description] [nvarchar](max) NULL,
 	[Payment_Action] [int] NULL,
@@ -994,8 +1022,8 @@ CREATE TABLE [dbo].[ERA_REASON_EXCEPTIONS](
 	[REASON_CODE_UID] [int] NULL,
 	[Remark_Code] [nvarchar](255) NULL,
 	[INSURANCE_CODE] [nvarchar](255) NULL,
-	[BC1] [int] NULL,
-	[BC2] [int] NULL,
+	[BC1] [nvarchar](255) NULL,
+	[BC2] [nvarchar](255) NULL,
 	[BSC] [nvarchar](255) NULL,
 	[ACCEPT_ASSIGNMENT] [int] NULL,
 	[ADJUSTMENT_ACTION] [int] NULL,
@@ -1550,6 +1578,8 @@ GO
 /****** Object:  Table [dbo].[PKWARNINGS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[PKWARNINGS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
 	[ACK] [int] NULL,
 	[BACK_COLOR] [int] NULL,
 	[DISPLAY_ON_APPT] [int] NULL,
@@ -1559,7 +1589,6 @@ CREATE TABLE [dbo].[PKWARNINGS](
 	[EXPIRE] [int] NULL,
 	[EXPIRE_DURATION] [int] NULL,
 	[MESSAGE] [nvarchar](max) NULL,
-	[QCODE] [nvarchar](255) NULL,
 	[TEXT_COLOR] [int] NULL,
 	[WARNING_TYPE] [int] NULL,
  CONSTRAINT [PK_PKWARNINGS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
@@ -1792,6 +1821,8 @@ GO
 /****** Object:  Table [dbo].[REPORT_HEADER]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[REPORT_HEADER](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[ALLOW_LAYOUT_EDIT] [int] NULL,
+	[ALLOW_SQL_EDIT] [int] NULL,
 	[AVAILABILITY] [nvarchar](255) NULL,
 	[CORE] [int] NULL,
 	[CREATED_BY] [nvarchar](255) NULL,
@@ -1799,6 +1830,7 @@ CREATE TABLE [dbo].[REPORT_HEADER](
 	[EDI_CONNECTION] [int] NULL,
 	[FAVORITE] [int] NULL,
 	[FILE_TYPE] [nvarchar](255) NULL,
+	[IS_SYSTEM_REPORT] [int] NULL,
 	[LAYOUT_XML] [nvarchar](max) NULL,
 	[Modified_By] [nvarchar](255) NULL,
 	[MODIFIED_ON] [datetime] NULL,
@@ -1906,8 +1938,8 @@ GO
 /****** Object:  Table [dbo].[SURGICAL_PROCEDURES]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[SURGICAL_PROCEDURES](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[DESCRIPTION] [nvarchar](max) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
  CONSTRAINT [PK_SURGICAL_PROCEDURES_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -2074,6 +2106,7 @@ CREATE TABLE [dbo].[TRANSACTION_CODE](
 	[Re_Order] [int] NULL,
 	[Send_Description] [int] NULL,
 	[Taxable] [int] NULL,
+	[Type] [nvarchar](255) NULL,
 	[Warning_Code] [nvarchar](255) NULL,
 	[Wholesale] [money] NULL,
  CONSTRAINT [PK_TRANSACTION_CODE_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
@@ -2127,8 +2160,8 @@ GO
 /****** Object:  Table [dbo].[WORK_STATUS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[WORK_STATUS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[DESCRIPTION] [nvarchar](max) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
  CONSTRAINT [PK_WORK_STATUS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO

@@ -77,7 +77,7 @@ Partial Public Class frmBackup
             Else
                 nrowNew.Item("TaskStart") = System.DBNull.Value
             End If
-            nrowNew.Item("TaskStartTime") = tmStart.Value
+            nrowNew.Item("TaskStartTime") = tmStart.Text
 
             If IsDate(txtTaskEndsOn.Text) Then
                 nrowNew.Item("TaskEnd") = txtTaskEndsOn.Text
@@ -114,6 +114,7 @@ Partial Public Class frmBackup
             If ckThursday.Checked = True Then sTemp = sTemp & "H"
             If ckFriday.Checked = True Then sTemp = sTemp & "F"
             If ckSaturday.Checked = True Then sTemp = sTemp & "S"
+            nrowNew.Item("WeeklyWeekdays") = sTemp
 
             If optMonthOnDayOfWeek.Checked = True Then
                 nrowNew.Item("MonthlyOpt") = 1
@@ -200,6 +201,9 @@ Partial Public Class frmBackup
 
             tblData.Rows.Add(nrowNew)
             DA.Update(tblData)
+            ' Read back, so the new job shows the UID the server gave it.
+            tblData.Clear()
+            DA.Fill(tblData)
 
             If iCurrentRow > tblData.Rows.Count - 1 Then
             Else
@@ -295,6 +299,7 @@ Partial Public Class frmBackup
             If ckThursday.Checked = True Then sTemp = sTemp & "H"
             If ckFriday.Checked = True Then sTemp = sTemp & "F"
             If ckSaturday.Checked = True Then sTemp = sTemp & "S"
+            tblData.Rows(iCurrentRow).Item("WeeklyWeekdays") = sTemp
 
             If optMonthOnDayOfWeek.Checked = True Then
                 tblData.Rows(iCurrentRow).Item("MonthlyOpt") = 1

@@ -392,7 +392,7 @@ Partial Public Class frmBackup
                             ftpsFTP.ChangeDirectory(dr("FTPUploadPath"))
                         End If
                         For x = 0 To UBound(sBackups)
-                            ftpsFTP.PutFile(sBackups(x), sBackups(x))
+                            ftpsFTP.PutFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), sBackups(x))
                         Next
                     Catch ex As Exception
                         Me.lstCurrentActivity.Items.Add("Error With SFTP: " & ex.Message)
@@ -415,7 +415,7 @@ Partial Public Class frmBackup
                         End If
                         '---Send Each File up to the FTPS location
                         For x = 0 To UBound(sBackups)
-                            ftpsFTP.PutFile(sBackups(x), sBackups(x))
+                            ftpsFTP.PutFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), sBackups(x))
                         Next
                     Catch ex As Exception
                         Me.lstCurrentActivity.Items.Add("Error with FTPS: " & ex.Message)
@@ -433,7 +433,7 @@ Partial Public Class frmBackup
                             ftp.ChangeDirectory(dr("FTPUploadPath"))
                         End If
                         For x = 0 To UBound(sBackups)
-                            ftp.PutFile(sBackups(x), sBackups(x))
+                            ftp.PutFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), sBackups(x))
                         Next
                     Catch ex As Exception
                         Me.lstCurrentActivity.Items.Add("Error with FTP" & ex.Message)

@@ -7,7 +7,7 @@ Partial Public Class frmBackup
     ''' </summary>
     Private Function VerifyTabContents(ByVal iWhichTab As Integer) As Boolean
 
-        Select Case iCurrentTab
+        Select Case iWhichTab
             Case 0 'database selection
                 ' Only the selected-databases mode needs a checked item; back-up-all passes with
                 ' nothing checked.

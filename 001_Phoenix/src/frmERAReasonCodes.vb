@@ -819,8 +819,8 @@ Public Class frmERAReasonCodes
         vw.SetRowCellValue(e.RowHandle, "ADJUSTMENT_ACTION", 0)
         vw.SetRowCellValue(e.RowHandle, "TRANSACTION_CODE", -1)
         vw.SetRowCellValue(e.RowHandle, "PRINT_ON_STATEMENT", 1)
-        vw.SetRowCellValue(e.RowHandle, "AR", "")
-        vw.SetRowCellValue(e.RowHandle, "BCC", "")
+        vw.SetRowCellValue(e.RowHandle, "BC1", "")
+        vw.SetRowCellValue(e.RowHandle, "BC2", "")
     End Sub
 
     Private Sub viewExceptions_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles viewExceptions.CellValueChanged
@@ -861,12 +861,12 @@ Public Class frmERAReasonCodes
                 If CInt(viewExceptions.GetRowCellValue(x, "UID")) > 0 Then
                     sql = "UPDATE [dbo].[ERA_REASON_EXCEPTIONS]  SET [PARTICIPATING] = @PARTICIPATING,[ACCEPT_ASSIGNMENT] = @ACCEPT_ASSIGNMENT,[PAYMENT_TYPE] = @PAYMENT_TYPE ,[INSURANCE_CATEGORY1] = @INSURANCE_CATEGORY1"
                     sql &= ",[INSURANCE_CATEGORY2] = @INSURANCE_CATEGORY2,[INSURANCE_CATEGORY3] = @INSURANCE_CATEGORY3,[INSURANCE] = @INSURANCE,[PAYMENT_ACTION] = @PAYMENT_ACTION,[ADJUSTMENT_ACTION] = @ADJUSTMENT_ACTION"
-                    sql &= ",[TRANSACTION_CODE] = @TRANSACTION_CODE,[PRINT_ON_STATEMENT] = @PRINT_ON_STATEMENT,[AR] = @AR,[BCC] = @BCC WHERE UID=@UID"
+                    sql &= ",[TRANSACTION_CODE] = @TRANSACTION_CODE,[PRINT_ON_STATEMENT] = @PRINT_ON_STATEMENT,[BC1] = @BC1,[BC2] = @BC2 WHERE UID=@UID"
                 Else
                     sql = "INSERT INTO [ERA_REASON_EXCEPTIONS] ([REASON_CODE_UID],[PARTICIPATING],[ACCEPT_ASSIGNMENT],[PAYMENT_TYPE],[INSURANCE_CATEGORY1],[INSURANCE_CATEGORY2],[INSURANCE_CATEGORY3]"
-                    sql &= ",[INSURANCE],[PAYMENT_ACTION],[ADJUSTMENT_ACTION],[TRANSACTION_CODE],[PRINT_ON_STATEMENT],[AR],[BCC]) VALUES"
+                    sql &= ",[INSURANCE],[PAYMENT_ACTION],[ADJUSTMENT_ACTION],[TRANSACTION_CODE],[PRINT_ON_STATEMENT],[BC1],[BC2]) VALUES"
                     sql &= "(@REASON_CODE_UID,@PARTICIPATING,@ACCEPT_ASSIGNMENT,@PAYMENT_TYPE,@INSURANCE_CATEGORY1,@INSURANCE_CATEGORY2,@INSURANCE_CATEGORY3"
-                    sql &= ",@INSURANCE,@PAYMENT_ACTION,@ADJUSTMENT_ACTION,@TRANSACTION_CODE,@PRINT_ON_STATEMENT,@AR,@BCC)"
+                    sql &= ",@INSURANCE,@PAYMENT_ACTION,@ADJUSTMENT_ACTION,@TRANSACTION_CODE,@PRINT_ON_STATEMENT,@BC1,@BC2)"
                 End If
                 Using cmdData As New SqlCommand(sql, cnLocal)
                     ' Every parameter is added for both statements; UPDATE ignores
@@ -883,8 +883,8 @@ Public Class frmERAReasonCodes
                     cmdData.Parameters.AddWithValue("@ADJUSTMENT_ACTION", viewExceptions.GetRowCellValue(x, "ADJUSTMENT_ACTION"))
                     cmdData.Parameters.AddWithValue("@TRANSACTION_CODE", viewExceptions.GetRowCellValue(x, "TRANSACTION_CODE"))
                     cmdData.Parameters.AddWithValue("@PRINT_ON_STATEMENT", viewExceptions.GetRowCellValue(x, "PRINT_ON_STATEMENT"))
-                    cmdData.Parameters.AddWithValue("@AR", viewExceptions.GetRowCellValue(x, "AR"))
-                    cmdData.Parameters.AddWithValue("@BCC", viewExceptions.GetRowCellValue(x, "BCC"))
+                    cmdData.Parameters.AddWithValue("@BC1", viewExceptions.GetRowCellValue(x, "BC1"))
+                    cmdData.Parameters.AddWithValue("@BC2", viewExceptions.GetRowCellValue(x, "BC2"))
                     cmdData.Parameters.AddWithValue("@UID", viewExceptions.GetRowCellValue(x, "UID"))
                     Try
                         ' Each row is saved on its own, so a failure on one row is reported and

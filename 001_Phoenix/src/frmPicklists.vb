@@ -53,10 +53,11 @@ Public Class frmPicklists
 
     Private Sub frmPicklists_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim sSQL As String
+        ' Callers pass one code or a quoted list such as "'CATEGORY1', 'CATEGORY2'"; each code
+        ' gets its own parameter.
+        Dim sCodes() As String = sPassedInQCode.Split(","c)
         If sPassedInQCode <> "" Then
-            ' IN with a single parameter matches one QCODE only, so quick mode loads at most that
-            ' one header.
-            sSQL = "SELECT * FROM PICKLIST_HEADERS WHERE QCODE IN (@QCODE)"
+            sSQL = "SELECT * FROM PICKLIST_HEADERS WHERE QCODE IN (" & String.Join(", ", sCodes.Select(Function(sCode, i) "@QCODE" & i)) & ")"
         Else
             sSQL = "SELECT * FROM PICKLIST_HEADERS ORDER BY QCODE"
         End If
@@ -64,7 +65,9 @@ Public Class frmPicklists
         tblPicklist = New DataTable
         daPicklist = New SqlDataAdapter(sSQL, cnLocal)
         If sPassedInQCode <> "" Then
-            daPicklist.SelectCommand.Parameters.AddWithValue("@QCODE", sPassedInQCode)
+            For i As Integer = 0 To sCodes.Length - 1
+                daPicklist.SelectCommand.Parameters.AddWithValue("@QCODE" & i, sCodes(i).Trim().Trim("'"c))
+            Next
         End If
 
         tblPicklist.BeginLoadData()

@@ -3,9 +3,9 @@ Public Class frmQuickPickOther
     ''' These flags are read once, when the form is created, so permission changes made while the
     ''' dialog is open have no effect until it is reopened.
     ''' </summary>
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
+    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
 
     Private Sub cmdAddItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAdd.Click
         Dim x As Short

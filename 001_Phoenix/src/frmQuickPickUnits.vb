@@ -1,12 +1,12 @@
 Friend Class frmQuickPickUnits
 
     ''' <summary>
-    ''' Permissions are read once, when the form is created; the fields are set before the designer
-    ''' code runs, so Me.Name is read before InitializeComponent assigns it.
+    ''' Permissions are read once, when the form is created; the fields are set before
+    ''' InitializeComponent assigns Me.Name, so the type name is used.
     ''' </summary>
-    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
-    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
-    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
+    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
 
 
     Private Sub cmdAddItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAdd.Click

@@ -158,7 +158,7 @@ Public Class frmSchedule
 
         ' Each superbill item's Tag holds the REPORT_HEADER UID that mnuPrintSuperbillX_Click
         ' passes on.
-        Using cmdBottomMenus As New SqlClient.SqlCommand("SELECT [UID],[Name] FROM [PHOENIX].[dbo].[REPORT_HEADER] WHERE Availability = 'Superbills'", cnLocal)
+        Using cmdBottomMenus As New SqlClient.SqlCommand("SELECT [UID],[Name] FROM [PHOENIX].[dbo].[REPORT_HEADER] WHERE Availability = 'Superbills'".Replace("[PHOENIX]", "[" & cnLocal.Database & "]"), cnLocal)
             Try
                 Using rdrBottomMenus As SqlClient.SqlDataReader = cmdBottomMenus.ExecuteReader
                     If rdrBottomMenus.HasRows Then

@@ -13,9 +13,9 @@ Public Class frmSurgicalProcedures
     Const conSQL As String = "SELECT * FROM SURGICAL_PROCEDURES"
 	Const conSQLOrderBy As String = " ORDER BY QCODE"
 	Const conDescField As String = "DESCRIPTION"
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
+    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
 
     Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click
         ' An empty UID means the screen holds an unsaved new entry, so there is nothing to delete.

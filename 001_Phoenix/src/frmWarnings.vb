@@ -36,9 +36,9 @@ Public Class frmWarnings
     ''' Permissions are read once, when the form instance is created. Later changes apply only to a
     ''' new instance.
     ''' </summary>
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Name, PERM_EDIT)
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Name, PERM_ADD)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Name, PERM_DELETE)
+    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
 
 
     Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click

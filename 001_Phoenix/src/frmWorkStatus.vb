@@ -15,9 +15,9 @@ Public Class frmWorkStatus
     ''' These are evaluated once when the form is created. A change to the user's rights takes
     ''' effect only on a new instance.
     ''' </summary>
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity,Me.Name,PERM_EDIT)
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity,Me.Name,PERM_ADD)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity,Me.Name,PERM_DELETE)
+    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
     Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click
         'If lblID.Text is empty then this is a new record, delete is not relevant
         If lblID.Text = "" Then Exit Sub

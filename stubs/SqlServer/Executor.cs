@@ -118,9 +118,17 @@ namespace PhxSqlServer
             }
         }
 
+        // ScriptDom starts a leading EXISTS predicate at its "(", so the keyword is put back.
+        static bool LeadingExists(TSqlFragment e)
+        {
+            int i = e.FirstTokenIndex - 1;
+            while (i >= 0 && e.ScriptTokenStream[i].TokenType == TSqlTokenType.WhiteSpace) i--;
+            return i >= 0 && e.ScriptTokenStream[i].TokenType == TSqlTokenType.Exists;
+        }
+
         public bool Test(BooleanExpression e, Exec c)
         {
-            using (NpgsqlCommand cmd = new NpgsqlCommand("SELECT CASE WHEN " + T(c).Sql(e) + " THEN 1 ELSE 0 END", pg))
+            using (NpgsqlCommand cmd = new NpgsqlCommand("SELECT CASE WHEN " + (LeadingExists(e) ? "EXISTS " : "") + T(c).Sql(e) + " THEN 1 ELSE 0 END", pg))
                 return System.Convert.ToInt32(PgRun(() => cmd.ExecuteScalar(), cmd.CommandText)) == 1;
         }
 

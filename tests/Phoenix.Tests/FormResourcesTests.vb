@@ -22,9 +22,10 @@ Public Class FormResourcesTests
     Public Sub EachFormWithResourcesOpens()
         Dim asmPhoenix As Reflection.Assembly = GetType(Global.Phoenix.frmMain2).Assembly
         Dim lstFailed As New List(Of String)
+        ' Forms that read their data while being made read the test practice.
+        TestDatabase.OpenPractice()
         For Each sName As String In aFormNames
             Try
-                Console.Error.WriteLine("TMP14 " & sName)
                 Dim tForm As Type = asmPhoenix.GetType("Phoenix." & sName, True)
                 Using frm As IDisposable = CreateAsCallersDo(sName, tForm)
                 End Using

@@ -51,6 +51,32 @@ Public Module TestDatabase
         Return sPracticeDbName
     End Function
 
+    ''' <summary>
+    ''' Gives the seed administrator every right on the test practice as the program does:
+    ''' frmSecurityCenter.BuildFullAccessToken checks the whole security tree and signs it with
+    ''' CreateSecurityToken, the token goes in the user's USER_SECURITY row, and the signed-in
+    ''' user's cache is read back from it (as frmUsers does after a save) before ApplySecurity.
+    ''' </summary>
+    Public Sub GrantAllRights()
+        Dim sDb As String = OpenPractice()
+        Dim sSignature As String = ""
+        Dim sToken As String = frmSecurityCenter.BuildFullAccessToken(sDb, "ADMIN", sSignature)
+        ' The row as frmUpgradeLytec.EnsureCurrentUserIsDBA writes it (the fixture's practice has none).
+        For Each sSQL As String In {"UPDATE USER_SECURITY SET DBA=1, USER_QCODE=@QCODE, SECURITY_TOKEN=@TOKEN, TOKEN_SIGNATURE=@SIG WHERE USER_UID=(SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@QCODE)",
+                                    "INSERT INTO USER_SECURITY (USER_UID, USER_QCODE, DBA, STATUS, SECURITY_TOKEN, TOKEN_SIGNATURE) SELECT UID, @QCODE, 1, 0, @TOKEN, @SIG FROM PHX_SHARED.dbo.USERS WHERE QCODE=@QCODE"}
+            Using cmd As New SqlCommand(sSQL, cnLocal)
+                cmd.Parameters.AddWithValue("@TOKEN", sToken)
+                cmd.Parameters.AddWithValue("@SIG", sSignature)
+                cmd.Parameters.AddWithValue("@QCODE", "ADMIN")
+                If cmd.ExecuteNonQuery() > 0 Then Exit For
+            End Using
+        Next
+        Dim sPlain As String = AES_Decrypt(sToken, gloAESPassword)
+        Assert.True(modSecurityToken.VerifySignature("ADMIN" & ChrW(30) & sPlain, sSignature))
+        dicUserSecurity = modSecurityToken.DeserializeToken(sPlain)
+        Global.Phoenix.My.MyProject.Forms.frmMain2.ApplySecurity()
+    End Sub
+
     Public Function ServerAnswers(iPort As Integer) As Boolean
         Try
             Using oClient As New Net.Sockets.TcpClient("127.0.0.1", iPort)

@@ -368,7 +368,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 selectorCol = null;
                 if (OptionsSelection.MultiSelect && OptionsSelection.MultiSelectMode == GridMultiSelectMode.CheckBoxRowSelect)
                 {
-                    selectorCol = new DataGridViewCheckBoxColumn { HeaderText = "", Width = OptionsSelection.CheckBoxSelectorColumnWidth, ReadOnly = true, SortMode = DataGridViewColumnSortMode.NotSortable, Frozen = true };
+                    selectorCol = new DataGridViewCheckBoxColumn { HeaderText = "", Width = OptionsSelection.CheckBoxSelectorColumnWidth, ReadOnly = true, SortMode = DataGridViewColumnSortMode.NotSortable, Frozen = true, AutoSizeMode = DataGridViewAutoSizeColumnMode.None };
                     t.Columns.Add(selectorCol);
                 }
                 var props = Props;
@@ -723,13 +723,14 @@ namespace DevExpress.XtraGrid.Views.Grid
                     OnGridSelectionChanged(t, EventArgs.Empty);
                 }
             }
-            catch (InvalidOperationException) { return false; }
+            // a rebind while a column is being added runs before the rows have that column's cell
+            catch (Exception e) when (e is InvalidOperationException || e is ArgumentOutOfRangeException) { return false; }
             return true;
         }
 
         public GridColumn FocusedColumn
         {
-            get { return Table?.CurrentCell?.OwningColumn?.Tag as GridColumn ?? focusedColumn; }
+            get { return Table?.CurrentCell?.OwningColumn?.Tag as GridColumn ?? focusedColumn ?? VisibleColumns.FirstOrDefault(); }
             set
             {
                 focusedColumn = value;

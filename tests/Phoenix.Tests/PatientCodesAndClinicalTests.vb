@@ -1,0 +1,205 @@
+Imports System.Data.SqlClient
+Imports Phoenix
+
+''' <summary>
+''' The Patients page's code lists (Work Status, Warning Codes, Patient Categories), Check
+''' Eligibility, the hidden Clinical page's Quick Pick and Surgical Procedures, and the items placed
+''' on no page, each started from its main-window item on the test practice (TestDatabase).
+''' </summary>
+Public Class PatientCodesAndClinicalTests
+
+    ''' <summary>Answers the next message box with sButton and returns its text (read on the UI thread).</summary>
+    Private Function AnswerMessageBox(sButton As String) As Func(Of String)
+        Dim sText As String = Nothing
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms
+                                     Dim btn As Button = frm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
+                                     If btn IsNot Nothing Then
+                                         tmr.Dispose()
+                                         sText = String.Join(" ", frm.Controls.OfType(Of Label)().Select(Function(l) l.Text))
+                                         btn.PerformClick()
+                                         Return
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return Function() sText
+    End Function
+
+    ''' <summary>Clicks the item with the main window shown (its start timer held), so MDI children load.</summary>
+    Private Function Click(oItem As DevExpress.XtraBars.BarItem) As Form
+        TestDatabase.OpenPractice()
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        If Not frmMain.Visible Then
+            frmMain.Show()
+            frmMain.tmrGo.Enabled = False
+        End If
+        Return MainWindow.ClickItem(oItem)
+    End Function
+
+    Private Function Scalar(sSQL As String) As Object
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Rights as an administrator sets them on screen: the named forms' nodes of the security tree
+    ''' checked with the named leaves, signed by CreateSecurityToken and read back as at login.
+    ''' </summary>
+    Private Sub SetRights(ParamArray sFormAndLeaves() As String)
+        TestDatabase.OpenPractice()
+        Dim sSignature As String = ""
+        Using fsc As New frmSecurityCenter("", Nothing)
+            Dim lstAll As New List(Of TreeNode)
+            Dim stk As New Stack(Of TreeNode)(fsc.tvwSecurityProfile.Nodes.Cast(Of TreeNode))
+            Do While stk.Count > 0
+                Dim nod As TreeNode = stk.Pop()
+                lstAll.Add(nod)
+                For Each nodChild As TreeNode In nod.Nodes
+                    stk.Push(nodChild)
+                Next
+            Loop
+            For Each sEntry As String In sFormAndLeaves
+                Dim sParts() As String = sEntry.Split(":"c)
+                Dim nodForm As TreeNode = lstAll.First(Function(n) Object.Equals(n.Tag, sParts(0)))
+                nodForm.Checked = True
+                For Each nodLeaf As TreeNode In nodForm.Nodes
+                    nodLeaf.Checked = sParts.Skip(1).Contains(nodLeaf.Text)
+                Next
+            Next
+            Dim sToken As String = modSecurityToken.CreateSecurityToken(fsc.tvwSecurityProfile, "ADMIN", sSignature)
+            Dim sPlain As String = AES_Decrypt(sToken, gloAESPassword)
+            Assert.True(modSecurityToken.VerifySignature("ADMIN" & ChrW(30) & sPlain, sSignature))
+            dicUserSecurity = modSecurityToken.DeserializeToken(sPlain)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Work Status: a new code saved through New and Save reaches WORK_STATUS and is found again
+    ''' by its quick code (the table's key); a second code sorts first; a duplicate quick code is
+    ''' refused with a message and leaves Save on.
+    ''' </summary>
+    <Fact>
+    Public Sub WorkStatusSavesCodesAndRefusesDuplicate()
+        SetRights("frmWorkStatus:Add:Edit:Delete")
+        Dim frm As frmWorkStatus = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdWorkStatus)
+        Try
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "WSOFF"
+            frm.txtDescription.Text = "Off work"
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            Assert.Equal(frm.lblID.Text, CStr(Scalar("SELECT UID FROM WORK_STATUS WHERE QCODE='WSOFF' AND DESCRIPTION='Off work'")))
+
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "WSFULL"
+            frm.txtDescription.Text = "Full duty"
+            frm.cmdSave.PerformClick()
+            Assert.Equal("WSFULL", frm.txtQCode.Text)
+            frm.cmdFirst.PerformClick()
+            Assert.Equal("Full duty", frm.txtDescription.Text)
+
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "WSOFF"
+            frm.txtDescription.Text = "Again"
+            Dim fnText As Func(Of String) = AnswerMessageBox("OK")
+            frm.cmdSave.PerformClick()
+            Assert.Contains("Off work", fnText())
+            Assert.True(frm.cmdSave.Enabled)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM WORK_STATUS WHERE QCODE='WSOFF'")))
+            frm.cmdSave.Enabled = False
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Save, New and Delete follow the user's rights from the security tree: Work Status with Edit
+    ''' only lets an edit be saved but offers no New or Delete; Warning Codes with View only keeps
+    ''' all three off, even after an edit.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveNewDeleteFollowRights()
+        SetRights("frmWorkStatus:Edit", "frmWarnings")
+        Dim frmW As frmWorkStatus = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdWorkStatus)
+        Try
+            Assert.False(frmW.cmdNew.Enabled)
+            Assert.False(frmW.cmdDelete.Enabled)
+            frmW.txtDescription.Text = "Edited"
+            Assert.True(frmW.cmdSave.Enabled)
+            frmW.cmdSave.Enabled = False
+        Finally
+            frmW.Close()
+        End Try
+
+        Dim frmC As frmWarnings = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientWarningCodes)
+        Try
+            Assert.False(frmC.cmdNew.Enabled)
+            Assert.False(frmC.cmdDelete.Enabled)
+            frmC.txtQCode.Text = "NOPE"
+            Assert.False(frmC.cmdSave.Enabled)
+        Finally
+            frmC.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Warning Codes: a warning saved through the form keeps its message, flags and colours, and
+    ''' the form reopens on it; a duplicate quick code is refused with a message.
+    ''' </summary>
+    <Fact>
+    Public Sub WarningCodeSavesAndRefusesDuplicate()
+        SetRights("frmWarnings:Add:Edit:Delete")
+        Dim frm As frmWarnings = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientWarningCodes)
+        Try
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "COPAY"
+            frm.txtMessage.Text = "Collect copay"
+            frm.ckBilling.Checked = True
+            frm.cboWarningType.SelectedIndex = 2
+            frm.cpeText.EditValue = Drawing.Color.Red
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            Assert.Equal("Collect copay|1|0|2|" & Drawing.Color.Red.ToArgb,
+                         CStr(Scalar("SELECT MESSAGE + '|' + CAST(DISPLAY_ON_BILL AS varchar) + '|' + CAST(DISPLAY_ON_NOTE AS varchar) + '|' + CAST(WARNING_TYPE AS varchar) + '|' + CAST(TEXT_COLOR AS varchar) FROM PKWARNINGS WHERE QCODE='COPAY'")))
+
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "COPAY"
+            Dim fnText As Func(Of String) = AnswerMessageBox("OK")
+            frm.cmdSave.PerformClick()
+            Assert.Contains("COPAY", fnText())
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
+            frm.cmdSave.Enabled = False
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Patient Categories opens the picklist editor on both category lists it names, showing the
+    ''' first with its items.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientCategoriesLoadsBothCategoryLists()
+        TestDatabase.OpenPractice()
+        Using cmd As New SqlCommand("INSERT INTO PICKLIST_HEADERS (QCODE, DESCRIPTION) VALUES ('CATEGORY1', 'Category one'); " &
+                                    "INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (@@IDENTITY, 'VIP', 'Very important'); " &
+                                    "INSERT INTO PICKLIST_HEADERS (QCODE, DESCRIPTION) VALUES ('CATEGORY2', 'Category two'); " &
+                                    "INSERT INTO PICKLIST_HEADERS (QCODE, DESCRIPTION) VALUES ('ARSTATUS', 'AR status')", cnLocal)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim frm As frmPicklists = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientCategories)
+        Try
+            Dim tbl As DataTable = frm.lupQCODE.Properties.DataSource
+            Assert.Equal({"CATEGORY1", "CATEGORY2"}, tbl.Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString).OrderBy(Function(s) s).ToArray())
+            Assert.Equal("Category one", frm.txtDescription.Text)
+            Assert.Equal("VIP", frm.flxPicklistItems.Rows(0).Cells(0).Value)
+            Assert.False(frm.cmdAdd.Enabled)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+End Class
