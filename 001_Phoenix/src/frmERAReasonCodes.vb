@@ -310,7 +310,7 @@ Public Class frmERAReasonCodes
         'need to setup the gridview
         'need to add the repositoryitems to the gridview columns for valuelists
         tblReasonCodeExceptions = New DataTable("Exceptions")
-        Using cmdData As New SqlCommand("SELECT [PARTICIPATING],[ACCEPT_ASSIGNMENT],[PAYMENT_TYPE],[INSURANCE_CATEGORY1],[INSURANCE_CATEGORY2],[INSURANCE_CATEGORY3],[INSURANCE],[PAYMENT_ACTION],[ADJUSTMENT_ACTION],[TRANSACTION_CODE],[PRINT_ON_STATEMENT],[BC1],[BC2] FROM [ERA_REASON_EXCEPTIONS] WHERE REASON_CODE_UID=-1", cnLocal)
+        Using cmdData As New SqlCommand("SELECT UID, [PARTICIPATING],[ACCEPT_ASSIGNMENT],[PAYMENT_TYPE],[INSURANCE_CATEGORY1],[INSURANCE_CATEGORY2],[INSURANCE_CATEGORY3],[INSURANCE],[PAYMENT_ACTION],[ADJUSTMENT_ACTION],[TRANSACTION_CODE],[PRINT_ON_STATEMENT],[BC1],[BC2] FROM [ERA_REASON_EXCEPTIONS] WHERE REASON_CODE_UID=-1", cnLocal)
             Try
                 Using sdr As SqlDataReader = cmdData.ExecuteReader
                     tblReasonCodeExceptions.Load(sdr)
@@ -325,6 +325,7 @@ Public Class frmERAReasonCodes
         For Each col As GridColumn In viewExceptions.Columns
             col.FieldName = col.FieldName.ToUpper
         Next
+        viewExceptions.Columns("UID").Visible = False
         viewExceptions.BestFitColumns()
 
         ' Shared by PARTICIPATING and ACCEPT_ASSIGNMENT: 0 shows as Any, 1 as Yes, 2 as No. New

@@ -187,6 +187,8 @@ Public Class AdminTests
     Public Sub SecurityTemplatesLoad()
         ShowMain()
         TestDatabase.GrantAllRights()
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
         Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
         Try
             Dim dteUntil As Date = Now.AddSeconds(30)
@@ -194,8 +196,10 @@ Public Class AdminTests
                 Application.DoEvents()
             Loop
             Assert.False(frm.tmrGo.Enabled)
+            Assert.Empty(lstMsgs)
         Finally
             frm.Close()
+            tmrAnswer.Dispose()
         End Try
     End Sub
 

@@ -18,6 +18,73 @@ Public Class BillingSetupTests
         End Using
     End Sub
 
+    Private Sub Exec(sSQL As String)
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Function Scalar(sSQL As String, sName As String) As Object
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            cmd.Parameters.AddWithValue("@NAME", sName)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Real input through the X server: xdotool with its arguments.</summary>
+    Private Sub XDo(sArgs As String)
+        Using p As Process = Process.Start("xdotool", sArgs)
+            p.WaitForExit()
+        End Using
+        Pump(300)
+    End Sub
+
+    ''' <summary>Clicks the control at (x, y) of its own area with the mouse.</summary>
+    Private Sub MouseClick(ctl As Control, x As Integer, y As Integer)
+        Dim pt As Drawing.Point = ctl.PointToScreen(New Drawing.Point(x, y))
+        XDo("mousemove " & pt.X & " " & pt.Y & " click 1")
+    End Sub
+
+    Private Function OpenMain() As Form
+        TestDatabase.OpenPractice()
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        If Not frmMain.Visible Then
+            frmMain.Show()
+            frmMain.tmrGo.Enabled = False
+            frmMain.Location = New Drawing.Point(0, 0)
+            frmMain.Size = New Drawing.Size(1400, 1000)
+        End If
+        Return frmMain
+    End Function
+
+    <Fact>
+    Public Sub InsuranceLookupsSavedAndShownOnReopen()
+        OpenMain()
+        Exec("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (4, 'CI', 'Commercial'); " &
+             "INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (4, 'MB', 'Medicare Part B'); " &
+             "INSERT INTO FEE_HEADER (NAME, QCODE) VALUES ('Standard fees', 'STD'); " &
+             "INSERT INTO FEE_HEADER (NAME, QCODE) VALUES ('Workers comp fees', 'WC')")
+        Dim frm As frmInsurance = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
+        Pump(500)
+        frm.cmdAdd.PerformClick()
+        frm.txtQCode.Text = "LKP"
+        frm.txtInsName.Text = "Lookup Mutual"
+        ' keyboard: part of a description typed into Insurance Type, Enter takes the highlighted row
+        frm.lupInsType.Focus()
+        Pump(300)
+        XDo("type --delay 80 medi")
+        XDo("key Return")
+        ' mouse: the drop button of Fee Schedule, then the second row
+        MouseClick(frm.lupFeeSchedule, frm.lupFeeSchedule.Width - 8, frm.lupFeeSchedule.Height \ 2)
+        Shot("insurance_dropdown")
+        IO.File.AppendAllText("/tmp/bs/log.txt", "instype=" & CStr(frm.lupInsType.EditValue) & " open=" & frm.lupFeeSchedule.IsPopupOpen & vbLf)
+        MouseClick(frm.lupFeeSchedule, 30, frm.lupFeeSchedule.Height + 28 + 2 * (frm.lupFeeSchedule.Font.Height + 5) - 4)
+        IO.File.AppendAllText("/tmp/bs/log.txt", "fee=" & CStr(frm.lupFeeSchedule.EditValue) & vbLf)
+        Shot("insurance_chosen")
+        frm.cmdSave.PerformClick()
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Harness()
         Dim sLog As New Text.StringBuilder

@@ -37,6 +37,20 @@ Public Class BillingTests
         Return lstTexts
     End Function
 
+    ''' <summary>
+    ''' Clicks the ribbon item with the main window shown, as its MDI children need; the start its
+    ''' Load hands to tmrGo is left out (the test practice is already open).
+    ''' </summary>
+    Private Function Open(oItem As DevExpress.XtraBars.BarItem) As Form
+        TestDatabase.OpenPractice()
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        If Not frmMain.Visible Then
+            frmMain.Show()
+            frmMain.tmrGo.Enabled = False
+        End If
+        Return MainWindow.ClickItem(oItem)
+    End Function
+
     Private Function Scalar(sSQL As String) As Object
         Using cmd As New SqlCommand(sSQL, cnLocal)
             Return cmd.ExecuteScalar()
@@ -58,7 +72,7 @@ Public Class BillingTests
             cmd.ExecuteNonQuery()
         End Using
         Dim frm As frmERAReasonCodes = Nothing
-        Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdERAReasonCodes), frmERAReasonCodes))
+        Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = CType(Open(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdERAReasonCodes), frmERAReasonCodes))
         Try
             Assert.Empty(lstBoxes)
             With frm.viewReasonCodes
@@ -68,18 +82,21 @@ Public Class BillingTests
                 .Columns("QCODE").SortOrder = DevExpress.Data.ColumnSortOrder.Descending
                 Assert.Equal("PR-1", .GetRowCellValue(0, "QCODE"))
                 .FocusedRowHandle = 1
+                Application.DoEvents()
                 Assert.Equal("CO-97", .GetFocusedRowCellValue("QCODE"))
             End With
             Assert.Equal("CO-97", frm.txtReasonCode.Text)
             Assert.Equal("Bundled", frm.txtShortDescription.Text)
 
-            frm.cmdEditReasonCode.PerformClick()
-            frm.cmdAddException.PerformClick()
-            Dim dgv As DataGridView = frm.gridExceptions.Controls.OfType(Of DataGridView)().First()
-            Dim cell As DataGridViewCell = dgv.Rows(0).Cells(dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "PAYMENT_TYPE").Index)
-            dgv.CurrentCell = cell
-            cell.Value = 2
-            frm.cmdSaveExceptions.PerformClick()
+            Assert.Empty(MessageBoxesDuring(Sub()
+                                                frm.cmdEditReasonCode.PerformClick()
+                                                frm.cmdAddException.PerformClick()
+                                                Dim dgv As DataGridView = frm.gridExceptions.Controls.OfType(Of DataGridView)().First()
+                                                Dim cell As DataGridViewCell = dgv.Rows(0).Cells(dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "PAYMENT_TYPE").Index)
+                                                dgv.CurrentCell = cell
+                                                cell.Value = 2
+                                                frm.cmdSaveExceptions.PerformClick()
+                                            End Sub))
         Finally
             frm.Close()
         End Try
@@ -95,7 +112,7 @@ Public Class BillingTests
     <Fact>
     Public Sub ChargesAndPaymentsOpensWithFieldsApart()
         Dim frm As Form = Nothing
-        Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments))
+        Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = Open(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments))
         Try
             Assert.Empty(lstBoxes)
             Assert.IsType(Of frmBilling)(frm)
@@ -125,7 +142,7 @@ Public Class BillingTests
         Dim oMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         For Each oItem As DevExpress.XtraBars.BarItem In {oMain.cmdTaskManager, oMain.cmdTransmit, oMain.cmdAutoPost, oMain.cmdTransactionCodes}
             Dim frm As Form = Nothing
-            Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = MainWindow.ClickItem(oItem))
+            Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = Open(oItem))
             Try
                 Assert.True(lstBoxes.Count = 0, oItem.Caption & ": " & String.Join(" / ", lstBoxes))
                 Assert.NotNull(frm)

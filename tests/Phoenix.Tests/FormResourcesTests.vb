@@ -46,6 +46,8 @@ Public Class FormResourcesTests
             Case "frmCase" : Return New Global.Phoenix.frmCase(-1, -1)
             Case "frmPrintEOB" : Return New Global.Phoenix.frmPrintEOB("", -1)
             Case "frmPrintSuperbills" : Return New Global.Phoenix.frmPrintSuperbills(Today, -1, "", "", Nothing)
+            Case "frmPrintClaims" : Return New Global.Phoenix.frmPrintClaims(-1, "", 1, True, -1, -1, -1, Global.Phoenix.My.MyProject.Forms.frmMain2)
+            Case "frmReportDesigner" : Return New Global.Phoenix.frmReportDesigner(-1, Global.Phoenix.My.MyProject.Forms.frmMain2)
         End Select
         Dim oCtor As Reflection.ConstructorInfo = tForm.GetConstructors(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)(0)
         Dim aArgs As New List(Of Object)

@@ -184,17 +184,15 @@ Public Class PatientCodesAndClinicalTests
     <Fact>
     Public Sub PatientCategoriesLoadsBothCategoryLists()
         TestDatabase.OpenPractice()
-        Using cmd As New SqlCommand("INSERT INTO PICKLIST_HEADERS (QCODE, DESCRIPTION) VALUES ('CATEGORY1', 'Category one'); " &
-                                    "INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (@@IDENTITY, 'VIP', 'Very important'); " &
-                                    "INSERT INTO PICKLIST_HEADERS (QCODE, DESCRIPTION) VALUES ('CATEGORY2', 'Category two'); " &
-                                    "INSERT INTO PICKLIST_HEADERS (QCODE, DESCRIPTION) VALUES ('ARSTATUS', 'AR status')", cnLocal)
+        ' A new practice has the CATEGORY1 and CATEGORY2 lists (PHX_TEMPLATE's seed rows).
+        Using cmd As New SqlCommand("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES ((SELECT UID FROM PICKLIST_HEADERS WHERE QCODE='CATEGORY1'), 'VIP', 'Very important')", cnLocal)
             cmd.ExecuteNonQuery()
         End Using
         Dim frm As frmPicklists = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientCategories)
         Try
             Dim tbl As DataTable = frm.lupQCODE.Properties.DataSource
             Assert.Equal({"CATEGORY1", "CATEGORY2"}, tbl.Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString).OrderBy(Function(s) s).ToArray())
-            Assert.Equal("Category one", frm.txtDescription.Text)
+            Assert.Equal(Scalar("SELECT DESCRIPTION FROM PICKLIST_HEADERS WHERE QCODE='CATEGORY1'"), frm.txtDescription.Text)
             Assert.Equal("VIP", frm.flxPicklistItems.Rows(0).Cells(0).Value)
             Assert.False(frm.cmdAdd.Enabled)
         Finally

@@ -15,6 +15,14 @@ Public Class ReportsAndHelpTests
     Private Sub Shot(sName As String)
         Pump(0.5)
         Process.Start("import", "-window root /tmp/rh/" & sName & ".png").WaitForExit()
+        Process.Start("bash", "-c 'xwininfo -root -children > /tmp/rh/" & sName & ".txt'").WaitForExit()
+    End Sub
+
+    Private Sub Dump(c As Control, sIndent As String)
+        Console.WriteLine(sIndent & c.Name & " " & c.GetType.Name & " " & c.Bounds.ToString & " vis=" & c.Visible & " dock=" & c.Dock.ToString & " '" & c.Text & "'")
+        For Each ch As Control In c.Controls
+            Dump(ch, sIndent & "  ")
+        Next
     End Sub
 
     <Fact>
@@ -40,6 +48,12 @@ Public Class ReportsAndHelpTests
             Case "reg" : item = frmMain.cmdRegistrationInfo
             Case "security" : item = frmMain.cmdSecurityCenter
         End Select
+        If sWhich = "filemaker" Then
+            Using cmd As New SqlCommand("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL) VALUES ('FM A', 'FILE', 'Transmit Claims', 'SELECT UID, NAME FROM REPORT_HEADER'); " &
+                                    "INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, SECTION_TEXT) VALUES ((SELECT UID FROM REPORT_HEADER WHERE NAME = 'FM A'), 'Header', 0, '[NAME]')", cnLocal)
+                cmd.ExecuteNonQuery()
+            End Using
+        End If
         Dim frm As Form = MainWindow.ClickItem(item)
         Console.WriteLine("OPENED: " & If(frm Is Nothing, "nothing", frm.Name))
         Pump(2)
@@ -59,6 +73,16 @@ Public Class ReportsAndHelpTests
                 c = c.Parent
             Loop
         End If
+        If sWhich = "filemaker" Then
+            Dim f As frmFileMaker = frm
+            Pump(2)
+            Shot("filemaker1")
+            f.cmdSections.PerformClick()
+            f.cmdFields.PerformClick()
+            Pump(1)
+            Shot("filemaker2")
+        End If
+        If Environment.GetEnvironmentVariable("RHDUMP") = "1" AndAlso frm IsNot Nothing Then Dump(frm, "")
         For Each f As Form In Application.OpenForms
             Console.WriteLine("FORM: " & f.Name & " " & f.Text & " visible=" & f.Visible)
         Next

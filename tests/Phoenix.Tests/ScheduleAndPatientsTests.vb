@@ -34,6 +34,16 @@ Public Class ScheduleAndPatientsTests
         tmr.Start()
     End Sub
 
+    Private Shared Sub DumpGrids(c As Control)
+        If TypeOf c Is DataGridView Then
+            Dim g As DataGridView = c
+            Console.WriteLine("  GRID " & g.Name & " cols=" & g.ColumnCount & " rows=" & g.RowCount & " cur=" & g.CurrentCellAddress.ToString & " created=" & g.IsHandleCreated & " parent=" & If(g.Parent Is Nothing, "-", g.Parent.Name))
+        End If
+        For Each cc As Control In c.Controls
+            DumpGrids(cc)
+        Next
+    End Sub
+
     <Fact>
     Public Sub Explore()
         TestDatabase.OpenPractice()
@@ -41,7 +51,7 @@ Public Class ScheduleAndPatientsTests
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         frmMain.Show()
         frmMain.tmrGo.Enabled = False
-        frmMain.WindowState = FormWindowState.Maximized
+        frmMain.Bounds = New Drawing.Rectangle(0, 0, 1400, 900)
         Pump(1)
         Dim sWhich As String = If(Environment.GetEnvironmentVariable("SW3"), "schedule")
         Dim item As DevExpress.XtraBars.BarItem = Nothing
@@ -54,12 +64,23 @@ Public Class ScheduleAndPatientsTests
             Case "guarantors" : item = frmMain.cmdGuarantors
             Case "notes" : item = frmMain.cmdPatientNotes
         End Select
+        AddHandler Application.ThreadException, Sub(o, ev)
+                                                     Console.WriteLine("THREADEX: " & ev.Exception.ToString.Substring(0, 300))
+                                                     For Each f As Form In Application.OpenForms
+                                                         DumpGrids(f)
+                                                     Next
+                                                 End Sub
+        Console.WriteLine("BEFORE: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
         Dim frm As Form = MainWindow.ClickItem(item)
+        Console.WriteLine("AFTER: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
         Console.WriteLine("OPENED: " & If(frm Is Nothing, "nothing", frm.Name))
         Pump(3)
         Shot(sWhich)
         For Each f As Form In Application.OpenForms
-            Console.WriteLine("FORM: " & f.Name & " " & f.Text & " visible=" & f.Visible)
+            Console.WriteLine("FORM: " & f.Name & " " & f.Text & " visible=" & f.Visible & " bounds=" & f.Bounds.ToString & " mdichild=" & f.IsMdiChild & " state=" & f.WindowState.ToString & " parent=" & If(f.Parent Is Nothing, "-", f.Parent.GetType.Name & f.Parent.Bounds.ToString))
+            For Each c As Control In f.Controls
+                Console.WriteLine("   CTL: " & c.Name & " " & c.GetType.Name & " " & c.Bounds.ToString & " dock=" & c.Dock.ToString & " vis=" & c.Visible)
+            Next
         Next
     End Sub
 

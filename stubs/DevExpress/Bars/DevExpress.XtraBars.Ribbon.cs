@@ -176,6 +176,7 @@ namespace DevExpress.XtraBars.Ribbon
             Controls.Add(header);
         }
 
+        internal bool IsInitializing { get { return initializing; } }
         public void BeginInit() { initializing = true; }
         public void EndInit() { initializing = false; RebuildHeader(); RebuildTabs(); }
 

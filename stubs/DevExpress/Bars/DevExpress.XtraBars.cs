@@ -359,7 +359,9 @@ namespace DevExpress.XtraBars
                 if (Equals(editValue, value)) return;
                 editValue = value;
                 Refresh();
-                EditValueChanged?.Invoke(this, EventArgs.Empty);
+                // A value set by the designer between BeginInit and EndInit raises no event.
+                bool bLoading = (Owner as BarManager)?.IsInitializing == true || (Owner as DevExpress.XtraBars.Ribbon.RibbonControl)?.IsInitializing == true;
+                if (!bLoading) EditValueChanged?.Invoke(this, EventArgs.Empty);
             }
         }
         public event EventHandler EditValueChanged;
@@ -556,6 +558,7 @@ namespace DevExpress.XtraBars
     public class BarManager : Component, ISupportInitialize
     {
         bool initializing;
+        internal bool IsInitializing { get { return initializing; } }
         public BarManager() { Bars = new BarsCollection(this); Items = new BarManagerItems(this); DockControls = new BarDockControls(this); }
         public BarManager(IContainer container) : this() { container?.Add(this); }
         public void BeginInit() { initializing = true; }

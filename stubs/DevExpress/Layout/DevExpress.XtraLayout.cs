@@ -90,7 +90,8 @@ namespace DevExpress.XtraLayout
 
         protected override void Dispose(bool disposing) { Parent?.Items.Remove(this); base.Dispose(disposing); }
 
-        internal virtual void Measure() { effHeight = HiddenSelf ? 0 : size.Height; }
+        // A Custom size constraint caps the shown height at MaxSize.Height (0: no cap).
+        internal virtual void Measure() { effHeight = HiddenSelf ? 0 : SizeConstraintsType == SizeConstraintsType.Custom && MaxSize.Height > 0 ? Math.Min(size.Height, MaxSize.Height) : size.Height; }
 
         internal virtual void Place(Point origin, bool parentShown)
         {

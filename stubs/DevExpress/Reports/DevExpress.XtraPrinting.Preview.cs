@@ -58,12 +58,15 @@ namespace DevExpress.XtraPrinting.Preview
             if (PageCount == 0) return;
             float s = Scale;
             var g = e.Graphics;
+            // Mono hands the same double-buffer Graphics to every paint: its transform must not carry over.
+            var state = g.Save();
             g.TranslateTransform(20, 20 + AutoScrollPosition.Y);
             g.FillRectangle(Brushes.White, 0, 0, XtraReport.PageWidth * s, XtraReport.PageHeight * s);
             g.DrawString("Page " + (pageIndex + 1) + " of " + PageCount, Font, Brushes.DimGray, XtraReport.PageWidth * s - 90, 4);
             // The page is drawn in 1/100 inch, one unit to a pixel before scaling.
             g.ScaleTransform(s, s);
             report.DrawPage(g, pageIndex);
+            g.Restore(state);
         }
     }
 
