@@ -80,8 +80,19 @@ Public Class BillingSetupTests
         IO.File.AppendAllText("/tmp/bs/log.txt", "instype=" & CStr(frm.lupInsType.EditValue) & " open=" & frm.lupFeeSchedule.IsPopupOpen & vbLf)
         MouseClick(frm.lupFeeSchedule, 30, frm.lupFeeSchedule.Height + 28 + 2 * (frm.lupFeeSchedule.Font.Height + 5) - 4)
         IO.File.AppendAllText("/tmp/bs/log.txt", "fee=" & CStr(frm.lupFeeSchedule.EditValue) & vbLf)
-        Shot("insurance_chosen")
         frm.cmdSave.PerformClick()
+        Assert.False(frm.cmdSave.Enabled)
+        frm.Close()
+        Assert.Equal("MB", Scalar("SELECT INSURANCE_TYPE FROM INSURANCE WHERE NAME=@NAME", "Lookup Mutual"))
+        Assert.Equal(CInt(Scalar("SELECT UID FROM FEE_HEADER WHERE QCODE='WC'", "")), CInt(Scalar("SELECT FEE_SCHEDULE FROM INSURANCE WHERE NAME=@NAME", "Lookup Mutual")))
+
+        frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
+        Pump(300)
+        frm.cmdLast.PerformClick()
+        Shot("insurance_reopened")
+        Assert.Equal("Lookup Mutual", frm.txtInsName.Text)
+        Assert.Equal("Medicare Part B", frm.lupInsType.Text)
+        Assert.Equal("WC", frm.lupFeeSchedule.Text)
         frm.Close()
     End Sub
 

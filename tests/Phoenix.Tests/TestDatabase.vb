@@ -36,7 +36,7 @@ Public Module TestDatabase
 
         Dim oResult As modPhxStartup.clsStartupResult = modPhxStartup.RunStartupChecks()
         If oResult.eDecision = modPhxStartup.StartupDecision.ShowWizard Then
-            Assert.Equal("", modPhxStartup.WriteProvisionalSerial("TEST-" & Guid.NewGuid().ToString("N").Substring(0, 12).ToUpper, "UNREGISTERED", "", Date.Today.AddYears(1)))
+            Assert.Equal("", modPhxStartup.WriteProvisionalSerial("TEST-" & Guid.NewGuid().ToString("N").Substring(0, 12).ToUpper, "UNREGISTERED", "SU", Date.Today.AddYears(1)))
             oResult = modPhxStartup.RunStartupChecks()
         End If
         Assert.True(oResult.eDecision = modPhxStartup.StartupDecision.ProvisionalAccess, oResult.eDecision.ToString & ": " & oResult.sMessage & " " & oResult.sException)

@@ -336,7 +336,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             {
                 foreach (PropertyDescriptor p in Props)
                 {
-                    if (typeof(IList).IsAssignableFrom(p.PropertyType) || typeof(IListSource).IsAssignableFrom(p.PropertyType)) continue;
+                    if (p.PropertyType != typeof(byte[]) && typeof(IList).IsAssignableFrom(p.PropertyType) || typeof(IListSource).IsAssignableFrom(p.PropertyType)) continue;
                     var c = new GridColumn { Caption = SplitCaption(p.Name) };
                     c.FieldName = p.Name;
                     Columns.Add(c);
