@@ -71,7 +71,7 @@ CREATE TABLE [dbo].[APPOINTMENTS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
 	[Alarm_Time] [datetime] NULL,
 	[Reminder_Info] [nvarchar](255) NULL,
-	[APPT_COLOR] [int] NULL,
+	[APPT_COLOR] [nvarchar](255) NULL,
 	[APPT_END] [datetime] NULL,
 	[APPT_FOR] [nvarchar](255) NULL,
 	[APPT_START] [datetime] NULL,
@@ -115,7 +115,7 @@ GO
 /****** Object:  Table [dbo].[APPOINTMENT_TYPES]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[APPOINTMENT_TYPES](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[ApptColor] [int] NULL,
+	[ApptColor] [nvarchar](255) NULL,
 	[DISPLAYNAME] [nvarchar](255) NULL,
 	[Duration] [int] NULL,
 	[MenuCaption] [nvarchar](255) NULL,

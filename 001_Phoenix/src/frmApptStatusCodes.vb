@@ -7,6 +7,8 @@ Public Class frmApptStatusCodes
 
     Public Sub New()
         MyBase.New("SELECT * FROM Appointment_Status", "Appointment Status Codes")
+        ' The name the security tree grants rights under.
+        Name = "frmAppointmentStatusCodes"
     End Sub
 
 End Class

@@ -45,6 +45,23 @@ Public Class BillingSetupTests
         XDo("mousemove " & pt.X & " " & pt.Y & " click 1")
     End Sub
 
+    ''' <summary>Types sText into the lookup and takes the highlighted row with Enter.</summary>
+    Private Sub ChooseByKeyboard(lup As DevExpress.XtraEditors.LookUpEditBase, sText As String)
+        lup.Focus()
+        Pump(200)
+        XDo("type --delay 80 " & sText)
+        XDo("key Return")
+    End Sub
+
+    ''' <summary>Drops the lookup down with its button and clicks row iRow of the list.</summary>
+    Private Sub ChooseByMouse(lup As DevExpress.XtraEditors.LookUpEditBase, iRow As Integer)
+        MouseClick(lup, lup.Width - 8, lup.Height \ 2)
+        Assert.True(lup.IsPopupOpen)
+        Shot("dropdown_" & lup.Name)
+        ' below the header of the list: one row is the font height and 5 pixels
+        MouseClick(lup, 30, lup.Height + 28 + iRow * (lup.Font.Height + 5) + (lup.Font.Height + 5) \ 2 - 4)
+    End Sub
+
     Private Function OpenMain() As Form
         TestDatabase.OpenPractice()
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
@@ -70,16 +87,8 @@ Public Class BillingSetupTests
         frm.txtQCode.Text = "LKP"
         frm.txtInsName.Text = "Lookup Mutual"
         ' keyboard: part of a description typed into Insurance Type, Enter takes the highlighted row
-        frm.lupInsType.Focus()
-        Pump(300)
-        XDo("type --delay 80 medi")
-        XDo("key Return")
-        ' mouse: the drop button of Fee Schedule, then the second row
-        MouseClick(frm.lupFeeSchedule, frm.lupFeeSchedule.Width - 8, frm.lupFeeSchedule.Height \ 2)
-        Shot("insurance_dropdown")
-        IO.File.AppendAllText("/tmp/bs/log.txt", "instype=" & CStr(frm.lupInsType.EditValue) & " open=" & frm.lupFeeSchedule.IsPopupOpen & vbLf)
-        MouseClick(frm.lupFeeSchedule, 30, frm.lupFeeSchedule.Height + 28 + 2 * (frm.lupFeeSchedule.Font.Height + 5) - 4)
-        IO.File.AppendAllText("/tmp/bs/log.txt", "fee=" & CStr(frm.lupFeeSchedule.EditValue) & vbLf)
+        ChooseByKeyboard(frm.lupInsType, "medi")
+        ChooseByMouse(frm.lupFeeSchedule, 1)
         frm.cmdSave.PerformClick()
         Assert.False(frm.cmdSave.Enabled)
         frm.Close()
@@ -93,6 +102,34 @@ Public Class BillingSetupTests
         Assert.Equal("Lookup Mutual", frm.txtInsName.Text)
         Assert.Equal("Medicare Part B", frm.lupInsType.Text)
         Assert.Equal("WC", frm.lupFeeSchedule.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AddressQualifiersSavedAndShownOnReopen()
+        OpenMain()
+        Exec("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (3, '0B', 'State License'); " &
+             "INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (3, '1G', 'UPIN')")
+        Dim frm As frmAddresses = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuOutsideProviders)
+        Pump(300)
+        frm.cmdAdd.PerformClick()
+        frm.txtQCode.Text = "REFLKP"
+        frm.txtLastName.Text = "Lookup"
+        frm.txtFullName.Text = "Dr Lookup"
+        ChooseByKeyboard(frm.lupQualifier1, "UP")
+        ChooseByMouse(frm.lupQualifier2, 0)
+        frm.cmdSave.PerformClick()
+        Assert.False(frm.cmdSave.Enabled)
+        frm.Close()
+        Assert.Equal("1G", Scalar("SELECT QUALIFIER1 FROM ADDRESS WHERE QCODE=@NAME AND ADDRESS_TYPE='R'", "REFLKP"))
+        Assert.Equal("0B", Scalar("SELECT QUALIFIER2 FROM ADDRESS WHERE QCODE=@NAME", "REFLKP"))
+
+        frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuOutsideProviders)
+        Pump(300)
+        frm.cmdLast.PerformClick()
+        Assert.Equal("Dr Lookup", frm.txtFullName.Text)
+        Assert.Equal("UPIN(1G)", frm.lupQualifier1.Text)
+        Assert.Equal("State License(0B)", frm.lupQualifier2.Text)
         frm.Close()
     End Sub
 

@@ -42,12 +42,6 @@ Public Class BillingTests
     ''' Load hands to tmrGo is left out (the test practice is already open).
     ''' </summary>
     Private Function Open(oItem As DevExpress.XtraBars.BarItem) As Form
-        TestDatabase.OpenPractice()
-        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
-        If Not frmMain.Visible Then
-            frmMain.Show()
-            frmMain.tmrGo.Enabled = False
-        End If
         Return MainWindow.ClickItem(oItem)
     End Function
 

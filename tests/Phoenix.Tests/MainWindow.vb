@@ -9,7 +9,13 @@ Public Module MainWindow
     ''' <summary>Clicks the item and returns the form its handler opened (Nothing when none).</summary>
     Public Function ClickItem(oItem As DevExpress.XtraBars.BarItem) As Form
         TestDatabase.OpenPractice()
-        Dim frmMain As Form = Global.Phoenix.My.MyProject.Forms.frmMain2
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        ' MDI children of a hidden main window never load; its start timer stays off, since the
+        ' test practice is already open.
+        If Not frmMain.Visible Then
+            frmMain.Show()
+            frmMain.tmrGo.Enabled = False
+        End If
         Dim lstBefore As List(Of Form) = Application.OpenForms.Cast(Of Form)().Concat(frmMain.MdiChildren).ToList()
         oItem.PerformClick()
         Application.DoEvents()

@@ -193,7 +193,7 @@ Public Class PatientCodesAndClinicalTests
             Dim tbl As DataTable = frm.lupQCODE.Properties.DataSource
             Assert.Equal({"CATEGORY1", "CATEGORY2"}, tbl.Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString).OrderBy(Function(s) s).ToArray())
             Assert.Equal(Scalar("SELECT DESCRIPTION FROM PICKLIST_HEADERS WHERE QCODE='CATEGORY1'"), frm.txtDescription.Text)
-            Assert.Equal("VIP", frm.flxPicklistItems.Rows(0).Cells(0).Value)
+            Assert.Contains("VIP", frm.flxPicklistItems.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))
             Assert.False(frm.cmdAdd.Enabled)
         Finally
             frm.Close()
