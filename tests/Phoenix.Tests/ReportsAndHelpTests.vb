@@ -2,90 +2,181 @@ Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports Phoenix
 
+''' <summary>
+''' The Reports, Help and Window pages of the main window on a test practice (TestDatabase): a
+''' report run from its Core Reports button, its ranges, the PDF export, About, Registration,
+''' Security Center and the MDI tiling.
+''' </summary>
 Public Class ReportsAndHelpTests
 
-    Private Shared Sub Pump(dSeconds As Double)
-        Dim dteUntil As Date = Now.AddSeconds(dSeconds)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
+    Private ReadOnly Property Main As frmMain2
+        Get
+            Return Global.Phoenix.My.MyProject.Forms.frmMain2
+        End Get
+    End Property
 
-    Private Sub Shot(sName As String)
-        Pump(0.5)
-        Process.Start("import", "-window root /tmp/rh/" & sName & ".png").WaitForExit()
-        Process.Start("bash", "-c 'xwininfo -root -children > /tmp/rh/" & sName & ".txt'").WaitForExit()
-    End Sub
-
-    Private Sub Dump(c As Control, sIndent As String)
-        Console.WriteLine(sIndent & c.Name & " " & c.GetType.Name & " " & c.Bounds.ToString & " vis=" & c.Visible & " dock=" & c.Dock.ToString & " '" & c.Text & "'")
-        For Each ch As Control In c.Controls
-            Dump(ch, sIndent & "  ")
-        Next
-    End Sub
-
-    <Fact>
-    Public Sub Explore()
+    ''' <summary>Shows the main window (its start timer off) so the MDI children it opens are shown.</summary>
+    Private Sub ShowMain()
         TestDatabase.OpenPractice()
-        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
-        frmMain.Show()
-        frmMain.tmrGo.Enabled = False
-        frmMain.Bounds = New Drawing.Rectangle(0, 0, 1280, 1024)
-        Pump(1)
-        Using cmd As New SqlCommand("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, CORE, FAVORITE, SQL) VALUES ('Report List', 'REPORT', 'Reports', 1, 0, 'SELECT UID, NAME, REPORT_TYPE FROM REPORT_HEADER')", cnLocal)
-            cmd.ExecuteNonQuery()
-        End Using
-        frmMain.LoadReportButtons()
-        Dim sWhich As String = If(Environment.GetEnvironmentVariable("RH"), "reports")
-        Dim item As DevExpress.XtraBars.BarItem = Nothing
-        Select Case sWhich
-            Case "reports" : item = frmMain.cmdPrintReports
-            Case "designer" : item = frmMain.cmdReportDesigner
-            Case "filemaker" : item = frmMain.cmdFileMaker
-            Case "sheets" : item = frmMain.cmdSheets
-            Case "about" : item = frmMain.mnuAbout
-            Case "reg" : item = frmMain.cmdRegistrationInfo
-            Case "security" : item = frmMain.cmdSecurityCenter
-        End Select
-        If sWhich = "filemaker" Then
-            Using cmd As New SqlCommand("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL) VALUES ('FM A', 'FILE', 'Transmit Claims', 'SELECT UID, NAME FROM REPORT_HEADER'); " &
-                                    "INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, SECTION_TEXT) VALUES ((SELECT UID FROM REPORT_HEADER WHERE NAME = 'FM A'), 'Header', 0, '[NAME]')", cnLocal)
-                cmd.ExecuteNonQuery()
-            End Using
-        End If
-        Dim frm As Form = MainWindow.ClickItem(item)
-        Console.WriteLine("OPENED: " & If(frm Is Nothing, "nothing", frm.Name))
-        Pump(2)
-        Shot(sWhich)
-        If sWhich = "reports" Then
-            Dim f As frmPrintReports = frm
-            f.barlupReport.EditValue = CInt(New SqlCommand("SELECT MAX(UID) FROM REPORT_HEADER", cnLocal).ExecuteScalar())
-            Pump(1)
-            Shot("reports2")
-            f.cmdRunReport.PerformClick()
-            Pump(3)
-            Shot("reports3")
-            Console.WriteLine("MAIN " & frmMain.Bounds.ToString & " client " & frmMain.ClientSize.ToString & " F " & f.Bounds.ToString & " V " & f.docViewer.Bounds.ToString & " " & f.docViewer.Parent.Name & " " & f.docViewer.Parent.Bounds.ToString)
-            Dim c As Control = f.docViewer
-            Do While c IsNot Nothing
-                Console.WriteLine("  " & c.Name & " " & c.GetType.Name & " " & c.Bounds.ToString & " dock=" & c.Dock.ToString)
-                c = c.Parent
-            Loop
-        End If
-        If sWhich = "filemaker" Then
-            Dim f As frmFileMaker = frm
-            Pump(2)
-            Shot("filemaker1")
-            f.cmdSections.PerformClick()
-            f.cmdFields.PerformClick()
-            Pump(1)
-            Shot("filemaker2")
-        End If
-        If Environment.GetEnvironmentVariable("RHDUMP") = "1" AndAlso frm IsNot Nothing Then Dump(frm, "")
-        For Each f As Form In Application.OpenForms
-            Console.WriteLine("FORM: " & f.Name & " " & f.Text & " visible=" & f.Visible)
+        Main.Show()
+        Main.tmrGo.Enabled = False
+    End Sub
+
+    Private Shared Sub Pump()
+        For i As Integer = 1 To 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
         Next
+    End Sub
+
+    Private Function Execute(sSQL As String, ParamArray oValues() As Object) As Object
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            For i As Integer = 0 To oValues.Length - 1
+                cmd.Parameters.AddWithValue("@P" & i, oValues(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Two work statuses, RHFT and RHPT, for the reports to list.</summary>
+    Private Sub AddWorkStatuses()
+        For Each sCode As String In {"RHFT", "RHPT"}
+            Execute("IF NOT EXISTS (SELECT 1 FROM WORK_STATUS WHERE QCODE = @P0) INSERT INTO WORK_STATUS (QCODE, DESCRIPTION) VALUES (@P0, @P0)", sCode)
+        Next
+    End Sub
+
+    ''' <summary>A report on the Reports page listing the RH work statuses; returns its UID.</summary>
+    Private Function AddReport(sName As String, iCore As Integer, iFavorite As Integer) As Integer
+        Return CInt(Execute("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, CORE, FAVORITE, SQL) VALUES (@P0, 'REPORT', 'Reports', @P1, @P2, 'SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE ''RH%'' ORDER BY QCODE'); SELECT SCOPE_IDENTITY()", sName, iCore, iFavorite))
+    End Function
+
+    Private Function ReportRows(frm As frmPrintReports) As List(Of String)
+        Dim rpt As DevExpress.XtraReports.UI.XtraReport = frm.docViewer.DocumentSource
+        Return CType(rpt.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString).ToList()
+    End Function
+
+    ''' <summary>
+    ''' The Core Reports button built from REPORT_HEADER opens the report; Run Report shows the
+    ''' practice's rows in the preview and Export to PDF writes a PDF that pdftoppm renders. A
+    ''' Favorite report gets a button in Favorite Reports only.
+    ''' </summary>
+    <Fact>
+    Public Sub CoreReportButtonRunsReportAndExportsPdf()
+        ShowMain()
+        AddWorkStatuses()
+        Dim iUID As Integer = AddReport("RH Core " & Guid.NewGuid.ToString("N").Substring(0, 6), 1, 0)
+        Dim iFavorite As Integer = AddReport("RH Favorite " & Guid.NewGuid.ToString("N").Substring(0, 6), 0, 1)
+        Main.LoadReportButtons()
+        Dim lstCore As List(Of Object) = Main.rpgCoreReports.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item.Tag).ToList()
+        Dim lstFavorite As List(Of Object) = Main.rpgFavoriteReports.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item.Tag).ToList()
+        Assert.Contains("RPT_" & iUID, lstCore)
+        Assert.DoesNotContain("RPT_" & iFavorite, lstCore)
+        Assert.Contains("RPT_" & iFavorite, lstFavorite)
+
+        Dim btn As DevExpress.XtraBars.BarItem = Main.rpgCoreReports.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) l.Item.Tag = "RPT_" & iUID).Item
+        Using frm As frmPrintReports = MainWindow.ClickItem(btn)
+            Assert.Equal(iUID, CInt(frm.barlupReport.EditValue))
+            frm.cmdRunReport.PerformClick()
+            Pump()
+            Assert.Equal({"RHFT", "RHPT"}, ReportRows(frm))
+            Assert.Equal(1, frm.docViewer.PageCount)
+
+            Dim sFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SELRABEX", "PHX")
+            Dim dteStart As Date = Now.AddSeconds(-1)
+            Try
+                frm.cmdExportToPDF.PerformClick()
+            Catch ex As System.ComponentModel.Win32Exception
+                ' The PDF is written; only opening it in the desktop's viewer failed (none here).
+            End Try
+            Dim sPdf As String = IO.Directory.GetFiles(sFolder, "Statements_*.pdf").Where(Function(s) IO.File.GetLastWriteTime(s) >= dteStart).Single()
+            Dim sPng As String = IO.Path.Combine(IO.Path.GetTempPath(), "rh-" & Guid.NewGuid.ToString("N"))
+            Using p As Process = Process.Start(New ProcessStartInfo("pdftoppm", "-png -r 30 -singlefile """ & sPdf & """ """ & sPng & """") With {.UseShellExecute = False})
+                p.WaitForExit()
+                Assert.Equal(0, p.ExitCode)
+            End Using
+            Assert.True(New IO.FileInfo(sPng & ".png").Length > 0)
+            IO.File.Delete(sPng & ".png")
+            IO.File.Delete(sPdf)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A text range of the report narrows the rows to the value typed in it; with Exclude chosen it
+    ''' leaves that value out.
+    ''' </summary>
+    <Fact>
+    Public Sub TextRangeIncludesOrExcludesItsValue()
+        ShowMain()
+        AddWorkStatuses()
+        Dim iUID As Integer = AddReport("RH Range", 0, 0)
+        Execute("INSERT INTO REPORT_RANGES (REPORT_UID, RANGE_ORDER, RANGE_TYPE, RANGE_LABEL, RANGE_FIELD, ALLOW_EXCLUDE, MULTI_SELECT, IS_REQUIRED) VALUES (@P0, 0, 0, 'Code', 'QCODE', 1, 3, 0)", iUID)
+
+        Using frm As frmPrintReports = MainWindow.ClickItem(Main.cmdPrintReports)
+            frm.barlupReport.EditValue = iUID
+            Pump()
+            Dim lstText As List(Of DevExpress.XtraEditors.TextEdit) = frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.TextEdit).Where(Function(c) c.GetType() Is GetType(DevExpress.XtraEditors.TextEdit)).ToList()
+            Assert.Equal(2, lstText.Count)
+            lstText(0).EditValue = "RHPT"
+            frm.cmdRunReport.PerformClick()
+            Assert.Equal({"RHPT"}, ReportRows(frm))
+
+            frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.ComboBoxEdit).Single().SelectedIndex = 1
+            frm.cmdRunReport.PerformClick()
+            Assert.Equal({"RHFT"}, ReportRows(frm))
+        End Using
+    End Sub
+
+    ''' <summary>About shows the program's name and version; Registration opens as an MDI child with Save off.</summary>
+    <Fact>
+    Public Sub AboutAndRegistrationOpen()
+        ShowMain()
+        Using frm As frmAbout = MainWindow.ClickItem(Main.mnuAbout)
+            Assert.Contains("Version " & GetType(frmAbout).Assembly.GetName().Version.ToString, frm.lblInfo.Text)
+        End Using
+        Using frm As frmRegistrationInfo = MainWindow.ClickItem(Main.cmdRegistrationInfo)
+            Assert.Same(Main, frm.MdiParent)
+            Assert.False(frm.cmdSaveChanges.Enabled)
+        End Using
+    End Sub
+
+    ''' <summary>Security Center lists the site's users and its tabs switch pages.</summary>
+    <Fact>
+    Public Sub SecurityCenterListsUsersAndSwitchesTabs()
+        ShowMain()
+        Using frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
+            Assert.Contains("ADMIN", CType(frm.gridMasterUsers.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString.ToUpper))
+            frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+            Pump()
+            Assert.True(frm.gridMasterUsers.Visible)
+            Assert.False(frm.udPasswordLength.Visible)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Vertical tiles the MDI children side by side once the tab manager is detached; while it is
+    ''' attached the children stay maximized.
+    ''' </summary>
+    <Fact>
+    Public Sub WindowTilingOnlyWithoutTabs()
+        ShowMain()
+        Using frmB As New Form, frmC As New Form
+            frmB.MdiParent = Main
+            frmC.MdiParent = Main
+            frmB.Show()
+            frmC.Show()
+            Main.cmdVertical.PerformClick()
+            Assert.Equal(FormWindowState.Maximized, frmC.WindowState)
+            Main.mdiTabManager.MdiParent = Nothing
+            Try
+                Main.cmdVertical.PerformClick()
+                Pump()
+                Assert.Equal(FormWindowState.Normal, frmB.WindowState)
+                Assert.NotEqual(frmB.Left, frmC.Left)
+                Assert.Equal(frmB.Top, frmC.Top)
+            Finally
+                Main.mdiTabManager.MdiParent = Main
+            End Try
+        End Using
     End Sub
 
 End Class

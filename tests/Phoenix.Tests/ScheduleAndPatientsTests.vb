@@ -1,87 +1,112 @@
 Imports System.Data.SqlClient
+Imports System.Reflection
 Imports Phoenix
 
+''' <summary>
+''' The Schedule page (Schedule, Resources, Appointment Types, Appointment Status Codes) and the
+''' first jobs of the Patients page, each started from its ribbon item (MainWindow.ClickItem).
+''' </summary>
 Public Class ScheduleAndPatientsTests
 
-    Private Shared Sub Pump(dSeconds As Double)
-        Dim dteUntil As Date = Now.AddSeconds(dSeconds)
-        Do While Now < dteUntil
+    Private Shared Function Scalar(sSQL As String, ParamArray aValues() As Object) As Object
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            For i As Integer = 0 To aValues.Length - 1
+                cmd.Parameters.AddWithValue("@P" & i, aValues(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Sub WaitFor(fDone As Func(Of Boolean))
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do Until fDone() OrElse Now > dteUntil
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
+        Assert.True(fDone())
     End Sub
 
-    Private Shared Sub Shot(sName As String)
-        Pump(0.5)
-        Using p As Process = Process.Start("import", "-window root /tmp/sw3/" & sName & ".png")
-            p.WaitForExit()
+    ''' <summary>Opens the schedule from the ribbon and waits for its one-time load to finish.</summary>
+    Private Shared Function OpenSchedule() As frmSchedule
+        Dim frm As frmSchedule = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSchedule)
+        If frm Is Nothing Then frm = Global.Phoenix.My.MyProject.Forms.frmSchedule
+        WaitFor(Function() frm.tmrRefresh.Enabled)
+        Return frm
+    End Function
+
+    ''' <summary>A mouse event on the scheduler at the middle of the day column's slot for dteTime.</summary>
+    Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date)
+        Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 2, 100, 36 + iRow * 22 + 11, 0)
+        GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
+    End Sub
+
+    ''' <summary>
+    ''' The schedule shows an appointment already stored for today; a double click on an empty
+    ''' slot opens the appointment details with that time, and Save stores it for the chosen
+    ''' patient and shows it beside the first.
+    ''' </summary>
+    <Fact>
+    Public Sub ScheduleShowsStoredAppointmentAndSavesOneMadeOnScreen()
+        TestDatabase.OpenPractice()
+        Dim iPtUID As Integer = CInt(Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME) VALUES ('SCHED1', 'Planner', 'Pat'); SELECT SCOPE_IDENTITY()"))
+        Scalar("INSERT INTO APPOINTMENTS (PTID, APPT_FOR, APPT_START, APPT_END) VALUES (@P0, 'Stored Visit', @P1, @P2)", iPtUID, Today.AddHours(10), Today.AddHours(10.5))
+
+        Dim frm As frmSchedule = OpenSchedule()
+        Console.WriteLine("DBG disposed=" & frm.IsDisposed & " items=" & frm.SchedulerStorage1.Appointments.Items.Count & " start=" & frm.scheduleMain.Start & " view=" & frm.scheduleMain.ActiveViewType.ToString & " " & String.Join(";", frm.SchedulerStorage1.Appointments.Items.Select(Function(a) a.Subject & "@" & a.Start)))
+        Assert.Contains("Stored Visit", frm.scheduleMain.ActiveView.GetAppointments().Select(Function(a) a.Subject))
+
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9))
+        MouseOnSlot(frm, "OnMouseDoubleClick", Today.AddHours(9))
+        Dim frmAppt As frmApptDetails = Application.OpenForms.OfType(Of frmApptDetails).Single()
+        Assert.Equal(Today.AddHours(9), frmAppt.dtpStart.Value)
+        frmAppt.cboPatient.SelectedValue = iPtUID
+        frmAppt.cmdSave.PerformClick()
+
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENTS WHERE PTID=@P0 AND APPT_START=@P1", iPtUID, Today.AddHours(9))))
+        Assert.Contains(Today.AddHours(9), frm.scheduleMain.ActiveView.GetAppointments().Select(Function(a) a.Start))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Adds a row to a code table's grid (frmTableGrid) opened from the ribbon, as typed in the
+    ''' grid, and saves it with the form's Save. The grid must be open for adding and editing
+    ''' to a user with every right.
+    ''' </summary>
+    Private Shared Sub AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object)
+        Using frm As frmTableGrid = MainWindow.ClickItem(oItem)
+            Assert.False(frm.flxData.ReadOnly)
+            Assert.True(frm.flxData.AllowUserToAddRows)
+            Dim tbl As DataTable = frm.flxData.DataSource
+            Dim row As DataRow = tbl.NewRow()
+            tbl.Rows.Add(row)
+            For i As Integer = 0 To aColumnValues.Length - 1 Step 2
+                frm.flxData.Rows(tbl.Rows.IndexOf(row)).Cells(aColumnValues(i)).Value = aColumnValues(i + 1)
+            Next
+            Assert.True(frm.cmdSave.Enabled)
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
         End Using
     End Sub
 
-    Private Shared Sub CloseBoxes()
-        Dim tmr As New Timer With {.Interval = 200}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms
-                                     For Each ctl As Control In frm.Controls
-                                         If TypeOf ctl Is Button AndAlso {"OK", "Yes", "No", "Cancel"}.Contains(ctl.Text.Replace("&", "")) AndAlso frm.Controls.Count < 6 Then
-                                             Console.WriteLine("BOX: " & String.Join(" | ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                             CType(ctl, Button).PerformClick()
-                                             Return
-                                         End If
-                                     Next
-                                 Next
-                             End Sub
-        tmr.Start()
-    End Sub
-
-    Private Shared Sub DumpGrids(c As Control)
-        If TypeOf c Is DataGridView Then
-            Dim g As DataGridView = c
-            Console.WriteLine("  GRID " & g.Name & " cols=" & g.ColumnCount & " rows=" & g.RowCount & " cur=" & g.CurrentCellAddress.ToString & " created=" & g.IsHandleCreated & " parent=" & If(g.Parent Is Nothing, "-", g.Parent.Name))
-        End If
-        For Each cc As Control In c.Controls
-            DumpGrids(cc)
-        Next
-    End Sub
-
+    ''' <summary>
+    ''' A resource, an appointment type and a status saved on their own forms are read by the
+    ''' schedule: the resource as a column, the type as a label and the status as a status, with
+    ''' the colours named on the forms.
+    ''' </summary>
     <Fact>
-    Public Sub Explore()
-        TestDatabase.OpenPractice()
-        CloseBoxes()
-        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
-        frmMain.Show()
-        frmMain.tmrGo.Enabled = False
-        frmMain.Bounds = New Drawing.Rectangle(0, 0, 1400, 900)
-        Pump(1)
-        Dim sWhich As String = If(Environment.GetEnvironmentVariable("SW3"), "schedule")
-        Dim item As DevExpress.XtraBars.BarItem = Nothing
-        Select Case sWhich
-            Case "schedule" : item = frmMain.cmdSchedule
-            Case "resources" : item = frmMain.cmdResources
-            Case "types" : item = frmMain.cmdAppointmentTypes
-            Case "status" : item = frmMain.cmdApptStatusCodes
-            Case "patients" : item = frmMain.cmdPatients
-            Case "guarantors" : item = frmMain.cmdGuarantors
-            Case "notes" : item = frmMain.cmdPatientNotes
-        End Select
-        AddHandler Application.ThreadException, Sub(o, ev)
-                                                     Console.WriteLine("THREADEX: " & ev.Exception.ToString.Substring(0, 300))
-                                                     For Each f As Form In Application.OpenForms
-                                                         DumpGrids(f)
-                                                     Next
-                                                 End Sub
-        Console.WriteLine("BEFORE: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
-        Dim frm As Form = MainWindow.ClickItem(item)
-        Console.WriteLine("AFTER: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
-        Console.WriteLine("OPENED: " & If(frm Is Nothing, "nothing", frm.Name))
-        Pump(3)
-        Shot(sWhich)
-        For Each f As Form In Application.OpenForms
-            Console.WriteLine("FORM: " & f.Name & " " & f.Text & " visible=" & f.Visible & " bounds=" & f.Bounds.ToString & " mdichild=" & f.IsMdiChild & " state=" & f.WindowState.ToString & " parent=" & If(f.Parent Is Nothing, "-", f.Parent.GetType.Name & f.Parent.Bounds.ToString))
-            For Each c As Control In f.Controls
-                Console.WriteLine("   CTL: " & c.Name & " " & c.GetType.Name & " " & c.Bounds.ToString & " dock=" & c.Dock.ToString & " vis=" & c.Visible)
-            Next
-        Next
+    Public Sub CodesSavedOnTheirFormsReachTheSchedule()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Room Codes")
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Consult Codes", "MenuCaption", "Consult", "ApptColor", "Red")
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Arrived Codes", "StatusColor", "Green")
+
+        Dim frm As frmSchedule = OpenSchedule()
+        Assert.Contains("Room Codes", frm.SchedulerStorage1.Resources.Items.Select(Function(r) r.Caption))
+        Assert.Contains(frm.SchedulerStorage1.Appointments.Labels, Function(l) l.DisplayName = "Consult Codes" AndAlso l.Color = Drawing.Color.Red)
+        Assert.Contains(frm.SchedulerStorage1.Appointments.Statuses, Function(l) l.DisplayName = "Arrived Codes" AndAlso l.Color = Drawing.Color.Green)
+        frm.Close()
     End Sub
 
 End Class

@@ -179,6 +179,8 @@ namespace DevExpress.XtraEditors
     {
         public TextBoxMaskBox(BaseEdit owner) { OwnerEdit = owner; }
         public BaseEdit OwnerEdit { get; }
+        // Mono gives a multiline box back its first height when its handle is made: the editor lays it out again.
+        protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); if (Multiline) Parent?.PerformLayout(); }
         protected override bool IsInputKey(Keys keyData)
         {
             if ((keyData & Keys.KeyCode) == Keys.Enter && OwnerEdit is TextEdit t && t.WantsEnter) return true;
@@ -296,6 +298,7 @@ namespace DevExpress.XtraEditors
             set
             {
                 if (box == null) { base.Text = value; return; }
+                if (ReadOnly) { EditValue = value; return; } // set by code, not typed: a read-only editor keeps it
                 box.Text = value ?? "";
             }
         }

@@ -187,8 +187,10 @@ namespace DevExpress.XtraScheduler
     {
         readonly SchedulerStorage owner;
         List<Appointment> items;
+        object dataSource;
         internal AppointmentStorage(SchedulerStorage owner) { this.owner = owner; }
-        public object DataSource { get; set; }
+        /// <summary>Setting it reads the appointments again.</summary>
+        public object DataSource { get { return dataSource; } set { dataSource = value; owner.RefreshData(); } }
         public AppointmentMappingInfo Mappings { get; } = new AppointmentMappingInfo();
         public List<AppointmentCustomFieldMapping> CustomFieldMappings { get; } = new List<AppointmentCustomFieldMapping>();
         public AppointmentLabelCollection Labels { get; } = new AppointmentLabelCollection();
