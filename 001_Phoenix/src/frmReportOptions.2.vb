@@ -241,7 +241,7 @@ Partial Public Class frmReportOptions
                 designForm.Text = txtReportName.Text & " - Design"
                 designForm.Tag = iReportUID
 
-                frmDesigner.UpdateDesignTabCaption(iReportUID, txtReportName.Text & " - Design")
+                frmDesigner.UpdateDesignTabCaption(iReportUID, txtReportName.Text)
             End If
         End If
 

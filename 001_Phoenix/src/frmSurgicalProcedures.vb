@@ -356,8 +356,10 @@ Public Class frmSurgicalProcedures
                 dr(conDescField) = txtDescription.Text
                 tblData.Rows.Add(dr)
                 DA.Update(tblData)
-                ' The new row is appended at the end of Rows, not in QCODE order, so its index has
-                ' to be looked up before reloading.
+                ' The adapter does not read the new identity back, so the rows are read again for it.
+                tblData.Clear()
+                DA.Fill(tblData)
+                ' The new row's index in QCODE order has to be looked up before reloading.
                 dr = tblData.Rows.Find(txtQCode.Text)
                 If Not dr Is Nothing Then
                     iCurrentRow = tblData.Rows.IndexOf(dr)

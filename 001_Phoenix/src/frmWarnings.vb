@@ -468,6 +468,9 @@ Public Class frmWarnings
             tblData.Rows.Add(newRow)
             ' Update sends every pending change in tblData, not only this row.
             DA.Update(tblData)
+            ' The adapter does not read the new identity back, so the rows are read again for it.
+            tblData.Clear()
+            DA.Fill(tblData)
 
             'find the new row to get UID
             Dim drNew As DataRow = tblData.Rows.Find(txtQCode.Text)

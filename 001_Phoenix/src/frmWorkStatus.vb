@@ -428,6 +428,9 @@ Public Class frmWorkStatus
 
             tblData.Rows.Add(datarowNew)
             DA.Update(tblData)
+            ' The adapter does not read the new identity back, so the rows are read again for it.
+            tblData.Clear()
+            DA.Fill(tblData)
             'Must do a search to find out the new uID
             Dim dataresult As DataRow
             ' The record is located again by its quick code, because the key is QCODE and row

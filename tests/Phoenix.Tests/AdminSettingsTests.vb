@@ -50,6 +50,55 @@ Public Class AdminSettingsTests
         End Using
     End Sub
 
+    Private Function Scalar(sSQL As String) As Object
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Clicks a node of a tree on screen (the pointer through xdotool), as the user does.</summary>
+    Private Sub ClickNode(tvw As TreeView, nod As TreeNode)
+        tvw.FindForm().Activate()
+        nod.EnsureVisible()
+        Pump(200)
+        Dim pt As Drawing.Point = tvw.PointToScreen(New Drawing.Point(nod.Bounds.Left + 5, nod.Bounds.Top + nod.Bounds.Height \ 2))
+        Using p As Process = Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1")
+            p.WaitForExit()
+        End Using
+        Pump(500)
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesExplore()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Main.Bounds = New Drawing.Rectangle(0, 0, 1280, 1000)
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Dim frm As frmPreferences = MainWindow.ClickItem(Main.cmdPreferences)
+        Pump(1000)
+        Shot("pref1")
+        Dim tvw As TreeView = frm.accSections.Controls.OfType(Of TreeView).First()
+        Dim lstNodes As New List(Of TreeNode)
+        Dim stk As New Stack(Of TreeNode)(tvw.Nodes.Cast(Of TreeNode))
+        Do While stk.Count > 0
+            Dim n As TreeNode = stk.Pop() : lstNodes.Add(n)
+            For Each c As TreeNode In n.Nodes : stk.Push(c) : Next
+        Loop
+        Console.WriteLine("nodes: " & String.Join(", ", lstNodes.Select(Function(n) n.Text)))
+        ClickNode(tvw, lstNodes.First(Function(n) n.Text = "Statement Messages"))
+        Shot("pref2")
+        Console.WriteLine("expanded: msgs=" & frm.lcgStatementMessages.Expanded & " chart=" & frm.lcgPatientChart.Expanded & " opts=" & frm.lcgStatementOptions.Expanded)
+        frm.txtStatementTopMessage1.Text = "Thank you for your payment"
+        Console.WriteLine("save enabled " & frm.cmdSave.Enabled & " example [" & frm.txtACBExampleChart.Text & "]")
+        frm.cmdSave.PerformClick()
+        Pump(300)
+        Console.WriteLine("msgs: " & String.Join(" | ", lstMsgs))
+        Console.WriteLine("db: " & Convert.ToString(Scalar("SELECT STATEMENT_TOP_MESSAGE_1 FROM PREFERENCES")))
+        frm.Close()
+        tmrAnswer.Dispose()
+    End Sub
+
     <Fact>
     Public Sub Explore()
         ShowMain()

@@ -58,9 +58,14 @@ Public Class BillingSetupTests
         MouseClick(lup, lup.Width - 8, lup.Height \ 2)
         Assert.True(lup.IsPopupOpen)
         Shot("dropdown_" & lup.Name)
-        ' below the header of the list: one row is the font height and 5 pixels
-        MouseClick(lup, 30, lup.Height + 28 + iRow * (lup.Font.Height + 5) + (lup.Font.Height + 5) \ 2 - 4)
+        Dim lvw As ListView = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "PopupForm").SelectMany(Function(f) AllControls(f)).OfType(Of ListView).First()
+        Dim rc As Drawing.Rectangle = lvw.GetItemRect(iRow)
+        MouseClick(lvw, rc.X + 20, rc.Y + rc.Height \ 2)
     End Sub
+
+    Private Function AllControls(ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
 
     Private Function OpenMain() As Form
         TestDatabase.OpenPractice()

@@ -8,7 +8,7 @@ Imports Phoenix
 ''' </summary>
 Public Class PatientCodesAndClinicalTests
 
-    ''' <summary>Answers the next message box with sButton and returns its text (read on the UI thread).</summary>
+    ''' <summary>Answers the next message box with sButton; the function returned gives its title.</summary>
     Private Function AnswerMessageBox(sButton As String) As Func(Of String)
         Dim sText As String = Nothing
         Dim tmr As New Timer With {.Interval = 100}
@@ -17,7 +17,7 @@ Public Class PatientCodesAndClinicalTests
                                      Dim btn As Button = frm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
                                      If btn IsNot Nothing Then
                                          tmr.Dispose()
-                                         sText = String.Join(" ", frm.Controls.OfType(Of Label)().Select(Function(l) l.Text))
+                                         sText = frm.Text
                                          btn.PerformClick()
                                          Return
                                      End If
@@ -77,21 +77,23 @@ Public Class PatientCodesAndClinicalTests
     End Sub
 
     ''' <summary>
-    ''' Work Status: a new code saved through New and Save reaches WORK_STATUS and is found again
-    ''' by its quick code (the table's key); a second code sorts first; a duplicate quick code is
-    ''' refused with a message and leaves Save on.
+    ''' Work Status: a new code saved through Save reaches WORK_STATUS with its UID and takes a
+    ''' later edit; a second code sorts first; a duplicate quick code is refused with a message and
+    ''' leaves Save on.
     ''' </summary>
     <Fact>
     Public Sub WorkStatusSavesCodesAndRefusesDuplicate()
         SetRights("frmWorkStatus:Add:Edit:Delete")
         Dim frm As frmWorkStatus = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdWorkStatus)
         Try
-            frm.cmdNew.PerformClick()
             frm.txtQCode.Text = "WSOFF"
             frm.txtDescription.Text = "Off work"
             frm.cmdSave.PerformClick()
             Assert.False(frm.cmdSave.Enabled)
-            Assert.Equal(frm.lblID.Text, CStr(Scalar("SELECT UID FROM WORK_STATUS WHERE QCODE='WSOFF' AND DESCRIPTION='Off work'")))
+            Assert.Equal(CStr(Scalar("SELECT UID FROM WORK_STATUS WHERE QCODE='WSOFF' AND DESCRIPTION='Off work'")), frm.lblID.Text)
+            frm.txtDescription.Text = "Off work, light duty"
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Off work, light duty", Scalar("SELECT DESCRIPTION FROM WORK_STATUS WHERE QCODE='WSOFF'"))
 
             frm.cmdNew.PerformClick()
             frm.txtQCode.Text = "WSFULL"
@@ -100,13 +102,15 @@ Public Class PatientCodesAndClinicalTests
             Assert.Equal("WSFULL", frm.txtQCode.Text)
             frm.cmdFirst.PerformClick()
             Assert.Equal("Full duty", frm.txtDescription.Text)
+            frm.cmdNext.PerformClick()
+            Assert.Equal("Off work, light duty", frm.txtDescription.Text)
 
             frm.cmdNew.PerformClick()
             frm.txtQCode.Text = "WSOFF"
             frm.txtDescription.Text = "Again"
             Dim fnText As Func(Of String) = AnswerMessageBox("OK")
             frm.cmdSave.PerformClick()
-            Assert.Contains("Off work", fnText())
+            Assert.Equal("Quick-Code must be Unique", fnText())
             Assert.True(frm.cmdSave.Enabled)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM WORK_STATUS WHERE QCODE='WSOFF'")))
             frm.cmdSave.Enabled = False
@@ -146,15 +150,15 @@ Public Class PatientCodesAndClinicalTests
     End Sub
 
     ''' <summary>
-    ''' Warning Codes: a warning saved through the form keeps its message, flags and colours, and
-    ''' the form reopens on it; a duplicate quick code is refused with a message.
+    ''' Warning Codes: a warning saved through the form keeps its message, flags, type and colour;
+    ''' a duplicate quick code is refused with a message; Delete removes the saved warning.
     ''' </summary>
     <Fact>
     Public Sub WarningCodeSavesAndRefusesDuplicate()
         SetRights("frmWarnings:Add:Edit:Delete")
         Dim frm As frmWarnings = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientWarningCodes)
         Try
-            frm.cmdNew.PerformClick()
+            ' The list is empty, so the form opens on a blank new warning.
             frm.txtQCode.Text = "COPAY"
             frm.txtMessage.Text = "Collect copay"
             frm.ckBilling.Checked = True
@@ -169,9 +173,15 @@ Public Class PatientCodesAndClinicalTests
             frm.txtQCode.Text = "COPAY"
             Dim fnText As Func(Of String) = AnswerMessageBox("OK")
             frm.cmdSave.PerformClick()
-            Assert.Contains("COPAY", fnText())
+            Assert.Equal("Quick-Code must be Unique", fnText())
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
+
             frm.cmdSave.Enabled = False
+            frm.cmdLast.PerformClick()
+            Assert.Equal("COPAY", frm.txtQCode.Text)
+            AnswerMessageBox("Yes")
+            frm.cmdDelete.PerformClick()
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
         Finally
             frm.Close()
         End Try

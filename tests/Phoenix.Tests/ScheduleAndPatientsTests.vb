@@ -53,7 +53,6 @@ Public Class ScheduleAndPatientsTests
         Scalar("INSERT INTO APPOINTMENTS (PTID, APPT_FOR, APPT_START, APPT_END) VALUES (@P0, 'Stored Visit', @P1, @P2)", iPtUID, Today.AddHours(10), Today.AddHours(10.5))
 
         Dim frm As frmSchedule = OpenSchedule()
-        Console.WriteLine("DBG disposed=" & frm.IsDisposed & " items=" & frm.SchedulerStorage1.Appointments.Items.Count & " start=" & frm.scheduleMain.Start & " view=" & frm.scheduleMain.ActiveViewType.ToString & " " & String.Join(";", frm.SchedulerStorage1.Appointments.Items.Select(Function(a) a.Subject & "@" & a.Start)))
         Assert.Contains("Stored Visit", frm.scheduleMain.ActiveView.GetAppointments().Select(Function(a) a.Subject))
 
         MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9))

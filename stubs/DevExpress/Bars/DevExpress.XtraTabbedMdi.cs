@@ -3,6 +3,7 @@
 // plain MDI windows back.
 using System;
 using System.ComponentModel;
+using System.Linq;
 using System.Windows.Forms;
 
 namespace DevExpress.XtraTabbedMdi
@@ -24,6 +25,9 @@ namespace DevExpress.XtraTabbedMdi
         public void BeginInit() { }
         public void EndInit() { }
         public DevExpress.XtraTab.ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
+        public TabbedView View => new TabbedView(parent);
+        public void Invalidate() { tabs.Invalidate(); }
+        public void Update() { tabs.Update(); }
 
         public Form MdiParent
         {
@@ -82,5 +86,17 @@ namespace DevExpress.XtraTabbedMdi
 
         void OnChildClosed(object sender, FormClosedEventArgs e) { if (parent != null) parent.BeginInvoke(new Action(Sync)); }
         void OnChildText(object sender, EventArgs e) { Sync(); }
+    }
+
+    /// <summary>The parent's open MDI children as documents.</summary>
+    public class TabbedView
+    {
+        readonly Form parent;
+        internal TabbedView(Form parent) { this.parent = parent; }
+        public System.Collections.Generic.List<DevExpress.XtraBars.Docking2010.Views.BaseDocument> Documents =>
+            (parent?.MdiChildren ?? new Form[0]).Select(f => new DevExpress.XtraBars.Docking2010.Views.BaseDocument(f)).ToList();
+        public DevExpress.XtraBars.Docking2010.Views.BaseDocument ActiveDocument =>
+            parent?.ActiveMdiChild == null ? null : new DevExpress.XtraBars.Docking2010.Views.BaseDocument(parent.ActiveMdiChild);
+        public void ActivateDocument(Control control) { (control as Form)?.Activate(); }
     }
 }

@@ -60,7 +60,7 @@ namespace DevExpress.XtraEditors.Repository
         }
 
         /// <summary>The editor type these settings belong to.</summary>
-        protected virtual BaseEdit CreateEditorInstance() { return new TextEdit(); }
+        protected virtual BaseEdit CreateEditorInstance() { return new BaseEdit(); }
         /// <summary>A new editor that shares this item as its Properties.</summary>
         public virtual BaseEdit CreateEditor()
         {
