@@ -53,6 +53,11 @@ CREATE TABLE [dbo].[QUOTES](
 	[Quote] [nvarchar](255) NULL,
 	[Author] [nvarchar](255) NULL,
 	[Last_Shown] [datetime] NULL,
+	[Added_By] [nvarchar](255) NULL,
+	[Modified_BY] [nvarchar](255) NULL,
+	[Votes] [int] NULL,
+	[Score] [int] NULL,
+	[Average_Score] [decimal](18, 2) NULL,
  CONSTRAINT [PK_QUOTES_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO

@@ -98,7 +98,6 @@ Public Class frmChangePassword
         ' confirm field.
         Dim finalHash As String = HashPassword(txtNewPW.Text, isCaseSensitive)
         '5 -> Update into database
-        RecordPasswordHistory(frmMain2.lblCurrentUser.Tag, finalHash)
         ' CHANGE_PW=0 clears the forced-change flag and PW_CHANGED takes local time.
         Using cmd As New SqlCommand("UPDATE PHX_SHARED.DBO.USERS SET PASSWORD_HASH=@NEW_HASH, PW_CHANGED = @NOW, CHANGE_PW =0 WHERE UID=@UID", cnLocal)
             cmd.Parameters.AddWithValue("@NEW_HASH", finalHash)

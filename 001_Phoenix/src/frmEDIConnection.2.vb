@@ -134,6 +134,8 @@ Partial Public Class frmEDIConnection
             lupFileType.Properties.ValueMember = "QCODE"
 
             LoadInsuranceCompanies()
+            ' Filling the lists above raises their change handlers; nothing is edited yet.
+            cmdSave.Enabled = False
         End If
 
         ' The ANSIFILES folder is the default file path that ClearFields puts in txtFilePath, so

@@ -61,7 +61,7 @@ Partial Class frmEDIConnection
     Dim iEDICxUID As Integer
     Dim sAuditDetails As String
     Dim iCurrentLayoutUID As Integer
-    Dim blnCanSave As Boolean
+    Dim blnCanSave As Boolean = True
     Dim blnUpdateZip As Boolean
 
     ''' <summary>

@@ -159,7 +159,7 @@ Partial Public Class frmMain2
                     End Select
                     sftpClient.Settings.SshParameters.Compression = False
                     sftpClient.Settings.SshParameters.UseLegacyGroupExchange = False
-                    sftpClient.Connect(txtFTPAddress.Text, Convert.ToInt16(txtFTPPort.Text))
+                    sftpClient.Connect(txtFTPAddress.Text, Convert.ToInt32(txtFTPPort.Text))
                     lstStatus.Items.Add("Connection Successful")
                 Catch ex As Exception
                     lstStatus.Items.Add(ex.Message)
@@ -190,7 +190,7 @@ Partial Public Class frmMain2
                 lstStatus.Items.Add("Attempting Connection To:" & cboServer.Text)
                 Try
                     ftpClient.Settings.SslServerCertificateVerifier = New frmBackup.CustomVerifier()
-                    ftpClient.Connect(cboServer.Text, Convert.ToInt16(txtFTPPort.Text), SslMode.Explicit)
+                    ftpClient.Connect(txtFTPAddress.Text, Convert.ToInt32(txtFTPPort.Text), SslMode.Explicit)
                     lstStatus.Items.Add("Connection Successful")
                 Catch ex As Exception
                     lstStatus.Items.Add(ex.Message)
@@ -214,7 +214,7 @@ Partial Public Class frmMain2
             Else
                 lstStatus.Items.Add("Attempting Connection To:" & cboServer.Text)
                 Try
-                    ftpClient.Connect(cboServer.Text, Convert.ToInt16(txtFTPPort.Text))
+                    ftpClient.Connect(txtFTPAddress.Text, Convert.ToInt32(txtFTPPort.Text))
                     lstStatus.Items.Add("Connection Successful")
                 Catch ex As Exception
                     lstStatus.Items.Add(ex.Message)

@@ -543,8 +543,10 @@ Partial Public Class frmMain2
 
         End Select
 
-        ' The update check completes before the login dialog appears.
+        ' The update check completes before the login dialog appears. Install Now ends the program
+        ' (Application.Exit closes this form): the start stops there, with no login.
         Await modUpdateKickoff.RunStartupUpdateCheckAsync()
+        If Me.IsDisposed Then Return
 
         ' OpenPracticeFlow below runs whether or not login succeeded. After a successful login it
         ' has already run once inside PerformLogin. The ribbon pages are hidden before it runs,

@@ -42,6 +42,7 @@ Public Class frmNPILoader
         Dim RowSplit() As String
 
         ' Copy the NPI rows from the CSV file to the database. 
+        Dim blnHeader As Boolean = True
         Using MyFile As New FileIO.TextFieldParser(txtCSVFile.Text)
             With MyFile
                 .TextFieldType = FileIO.FieldType.Delimited
@@ -59,9 +60,8 @@ Public Class frmNPILoader
                         ' Rows whose field 24 (the value bound to @Provider_Zip) has four
                         ' characters or fewer, including empty, are skipped.
                         If RowSplit(24).ToString.Length > 4 Then
-                            ' LineNumber already points at the next line once ReadFields returns,
-                            ' so it is 2 after the header is read and the header is skipped.
-                            If .LineNumber > 2 Then
+                            ' The first row read is the header, and is skipped.
+                            If Not blnHeader Then
                                 'Now insert the value
                                 Using cmdIns As New SqlClient.SqlCommand(SqlInsert, cnLocal)
                                     cmdIns.Parameters.AddWithValue("@NPI", RowSplit(0).ToString)
@@ -102,6 +102,7 @@ Public Class frmNPILoader
                     Catch ex As FileIO.MalformedLineException
                         MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
                     End Try
+                    blnHeader = False
                 End While
             End With
         End Using

@@ -11,7 +11,7 @@ Partial Public Class frmQuotes
 
     Private Const conTableName As String = "Quotes"
     Private Const conFreindlyName As String = "Quotes"
-    Private Const conSQL As String = "SELECT * FROM Quotes"
+    Private Const conSQL As String = "SELECT * FROM PHX_SHARED.dbo.Quotes"
     Private Const conSQLOrderBy As String = " ORDER BY UID"
     Private Const conDescField As String = "QUOTE"
 

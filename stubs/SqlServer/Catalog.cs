@@ -191,7 +191,7 @@ CREATE OR REPLACE FUNCTION public.isnumeric(s text) RETURNS int LANGUAGE sql IMM
         // What a result column is in its table: T-SQL spelling and type, key, identity.
         public class ColumnInfo
         {
-            public string sName, sType, sTable;
+            public string sName, sType, sTable, sSchema;
             public bool bKey, bIdentity, bNotNull;
         }
 
@@ -202,7 +202,7 @@ CREATE OR REPLACE FUNCTION public.isnumeric(s text) RETURNS int LANGUAGE sql IMM
             if (a.Length == 0) return d;
             string sSql = @"SELECT a.attrelid, a.attnum, a.attname, col_description(a.attrelid, a.attnum), a.attidentity <> '', a.attnotnull,
                  coalesce(obj_description(a.attrelid, 'pg_class'), c.relname),
-                 EXISTS (SELECT 1 FROM pg_index i WHERE i.indrelid = a.attrelid AND i.indisprimary AND a.attnum = ANY(i.indkey))
+                 EXISTS (SELECT 1 FROM pg_index i WHERE i.indrelid = a.attrelid AND i.indisprimary AND a.attnum = ANY(i.indkey)), c.relnamespace::regnamespace::text
                  FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid WHERE a.attrelid = ANY($1::bigint[]::oid[]) AND a.attnum > 0";
             using (NpgsqlCommand cmd = new NpgsqlCommand(sSql, c))
             {
@@ -216,7 +216,7 @@ CREATE OR REPLACE FUNCTION public.isnumeric(s text) RETURNS int LANGUAGE sql IMM
                         {
                             sName = p > 0 ? sComment.Substring(0, p) : sComment != "" ? sComment : r.GetString(2),
                             sType = p > 0 ? sComment.Substring(p + 1) : "",
-                            bIdentity = r.GetBoolean(4), bNotNull = r.GetBoolean(5), sTable = r.GetString(6), bKey = r.GetBoolean(7)
+                            bIdentity = r.GetBoolean(4), bNotNull = r.GetBoolean(5), sTable = r.GetString(6), bKey = r.GetBoolean(7), sSchema = r.GetString(8)
                         };
                     }
             }

@@ -63,8 +63,10 @@ namespace PhxSqlServer
                 {
                     t.bNullable = !ci.bNotNull || rs.aRows.Any(row => row[i] == null); t.bIdentity = ci.bIdentity; t.bKey = ci.bKey; t.bExpression = false;
                     t.sBaseColumn = ci.sName;
-                    if (!aTables.Contains(ci.sTable)) aTables.Add(ci.sTable);
-                    t.iTable = aTables.IndexOf(ci.sTable) + 1;
+                    // A table of another database than the session's goes by its three-part name.
+                    string sTable = ci.sSchema == Catalog.SchemaOf(sDatabase) ? ci.sTable : ci.sSchema + ".dbo." + ci.sTable;
+                    if (!aTables.Contains(sTable)) aTables.Add(sTable);
+                    t.iTable = aTables.IndexOf(sTable) + 1;
                 }
                 aTypes.Add(t);
             }

@@ -209,7 +209,7 @@ namespace PhxSqlServer
         // TABNAME and COLINFO tokens for browse-mode (key-info) queries.
         public void BrowseInfo(IList<string> aTables, IList<TdsType> aCols)
         {
-            Token(0xA4, w => { foreach (string s in aTables) { w.U8(1); w.UsVarChar(s); } });
+            Token(0xA4, w => { foreach (string s in aTables) { string[] a = s.Split('.'); w.U8((byte)a.Length); foreach (string p in a) w.UsVarChar(p); } });
             Token(0xA5, w =>
             {
                 for (int i = 0; i < aCols.Count; i++)

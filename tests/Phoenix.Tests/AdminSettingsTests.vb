@@ -3,8 +3,9 @@ Imports System.Windows.Forms
 Imports Phoenix
 
 ''' <summary>
-''' The rest of the Admin page (preferences, password, custom fields, NPI import, quotes, EDI
-''' connections) on a test practice (TestDatabase), each opened by its ribbon item.
+''' The rest of the Admin page on a test practice (TestDatabase): Preferences, User Preferences,
+''' Change Password, Custom Fields, the NPI import, Quotes and EDI Connections, each opened by its
+''' ribbon item and driven through the form's own controls.
 ''' </summary>
 Public Class AdminSettingsTests
 
@@ -13,6 +14,14 @@ Public Class AdminSettingsTests
             Return Global.Phoenix.My.MyProject.Forms.frmMain2
         End Get
     End Property
+
+    ''' <summary>Shows the main window (its start timer off) so the MDI children it opens are shown.</summary>
+    Private Sub ShowMain()
+        TestDatabase.OpenPractice()
+        Main.Show()
+        Main.tmrGo.Enabled = False
+        Main.Bounds = New Drawing.Rectangle(0, 0, 1280, 1000)
+    End Sub
 
     ''' <summary>Answers every message box with its first button until tmr is disposed; the list collects their texts.</summary>
     Private Function AnswerMessageBoxes(ByRef tmr As Timer) As List(Of String)
@@ -29,10 +38,24 @@ Public Class AdminSettingsTests
         Return lstTexts
     End Function
 
-    Private Sub ShowMain()
-        TestDatabase.OpenPractice()
-        Main.Show()
-        Main.tmrGo.Enabled = False
+    ''' <summary>Clicks the item of a job that opens a modal form and runs body on that form while it is up.</summary>
+    Private Sub WhileModal(Of T As Form)(oItem As DevExpress.XtraBars.BarItem, body As Action(Of T))
+        Dim exFailed As Exception = Nothing
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                 If frm Is Nothing Then Return
+                                 tmr.Dispose()
+                                 Try
+                                     body(frm)
+                                 Catch ex As Exception
+                                     exFailed = ex
+                                 End Try
+                                 If frm.Visible Then frm.Close()
+                             End Sub
+        tmr.Start()
+        MainWindow.ClickItem(oItem)
+        If exFailed IsNot Nothing Then Throw New Exception(exFailed.ToString, exFailed)
     End Sub
 
     Private Sub Pump(iMs As Integer)
@@ -43,86 +66,228 @@ Public Class AdminSettingsTests
         Loop
     End Sub
 
-    Private Sub Shot(sName As String)
-        Pump(500)
-        Using p As Process = Process.Start("import", "-window root /tmp/adm/" & sName & ".png")
-            p.WaitForExit()
-        End Using
-    End Sub
-
-    Private Function Scalar(sSQL As String) As Object
+    Private Function Scalar(sSQL As String, ParamArray arrValues() As Object) As Object
         Using cmd As New SqlCommand(sSQL, cnLocal)
+            For i As Integer = 0 To arrValues.Length - 1
+                cmd.Parameters.AddWithValue("@P" & i, arrValues(i))
+            Next
             Return cmd.ExecuteScalar()
         End Using
     End Function
 
-    ''' <summary>Clicks a node of a tree on screen (the pointer through xdotool), as the user does.</summary>
-    Private Sub ClickNode(tvw As TreeView, nod As TreeNode)
-        tvw.FindForm().Activate()
-        nod.EnsureVisible()
-        Pump(200)
-        Dim pt As Drawing.Point = tvw.PointToScreen(New Drawing.Point(nod.Bounds.Left + 5, nod.Bounds.Top + nod.Bounds.Height \ 2))
-        Using p As Process = Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1")
-            p.WaitForExit()
-        End Using
-        Pump(500)
-    End Sub
-
+    ''' <summary>
+    ''' Preferences: clicking a page in the accordion opens that group and folds the others, and a
+    ''' statement message typed there is saved to PREFERENCES (the saved chart formula lets Save
+    ''' pass its Auto Chart check) and shown on reopening.
+    ''' </summary>
     <Fact>
-    Public Sub PreferencesExplore()
+    Public Sub PreferencesAccordionAndSave()
         ShowMain()
         TestDatabase.GrantAllRights()
-        Main.Bounds = New Drawing.Rectangle(0, 0, 1280, 1000)
         Dim tmrAnswer As Timer = Nothing
         Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
-        Dim frm As frmPreferences = MainWindow.ClickItem(Main.cmdPreferences)
-        Pump(1000)
-        Shot("pref1")
-        Dim tvw As TreeView = frm.accSections.Controls.OfType(Of TreeView).First()
-        Dim lstNodes As New List(Of TreeNode)
-        Dim stk As New Stack(Of TreeNode)(tvw.Nodes.Cast(Of TreeNode))
-        Do While stk.Count > 0
-            Dim n As TreeNode = stk.Pop() : lstNodes.Add(n)
-            For Each c As TreeNode In n.Nodes : stk.Push(c) : Next
-        Loop
-        Console.WriteLine("nodes: " & String.Join(", ", lstNodes.Select(Function(n) n.Text)))
-        ClickNode(tvw, lstNodes.First(Function(n) n.Text = "Statement Messages"))
-        Shot("pref2")
-        Console.WriteLine("expanded: msgs=" & frm.lcgStatementMessages.Expanded & " chart=" & frm.lcgPatientChart.Expanded & " opts=" & frm.lcgStatementOptions.Expanded)
-        frm.txtStatementTopMessage1.Text = "Thank you for your payment"
-        Console.WriteLine("save enabled " & frm.cmdSave.Enabled & " example [" & frm.txtACBExampleChart.Text & "]")
-        frm.cmdSave.PerformClick()
-        Pump(300)
-        Console.WriteLine("msgs: " & String.Join(" | ", lstMsgs))
-        Console.WriteLine("db: " & Convert.ToString(Scalar("SELECT STATEMENT_TOP_MESSAGE_1 FROM PREFERENCES")))
-        frm.Close()
-        tmrAnswer.Dispose()
+        Try
+            Dim frm As frmPreferences = MainWindow.ClickItem(Main.cmdPreferences)
+            Pump(300)
+            Dim tvw As TreeView = frm.accSections.Controls.OfType(Of TreeView).First()
+            Dim nod As TreeNode = tvw.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Statement Messages")
+            frm.Activate()
+            Dim pt As Drawing.Point = tvw.PointToScreen(New Drawing.Point(nod.Bounds.Left + 5, nod.Bounds.Top + nod.Bounds.Height \ 2))
+            Using p As Process = Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1")
+                p.WaitForExit()
+            End Using
+            Pump(500)
+            Assert.True(frm.lcgStatementMessages.Expanded)
+            Assert.False(frm.lcgPatientChart.Expanded)
+
+            frm.txtStatementTopMessage1.Text = "Thank you for your payment"
+            Assert.True(frm.cmdSave.Enabled)
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal("Thank you for your payment", Scalar("SELECT STATEMENT_TOP_MESSAGE_1 FROM PREFERENCES"))
+
+            frm = MainWindow.ClickItem(Main.cmdPreferences)
+            Assert.Equal("Thank you for your payment", frm.txtStatementTopMessage1.Text)
+            Assert.Equal("SMITH0001", frm.txtACBExampleChart.Text)
+            frm.Close()
+            Assert.Empty(lstMsgs)
+        Finally
+            tmrAnswer.Dispose()
+        End Try
     End Sub
 
+    ''' <summary>User Preferences: the current user's saved setting is listed, and Reset removes it.</summary>
     <Fact>
-    Public Sub Explore()
+    Public Sub UserPreferencesResetRemovesSetting()
         ShowMain()
-        TestDatabase.GrantAllRights()
-        Main.WindowState = FormWindowState.Maximized
+        Scalar("INSERT INTO USER_SETTINGS (USER_CODE, AREA, SELECTION, INT_VALUE) VALUES (@P0, 'frmPatient', 'LAYOUT', 3)", "ADMIN")
+        Dim frm As frmUserPreferences = MainWindow.ClickItem(Main.cmdUserPreferences)
+        Try
+            Dim row As DataGridViewRow = frm.flxSettings.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("AREA").Value) = "frmPatient")
+            frm.flxSettings.CurrentCell = row.Cells(0)
+            frm.cmdReset.PerformClick()
+            Assert.DoesNotContain(frm.flxSettings.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("AREA").Value) = "frmPatient")
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM USER_SETTINGS WHERE USER_CODE=@P0 AND AREA='frmPatient'", "ADMIN")))
+    End Sub
+
+    ''' <summary>
+    ''' Change Password: a wrong current password is refused and the dialog stays; the right one
+    ''' stores the new password in the code's hash format, and the history gets one row for it.
+    ''' The administrator's password is put back afterwards.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangePasswordStoresNewHashOnce()
+        ShowMain()
+        Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", "ADMIN"))
+        Dim sOldHash As String = CStr(Scalar("SELECT PASSWORD_HASH FROM PHX_SHARED.dbo.USERS WHERE UID=@P0", iUID))
+        Dim oOldTag As Object = Main.lblCurrentUser.Tag
+        Main.lblCurrentUser.Tag = iUID
+        Const sNew As String = "N3w-Passw0rd!x"
         Dim tmrAnswer As Timer = Nothing
         Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
-        For Each sItem As String In Environment.GetEnvironmentVariable("ADM_ITEMS").Split(","c)
-            Try
-                Dim oItem As DevExpress.XtraBars.BarItem = {Main.cmdPreferences, Main.cmdUserPreferences, Main.cmdCustomFields, Main.cmdImportNPIDB, Main.cmdQuotes, Main.cmdEDIConnections}.First(Function(b) b.Name = sItem)
-                Dim frm As Form = MainWindow.ClickItem(oItem)
-                Pump(1500)
-                Shot(sItem)
-                Console.WriteLine(sItem & " -> " & If(frm Is Nothing, "(none)", frm.GetType.Name) & " msgs: " & String.Join(" | ", lstMsgs))
-                lstMsgs.Clear()
-                If frm IsNot Nothing Then frm.Close()
-                Pump(500)
-                Console.WriteLine(sItem & " close msgs: " & String.Join(" | ", lstMsgs))
-                lstMsgs.Clear()
-            Catch ex As Exception
-                Console.WriteLine(sItem & " EXC " & ex.ToString)
-            End Try
+        Try
+            WhileModal(Of frmChangePassword)(Main.cmdChangePassword,
+                Sub(frm)
+                    frm.txtCurrentPW.Text = "wrong"
+                    frm.txtNewPW.Text = sNew
+                    frm.txtConfirmPW.Text = sNew
+                    frm.cmdOK.PerformClick()
+                    Assert.True(frm.Visible)
+                    Assert.Equal({"Your existing password does not match what you put in the current password field."}, lstMsgs)
+                    frm.txtCurrentPW.Text = "phoenix"
+                    frm.cmdOK.PerformClick()
+                    Assert.Equal(DialogResult.OK, frm.DialogResult)
+                End Sub)
+            Assert.Single(lstMsgs)
+            Dim sHash As String = CStr(Scalar("SELECT PASSWORD_HASH FROM PHX_SHARED.dbo.USERS WHERE UID=@P0", iUID))
+            Assert.True(modSecurityToken.VerifyPassword(sNew, sHash))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.USER_PW_HISTORY WHERE UID=@P0 AND PASSWORD_HASH=@P1", iUID, sHash)))
+        Finally
+            tmrAnswer.Dispose()
+            Scalar("UPDATE PHX_SHARED.dbo.USERS SET PASSWORD_HASH=@P1 WHERE UID=@P0", iUID, sOldHash)
+            Main.lblCurrentUser.Tag = oOldTag
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Custom Fields: the fields of the Patient form are listed, and closing right after opening
+    ''' asks nothing (the form has no unsaved-changes prompt).
+    ''' </summary>
+    <Fact>
+    Public Sub CustomFieldsListAndCloseQuietly()
+        ShowMain()
+        Scalar("INSERT INTO CUSTOM_FIELDS (FORM, CAPTION, CONTROL_TYPE, CONTROL_NAME, TABLENAME, FIELD, DATATYPE, MAXLENGTH) VALUES ('Patient', 'Referral Source', 'txt', 'txtReferralSource', 'Patient', 'ReferralSource', 'nvarchar(50)', 50)")
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmCustomFields = MainWindow.ClickItem(Main.cmdCustomFields)
+            Dim row As DataGridViewRow = frm.flxFields.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(frm.colCaption.Index).Value) = "Referral Source")
+            Assert.Equal("Textbox", row.Cells(frm.colControlType.Index).Value)
+            frm.Close()
+            Pump(300)
+            Assert.Empty(lstMsgs)
+        Finally
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' NPI Database: a small registry file is loaded into NPI_DATA, its last row included; a row
+    ''' whose ZIP is too short is skipped, and an empty path is refused. NPI_DATA is the database the
+    ''' loader writes to; nothing in the program makes it, so the test does.
+    ''' </summary>
+    <Fact>
+    Public Sub NpiImportLoadsSmallFile()
+        ShowMain()
+        Scalar("IF DB_ID('NPI_DATA') IS NULL CREATE DATABASE NPI_DATA")
+        Scalar("IF OBJECT_ID('NPI_DATA.dbo.NPI_DATA') IS NULL CREATE TABLE NPI_DATA.dbo.NPI_DATA (NPI nvarchar(10), ENTITY_TYPE nvarchar(1), Company nvarchar(255), Provider_Last nvarchar(255), Provider_First nvarchar(255), Provider_Middle nvarchar(255), Provider_Prefix nvarchar(255), Provider_Suffix nvarchar(255), Provider_Credential nvarchar(255), Provider_Address1 nvarchar(255), Provider_Address2 nvarchar(255), Provider_City nvarchar(255), Provider_State nvarchar(255), Provider_Zip nvarchar(255), Provider_Country nvarchar(255), Provider_Telephone nvarchar(255), Provider_Fax nvarchar(255), Provider_Taxonomy nvarchar(255))")
+        Dim sRun As String = CStr(New Random().Next(100000, 999999))
+        Dim arrNPIs() As String = {"1" & sRun & "001", "1" & sRun & "002", "1" & sRun & "003"}
+        Dim lstLines As New List(Of String) From {String.Join(",", Enumerable.Range(0, 48).Select(Function(i) """Column " & i & """"))}
+        For Each sNPI As String In arrNPIs
+            Dim arrFields(47) As String
+            arrFields(0) = sNPI : arrFields(1) = "1" : arrFields(5) = "SMITH" : arrFields(6) = "JOHN"
+            arrFields(20) = "1 MAIN ST" : arrFields(22) = "SPRINGFIELD" : arrFields(23) = "IL"
+            arrFields(24) = If(sNPI.EndsWith("002"), "627", "627011234") : arrFields(47) = "225100000X"
+            lstLines.Add(String.Join(",", arrFields.Select(Function(s) """" & s & """")))
         Next
-        tmrAnswer.Dispose()
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "npi-" & sRun & ".csv")
+        IO.File.WriteAllLines(sFile, lstLines)
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmNPILoader = MainWindow.ClickItem(Main.cmdImportNPIDB)
+            frm.cmdImport.PerformClick()
+            Assert.Equal({"Please specify a file to import"}, lstMsgs)
+            frm.txtCSVFile.Text = sFile
+            frm.cmdImport.PerformClick()
+            frm.Close()
+            Assert.Single(lstMsgs)
+            Assert.Equal("SMITH", Scalar("SELECT Provider_Last FROM NPI_DATA.dbo.NPI_DATA WHERE NPI=@P0", arrNPIs(0)))
+            Assert.Null(Scalar("SELECT NPI FROM NPI_DATA.dbo.NPI_DATA WHERE NPI=@P0", arrNPIs(1)))
+            Assert.Equal("225100000X", Scalar("SELECT Provider_Taxonomy FROM NPI_DATA.dbo.NPI_DATA WHERE NPI=@P0", arrNPIs(2)))
+        Finally
+            tmrAnswer.Dispose()
+            IO.File.Delete(sFile)
+            Scalar("DELETE FROM NPI_DATA.dbo.NPI_DATA WHERE NPI LIKE @P0", "1" & sRun & "%")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Quotes: a quote added on screen is stored in PHX_SHARED.QUOTES, the table the login reads
+    ''' its quote of the day from, with the user who added it.
+    ''' </summary>
+    <Fact>
+    Public Sub QuoteAddedGoesToSharedQuotes()
+        ShowMain()
+        Dim sQuote As String = "Quote " & Guid.NewGuid().ToString("N")
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmQuotes = MainWindow.ClickItem(Main.cmdQuotes)
+            frm.cmdAdd.PerformClick()
+            frm.txtQuote.Text = sQuote
+            frm.txtAuthor.Text = "Anon"
+            Assert.True(frm.cmdSave.Enabled)
+            frm.cmdSave.PerformClick()
+            Assert.Equal(sQuote, frm.txtQuote.Text)
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal("ADMIN", Scalar("SELECT Added_By FROM PHX_SHARED.dbo.QUOTES WHERE Quote=@P0", sQuote))
+        Finally
+            tmrAnswer.Dispose()
+            Scalar("DELETE FROM PHX_SHARED.dbo.QUOTES WHERE Quote=@P0", sQuote)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' EDI Connections: with none set up the screen opens with nothing to save, and Add then typing
+    ''' a code and a name offers Save.
+    ''' </summary>
+    <Fact>
+    Public Sub EdiConnectionsOfferSaveOnlyAfterEditing()
+        ShowMain()
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmEDIConnection = MainWindow.ClickItem(Main.cmdEDIConnections)
+            Assert.False(frm.cmdSave.Enabled)
+            frm.cmdAdd.PerformClick()
+            frm.txtQCode.Text = "TESTCX"
+            frm.txtConnectionName.Text = "Test clearinghouse"
+            frm.txtSubmitterID.Text = "SUB123"
+            Assert.True(frm.cmdSave.Enabled)
+            Assert.Empty(lstMsgs)
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        Finally
+            tmrAnswer.Dispose()
+        End Try
     End Sub
 
 End Class

@@ -50,7 +50,6 @@ Public Class DesignerAndFtpTests
             frm.frmHomeTab.viewReports.FocusedRowHandle = tbl.Rows.IndexOf(tbl.Select("UID = " & iUID)(0))
             frm.cmdLoadReport.PerformClick()
             Pump()
-            Process.Start("import", "-window root /tmp/dsg/a.png").WaitForExit()
 
             Dim oSession As OpenReportSession = frm.dicOpenReports(iUID)
             Assert.Equal(sName & " - Design", frm.ActiveMdiChild.Text)
@@ -76,41 +75,64 @@ Public Class DesignerAndFtpTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A server that greets every connection as an FTP server and refuses every login; returns its port.
+    ''' </summary>
+    Private Function StartRefusingFtpServer() As Integer
+        Dim oListener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListener.Start()
+        Dim oThread As New Threading.Thread(Sub()
+                                                 Do
+                                                     Using oClient As Net.Sockets.TcpClient = oListener.AcceptTcpClient()
+                                                         Dim oStream As New IO.StreamReader(oClient.GetStream())
+                                                         Dim oWriter As New IO.StreamWriter(oClient.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                         oWriter.WriteLine("220 ready")
+                                                         Do While oStream.ReadLine() IsNot Nothing
+                                                             oWriter.WriteLine("530 Login incorrect.")
+                                                         Loop
+                                                     End Using
+                                                 Loop
+                                             End Sub) With {.IsBackground = True}
+        oThread.Start()
+        Return CType(oListener.LocalEndpoint, Net.IPEndPoint).Port
+    End Function
+
+    ''' <summary>
+    ''' The status bar's small status and its settings pane show the FTP flyout; an EDI connection
+    ''' chosen there fills the settings, and Connect reaches the connection's address (not the
+    ''' caption the chooser shows) and reports the refused login in the status list.
+    ''' </summary>
     <Fact>
-    Public Sub ScratchFtp()
+    Public Sub FtpFlyoutConnectsToChosenEdiConnection()
         TestDatabase.OpenPractice()
+        Dim iPort As Integer = StartRefusingFtpServer()
         Scalar("IF NOT EXISTS (SELECT 1 FROM PHX_SHARED.dbo.FILE_TYPES WHERE QCODE = 'PHXFT') INSERT INTO PHX_SHARED.dbo.FILE_TYPES (QCODE, DESCRIPTION) VALUES ('PHXFT', 'Test Claims')")
-        Dim iHdr As Integer = CInt(Scalar("INSERT INTO EDI_HEADER (CX_NAME) VALUES ('Local SFTP'); SELECT SCOPE_IDENTITY()"))
-        Scalar("INSERT INTO EDI_DETAIL (EDI_UID, FILE_TYPE, COMM_METHOD, ADDRESS, PORT, USER_NAME, PASSWORD, UPLOAD_PATH) VALUES (@P0, 'PHXFT', 0, '127.0.0.1', 2222, 'phxtry', 'phxtry-pw', '/home/phxtry')", iHdr)
-        Dim iHdr2 As Integer = CInt(Scalar("INSERT INTO EDI_HEADER (CX_NAME) VALUES ('Local FTP'); SELECT SCOPE_IDENTITY()"))
-        Scalar("INSERT INTO EDI_DETAIL (EDI_UID, FILE_TYPE, COMM_METHOD, ADDRESS, PORT, USER_NAME, PASSWORD, UPLOAD_PATH) VALUES (@P0, 'PHXFT', 2, '127.0.0.1', 2121, 'phxtry', 'phxtry-pw', '/home/phxtry')", iHdr2)
+        Dim sName As String = "FTP " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim iEDI As Integer = CInt(Scalar("INSERT INTO EDI_HEADER (CX_NAME) VALUES (@P0); SELECT SCOPE_IDENTITY()", sName))
+        Scalar("INSERT INTO EDI_DETAIL (EDI_UID, FILE_TYPE, COMM_METHOD, ADDRESS, PORT, USER_NAME, PASSWORD) VALUES (@P0, 'PHXFT', 2, '127.0.0.1', @P1, 'phx', 'wrong')", iEDI, iPort)
         Main.Show()
         Main.tmrGo.Enabled = False
         Main.SetPracticeState(True)
-        Pump()
-        Main.mnuFTPShowLargeStatus.PerformClick()
-        Pump()
+
+        Main.mnuFTPShowStatus.PerformClick()
         Main.mnuFTPShowSettings.PerformClick()
         Pump()
-        Process.Start("import", "-window root /tmp/dsg/f1.png").WaitForExit()
-        Console.WriteLine("items: " & String.Join("|", Main.cboServer.Items.Cast(Of Object)))
-        Main.cboServer.SelectedIndex = 0
-        Pump()
-        Console.WriteLine("type " & Main.cboFTPType.SelectedIndex & " enabled " & Main.cmdConnect.Enabled & " addr " & Main.txtFTPAddress.Text)
-        Main.cmdConnect.PerformClick()
-        Pump()
-        Console.WriteLine("status: " & String.Join(" / ", Main.lstStatus.Items.Cast(Of Object)))
-        Console.WriteLine("remote: " & String.Join(" / ", Main.lsvRemoteFiles.Items.Cast(Of ListViewItem).Select(Function(x) x.Text)))
-        Process.Start("import", "-window root /tmp/dsg/f2.png").WaitForExit()
-        Main.cmdConnect.PerformClick()
-        Main.cboServer.SelectedIndex = 1
-        Pump()
-        Console.WriteLine("type " & Main.cboFTPType.SelectedIndex & " enabled " & Main.cmdConnect.Enabled & " addr " & Main.txtFTPAddress.Text & " btn " & Main.cmdConnect.Text)
-        Main.cmdConnect.PerformClick()
-        Pump()
-        Console.WriteLine("status: " & String.Join(" / ", Main.lstStatus.Items.Cast(Of Object)))
-        Console.WriteLine("remote: " & String.Join(" / ", Main.lsvRemoteFiles.Items.Cast(Of ListViewItem).Select(Function(x) x.Text)))
-        Process.Start("import", "-window root /tmp/dsg/f3.png").WaitForExit()
+        Try
+            Assert.True(Main.flyPanelInterop.Visible)
+            Assert.False(Main.splitFTPSettings.Collapsed)
+            Main.cboServer.SelectedIndex = Main.cboServer.Items.IndexOf(sName & " - Test Claims")
+            Assert.Equal("127.0.0.1", Main.txtFTPAddress.Text)
+            Assert.Equal("FTP", Main.cboFTPType.Text)
+            Assert.True(Main.cmdConnect.Enabled)
+
+            Main.cmdConnect.PerformClick()
+            Dim lstStatus As List(Of String) = Main.lstStatus.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList()
+            Assert.Contains("Connection Successful", lstStatus)
+            Assert.DoesNotContain("Login Successful", lstStatus)
+            Assert.Equal("Connect", Main.cmdConnect.Text)
+        Finally
+            Main.mnuFTPShowStatus.PerformClick()
+        End Try
     End Sub
 
 End Class

@@ -210,4 +210,70 @@ Public Class PatientCodesAndClinicalTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Check Eligibility lists the practice among its providers and builds a 270 for a new patient;
+    ''' with no EDI connection for the insurance or the practice, the check stops with its message
+    ''' before reaching the clearinghouse.
+    ''' </summary>
+    <Fact>
+    Public Sub EligibilityBuilds270AndStopsWithoutConnection()
+        TestDatabase.OpenPractice()
+        Using cmd As New SqlCommand("IF NOT EXISTS (SELECT 1 FROM PRACTICE) INSERT INTO PRACTICE (NAME, NPI, TAXID) VALUES ('Test Clinic', '1234567893', '123456789')", cnLocal)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim frm As frmEligibility = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdCheckEligibility)
+        Try
+            Assert.Contains(" (Practice)", CStr(frm.cboProvider.Properties.Items(0)))
+            frm.cboProvider.SelectedIndex = 0
+            frm.txtNewPatientFirst.Text = "JOHN"
+            frm.txtNewPatientLast.Text = "SMITH"
+            frm.txtNewPatientSubscriberID.Text = "SUB123"
+            frm.dtpNewPatientDOB.EditValue = #7/9/1976#
+            frm.cboNewPatientGender.SelectedIndex = 0
+            Dim fnText As Func(Of String) = AnswerMessageBox("OK")
+            Dim c As Control = frm.cmdNewPatientCheckNow
+            Do While c IsNot Nothing
+                Console.WriteLine("DBGC " & c.Name & " " & c.GetType().Name & " vis=" & c.Visible & " en=" & c.Enabled & " " & c.Bounds.ToString())
+                c = c.Parent
+            Loop
+            Using p As Process = Process.Start("import", "-window root /tmp/sw5/elig.png")
+                p.WaitForExit()
+            End Using
+            frm.cmdNewPatientCheckNow.PerformClick()
+            Console.WriteLine("DBG270 [" & frm.txt270.Text & "] " & CStr(Scalar("SELECT COUNT(*) FROM ELIGIBILITY")) & " " & CStr(Scalar("SELECT RT_EDI FROM PREFERENCES")))
+            Assert.Equal("Unable to run Real Time Eligibility", fnText())
+            Assert.Contains("NM1*IL*1*SMITH*JOHN", frm.txt270.Text)
+            Assert.Contains("SUB123", frm.txt270.Text)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Clinical page's Quick Pick Units and Quick Pick Other list their items in SORT order, and
+    ''' Surgical Procedures opens on the first procedure by quick code.
+    ''' </summary>
+    <Fact>
+    Public Sub ClinicalPicklistsShowTheirRows()
+        TestDatabase.OpenPractice()
+        Using cmd As New SqlCommand("DELETE FROM PK_UNITS; DELETE FROM PK_OTHER; " &
+                                    "INSERT INTO PK_UNITS (SORT, ITEM) VALUES (2, 'Minutes'); INSERT INTO PK_UNITS (SORT, ITEM) VALUES (1, 'Units'); " &
+                                    "INSERT INTO PK_OTHER (SORT, ITEM) VALUES (0, 'Other A'); " &
+                                    "INSERT INTO SURGICAL_PROCEDURES (QCODE, DESCRIPTION) VALUES ('ZACL', 'ACL repair'); INSERT INTO SURGICAL_PROCEDURES (QCODE, DESCRIPTION) VALUES ('AKNEE', 'Knee arthroscopy')", cnLocal)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+
+        Dim frmU As frmQuickPickUnits = Click(frmMain.mnuUnits)
+        Assert.Equal({"Units", "Minutes"}, frmU.lstQP.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray())
+        frmU.Close()
+        Dim frmO As frmQuickPickOther = Click(frmMain.mnuPKOther)
+        Assert.Equal({"Other A"}, frmO.lstQP.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray())
+        frmO.Close()
+        Dim frmS As frmSurgicalProcedures = Click(frmMain.cmdSurgicalProcedures)
+        Assert.Equal("AKNEE", frmS.txtQCode.Text)
+        Assert.Equal("Knee arthroscopy", frmS.txtDescription.Text)
+        frmS.Close()
+    End Sub
+
 End Class

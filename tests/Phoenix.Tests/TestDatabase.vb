@@ -31,7 +31,8 @@ Public Module TestDatabase
         csb.Password = If(Environment.GetEnvironmentVariable("PHX_SA_PASSWORD"), "Phx!Sa2026")
         csb.InitialCatalog = "Master"
         csb.ApplicationName = "Phoenix"
-        cnLocal = New SqlConnection(csb.ConnectionString)
+        gloConnectionString = csb.ConnectionString
+        cnLocal = New SqlConnection(gloConnectionString)
         cnLocal.Open()
 
         Dim oResult As modPhxStartup.clsStartupResult = modPhxStartup.RunStartupChecks()

@@ -108,11 +108,12 @@ namespace PhoenixUpdateWatcher.Tests
             RunWindow(new frmUpdateProgress(sStatusFile, sPhxExe), s =>
             {
                 lstSeen.Add(s);
-                if (s == "Preparing update..." && lstSeen.Count == 1) { Thread.Sleep(1500); File.AppendAllText(sStatusFile, "STATE=INSTALLING\n"); }
+                if (s == "Preparing update..." && lstSeen.Count == 1) { Thread.Sleep(1500); File.AppendAllText(sStatusFile, "STATE=AGENT_STARTED\n"); }
+                if (s == "Starting installation...") File.AppendAllText(sStatusFile, "STATE=INSTALLING\n");
                 if (s == "Installing update, please wait...") File.AppendAllText(sStatusFile, "STATE=INSTALL_FINISHED\n");
                 if (s == "Finishing up...") File.AppendAllText(sStatusFile, "EXITCODE=0\n");
             });
-            Assert.Equal(new[] { "Preparing update...", "Installing update, please wait...", "Finishing up..." }, lstSeen);
+            Assert.Equal(new[] { "Preparing update...", "Starting installation...", "Installing update, please wait...", "Finishing up..." }, lstSeen);
             Assert.Empty(lstBoxes);
             Assert.True(Relaunched(), "PHX.exe was not relaunched in its own folder");
             Assert.False(File.Exists(sStatusFile));

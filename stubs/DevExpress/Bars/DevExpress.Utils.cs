@@ -112,7 +112,8 @@ namespace DevExpress.Utils
         public event EventHandler<FlyoutPanelEventArgs> Showing;
         public event EventHandler<FlyoutPanelEventArgs> Hiding;
 
-        public void ShowBeakForm() { ShowBeakForm(OwnerControl != null ? OwnerControl.PointToScreen(Point.Empty) : Cursor.Position); }
+        /// <summary>Shown above its owner control (the status bar it flies out of).</summary>
+        public void ShowBeakForm() { ShowBeakForm(OwnerControl != null ? OwnerControl.PointToScreen(new Point(0, -Height)) : Cursor.Position); }
         public void ShowBeakForm(bool immediate) { ShowBeakForm(); }
         public void ShowBeakForm(Point screenPoint)
         {
@@ -121,12 +122,14 @@ namespace DevExpress.Utils
             if (e.Cancel) return;
             if (drop == null)
             {
-                var size = Size;
                 Parent?.Controls.Remove(this);
                 drop = new ToolStripDropDown { Padding = Padding.Empty };
-                drop.Items.Add(new ToolStripControlHost(this) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = size });
+                drop.Items.Add(new ToolStripControlHost(this) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false });
                 drop.Closed += (s, a) => Hiding?.Invoke(this, new FlyoutPanelEventArgs());
             }
+            // the panel's current size (the code resizes it between shows), at the host's origin
+            drop.Items[0].Size = Size;
+            Location = Point.Empty;
             Visible = true;
             drop.Show(screenPoint);
         }
