@@ -249,10 +249,9 @@ namespace PhoenixUpdateWatcher
                     // Hold briefly, still showing the progress form, so the update isn't
                     // visually disruptive - then relaunch PHX.exe and close this window.
                     this.lblStatus.Text = "Update complete. Reopening Phoenix...";
-                    // The UI thread is about to sleep, so this repaint of the window (the label with
-                    // it) is what shows the new label before the pause. The sleep also freezes the
-                    // marquee for 800 ms.
-                    this.Refresh();
+                    // The UI thread is about to sleep, so this repaint is what shows the new label
+                    // before the pause. The sleep also freezes the marquee for 800 ms.
+                    this.lblStatus.Refresh();
                     Thread.Sleep(800);
                     this.RelaunchPhoenix();
                     // Close is called here before CleanupStatusFile runs below, so deletion
