@@ -225,22 +225,16 @@ Public Class PatientCodesAndClinicalTests
         Try
             Assert.Contains(" (Practice)", CStr(frm.cboProvider.Properties.Items(0)))
             frm.cboProvider.SelectedIndex = 0
+            frm.txtNewPatientInsName.Text = "ACME HEALTH"
+            frm.txtNewPatientInsPayerID.Text = "12345"
             frm.txtNewPatientFirst.Text = "JOHN"
             frm.txtNewPatientLast.Text = "SMITH"
             frm.txtNewPatientSubscriberID.Text = "SUB123"
             frm.dtpNewPatientDOB.EditValue = #7/9/1976#
             frm.cboNewPatientGender.SelectedIndex = 0
             Dim fnText As Func(Of String) = AnswerMessageBox("OK")
-            Dim c As Control = frm.cmdNewPatientCheckNow
-            Do While c IsNot Nothing
-                Console.WriteLine("DBGC " & c.Name & " " & c.GetType().Name & " vis=" & c.Visible & " en=" & c.Enabled & " " & c.Bounds.ToString())
-                c = c.Parent
-            Loop
-            Using p As Process = Process.Start("import", "-window root /tmp/sw5/elig.png")
-                p.WaitForExit()
-            End Using
+            Assert.True(frm.cmdNewPatientCheckNow.Enabled)
             frm.cmdNewPatientCheckNow.PerformClick()
-            Console.WriteLine("DBG270 [" & frm.txt270.Text & "] " & CStr(Scalar("SELECT COUNT(*) FROM ELIGIBILITY")) & " " & CStr(Scalar("SELECT RT_EDI FROM PREFERENCES")))
             Assert.Equal("Unable to run Real Time Eligibility", fnText())
             Assert.Contains("NM1*IL*1*SMITH*JOHN", frm.txt270.Text)
             Assert.Contains("SUB123", frm.txt270.Text)

@@ -47,7 +47,13 @@ Public Module TestDatabase
             Assert.True(frm.CreatePracticeDatabase(sName))
         End Using
         cnLocal.ChangeDatabase(sName)
-        Global.Phoenix.My.MyProject.Forms.frmMain2.lblCurrentUser.Text = "ADMIN"
+        ' As the program: the main window is loaded (its start timer off: the practice is open), and
+        ' opens the practice as ConnectToPractice ends (this starts loading the diagnosis codes).
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        frmMain.Show()
+        frmMain.tmrGo.Enabled = False
+        frmMain.lblCurrentUser.Text = "ADMIN"
+        frmMain.SetPracticeState(True)
         sPracticeDbName = sName
         Return sPracticeDbName
     End Function
