@@ -684,7 +684,7 @@ GO
 /****** Object:  Table [dbo].[ELIGIBILITY]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ELIGIBILITY](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[BATCHID] [nvarchar](255) NULL,
+	[BATCHID] [int] NULL,
 	[CASEID] [int] NULL,
 	[CHECKED_BY] [nvarchar](255) NULL,
 	[CHECKED_ON] [datetime] NULL,

@@ -2,7 +2,12 @@ Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports Phoenix
 
-Partial Public Class BillingSetupTests
+''' <summary>
+''' The second part of the Billing page on a test practice (TestDatabase), each job opened by its
+''' ribbon item: Insurance, the address books, Providers, Practice, Diagnosis Codes; lookups are
+''' driven with real mouse and keyboard input (xdotool) under Xvfb.
+''' </summary>
+Public Class BillingSetupTests
 
     Private Sub Pump(iMs As Integer)
         Dim dteUntil As Date = Now.AddMilliseconds(iMs)
@@ -13,7 +18,7 @@ Partial Public Class BillingSetupTests
     End Sub
 
     Private Sub Shot(sName As String)
-        Using p As Process = Process.Start("import", "-window root /tmp/bs/" & sName & ".png")
+        Using p As Process = Process.Start("import", "-window root " & IO.Path.Combine(IO.Path.GetTempPath(), sName & ".png"))
             p.WaitForExit()
         End Using
     End Sub
@@ -60,21 +65,22 @@ Partial Public Class BillingSetupTests
         Shot("dropdown_" & lup.Name)
         Dim lvw As ListView = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "PopupForm").SelectMany(Function(f) AllControls(f)).OfType(Of ListView).First()
         Dim rc As Drawing.Rectangle = lvw.GetItemRect(iRow)
-        MouseClick(lvw, rc.X + 20, rc.Y + rc.Height \ 2)
+        ' the main window may sit partly left of the screen: click the row where it shows
+        MouseClick(lvw, Math.Max(rc.X + 20, 5 - lvw.PointToScreen(Drawing.Point.Empty).X), rc.Y + rc.Height \ 2)
     End Sub
 
     Private Function AllControls(ctl As Control) As IEnumerable(Of Control)
         Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
-    Private Function OpenMain() As Form
+    Private Function OpenMain() As frmMain2
         TestDatabase.OpenPractice()
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         If Not frmMain.Visible Then
             frmMain.Show()
             frmMain.tmrGo.Enabled = False
             frmMain.Location = New Drawing.Point(0, 0)
-            frmMain.Size = New Drawing.Size(1400, 1000)
+            frmMain.Size = Screen.PrimaryScreen.WorkingArea.Size
         End If
         Return frmMain
     End Function
@@ -136,6 +142,118 @@ Partial Public Class BillingSetupTests
         Assert.Equal("UPIN(1G)", frm.lupQualifier1.Text)
         Assert.Equal("State License(0B)", frm.lupQualifier2.Text)
         frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Providers opens with every field of its layout where the designer put it: each visible
+    ''' item's control keeps the bounds InitializeComponent gave it, within a pixel.
+    ''' </summary>
+    <Fact>
+    Public Sub ProviderFieldsWhereDesignerPutThem()
+        OpenMain()
+        Dim dicDesigner As New Dictionary(Of String, Drawing.Rectangle)
+        Using frmUnshown As New frmProvider(-1, Nothing, Nothing, -2)
+            For Each c As Control In AllControls(frmUnshown.LayoutControlProvider)
+                dicDesigner(c.Name) = c.Bounds
+            Next
+        End Using
+        Dim frm As frmProvider = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
+        Pump(500)
+        Dim iChecked As Integer = 0
+        For Each oItem In frm.LayoutControlProvider.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)()
+            Dim c As Control = oItem.Control
+            If c Is Nothing OrElse Not c.Visible Then Continue For
+            Dim rc As Drawing.Rectangle = dicDesigner(c.Name)
+            Assert.True(Math.Abs(c.Left - rc.Left) <= 1 AndAlso Math.Abs(c.Top - rc.Top) <= 1 AndAlso Math.Abs(c.Right - rc.Right) <= 1 AndAlso Math.Abs(c.Bottom - rc.Bottom) <= 1,
+                        c.Name & " at " & c.Bounds.ToString() & ", designer " & rc.ToString())
+            iChecked += 1
+        Next
+        Assert.True(iChecked > 30)
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Leaving Practice's Zip fills city and state from the ZIPS table when the zip is known (only
+    ''' its first five digits are looked up) and leaves them empty, without an error, when not.
+    ''' </summary>
+    <Fact>
+    Public Sub PracticeZipFillsCityAndStateOrLeavesThemEmpty()
+        Dim frmMain As frmMain2 = OpenMain()
+        Exec("IF NOT EXISTS (SELECT 1 FROM PHX_SHARED.DBO.ZIPS WHERE ZIPCODE='99501') INSERT INTO PHX_SHARED.DBO.ZIPS (ZIPCODE, CITY, STATE) VALUES ('99501', 'ANCHORAGE', 'AK')")
+        ' the zip list SetPracticeState loads when a practice opens
+        frmMain.LoadZipAutoCompleteCollection()
+        Dim frm As frmPractice = MainWindow.ClickItem(frmMain.cmdPractice)
+        Pump(300)
+        frm.txtCity.Text = "" : frm.txtState.Text = ""
+        For Each sZip As String In {"00000", "99501-1234"}
+            frm.txtZip.Focus()
+            frm.txtZip.Text = sZip
+            frm.txtAddress1.Focus()
+            Pump(200)
+            If sZip = "00000" Then
+                Assert.Equal("", frm.txtCity.Text)
+                Assert.Equal("", frm.txtState.Text)
+            End If
+        Next
+        Assert.Equal("ANCHORAGE", frm.txtCity.Text)
+        Assert.Equal("AK", frm.txtState.Text)
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Diagnosis Codes' search lists the practice's DIAGNOSIS codes whose code or description holds
+    ''' the term, all selected for import.
+    ''' </summary>
+    <Fact>
+    Public Sub DiagnosisSearchListsMatchingCodes()
+        OpenMain()
+        Exec("INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('M54.50', 'M54.50', 'Low back pain', 'Low back pain, unspecified'); " &
+             "INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('R51.9', 'R51.9', 'Headache', '')")
+        Dim frm As frmDiagnosisCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuDxCodes)
+        Pump(300)
+        frm.cmdSearchNIH.PerformClick()
+        frm.txtSearchTerm.Text = "back"
+        frm.cmdSearch.PerformClick()
+        Assert.Equal(1, frm.viewResults.DataRowCount)
+        Assert.Equal("M54.50", frm.viewResults.GetRowCellValue(0, "CODE"))
+        Assert.Equal("Low back pain, unspecified", frm.viewResults.GetRowCellValue(0, "DESCRIPTION"))
+        Assert.True(frm.viewResults.IsRowSelected(0))
+        frm.Close()
+    End Sub
+
+    Private iQuickAdd, iQuickEdit As Integer
+
+    ''' <summary>
+    ''' phxLookupEdit's Insert and Edit buttons, clicked with the mouse, raise QuickAdd and
+    ''' QuickEdit; Edit only with a record chosen.
+    ''' </summary>
+    <Fact>
+    Public Sub LookupButtonsRaiseQuickAddAndQuickEdit()
+        OpenMain()
+        Using frmHost As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Drawing.Point(100, 100), .Size = New Drawing.Size(400, 120)}
+            Dim lup As New phxLookupEdit With {.ShowInsertButton = True, .ShowEditButton = True, .Location = New Drawing.Point(10, 10), .Width = 300}
+            Dim tbl As New DataTable
+            tbl.Columns.Add("UID", GetType(Integer)) : tbl.Columns.Add("QCODE")
+            tbl.Rows.Add(7, "SEVEN")
+            lup.Properties.DataSource = tbl
+            lup.Properties.ValueMember = "UID"
+            lup.Properties.DisplayMember = "QCODE"
+            AddHandler lup.QuickAdd, Sub(s, e) iQuickAdd += 1
+            AddHandler lup.QuickEdit, Sub(s, e) iQuickEdit += 1
+            frmHost.Controls.Add(lup)
+            frmHost.Show()
+            Pump(300)
+            ' the buttons sit at the right end: drop-down, Insert, Edit
+            Dim lstButtons As List(Of Control) = AllControls(lup).Where(Function(c) c.Parent IsNot lup AndAlso Not TypeOf c Is TextBox).OrderBy(Function(c) c.Left).ToList()
+            Dim btnInsert As Control = lstButtons(lstButtons.Count - 2), btnEdit As Control = lstButtons(lstButtons.Count - 1)
+            MouseClick(btnEdit, btnEdit.Width \ 2, btnEdit.Height \ 2)
+            Assert.Equal(0, iQuickEdit)
+            lup.EditValue = 7
+            MouseClick(btnEdit, btnEdit.Width \ 2, btnEdit.Height \ 2)
+            MouseClick(btnInsert, btnInsert.Width \ 2, btnInsert.Height \ 2)
+            Assert.Equal(1, iQuickEdit)
+            Assert.Equal(1, iQuickAdd)
+        End Using
     End Sub
 
 End Class

@@ -8,23 +8,24 @@ Imports Phoenix
 ''' </summary>
 Public Class PatientCodesAndClinicalTests
 
-    ''' <summary>Answers the next message box with sButton; the function returned gives its title.</summary>
-    Private Function AnswerMessageBox(sButton As String) As Func(Of String)
-        Dim sText As String = Nothing
-        Dim tmr As New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms
-                                     Dim btn As Button = frm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
-                                     If btn IsNot Nothing Then
-                                         tmr.Dispose()
-                                         sText = frm.Text
-                                         btn.PerformClick()
-                                         Return
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return Function() sText
+    ''' <summary>Runs act, answering each message box it raises with sButton; returns their titles.</summary>
+    Private Function AnswerMessageBoxes(sButton As String, act As Action) As List(Of String)
+        Dim lstTitles As New List(Of String)
+        Using tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     For Each frm As Form In Application.OpenForms
+                                         Dim btn As Button = frm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
+                                         If btn IsNot Nothing Then
+                                             lstTitles.Add(frm.Text) : Console.WriteLine("DBGMSG " & String.Join(";", frm.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.Name & "=" & CStr(f.GetValue(frm)))))
+                                             btn.PerformClick()
+                                             Return
+                                         End If
+                                     Next
+                                 End Sub
+            tmr.Start()
+            act()
+        End Using
+        Return lstTitles
     End Function
 
     ''' <summary>Clicks the item with the main window shown (its start timer held), so MDI children load.</summary>
@@ -108,9 +109,7 @@ Public Class PatientCodesAndClinicalTests
             frm.cmdNew.PerformClick()
             frm.txtQCode.Text = "WSOFF"
             frm.txtDescription.Text = "Again"
-            Dim fnText As Func(Of String) = AnswerMessageBox("OK")
-            frm.cmdSave.PerformClick()
-            Assert.Equal("Quick-Code must be Unique", fnText())
+            Assert.Equal({"Quick-Code must be Unique"}, AnswerMessageBoxes("OK", AddressOf frm.cmdSave.PerformClick))
             Assert.True(frm.cmdSave.Enabled)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM WORK_STATUS WHERE QCODE='WSOFF'")))
             frm.cmdSave.Enabled = False
@@ -171,16 +170,13 @@ Public Class PatientCodesAndClinicalTests
 
             frm.cmdNew.PerformClick()
             frm.txtQCode.Text = "COPAY"
-            Dim fnText As Func(Of String) = AnswerMessageBox("OK")
-            frm.cmdSave.PerformClick()
-            Assert.Equal("Quick-Code must be Unique", fnText())
+            Assert.Equal({"Quick-Code must be Unique"}, AnswerMessageBoxes("OK", AddressOf frm.cmdSave.PerformClick))
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
 
             frm.cmdSave.Enabled = False
             frm.cmdLast.PerformClick()
             Assert.Equal("COPAY", frm.txtQCode.Text)
-            AnswerMessageBox("Yes")
-            frm.cmdDelete.PerformClick()
+            Assert.Equal({"Confirm Delete"}, AnswerMessageBoxes("Yes", AddressOf frm.cmdDelete.PerformClick))
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
         Finally
             frm.Close()
@@ -232,10 +228,8 @@ Public Class PatientCodesAndClinicalTests
             frm.txtNewPatientSubscriberID.Text = "SUB123"
             frm.dtpNewPatientDOB.EditValue = #7/9/1976#
             frm.cboNewPatientGender.SelectedIndex = 0
-            Dim fnText As Func(Of String) = AnswerMessageBox("OK")
             Assert.True(frm.cmdNewPatientCheckNow.Enabled)
-            frm.cmdNewPatientCheckNow.PerformClick()
-            Assert.Equal("Unable to run Real Time Eligibility", fnText())
+            Assert.Equal({"Unable to run Real Time Eligibility"}, AnswerMessageBoxes("OK", AddressOf frm.cmdNewPatientCheckNow.PerformClick))
             Assert.Contains("NM1*IL*1*SMITH*JOHN", frm.txt270.Text)
             Assert.Contains("SUB123", frm.txt270.Text)
         Finally

@@ -27,8 +27,11 @@ namespace DevExpress.XtraEditors.Repository
             AppearanceFocused = new AppearanceObject();
             AppearanceDisabled = new AppearanceObject();
         }
-        public virtual void BeginInit() { }
-        public virtual void EndInit() { OnPropertiesChanged(); }
+        int initCount;
+        /// <summary>True between BeginInit and EndInit (the designer's set-up): editors raise no EditValueChanged then.</summary>
+        [Browsable(false)] public bool IsLoading => initCount > 0;
+        public virtual void BeginInit() { initCount++; }
+        public virtual void EndInit() { if (initCount > 0) initCount--; OnPropertiesChanged(); }
         public string Name { get; set; }
         public bool AutoHeight { get; set; } = true;
         public bool AllowFocused { get; set; } = true;

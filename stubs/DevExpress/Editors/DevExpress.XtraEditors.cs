@@ -95,7 +95,7 @@ namespace DevExpress.XtraEditors
             }
             editValue = value;
             if (rewrite) UpdateDisplay();
-            OnEditValueChanged(EventArgs.Empty);
+            if (!properties.IsLoading) OnEditValueChanged(EventArgs.Empty);
             return true;
         }
         protected virtual void OnEditValueChanging(ChangingEventArgs e)
