@@ -138,7 +138,7 @@ CREATE TABLE [dbo].[AUDIT_TRAIL](
 	[ACTION] [nvarchar](255) NULL,
 	[CPU_NAME] [nvarchar](255) NULL,
 	[DESCRIPTION] [nvarchar](max) NULL,
-	[LOCATION] [int] NULL,
+	[LOCATION] [nvarchar](255) NULL,
 	[NOTE] [nvarchar](max) NULL,
 	[RECORD_ID] [nvarchar](255) NULL,
 	[TABLE_NAME] [nvarchar](255) NULL,

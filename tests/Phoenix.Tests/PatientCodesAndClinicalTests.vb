@@ -7,6 +7,14 @@ Imports Phoenix
 ''' on no page, each started from its main-window item on the test practice (TestDatabase).
 ''' </summary>
 Public Class PatientCodesAndClinicalTests
+    Implements IDisposable
+
+    ' The rights a test sets are put back after it, so other tests see the ones they started with.
+    Private ReadOnly dicRightsBefore As Dictionary(Of String, Integer) = dicUserSecurity
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        dicUserSecurity = dicRightsBefore
+    End Sub
 
     ''' <summary>Runs act, answering each message box it raises with sButton; returns their titles.</summary>
     Private Function AnswerMessageBoxes(sButton As String, act As Action) As List(Of String)
@@ -16,7 +24,7 @@ Public Class PatientCodesAndClinicalTests
                                      For Each frm As Form In Application.OpenForms
                                          Dim btn As Button = frm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
                                          If btn IsNot Nothing Then
-                                             lstTitles.Add(frm.Text) : Console.WriteLine("DBGMSG " & String.Join(";", frm.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.Name & "=" & CStr(f.GetValue(frm)))))
+                                             lstTitles.Add(frm.Text)
                                              btn.PerformClick()
                                              Return
                                          End If
@@ -112,7 +120,6 @@ Public Class PatientCodesAndClinicalTests
             Assert.Equal({"Quick-Code must be Unique"}, AnswerMessageBoxes("OK", AddressOf frm.cmdSave.PerformClick))
             Assert.True(frm.cmdSave.Enabled)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM WORK_STATUS WHERE QCODE='WSOFF'")))
-            frm.cmdSave.Enabled = False
         Finally
             frm.Close()
         End Try
@@ -132,7 +139,6 @@ Public Class PatientCodesAndClinicalTests
             Assert.False(frmW.cmdDelete.Enabled)
             frmW.txtDescription.Text = "Edited"
             Assert.True(frmW.cmdSave.Enabled)
-            frmW.cmdSave.Enabled = False
         Finally
             frmW.Close()
         End Try
@@ -173,8 +179,7 @@ Public Class PatientCodesAndClinicalTests
             Assert.Equal({"Quick-Code must be Unique"}, AnswerMessageBoxes("OK", AddressOf frm.cmdSave.PerformClick))
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
 
-            frm.cmdSave.Enabled = False
-            frm.cmdLast.PerformClick()
+            Assert.Equal({"Save changes?"}, AnswerMessageBoxes("No", AddressOf frm.cmdLast.PerformClick))
             Assert.Equal("COPAY", frm.txtQCode.Text)
             Assert.Equal({"Confirm Delete"}, AnswerMessageBoxes("Yes", AddressOf frm.cmdDelete.PerformClick))
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
@@ -262,6 +267,38 @@ Public Class PatientCodesAndClinicalTests
         Assert.Equal("AKNEE", frmS.txtQCode.Text)
         Assert.Equal("Knee arthroscopy", frmS.txtDescription.Text)
         frmS.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The items placed on no page still open their forms: the modeless ones are returned by the
+    ''' click; the modal ones (and Test Chart's message) are seen open and closed.
+    ''' </summary>
+    <Fact>
+    Public Sub ItemsOnNoPageOpenTheirForms()
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        Dim lstOpened As New List(Of String)
+        For Each oItem As DevExpress.XtraBars.BarItem In {frmMain.cmdLocations, frmMain.cmdWarningCodes, frmMain.BarButtonItem13, frmMain.mnuPracticeInfo, frmMain.mnuUsers, frmMain.mnuUserSecurityTemplates, frmMain.mnuUserPreferences, frmMain.mnuNewPractice}
+            Dim frm As Form = Click(oItem)
+            lstOpened.Add(frm.GetType().Name)
+            frm.Close()
+        Next
+        Assert.Equal({"frmAddresses", "frmWarnings", "frmLargeERAParser", "frmPractice", "frmUsers", "frmUserSecurityTemplates", "frmUserPreferences", "frmNewPractice"}, lstOpened)
+
+        Dim lstModal As New List(Of String)
+        Using tmr As New Timer With {.Interval = 200}
+            AddHandler tmr.Tick, Sub()
+                                     Dim frmTop As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                                     If frmTop IsNot Nothing Then
+                                         lstModal.Add(frmTop.GetType().Name)
+                                         frmTop.Close()
+                                     End If
+                                 End Sub
+            tmr.Start()
+            For Each oItem As DevExpress.XtraBars.BarItem In {frmMain.mnuPreferences, frmMain.mnuDatabase, frmMain.cmdTestChart}
+                Click(oItem)
+            Next
+        End Using
+        Assert.Equal({"frmPreferences", "frmDatabaseOptions", "MessageBoxForm"}, lstModal)
     End Sub
 
 End Class
