@@ -96,7 +96,7 @@ Public Module TestDatabase
 
     ''' <summary>The folder that holds Phoenix.sln, found upward from the test assembly.</summary>
     Public Function RepositoryFolder() As String
-        Dim sFolder As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim sFolder As String = IO.Path.GetDirectoryName(GetType(TestDatabase).Assembly.Location)
         Do Until IO.File.Exists(IO.Path.Combine(sFolder, "Phoenix.sln"))
             sFolder = IO.Path.GetDirectoryName(sFolder.TrimEnd(IO.Path.DirectorySeparatorChar))
         Loop

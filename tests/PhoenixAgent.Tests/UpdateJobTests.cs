@@ -37,7 +37,7 @@ namespace PhoenixAgent.Tests
             string sInstallLog = Path.Combine(sUpdateFolder, "install_log.txt");
             Directory.CreateDirectory(sUpdateFolder);
             // The stand-in installer (stubs/PhoenixSetup) writes its log to the /LOG= path and exits 0.
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PhoenixSetup.exe"), sSetupFile);
+            File.Copy(Path.Combine(Path.GetDirectoryName(typeof(UpdateJobTests).Assembly.Location), "PhoenixSetup.exe"), sSetupFile);
             File.WriteAllText(sStatusFile, "STATE=PENDING" + Environment.NewLine);
             try
             {
