@@ -5,8 +5,8 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all LANG=${LANG:-en_US.UTF-8}
 dotnet build Phoenix.sln -c Debug -v q -nologo || { echo "0 passed, 1 failed"; exit 1; }
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
-# The forms need a display: without one, each runner gets its own Xvfb.
-[ -z "$DISPLAY" ] && command -v xvfb-run >/dev/null && XVFB="xvfb-run -a -s '-screen 0 1280x1024x24'"
+# The forms need a display: each runner gets its own Xvfb.
+command -v xvfb-run >/dev/null && XVFB="xvfb-run -a -s '-screen 0 1280x1024x24'"
 iPassed=0; iFailed=0; iRc=0
 for sDll in tests/*/bin/Debug/net48/*.Tests.dll; do
   sOut=$( (cd "$(dirname "$sDll")" && eval ${XVFB:-} mono "$RUNNER" "$(basename "$sDll")" -noshadow -parallel none -appdomains denied) 2>&1 ) || iRc=1

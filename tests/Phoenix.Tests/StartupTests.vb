@@ -48,7 +48,8 @@ Public Class StartupTests
     Public Sub Dispose() Implements IDisposable.Dispose
         If cnLocal IsNot cnKeep AndAlso cnLocal IsNot Nothing Then cnLocal.Dispose()
         cnLocal = cnKeep
-        gloLocalDataFolder = sDataFolderKeep
+        ' Kept only when there was one: a main window loaded by the test has set the program's own.
+        If sDataFolderKeep IsNot Nothing Then gloLocalDataFolder = sDataFolderKeep
         gloCurrentUser = New modUserSession.clsUserSession()
         oServer.Kill()
         oServer.WaitForExit()
