@@ -282,7 +282,8 @@ Partial Public Class frmPatient
     End Sub
 
     Private Sub flxWarnings_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles flxWarnings.CellValueChanged
-        If blnLoading = False And e.RowIndex > -1 Then
+        ' The change flag's own cell is skipped: writing it raises this event again, without end on Mono.
+        If blnLoading = False And e.RowIndex > -1 And e.ColumnIndex <> colWarningChanged.Index Then
             flxWarnings.Rows(e.RowIndex).Cells(colWarningChanged.Index).Value = "Y"
             ' Only a non-blank code that differs from the code loaded with the row triggers a
             ' lookup, so re-entering the original code keeps its stored expiry and UID.

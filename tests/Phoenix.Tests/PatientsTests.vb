@@ -32,10 +32,19 @@ Public Class PatientsTests
     Private Shared Function OpenPatients() As frmPatient
         TestDatabase.OpenPractice()
         WaitFor(Function() g_tblDxCodes IsNot Nothing)
-        Dim frm As frmPatient = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatients)
-        WaitFor(Function() Not frm.tmrGo.Enabled)
-        Application.DoEvents()
-        Return frm
+        ' An error left to Mono's message loop ends the program (Application.Exit): caught here, it fails the test.
+        Dim lstErrors As New List(Of String)
+        Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString)
+        AddHandler Application.ThreadException, oCatch
+        Try
+            Dim frm As frmPatient = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatients)
+            WaitFor(Function() Not frm.tmrGo.Enabled)
+            Application.DoEvents()
+            Assert.Empty(lstErrors)
+            Return frm
+        Finally
+            RemoveHandler Application.ThreadException, oCatch
+        End Try
     End Function
 
     Private Shared Sub Pump()
