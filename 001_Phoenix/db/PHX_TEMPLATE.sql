@@ -2,8 +2,8 @@
 /****** Object:  Table [dbo].[ACCTTYPE]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ACCTTYPE](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[DESCRIPTION] [nvarchar](max) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
  CONSTRAINT [PK_ACCTTYPE_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -611,6 +611,7 @@ GO
 /****** Object:  Table [dbo].[DIAGNOSIS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[DIAGNOSIS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
 	[CREATED_BY] [nvarchar](255) NULL,
 	[CREATED_ON] [datetime] NULL,
 	[DESCRIPTION] [nvarchar](max) NULL,
@@ -620,7 +621,6 @@ CREATE TABLE [dbo].[DIAGNOSIS](
 	[MODIFIED_ON] [datetime] NULL,
 	[MOD_REQUIRED] [int] NULL,
 	[OFFICIAL_DESCRIPTION] [nvarchar](255) NULL,
-	[QCODE] [nvarchar](255) NULL,
 	[START_DATE] [datetime] NULL,
  CONSTRAINT [PK_DIAGNOSIS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
@@ -674,9 +674,9 @@ GO
 /****** Object:  Table [dbo].[EDI_HEADER]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[EDI_HEADER](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
 	[CX_NAME] [nvarchar](255) NULL,
 	[PAYER_ID_SOURCE] [nvarchar](255) NULL,
-	[QCODE] [nvarchar](255) NULL,
  CONSTRAINT [PK_EDI_HEADER_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -1077,8 +1077,8 @@ GO
 /****** Object:  Table [dbo].[FEE_HEADER]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[FEE_HEADER](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[NAME] [nvarchar](255) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[NAME] [nvarchar](255) NULL,
  CONSTRAINT [PK_FEE_HEADER_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -1112,6 +1112,7 @@ GO
 /****** Object:  Table [dbo].[GUARANTOR]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[GUARANTOR](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
 	[ADDRESS1] [nvarchar](255) NULL,
 	[ADDRESS2] [nvarchar](255) NULL,
 	[CITY] [nvarchar](255) NULL,
@@ -1131,7 +1132,6 @@ CREATE TABLE [dbo].[GUARANTOR](
 	[LNAME] [nvarchar](255) NULL,
 	[MIDDLE] [nvarchar](255) NULL,
 	[NICKNAME] [nvarchar](255) NULL,
-	[QCODE] [nvarchar](255) NULL,
 	[SSN] [nvarchar](255) NULL,
 	[STATE] [nvarchar](255) NULL,
 	[SUFFIX] [nvarchar](255) NULL,
@@ -1168,6 +1168,7 @@ GO
 /****** Object:  Table [dbo].[INSURANCE]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[INSURANCE](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
 	[ADDRESS] [nvarchar](255) NULL,
 	[ADDRESS2] [nvarchar](255) NULL,
 	[APPEAL_DAYS] [int] NULL,
@@ -1191,7 +1192,6 @@ CREATE TABLE [dbo].[INSURANCE](
 	[NAME] [nvarchar](255) NULL,
 	[PHONE] [nvarchar](255) NULL,
 	[PRIMARY_CASES] [int] NULL,
-	[QCODE] [nvarchar](255) NULL,
 	[REALTIME_PAYER_ID] [nvarchar](255) NULL,
 	[RT_EDI] [int] NULL,
 	[SECONDARY_CASES] [int] NULL,
@@ -1228,6 +1228,7 @@ GO
 /****** Object:  Table [dbo].[PATIENT]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[PATIENT](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
 	[ADDRESS] [nvarchar](255) NULL,
 	[ADDRESS2] [nvarchar](255) NULL,
 	[ALTERNATE_PHONE1] [nvarchar](255) NULL,
@@ -1262,7 +1263,6 @@ CREATE TABLE [dbo].[PATIENT](
 	[NICKNAME] [nvarchar](255) NULL,
 	[PATIENT_BALANCE] [money] NULL,
 	[PRIMARY_BALANCE] [money] NULL,
-	[QCODE] [nvarchar](255) NULL,
 	[RACE] [nvarchar](255) NULL,
 	[SALUTATION] [nvarchar](255) NULL,
 	[SECONDARY_BALANCE] [money] NULL,
@@ -1552,8 +1552,8 @@ GO
 /****** Object:  Table [dbo].[PKDOSAGE]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[PKDOSAGE](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[DESCRIPTION] [nvarchar](max) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
  CONSTRAINT [PK_PKDOSAGE_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -1561,8 +1561,8 @@ GO
 /****** Object:  Table [dbo].[PKMEDS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[PKMEDS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[DESCRIPTION] [nvarchar](max) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
  CONSTRAINT [PK_PKMEDS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
 GO
@@ -2139,8 +2139,8 @@ GO
 /****** Object:  Table [dbo].[USER_SECURITY_TEMPLATES]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[USER_SECURITY_TEMPLATES](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[DESCRIPTION] [nvarchar](max) NULL,
 	[QCODE] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
 	[SECURITY_TOKEN] [nvarchar](max) NULL,
 	[TOKEN_SIGNATURE] [nvarchar](255) NULL,
  CONSTRAINT [PK_USER_SECURITY_TEMPLATES_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)

@@ -131,7 +131,7 @@ Public Class ReportsAndHelpTests
     Public Sub AboutAndRegistrationOpen()
         ShowMain()
         Using frm As frmAbout = MainWindow.ClickItem(Main.mnuAbout)
-            Assert.Contains("Version " & GetType(frmAbout).Assembly.GetName().Version.ToString, frm.lblInfo.Text)
+            Assert.Contains("Version " & Global.Phoenix.My.MyProject.Application.Info.Version.ToString, frm.lblInfo.Text)
         End Using
         Using frm As frmRegistrationInfo = MainWindow.ClickItem(Main.cmdRegistrationInfo)
             Assert.Same(Main, frm.MdiParent)

@@ -73,6 +73,8 @@ namespace PhoenixUpdateWatcher.Tests
                 }
                 Thread.Sleep(20);
             }
+            // A little more pumping, so the boxes closed above are gone from the screen too.
+            for (int i = 0; i < 25; i++) { Application.DoEvents(); Thread.Sleep(20); }
             tmrBoxes.Dispose();
             Assert.True(frm.IsDisposed, "the window is still open");
         }
