@@ -9,7 +9,7 @@ RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 command -v xvfb-run >/dev/null && XVFB="xvfb-run -a -s '-screen 0 1280x1024x24'"
 iPassed=0; iFailed=0; iRc=0
 for sDll in tests/*/bin/Debug/net48/*.Tests.dll; do
-  sOut=$( (cd "$(dirname "$sDll")" && eval ${XVFB:-} mono "$RUNNER" "$(basename "$sDll")" -noshadow -parallel none -appdomains denied) 2>&1 ) || iRc=1
+  sOut=$( (cd "$(dirname "$sDll")" && eval timeout 1500 ${XVFB:-} mono "$RUNNER" "$(basename "$sDll")" -noshadow -parallel none -appdomains denied) 2>&1 ) || iRc=1
   echo "$sOut"
   sLine=$(echo "$sOut" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -1)
   [ -z "$sLine" ] && { iRc=1; iFailed=$((iFailed+1)); continue; }

@@ -51,6 +51,7 @@ Public Class StartupTests
         ' Kept only when there was one: a main window loaded by the test has set the program's own.
         If sDataFolderKeep IsNot Nothing Then gloLocalDataFolder = sDataFolderKeep
         gloCurrentUser = New modUserSession.clsUserSession()
+        TestDatabase.Forget()
         oServer.Kill()
         oServer.WaitForExit()
         Process.Start("/usr/lib/postgresql/15/bin/dropdb", "-h 127.0.0.1 -U postgres --force " & sDbName).WaitForExit()

@@ -84,6 +84,11 @@ Public Module TestDatabase
         Global.Phoenix.My.MyProject.Forms.frmMain2.ApplySecurity()
     End Sub
 
+    ''' <summary>Makes the next OpenPractice start over, after a test that logged out or closed the practice.</summary>
+    Public Sub Forget()
+        sPracticeDbName = ""
+    End Sub
+
     Public Function ServerAnswers(iPort As Integer) As Boolean
         Try
             Using oClient As New Net.Sockets.TcpClient("127.0.0.1", iPort)
