@@ -281,7 +281,7 @@ namespace DevExpress.XtraEditors
         protected virtual void OnBoxLeave()
         {
             CommitText();
-            BeginInvoke((Action)UpdateDisplay);
+            if (IsHandleCreated && !IsDisposed) BeginInvoke((Action)UpdateDisplay);
         }
         /// <summary>Reads a masked text into EditValue (on leaving the box or Enter).</summary>
         void CommitText()
