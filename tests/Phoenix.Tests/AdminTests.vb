@@ -71,8 +71,8 @@ Public Class AdminTests
         frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
         frm.tabsBackup.SelectedIndex = 1
         ' The folder as the server sees it (the stand-in's C:\x is /x), and as this machine sees it.
-        frm.txtFullPath.Text = "C:\var\tmp\phx-backup"
-        frm.txtRemoteDir.Text = "/var/tmp/phx-backup"
+        frm.txtFullPath.Text = "C:\tmp"
+        frm.txtRemoteDir.Text = "/tmp"
     End Sub
 
     ''' <summary>
@@ -198,6 +198,8 @@ Public Class AdminTests
             Assert.False(frm.tmrGo.Enabled)
             Assert.Empty(lstMsgs)
         Finally
+            ' Mono's grid may start an edit in the users grid as it appears, which turns Save on.
+            frm.cmdSave.Enabled = False
             frm.Close()
             tmrAnswer.Dispose()
         End Try
