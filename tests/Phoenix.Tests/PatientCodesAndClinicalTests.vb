@@ -93,6 +93,8 @@ Public Class PatientCodesAndClinicalTests
     <Fact>
     Public Sub WorkStatusSavesCodesAndRefusesDuplicate()
         SetRights("frmWorkStatus:Add:Edit:Delete")
+        ' Only this test's codes, whichever tests ran before on the shared practice.
+        Scalar("DELETE FROM WORK_STATUS")
         Dim frm As frmWorkStatus = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdWorkStatus)
         Try
             frm.txtQCode.Text = "WSOFF"
