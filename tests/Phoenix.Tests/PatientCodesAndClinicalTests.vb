@@ -282,6 +282,11 @@ Public Class PatientCodesAndClinicalTests
         For Each oItem As DevExpress.XtraBars.BarItem In {frmMain.cmdLocations, frmMain.cmdWarningCodes, frmMain.BarButtonItem13, frmMain.mnuPracticeInfo, frmMain.mnuUsers, frmMain.mnuUserSecurityTemplates, frmMain.mnuUserPreferences, frmMain.mnuNewPractice}
             Dim frm As Form = Click(oItem)
             lstOpened.Add(frm.GetType().Name)
+            ' Mono's grids may start an edit as a form appears, which turns its Save on: closed unsaved.
+            Try
+                CObj(frm).cmdSave.Enabled = False
+            Catch ex As MissingMemberException
+            End Try
             frm.Close()
         Next
         Assert.Equal({"frmAddresses", "frmWarnings", "frmLargeERAParser", "frmPractice", "frmUsers", "frmUserSecurityTemplates", "frmUserPreferences", "frmNewPractice"}, lstOpened)
