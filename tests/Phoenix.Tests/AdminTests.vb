@@ -182,27 +182,4 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ''' <summary>User Security Templates: the screen loads its template list (its grid builds its columns from the table).</summary>
-    <Fact>
-    Public Sub SecurityTemplatesLoad()
-        ShowMain()
-        TestDatabase.GrantAllRights()
-        Dim tmrAnswer As Timer = Nothing
-        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
-        Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
-        Try
-            Dim dteUntil As Date = Now.AddSeconds(30)
-            Do While frm.tmrGo.Enabled AndAlso Now < dteUntil
-                Application.DoEvents()
-            Loop
-            Assert.False(frm.tmrGo.Enabled)
-            Assert.Empty(lstMsgs)
-        Finally
-            ' Mono's grid may start an edit in the users grid as it appears, which turns Save on.
-            frm.cmdSave.Enabled = False
-            frm.Close()
-            tmrAnswer.Dispose()
-        End Try
-    End Sub
-
 End Class

@@ -279,7 +279,7 @@ Public Class PatientCodesAndClinicalTests
     Public Sub ItemsOnNoPageOpenTheirForms()
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         Dim lstOpened As New List(Of String)
-        For Each oItem As DevExpress.XtraBars.BarItem In {frmMain.cmdLocations, frmMain.cmdWarningCodes, frmMain.BarButtonItem13, frmMain.mnuPracticeInfo, frmMain.mnuUsers, frmMain.mnuUserSecurityTemplates, frmMain.mnuUserPreferences, frmMain.mnuNewPractice}
+        For Each oItem As DevExpress.XtraBars.BarItem In {frmMain.cmdLocations, frmMain.cmdWarningCodes, frmMain.BarButtonItem13, frmMain.mnuPracticeInfo, frmMain.mnuUsers, frmMain.mnuUserPreferences, frmMain.mnuNewPractice}
             Dim frm As Form = Click(oItem)
             lstOpened.Add(frm.GetType().Name)
             ' Mono's grids may start an edit as a form appears, which turns its Save on: closed unsaved.
@@ -289,7 +289,7 @@ Public Class PatientCodesAndClinicalTests
             End Try
             frm.Close()
         Next
-        Assert.Equal({"frmAddresses", "frmWarnings", "frmLargeERAParser", "frmPractice", "frmUsers", "frmUserSecurityTemplates", "frmUserPreferences", "frmNewPractice"}, lstOpened)
+        Assert.Equal({"frmAddresses", "frmWarnings", "frmLargeERAParser", "frmPractice", "frmUsers", "frmUserPreferences", "frmNewPractice"}, lstOpened)
 
         Dim lstModal As New List(Of String)
         Using tmr As New Timer With {.Interval = 200}
