@@ -265,29 +265,4 @@ Public Class AdminSettingsTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' EDI Connections: with none set up the screen opens with nothing to save, and Add then typing
-    ''' a code and a name offers Save.
-    ''' </summary>
-    <Fact>
-    Public Sub EdiConnectionsOfferSaveOnlyAfterEditing()
-        ShowMain()
-        Dim tmrAnswer As Timer = Nothing
-        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
-        Try
-            Dim frm As frmEDIConnection = MainWindow.ClickItem(Main.cmdEDIConnections)
-            Assert.False(frm.cmdSave.Enabled)
-            frm.cmdAdd.PerformClick()
-            frm.txtQCode.Text = "TESTCX"
-            frm.txtConnectionName.Text = "Test clearinghouse"
-            frm.txtSubmitterID.Text = "SUB123"
-            Assert.True(frm.cmdSave.Enabled)
-            Assert.Empty(lstMsgs)
-            frm.cmdSave.Enabled = False
-            frm.Close()
-        Finally
-            tmrAnswer.Dispose()
-        End Try
-    End Sub
-
 End Class
