@@ -1,6 +1,7 @@
 #!/bin/bash
 # Builds the solution and runs every test project under Mono with xunit.runner.console.
-# Last line: "N passed, N failed" (the runners' counts); exits non-zero on a build error or a failed test.
+# Last line: "N passed, N failed" (the runners' counts); exits non-zero on a build error, a failed test or
+# a runner that ends without its summary (a crash or a hang stopped by the timeout).
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all LANG=${LANG:-en_US.UTF-8}
 dotnet build Phoenix.sln -c Debug -v q -nologo || { echo "0 passed, 1 failed"; exit 1; }
@@ -9,7 +10,7 @@ RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 command -v xvfb-run >/dev/null && XVFB="xvfb-run -a -s '-screen 0 1280x1024x24'"
 iPassed=0; iFailed=0; iRc=0
 for sDll in tests/*/bin/Debug/net48/*.Tests.dll; do
-  sOut=$( (cd "$(dirname "$sDll")" && eval timeout 1500 ${XVFB:-} mono "$RUNNER" "$(basename "$sDll")" -noshadow -parallel none -appdomains denied) 2>&1 ) || iRc=1
+  sOut=$( (cd "$(dirname "$sDll")" && eval timeout 1500 ${XVFB:-} mono "$RUNNER" "$(basename "$sDll")" -noshadow -parallel none -appdomains denied) 2>&1 )
   echo "$sOut"
   sLine=$(echo "$sOut" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -1)
   [ -z "$sLine" ] && { iRc=1; iFailed=$((iFailed+1)); continue; }
