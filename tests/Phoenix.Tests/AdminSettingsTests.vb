@@ -23,21 +23,6 @@ Public Class AdminSettingsTests
         Main.Bounds = New Drawing.Rectangle(0, 0, 1280, 1000)
     End Sub
 
-    ''' <summary>Answers every message box with its first button until tmr is disposed; the list collects their texts.</summary>
-    Private Function AnswerMessageBoxes(ByRef tmr As Timer) As List(Of String)
-        Dim lstTexts As New List(Of String)
-        tmr = New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     If frm.GetType.Name <> "MessageBoxForm" Then Continue For
-                                     lstTexts.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
-                                     frm.Controls.OfType(Of Button).First().PerformClick()
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return lstTexts
-    End Function
-
     ''' <summary>Clicks the item of a job that opens a modal form and runs body on that form while it is up.</summary>
     Private Sub WhileModal(Of T As Form)(oItem As DevExpress.XtraBars.BarItem, body As Action(Of T))
         Dim exFailed As Exception = Nothing
@@ -65,15 +50,6 @@ Public Class AdminSettingsTests
             Threading.Thread.Sleep(10)
         Loop
     End Sub
-
-    Private Function Scalar(sSQL As String, ParamArray arrValues() As Object) As Object
-        Using cmd As New SqlCommand(sSQL, cnLocal)
-            For i As Integer = 0 To arrValues.Length - 1
-                cmd.Parameters.AddWithValue("@P" & i, arrValues(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
 
     ''' <summary>
     ''' Preferences: clicking a page in the accordion opens that group and folds the others, and a

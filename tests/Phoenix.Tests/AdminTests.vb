@@ -35,21 +35,6 @@ Public Class AdminTests
         If exFailed IsNot Nothing Then Throw New Exception(exFailed.ToString, exFailed)
     End Sub
 
-    ''' <summary>Answers every message box with its first button until the returned list's timer is stopped; the list collects their texts.</summary>
-    Private Function AnswerMessageBoxes(ByRef tmr As Timer) As List(Of String)
-        Dim lstTexts As New List(Of String)
-        tmr = New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     If frm.GetType.Name <> "MessageBoxForm" Then Continue For
-                                     lstTexts.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
-                                     frm.Controls.OfType(Of Button).First().PerformClick()
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return lstTexts
-    End Function
-
     Private Function Scalar(sSQL As String) As Object
         Using cmd As New SqlCommand(sSQL, cnLocal)
             Return cmd.ExecuteScalar()

@@ -21,15 +21,6 @@ Public Class DesignerAndFtpTests
         Next
     End Sub
 
-    Private Function Scalar(sSQL As String, ParamArray oValues() As Object) As Object
-        Using cmd As New SqlCommand(sSQL, cnLocal)
-            For i As Integer = 0 To oValues.Length - 1
-                cmd.Parameters.AddWithValue("@P" & i, oValues(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>
     ''' The Report Designer lists the XML reports on its home tab; Load opens the focused one in a
     ''' design tab showing its rows, with its options form, and Save writes the layout back to

@@ -29,25 +29,16 @@ Public Class ReportsAndHelpTests
         Next
     End Sub
 
-    Private Function Execute(sSQL As String, ParamArray oValues() As Object) As Object
-        Using cmd As New SqlCommand(sSQL, cnLocal)
-            For i As Integer = 0 To oValues.Length - 1
-                cmd.Parameters.AddWithValue("@P" & i, oValues(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>Two work statuses, RHFT and RHPT, for the reports to list.</summary>
     Private Sub AddWorkStatuses()
         For Each sCode As String In {"RHFT", "RHPT"}
-            Execute("IF NOT EXISTS (SELECT 1 FROM WORK_STATUS WHERE QCODE = @P0) INSERT INTO WORK_STATUS (QCODE, DESCRIPTION) VALUES (@P0, @P0)", sCode)
+            Scalar("IF NOT EXISTS (SELECT 1 FROM WORK_STATUS WHERE QCODE = @P0) INSERT INTO WORK_STATUS (QCODE, DESCRIPTION) VALUES (@P0, @P0)", sCode)
         Next
     End Sub
 
     ''' <summary>A report on the Reports page listing the RH work statuses; returns its UID.</summary>
     Private Function AddReport(sName As String, iCore As Integer, iFavorite As Integer) As Integer
-        Return CInt(Execute("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, CORE, FAVORITE, SQL) VALUES (@P0, 'REPORT', 'Reports', @P1, @P2, 'SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE ''RH%'' ORDER BY QCODE'); SELECT SCOPE_IDENTITY()", sName, iCore, iFavorite))
+        Return CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, CORE, FAVORITE, SQL) VALUES (@P0, 'REPORT', 'Reports', @P1, @P2, 'SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE ''RH%'' ORDER BY QCODE'); SELECT SCOPE_IDENTITY()", sName, iCore, iFavorite))
     End Function
 
     Private Function ReportRows(frm As frmPrintReports) As List(Of String)
@@ -109,7 +100,7 @@ Public Class ReportsAndHelpTests
         ShowMain()
         AddWorkStatuses()
         Dim iUID As Integer = AddReport("RH Range", 0, 0)
-        Execute("INSERT INTO REPORT_RANGES (REPORT_UID, RANGE_ORDER, RANGE_TYPE, RANGE_LABEL, RANGE_FIELD, ALLOW_EXCLUDE, MULTI_SELECT, IS_REQUIRED) VALUES (@P0, 0, 0, 'Code', 'QCODE', 1, 3, 0)", iUID)
+        Scalar("INSERT INTO REPORT_RANGES (REPORT_UID, RANGE_ORDER, RANGE_TYPE, RANGE_LABEL, RANGE_FIELD, ALLOW_EXCLUDE, MULTI_SELECT, IS_REQUIRED) VALUES (@P0, 0, 0, 'Code', 'QCODE', 1, 3, 0)", iUID)
 
         Using frm As frmPrintReports = MainWindow.ClickItem(Main.cmdPrintReports)
             frm.barlupReport.EditValue = iUID

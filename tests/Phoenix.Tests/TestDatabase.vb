@@ -108,4 +108,29 @@ Public Module TestDatabase
         Return sFolder
     End Function
 
+    ''' <summary>Runs SQL on the test connection with @P0, @P1... bound to the values, and returns the first value.</summary>
+    Public Function Scalar(sSQL As String, ParamArray aValues() As Object) As Object
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            For i As Integer = 0 To aValues.Length - 1
+                cmd.Parameters.AddWithValue("@P" & i, aValues(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Answers every message box with its first button until tmr is disposed; the list collects their texts.</summary>
+    Public Function AnswerMessageBoxes(ByRef tmr As Timer) As List(Of String)
+        Dim lstTexts As New List(Of String)
+        tmr = New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If frm.GetType.Name <> "MessageBoxForm" Then Continue For
+                                     lstTexts.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
+                                     frm.Controls.OfType(Of Button).First().PerformClick()
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return lstTexts
+    End Function
+
 End Module
