@@ -114,6 +114,7 @@ Public Class frmLogin
                                 gloCurrentUser.IsAuthenticated = True
                                 gloCurrentUser.UserCode = userRow("QCODE").ToString()
                                 gloCurrentUser.FullName = userRow("FULL_NAME").ToString()
+                                gloCurrentUserImportPath = userRow("DEFAULT_IMPORT_PATH").ToString()
 
                                 If blnUseWindowsLogin Then gloCurrentUser.WindowsUserCode = Environment.UserName
 

@@ -6,7 +6,8 @@ Imports System.IO
 Public Class frmPDFViewer
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lnkFile As New LinkLabel With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
+    ' Left-aligned: Mono's LinkLabel draws no text when it is centred.
+    Friend WithEvents lnkFile As New LinkLabel With {.Dock = DockStyle.Fill, .Padding = New Padding(20), .TextAlign = ContentAlignment.TopLeft}
     Private sFile As String = ""
 
     Public Sub New()

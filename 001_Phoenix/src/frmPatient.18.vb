@@ -8,7 +8,7 @@ Partial Public Class frmPatient
     '''''''''''''''''''
     'Documents Methods
     '''''''''''''''''''
-    Private Sub lcgDocs_CustomButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs)
+    Private Sub lcgDocs_CustomButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles lcgDocs.CustomButtonClick
 
         If e.Button Is lcgDocs.CustomHeaderButtons.Item(0) Then
             'ADD DOcument

@@ -14,7 +14,7 @@ Partial Public Class frmPatient
 ''' Header buttons are told apart by position: 0 is Add, 1 is Edit and 2 is Delete. Reordering the
 ''' header buttons changes which action runs.
 ''' </summary>
-Private Sub lcgPatientNotes_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs)
+Private Sub lcgPatientNotes_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles lcgPatientNotes.CustomButtonClick
 
   If e.Button Is lcgPatientNotes.CustomHeaderButtons(0) Then
     'Add

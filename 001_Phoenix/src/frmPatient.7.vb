@@ -526,6 +526,9 @@ Partial Public Class frmPatient
                 If tblPatient.Rows.Count > 0 Then
                     iCurrentRow = 0
                     FillFields()
+                Else
+                    ' No patient to show: the fields (and the case combos) start cleared, as FillFields starts them.
+                    ClearFields("ALL")
                 End If
             End If
 
