@@ -527,8 +527,9 @@ Partial Public Class frmPatient
                     iCurrentRow = 0
                     FillFields()
                 Else
-                    ' No patient to show: the fields (and the case combos) start cleared, as FillFields starts them.
+                    ' No patient to show: the fields start cleared and the case table loaded, as in quick-add mode.
                     ClearFields("ALL")
+                    LoadCases()
                 End If
             End If
 

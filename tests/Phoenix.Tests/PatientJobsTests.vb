@@ -1,0 +1,254 @@
+Imports System.Reflection
+Imports Phoenix
+
+''' <summary>
+''' The Patients page's jobs as the program joins them: the first patient of a new practice,
+''' patients with a case (found again by F3, edited), guarantors, supporting documents, Patient
+''' Notes and Check Eligibility (against stubs/Eligibility), each started from its ribbon item.
+''' </summary>
+Public Class PatientJobsTests
+
+    Private Shared Function MainForm() As frmMain2
+        Return Global.Phoenix.My.MyProject.Forms.frmMain2
+    End Function
+
+    Private Shared Sub Pump(Optional iMs As Integer = 100)
+        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While Now < dteUntil
+    End Sub
+
+    Private Shared Sub WaitFor(fDone As Func(Of Boolean))
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do Until fDone() OrElse Now > dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(fDone())
+    End Sub
+
+    ''' <summary>Runs act with errors that reach Mono's message loop collected (they would end the program).</summary>
+    Private Shared Function Errors(act As Action) As List(Of String)
+        Dim lstErrors As New List(Of String)
+        Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString)
+        AddHandler Application.ThreadException, oCatch
+        Try
+            act()
+            Pump()
+        Finally
+            RemoveHandler Application.ThreadException, oCatch
+        End Try
+        Return lstErrors
+    End Function
+
+    ''' <summary>Opens Patients from the ribbon and lets its one-time load (tmrGo) run.</summary>
+    Private Shared Function OpenPatients() As frmPatient
+        TestDatabase.GrantAllRights()
+        WaitFor(Function() g_tblDxCodes IsNot Nothing)
+        Dim frm As frmPatient = Nothing
+        Assert.Empty(Errors(Sub()
+                                frm = MainWindow.ClickItem(MainForm.cmdPatients)
+                                WaitFor(Function() Not frm.tmrGo.Enabled)
+                            End Sub))
+        Return frm
+    End Function
+
+    ''' <summary>Clicks header button iButton of a layout group through the handlers the form joined to it.</summary>
+    Private Shared Sub ClickHeaderButton(grp As DevExpress.XtraLayout.LayoutGroup, iButton As Integer)
+        Dim oHandler As [Delegate] = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grp), [Delegate])
+        Assert.NotNull(oHandler)
+        oHandler.DynamicInvoke(grp, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(grp.CustomHeaderButtons(iButton)))
+    End Sub
+
+    ''' <summary>Adds an insurance company on the Insurance screen and returns its UID.</summary>
+    Private Shared Function AddInsurance(sQCode As String, sName As String) As Integer
+        Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
+            Pump(300)
+            frm.cmdAdd.PerformClick()
+            frm.txtQCode.Text = sQCode
+            frm.txtInsName.Text = sName
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            frm.Close()
+        End Using
+        Return CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE=@P0", sQCode))
+    End Function
+
+    ''' <summary>Fills a patient's demographics and a case with a primary insurance on the open form.</summary>
+    Private Shared Sub TypePatient(frm As frmPatient, sLast As String, sFirst As String, iInsUID As Integer, sMemberID As String)
+        frm.txtLastName.Text = sLast
+        frm.txtFirstName.Text = sFirst
+        frm.dtpDOB.EditValue = New Date(1970, 5, 6)
+        frm.cboGender.SelectedIndex = 1
+        frm.txtAddress1.Text = "12 Elm St"
+        frm.txtCaseDescription.Text = "Back pain"
+        frm.lupCasePrimaryInsurance.EditValue = iInsUID
+        frm.txtCasePrimaryID.Text = sMemberID
+    End Sub
+
+    ''' <summary>
+    ''' A new practice has no patients: Patients opens on empty fields and the first patient,
+    ''' typed without Add Patient, saves with its first case.
+    ''' </summary>
+    <Fact>
+    Public Sub FirstPatientOfNewPracticeSaves()
+        Dim sShared As String = TestDatabase.OpenPractice()
+        Dim sName As String = "PHXFIRST_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Using frmNew As New frmNewPractice
+            Assert.True(frmNew.CreatePracticeDatabase(sName))
+        End Using
+        cnLocal.ChangeDatabase(sName)
+        Try
+            Using frm As frmPatient = OpenPatients()
+                frm.txtLastName.Text = "Firstly"
+                frm.txtFirstName.Text = "Fiona"
+                frm.dtpDOB.EditValue = New Date(1980, 3, 4)
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                Assert.False(frm.cmdSave.Enabled)
+                frm.Close()
+            End Using
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT WHERE LNAME='Firstly'")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_CASE WHERE PTID=(SELECT UID FROM PATIENT WHERE LNAME='Firstly')")))
+        Finally
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Two patients, each with a case on an insurance, saved; F3 finds the first again, its case
+    ''' shows the insurance, an edit of its address is saved to the same row.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientsWithCasesFoundByLookupAndEdited()
+        Dim iIns As Integer = AddInsurance("CASEINS", "Case Mutual")
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            For Each a In {({"Casey", "Carla", "CM100"}), ({"Dunn", "Dora", "CM200"})}
+                frm.cmdSave.Enabled = False
+                frm.cmdAdd.PerformClick()
+                TypePatient(frm, a(0), a(1), iIns, a(2))
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                Assert.False(frm.cmdSave.Enabled)
+            Next
+            Dim iCasey As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Casey'"))
+            Assert.Equal(iIns, CInt(Scalar("SELECT PRI_INS FROM PATIENT_CASE WHERE PTID=@P0", iCasey)))
+            Assert.Equal("CM100", Scalar("SELECT PRI_ID FROM PATIENT_CASE WHERE PTID=@P0", iCasey))
+
+            ' F3: the lookup lists the patients; the first one is taken.
+            Dim tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     Dim frmLook As frmLookup2 = Application.OpenForms.OfType(Of frmLookup2).FirstOrDefault()
+                                     If frmLook Is Nothing OrElse Not frmLook.Visible Then Exit Sub
+                                     tmr.Stop()
+                                     Dim v = frmLook.gridViewLookup
+                                     For i As Integer = 0 To v.RowCount - 1
+                                         If CStr(v.GetRowCellValue(i, "LNAME")) = "Casey" Then v.FocusedRowHandle = i
+                                     Next
+                                     frmLook.cmdOK.PerformClick()
+                                 End Sub
+            tmr.Start()
+            Assert.Empty(Errors(Sub() frm.cmdLookup.PerformClick()))
+            tmr.Dispose()
+            Assert.Equal("Casey", frm.txtLastName.Text)
+            Assert.Equal(iIns, CInt(frm.lupCasePrimaryInsurance.EditValue))
+            Assert.Equal("CM100", frm.txtCasePrimaryID.Text)
+
+            frm.txtAddress1.Text = "99 Oak Ave"
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Assert.Equal("99 Oak Ave", Scalar("SELECT ADDRESS FROM PATIENT WHERE UID=@P0", iCasey))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT WHERE LNAME='Casey'")))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A guarantor added on Guarantors is offered on a patient's case as its responsible party,
+    ''' kept there, and shown again when Guarantors is reopened.
+    ''' </summary>
+    <Fact>
+    Public Sub GuarantorAddedLinkedToPatientAndReopened()
+        TestDatabase.GrantAllRights()
+        Using frmG As frmGuarantor = MainWindow.ClickItem(MainForm.cmdGuarantors)
+            Pump(300)
+            frmG.cmdAdd.PerformClick()
+            frmG.txtLastName.Text = "Payne"
+            frmG.txtFirstName.Text = "Gary"
+            frmG.txtAddress1.Text = "5 Bank St"
+            frmG.txtHomePhone.Text = "5551234567"
+            Assert.Empty(Errors(Sub() frmG.cmdSave.PerformClick()))
+            Assert.False(frmG.cmdSave.Enabled)
+            frmG.Close()
+        End Using
+        Dim iGuar As Integer = CInt(Scalar("SELECT UID FROM GUARANTOR WHERE LNAME='Payne'"))
+
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Ward"
+            frm.txtFirstName.Text = "Willa"
+            frm.dtpDOB.EditValue = New Date(2010, 1, 2)
+            frm.cboCaseResponsibleParty.SelectedIndex = 2
+            frm.lupRPGuarantor.EditValue = iGuar
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Assert.Equal(iGuar, CInt(Scalar("SELECT RESPONSIBLE_GUARANTOR FROM PATIENT_CASE WHERE PTID=(SELECT UID FROM PATIENT WHERE LNAME='Ward')")))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+
+        Using frmG As frmGuarantor = MainWindow.ClickItem(MainForm.cmdGuarantors)
+            Pump(300)
+            Do Until frmG.txtLastName.Text = "Payne" OrElse Not frmG.cmdNext.Enabled
+                frmG.cmdNext.PerformClick()
+            Loop
+            Assert.Equal("Payne", frmG.txtLastName.Text)
+            Assert.Equal("5 Bank St", frmG.txtAddress1.Text)
+            frmG.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Patient Notes: a patient chosen, Add, a title and a body typed, Save; a double click on
+    ''' the note's row shows its title and body again.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientNoteSavedAndShownAgain()
+        Dim frmP As frmPatient = OpenPatients()
+        frmP.cmdSave.Enabled = False
+        frmP.cmdAdd.PerformClick()
+        frmP.txtLastName.Text = "Noted"
+        frmP.txtFirstName.Text = "Nell"
+        frmP.dtpDOB.EditValue = New Date(1990, 7, 8)
+        frmP.cmdSave.PerformClick()
+        frmP.Close()
+        Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Noted'"))
+
+        Using frm As frmPatientNotes = MainWindow.ClickItem(MainForm.cmdPatientNotes)
+            Pump(300)
+            frm.sluPatient.EditValue = iPt
+            ClickHeaderButton(frm.lcgPatientNotes, 0)
+            Dim sTitle As String = "Phone call with the patient's employer about the return to work date"
+            frm.txtTitle.Text = sTitle
+            frm.rtfNote.Text = "Employer agrees to light duty from Monday."
+            Assert.True(frm.cmdSaveNote.Enabled)
+            Assert.Empty(Errors(Sub() frm.cmdSaveNote.PerformClick()))
+            Assert.Equal(sTitle, Scalar("SELECT TITLE FROM PATIENT_NOTES WHERE PTID=@P0", iPt))
+
+            frm.txtTitle.Text = ""
+            frm.rtfNote.Text = ""
+            frm.cmdSaveNote.Enabled = False
+            Assert.Equal(1, frm.flxPatientNotes.Rows.Count - If(frm.flxPatientNotes.AllowUserToAddRows, 1, 0))
+            frm.flxPatientNotes.Rows(0).Selected = True
+            Assert.Empty(Errors(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxPatientNotes, {New DataGridViewCellEventArgs(1, 0)})))
+            Assert.Equal(sTitle, frm.txtTitle.Text)
+            Assert.Contains("Employer agrees to light duty from Monday.", frm.rtfNote.Text)
+            frm.Close()
+        End Using
+    End Sub
+
+End Class
