@@ -29,16 +29,25 @@ Public Class PatientJobsTests
         Assert.True(fDone())
     End Sub
 
-    ''' <summary>Runs act with errors that reach Mono's message loop collected (they would end the program).</summary>
+    ''' <summary>The texts of the message boxes answered during the last Errors call.</summary>
+    Private Shared lstBoxes As New List(Of String)
+
+    ''' <summary>
+    ''' Runs act with errors that reach Mono's message loop collected (they would end the program)
+    ''' and message boxes answered with their first button (their texts in lstBoxes).
+    ''' </summary>
     Private Shared Function Errors(act As Action) As List(Of String)
         Dim lstErrors As New List(Of String)
         Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString)
+        Dim tmr As Timer = Nothing
+        lstBoxes = AnswerMessageBoxes(tmr)
         AddHandler Application.ThreadException, oCatch
         Try
             act()
             Pump()
         Finally
             RemoveHandler Application.ThreadException, oCatch
+            tmr.Dispose()
         End Try
         Return lstErrors
     End Function
@@ -134,13 +143,14 @@ Public Class PatientJobsTests
             Next
             Dim iCasey As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Casey'"))
             Assert.Equal(iIns, CInt(Scalar("SELECT PRI_INS FROM PATIENT_CASE WHERE PTID=@P0", iCasey)))
-            Assert.Equal("CM100", Scalar("SELECT PRI_ID FROM PATIENT_CASE WHERE PTID=@P0", iCasey))
+            Assert.Equal("CM100", Scalar("SELECT PRIINSID FROM PATIENT_CASE WHERE PTID=@P0", iCasey))
 
             ' F3: the lookup lists the patients; the first one is taken.
             Dim tmr As New Timer With {.Interval = 100}
             AddHandler tmr.Tick, Sub()
                                      Dim frmLook As frmLookup2 = Application.OpenForms.OfType(Of frmLookup2).FirstOrDefault()
-                                     If frmLook Is Nothing OrElse Not frmLook.Visible Then Exit Sub
+                                     ' the lookup reads its rows on its own timer once shown
+                                     If frmLook Is Nothing OrElse Not frmLook.Visible OrElse frmLook.gridViewLookup.RowCount = 0 Then Exit Sub
                                      tmr.Stop()
                                      Dim v = frmLook.gridViewLookup
                                      For i As Integer = 0 To v.RowCount - 1
@@ -224,7 +234,7 @@ Public Class PatientJobsTests
         frmP.txtLastName.Text = "Noted"
         frmP.txtFirstName.Text = "Nell"
         frmP.dtpDOB.EditValue = New Date(1990, 7, 8)
-        frmP.cmdSave.PerformClick()
+        Assert.Empty(Errors(Sub() frmP.cmdSave.PerformClick()))
         frmP.Close()
         Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Noted'"))
 
