@@ -121,7 +121,7 @@ Partial Public Class frmMain2
             ' RibbonStyle.ToString writes the enum name, and LoadUserStylePreferences matches it
             ' against its own Case labels.
             cmd.Parameters.AddWithValue("@MENU", Me.ribbonMain.RibbonStyle.ToString)
-            If ckWindows.Checked Then
+            If ckTabs.Checked = False Then
                 cmd.Parameters.AddWithValue("@WINDOWS", 1)
             Else
                 cmd.Parameters.AddWithValue("@WINDOWS", 0)

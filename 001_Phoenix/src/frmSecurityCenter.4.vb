@@ -115,6 +115,7 @@ Partial Public Class frmSecurityCenter
 
         If row Is Nothing Then ' new user or row not found
             row = tblUsers.NewRow
+            row("UID") = iUserUID ' a temporary key (-1) until the database gives the new user its UID below
 
             tblUsers.Rows.Add(row)
         End If

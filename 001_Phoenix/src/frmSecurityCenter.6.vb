@@ -12,6 +12,11 @@ Partial Public Class frmSecurityCenter
         SavePracticeSecurity()
     End Sub
 
+    Private Sub PracticeSettings_Changed(sender As System.Object, e As System.EventArgs) Handles tvwSecurityProfile.AfterCheck, optStatus.SelectedIndexChanged, ckDBA.CheckedChanged, lupSecurityTemplate.EditValueChanged, dtpDisableOn.EditValueChanged
+        If blnLoading = True Then Exit Sub
+        cmdSavePracticeSettings.Enabled = True
+    End Sub
+
     Private Sub cmdDeleteUserInPracticeSettings_Click(sender As System.Object, e As System.EventArgs) Handles cmdDeleteUserInPracticeSettings.Click
         ' With no practice selected there is no target database, so nothing happens.
         If lupPracticeForUser.EditValue Is Nothing Then Exit Sub

@@ -100,6 +100,12 @@ Public Class frmUserSecurityTemplates
     Private Sub cmdCollapseNodes_Click(sender As Object, e As EventArgs)
         tvwSecurityProfile.CollapseAll()
     End Sub
+    Private Sub lcgSecurityTemplate_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles lcgSecurityTemplate.CustomButtonClick
+        If e.Button Is lcgSecurityTemplate.CustomHeaderButtons(0) Then cmdSelectAll_Click(sender, e)
+        If e.Button Is lcgSecurityTemplate.CustomHeaderButtons(1) Then cmdSelectNone_Click(sender, e)
+        If e.Button Is lcgSecurityTemplate.CustomHeaderButtons(2) Then cmdExpandNodes_Click(sender, e)
+        If e.Button Is lcgSecurityTemplate.CustomHeaderButtons(3) Then cmdCollapseNodes_Click(sender, e)
+    End Sub
     Private Sub cmdDelete_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles cmdDelete.Click
 
     End Sub
@@ -207,7 +213,7 @@ Public Class frmUserSecurityTemplates
     End Sub
     Private Sub lupQCODE_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles lupQCODE.ButtonClick
 
-        Select Case e.Button.Caption 'Click
+        Select Case e.Button.Tag 'Click (this form's designer names the buttons in Tag)
 
             Case "First"
                 If cmdSave.Enabled = True Then

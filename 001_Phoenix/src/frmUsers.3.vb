@@ -256,13 +256,6 @@ Partial Public Class frmUsers
             '// Save Cloud Record
 
             daUsers.Update(tblMasterUsers)
-
-            If blNewPassword Then
-                ' Record the new hash so it cannot be reused until rotation.
-                '// Save password history for this user
-                RecordPasswordHistory(iUID, strPassword)
-
-            End If
         End If
 
         '// If new record then find out the index of the newly created user
@@ -296,6 +289,13 @@ Partial Public Class frmUsers
             blnLoading = True
             lupQCODE.EditValue = iUID
             blnLoading = False
+        End If
+
+        If blNewPassword And optStatus.SelectedIndex > 0 Then
+            ' Record the new hash so it cannot be reused until rotation.
+            '// Save password history for this user (a new user's UID is read back above)
+            RecordPasswordHistory(iUID, strPassword)
+
         End If
 
         '// Update Security
