@@ -6,7 +6,7 @@ Imports Phoenix
 ''' (shared GUIDE, "The licence check"): the seeded SQL Server stand-in on 127.0.0.1 (its start.sh is
 ''' run when nothing answers), modPhxStartup.RunStartupChecks (restores PHX_SHARED and PHX_TEMPLATE
 ''' from the seed backups), a provisional serial through modPhxStartup.WriteProvisionalSerial when
-''' none is there, then a new practice through frmNewPractice.CreatePracticeDatabase. cnLocal is
+''' none is there, then a new practice through Phoenix > New Practice (frmNewPractice). cnLocal is
 ''' left open on that practice with the seed administrator as the current user. PHX_SQL_PORT and
 ''' PHX_SA_PASSWORD are read as start.sh reads them.
 ''' </summary>
@@ -42,47 +42,80 @@ Public Module TestDatabase
         End If
         Assert.True(oResult.eDecision = modPhxStartup.StartupDecision.ProvisionalAccess, oResult.eDecision.ToString & ": " & oResult.sMessage & " " & oResult.sException)
 
-        Dim sName As String = "PHXTEST_" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper
-        Using frm As New frmNewPractice
-            Assert.True(frm.CreatePracticeDatabase(sName))
-        End Using
-        cnLocal.ChangeDatabase(sName)
-        ' As the program: the main window is loaded (its start timer off: the practice is open), and
-        ' opens the practice as ConnectToPractice ends (this starts loading the diagnosis codes).
+        ' As the program: the main window is loaded (its start timer off: the practice is open), the
+        ' seed administrator signed in, and Phoenix > New Practice makes the practice (its OK button
+        ' restores it, gives its creator a USER_SECURITY row and lists it in PRACTICES); then the
+        ' practice is opened as ConnectToPractice ends (this starts loading the diagnosis codes).
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         frmMain.Show()
         frmMain.tmrGo.Enabled = False
         frmMain.lblCurrentUser.Text = "ADMIN"
+        frmMain.lblCurrentUser.Tag = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", "ADMIN"))
+        Dim sName As String = "PHXTEST_" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper
+        Using frm As New frmNewPractice
+            frm.Show()
+            frm.txtPracticeName.Text = sName.Replace("_", " ")
+            frm.cmdOK.PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+        cnLocal.ChangeDatabase(sName)
         frmMain.SetPracticeState(True)
         sPracticeDbName = sName
         Return sPracticeDbName
     End Function
 
     ''' <summary>
-    ''' Gives the seed administrator every right on the test practice as the program does:
-    ''' frmSecurityCenter.BuildFullAccessToken checks the whole security tree and signs it with
-    ''' CreateSecurityToken, the token goes in the user's USER_SECURITY row, and the signed-in
-    ''' user's cache is read back from it (as frmUsers does after a save) before ApplySecurity.
+    ''' Gives the seed administrator every right on the test practice as the administrator does:
+    ''' Security Center > Master User List > Edit > Practice Settings on the test practice, every
+    ''' node of its security tree ticked, DBA ticked, Save. The signed-in user's cache is then read
+    ''' back from the saved USER_SECURITY row (as frmUsers does after a save) before ApplySecurity.
     ''' </summary>
     Public Sub GrantAllRights()
-        Dim sDb As String = OpenPractice()
-        Dim sSignature As String = ""
-        Dim sToken As String = frmSecurityCenter.BuildFullAccessToken(sDb, "ADMIN", sSignature)
-        ' The row as frmUpgradeLytec.EnsureCurrentUserIsDBA writes it (the fixture's practice has none).
-        For Each sSQL As String In {"UPDATE USER_SECURITY SET DBA=1, USER_QCODE=@QCODE, SECURITY_TOKEN=@TOKEN, TOKEN_SIGNATURE=@SIG WHERE USER_UID=(SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@QCODE)",
-                                    "INSERT INTO USER_SECURITY (USER_UID, USER_QCODE, DBA, STATUS, SECURITY_TOKEN, TOKEN_SIGNATURE) SELECT UID, @QCODE, 1, 0, @TOKEN, @SIG FROM PHX_SHARED.dbo.USERS WHERE QCODE=@QCODE"}
-            Using cmd As New SqlCommand(sSQL, cnLocal)
-                cmd.Parameters.AddWithValue("@TOKEN", sToken)
-                cmd.Parameters.AddWithValue("@SIG", sSignature)
-                cmd.Parameters.AddWithValue("@QCODE", "ADMIN")
-                If cmd.ExecuteNonQuery() > 0 Then Exit For
-            End Using
-        Next
+        OpenPractice()
+        Dim tmrAnswer As Timer = Nothing
+        AnswerMessageBoxes(tmrAnswer)
+        Dim frm As frmSecurityCenter = OpenPracticeSettings("ADMIN")
+        Try
+            Dim stkNodes As New Stack(Of TreeNode)(frm.tvwSecurityProfile.Nodes.Cast(Of TreeNode))
+            Do While stkNodes.Count > 0
+                Dim nod As TreeNode = stkNodes.Pop()
+                nod.Checked = True
+                For Each nodChild As TreeNode In nod.Nodes
+                    stkNodes.Push(nodChild)
+                Next
+            Loop
+            frm.ckDBA.Checked = True
+            frm.cmdSavePracticeSettings.PerformClick()
+            Assert.False(frm.cmdSavePracticeSettings.Enabled, "Practice Settings not saved")
+        Finally
+            frm.Close()
+            tmrAnswer.Dispose()
+        End Try
+        Dim sToken As String = CStr(Scalar("SELECT SECURITY_TOKEN FROM USER_SECURITY WHERE USER_QCODE=@P0", "ADMIN"))
+        Dim sSignature As String = CStr(Scalar("SELECT TOKEN_SIGNATURE FROM USER_SECURITY WHERE USER_QCODE=@P0", "ADMIN"))
         Dim sPlain As String = AES_Decrypt(sToken, gloAESPassword)
         Assert.True(modSecurityToken.VerifySignature("ADMIN" & ChrW(30) & sPlain, sSignature))
         dicUserSecurity = modSecurityToken.DeserializeToken(sPlain)
         Global.Phoenix.My.MyProject.Forms.frmMain2.ApplySecurity()
     End Sub
+
+    ''' <summary>
+    ''' Opens the Security Center from its ribbon item, edits the user in Master User List and
+    ''' chooses the test practice under Practice Settings; the caller closes the form.
+    ''' </summary>
+    Public Function OpenPracticeSettings(sQCode As String) As frmSecurityCenter
+        Dim sDb As String = OpenPractice()
+        Dim frm As frmSecurityCenter = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSecurityCenter)
+        frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+        For i As Integer = 0 To frm.viewMasterUsers.RowCount - 1
+            If CStr(frm.viewMasterUsers.GetRowCellValue(i, "QCODE")) = sQCode Then frm.viewMasterUsers.FocusedRowHandle = i
+        Next
+        frm.cmdEdit.PerformClick()
+        frm.tabsUserDetails.SelectedTabPage = frm.lcgTabPracticeSettings
+        frm.lupPracticeForUser.EditValue = sDb
+        Application.DoEvents()
+        Return frm
+    End Function
 
     ''' <summary>Makes the next OpenPractice start over, after a test that logged out or closed the practice.</summary>
     Public Sub Forget()

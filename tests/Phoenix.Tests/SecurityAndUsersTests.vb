@@ -1,0 +1,230 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Phoenix
+
+''' <summary>
+''' Rights and users on a test practice (TestDatabase): the Security Center (Site Admin page), Users
+''' and User Security Templates (Admin page), and Customize Look's Tabs item, each driven through
+''' the form's own controls; message boxes are answered so that no run waits on one.
+''' </summary>
+Public Class SecurityAndUsersTests
+
+    Private ReadOnly Property Main As frmMain2
+        Get
+            Return Global.Phoenix.My.MyProject.Forms.frmMain2
+        End Get
+    End Property
+
+    Private Sub ShowMain()
+        TestDatabase.OpenPractice()
+        Main.Show()
+        Main.tmrGo.Enabled = False
+        Main.Bounds = New Drawing.Rectangle(0, 0, 1280, 1000)
+    End Sub
+
+    Private Sub WaitForLoad(tmrGo As Timer)
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do While tmrGo.Enabled AndAlso Now < dteUntil
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    Private Function AllNodes(tvw As TreeView) As List(Of TreeNode)
+        Dim lstNodes As New List(Of TreeNode)
+        Dim stkNodes As New Stack(Of TreeNode)(tvw.Nodes.Cast(Of TreeNode))
+        Do While stkNodes.Count > 0
+            Dim nod As TreeNode = stkNodes.Pop()
+            lstNodes.Add(nod)
+            For Each nodChild As TreeNode In nod.Nodes
+                stkNodes.Push(nodChild)
+            Next
+        Loop
+        Return lstNodes
+    End Function
+
+    ''' <summary>Raises an event of a control as the control itself does (e.g. a click on a part it draws).</summary>
+    Private Sub RaiseEventOf(oControl As Object, tDeclaring As Type, sEvent As String, e As EventArgs)
+        Dim d As [Delegate] = CType(tDeclaring.GetField(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oControl), [Delegate])
+        d.DynamicInvoke(oControl, e)
+    End Sub
+
+    ''' <summary>
+    ''' Security Center > Master User List > Edit > Practice Settings: loading the practice leaves
+    ''' Save off, ticking rights in the tree turns it on, and Save writes a token signed for the
+    ''' user's quick code; applied as the login applies it, the ticked item is enabled and an
+    ''' unticked one stays disabled.
+    ''' </summary>
+    <Fact>
+    Public Sub PracticeSettingsTickedAndSavedEnableTheItems()
+        ShowMain()
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmSecurityCenter = TestDatabase.OpenPracticeSettings("ADMIN")
+            Try
+                Assert.False(frm.cmdSavePracticeSettings.Enabled)
+                Dim lstNodes As List(Of TreeNode) = AllNodes(frm.tvwSecurityProfile)
+                For Each nod As TreeNode In lstNodes
+                    nod.Checked = False
+                Next
+                Dim nodUsers As TreeNode = lstNodes.First(Function(n) Equals(n.Tag, "frmUsers"))
+                nodUsers.Parent.Checked = True
+                nodUsers.Checked = True
+                Assert.True(frm.cmdSavePracticeSettings.Enabled)
+                frm.cmdSavePracticeSettings.PerformClick()
+                Assert.False(frm.cmdSavePracticeSettings.Enabled)
+            Finally
+                frm.Close()
+            End Try
+            Dim sToken As String = CStr(Scalar("SELECT SECURITY_TOKEN FROM USER_SECURITY WHERE USER_QCODE=@P0", "ADMIN"))
+            Dim sSignature As String = CStr(Scalar("SELECT TOKEN_SIGNATURE FROM USER_SECURITY WHERE USER_QCODE=@P0", "ADMIN"))
+            Dim sPlain As String = AES_Decrypt(sToken, gloAESPassword)
+            Assert.True(modSecurityToken.VerifySignature("ADMIN" & ChrW(30) & sPlain, sSignature))
+            dicUserSecurity = modSecurityToken.DeserializeToken(sPlain)
+            Main.ApplySecurity()
+            Assert.True(Main.cmdUsers.Enabled)
+            Assert.False(Main.cmdPreferences.Enabled)
+        Finally
+            tmrAnswer.Dispose()
+            TestDatabase.GrantAllRights()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Security Center > Master User List > Add: a new user typed in and saved with OK is written
+    ''' to USERS, the list shows it under the UID the database gave it, and its first password is in
+    ''' its password history.
+    ''' </summary>
+    <Fact>
+    Public Sub UserAddedInMasterUserListIsSaved()
+        ShowMain()
+        Dim sQCode As String = "SC" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim tmrAnswer As Timer = Nothing
+        AnswerMessageBoxes(tmrAnswer)
+        Dim frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
+        Try
+            frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+            frm.cmdAdd.PerformClick()
+            frm.txtQCode.Text = sQCode
+            frm.txtFirstName.Text = "Nina"
+            frm.txtLastName.Text = "Ward"
+            frm.txtPassword.Text = "Secret123"
+            frm.txtConfirmPassword.Text = "Secret123"
+            frm.cmdOKUser.PerformClick()
+            Assert.False(frm.cmdOKUser.Enabled)
+            Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCode))
+            Dim tbl As DataTable = CType(frm.gridMasterUsers.DataSource, DataTable)
+            Assert.Equal(iUID, CInt(tbl.Select("QCODE='" & sQCode & "'").Single()("UID")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.USER_PW_HISTORY WHERE UID=@P0", iUID)))
+        Finally
+            frm.Close()
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Users (Admin page): a new user's quick code typed into the lookup, a password and Save; the
+    ''' first password-history row is under the user's UID from the database.
+    ''' </summary>
+    <Fact>
+    Public Sub UsersNewUserPasswordHistoryUnderItsUID()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim sQCode As String = "US" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim tmrAnswer As Timer = Nothing
+        AnswerMessageBoxes(tmrAnswer)
+        Dim frm As frmUsers = MainWindow.ClickItem(Main.cmdUsers)
+        Try
+            WaitForLoad(frm.tmrGo)
+            frm.cmdAdd.PerformClick()
+            ' The quick code of a user not yet on file, as the lookup hands it on when the box is left.
+            RaiseEventOf(frm.lupQCODE, GetType(DevExpress.XtraEditors.LookUpEditBase), "ProcessNewValue", New DevExpress.XtraEditors.Controls.ProcessNewValueEventArgs(sQCode))
+            frm.txtFirstName.Text = "Ann"
+            frm.txtLastName.Text = "Lee"
+            frm.txtPassword.Text = "Secret123"
+            frm.txtConfirmPassword.Text = "Secret123"
+            frm.cmdSave.PerformClick()
+            Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCode))
+            Assert.Equal(CStr(Scalar("SELECT PASSWORD_HASH FROM PHX_SHARED.dbo.USERS WHERE UID=@P0", iUID)),
+                         CStr(Scalar("SELECT PASSWORD_HASH FROM PHX_SHARED.dbo.USER_PW_HISTORY WHERE UID=@P0", iUID)))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' User Security Templates: the header buttons Select All and Expand All tick and open the
+    ''' whole tree; two templates saved, the record buttons First and Last open each again with
+    ''' its own rights.
+    ''' </summary>
+    <Fact>
+    Public Sub TemplatesHeaderButtonsAndRecordButtons()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim sCode As String = Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim tmrAnswer As Timer = Nothing
+        AnswerMessageBoxes(tmrAnswer)
+        Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
+        Try
+            WaitForLoad(frm.tmrGo)
+            Dim grp As DevExpress.XtraLayout.LayoutControlGroup = frm.lcgSecurityTemplate
+            Dim tHeader As Type = GetType(DevExpress.XtraLayout.LayoutGroup)
+            RaiseEventOf(grp, tHeader, "CustomButtonClick", New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(grp.CustomHeaderButtons(0)))
+            RaiseEventOf(grp, tHeader, "CustomButtonClick", New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(grp.CustomHeaderButtons(2)))
+            Assert.All(AllNodes(frm.tvwSecurityProfile), Sub(n) Assert.True(n.Checked, n.FullPath))
+            Assert.All(AllNodes(frm.tvwSecurityProfile).Where(Function(n) n.Nodes.Count > 0), Sub(n) Assert.True(n.IsExpanded, n.FullPath))
+            frm.lupQCODE.Text = "A" & sCode
+            frm.txtDescription.Text = "All rights"
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+
+            frm.cmdAdd.PerformClick()
+            frm.lupQCODE.Text = "B" & sCode
+            frm.txtDescription.Text = "No rights"
+            frm.cmdSave.PerformClick()
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM USER_SECURITY_TEMPLATES WHERE QCODE IN (@P0, @P1)", "A" & sCode, "B" & sCode)))
+
+            Dim mnuClick As MethodInfo = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("OnEditorButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim btnFirst = frm.lupQCODE.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) Equals(b.Tag, "First"))
+            Dim btnLast = frm.lupQCODE.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) Equals(b.Tag, "Last"))
+            mnuClick.Invoke(frm.lupQCODE, {btnFirst})
+            Assert.Equal("A" & sCode, frm.lupQCODE.Text)
+            Assert.All(AllNodes(frm.tvwSecurityProfile), Sub(n) Assert.True(n.Checked, n.FullPath))
+            mnuClick.Invoke(frm.lupQCODE, {btnLast})
+            Assert.Equal("B" & sCode, frm.lupQCODE.Text)
+            Assert.All(AllNodes(frm.tvwSecurityProfile), Sub(n) Assert.False(n.Checked, n.FullPath))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Customize Look > Tabs clicked off is saved as separate windows and is still off when the
+    ''' practice is opened again (the next start); clicked on again, tabs come back.
+    ''' </summary>
+    <Fact>
+    Public Sub TabsOffIsRemembered()
+        ShowMain()
+        Dim tmrAnswer As Timer = Nothing
+        AnswerMessageBoxes(tmrAnswer)
+        Try
+            If Not Main.ckTabs.Checked Then Main.ckTabs.PerformClick()
+            Main.ckTabs.PerformClick()
+            Assert.Equal(1, CInt(Scalar("SELECT INT_VALUE FROM USER_SETTINGS WHERE AREA='UI' AND SELECTION='WINDOWS' AND USER_CODE=@P0", "ADMIN")))
+            ' Tabs put back behind the item's back, then the practice opened as at the next start.
+            Main.mdiTabManager.MdiParent = Main
+            Main.SetPracticeState(True)
+            Assert.False(Main.ckTabs.Checked)
+            Assert.Null(Main.mdiTabManager.MdiParent)
+            Main.ckTabs.PerformClick()
+            Assert.Equal(0, CInt(Scalar("SELECT INT_VALUE FROM USER_SETTINGS WHERE AREA='UI' AND SELECTION='WINDOWS' AND USER_CODE=@P0", "ADMIN")))
+        Finally
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+End Class
