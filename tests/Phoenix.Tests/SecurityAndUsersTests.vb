@@ -104,7 +104,9 @@ Public Class SecurityAndUsersTests
         Dim frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
         Try
             frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+            Application.DoEvents()
             frm.cmdAdd.PerformClick()
+            Application.DoEvents()
             frm.txtQCode.Text = sQCode
             frm.txtFirstName.Text = "Nina"
             frm.txtLastName.Text = "Ward"

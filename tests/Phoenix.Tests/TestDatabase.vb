@@ -107,6 +107,7 @@ Public Module TestDatabase
         Dim sDb As String = OpenPractice()
         Dim frm As frmSecurityCenter = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSecurityCenter)
         frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+        Application.DoEvents()
         For i As Integer = 0 To frm.viewMasterUsers.RowCount - 1
             If CStr(frm.viewMasterUsers.GetRowCellValue(i, "QCODE")) = sQCode Then frm.viewMasterUsers.FocusedRowHandle = i
         Next
