@@ -2,12 +2,26 @@
 /****** Object:  Table [dbo].[AGENT_LOG]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[AGENT_LOG](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[LOG_TIME] [nvarchar](255) NULL,
+	[LOG_TIME] [datetime] NOT NULL DEFAULT (GETDATE()),
 	[LOG_LEVEL] [nvarchar](20) NULL,
 	[MACHINE_NAME] [nvarchar](255) NULL,
 	[MESSAGE] [nvarchar](max) NULL,
 	[SOURCE] [nvarchar](255) NULL,
  CONSTRAINT [PK_AGENT_LOG_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
+) ON [PRIMARY]
+GO
+
+/****** Object:  Table [dbo].[AUDIT_TRAIL]    Script Date: 1/1/2025 12:00:00 AM ******/
+CREATE TABLE [dbo].[AUDIT_TRAIL](
+	[ACTION] [nvarchar](255) NULL,
+	[CPU_NAME] [nvarchar](255) NULL,
+	[DESCRIPTION] [nvarchar](max) NULL,
+	[LOCATION] [nvarchar](255) NULL,
+	[NOTE] [nvarchar](max) NULL,
+	[RECORD_ID] [nvarchar](255) NULL,
+	[TABLE_NAME] [nvarchar](255) NULL,
+	[TIMESTAMP] [datetime] NULL,
+	[USER_CODE] [nvarchar](255) NULL
 ) ON [PRIMARY]
 GO
 
@@ -239,4 +253,10 @@ GO
 SET IDENTITY_INSERT [dbo].[USERS] OFF
 GO
 INSERT [dbo].[SITE_SECURITY_POLICY] ([PASS_EXP], [PASS_EXP_DAYS], [WARN_PASS_EXP], [WARN_PASS_EXP_DAYS], [WARN_ACCT_EXP], [WARN_ACCT_EXP_DAYS], [PW_HX], [PW_HX_COUNT], [PW_HX_TIME], [PW_HX_DAYS], [PW_NUMBERS], [PW_CHARACTERS], [PW_LEN], [DISABLE_COUNT], [DISABLE_TIME], [INVITE_EXPIRES], [PW_CASE_SENSITIVE]) VALUES (0, 30, 0, 5, 0, 5, 0, 5, 0, 90, 0, 0, 7, 10, 10, 14, 0)
+GO
+INSERT [dbo].[FILE_TYPES] ([QCODE], [DESCRIPTION]) VALUES (N'837P', N'Professional Claims (837P)')
+INSERT [dbo].[FILE_TYPES] ([QCODE], [DESCRIPTION]) VALUES (N'837I', N'Institutional Claims (837I)')
+INSERT [dbo].[FILE_TYPES] ([QCODE], [DESCRIPTION]) VALUES (N'270', N'Eligibility Inquiry (270)')
+INSERT [dbo].[FILE_TYPES] ([QCODE], [DESCRIPTION]) VALUES (N'276', N'Claim Status Inquiry (276)')
+INSERT [dbo].[FILE_TYPES] ([QCODE], [DESCRIPTION]) VALUES (N'835', N'Remittance Advice (835)')
 GO

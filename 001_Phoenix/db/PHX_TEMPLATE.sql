@@ -11,6 +11,7 @@ GO
 /****** Object:  Table [dbo].[ADDRESS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ADDRESS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[QCODE] [nvarchar](255) NULL,
 	[ADDRESS1] [nvarchar](255) NULL,
 	[ADDRESS2] [nvarchar](255) NULL,
 	[ADDRESS_TYPE] [nvarchar](255) NULL,
@@ -28,7 +29,6 @@ CREATE TABLE [dbo].[ADDRESS](
 	[MOBILE] [nvarchar](255) NULL,
 	[NPI] [nvarchar](255) NULL,
 	[PHONE] [nvarchar](255) NULL,
-	[QCODE] [nvarchar](255) NULL,
 	[QUALIFIER1] [nvarchar](255) NULL,
 	[QUALIFIER2] [nvarchar](255) NULL,
 	[STATE] [nvarchar](255) NULL,
@@ -363,15 +363,15 @@ CREATE TABLE [dbo].[BILLING_HEADER](
 	[AGING3] [money] NULL,
 	[AGING4] [money] NULL,
 	[AGING5] [money] NULL,
-	[ASSIGN_BENEFITS] [int] NULL,
+	[ASSIGN_BENEFITS] [nvarchar](1) NULL,
 	[ATTORNEY] [int] NULL,
 	[BALANCE] [money] NULL,
 	[BILL_PATIENT] [int] NULL,
 	[BIRTH_WEIGHT] [nvarchar](255) NULL,
 	[BIRTH_WEIGHT_UNITS] [nvarchar](255) NULL,
 	[CASEID] [int] NULL,
-	[CATEGORY1] [int] NULL,
-	[CATEGORY2] [int] NULL,
+	[CATEGORY1] [nvarchar](50) NULL,
+	[CATEGORY2] [nvarchar](50) NULL,
 	[CHARGES] [money] NULL,
 	[CLAIM_TYPE] [nvarchar](255) NULL,
 	[COPAY] [money] NULL,
@@ -393,7 +393,7 @@ CREATE TABLE [dbo].[BILLING_HEADER](
 	[EMPLOYMENT_STATUS] [nvarchar](255) NULL,
 	[EPSDT] [nvarchar](255) NULL,
 	[FACILITY] [int] NULL,
-	[FAMILY_PLANNING] [nvarchar](255) NULL,
+	[FAMILY_PLANNING] [int] NULL,
 	[LOCATION] [int] NULL,
 	[MONTHS_TREATED] [int] NULL,
 	[OPERATING_PROVIDER] [int] NULL,
@@ -426,7 +426,7 @@ CREATE TABLE [dbo].[BILLING_HEADER](
 	[PTID] [int] NULL,
 	[PURCHASED_SVC_PROVIDER] [int] NULL,
 	[REFERRING_PROVIDER] [int] NULL,
-	[RELEASE_INFORMATION] [int] NULL,
+	[RELEASE_INFORMATION] [nvarchar](1) NULL,
 	[RETURN_TO_WORK_TYPE] [nvarchar](255) NULL,
 	[SECAUTH] [nvarchar](255) NULL,
 	[SECGROUPNAME] [nvarchar](255) NULL,
@@ -584,7 +584,7 @@ GO
 CREATE TABLE [dbo].[CUSTOM_GRIDS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
 	[AREA] [nvarchar](255) NULL,
-	[LAYOUT] [nvarchar](max) NULL,
+	[LAYOUT] [varbinary](max) NULL,
 	[SELECTION] [nvarchar](255) NULL,
  CONSTRAINT [PK_CUSTOM_GRIDS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
@@ -616,6 +616,8 @@ CREATE TABLE [dbo].[DIAGNOSIS](
 	[CREATED_ON] [datetime] NULL,
 	[DESCRIPTION] [nvarchar](max) NULL,
 	[EXPIRATION_DATE] [datetime] NULL,
+	[EXPIRED] [int] NULL,
+	[FIFTH_DIGIT_REQUIRED] [int] NULL,
 	[ICD_CODE] [nvarchar](255) NULL,
 	[MODIFIED_BY] [nvarchar](255) NULL,
 	[MODIFIED_ON] [datetime] NULL,
@@ -631,7 +633,7 @@ CREATE TABLE [dbo].[EDI_DETAIL](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
 	[ADDRESS] [nvarchar](255) NULL,
 	[COMM_METHOD] [int] NULL,
-	[COMPRESS] [int] NULL,
+	[COMPRESS] [nvarchar](255) NULL,
 	[CONTACT_EMAIL] [nvarchar](255) NULL,
 	[CONTACT_NAME] [nvarchar](255) NULL,
 	[CONTACT_PHONE] [nvarchar](255) NULL,
@@ -646,7 +648,7 @@ CREATE TABLE [dbo].[EDI_DETAIL](
 	[PORT] [int] NULL,
 	[RECEIVER_ID] [nvarchar](255) NULL,
 	[RECEIVER_NAME] [nvarchar](255) NULL,
-	[RENAME] [int] NULL,
+	[RENAME] [nvarchar](255) NULL,
 	[SERVICE_ID] [nvarchar](255) NULL,
 	[SUBMITTER_FIRST] [nvarchar](255) NULL,
 	[SUBMITTER_ID] [nvarchar](255) NULL,
@@ -787,7 +789,7 @@ CREATE TABLE [dbo].[ELIGIBILITY_DETAILS](
 	[HEADER_UID] [int] NULL,
 	[INSURANCE_TYPE_CODE] [nvarchar](255) NULL,
 	[INSURANCE_TYPE_NAME] [nvarchar](255) NULL,
-	[IN_NETWORK] [int] NULL,
+	[IN_NETWORK] [nvarchar](1) NULL,
 	[MODIFIER1] [nvarchar](255) NULL,
 	[MODIFIER2] [nvarchar](255) NULL,
 	[MODIFIER3] [nvarchar](255) NULL,
@@ -1006,7 +1008,7 @@ CREATE TABLE [dbo].[ERA_REASON_CODES](
 	[BCC] [nvarchar](255) NULL,
 	[Long_Description] [nvarchar](max) NULL,
 	[Payment_Action] [int] NULL,
-	[Print_On_Statement] [int] NULL,
+	[Print_On_Statement] [tinyint] NULL,
 	[QCODE] [nvarchar](255) NULL,
 	[Reason_Code] [nvarchar](255) NULL,
 	[Remark_Code] [nvarchar](255) NULL,
@@ -1037,7 +1039,7 @@ CREATE TABLE [dbo].[ERA_REASON_EXCEPTIONS](
 	[PARTICIPATING] [int] NULL,
 	[PAYMENT_ACTION] [int] NULL,
 	[PAYMENT_TYPE] [int] NULL,
-	[PRINT_ON_STATEMENT] [int] NULL,
+	[PRINT_ON_STATEMENT] [tinyint] NULL,
 	[TRANSACTION_CODE] [nvarchar](255) NULL,
  CONSTRAINT [PK_ERA_REASON_EXCEPTIONS_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
@@ -1125,13 +1127,18 @@ CREATE TABLE [dbo].[GUARANTOR](
 	[EMPLOYER_NAME] [nvarchar](255) NULL,
 	[EMPLOYER_STATE] [nvarchar](255) NULL,
 	[EMPLOYER_ZIP] [nvarchar](255) NULL,
+	[ETHNICITY] [nvarchar](255) NULL,
+	[FAX] [nvarchar](255) NULL,
 	[FNAME] [nvarchar](255) NULL,
 	[GENDER] [nvarchar](255) NULL,
 	[HOME_PHONE] [nvarchar](255) NULL,
 	[Inactive] [int] NULL,
 	[LNAME] [nvarchar](255) NULL,
 	[MIDDLE] [nvarchar](255) NULL,
+	[MOBILE_PHONE] [nvarchar](255) NULL,
 	[NICKNAME] [nvarchar](255) NULL,
+	[RACE] [nvarchar](255) NULL,
+	[SALUTATION] [nvarchar](255) NULL,
 	[SSN] [nvarchar](255) NULL,
 	[STATE] [nvarchar](255) NULL,
 	[SUFFIX] [nvarchar](255) NULL,
@@ -1218,6 +1225,66 @@ CREATE TABLE [dbo].[INSURANCE_PLANS](
 ) ON [PRIMARY]
 GO
 
+/****** Object:  Table [dbo].[MATRIX_270]    Script Date: 1/1/2025 12:00:00 AM ******/
+CREATE TABLE [dbo].[MATRIX_270](
+	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[EDI_UID] [int] NULL,
+	[SEGINDEX] [int] NULL,
+	[ELEMENT] [int] NULL,
+	[SUBELEMENT] [int] NULL,
+	[ELEMENT_ID] [nvarchar](255) NULL,
+	[NAME] [nvarchar](255) NULL,
+	[MIN] [int] NULL,
+	[SIZE] [int] NULL,
+	[REQ] [nvarchar](255) NULL,
+	[TYPE] [nvarchar](255) NULL,
+	[FORMAT] [nvarchar](255) NULL,
+	[LOOP] [nvarchar](255) NULL,
+	[ICxUID] AS ([EDI_UID]),
+ CONSTRAINT [PK_MATRIX_270_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
+) ON [PRIMARY]
+GO
+
+/****** Object:  Table [dbo].[MATRIX_5010I]    Script Date: 1/1/2025 12:00:00 AM ******/
+CREATE TABLE [dbo].[MATRIX_5010I](
+	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[EDI_UID] [int] NULL,
+	[SEGINDEX] [int] NULL,
+	[ELEMENT] [int] NULL,
+	[SUBELEMENT] [int] NULL,
+	[ELEMENT_ID] [nvarchar](255) NULL,
+	[NAME] [nvarchar](255) NULL,
+	[MIN] [int] NULL,
+	[SIZE] [int] NULL,
+	[REQ] [nvarchar](255) NULL,
+	[TYPE] [nvarchar](255) NULL,
+	[FORMAT] [nvarchar](255) NULL,
+	[LOOP] [nvarchar](255) NULL,
+	[ICxUID] AS ([EDI_UID]),
+ CONSTRAINT [PK_MATRIX_5010I_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
+) ON [PRIMARY]
+GO
+
+/****** Object:  Table [dbo].[MATRIX_5010P]    Script Date: 1/1/2025 12:00:00 AM ******/
+CREATE TABLE [dbo].[MATRIX_5010P](
+	[UID] [int] IDENTITY(1,1) NOT NULL,
+	[EDI_UID] [int] NULL,
+	[SEGINDEX] [int] NULL,
+	[ELEMENT] [int] NULL,
+	[SUBELEMENT] [int] NULL,
+	[ELEMENT_ID] [nvarchar](255) NULL,
+	[NAME] [nvarchar](255) NULL,
+	[MIN] [int] NULL,
+	[SIZE] [int] NULL,
+	[REQ] [nvarchar](255) NULL,
+	[TYPE] [nvarchar](255) NULL,
+	[FORMAT] [nvarchar](255) NULL,
+	[LOOP] [nvarchar](255) NULL,
+	[ICxUID] AS ([EDI_UID]),
+ CONSTRAINT [PK_MATRIX_5010P_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
+) ON [PRIMARY]
+GO
+
 /****** Object:  Table [dbo].[NARRATIVE_FIELDS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[NARRATIVE_FIELDS](
 	[DESCRIPTION] [nvarchar](max) NULL,
@@ -1296,7 +1363,7 @@ CREATE TABLE [dbo].[PATIENT_CASE](
 	[ACCIDENT_STATE] [nvarchar](255) NULL,
 	[ACCIDENT_TYPE] [nvarchar](255) NULL,
 	[ACTIVE] [int] NULL,
-	[ASSIGN_BENEFITS] [int] NULL,
+	[ASSIGN_BENEFITS] [nvarchar](1) NULL,
 	[ATTORNEY] [int] NULL,
 	[AUTO_BILL] [int] NULL,
 	[BILLING_CATEGORY] [nvarchar](255) NULL,
@@ -1317,7 +1384,7 @@ CREATE TABLE [dbo].[PATIENT_CASE](
 	[EVALDATE] [datetime] NULL,
 	[EXPIRATION] [datetime] NULL,
 	[FACILITY] [int] NULL,
-	[FAMILY_PLANNING] [nvarchar](255) NULL,
+	[FAMILY_PLANNING] [int] NULL,
 	[FIRST_NOTE_DATE] [datetime] NULL,
 	[FIRST_VISIT_DATE] [datetime] NULL,
 	[INJDATE] [datetime] NULL,
@@ -1363,7 +1430,7 @@ CREATE TABLE [dbo].[PATIENT_CASE](
 	[REFERRING_PROVIDER] [int] NULL,
 	[REFPROV] [int] NULL,
 	[REF_REFERRAL] [nvarchar](255) NULL,
-	[RELEASE_INFORMATION] [int] NULL,
+	[RELEASE_INFORMATION] [nvarchar](1) NULL,
 	[RESPONSIBLE_ATTORNEY] [int] NULL,
 	[RESPONSIBLE_EMPLOYER] [int] NULL,
 	[RESPONSIBLE_GUARANTOR] [int] NULL,
@@ -1470,7 +1537,7 @@ CREATE TABLE [dbo].[PATIENT_NOTES](
 	[EXPIRATION_DATE] [datetime] NULL,
 	[MODIFIED_BY] [nvarchar](255) NULL,
 	[MODIFIED_ON] [datetime] NULL,
-	[NOTE] [nvarchar](max) NULL,
+	[NOTE] [varbinary](max) NULL,
 	[NOTE_TYPE] [nvarchar](255) NULL,
 	[PTID] [int] NULL,
 	[TITLE] [nvarchar](255) NULL,
@@ -1730,7 +1797,7 @@ CREATE TABLE [dbo].[PROVIDER](
 	[QCODE] [nvarchar](255) NULL,
 	[QUALIFIER1] [nvarchar](255) NULL,
 	[QUALIFIER2] [nvarchar](255) NULL,
-	[SIGNATURE_ON_FILE] [int] NULL,
+	[SIGNATURE_ON_FILE] [nvarchar](1) NULL,
 	[SSN] [nvarchar](255) NULL,
 	[STATE] [nvarchar](255) NULL,
 	[SUPERVISING_PROVIDER] [int] NULL,
@@ -2079,7 +2146,7 @@ CREATE TABLE [dbo].[TRANSACTION_CODE](
 	[Category3] [int] NULL,
 	[CHARGE] [money] NULL,
 	[Charge_Patient_Only] [int] NULL,
-	[CLIA] [nvarchar](255) NULL,
+	[CLIA] [int] NULL,
 	[CODE_PURPOSE] [nvarchar](255) NULL,
 	[CODE_TYPE] [nvarchar](255) NULL,
 	[CPT] [nvarchar](255) NULL,
@@ -2310,7 +2377,7 @@ SELECT BH.BILLING, PT.QCODE AS CHART, BH.PTID, ISNULL(BH.CHARGES, 0) AS CHARGES,
 	ISNULL(BH.ADJUSTMENTS, 0) AS ADJUSTMENTS, ISNULL(BH.BALANCE, 0) AS BALANCE, ISNULL(BH.PRI_ACCEPT_ASSIGNMENT, 0) AS PRI_ACCEPT_ASSIGNMENT,
 	ISNULL(I1.UID, -1) AS INS1_UID, ISNULL(I1.QCODE, N'') AS INS1_CODE, ISNULL(I1.CATEGORY1, -1) AS INS1_CAT1, ISNULL(I1.CATEGORY2, -1) AS INS1_CAT2, ISNULL(I1.CATEGORY3, -1) AS INS1_CAT3,
 	ISNULL(I2.QCODE, N'') AS INS2_CODE, ISNULL(BH.PRIINSID, N'') AS PRIINSID, ISNULL(BH.SECINSID, N'') AS SECINSID, ISNULL(BH.TERINSID, N'') AS TERINSID,
-	ISNULL(BH.CATEGORY1, -1) AS CATEGORY1, ISNULL(BH.CATEGORY2, -1) AS CATEGORY2
+	ISNULL(BH.CATEGORY1, N'-1') AS CATEGORY1, ISNULL(BH.CATEGORY2, N'-1') AS CATEGORY2
 FROM BILLING_HEADER BH
 	INNER JOIN PATIENT PT ON PT.UID = BH.PTID
 	LEFT OUTER JOIN INSURANCE I1 ON I1.UID = BH.PRI_INS
@@ -2342,8 +2409,17 @@ INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (9, N'BIL
 INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (10, N'TCCAT1', N'Transaction Code Category 1')
 INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (11, N'TCCAT2', N'Transaction Code Category 2')
 INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (12, N'TCCAT3', N'Transaction Code Category 3')
-INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (13, N'ARSTATUS', N'A/R Status')
+INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (13, N'POS', N'Place of Service')
 INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (14, N'UNITTYPE', N'Unit Types')
+INSERT [dbo].[PICKLIST_HEADERS] ([UID], [QCODE], [DESCRIPTION]) VALUES (15, N'ARSTATUS', N'A/R Status')
 GO
 SET IDENTITY_INSERT [dbo].[PICKLIST_HEADERS] OFF
+GO
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'11', N'Office')
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'12', N'Home')
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'21', N'Inpatient Hospital')
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'22', N'On Campus-Outpatient Hospital')
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'23', N'Emergency Room - Hospital')
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'31', N'Skilled Nursing Facility')
+INSERT [dbo].[PICKLIST_ITEMS] ([PICKLIST_UID], [QCODE], [DESCRIPTION]) VALUES (13, N'81', N'Independent Laboratory')
 GO
