@@ -175,13 +175,11 @@ Public Class AdminSettingsTests
     ''' <summary>
     ''' NPI Database: a small registry file is loaded into NPI_DATA, its last row included; a row
     ''' whose ZIP is too short is skipped, and an empty path is refused. NPI_DATA is the database the
-    ''' loader writes to; nothing in the program makes it, so the test does.
+    ''' loader writes to, made with the others (001_Phoenix/db/NPI_DATA.sql, run by the stand-in's start).
     ''' </summary>
     <Fact>
     Public Sub NpiImportLoadsSmallFile()
         ShowMain()
-        Scalar("IF DB_ID('NPI_DATA') IS NULL CREATE DATABASE NPI_DATA")
-        Scalar("IF OBJECT_ID('NPI_DATA.dbo.NPI_DATA') IS NULL CREATE TABLE NPI_DATA.dbo.NPI_DATA (NPI nvarchar(10), ENTITY_TYPE nvarchar(1), Company nvarchar(255), Provider_Last nvarchar(255), Provider_First nvarchar(255), Provider_Middle nvarchar(255), Provider_Prefix nvarchar(255), Provider_Suffix nvarchar(255), Provider_Credential nvarchar(255), Provider_Address1 nvarchar(255), Provider_Address2 nvarchar(255), Provider_City nvarchar(255), Provider_State nvarchar(255), Provider_Zip nvarchar(255), Provider_Country nvarchar(255), Provider_Telephone nvarchar(255), Provider_Fax nvarchar(255), Provider_Taxonomy nvarchar(255))")
         Dim sRun As String = CStr(New Random().Next(100000, 999999))
         Dim arrNPIs() As String = {"1" & sRun & "001", "1" & sRun & "002", "1" & sRun & "003"}
         Dim lstLines As New List(Of String) From {String.Join(",", Enumerable.Range(0, 48).Select(Function(i) """Column " & i & """"))}
