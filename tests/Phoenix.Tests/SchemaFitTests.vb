@@ -124,4 +124,36 @@ Public Class SchemaFitTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Security Center: the administrator's mobile number edited in Master User List is saved with
+    ''' its audit line in PHX_SHARED's own AUDIT_TRAIL, and no error is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub UserEditedInSecurityCenterIsAudited()
+        TestDatabase.OpenPractice()
+        Dim sMobile As String = Code("555")
+        Dim oOldMobile As Object = Scalar("SELECT MOBILE FROM PHX_SHARED.dbo.USERS WHERE QCODE='ADMIN'")
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerNo(tmrAnswer)
+        Try
+            Using frm As frmSecurityCenter = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSecurityCenter)
+                frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+                Application.DoEvents()
+                For i As Integer = 0 To frm.viewMasterUsers.RowCount - 1
+                    If CStr(frm.viewMasterUsers.GetRowCellValue(i, "QCODE")) = "ADMIN" Then frm.viewMasterUsers.FocusedRowHandle = i
+                Next
+                frm.cmdEdit.PerformClick()
+                Application.DoEvents()
+                frm.txtMobile.Text = sMobile
+                frm.cmdOKUser.PerformClick()
+            End Using
+            Assert.Empty(lstMsgs)
+            Assert.Equal(sMobile, Scalar("SELECT MOBILE FROM PHX_SHARED.dbo.USERS WHERE QCODE='ADMIN'"))
+            Assert.Equal("E", Scalar("SELECT ACTION FROM PHX_SHARED.dbo.AUDIT_TRAIL WHERE TABLE_NAME='USERS' AND RECORD_ID='1' AND DESCRIPTION LIKE @P0", "%" & sMobile & "%"))
+        Finally
+            tmrAnswer.Dispose()
+            Scalar("UPDATE PHX_SHARED.dbo.USERS SET MOBILE=@P0 WHERE QCODE='ADMIN'", oOldMobile)
+        End Try
+    End Sub
+
 End Class
