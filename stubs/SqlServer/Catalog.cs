@@ -41,8 +41,20 @@ DO $$ DECLARE o text; n text; BEGIN
     END IF;
   END LOOP;
 END $$;
-CREATE OR REPLACE FUNCTION public.getdate() RETURNS timestamp(3) LANGUAGE sql VOLATILE AS 'SELECT localtimestamp(3)';
-CREATE OR REPLACE FUNCTION public.getutcdate() RETURNS timestamp(3) LANGUAGE sql VOLATILE AS 'SELECT (now() at time zone ''utc'')::timestamp(3)';
+-- SQL Server's datetime counts 1/300 s: getdate() falls on that grid, so that a value read back (in 1/300 s) equals the one stored
+CREATE OR REPLACE FUNCTION public.phx_datetime(d timestamp) RETURNS timestamp(3) LANGUAGE sql IMMUTABLE AS
+  'SELECT (date_trunc(''second'', d) + round((extract(microseconds from d)::numeric % 1000000) * 3 / 10000) * interval ''10 ms'' / 3)::timestamp(3)';
+CREATE OR REPLACE FUNCTION public.getdate() RETURNS timestamp(3) LANGUAGE sql VOLATILE AS 'SELECT public.phx_datetime(localtimestamp)';
+CREATE OR REPLACE FUNCTION public.getutcdate() RETURNS timestamp(3) LANGUAGE sql VOLATILE AS 'SELECT public.phx_datetime((now() at time zone ''utc'')::timestamp)';
+-- ISNULL(col, ''): the '' in the column's type, as SQL Server converts it
+CREATE OR REPLACE FUNCTION public.phx_blank(x anyelement) RETURNS anyelement LANGUAGE plpgsql IMMUTABLE AS $$
+DECLARE r ALIAS FOR $0;
+BEGIN
+  IF pg_typeof(x) IN ('integer'::regtype, 'smallint', 'bigint', 'real', 'double precision') THEN r := 0;
+  ELSIF pg_typeof(x) IN ('timestamp'::regtype, 'timestamp(3)', 'date') THEN r := '1900-01-01';
+  ELSE r := ''; END IF;
+  RETURN r;
+END $$;
 CREATE OR REPLACE FUNCTION public.sysdatetime() RETURNS timestamp LANGUAGE sql VOLATILE AS 'SELECT localtimestamp';
 CREATE OR REPLACE FUNCTION public.newid() RETURNS uuid LANGUAGE sql VOLATILE AS 'SELECT gen_random_uuid()';
 CREATE OR REPLACE FUNCTION public.scope_identity() RETURNS numeric LANGUAGE plpgsql VOLATILE AS
@@ -57,7 +69,8 @@ BEGIN
   RETURN r;
 END $$;
 CREATE OR REPLACE FUNCTION public.ident_current(n text) RETURNS numeric LANGUAGE sql STABLE AS $$
-  SELECT pg_sequence_last_value(pg_get_serial_sequence(public.phx_table(n)::regclass::text, a.attname))::numeric
+  SELECT coalesce(pg_sequence_last_value(pg_get_serial_sequence(public.phx_table(n)::regclass::text, a.attname)),
+    (SELECT seqstart FROM pg_sequence WHERE seqrelid = pg_get_serial_sequence(public.phx_table(n)::regclass::text, a.attname)::regclass))::numeric
   FROM pg_attribute a WHERE a.attrelid = public.phx_table(n) AND a.attidentity <> '' $$;
 CREATE OR REPLACE FUNCTION public.object_id(n text, t text DEFAULT NULL) RETURNS int LANGUAGE plpgsql STABLE AS $$
 DECLARE p text[]; s text; r int;

@@ -302,24 +302,51 @@ namespace PhxSqlServer
             }
         }
 
+        // SELECT @v = expr FROM ...: SQL Server assigns row by row, so @v = @v + x accumulates over the rows. Where an
+        // expression reads a variable being set, each row is read on its own with the variables as they then stand.
         void AssignSelect(QuerySpecification q, Exec c)
         {
             List<SelectSetVariable> a = q.SelectElements.OfType<SelectSetVariable>().ToList();
-            string sSql = "SELECT " + string.Join(", ", a.Select(e => T(c).Sql(e.Expression)));
+            foreach (SelectSetVariable e in a)
+                if (!c.aVars.ContainsKey(e.Variable.Name)) throw new SqlError(137, "Must declare the scalar variable \"" + e.Variable.Name + "\".", 15);
             Translator t = T(c);
-            foreach (TSqlFragment f in new TSqlFragment[] { q.FromClause, q.WhereClause, q.GroupByClause, q.HavingClause, q.OrderByClause })
-                if (f != null) sSql += " " + t.Sql(f);
-            if (q.TopRowFilter != null) sSql += " LIMIT (" + t.Sql(q.TopRowFilter.Expression) + ")";
-            using (NpgsqlCommand cmd = new NpgsqlCommand(sSql, pg))
-                PgRun(() =>
-                {
-                    using (NpgsqlDataReader r = cmd.ExecuteReader())
-                        while (r.Read())
-                            for (int i = 0; i < a.Count; i++)
-                                if (c.aVars.TryGetValue(a[i].Variable.Name, out Variable v)) v.oValue = r.IsDBNull(i) ? null : r.GetValue(i);
-                                else throw new SqlError(137, "Must declare the scalar variable \"" + a[i].Variable.Name + "\".", 15);
-                    return 0;
-                }, sSql);
+            string sFrom = "";
+            foreach (TSqlFragment f in new TSqlFragment[] { q.FromClause, q.WhereClause, q.GroupByClause, q.HavingClause })
+                if (f != null) sFrom += " " + t.Sql(f);
+            string sOrder = q.OrderByClause == null ? "" : " " + t.Sql(q.OrderByClause);
+            string sTop = q.TopRowFilter == null ? null : t.Sql(q.TopRowFilter.Expression);
+            HashSet<string> aSet = new HashSet<string>(a.Select(e => e.Variable.Name), StringComparer.OrdinalIgnoreCase);
+            bool bRowByRow = a.Any(e => VariablesIn(e.Expression).Overlaps(aSet));
+            long iRows = 1;
+            if (bRowByRow)
+                using (NpgsqlCommand cmd = new NpgsqlCommand("SELECT count(*) FROM (SELECT 1" + sFrom + (sTop == null ? "" : " LIMIT (" + sTop + ")") + ") phx_rows", pg))
+                    iRows = System.Convert.ToInt64(PgRun(() => cmd.ExecuteScalar(), cmd.CommandText));
+            for (long iRow = 0; iRow < iRows; iRow++)
+            {
+                string sSql = "SELECT " + string.Join(", ", a.Select(e => T(c).Sql(e.Expression))) + sFrom + sOrder
+                    + (bRowByRow ? " OFFSET " + iRow + " LIMIT 1" : sTop == null ? "" : " LIMIT (" + sTop + ")");
+                using (NpgsqlCommand cmd = new NpgsqlCommand(sSql, pg))
+                    PgRun(() =>
+                    {
+                        using (NpgsqlDataReader r = cmd.ExecuteReader())
+                            while (r.Read())
+                                for (int i = 0; i < a.Count; i++) c.aVars[a[i].Variable.Name].oValue = r.IsDBNull(i) ? null : r.GetValue(i);
+                        return 0;
+                    }, sSql);
+            }
+        }
+
+        static HashSet<string> VariablesIn(TSqlFragment f)
+        {
+            HashSet<string> a = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            f.Accept(new VariableCollector { a = a });
+            return a;
+        }
+
+        class VariableCollector : TSqlFragmentVisitor
+        {
+            public HashSet<string> a;
+            public override void ExplicitVisit(VariableReference v) { a.Add(v.Name); }
         }
 
         public static TdsType TdsTypeOf(DataTypeReference dt)
@@ -425,6 +452,9 @@ namespace PhxSqlServer
                 Variable a = aArgs.FirstOrDefault(x => string.Equals(x.sName, sParam, StringComparison.OrdinalIgnoreCase))
                     ?? (i < aArgs.Count && string.IsNullOrEmpty(aArgs[i].sName) ? aArgs[i] : null);
                 Variable v = new Variable { sName = sParam, oType = TdsTypeOf(p.DataType), oValue = a != null ? a.oValue : p.Value != null ? Eval(p.Value, c) : null };
+                // as SQL Server converts '' for a parameter of a number or datetime type
+                if (v.oValue is string sArg && sArg.Trim() == "" && v.oType.iType == 0x6F) v.oValue = new DateTime(1900, 1, 1);
+                else if (v.oValue is string sArg2 && sArg2.Trim() == "" && (v.oType.iType == 0x26 || v.oType.iType == 0x68 || v.oType.iType == 0x6E || v.oType.iType == 0x6D)) v.oValue = 0;
                 if (a == null && p.Value == null) throw new SqlError(201, "Procedure or function '" + sName + "' expects parameter '" + sParam + "', which was not supplied.");
                 c.aVars[sParam] = v;
             }

@@ -285,7 +285,10 @@ namespace PhxSqlServer
             string sArgs = Join(a);
             switch (sName)
             {
-                case "isnull": return "COALESCE(" + sArgs + ")";
+                case "isnull":
+                    // ISNULL(col, ''): the '' is converted to the column's type (0 for a number, 1900-01-01 for a datetime)
+                    if (a.Count == 2 && a[0] is ColumnReferenceExpression && a[1] is StringLiteral sl && sl.Value == "") return "COALESCE(" + R(a[0]) + ", public.phx_blank(" + R(a[0]) + "))";
+                    return "COALESCE(" + sArgs + ")";
                 case "datediff": case "dateadd": case "datepart": case "datename": case "datediff_big":
                     {
                         string sPart = a[0] is ColumnReferenceExpression cr ? cr.MultiPartIdentifier.Identifiers.Last().Value.ToLowerInvariant() : R(a[0]);
@@ -377,18 +380,64 @@ namespace PhxSqlServer
             StringBuilder sb = new StringBuilder("INSERT INTO " + R(ins.Target));
             if (ins.Columns.Count > 0) sb.Append(" (").Append(string.Join(", ", ins.Columns.Select(c => Q(c.MultiPartIdentifier.Identifiers.Last().Value)))).Append(')');
             if (ins.InsertSource is ValuesInsertSource v && v.IsDefaultValues) sb.Append(" DEFAULT VALUES");
+            else if (ins.InsertSource is ValuesInsertSource vs && ins.Target is NamedTableReference nt)
+            {
+                List<string> aCols = ins.Columns.Select(c => c.MultiPartIdentifier.Identifiers.Last().Value).ToList();
+                Func<string, string> fType = ColumnTypes(Name(nt.SchemaObject));
+                sb.Append(" VALUES ").Append(string.Join(", ", vs.RowValues.Select(r => "(" + string.Join(", ", r.ColumnValues.Select((e, j) => ColumnValue(e, fType, j < aCols.Count ? aCols[j] : null))) + ")")));
+            }
             else sb.Append(' ').Append(R(ins.InsertSource));
             return sb.ToString();
         }
 
-        string SetClauses(IList<SetClause> a)
+        // What a column receives, in the column's type as SQL Server converts it implicitly: '' is 0 for an int, bit, money
+        // or float column and 1900-01-01 for a datetime, 'True'/'False' are 1/0 for a bit, bytes into an nvarchar column are
+        // read as UTF-16 text. Other values go as they are.
+        string ColumnValue(ScalarExpression e, Func<string, string> fType, string sCol)
+        {
+            object o = e is StringLiteral sl ? sl.Value : e is VariableReference vr && aVars != null && aVars.TryGetValue(vr.Name, out Variable v) ? v.oValue : null;
+            if (sCol == null || !(o is string || o is byte[])) return R(e);
+            string sType = fType(sCol).Split('(')[0];
+            string s = (o as string)?.Trim();
+            if (s == "" && (sType == "int" || sType == "bigint" || sType == "smallint" || sType == "tinyint" || sType == "bit" || sType == "money" || sType == "smallmoney" || sType == "float" || sType == "real")) return "0";
+            if (s == "" && (sType == "datetime" || sType == "smalldatetime" || sType == "date")) return "'1900-01-01'";
+            if (sType == "bit" && (string.Equals(s, "true", StringComparison.OrdinalIgnoreCase) || string.Equals(s, "false", StringComparison.OrdinalIgnoreCase))) return s.Length == 4 ? "1" : "0";
+            if (o is byte[] b && (sType == "nvarchar" || sType == "nchar" || sType == "ntext")) return Literal(Encoding.Unicode.GetString(b).Replace("\0", ""));
+            return R(e);
+        }
+
+        // The T-SQL types of a table's columns (by lower-case name), read once when first asked.
+        Func<string, string> ColumnTypes(string sTable)
+        {
+            Dictionary<string, string> d = null;
+            return sCol =>
+            {
+                if (d == null)
+                {
+                    d = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+                    using (Npgsql.NpgsqlCommand cmd = new Npgsql.NpgsqlCommand("SELECT a.attname, coalesce(split_part(col_description(a.attrelid, a.attnum), '|', 2), '') FROM pg_attribute a "
+                        + "WHERE a.attrelid = to_regclass($1) AND a.attnum > 0 AND NOT a.attisdropped ORDER BY a.attnum", oSes.pg))
+                    {
+                        cmd.Parameters.AddWithValue(sTable);
+                        oSes.PgRun(() =>
+                        {
+                            using (Npgsql.NpgsqlDataReader r = cmd.ExecuteReader()) while (r.Read()) d[r.GetString(0)] = r.GetString(1).ToLowerInvariant();
+                            return 0;
+                        });
+                    }
+                }
+                return d.TryGetValue(sCol, out string s) ? s : "";
+            };
+        }
+
+        string SetClauses(IList<SetClause> a, Func<string, string> fType)
         {
             return string.Join(", ", a.Select(sc =>
             {
                 if (sc is AssignmentSetClause asc && asc.Column != null)
                 {
                     string sCol = Q(asc.Column.MultiPartIdentifier.Identifiers.Last().Value);
-                    string sVal = R(asc.NewValue);
+                    string sVal = ColumnValue(asc.NewValue, fType, asc.Column.MultiPartIdentifier.Identifiers.Last().Value);
                     switch (asc.AssignmentKind)
                     {
                         case AssignmentKind.AddEquals: sVal = R(asc.Column) + " + " + sVal; break;
@@ -439,9 +488,10 @@ namespace PhxSqlServer
         string Update(UpdateSpecification u)
         {
             string sFrom = TargetJoin(u.Target, u.FromClause, out string sTable, out string sRef);
-            if (sFrom == null) return "UPDATE " + sTable + " SET " + SetClauses(u.SetClauses) + Where(u.WhereClause, null);
-            if (sRef == null) return "UPDATE " + sTable + " SET " + SetClauses(u.SetClauses) + " FROM " + sFrom + Where(u.WhereClause, null);
-            return "UPDATE " + sTable + " AS \"phx_t\" SET " + SetClauses(u.SetClauses) + " FROM " + sFrom + Where(u.WhereClause, "\"phx_t\".ctid = " + sRef + ".ctid");
+            Func<string, string> fType = ColumnTypes(u.Target is NamedTableReference nt && sFrom == null ? Name(nt.SchemaObject) : sTable);
+            if (sFrom == null) return "UPDATE " + sTable + " SET " + SetClauses(u.SetClauses, fType) + Where(u.WhereClause, null);
+            if (sRef == null) return "UPDATE " + sTable + " SET " + SetClauses(u.SetClauses, fType) + " FROM " + sFrom + Where(u.WhereClause, null);
+            return "UPDATE " + sTable + " AS \"phx_t\" SET " + SetClauses(u.SetClauses, fType) + " FROM " + sFrom + Where(u.WhereClause, "\"phx_t\".ctid = " + sRef + ".ctid");
         }
 
         string Delete(DeleteSpecification d)
