@@ -1949,7 +1949,7 @@ GO
 /****** Object:  Table [dbo].[TASKS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[TASKS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[AGE_BY] [int] NULL,
+	[AGE_BY] [nvarchar](255) NULL,
 	[AGE_FROM] [nvarchar](255) NULL,
 	[AGE_TO] [nvarchar](255) NULL,
 	[ASSIGNED_TO] [int] NULL,

@@ -1,0 +1,80 @@
+Imports System.Reflection
+Imports Phoenix
+
+''' <summary>
+''' What the program relies on SQL Server doing, met through the program's own calls on the
+''' stand-in: a stored procedure that builds its text row by row (SELECT @v = @v + ...), an empty
+''' text box sent to a number column, a datetime read back and written through a command
+''' builder, and IDENT_CURRENT of a table that never had a row.
+''' </summary>
+Public Class SqlServerBehaviourTests
+
+    Private Shared Sub WaitFor(fDone As Func(Of Boolean))
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do Until fDone() OrElse Now > dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(fDone())
+    End Sub
+
+    ''' <summary>
+    ''' Two practices made with New Practice by the signed-in user are both listed by Open
+    ''' Practice (usp_FindUserByUID joins one SELECT per practice into its text).
+    ''' </summary>
+    <Fact>
+    Public Sub OpenPracticeListsEveryPracticeOfTheUser()
+        TestDatabase.OpenPractice()
+        Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE = 'ADMIN'"))
+        Global.Phoenix.My.MyProject.Forms.frmMain2.lblCurrentUser.Tag = iUID
+        Dim lstNames As New List(Of String)
+        Dim tmr As Timer = Nothing
+        Dim lstTexts As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            For i As Integer = 1 To 2
+                Using frm As New frmNewPractice
+                    frm.Show()
+                    frm.txtPracticeName.Text = "Clinic " & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+                    lstNames.Add(frm.txtDBName.Text)
+                    frm.cmdOK.PerformClick()
+                End Using
+            Next
+            gloCurrentUser = New modUserSession.clsUserSession() With {.UID = iUID, .IsAuthenticated = True}
+            Using frm As New frmOpenPractice
+                frm.Show()
+                Dim tbl As DataTable = CType(frm.gridPractices.DataSource, DataTable)
+                Assert.Subset(tbl.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("DATABASE_NAME"))).ToHashSet(), lstNames.ToHashSet())
+                frm.cmdCancel.PerformClick()
+            End Using
+            Assert.Empty(lstTexts)
+        Finally
+            tmr.Dispose()
+            gloCurrentUser = New modUserSession.clsUserSession()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A new task saved on the Task Manager with its patient and category boxes left empty: the
+    ''' empty text goes to the int columns as SQL Server converts it, 0.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskWithEmptyNumberFieldsIsSaved()
+        TestDatabase.GrantAllRights()
+        Dim frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
+        WaitFor(Function() Not frm.tmrSetupForm.Enabled)
+        Dim tmr As Timer = Nothing
+        Dim lstTexts As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            GetType(frmTaskCenter).GetMethod("lcgTasks_CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm,
+                {frm.lcgTasks, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs With {.Button = frm.lcgTasks.CustomHeaderButtons(0)}})
+            frm.txtTaskDescription.Text = "Empty boxes task"
+            frm.cmdSaveTask.PerformClick()
+            Assert.Empty(lstTexts)
+            Assert.Equal(0, CInt(Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")))
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+    End Sub
+
+End Class
