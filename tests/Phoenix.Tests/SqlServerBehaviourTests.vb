@@ -77,4 +77,75 @@ Public Class SqlServerBehaviourTests
         End Try
     End Sub
 
+    ''' <summary>Opens the schedule from the ribbon and waits for its one-time load to finish.</summary>
+    Private Shared Function OpenSchedule() As frmSchedule
+        Dim frm As frmSchedule = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSchedule), frmSchedule)
+        If frm Is Nothing Then frm = Global.Phoenix.My.MyProject.Forms.frmSchedule
+        WaitFor(Function() frm.tmrRefresh.Enabled)
+        Return frm
+    End Function
+
+    ''' <summary>A mouse event on the scheduler at the middle of the day column's slot for dteTime.</summary>
+    Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date)
+        Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 100, 36 + iRow * 22 + 11, 0)
+        GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
+    End Sub
+
+    ''' <summary>Makes an appointment for today at dteStart with Save on the appointment details (its row stamped with GETDATE()).</summary>
+    Private Shared Sub MakeAppointment(frm As frmSchedule, iPtUID As Integer, dteStart As Date)
+        MouseOnSlot(frm, "OnMouseDown", dteStart)
+        MouseOnSlot(frm, "OnMouseDoubleClick", dteStart)
+        Dim frmAppt As frmApptDetails = Application.OpenForms.OfType(Of frmApptDetails).Single()
+        frmAppt.cboPatient.SelectedValue = iPtUID
+        frmAppt.cmdSave.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' An appointment dragged from 9:00 to 11:00 on the schedule is written by the schedule's
+    ''' adapter (SqlCommandBuilder): its GETDATE() stamps read back match the stored ones.
+    ''' </summary>
+    <Fact>
+    Public Sub DraggedAppointmentIsStoredAtItsNewTime()
+        TestDatabase.OpenPractice()
+        Dim iPtUID As Integer = CInt(Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME) VALUES ('DRAG1', 'Mover', 'Pat'); SELECT SCOPE_IDENTITY()"))
+        Dim frm As frmSchedule = OpenSchedule()
+        Dim tmr As Timer = Nothing
+        AnswerMessageBoxes(tmr)
+        Try
+            MakeAppointment(frm, iPtUID, Today.AddHours(9))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(11))
+            Assert.Equal(Today.AddHours(11), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After a drag the schedule reads IDENT_CURRENT('tblAppointments'), a table no screen fills:
+    ''' SQL Server gives its seed, the save goes on, and a second drag of the same appointment is
+    ''' stored too.
+    ''' </summary>
+    <Fact>
+    Public Sub AppointmentDraggedTwiceKeepsItsLastTime()
+        TestDatabase.OpenPractice()
+        Dim iPtUID As Integer = CInt(Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME) VALUES ('DRAG2', 'Mover', 'Pat'); SELECT SCOPE_IDENTITY()"))
+        Dim frm As frmSchedule = OpenSchedule()
+        Dim tmr As Timer = Nothing
+        AnswerMessageBoxes(tmr)
+        Try
+            MakeAppointment(frm, iPtUID, Today.AddHours(13))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(13))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(14))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(14))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(15))
+            Assert.Equal(Today.AddHours(15), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+    End Sub
+
 End Class
