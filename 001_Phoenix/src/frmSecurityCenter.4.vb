@@ -587,7 +587,7 @@ Partial Public Class frmSecurityCenter
 
         ' now let's do an update query
 
-        Using cmd As New SqlClient.SqlCommand("UPDATE [" & sCurrentPracticeDB.Replace("]", "]]") & "].dbo.USER_SECURITY SET USER_QCODE=@USER_QCODE, DBA=@DBA, STATUS=@STATUS, SECURITY_TEMPLATE=@SECURITY_TEMPLATE, SECURITY_TOKEN=@SECURITY_TOKEN, TOKEN_SIGNATURE=@TOKEN_SIGNATURE WHERE USER_UID=@UID", cnLocal)
+        Using cmd As New SqlClient.SqlCommand("UPDATE [" & sCurrentPracticeDB.Replace("]", "]]") & "].dbo.USER_SECURITY SET DBA=@DBA, STATUS=@STATUS, SECURITY_TEMPLATE=@SECURITY_TEMPLATE, SECURITY_TOKEN=@SECURITY_TOKEN, TOKEN_SIGNATURE=@TOKEN_SIGNATURE WHERE USER_UID=@UID", cnLocal)
 
             cmd.Parameters.AddWithValue("@DBA", row("DBA"))
             cmd.Parameters.AddWithValue("@STATUS", row("STATUS"))
@@ -595,8 +595,6 @@ Partial Public Class frmSecurityCenter
             cmd.Parameters.AddWithValue("@SECURITY_TOKEN", row("SECURITY_TOKEN"))
             cmd.Parameters.AddWithValue("@TOKEN_SIGNATURE", row("TOKEN_SIGNATURE"))
             cmd.Parameters.AddWithValue("@UID", iUserUID)
-            ' The token is signed with this quick code, and the login verifies it against USER_QCODE.
-            cmd.Parameters.AddWithValue("@USER_QCODE", txtQCode.Text)
 
             Try
                 cmd.ExecuteNonQuery()
@@ -605,6 +603,14 @@ Partial Public Class frmSecurityCenter
                 Exit Sub
             End Try
 
+        End Using
+
+        ' The token is signed with this quick code, and the login verifies it against USER_QCODE
+        ' (a user given access from Practices For User has none yet).
+        Using cmdQCode As New SqlClient.SqlCommand("UPDATE [" & sCurrentPracticeDB.Replace("]", "]]") & "].dbo.USER_SECURITY SET USER_QCODE=@USER_QCODE WHERE USER_UID=@UID", cnLocal)
+            cmdQCode.Parameters.AddWithValue("@USER_QCODE", txtQCode.Text)
+            cmdQCode.Parameters.AddWithValue("@UID", iUserUID)
+            cmdQCode.ExecuteNonQuery()
         End Using
 
         ' This is skipped when the update fails, so the row keeps its pending changes and Save
