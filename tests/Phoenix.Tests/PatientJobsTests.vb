@@ -54,7 +54,6 @@ Public Class PatientJobsTests
 
     ''' <summary>Opens Patients from the ribbon and lets its one-time load (tmrGo) run.</summary>
     Private Shared Function OpenPatients() As frmPatient
-        TestDatabase.GrantAllRights()
         WaitFor(Function() g_tblDxCodes IsNot Nothing)
         Dim frm As frmPatient = Nothing
         Assert.Empty(Errors(Sub()
@@ -103,10 +102,14 @@ Public Class PatientJobsTests
     ''' </summary>
     <Fact>
     Public Sub FirstPatientOfNewPracticeSaves()
+        TestDatabase.GrantAllRights()
         Dim sShared As String = TestDatabase.OpenPractice()
         Dim sName As String = "PHXFIRST_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
         Using frmNew As New frmNewPractice
-            Assert.True(frmNew.CreatePracticeDatabase(sName))
+            frmNew.Show()
+            frmNew.txtPracticeName.Text = sName.Replace("_", " ")
+            frmNew.cmdOK.PerformClick()
+            Assert.Equal(DialogResult.OK, frmNew.DialogResult)
         End Using
         cnLocal.ChangeDatabase(sName)
         Try
@@ -131,6 +134,7 @@ Public Class PatientJobsTests
     ''' </summary>
     <Fact>
     Public Sub PatientsWithCasesFoundByLookupAndEdited()
+        TestDatabase.GrantAllRights()
         Dim iIns As Integer = AddInsurance("CASEINS", "Case Mutual")
         Dim frm As frmPatient = OpenPatients()
         Try
@@ -228,6 +232,7 @@ Public Class PatientJobsTests
     ''' </summary>
     <Fact>
     Public Sub PatientNoteSavedAndShownAgain()
+        TestDatabase.GrantAllRights()
         Dim frmP As frmPatient = OpenPatients()
         frmP.cmdSave.Enabled = False
         frmP.cmdAdd.PerformClick()
