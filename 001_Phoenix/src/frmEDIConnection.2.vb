@@ -88,7 +88,11 @@ Partial Public Class frmEDIConnection
         cmbEDICx = New SqlClient.SqlCommandBuilder(daEDICx)
         daEDICx.UpdateCommand = cmbEDICx.GetUpdateCommand
         daEDICx.DeleteCommand = cmbEDICx.GetDeleteCommand
-        daEDICx.InsertCommand = cmbEDICx.GetInsertCommand
+        ' UID is an identity: a copy of the builder's insert reads the new row back, so the row
+        ' (and the details saved with it) hold the UID the server gave.
+        daEDICx.InsertCommand = cmbEDICx.GetInsertCommand.Clone()
+        daEDICx.InsertCommand.CommandText &= "; SELECT * FROM EDI_HEADER WHERE UID = SCOPE_IDENTITY()"
+        daEDICx.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
 
         ' Rows.Find below looks up by QCode, so column 1 of EDI_HEADER must be QCODE.
         tblEDICx.PrimaryKey = New DataColumn() {tblEDICx.Columns(1)}

@@ -266,4 +266,83 @@ Public Class PatientJobsTests
         End Using
     End Sub
 
+    ''' <summary>Checks eligibility on the New Patient tab for one subscriber and returns the stored ELIGIBILITY row's UID.</summary>
+    Private Shared Function CheckNewPatient(frm As frmEligibility, iIns As Integer, sLast As String, sFirst As String, sMemberID As String) As Integer
+        frm.txtProviderLast.Text = "Healer"
+        frm.txtProviderFirst.Text = "Hana"
+        frm.txtProviderNPI.Text = "1234567893"
+        frm.txtProviderTaxID.Text = "123456789"
+        frm.lupInsurance.EditValue = iIns
+        frm.txtNewPatientLast.Text = sLast
+        frm.txtNewPatientFirst.Text = sFirst
+        frm.dtpNewPatientDOB.EditValue = New Date(1970, 1, 1)
+        frm.cboNewPatientGender.SelectedIndex = 1
+        frm.txtNewPatientSubscriberID.Text = sMemberID
+        Assert.Empty(Errors(Sub() frm.cmdNewPatientCheckNow.PerformClick()))
+        Assert.Empty(lstBoxes)
+        Return CInt(Scalar("SELECT MAX(UID) FROM ELIGIBILITY WHERE PATIENT_ID=@P0", sMemberID))
+    End Function
+
+    ''' <summary>
+    ''' Check Eligibility against the clearing-house stand-in (stubs/Eligibility), reached by the
+    ''' address of the practice's real-time EDI connection set on EDI Connections and Preferences:
+    ''' a subscriber in its coverage file comes back covered, one who is not comes back without
+    ''' coverage; both answers are shown and kept with the check.
+    ''' </summary>
+    <Fact>
+    Public Sub EligibilityCheckedAgainstClearingHouse()
+        TestDatabase.GrantAllRights()
+        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListen.Start()
+        Dim iPort As Integer = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port
+        oListen.Stop()
+        Dim sCoverage As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sCoverage, "ELG111, COVERED, CARL, GOLD PPO, 25, 20260101" & vbLf)
+        Dim oServer As Process = Process.Start(New ProcessStartInfo("python3", """" & IO.Path.Combine(TestDatabase.RepositoryFolder(), "stubs", "Eligibility", "eligibility_server.py") & """ --coverage " & sCoverage & " --port " & iPort) With {.UseShellExecute = False})
+        Try
+            WaitFor(Function() TestDatabase.ServerAnswers(iPort))
+            Dim iIns As Integer = AddInsurance("ELIGINS", "Eligible Health")
+
+            Using frmEDI As frmEDIConnection = MainWindow.ClickItem(MainForm.cmdEDIConnections)
+                Pump(300)
+                frmEDI.cmdAdd.PerformClick()
+                Assert.Empty(Errors(Sub() frmEDI.lupFileType.EditValue = "270"))
+                frmEDI.txtQCode.Text = "RTSTANDIN"
+                frmEDI.txtConnectionName.Text = "Real-time stand-in"
+                frmEDI.cboCommMethod.SelectedIndex = 4
+                frmEDI.txtCommunicationsAddress.Text = "http://127.0.0.1:" & iPort & "/"
+                Assert.Empty(Errors(Sub() frmEDI.cmdSave.PerformClick()))
+                frmEDI.Close()
+            End Using
+            Dim iEDI As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='RTSTANDIN'"))
+            Assert.Equal("http://127.0.0.1:" & iPort & "/", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='270'", iEDI))
+
+            Using frmPref As frmPreferences = MainWindow.ClickItem(MainForm.cmdPreferences)
+                Pump(300)
+                frmPref.lupRTEligConnection.EditValue = iEDI
+                Assert.Empty(Errors(Sub() frmPref.cmdSave.PerformClick()))
+                frmPref.Close()
+            End Using
+
+            Using frm As frmEligibility = MainWindow.ClickItem(MainForm.cmdCheckEligibility)
+                Pump(300)
+                Dim iCovered As Integer = CheckNewPatient(frm, iIns, "Covered", "Carl", "ELG111")
+                Assert.Contains("EB*1*IND*30**GOLD PPO", frm.txt271.Text)
+                Assert.Contains("Active coverage", Scalar("SELECT RESPONSE_HTML FROM ELIGIBILITY WHERE UID=@P0", iCovered).ToString)
+                Assert.Contains("EB*1*IND*30**GOLD PPO", Scalar("SELECT FILE_271 FROM ELIGIBILITY WHERE UID=@P0", iCovered).ToString)
+                Assert.Equal("1", Scalar("SELECT BENEFIT_CODE FROM ELIGIBILITY_DETAILS WHERE HEADER_UID=@P0 AND SERVICE_TYPE_CODE='30'", iCovered).ToString)
+
+                Dim iNone As Integer = CheckNewPatient(frm, iIns, "Nobody", "Nora", "ELG999")
+                Assert.Contains("EB*6*IND*30", frm.txt271.Text)
+                Assert.Contains("No active coverage", Scalar("SELECT RESPONSE_HTML FROM ELIGIBILITY WHERE UID=@P0", iNone).ToString)
+                Assert.Equal("6", Scalar("SELECT BENEFIT_CODE FROM ELIGIBILITY_DETAILS WHERE HEADER_UID=@P0 AND SERVICE_TYPE_CODE='30'", iNone).ToString)
+                frm.Close()
+            End Using
+        Finally
+            oServer.Kill()
+            oServer.Dispose()
+            IO.File.Delete(sCoverage)
+        End Try
+    End Sub
+
 End Class
