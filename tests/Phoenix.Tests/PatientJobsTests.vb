@@ -345,4 +345,112 @@ Public Class PatientJobsTests
         End Try
     End Sub
 
+    Private Shared Function AllControls(ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Answers the dialogs an attach opens as the user does: the file dialog gets sFile typed as
+    ''' its file name and Open, the description box (InputBox) its OK; the texts of message boxes
+    ''' are collected (and answered with their first button).
+    ''' </summary>
+    Private Shared Function AnswerAttachDialogs(ByRef tmr As Timer, sFile As String) As List(Of String)
+        Dim lstSeen As New List(Of String)
+        tmr = New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If Not frm.Visible OrElse Not frm.Modal Then Continue For
+                                     Dim lstAll As List(Of Control) = AllControls(frm).ToList()
+                                     Dim cboName As ComboBox = lstAll.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                     If cboName IsNot Nothing Then
+                                         lstSeen.Add("file dialog")
+                                         cboName.Text = sFile
+                                         lstAll.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                     ElseIf frm.GetType.Name = "MessageBoxForm" Then
+                                         lstSeen.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
+                                         frm.Controls.OfType(Of Button).First().PerformClick()
+                                     ElseIf lstAll.OfType(Of TextBox).Any() Then
+                                         lstSeen.Add("input: " & frm.Text)
+                                         lstAll.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return lstSeen
+    End Function
+
+    ''' <summary>
+    ''' Supporting documents: the Documents group's Add attaches a JPG, a text file and a PDF to a
+    ''' saved patient (the folder they came from becomes the user's import path), and its Edit
+    ''' button opens each in its viewer.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentsAttachedAndOpenedInTheirViewers()
+        TestDatabase.GrantAllRights()
+        ' The administrator signs in (the login reads the user's import path); its OK handler is
+        ' called on the unshown form, whose Load would move the connection to PHX_SHARED.
+        Using frmL As New frmLogin
+            frmL.txtUserName.Text = "ADMIN"
+            frmL.txtPassword.Text = "phoenix"
+            Assert.Empty(Errors(Sub() GetType(frmLogin).GetMethod("cmdOK_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmL, {frmL.cmdOK, EventArgs.Empty})))
+            Assert.NotNull(gloCurrentUserImportPath)
+        End Using
+        Dim sFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "phxdocs" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        IO.Directory.CreateDirectory(sFolder)
+        Using bmp As New Drawing.Bitmap(40, 30)
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                g.Clear(Drawing.Color.SteelBlue)
+            End Using
+            bmp.Save(IO.Path.Combine(sFolder, "xray.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        IO.File.WriteAllText(IO.Path.Combine(sFolder, "referral.txt"), "Referral for physical therapy.")
+        IO.File.WriteAllText(IO.Path.Combine(sFolder, "report.pdf"), "%PDF-1.4" & vbLf & "1 0 obj << /Type /Catalog >> endobj" & vbLf & "%%EOF" & vbLf)
+
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Papers"
+            frm.txtFirstName.Text = "Pia"
+            frm.dtpDOB.EditValue = New Date(1985, 2, 3)
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Papers'"))
+
+            For Each sName As String In {"xray.jpg", "referral.txt", "report.pdf"}
+                Dim tmr As Timer = Nothing
+                Dim lstSeen As List(Of String) = AnswerAttachDialogs(tmr, IO.Path.Combine(sFolder, sName))
+                Try
+                    Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgDocs, 0)))
+                Finally
+                    tmr.Dispose()
+                End Try
+                Assert.Equal(2, lstSeen.Count)
+            Next
+            Assert.Equal(sFolder, Scalar("SELECT DEFAULT_IMPORT_PATH FROM PHX_SHARED.dbo.USERS WHERE QCODE='ADMIN'"))
+            Assert.Equal("Image Document PDF", String.Join(" ", frm.flxSupportingDocs.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(frm.colDocumentType.Index).Value))))
+            Assert.Equal(3, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_DOCUMENTS WHERE PATIENT_UID=@P0", iPt)))
+
+            Dim lstBefore As List(Of Form) = MainForm.MdiChildren.ToList()
+            For i As Integer = 0 To 2
+                frm.flxSupportingDocs.CurrentCell = frm.flxSupportingDocs.Rows(i).Cells(frm.colDocumentName.Index)
+                Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgDocs, 2)))
+            Next
+            Dim lstViewers As List(Of Form) = MainForm.MdiChildren.Where(Function(f) Not lstBefore.Contains(f)).ToList()
+            Dim frmImage As frmImageViewer = lstViewers.OfType(Of frmImageViewer).Single()
+            Assert.Equal(40, frmImage.picImage.Image.Width)
+            Dim frmDoc As frmDocumentViewer = lstViewers.OfType(Of frmDocumentViewer).Single()
+            Assert.Contains("Referral for physical therapy.", frmDoc.rtfDocument.Text)
+            Dim frmPdf As frmPDFViewer = lstViewers.OfType(Of frmPDFViewer).Single()
+            Assert.EndsWith("report.pdf", frmPdf.lnkFile.Text)
+            Assert.Equal("PDF for Papers, Pia", frmPdf.Text)
+            For Each f As Form In lstViewers
+                f.Close()
+            Next
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+            IO.Directory.Delete(sFolder, True)
+        End Try
+    End Sub
+
 End Class
