@@ -1,6 +1,7 @@
 // Stand-in for DevExpress.XtraBars.Ribbon over Windows Forms: the ribbon is a header ToolStrip (application
 // button, quick and page-header links) above a TabControl with one tab per visible page; each page group is a
-// captioned box holding a ToolStrip of its item links, in order.
+// captioned box holding a ToolStrip of its item links, in order; groups that don't fit the page collapse, the last
+// first, each into one drop-down button listing its items.
 using System;
 using System.ComponentModel;
 using System.Drawing;
@@ -57,9 +58,10 @@ namespace DevExpress.XtraBars.Ribbon
         bool visible = true;
         internal Action Changed;
         internal TabPage Tab;
-        readonly FlowLayoutPanel panel = new FlowLayoutPanel { Dock = DockStyle.Fill, WrapContents = false };
+        readonly FlowLayoutPanel panel = new FlowLayoutPanel { Dock = DockStyle.Fill, WrapContents = false, AutoScroll = true };
+        bool fitting;
 
-        public RibbonPage() { Groups = new RibbonPageGroupCollection(this); }
+        public RibbonPage() { Groups = new RibbonPageGroupCollection(this); panel.Resize += (s, e) => FitGroups(); }
         public RibbonPage(string text) : this() { Text = text; }
         public string Name { get; set; }
         public string Text { get { return text; } set { text = value ?? ""; if (Tab != null) Tab.Text = text; } }
@@ -82,8 +84,34 @@ namespace DevExpress.XtraBars.Ribbon
             if (Tab == null) return;
             panel.SuspendLayout();
             panel.Controls.Clear();
-            foreach (var g in Groups) panel.Controls.Add(g.GetView());
+            foreach (var g in Groups) { g.Page = this; panel.Controls.Add(g.GetView()); panel.Controls.Add(g.GetCollapsedView()); }
             panel.ResumeLayout();
+            FitGroups();
+        }
+
+        /// <summary>As the ribbon does when a page is too narrow: groups collapse, the last first, each into one
+        /// drop-down button of its items, until the page fits (what still does not fit scrolls).</summary>
+        internal void FitGroups()
+        {
+            if (Tab == null || fitting) return;
+            fitting = true;
+            panel.SuspendLayout();
+            try
+            {
+                int width = panel.ClientSize.Width, total = 0;
+                var groups = new System.Collections.Generic.List<RibbonPageGroup>(Groups);
+                foreach (var g in groups) total += g.GetView().Width + g.GetView().Margin.Horizontal;
+                int collapsed = 0;
+                for (int i = groups.Count - 1; i >= 0 && total > width; i--, collapsed++)
+                    total += groups[i].GetCollapsedView().Width - groups[i].GetView().Width;
+                for (int i = 0; i < groups.Count; i++)
+                {
+                    bool collapse = i >= groups.Count - collapsed;
+                    groups[i].GetView().Visible = !collapse;
+                    groups[i].GetCollapsedView().Visible = collapse;
+                }
+            }
+            finally { panel.ResumeLayout(); fitting = false; }
         }
     }
 
@@ -111,14 +139,16 @@ namespace DevExpress.XtraBars.Ribbon
     {
         string text = "";
         bool enabled = true;
-        GroupBox box;
+        GroupBox box, collapsedBox;
         ToolStrip strip;
+        ToolStripDropDownButton collapsedButton;
+        internal RibbonPage Page;
 
         public RibbonPageGroup() { ItemLinks.Changed += (s, e) => FillStrip(); }
         public RibbonPageGroup(string text) : this() { Text = text; }
         public string Name { get; set; }
-        public string Text { get { return text; } set { text = value ?? ""; if (box != null) box.Text = text; } }
-        public bool Enabled { get { return enabled; } set { enabled = value; if (box != null) box.Enabled = value; } }
+        public string Text { get { return text; } set { text = value ?? ""; if (box != null) box.Text = text; if (collapsedBox != null) collapsedBox.Text = collapsedButton.Text = text; } }
+        public bool Enabled { get { return enabled; } set { enabled = value; if (box != null) box.Enabled = value; if (collapsedBox != null) collapsedBox.Enabled = value; } }
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
         public RibbonPageGroupAlignment Alignment { get; set; }
         public bool AllowTextClipping { get; set; }
@@ -137,12 +167,31 @@ namespace DevExpress.XtraBars.Ribbon
             return box;
         }
 
+        /// <summary>The group collapsed: a box holding one drop-down button that lists the group's items.</summary>
+        internal Control GetCollapsedView()
+        {
+            if (collapsedBox == null)
+            {
+                collapsedBox = new GroupBox { Text = text, Enabled = enabled, Padding = new Padding(3, 0, 3, 3), Margin = new Padding(2), Height = 84, Visible = false };
+                var bar = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.Fill, CanOverflow = false, BackColor = Color.Transparent };
+                collapsedButton = new ToolStripDropDownButton(text);
+                collapsedButton.DropDownItems.Add(new ToolStripMenuItem());
+                collapsedButton.DropDownOpening += (s, e) => ItemLinks.FillStrip(collapsedButton.DropDownItems, true);
+                bar.Items.Add(collapsedButton);
+                collapsedBox.Controls.Add(bar);
+                bar.PerformLayout();
+                collapsedBox.Width = Math.Max(bar.PreferredSize.Width, TextRenderer.MeasureText(text, collapsedBox.Font).Width + 10) + 10;
+            }
+            return collapsedBox;
+        }
+
         void FillStrip()
         {
             if (strip == null) return;
             ItemLinks.FillStrip(strip.Items, false);
             strip.PerformLayout();
             box.Width = Math.Max(strip.PreferredSize.Width, TextRenderer.MeasureText(text, box.Font).Width + 10) + 10;
+            Page?.FitGroups();
         }
     }
 
@@ -172,6 +221,7 @@ namespace DevExpress.XtraBars.Ribbon
             };
             QuickToolbarItemLinks.Changed += (s, e) => RebuildHeader();
             PageHeaderItemLinks.Changed += (s, e) => RebuildHeader();
+            tabs.SelectedIndexChanged += (s, e) => SelectedPage?.FitGroups();
             Controls.Add(tabs);
             Controls.Add(header);
         }
@@ -292,6 +342,17 @@ namespace DevExpress.XtraBars.Ribbon
     {
         public RibbonForm() { }
         public RibbonControl Ribbon { get; set; }
+
+        /// <summary>A form that opens in its normal state at CenterScreen is kept within the screen's working area, as
+        /// Windows keeps a window: no larger than the area, centred in it.</summary>
+        protected override void OnLoad(EventArgs e)
+        {
+            base.OnLoad(e);
+            if (WindowState != FormWindowState.Normal || StartPosition != FormStartPosition.CenterScreen) return;
+            var area = Screen.FromControl(this).WorkingArea;
+            var size = new Size(Math.Min(Width, area.Width), Math.Min(Height, area.Height));
+            Bounds = new Rectangle(area.X + (area.Width - size.Width) / 2, area.Y + (area.Height - size.Height) / 2, size.Width, size.Height);
+        }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get { return DevExpress.LookAndFeel.UserLookAndFeel.Default; } }
     }
 }
