@@ -15,6 +15,7 @@ namespace DevExpress.XtraTabbedMdi
         readonly Panel strip = new Panel { Dock = DockStyle.Top, Height = 24 };
         readonly TabControl tabs = new TabControl { Dock = DockStyle.Fill, DrawMode = TabDrawMode.OwnerDrawFixed, Padding = new Point(14, 3) };
         readonly Label closeButton = new Label { Dock = DockStyle.Right, Width = 22, Text = "×", TextAlign = ContentAlignment.MiddleCenter, Font = new Font(Control.DefaultFont.FontFamily, 11f) };
+        readonly MenuStrip hiddenMenu = new MenuStrip { Visible = false };
         Form parent;
         bool syncing;
 
@@ -58,6 +59,7 @@ namespace DevExpress.XtraTabbedMdi
                     parent.MdiChildActivate -= OnChildActivate;
                     parent.Controls.Remove(strip);
                     Application.RemoveMessageFilter(this);
+                    if (parent.MainMenuStrip == hiddenMenu) parent.MainMenuStrip = null;
                     foreach (var f in parent.MdiChildren) f.WindowState = FormWindowState.Normal;
                 }
                 parent = value;
@@ -67,6 +69,9 @@ namespace DevExpress.XtraTabbedMdi
                     strip.BringToFront();
                     parent.MdiChildActivate += OnChildActivate;
                     Application.AddMessageFilter(this);
+                    // Mono gives a maximized child of a parent without a MainMenuStrip a menu bar of its own on the
+                    // parent (19 px, shown on its first title change); a hidden MainMenuStrip keeps the layout as it is.
+                    if (parent.MainMenuStrip == null) parent.MainMenuStrip = hiddenMenu;
                     foreach (var f in parent.MdiChildren) f.WindowState = FormWindowState.Maximized;
                 }
                 Sync();
