@@ -50,6 +50,12 @@ Public Class TabbedWindowsAndRibbonTests
         Return Main.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of TabControl)()).First()
     End Function
 
+    ''' <summary>Clicks the tool strip item with the mouse where it shows.</summary>
+    Private Sub ClickItem(itm As ToolStripItem)
+        Dim rc As Drawing.Rectangle = itm.Owner.RectangleToScreen(itm.Bounds)
+        XDo("mousemove " & (rc.X + rc.Width \ 2) & " " & (rc.Y + rc.Height \ 2) & " click 1")
+    End Sub
+
     ''' <summary>Answers each message box with its No button (else its first) and collects the texts.</summary>
     Private Function AnswerNo(ByRef tmr As Timer) As List(Of String)
         Dim lstTexts As New List(Of String)
@@ -120,7 +126,7 @@ Public Class TabbedWindowsAndRibbonTests
                 Application.DoEvents()
             Loop
             frmUser.txtMiddleName.Text = "Q"
-            Assert.True(frmUser.cmdSave.Enabled)
+            Assert.True(frmUser.cmdSave.Enabled, "no change to save")
             Dim tabs As TabControl = WindowTabs()
             Dim rc As Drawing.Rectangle = tabs.GetTabRect(tabs.SelectedIndex)
             Assert.Same(frmUser, tabs.SelectedTab.Tag)
@@ -128,7 +134,7 @@ Public Class TabbedWindowsAndRibbonTests
             XDo("mousemove " & pt.X & " " & pt.Y & " click 1")
             Pump(500)
             Assert.Equal({"You have made changes to this record. Would you like to save first?"}, lstMsgs)
-            Assert.True(frmUser.IsDisposed)
+            Assert.True(frmUser.IsDisposed, "Users still open")
             Assert.DoesNotContain(tabs.TabPages.Cast(Of TabPage), Function(p) p.Tag Is frmUser)
 
             Dim frmCodes As frmTransactionCodes = MainWindow.ClickItem(Main.cmdTransactionCodes)
@@ -137,7 +143,7 @@ Public Class TabbedWindowsAndRibbonTests
             Pump(200)
             XDo("key ctrl+F4")
             Pump(300)
-            Assert.True(frmCodes.IsDisposed)
+            Assert.True(frmCodes.IsDisposed, "Transaction Codes still open")
             Assert.DoesNotContain(tabs.TabPages.Cast(Of TabPage), Function(p) p.Tag Is frmCodes)
         Finally
             tmrAnswer.Dispose()
@@ -160,6 +166,7 @@ Public Class TabbedWindowsAndRibbonTests
         Dim lstStrips As List(Of ToolStrip) = AllControls(Main.ribbonMain).OfType(Of ToolStrip).Where(Function(s) s.Visible AndAlso s.Parent IsNot Nothing AndAlso TypeOf s.Parent Is GroupBox).ToList()
         Dim lstMissing As New List(Of String)
         Dim mnuPractice As ToolStripItem = Nothing
+        Dim drpPractice As ToolStripDropDownButton = Nothing
         For Each grp As DevExpress.XtraBars.Ribbon.RibbonPageGroup In pgBilling.Groups
             For Each lnk As DevExpress.XtraBars.BarItemLink In grp.ItemLinks
                 If lnk.Item.Visibility = DevExpress.XtraBars.BarItemVisibility.Never Then Continue For
@@ -175,6 +182,7 @@ Public Class TabbedWindowsAndRibbonTests
                             Pump(100)
                             itmFound = drp.DropDownItems.Cast(Of ToolStripItem).FirstOrDefault(Function(m) m.Text = lnk.Caption)
                             drp.HideDropDown()
+                            If lnk.Item Is Main.cmdPractice Then drpPractice = drp
                         End If
                     Next
                 Next
@@ -185,7 +193,12 @@ Public Class TabbedWindowsAndRibbonTests
         Assert.Empty(lstMissing)
         Assert.NotNull(mnuPractice)
         Dim lstBefore As List(Of Form) = Main.MdiChildren.ToList()
-        mnuPractice.PerformClick()
+        ' Practice clicked where it shows, in its group's drop-down when the group is collapsed
+        If drpPractice IsNot Nothing Then
+            ClickItem(drpPractice)
+            mnuPractice = drpPractice.DropDownItems.Cast(Of ToolStripItem).First(Function(m) m.Text = Main.cmdPractice.Caption)
+        End If
+        ClickItem(mnuPractice)
         Pump(500)
         Dim frmOpened As Form = Main.MdiChildren.FirstOrDefault(Function(f) Not lstBefore.Contains(f))
         Try

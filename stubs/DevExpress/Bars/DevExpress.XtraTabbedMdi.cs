@@ -103,8 +103,8 @@ namespace DevExpress.XtraTabbedMdi
             const int WM_KEYDOWN = 0x100;
             if (m.Msg != WM_KEYDOWN || ((Keys)(int)m.WParam.ToInt64() & Keys.KeyCode) != Keys.F4 || Control.ModifierKeys != Keys.Control) return false;
             var child = parent?.ActiveMdiChild;
-            var target = Control.FromHandle(m.HWnd);
-            if (child == null || target == null || Form.ActiveForm != parent) return false;
+            var form = Control.FromHandle(m.HWnd)?.FindForm();
+            if (child == null || form == null || (form != parent && form.MdiParent != parent)) return false;
             parent.BeginInvoke(new Action(() => CloseChild(child)));
             return true;
         }
