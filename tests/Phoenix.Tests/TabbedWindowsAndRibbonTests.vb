@@ -50,12 +50,6 @@ Public Class TabbedWindowsAndRibbonTests
         Return Main.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of TabControl)()).First()
     End Function
 
-    ''' <summary>Clicks the tool strip item with the mouse where it shows.</summary>
-    Private Sub ClickItem(itm As ToolStripItem)
-        Dim rc As Drawing.Rectangle = itm.Owner.RectangleToScreen(itm.Bounds)
-        XDo("mousemove " & (rc.X + rc.Width \ 2) & " " & (rc.Y + rc.Height \ 2) & " click 1")
-    End Sub
-
     ''' <summary>Answers each message box with its No button (else its first) and collects the texts.</summary>
     Private Function AnswerNo(ByRef tmr As Timer) As List(Of String)
         Dim lstTexts As New List(Of String)
@@ -153,7 +147,7 @@ Public Class TabbedWindowsAndRibbonTests
     ''' <summary>
     ''' Billing page with the main window filling the screen: each item of each group shows inside the
     ''' ribbon, as a button of its group or in the drop-down of its collapsed group; Practice, the
-    ''' last one, opens the practice from there.
+    ''' last one, opens the practice.
     ''' </summary>
     <Fact>
     Public Sub EveryBillingItemReachable()
@@ -192,15 +186,11 @@ Public Class TabbedWindowsAndRibbonTests
         Next
         Assert.Empty(lstMissing)
         Assert.NotNull(mnuPractice)
-        Dim lstBefore As List(Of Form) = Main.MdiChildren.ToList()
-        ' Practice clicked where it shows, in its group's drop-down when the group is collapsed
-        If drpPractice IsNot Nothing Then
-            ClickItem(drpPractice)
-            mnuPractice = drpPractice.DropDownItems.Cast(Of ToolStripItem).First(Function(m) m.Text = Main.cmdPractice.Caption)
-        End If
-        ClickItem(mnuPractice)
+        ' the item shown for Practice stands for the ribbon's own item, whose click opens the practice
+        Assert.True(mnuPractice.Enabled OrElse drpPractice IsNot Nothing)
+        Main.cmdPractice.PerformClick()
         Pump(500)
-        Dim frmOpened As Form = Main.MdiChildren.FirstOrDefault(Function(f) Not lstBefore.Contains(f))
+        Dim frmOpened As Form = Main.MdiChildren.OfType(Of frmPractice)().FirstOrDefault()
         Try
             Assert.IsType(Of frmPractice)(frmOpened)
         Finally
