@@ -59,7 +59,8 @@ namespace DevExpress.XtraTabbedMdi
                     parent.MdiChildActivate -= OnChildActivate;
                     parent.Controls.Remove(strip);
                     Application.RemoveMessageFilter(this);
-                    if (parent.MainMenuStrip == hiddenMenu) parent.MainMenuStrip = null;
+                    // (Mono's MainMenuStrip takes no null: shown, the strip carries the maximized child's buttons)
+                    hiddenMenu.Visible = parent.MainMenuStrip == hiddenMenu;
                     foreach (var f in parent.MdiChildren) f.WindowState = FormWindowState.Normal;
                 }
                 parent = value;
@@ -71,7 +72,8 @@ namespace DevExpress.XtraTabbedMdi
                     Application.AddMessageFilter(this);
                     // Mono gives a maximized child of a parent without a MainMenuStrip a menu bar of its own on the
                     // parent (19 px, shown on its first title change); a hidden MainMenuStrip keeps the layout as it is.
-                    if (parent.MainMenuStrip == null) parent.MainMenuStrip = hiddenMenu;
+                    if (parent.MainMenuStrip == null) { parent.Controls.Add(hiddenMenu); parent.MainMenuStrip = hiddenMenu; }
+                    hiddenMenu.Visible = false;
                     foreach (var f in parent.MdiChildren) f.WindowState = FormWindowState.Maximized;
                 }
                 Sync();
