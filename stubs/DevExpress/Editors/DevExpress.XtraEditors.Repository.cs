@@ -530,22 +530,26 @@ namespace DevExpress.XtraEditors.Repository
         public TokenEditAutoHeightMode AutoHeightMode { get; set; }
         public TokenEditDropDownShowMode DropDownShowMode { get; set; }
         public TokenEditValueType EditValueType { get; set; }
-        public string DisplayMember { get; set; } = "";
-        public string ValueMember { get; set; } = "";
+        string displayMember = "", valueMember = "";
+        public string DisplayMember { get => displayMember; set { displayMember = value ?? ""; BindTokens(); } }
+        public string ValueMember { get => valueMember; set { valueMember = value ?? ""; BindTokens(); } }
         object dataSource;
-        /// <summary>Setting a data source makes one token per row (ValueMember as value, DisplayMember as description).</summary>
+        /// <summary>A data source makes one token per row (ValueMember as value, DisplayMember as description),
+        /// made again when a member is set after it.</summary>
         public object DataSource
         {
             get => dataSource;
-            set
-            {
-                dataSource = value;
-                if (value == null) return;
-                Tokens.Clear();
-                var lb = new RepositoryItemLookUpEditBase { DataSource = value, DisplayMember = DisplayMember, ValueMember = ValueMember };
-                foreach (var r in lb.GetRows())
-                    Tokens.Add(new TokenEditToken(Convert.ToString(lb.GetRowValue(r, ValueMember.Length > 0 ? ValueMember : DisplayMember)), lb.GetRowDisplayText(r)));
-            }
+            set { dataSource = value; BindTokens(); }
+        }
+        void BindTokens()
+        {
+            if (dataSource == null) return;
+            Tokens.Clear();
+            var lb = new RepositoryItemLookUpEditBase { DataSource = dataSource, DisplayMember = DisplayMember, ValueMember = ValueMember };
+            var made = new List<TokenEditToken>();
+            foreach (var r in lb.GetRows())
+                made.Add(new TokenEditToken(Convert.ToString(lb.GetRowValue(r, ValueMember.Length > 0 ? ValueMember : DisplayMember)), lb.GetRowDisplayText(r)));
+            Tokens.AddRange(made);
         }
     }
 

@@ -414,9 +414,8 @@ namespace DevExpress.XtraEditors
             }
             buttons.Width = w;
             buttons.ResumeLayout();
-            bool showBox = p.TextEditStyle != TextEditStyles.HideTextEditor;
-            box.Visible = showBox;
-            buttons.Dock = showBox ? DockStyle.Right : DockStyle.Fill;
+            // HideTextEditor: no typing (BoxReadOnly), but the value is still shown beside the buttons
+            buttons.Dock = DockStyle.Right;
         }
         internal virtual void AddExtraButtons(System.Collections.Generic.List<EditorButton> list) { }
         internal virtual void OnEditorButtonDown(EditorButton b) { }

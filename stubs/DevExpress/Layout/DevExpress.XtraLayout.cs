@@ -89,6 +89,9 @@ namespace DevExpress.XtraLayout
         internal void Changed() { Owner?.RequestArrange(); }
 
         protected override void Dispose(bool disposing) { Parent?.Items.Remove(this); base.Dispose(disposing); }
+        // Taken out of its group: its control (and those of its items) leave the layout control.
+        internal virtual void Detach() { }
+        internal bool autoSized;
 
         // A Custom size constraint caps the shown height at MaxSize.Height (0: no cap).
         internal virtual void Measure() { effHeight = HiddenSelf ? 0 : SizeConstraintsType == SizeConstraintsType.Custom && MaxSize.Height > 0 ? Math.Min(size.Height, MaxSize.Height) : size.Height; }
@@ -113,7 +116,21 @@ namespace DevExpress.XtraLayout
         public Control Control
         {
             get { return control; }
-            set { control = value; if (value != null && Owner != null && value.Parent != Owner) Owner.Controls.Add(value); Changed(); }
+            set
+            {
+                control = value;
+                if (value != null && Owner != null && value.Parent != Owner) Owner.Controls.Add(value);
+                // an item made in code takes its control's height
+                if (value != null && autoSized && Height < value.Height + 4) { Height = value.Height + 4; Parent?.GrowTo(Parent.Items.Max(i => i.Y + i.Height)); }
+                Changed();
+            }
+        }
+        internal override void Detach()
+        {
+            if (control == null) return;
+            control.Visible = false;
+            control.Parent?.Controls.Remove(control);
+            placed = false;
         }
         public ContentAlignment ControlAlignment { get; set; }
         public bool AllowHide { get; set; } = true;
@@ -263,12 +280,12 @@ namespace DevExpress.XtraLayout
         {
             var item = this[index];
             base.RemoveItem(index);
-            if (group != null && item.Parent == group) { item.Parent = null; group.Changed(); }
+            if (group != null && item.Parent == group) { foreach (var i in LayoutControl.Flatten(item)) i.Detach(); item.Parent = null; group.Changed(); }
         }
 
         protected override void ClearItems()
         {
-            if (group != null) foreach (var i in this) i.Parent = null;
+            if (group != null) foreach (var i in this) { foreach (var d in LayoutControl.Flatten(i)) d.Detach(); i.Parent = null; }
             base.ClearItems();
             group?.Changed();
         }
@@ -352,7 +369,7 @@ namespace DevExpress.XtraLayout
         internal void AddItemAtBottom(BaseLayoutItem item)
         {
             int bottom = Items.Count == 0 ? 0 : Items.Max(i => i.Y + i.Height);
-            if (item.Width == 0) item.Size = new Size(Math.Max(ContentWidth, 100), item.Height == 0 ? 24 : item.Height);
+            if (item.Width == 0) { item.Size = new Size(Math.Max(ContentWidth, 100), item.Height == 0 ? 24 : item.Height); item.autoSized = true; }
             item.Location = new Point(0, bottom);
             Items.Add(item);
             GrowTo(bottom + item.Height);
@@ -382,7 +399,7 @@ namespace DevExpress.XtraLayout
             Items.Add(item);
         }
 
-        void GrowTo(int contentBottom)
+        internal void GrowTo(int contentBottom)
         {
             var pad = Insets();
             int need = contentBottom + pad.Top + pad.Bottom;

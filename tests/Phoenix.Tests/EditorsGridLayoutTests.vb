@@ -1,0 +1,313 @@
+Imports System.Data.SqlClient
+Imports System.Windows.Forms
+Imports Phoenix
+
+''' <summary>
+''' The editors, grid and layout of the DevExpress stand-in as the forms that met their faults use
+''' them, on a test practice (TestDatabase): a quick code typed into Transaction Codes' lookup, the
+''' diagnosis tokens and the charges grid of Charges and Payments, Diagnosis Codes' row check, File
+''' Maker's Applies To and sections. Typing and clicks go through the X server (xdotool) under Xvfb.
+''' </summary>
+Public Class EditorsGridLayoutTests
+
+    Private Sub Pump(iMs As Integer)
+        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
+        Do While Now < dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Sub Exec(sSQL As String)
+        Using cmd As New SqlCommand(sSQL, cnLocal)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Real input through the X server: xdotool with its arguments.</summary>
+    Private Sub XDo(sArgs As String)
+        Using p As Process = Process.Start("xdotool", sArgs)
+            p.WaitForExit()
+        End Using
+        Pump(300)
+    End Sub
+
+    ''' <summary>Clicks the control at (x, y) of its own area with the mouse.</summary>
+    Private Sub MouseClick(ctl As Control, x As Integer, y As Integer)
+        Dim pt As Drawing.Point = ctl.PointToScreen(New Drawing.Point(x, y))
+        XDo("mousemove " & pt.X & " " & pt.Y & " click 1")
+    End Sub
+
+    Private Function OpenMain() As frmMain2
+        TestDatabase.OpenPractice()
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        frmMain.Location = New Drawing.Point(0, 0)
+        frmMain.Size = Screen.PrimaryScreen.WorkingArea.Size
+        Return frmMain
+    End Function
+
+    ''' <summary>Types a new quick code into Transaction Codes' lookup, leaves it with Tab, names it and saves it.</summary>
+    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String)
+        frm.cmdAdd.PerformClick()
+        frm.lupQCODE.Focus()
+        Pump(200)
+        XDo("type --delay 80 " & sQCode)
+        XDo("key Tab")
+        Assert.Equal(sQCode, frm.lupQCODE.Text)
+        frm.txtDescription.Text = sDescription
+        frm.cmdSave.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' A new quick code typed into Transaction Codes' lookup stays when the lookup is left (the
+    ''' form's ProcessNewValue keeps it) and is saved with the code.
+    ''' </summary>
+    <Fact>
+    Public Sub TransactionCodeTypedQuickCodeIsKeptAndSaved()
+        OpenMain()
+        Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Try
+            Pump(300)
+            TypeNewTransactionCode(frm, "TCKEEP", "Kept code")
+            Assert.Equal("Kept code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCKEEP"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Typing a new code whose start matches a saved one (TCJ1, then TCJ2) does not jump the
+    ''' lookup to the saved code: the form does not load it over the new entry, and both are saved.
+    ''' </summary>
+    <Fact>
+    Public Sub TransactionCodeLookupDoesNotJumpWhileTyping()
+        OpenMain()
+        Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Try
+            Pump(300)
+            TypeNewTransactionCode(frm, "TCJ1", "First jump code")
+            Dim iChanges As Integer = 0
+            AddHandler frm.lupQCODE.EditValueChanged, Sub() iChanges += 1
+            TypeNewTransactionCode(frm, "TCJ2", "Second jump code")
+            Assert.Equal(1, iChanges) ' only the Add button's reset to -1
+            Assert.Equal("First jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ1"))
+            Assert.Equal("Second jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ2"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Opens Charges and Payments on a new bill, with the diagnosis codes loaded as the program loads them.</summary>
+    Private Function OpenBilling() As frmBilling
+        OpenMain()
+        modExpensiveTables.LoadDxCodesAsync()
+        Dim dteUntil As Date = Now.AddSeconds(20)
+        Do While (g_tblDxCodes Is Nothing OrElse g_tblDxCodes.Rows.Find("J45.909") Is Nothing) AndAlso Now < dteUntil
+            Pump(100)
+        Loop
+        Dim frm As frmBilling = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments)
+        Pump(500)
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' A diagnosis typed by its code into the bill's token edit and taken with Enter becomes a
+    ''' token holding the code and showing its description (the form binds the tokens before it
+    ''' names their members).
+    ''' </summary>
+    <Fact>
+    Public Sub BillingDiagnosisAddedAsToken()
+        OpenMain()
+        If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then
+            Exec("INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('J45.909', 'J45.909', 'Asthma', 'Unspecified asthma, uncomplicated')")
+        End If
+        Dim frm As frmBilling = OpenBilling()
+        Try
+            frm.tknDxCodes.Focus()
+            Pump(200)
+            XDo("type --delay 80 J45.909")
+            XDo("key Return")
+            Assert.Equal(1, frm.tknDxCodes.SelectedItems.Count)
+            Assert.Equal("J45.909", CStr(frm.tknDxCodes.SelectedItems(0).Value))
+            Assert.Equal("J45.909-Asthma", frm.tknDxCodes.SelectedItems(0).Description)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>The grid row of a row handle of the charges grid, on screen.</summary>
+    Private Function CellCenter(frm As frmBilling, iGridRow As Integer, sField As String) As Drawing.Point
+        Dim dgv As DataGridView = frm.gridDetails.Controls.OfType(Of DataGridView).First()
+        Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName.ToUpper = sField.ToUpper).Index
+        Dim rc As Drawing.Rectangle = dgv.GetCellDisplayRectangle(iCol, iGridRow, False)
+        Return New Drawing.Point(rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2)
+    End Function
+
+    ''' <summary>
+    ''' A click on the charges grid's new-item row starts a new charge line: the form's InitNewRow
+    ''' fills its UID and order before the row is kept, and no error ends the program.
+    ''' </summary>
+    <Fact>
+    Public Sub BillingChargesNewRowByClick()
+        Dim frm As frmBilling = OpenBilling()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim lstErrors As New List(Of String)
+        Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.Message)
+        AddHandler Application.ThreadException, oCatch
+        Try
+            Dim dgv As DataGridView = frm.gridDetails.Controls.OfType(Of DataGridView).First()
+            Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
+            Dim pt As Drawing.Point = CellCenter(frm, iNew, "TRANSACTION_CODE")
+            MouseClick(dgv, pt.X, pt.Y)
+            XDo("type --delay 80 X")
+            Assert.Empty(lstErrors)
+            Assert.Empty(lstBoxes)
+            Assert.Equal(-1, CInt(frm.viewDetails.GetRowCellValue(0, "UID")))
+            Assert.Equal(1, frm.viewDetails.RowCount)
+        Finally
+            RemoveHandler Application.ThreadException, oCatch
+            tmr.Dispose()
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A transaction code chosen in a charge line's lookup cell reaches the line: its value is the
+    ''' code's UID, and the form's CellValueChanged fills the amount from the code.
+    ''' </summary>
+    <Fact>
+    Public Sub BillingLookupCellPostsToRow()
+        OpenMain()
+        If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", "OFFV") = 0 Then
+            Exec("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE, CPT) VALUES ('OFFV', 'Office visit', 'C', 85, '99213')")
+        End If
+        Dim iUID As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", "OFFV"))
+        Dim frm As frmBilling = OpenBilling()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            Dim dgv As DataGridView = frm.gridDetails.Controls.OfType(Of DataGridView).First()
+            Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
+            Dim pt As Drawing.Point = CellCenter(frm, iNew, "TRANSACTION_CODE")
+            MouseClick(dgv, pt.X, pt.Y)
+            XDo("type --delay 80 OFFV")
+            XDo("key Tab")
+            Assert.Empty(lstBoxes)
+            Assert.Equal(iUID, CInt(frm.viewDetails.GetRowCellValue(0, "TRANSACTION_CODE")))
+            Assert.Equal(85D, CDec(frm.viewDetails.GetRowCellValue(0, "Amount")))
+            Assert.Equal("99213", CStr(frm.viewDetails.GetRowCellValue(0, "CPT")))
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A new Diagnosis Codes row with an ICD code but no quick code, saved with the mouse, is
+    ''' refused with the form's own ValidateRow message and not written.
+    ''' </summary>
+    <Fact>
+    Public Sub DiagnosisRowWithoutQuickCodeRefused()
+        OpenMain()
+        Dim frm As frmDiagnosisCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuDxCodes)
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            Pump(300)
+            frm.cmdAdd.PerformClick()
+            frm.viewDX.SetRowCellValue(frm.viewDX.FocusedRowHandle, "ICD_CODE", "Q99.9")
+            frm.viewDX.SetRowCellValue(frm.viewDX.FocusedRowHandle, "DESCRIPTION", "No quick code")
+            MouseClick(frm.cmdSave, frm.cmdSave.Width \ 2, frm.cmdSave.Height \ 2)
+            Pump(500)
+            Assert.Contains(lstBoxes, Function(s) s.Contains("The Quick Code is a required field"))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE ICD_CODE=@P0", "Q99.9")))
+        Finally
+            tmr.Dispose()
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Shows File Maker and lets tmrGo's one-time load run.</summary>
+    Private Function OpenFileMaker() As frmFileMaker
+        OpenMain()
+        Dim frm As New frmFileMaker
+        frm.Show()
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do While frm.tmrGo.Enabled AndAlso Now < dteUntil
+            Application.DoEvents()
+        Loop
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' File Maker's Report Applies To (a combo without a text editor) shows the choice made in its
+    ''' drop-down, and the choice is saved with the report.
+    ''' </summary>
+    <Fact>
+    Public Sub FileMakerAppliesToShowsChoice()
+        Dim frm As frmFileMaker = OpenFileMaker()
+        Try
+            frm.cmdAdd.PerformClick()
+            frm.txtReportName.Text = "ZZ Applies To"
+            frm.txtSQL.Text = "SELECT UID FROM REPORT_HEADER"
+            Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = frm.cboReportAppliesTo
+            MouseClick(cbo, cbo.Width \ 2, cbo.Height \ 2)
+            Assert.True(cbo.IsPopupOpen)
+            XDo("key Down")
+            XDo("key Return")
+            Dim sChoice As String = CStr(cbo.EditValue)
+            Assert.NotEqual("", sChoice)
+            Assert.True(cbo.MaskBox.Visible)
+            Assert.Equal(sChoice, cbo.MaskBox.Text)
+            Assert.True(cbo.MaskBox.Width > 20)
+            frm.cmdSave.PerformClick()
+            Assert.Equal(sChoice, Scalar("SELECT AVAILABILITY FROM REPORT_HEADER WHERE NAME=@P0", "ZZ Applies To"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After another definition was shown, a new definition's section box is the only one on the
+    ''' screen (the sections removed took their boxes with them), is as tall as its layout item, and
+    ''' the text typed into it is saved.
+    ''' </summary>
+    <Fact>
+    Public Sub FileMakerSecondDefinitionSectionSaved()
+        Dim frm As frmFileMaker = OpenFileMaker()
+        Try
+            frm.cmdAdd.PerformClick()
+            frm.txtReportName.Text = "ZZ Sections One"
+            frm.cboReportAppliesTo.EditValue = "Transmit Claims"
+            frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
+            frm.cmdAddSection.PerformClick()
+            Pump(200)
+            Dim memo1 As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_0", True)(0)
+            memo1.Text = "[UID]"
+            frm.cmdSave.PerformClick()
+
+            frm.cmdAdd.PerformClick()
+            frm.txtReportName.Text = "ZZ Sections Two"
+            frm.cboReportAppliesTo.EditValue = "Transmit Claims"
+            frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
+            frm.cmdAddSection.PerformClick()
+            Pump(300)
+            Dim lstMemos As List(Of Control) = frm.LayoutControlSections.Controls.Cast(Of Control).Where(Function(c) c.Visible AndAlso c.Name.StartsWith("txtSectionText_")).ToList()
+            Assert.Single(lstMemos)
+            Dim memo2 As DevExpress.XtraEditors.MemoEdit = lstMemos(0)
+            Dim oItem As DevExpress.XtraLayout.LayoutControlItem = frm.LayoutControlSections.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem).First(Function(i) i.Control Is memo2)
+            Assert.True(oItem.Height >= memo2.MinimumSize.Height, oItem.Height.ToString)
+            Dim oGroup As DevExpress.XtraLayout.BaseLayoutItem = oItem.Parent
+            Assert.True(memo2.Bottom <= oGroup.Bounds.Bottom + frm.LayoutControlSections.AutoScrollPosition.Y, memo2.Bounds.ToString & " / " & oGroup.Bounds.ToString)
+            MouseClick(memo2, 20, 10)
+            XDo("type --delay 80 [NAME]")
+            frm.cmdSave.PerformClick()
+            Assert.Equal("[NAME]", Scalar("SELECT SECTION_TEXT FROM REPORT_DETAILS WHERE REPORT_UID=(SELECT UID FROM REPORT_HEADER WHERE NAME=@P0)", "ZZ Sections Two"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+End Class
