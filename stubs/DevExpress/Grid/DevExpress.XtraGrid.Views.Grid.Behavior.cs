@@ -240,6 +240,15 @@ namespace DevExpress.XtraGrid.Views.Grid
             var t = Table;
             int h = HandleOf(e.RowIndex);
             if (editRow == e.RowIndex && editCol == e.ColumnIndex && Equals(editStart, t.Rows[e.RowIndex].Cells[e.ColumnIndex].Value)) return;
+            // A lookup cell posts the key of the row its text names (Mono's combo cell hands on the typed text itself).
+            var cell = t.Rows[e.RowIndex].Cells[e.ColumnIndex];
+            if (c.ColumnEdit is DevExpress.XtraEditors.Repository.RepositoryItemLookUpEditBase ri && cell.Value is string text && text.Length > 0
+                && ri.GetDataSourceRowByKeyValue(text) == null && ri.GetDataSourceRowByDisplayValue(text) is object named)
+            {
+                muted++;
+                try { cell.Value = ri.GetRowValue(named, ri.ValueMember.Length > 0 ? ri.ValueMember : ri.DisplayMember); }
+                finally { muted--; }
+            }
             if (string.IsNullOrEmpty(t.Columns[e.ColumnIndex].DataPropertyName))
             {
                 object row = GetRow(h);

@@ -2,6 +2,7 @@
 // DataGridView (and a find panel above it) that its main GridView binds to the DataSource.
 using System;
 using System.Collections.Generic;
+using System.Drawing;
 using System.Windows.Forms;
 using DevExpress.XtraGrid.Views.Base;
 using DevExpress.XtraGrid.Views.Grid;
@@ -87,6 +88,7 @@ namespace DevExpress.XtraGrid
     {
         internal readonly GridControl Owner;
         internal bool Leaving, WasCurrent;
+        bool addingRow;
 
         public GridTable(GridControl owner)
         {
@@ -125,6 +127,18 @@ namespace DevExpress.XtraGrid
             var v = View;
             int from = CurrentCellAddress.Y;
             if (v != null && from >= 0 && rowIndex >= 0 && rowIndex != from && !v.AllowLeaveRow(from)) return false;
+            // Entering the new-item row starts a new row as the view's AddNewRow does (InitNewRow fills it and it stays
+            // uncommitted until the row is left). Mono's own new-row path adds the data row while it moves, enters
+            // itself again and commits or cancels that row; so the placeholder is taken away while the row is added.
+            if (v != null && !addingRow && columnIndex >= 0 && rowIndex >= 0 && rowIndex < Rows.Count && Rows[rowIndex].IsNewRow)
+            {
+                addingRow = true;
+                try { AllowUserToAddRows = false; v.AddNewRow(); }
+                finally { AllowUserToAddRows = true; addingRow = false; }
+                int y = Rows.Count - 2;
+                if (y < 0 || Rows[y].IsNewRow || !Columns[columnIndex].Visible) return false;
+                return CurrentCellAddress == new Point(columnIndex, y) || base.SetCurrentCellAddressCore(columnIndex, y, setAnchorCellAddress, false, throughMouseClick);
+            }
             return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
         }
 
