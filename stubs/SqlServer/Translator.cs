@@ -286,8 +286,8 @@ namespace PhxSqlServer
             switch (sName)
             {
                 case "isnull":
-                    // ISNULL(col, ''): the '' is converted to the column's type (0 for a number, 1900-01-01 for a datetime)
-                    if (a.Count == 2 && a[0] is ColumnReferenceExpression && a[1] is StringLiteral sl && sl.Value == "") return "COALESCE(" + R(a[0]) + ", public.phx_blank(" + R(a[0]) + "))";
+                    // ISNULL(expr, ''): the '' is converted to the type of expr (0 for a number, 1900-01-01 for a datetime)
+                    if (a.Count == 2 && !(a[0] is Literal || a[0] is VariableReference) && a[1] is StringLiteral sl && sl.Value == "") return "COALESCE(" + R(a[0]) + ", public.phx_blank(" + R(a[0]) + "))";
                     return "COALESCE(" + sArgs + ")";
                 case "datediff": case "dateadd": case "datepart": case "datename": case "datediff_big":
                     {
