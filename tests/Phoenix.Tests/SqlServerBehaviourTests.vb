@@ -85,8 +85,13 @@ Public Class SqlServerBehaviourTests
         Return frm
     End Function
 
-    ''' <summary>A mouse event on the scheduler at the middle of the day column's slot for dteTime.</summary>
+    ''' <summary>
+    ''' A mouse event on the scheduler at the middle of the day column's slot for dteTime, on the
+    ''' schedule as painted now (the scheduler finds an appointment where it last drew it).
+    ''' </summary>
     Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date)
+        frm.scheduleMain.Refresh()
+        Application.DoEvents()
         Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, 100, 36 + iRow * 22 + 11, 0)
         GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
