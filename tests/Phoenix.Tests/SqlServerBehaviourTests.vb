@@ -71,6 +71,10 @@ Public Class SqlServerBehaviourTests
             frm.cmdSaveTask.PerformClick()
             Assert.Empty(lstTexts)
             Assert.Equal(0, CInt(Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")))
+            ' Deleted again with Delete Task (its question answered Yes), so no later screen meets it.
+            GetType(frmTaskCenter).GetMethod("lcgTasks_CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm,
+                {frm.lcgTasks, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs With {.Button = frm.lcgTasks.CustomHeaderButtons(2)}})
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS")))
         Finally
             tmr.Dispose()
             frm.Close()
