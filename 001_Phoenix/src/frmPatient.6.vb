@@ -296,13 +296,13 @@ Partial Public Class frmPatient
         Dim newAuto As String = BuildAutoQCode()
         ' This only replaces the code while the box still holds the last generated value. A code
         ' the user typed never matches, so it is kept.
-        If txtQCode.Text = sAutoQCode Then
+        If txtCaseQCode.Text = sAutoQCode Then
             'Note, this check is because sAutoQCode is carried with the form.
             'So comparing new auto-code to newly generated code would check against a form-wide variable instead of specifically against this case's auto-code.
             'Obviously if the QCode wasn't the AutoCode the form is current for, then we don't want to change it.
             'Doing this automatically would get very complicated and annoying for users,
             'so we will ONLY change the code automatically if it hasn't been manually entered.
-            txtQCode.Text = newAuto
+            txtCaseQCode.Text = newAuto
         End If
         ' This is updated even when the typed code was kept, so the next comparison is always
         ' against the newest generated code.

@@ -122,6 +122,8 @@ Public Class PatientJobsTests
                 frm.Close()
             End Using
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT WHERE LNAME='Firstly'")))
+            ' the patient's chart number is its own (the preferences' rule: first letters of the last name), not its case's code
+            Assert.StartsWith("FIRST", CStr(Scalar("SELECT QCODE FROM PATIENT WHERE LNAME='Firstly'")))
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_CASE WHERE PTID=(SELECT UID FROM PATIENT WHERE LNAME='Firstly')")))
         Finally
             cnLocal.ChangeDatabase(sShared)
