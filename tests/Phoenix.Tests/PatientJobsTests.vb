@@ -358,19 +358,28 @@ Public Class PatientJobsTests
     ''' </summary>
     Private Shared Function AnswerAttachDialogs(ByRef tmr As Timer, sFile As String) As List(Of String)
         Dim lstSeen As New List(Of String)
+        ' Mono's file dialog rewrites its history ~/.recently-used on Open without truncating it, so
+        ' a shorter list leaves the file unreadable and the next Open throws: it starts empty here.
+        IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".recently-used"))
         tmr = New Timer With {.Interval = 100}
         AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     If Not frm.Visible OrElse Not frm.Modal Then Continue For
+                                 ' a message box first: the file dialog itself may show one (Mono's, for a missing Desktop folder)
+                                 Dim lstOpen As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
+                                 Dim frmBox As Form = lstOpen.FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
+                                 If frmBox IsNot Nothing Then
+                                     Dim sText As String = CStr(frmBox.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox))
+                                     If Not sText.Contains("does not exist") Then lstSeen.Add(sText)
+                                     frmBox.Controls.OfType(Of Button).First().PerformClick()
+                                     Exit Sub
+                                 End If
+                                 For Each frm As Form In lstOpen
+                                     If Not frm.Modal Then Continue For
                                      Dim lstAll As List(Of Control) = AllControls(frm).ToList()
                                      Dim cboName As ComboBox = lstAll.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                                      If cboName IsNot Nothing Then
                                          lstSeen.Add("file dialog")
                                          cboName.Text = sFile
                                          lstAll.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-                                     ElseIf frm.GetType.Name = "MessageBoxForm" Then
-                                         lstSeen.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                                         frm.Controls.OfType(Of Button).First().PerformClick()
                                      ElseIf lstAll.OfType(Of TextBox).Any() Then
                                          lstSeen.Add("input: " & frm.Text)
                                          lstAll.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
