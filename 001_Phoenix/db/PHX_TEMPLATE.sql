@@ -779,7 +779,7 @@ GO
 /****** Object:  Table [dbo].[ELIGIBILITY_DETAILS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ELIGIBILITY_DETAILS](
 	[AMOUNT] [money] NULL,
-	[AUTH_REQUIRED] [int] NULL,
+	[AUTH_REQUIRED] [nvarchar](1) NULL,
 	[BENEFIT_CODE] [nvarchar](255) NULL,
 	[BENEFIT_NAME] [nvarchar](255) NULL,
 	[COVERAGE_CODE] [nvarchar](255) NULL,
