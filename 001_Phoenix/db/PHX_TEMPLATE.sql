@@ -2000,7 +2000,8 @@ GO
 /****** Object:  Table [dbo].[Smartfills]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[Smartfills](
 	[IDX] [nvarchar](255) NULL,
-	[AUTO] [nvarchar](255) NULL
+	[AUTO] [nvarchar](255) NULL,
+	[SmartFill] [nvarchar](max) NULL
 ) ON [PRIMARY]
 GO
 
@@ -2089,6 +2090,7 @@ CREATE TABLE [dbo].[TASKS](
 	[PAT_FROM] [int] NULL,
 	[PAT_TO] [int] NULL,
 	[PRIMARY_CLAIM_STATUS] [nvarchar](255) NULL,
+	[RESULTS_SQL] [nvarchar](max) NULL,
 	[SECONDARY_CLAIM_STATUS] [nvarchar](255) NULL,
 	[TASK_GROUP] [nvarchar](255) NULL,
 	[TASK_TYPE] [nvarchar](255) NULL,

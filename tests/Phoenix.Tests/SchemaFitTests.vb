@@ -3,8 +3,9 @@ Imports Phoenix
 ''' <summary>
 ''' The practice schema (001_Phoenix/db/PHX_TEMPLATE.sql) fits what the screens write: each job
 ''' is opened from the main window, filled through its own controls and saved with its own Save
-''' button; the stored row is read back. A column type that stops fitting (a letter into an int,
-''' a Boolean read back as text) or a missing column ends the save or the reopen here.
+''' button; the stored row is read back (and removed, so other tests meet the practice as it
+''' was). A column type that stops fitting (a letter into an int, a Boolean read back as text) or
+''' a missing column ends the save or the reopen here.
 ''' </summary>
 Public Class SchemaFitTests
 
@@ -54,6 +55,7 @@ Public Class SchemaFitTests
             Assert.Equal("Y", Scalar("SELECT SIGNATURE_ON_FILE FROM PROVIDER WHERE QCODE=@P0", sCode))
         Finally
             tmrAnswer.Dispose()
+            Scalar("DELETE FROM PROVIDER WHERE QCODE=@P0", sCode)
         End Try
     End Sub
 
@@ -86,6 +88,7 @@ Public Class SchemaFitTests
             Assert.Equal("1", CStr(Scalar("SELECT ETHNICITY FROM GUARANTOR WHERE QCODE=@P0", sCode)))
         Finally
             tmrAnswer.Dispose()
+            Scalar("DELETE FROM GUARANTOR WHERE QCODE=@P0", sCode)
         End Try
     End Sub
 
@@ -121,6 +124,7 @@ Public Class SchemaFitTests
             Assert.Equal(0, CInt(Scalar("SELECT CLIA FROM TRANSACTION_CODE WHERE UID=@P0", iUID)))
         Finally
             tmrAnswer.Dispose()
+            Scalar("DELETE FROM TRANSACTION_CODE WHERE QCODE=@P0", sCode)
         End Try
     End Sub
 
