@@ -73,6 +73,7 @@ Public Class SqlServerBehaviourTests
             Assert.Equal(0, CInt(Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")))
         Finally
             tmr.Dispose()
+            Scalar("DELETE FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")
             frm.Close()
         End Try
     End Sub
