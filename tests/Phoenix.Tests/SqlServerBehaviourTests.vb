@@ -86,6 +86,8 @@ Public Class SqlServerBehaviourTests
         Dim frm As frmSchedule = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSchedule), frmSchedule)
         If frm Is Nothing Then frm = Global.Phoenix.My.MyProject.Forms.frmSchedule
         WaitFor(Function() frm.tmrRefresh.Enabled)
+        ' Group By None: one column, so an appointment with no resource is drawn where the mouse goes.
+        frm.cboGroupBy.SelectedIndex = 0
         Return frm
     End Function
 
@@ -111,7 +113,7 @@ Public Class SqlServerBehaviourTests
     End Sub
 
     ''' <summary>
-    ''' An appointment dragged from 9:00 to 11:00 on the schedule is written by the schedule's
+    ''' An appointment dragged from 8:00 to 11:00 on the schedule is written by the schedule's
     ''' adapter (SqlCommandBuilder): its GETDATE() stamps read back match the stored ones.
     ''' </summary>
     <Fact>
@@ -122,8 +124,8 @@ Public Class SqlServerBehaviourTests
         Dim tmr As Timer = Nothing
         AnswerMessageBoxes(tmr)
         Try
-            MakeAppointment(frm, iPtUID, Today.AddHours(9))
-            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9))
+            MakeAppointment(frm, iPtUID, Today.AddHours(8))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(8))
             MouseOnSlot(frm, "OnMouseUp", Today.AddHours(11))
             Assert.Equal(Today.AddHours(11), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
         Finally
@@ -145,12 +147,12 @@ Public Class SqlServerBehaviourTests
         Dim tmr As Timer = Nothing
         AnswerMessageBoxes(tmr)
         Try
-            MakeAppointment(frm, iPtUID, Today.AddHours(13))
-            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(13))
-            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(14))
-            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(14))
-            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(15))
-            Assert.Equal(Today.AddHours(15), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
+            MakeAppointment(frm, iPtUID, Today.AddHours(11.5))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(11.5))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(12))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(12))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(12.5))
+            Assert.Equal(Today.AddHours(12.5), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
         Finally
             tmr.Dispose()
             frm.Close()

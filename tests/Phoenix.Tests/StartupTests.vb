@@ -49,7 +49,8 @@ Public Class StartupTests
         If cnLocal IsNot cnKeep AndAlso cnLocal IsNot Nothing Then cnLocal.Dispose()
         cnLocal = cnKeep
         ' Kept only when there was one: a main window loaded by the test has set the program's own.
-        If sDataFolderKeep IsNot Nothing Then gloLocalDataFolder = sDataFolderKeep
+        ' The test's own folder, deleted below, is never left behind.
+        If sDataFolderKeep IsNot Nothing OrElse gloLocalDataFolder = sBackupDir Then gloLocalDataFolder = sDataFolderKeep
         gloCurrentUser = New modUserSession.clsUserSession()
         TestDatabase.Forget()
         oServer.Kill()
