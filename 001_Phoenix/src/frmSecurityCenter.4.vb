@@ -115,6 +115,7 @@ Partial Public Class frmSecurityCenter
 
         If row Is Nothing Then ' new user or row not found
             row = tblUsers.NewRow
+            row("UID") = iUserUID ' a temporary key (-1) until the database gives the new user its UID below
 
             tblUsers.Rows.Add(row)
         End If
@@ -602,6 +603,14 @@ Partial Public Class frmSecurityCenter
                 Exit Sub
             End Try
 
+        End Using
+
+        ' The token is signed with this quick code, and the login verifies it against USER_QCODE
+        ' (a user given access from Practices For User has none yet).
+        Using cmdQCode As New SqlClient.SqlCommand("UPDATE [" & sCurrentPracticeDB.Replace("]", "]]") & "].dbo.USER_SECURITY SET USER_QCODE=@USER_QCODE WHERE USER_UID=@UID", cnLocal)
+            cmdQCode.Parameters.AddWithValue("@USER_QCODE", txtQCode.Text)
+            cmdQCode.Parameters.AddWithValue("@UID", iUserUID)
+            cmdQCode.ExecuteNonQuery()
         End Using
 
         ' This is skipped when the update fails, so the row keeps its pending changes and Save
