@@ -10,8 +10,8 @@ Public Class frmApptDetails
     Friend WithEvents tblLayout As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2}
     Friend WithEvents cboPatient As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 300}
     Friend WithEvents cboApptType As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 300}
-    Friend WithEvents dtpStart As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "g", .Width = 300}
-    Friend WithEvents dtpEnd As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "g", .Width = 300}
+    Friend WithEvents dtpStart As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "MM/dd/yyyy hh:mm tt", .Width = 300}
+    Friend WithEvents dtpEnd As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "MM/dd/yyyy hh:mm tt", .Width = 300}
     Friend WithEvents txtNote As New TextBox With {.Multiline = True, .Width = 300, .Height = 60}
     Friend WithEvents lblEligibility As New Label With {.AutoSize = True, .Text = "Not checked"}
     Friend WithEvents cmdCheckEligibility As New Button With {.Text = "Check Eligibility", .AutoSize = True}
@@ -20,10 +20,13 @@ Public Class frmApptDetails
     Private iUID As Long = -1
     ' -1 no check, 0 not eligible, 1 unknown, 2 eligible: the icons frmSchedule draws.
     Private iEligibilityFlag As Integer = -1
+    ' The clicked slot's resource, as the schedule's ResourceId mapping (Resources_XML) reads it.
+    Private sResourcesXML As String = ""
 
     Public Sub New()
         Name = "frmApptDetails"
         Text = "Appointment"
+        Owner = frmMain2
         Size = New Size(460, 330)
         ' Captions and controls fill the two columns row by row.
         For Each objItem As Object In New Object() {"Patient", cboPatient, "Type", cboApptType, "Start", dtpStart, "End", dtpEnd, "Note", txtNote, "Eligibility", lblEligibility, "", cmdCheckEligibility, cmdSave, cmdClose}
@@ -47,7 +50,8 @@ Public Class frmApptDetails
                     Using reader As SqlDataReader = cmd.ExecuteReader()
                         If reader.Read Then
                             cboPatient.SelectedValue = reader("PTID")
-                            cboApptType.SelectedValue = reader("APPT_TYPE")
+                            ' APPT_TYPE is the type's position in the list, as the schedule reads it (its label).
+                            If IsNumeric(reader("APPT_TYPE")) Then cboApptType.SelectedIndex = reader("APPT_TYPE")
                             dtpStart.Value = reader("APPT_START")
                             dtpEnd.Value = reader("APPT_END")
                             txtNote.Text = reader("NOTE").ToString
@@ -61,6 +65,7 @@ Public Class frmApptDetails
         ElseIf gloAppt IsNot Nothing Then
             dtpStart.Value = gloAppt.Start
             dtpEnd.Value = gloAppt.End
+            sResourcesXML = "<ResourceIds><ResourceId Type=""" & gloAppt.ResourceId.GetType.FullName & """ Value=""" & gloAppt.ResourceId.ToString & """ /></ResourceIds>"
         End If
         ShowEligibility()
     End Sub
@@ -118,8 +123,8 @@ Public Class frmApptDetails
         End If
         Dim sSQL As String
         If iUID = -1 Then
-            sSQL = "INSERT INTO APPOINTMENTS (PTID, APPT_FOR, APPT_TYPE, APPT_START, APPT_END, DURATION, NOTE, ELIGIBILITY_FLAG, CREATED_BY, CREATED_ON, MODIFIED_BY, MODIFIED_ON) " &
-                   "VALUES (@PTID, @APPT_FOR, @APPT_TYPE, @APPT_START, @APPT_END, @DURATION, @NOTE, @ELIGIBILITY_FLAG, @USER, GETDATE(), @USER, GETDATE()); SELECT SCOPE_IDENTITY()"
+            sSQL = "INSERT INTO APPOINTMENTS (PTID, APPT_FOR, APPT_TYPE, APPT_START, APPT_END, DURATION, NOTE, ELIGIBILITY_FLAG, Resources_XML, CREATED_BY, CREATED_ON, MODIFIED_BY, MODIFIED_ON) " &
+                   "VALUES (@PTID, @APPT_FOR, @APPT_TYPE, @APPT_START, @APPT_END, @DURATION, @NOTE, @ELIGIBILITY_FLAG, @RESOURCES_XML, @USER, GETDATE(), @USER, GETDATE()); SELECT SCOPE_IDENTITY()"
         Else
             sSQL = "UPDATE APPOINTMENTS SET PTID=@PTID, APPT_FOR=@APPT_FOR, APPT_TYPE=@APPT_TYPE, APPT_START=@APPT_START, APPT_END=@APPT_END, DURATION=@DURATION, NOTE=@NOTE, " &
                    "ELIGIBILITY_FLAG=@ELIGIBILITY_FLAG, MODIFIED_BY=@USER, MODIFIED_ON=GETDATE() WHERE UID=@UID"
@@ -127,12 +132,13 @@ Public Class frmApptDetails
         Using cmd As New SqlCommand(sSQL, cnLocal)
             cmd.Parameters.AddWithValue("@PTID", cboPatient.SelectedValue)
             cmd.Parameters.AddWithValue("@APPT_FOR", cboPatient.Text)
-            cmd.Parameters.AddWithValue("@APPT_TYPE", If(cboApptType.SelectedValue, -1))
+            cmd.Parameters.AddWithValue("@APPT_TYPE", cboApptType.SelectedIndex)
             cmd.Parameters.AddWithValue("@APPT_START", dtpStart.Value)
             cmd.Parameters.AddWithValue("@APPT_END", dtpEnd.Value)
             cmd.Parameters.AddWithValue("@DURATION", CInt((dtpEnd.Value - dtpStart.Value).TotalMinutes))
             cmd.Parameters.AddWithValue("@NOTE", txtNote.Text)
             cmd.Parameters.AddWithValue("@ELIGIBILITY_FLAG", iEligibilityFlag)
+            cmd.Parameters.AddWithValue("@RESOURCES_XML", sResourcesXML)
             cmd.Parameters.AddWithValue("@USER", frmMain2.lblCurrentUser.Text)
             cmd.Parameters.AddWithValue("@UID", iUID)
             Try

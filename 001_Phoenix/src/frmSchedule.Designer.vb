@@ -147,6 +147,7 @@ Partial Class frmSchedule
         '
         'scheduleMain
         '
+        Me.scheduleMain.ContextMenuStrip = Me.gridApptsContextMenu
         Me.scheduleMain.DataStorage = Me.SchedulerStorage1
         Me.scheduleMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.scheduleMain.Location = New System.Drawing.Point(0, 0)

@@ -687,16 +687,27 @@ Public Class frmSchedule
 
     End Sub
 
-    Private Sub mnuOpenPatient_Click(sender As Object, e As EventArgs) Handles mnuOpenPatient.Click
+    Private Sub gridApptsContextMenu_Opening(sender As Object, e As CancelEventArgs) Handles gridApptsContextMenu.Opening
+        ' The menu belongs to an appointment: a right-click on an empty slot shows none.
+        e.Cancel = scheduleMain.SelectedAppointments.Count = 0
+    End Sub
 
+    Private Sub mnuOpenPatient_Click(sender As Object, e As EventArgs) Handles mnuOpenPatient.Click
+        Dim frmPat As New frmPatient(CInt(scheduleMain.SelectedAppointments(0).GetValue(SchedulerStorage1, "PTID")), Me, Nothing, Nothing)
+        frmPat.MdiParent = frmMain2
+        frmPat.Show()
     End Sub
 
     Private Sub mnuEditAppt_Click(sender As Object, e As EventArgs) Handles mnuEditAppt.Click
-
+        gloApptUID = CLng(scheduleMain.SelectedAppointments(0).GetValue(SchedulerStorage1, "UID"))
+        gloAppt = Nothing
+        frmApptDetails.Show()
     End Sub
 
     Private Sub CheckEligibilityToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuCheckEligibility.Click
-
+        Dim frmElig As New frmEligibility(CInt(scheduleMain.SelectedAppointments(0).GetValue(SchedulerStorage1, "PTID")), Me, -1)
+        frmElig.MdiParent = frmMain2
+        frmElig.Show()
     End Sub
 
     Private Sub cmdPrint_ButtonClick(sender As Object, e As EventArgs) Handles cmdPrint.ButtonClick

@@ -1,0 +1,211 @@
+Imports System.Reflection
+Imports Phoenix
+
+''' <summary>
+''' The schedule's jobs as the program joins them: resources and appointment types added on their
+''' grid (frmTableGrid, from the ribbon), appointments made, moved and reopened on frmSchedule's
+''' scheduler and frmApptDetails, and the scheduler's appointment menu.
+''' </summary>
+Public Class ScheduleJobsTests
+
+    Private Shared Sub WaitFor(fDone As Func(Of Boolean))
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do Until fDone() OrElse Now > dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(fDone())
+    End Sub
+
+    ''' <summary>Adds one row on a code table's grid opened from the ribbon, saves it, and returns the grid's rows after the save.</summary>
+    Private Shared Function AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object) As Integer
+        Using frm As frmTableGrid = MainWindow.ClickItem(oItem)
+            Dim tbl As DataTable = frm.flxData.DataSource
+            Dim row As DataRow = tbl.NewRow()
+            tbl.Rows.Add(row)
+            For i As Integer = 0 To aColumnValues.Length - 1 Step 2
+                frm.flxData.Rows(tbl.Rows.IndexOf(row)).Cells(aColumnValues(i)).Value = aColumnValues(i + 1)
+            Next
+            frm.cmdSave.PerformClick()
+            Return frm.flxData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+        End Using
+    End Function
+
+    ''' <summary>A patient of its own (rows of PATIENT are written by SQL as in the schedule's other tests).</summary>
+    Private Shared Function NewPatient(sLastName As String) As Integer
+        Return CInt(Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME) VALUES (@P0, @P1, 'Pat'); SELECT SCOPE_IDENTITY()", sLastName.ToUpper, sLastName))
+    End Function
+
+    Private Shared Function OpenSchedule() As frmSchedule
+        ' A schedule left open by a failed test would keep the resources it read then.
+        For Each frmOld As frmSchedule In Application.OpenForms.OfType(Of frmSchedule).ToList() : frmOld.Close() : Next
+        Dim frm As frmSchedule = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSchedule)
+        If frm Is Nothing Then frm = Global.Phoenix.My.MyProject.Forms.frmSchedule
+        WaitFor(Function() frm.tmrRefresh.Enabled)
+        Return frm
+    End Function
+
+    ''' <summary>A mouse event on the scheduler in the slot of dteTime, in the column of the resource (Group By Resource).</summary>
+    Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date, iResourceUID As Integer, Optional eButton As MouseButtons = MouseButtons.Left)
+        Dim lstIds As List(Of Object) = frm.SchedulerStorage1.Resources.Items.Select(Function(r) r.Id).ToList()
+        Dim iColumn As Integer = lstIds.FindIndex(Function(o) CInt(o) = iResourceUID)
+        Dim sngWidth As Single = (frm.scheduleMain.ClientSize.Width - 56) / CSng(lstIds.Count)
+        Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
+        Dim e As New MouseEventArgs(eButton, If(sEvent = "OnMouseDoubleClick", 2, 1), CInt(56 + sngWidth * iColumn + sngWidth / 2), 36 + iRow * 22 + 11, 0)
+        frm.scheduleMain.Refresh()
+        GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
+    End Sub
+
+    ''' <summary>Two resources from the Resources grid, and an appointment saved in frmApptDetails for the patient at 9:00 under the second.</summary>
+    Private Shared Function MakeAppointment(frm As frmSchedule, iPtUID As Integer, dteStart As Date, iResourceUID As Integer, Optional sType As String = "") As frmApptDetails
+        MouseOnSlot(frm, "OnMouseDown", dteStart, iResourceUID)
+        MouseOnSlot(frm, "OnMouseDoubleClick", dteStart, iResourceUID)
+        Dim frmAppt As frmApptDetails = Application.OpenForms.OfType(Of frmApptDetails).Single()
+        frmAppt.cboPatient.SelectedValue = iPtUID
+        If sType <> "" Then frmAppt.cboApptType.Text = sType
+        Return frmAppt
+    End Function
+
+    Private Shared Function ResourceUID(sName As String) As Integer
+        Return CInt(Scalar("SELECT MAX(UID) FROM RESOURCES WHERE RESOURCE_NAME=@P0", sName))
+    End Function
+
+    ''' <summary>
+    ''' Item 1: an appointment made on the second resource's column is stored with that resource
+    ''' in Resources_XML and drawn under it in the default Group By Resource view.
+    ''' </summary>
+    <Fact>
+    Public Sub AppointmentMadeUnderAResourceIsShownUnderIt()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room A")
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room B")
+        Dim iRoomB As Integer = ResourceUID("Jobs Room B")
+        Dim iPtUID As Integer = NewPatient("Jobsres")
+
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoomB).cmdSave.PerformClick()
+
+        Assert.Contains("Value=""" & iRoomB & """", CStr(Scalar("SELECT Resources_XML FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Dim oAppt = frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID)
+        Assert.Equal(iRoomB, CInt(oAppt.ResourceId))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Item 2: the type chosen in the appointment form is stored as its position in the schedule's
+    ''' label list (so the schedule draws its name and colour), and comes back on edit.
+    ''' </summary>
+    <Fact>
+    Public Sub AppointmentTypeIsTheScheduleLabelAndComesBackOnEdit()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Consult", "MenuCaption", "Consult", "ApptColor", "Orange")
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Follow Up", "MenuCaption", "Follow Up", "ApptColor", "Plum")
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room T")
+        Dim iRoom As Integer = ResourceUID("Jobs Room T")
+        Dim iPtUID As Integer = NewPatient("Jobstype")
+
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(10), iRoom, "Jobs Follow Up").cmdSave.PerformClick()
+
+        Dim iLabel As Integer = CInt(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE PTID=@P0", iPtUID))
+        Assert.Equal("Jobs Follow Up", frm.SchedulerStorage1.Appointments.Labels(iLabel).DisplayName)
+        Assert.Equal(Drawing.Color.Plum, frm.SchedulerStorage1.Appointments.Labels(iLabel).Color)
+
+        MouseOnSlot(frm, "OnMouseDoubleClick", Today.AddHours(10), iRoom)
+        Using frmAppt As frmApptDetails = Application.OpenForms.OfType(Of frmApptDetails).Single()
+            Assert.Equal("Jobs Follow Up", frmAppt.cboApptType.Text)
+            frmAppt.cmdSave.PerformClick()
+        End Using
+        Assert.Equal(iLabel, CInt(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        frm.Close()
+    End Sub
+
+    ''' <summary>Item 3: the appointment form shows the slot's start and end, date and time.</summary>
+    <Fact>
+    Public Sub AppointmentFormShowsStartAndEnd()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room S")
+        Dim frm As frmSchedule = OpenSchedule()
+        Using frmAppt As frmApptDetails = MakeAppointment(frm, NewPatient("Jobstime"), Today.AddHours(11), ResourceUID("Jobs Room S"))
+            Assert.Equal(Today.AddHours(11).ToString("MM/dd/yyyy hh:mm tt"), frmAppt.dtpStart.Text)
+            Assert.Equal(Today.AddHours(11.25).ToString("MM/dd/yyyy hh:mm tt"), frmAppt.dtpEnd.Text)
+        End Using
+        frm.Close()
+    End Sub
+
+    ''' <summary>Item 4: an appointment dragged to a later slot is stored at its new time and found there when the schedule is opened again.</summary>
+    <Fact>
+    Public Sub DraggedAppointmentIsSavedAtItsNewTime()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room D")
+        Dim iRoom As Integer = ResourceUID("Jobs Room D")
+        Dim iPtUID As Integer = NewPatient("Jobsdrag")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(13), iRoom).cmdSave.PerformClick()
+
+        ' After an update the schedule reads tblAppointments, which no screen fills: its message is answered.
+        Dim tmr As Timer = Nothing
+        AnswerMessageBoxes(tmr)
+        Try
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(13), iRoom)
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(14.5), iRoom)
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+        Assert.Equal(Today.AddHours(14.5), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+
+        frm = OpenSchedule()
+        Assert.Equal(Today.AddHours(14.5), frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID).Start)
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Item 5: a right-click on an appointment opens the scheduler's appointment menu (none on an
+    ''' empty slot); Open Patient opens that patient and Edit Appointment that appointment.
+    ''' </summary>
+    <Fact>
+    Public Sub RightClickMenuOpensThePatientAndTheAppointment()
+        TestDatabase.GrantAllRights()
+        WaitFor(Function() g_tblDxCodes IsNot Nothing)
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room M")
+        Dim iRoom As Integer = ResourceUID("Jobs Room M")
+        Dim iPtUID As Integer = NewPatient("Jobsmenu")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(15), iRoom).cmdSave.PerformClick()
+
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoom, MouseButtons.Right)
+        frm.scheduleMain.ContextMenuStrip.Show(frm.scheduleMain, New Drawing.Point(100, 100))
+        Assert.False(frm.gridApptsContextMenu.Visible)
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(15), iRoom, MouseButtons.Right)
+        frm.scheduleMain.ContextMenuStrip.Show(frm.scheduleMain, New Drawing.Point(100, 100))
+        Assert.True(frm.gridApptsContextMenu.Visible)
+        frm.gridApptsContextMenu.Close()
+
+        frm.mnuOpenPatient.PerformClick()
+        Using frmPat As frmPatient = Global.Phoenix.My.MyProject.Forms.frmMain2.MdiChildren.OfType(Of frmPatient).Single()
+            WaitFor(Function() frmPat.txtLastName.Text = "Jobsmenu")
+        End Using
+        frm.mnuEditAppt.PerformClick()
+        Using frmAppt As frmApptDetails = Application.OpenForms.OfType(Of frmApptDetails).Single()
+            Assert.Equal(iPtUID, CInt(frmAppt.cboPatient.SelectedValue))
+            Assert.Equal(Today.AddHours(15), frmAppt.dtpStart.Value)
+        End Using
+        frm.Close()
+    End Sub
+
+    ''' <summary>Item 7: the appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
+    <Fact>
+    Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room F")
+        Dim frm As frmSchedule = OpenSchedule()
+        Using frmAppt As frmApptDetails = MakeAppointment(frm, NewPatient("Jobsfront"), Today.AddHours(12), ResourceUID("Jobs Room F"))
+            Assert.Same(Global.Phoenix.My.MyProject.Forms.frmMain2, frmAppt.Owner)
+        End Using
+        frm.Close()
+    End Sub
+
+End Class
