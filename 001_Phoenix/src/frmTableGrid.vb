@@ -51,8 +51,10 @@ Public Class frmTableGrid
         Try
             DA.Update(tblData)
             ' Reloaded so new rows carry the keys the database gave them.
-            tblData.Clear()
+            ' A new table: Mono's grid shows only part of a table cleared and filled again under it.
+            tblData = New DataTable
             DA.Fill(tblData)
+            flxData.DataSource = tblData
             cmdSave.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message)

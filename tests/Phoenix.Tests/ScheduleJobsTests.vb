@@ -196,6 +196,16 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
+    ''' <summary>Item 6: after Save the code table's grid shows every stored row, the new one too, not only the first.</summary>
+    <Fact>
+    Public Sub CodeGridShowsAllRowsAfterSave()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room G1")
+        Dim iShown As Integer = AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room G2")
+        Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM RESOURCES")), iShown)
+    End Sub
+
     ''' <summary>Item 7: the appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
     <Fact>
     Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
