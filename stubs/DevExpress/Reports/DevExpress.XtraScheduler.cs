@@ -1,7 +1,7 @@
 // Stand-in for DevExpress.XtraScheduler (the appointment book). SchedulerStorage reads appointments and resources
 // from its data sources through the field mappings and writes changes back into the rows (then raises
 // AppointmentsInserted/Changed/Deleted so the program saves them). SchedulerControl draws the visible days as a time
-// grid (a column per day, or per day and resource), shows the storage's appointments, selects, moves them by drag,
+// grid (a column per day, or per day and resource), shows the storage's appointments (time, subject, label name), selects, moves them by drag,
 // and raises EditAppointmentFormShowing on a double click (after AllowAppointmentCreate for a new one).
 using System;
 using System.Collections.Generic;
@@ -553,7 +553,8 @@ namespace DevExpress.XtraScheduler
             g.DrawRectangle(SelectedAppointments.Contains(a) ? Pens.Blue : Pens.Gray, rect.X, rect.Y, rect.Width, rect.Height);
             float x = rect.X + 2;
             foreach (var i in images.ImageInfoList.Where(i => i.Image != null)) { g.DrawImage(i.Image, x, rect.Y + 2, 14, 14); x += 16; }
-            g.DrawString(a.Start.ToString("h:mm") + " " + a.Subject, Font, Brushes.Black, new RectangleF(x, rect.Y + 2, rect.Right - x - 2, rect.Height - 4));
+            var type = storage != null && label >= 0 && label < storage.Appointments.Labels.Count ? " (" + storage.Appointments.Labels[label].DisplayName + ")" : "";
+            g.DrawString(a.Start.ToString("h:mm") + " " + a.Subject + type, Font, Brushes.Black, new RectangleF(x, rect.Y + 2, rect.Right - x - 2, rect.Height - 4));
         }
 
         Appointment HitAppointment(Point p) { return shown.LastOrDefault(s => s.Item1.Contains(p))?.Item2; }
