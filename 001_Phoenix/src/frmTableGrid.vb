@@ -46,6 +46,11 @@ Public Class frmTableGrid
         cmdSave.Enabled = True
     End Sub
 
+    Private Sub flxData_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles flxData.CellValidating
+        ' Mono's grid ends the program when an erased cell of its new row is committed (Tab): that edit stays open.
+        e.Cancel = flxData.Rows(e.RowIndex).IsNewRow AndAlso Convert.ToString(e.FormattedValue) = ""
+    End Sub
+
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         flxData.EndEdit()
         Try

@@ -206,6 +206,23 @@ Public Class ScheduleJobsTests
         Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM RESOURCES")), iShown)
     End Sub
 
+    ''' <summary>Item 6: a cell of the grid's new row clicked, typed in and erased again, then Tab (Mono's grid ended the program here): the edit stays open.</summary>
+    <Fact>
+    Public Sub ErasedCellOfTheNewRowAndTabKeepTheEditOpen()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E1")
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E2")
+        Using frm As frmTableGrid = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources)
+            Dim rct As Drawing.Rectangle = frm.flxData.GetCellDisplayRectangle(frm.flxData.Columns("RESOURCE_NAME").Index, frm.flxData.NewRowIndex, False)
+            GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {New MouseEventArgs(MouseButtons.Left, 1, rct.X + 5, rct.Y + 5, 0)})
+            frm.flxData.BeginEdit(True)
+            frm.flxData.EditingControl.Text = "Jobs Room E"
+            frm.flxData.EditingControl.Text = ""
+            GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {Keys.Tab})
+            Assert.True(frm.flxData.IsCurrentCellInEditMode)
+        End Using
+    End Sub
+
     ''' <summary>Item 7: the appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
     <Fact>
     Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
