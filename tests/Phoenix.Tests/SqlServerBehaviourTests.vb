@@ -71,6 +71,10 @@ Public Class SqlServerBehaviourTests
             frm.cmdSaveTask.PerformClick()
             Assert.Empty(lstTexts)
             Assert.Equal(0, CInt(Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")))
+            ' Deleted again with Delete Task (its question answered Yes), so no later screen meets it.
+            GetType(frmTaskCenter).GetMethod("lcgTasks_CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm,
+                {frm.lcgTasks, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs With {.Button = frm.lcgTasks.CustomHeaderButtons(2)}})
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS")))
         Finally
             tmr.Dispose()
             Scalar("DELETE FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")
@@ -83,11 +87,18 @@ Public Class SqlServerBehaviourTests
         Dim frm As frmSchedule = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSchedule), frmSchedule)
         If frm Is Nothing Then frm = Global.Phoenix.My.MyProject.Forms.frmSchedule
         WaitFor(Function() frm.tmrRefresh.Enabled)
+        ' Group By None: one column, so an appointment with no resource is drawn where the mouse goes.
+        frm.cboGroupBy.SelectedIndex = 0
         Return frm
     End Function
 
-    ''' <summary>A mouse event on the scheduler at the middle of the day column's slot for dteTime.</summary>
+    ''' <summary>
+    ''' A mouse event on the scheduler at the middle of the day column's slot for dteTime, on the
+    ''' schedule as painted now (the scheduler finds an appointment where it last drew it).
+    ''' </summary>
     Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date)
+        frm.scheduleMain.Refresh()
+        Application.DoEvents()
         Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, 100, 36 + iRow * 22 + 11, 0)
         GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
@@ -103,7 +114,7 @@ Public Class SqlServerBehaviourTests
     End Sub
 
     ''' <summary>
-    ''' An appointment dragged from 9:00 to 11:00 on the schedule is written by the schedule's
+    ''' An appointment dragged from 8:00 to 11:00 on the schedule is written by the schedule's
     ''' adapter (SqlCommandBuilder): its GETDATE() stamps read back match the stored ones.
     ''' </summary>
     <Fact>
@@ -114,8 +125,8 @@ Public Class SqlServerBehaviourTests
         Dim tmr As Timer = Nothing
         AnswerMessageBoxes(tmr)
         Try
-            MakeAppointment(frm, iPtUID, Today.AddHours(9))
-            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9))
+            MakeAppointment(frm, iPtUID, Today.AddHours(8))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(8))
             MouseOnSlot(frm, "OnMouseUp", Today.AddHours(11))
             Assert.Equal(Today.AddHours(11), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
         Finally
@@ -137,12 +148,12 @@ Public Class SqlServerBehaviourTests
         Dim tmr As Timer = Nothing
         AnswerMessageBoxes(tmr)
         Try
-            MakeAppointment(frm, iPtUID, Today.AddHours(13))
-            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(13))
-            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(14))
-            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(14))
-            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(15))
-            Assert.Equal(Today.AddHours(15), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
+            MakeAppointment(frm, iPtUID, Today.AddHours(11.5))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(11.5))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(12))
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(12))
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(12.5))
+            Assert.Equal(Today.AddHours(12.5), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID = @P0", iPtUID)))
         Finally
             tmr.Dispose()
             frm.Close()
