@@ -77,7 +77,6 @@ Public Class SqlServerBehaviourTests
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS")))
         Finally
             tmr.Dispose()
-            Scalar("DELETE FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")
             frm.Close()
         End Try
     End Sub
