@@ -47,11 +47,13 @@ Public Class EditorsGridLayoutTests
     End Function
 
     ''' <summary>Types a new quick code into Transaction Codes' lookup, leaves it with Tab, names it and saves it.</summary>
-    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String)
-        frm.cmdAdd.PerformClick()
+    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String, Optional oTyped As Action = Nothing)
+        ' a new practice's form opens with Save already on: the code is typed straight in
+        If Not frm.cmdSave.Enabled Then frm.cmdAdd.PerformClick()
         frm.lupQCODE.Focus()
         Pump(200)
         XDo("type --delay 80 " & sQCode)
+        oTyped?.Invoke()
         XDo("key Tab")
         Assert.Equal(sQCode, frm.lupQCODE.Text)
         frm.txtDescription.Text = sDescription
@@ -66,11 +68,15 @@ Public Class EditorsGridLayoutTests
     Public Sub TransactionCodeTypedQuickCodeIsKeptAndSaved()
         OpenMain()
         Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             Pump(300)
             TypeNewTransactionCode(frm, "TCKEEP", "Kept code")
+            Assert.Empty(lstBoxes)
             Assert.Equal("Kept code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCKEEP"))
         Finally
+            tmr.Dispose()
             frm.Close()
         End Try
     End Sub
@@ -83,16 +89,24 @@ Public Class EditorsGridLayoutTests
     Public Sub TransactionCodeLookupDoesNotJumpWhileTyping()
         OpenMain()
         Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             Pump(300)
             TypeNewTransactionCode(frm, "TCJ1", "First jump code")
+            Assert.Empty(lstBoxes)
             Dim iChanges As Integer = 0
             AddHandler frm.lupQCODE.EditValueChanged, Sub() iChanges += 1
-            TypeNewTransactionCode(frm, "TCJ2", "Second jump code")
-            Assert.Equal(1, iChanges) ' only the Add button's reset to -1
+            ' while TCJ2 is typed the lookup keeps the Add button's -1: the form loads no TCJ1 over it
+            TypeNewTransactionCode(frm, "TCJ2", "Second jump code", Sub()
+                                                                       Assert.Equal(1, iChanges)
+                                                                       Assert.Equal("", frm.txtDescription.Text)
+                                                                   End Sub)
             Assert.Equal("First jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ1"))
             Assert.Equal("Second jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ2"))
+            Assert.Empty(lstBoxes)
         Finally
+            tmr.Dispose()
             frm.Close()
         End Try
     End Sub
@@ -252,16 +266,18 @@ Public Class EditorsGridLayoutTests
             frm.cmdAdd.PerformClick()
             frm.txtReportName.Text = "ZZ Applies To"
             frm.txtSQL.Text = "SELECT UID FROM REPORT_HEADER"
+            frm.tabsFileMaker.SelectedTabPage = frm.tabReportOptions
+            Pump(300)
             Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = frm.cboReportAppliesTo
             MouseClick(cbo, cbo.Width \ 2, cbo.Height \ 2)
-            Assert.True(cbo.IsPopupOpen)
+            Assert.True(cbo.IsPopupOpen, "no drop-down: " & cbo.RectangleToScreen(cbo.ClientRectangle).ToString & " visible " & cbo.Visible)
             XDo("key Down")
             XDo("key Return")
             Dim sChoice As String = CStr(cbo.EditValue)
             Assert.NotEqual("", sChoice)
-            Assert.True(cbo.MaskBox.Visible)
+            Assert.True(cbo.MaskBox.Visible, "box hidden")
             Assert.Equal(sChoice, cbo.MaskBox.Text)
-            Assert.True(cbo.MaskBox.Width > 20)
+            Assert.True(cbo.MaskBox.Width > 20, "box width " & cbo.MaskBox.Width)
             frm.cmdSave.PerformClick()
             Assert.Equal(sChoice, Scalar("SELECT AVAILABILITY FROM REPORT_HEADER WHERE NAME=@P0", "ZZ Applies To"))
         Finally
@@ -284,7 +300,7 @@ Public Class EditorsGridLayoutTests
             frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
             frm.cmdAddSection.PerformClick()
             Pump(200)
-            Dim memo1 As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_0", True)(0)
+            Dim memo1 As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0)
             memo1.Text = "[UID]"
             frm.cmdSave.PerformClick()
 
@@ -302,9 +318,9 @@ Public Class EditorsGridLayoutTests
             Dim oGroup As DevExpress.XtraLayout.BaseLayoutItem = oItem.Parent
             Assert.True(memo2.Bottom <= oGroup.Bounds.Bottom + frm.LayoutControlSections.AutoScrollPosition.Y, memo2.Bounds.ToString & " / " & oGroup.Bounds.ToString)
             MouseClick(memo2, 20, 10)
-            XDo("type --delay 80 [NAME]")
+            XDo("type --delay 80 Second")
             frm.cmdSave.PerformClick()
-            Assert.Equal("[NAME]", Scalar("SELECT SECTION_TEXT FROM REPORT_DETAILS WHERE REPORT_UID=(SELECT UID FROM REPORT_HEADER WHERE NAME=@P0)", "ZZ Sections Two"))
+            Assert.Equal("Second", Scalar("SELECT SECTION_TEXT FROM REPORT_DETAILS WHERE REPORT_UID=(SELECT UID FROM REPORT_HEADER WHERE NAME=@P0)", "ZZ Sections Two"))
         Finally
             frm.Close()
         End Try

@@ -369,6 +369,13 @@ namespace DevExpress.XtraLayout
         internal void AddItemAtBottom(BaseLayoutItem item)
         {
             int bottom = Items.Count == 0 ? 0 : Items.Max(i => i.Y + i.Height);
+            if (item.Width == 0 && item is LayoutGroup g && g.Items.Count > 0)
+            {
+                // a group built in code before it is added: its items fill its width, with room for its caption and margins
+                int w = Math.Max(ContentWidth, 100), side = 5, top = g.GroupBordersVisible && g.TextVisible ? 26 : side;
+                foreach (var i in g.Items) if (i.autoSized) i.Width = w - 2 * side;
+                item.Size = new Size(w, g.Items.Max(i => i.Y + i.Height) + top + side);
+            }
             if (item.Width == 0) { item.Size = new Size(Math.Max(ContentWidth, 100), item.Height == 0 ? 24 : item.Height); item.autoSized = true; }
             item.Location = new Point(0, bottom);
             Items.Add(item);
