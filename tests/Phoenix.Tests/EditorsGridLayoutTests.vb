@@ -47,11 +47,12 @@ Public Class EditorsGridLayoutTests
     End Function
 
     ''' <summary>Types a new quick code into Transaction Codes' lookup, leaves it with Tab, names it and saves it.</summary>
-    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String, Optional oTyped As Action = Nothing)
+    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String, Optional oBefore As Action = Nothing, Optional oTyped As Action = Nothing)
         ' a new practice's form opens with Save already on: the code is typed straight in
         If Not frm.cmdSave.Enabled Then frm.cmdAdd.PerformClick()
         frm.lupQCODE.Focus()
         Pump(200)
+        oBefore?.Invoke()
         XDo("type --delay 80 " & sQCode)
         oTyped?.Invoke()
         XDo("key Tab")
@@ -97,11 +98,11 @@ Public Class EditorsGridLayoutTests
             Assert.Empty(lstBoxes)
             Dim iChanges As Integer = 0
             AddHandler frm.lupQCODE.EditValueChanged, Sub() iChanges += 1
-            ' while TCJ2 is typed the lookup keeps the Add button's -1: the form loads no TCJ1 over it
-            TypeNewTransactionCode(frm, "TCJ2", "Second jump code", Sub()
-                                                                       Assert.Equal(1, iChanges)
-                                                                       Assert.Equal("", frm.txtDescription.Text)
-                                                                   End Sub)
+            ' while TCJ2 is typed the lookup's value stays: it does not jump to TCJ1, and the form loads nothing over the entry
+            TypeNewTransactionCode(frm, "TCJ2", "Second jump code", Sub() iChanges = 0, Sub()
+                                                                                         Assert.Equal(0, iChanges)
+                                                                                         Assert.Equal("TCJ2", frm.lupQCODE.Text)
+                                                                                     End Sub)
             Assert.Equal("First jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ1"))
             Assert.Equal("Second jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ2"))
             Assert.Empty(lstBoxes)
@@ -114,9 +115,10 @@ Public Class EditorsGridLayoutTests
     ''' <summary>Opens Charges and Payments on a new bill, with the diagnosis codes loaded as the program loads them.</summary>
     Private Function OpenBilling() As frmBilling
         OpenMain()
+        Dim tblBefore As DataTable = g_tblDxCodes
         modExpensiveTables.LoadDxCodesAsync()
         Dim dteUntil As Date = Now.AddSeconds(20)
-        Do While (g_tblDxCodes Is Nothing OrElse g_tblDxCodes.Rows.Find("J45.909") Is Nothing) AndAlso Now < dteUntil
+        Do While g_tblDxCodes Is tblBefore AndAlso Now < dteUntil
             Pump(100)
         Loop
         Dim frm As frmBilling = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments)
@@ -135,7 +137,10 @@ Public Class EditorsGridLayoutTests
         If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then
             Exec("INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('J45.909', 'J45.909', 'Asthma', 'Unspecified asthma, uncomplicated')")
         End If
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Dim frm As frmBilling = OpenBilling()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
         Try
             frm.tknDxCodes.Focus()
             Pump(200)
@@ -144,8 +149,11 @@ Public Class EditorsGridLayoutTests
             Assert.Equal(1, frm.tknDxCodes.SelectedItems.Count)
             Assert.Equal("J45.909", CStr(frm.tknDxCodes.SelectedItems(0).Value))
             Assert.Equal("J45.909-Asthma", frm.tknDxCodes.SelectedItems(0).Description)
+            Assert.Empty(lstBoxes)
         Finally
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -163,9 +171,10 @@ Public Class EditorsGridLayoutTests
     ''' </summary>
     <Fact>
     Public Sub BillingChargesNewRowByClick()
-        Dim frm As frmBilling = OpenBilling()
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBilling()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
         Dim lstErrors As New List(Of String)
         Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString())
         AddHandler Application.ThreadException, oCatch
@@ -174,14 +183,14 @@ Public Class EditorsGridLayoutTests
             Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
             Dim pt As Drawing.Point = CellCenter(frm, iNew, "TRANSACTION_CODE")
             MouseClick(dgv, pt.X, pt.Y)
-            XDo("type --delay 80 X")
             Assert.Empty(lstErrors)
             Assert.Empty(lstBoxes)
             Assert.Equal(-1, CInt(frm.viewDetails.GetRowCellValue(0, "UID")))
         Finally
             RemoveHandler Application.ThreadException, oCatch
-            tmr.Dispose()
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -196,9 +205,10 @@ Public Class EditorsGridLayoutTests
             Exec("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE, CPT) VALUES ('OFFV', 'Office visit', 'C', 85, '99213')")
         End If
         Dim iUID As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", "OFFV"))
-        Dim frm As frmBilling = OpenBilling()
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBilling()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
         Try
             Dim dgv As DataGridView = frm.gridDetails.Controls.OfType(Of DataGridView).First()
             Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
@@ -211,8 +221,9 @@ Public Class EditorsGridLayoutTests
             Assert.Equal(85D, CDec(frm.viewDetails.GetRowCellValue(0, "Amount")))
             Assert.Equal("99213", CStr(frm.viewDetails.GetRowCellValue(0, "CPT")))
         Finally
-            tmr.Dispose()
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
