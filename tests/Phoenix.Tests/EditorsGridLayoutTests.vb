@@ -240,13 +240,20 @@ Public Class EditorsGridLayoutTests
         Try
             Pump(300)
             frm.cmdAdd.PerformClick()
-            frm.viewDX.SetRowCellValue(frm.viewDX.FocusedRowHandle, "ICD_CODE", "Q99.9")
-            frm.viewDX.SetRowCellValue(frm.viewDX.FocusedRowHandle, "DESCRIPTION", "No quick code")
+            ' the ICD code and description typed into the new row's cells
+            Dim dgv As DataGridView = frm.GridDx.Controls.OfType(Of DataGridView).First()
+            Dim iRow As Integer = dgv.CurrentCell.RowIndex
+            For Each sField As String In {"ICD_CODE", "DESCRIPTION"}
+                Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName.ToUpper = sField).Index
+                Dim rc As Drawing.Rectangle = dgv.GetCellDisplayRectangle(iCol, iRow, False)
+                MouseClick(dgv, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2)
+                XDo("type --delay 80 " & If(sField = "ICD_CODE", "Q99.9", "Noquickcode"))
+            Next
             ' the mouse takes the focus out of the grid, as a user's click on Save does
             MouseClick(frm.cmdSave.Owner, frm.cmdSave.Bounds.X + frm.cmdSave.Width \ 2, frm.cmdSave.Bounds.Y + frm.cmdSave.Height \ 2)
             Pump(500)
             Assert.Contains(lstBoxes, Function(s) s.Contains("The Quick Code is a required field"))
-            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE ICD_CODE=@P0", "Q99.9")))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE DESCRIPTION=@P0", "Noquickcode")))
         Finally
             tmr.Dispose()
             frm.cmdSave.Enabled = False
