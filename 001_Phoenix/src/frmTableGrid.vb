@@ -46,13 +46,20 @@ Public Class frmTableGrid
         cmdSave.Enabled = True
     End Sub
 
+    Private Sub flxData_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles flxData.CellValidating
+        ' Mono's grid ends the program when an erased cell of its new row is committed (Tab): that edit stays open.
+        e.Cancel = flxData.Rows(e.RowIndex).IsNewRow AndAlso Convert.ToString(e.FormattedValue) = ""
+    End Sub
+
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         flxData.EndEdit()
         Try
             DA.Update(tblData)
             ' Reloaded so new rows carry the keys the database gave them.
-            tblData.Clear()
+            ' A new table: Mono's grid shows only part of a table cleared and filled again under it.
+            tblData = New DataTable
             DA.Fill(tblData)
+            flxData.DataSource = tblData
             cmdSave.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message)
