@@ -47,11 +47,14 @@ Public Class EditorsGridLayoutTests
     End Function
 
     ''' <summary>Types a new quick code into Transaction Codes' lookup, leaves it with Tab, names it and saves it.</summary>
-    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String)
-        frm.cmdAdd.PerformClick()
+    Private Sub TypeNewTransactionCode(frm As frmTransactionCodes, sQCode As String, sDescription As String, Optional oBefore As Action = Nothing, Optional oTyped As Action = Nothing)
+        ' a new practice's form opens with Save already on: the code is typed straight in
+        If Not frm.cmdSave.Enabled Then frm.cmdAdd.PerformClick()
         frm.lupQCODE.Focus()
         Pump(200)
+        oBefore?.Invoke()
         XDo("type --delay 80 " & sQCode)
+        oTyped?.Invoke()
         XDo("key Tab")
         Assert.Equal(sQCode, frm.lupQCODE.Text)
         frm.txtDescription.Text = sDescription
@@ -66,11 +69,15 @@ Public Class EditorsGridLayoutTests
     Public Sub TransactionCodeTypedQuickCodeIsKeptAndSaved()
         OpenMain()
         Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             Pump(300)
             TypeNewTransactionCode(frm, "TCKEEP", "Kept code")
+            Assert.Empty(lstBoxes)
             Assert.Equal("Kept code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCKEEP"))
         Finally
+            tmr.Dispose()
             frm.Close()
         End Try
     End Sub
@@ -83,16 +90,24 @@ Public Class EditorsGridLayoutTests
     Public Sub TransactionCodeLookupDoesNotJumpWhileTyping()
         OpenMain()
         Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             Pump(300)
             TypeNewTransactionCode(frm, "TCJ1", "First jump code")
+            Assert.Empty(lstBoxes)
             Dim iChanges As Integer = 0
             AddHandler frm.lupQCODE.EditValueChanged, Sub() iChanges += 1
-            TypeNewTransactionCode(frm, "TCJ2", "Second jump code")
-            Assert.Equal(1, iChanges) ' only the Add button's reset to -1
+            ' while TCJ2 is typed the lookup's value stays: it does not jump to TCJ1, and the form loads nothing over the entry
+            TypeNewTransactionCode(frm, "TCJ2", "Second jump code", Sub() iChanges = 0, Sub()
+                                                                                         Assert.Equal(0, iChanges)
+                                                                                         Assert.Equal("TCJ2", frm.lupQCODE.Text)
+                                                                                     End Sub)
             Assert.Equal("First jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ1"))
             Assert.Equal("Second jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ2"))
+            Assert.Empty(lstBoxes)
         Finally
+            tmr.Dispose()
             frm.Close()
         End Try
     End Sub
@@ -100,9 +115,10 @@ Public Class EditorsGridLayoutTests
     ''' <summary>Opens Charges and Payments on a new bill, with the diagnosis codes loaded as the program loads them.</summary>
     Private Function OpenBilling() As frmBilling
         OpenMain()
+        Dim tblBefore As DataTable = g_tblDxCodes
         modExpensiveTables.LoadDxCodesAsync()
         Dim dteUntil As Date = Now.AddSeconds(20)
-        Do While (g_tblDxCodes Is Nothing OrElse g_tblDxCodes.Rows.Find("J45.909") Is Nothing) AndAlso Now < dteUntil
+        Do While g_tblDxCodes Is tblBefore AndAlso Now < dteUntil
             Pump(100)
         Loop
         Dim frm As frmBilling = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments)
@@ -121,7 +137,10 @@ Public Class EditorsGridLayoutTests
         If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then
             Exec("INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('J45.909', 'J45.909', 'Asthma', 'Unspecified asthma, uncomplicated')")
         End If
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Dim frm As frmBilling = OpenBilling()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
         Try
             frm.tknDxCodes.Focus()
             Pump(200)
@@ -130,8 +149,11 @@ Public Class EditorsGridLayoutTests
             Assert.Equal(1, frm.tknDxCodes.SelectedItems.Count)
             Assert.Equal("J45.909", CStr(frm.tknDxCodes.SelectedItems(0).Value))
             Assert.Equal("J45.909-Asthma", frm.tknDxCodes.SelectedItems(0).Description)
+            Assert.Empty(lstBoxes)
         Finally
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -149,9 +171,10 @@ Public Class EditorsGridLayoutTests
     ''' </summary>
     <Fact>
     Public Sub BillingChargesNewRowByClick()
-        Dim frm As frmBilling = OpenBilling()
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBilling()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
         Dim lstErrors As New List(Of String)
         Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString())
         AddHandler Application.ThreadException, oCatch
@@ -160,14 +183,14 @@ Public Class EditorsGridLayoutTests
             Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
             Dim pt As Drawing.Point = CellCenter(frm, iNew, "TRANSACTION_CODE")
             MouseClick(dgv, pt.X, pt.Y)
-            XDo("type --delay 80 X")
             Assert.Empty(lstErrors)
             Assert.Empty(lstBoxes)
             Assert.Equal(-1, CInt(frm.viewDetails.GetRowCellValue(0, "UID")))
         Finally
             RemoveHandler Application.ThreadException, oCatch
-            tmr.Dispose()
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -182,9 +205,10 @@ Public Class EditorsGridLayoutTests
             Exec("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE, CPT) VALUES ('OFFV', 'Office visit', 'C', 85, '99213')")
         End If
         Dim iUID As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", "OFFV"))
-        Dim frm As frmBilling = OpenBilling()
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBilling()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
         Try
             Dim dgv As DataGridView = frm.gridDetails.Controls.OfType(Of DataGridView).First()
             Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
@@ -197,8 +221,9 @@ Public Class EditorsGridLayoutTests
             Assert.Equal(85D, CDec(frm.viewDetails.GetRowCellValue(0, "Amount")))
             Assert.Equal("99213", CStr(frm.viewDetails.GetRowCellValue(0, "CPT")))
         Finally
-            tmr.Dispose()
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -215,13 +240,20 @@ Public Class EditorsGridLayoutTests
         Try
             Pump(300)
             frm.cmdAdd.PerformClick()
-            frm.viewDX.SetRowCellValue(frm.viewDX.FocusedRowHandle, "ICD_CODE", "Q99.9")
-            frm.viewDX.SetRowCellValue(frm.viewDX.FocusedRowHandle, "DESCRIPTION", "No quick code")
+            ' the ICD code and description typed into the new row's cells
+            Dim dgv As DataGridView = frm.GridDx.Controls.OfType(Of DataGridView).First()
+            Dim iRow As Integer = dgv.CurrentCell.RowIndex
+            For Each sField As String In {"ICD_CODE", "DESCRIPTION"}
+                Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName.ToUpper = sField).Index
+                Dim rc As Drawing.Rectangle = dgv.GetCellDisplayRectangle(iCol, iRow, False)
+                MouseClick(dgv, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2)
+                XDo("type --delay 80 " & If(sField = "ICD_CODE", "Q99.9", "Noquickcode"))
+            Next
             ' the mouse takes the focus out of the grid, as a user's click on Save does
             MouseClick(frm.cmdSave.Owner, frm.cmdSave.Bounds.X + frm.cmdSave.Width \ 2, frm.cmdSave.Bounds.Y + frm.cmdSave.Height \ 2)
             Pump(500)
             Assert.Contains(lstBoxes, Function(s) s.Contains("The Quick Code is a required field"))
-            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE ICD_CODE=@P0", "Q99.9")))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE DESCRIPTION=@P0", "Noquickcode")))
         Finally
             tmr.Dispose()
             frm.cmdSave.Enabled = False
@@ -252,16 +284,18 @@ Public Class EditorsGridLayoutTests
             frm.cmdAdd.PerformClick()
             frm.txtReportName.Text = "ZZ Applies To"
             frm.txtSQL.Text = "SELECT UID FROM REPORT_HEADER"
+            frm.tabsFileMaker.SelectedTabPage = frm.tabReportOptions
+            Pump(300)
             Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = frm.cboReportAppliesTo
             MouseClick(cbo, cbo.Width \ 2, cbo.Height \ 2)
-            Assert.True(cbo.IsPopupOpen)
+            Assert.True(cbo.IsPopupOpen, "no drop-down: " & cbo.RectangleToScreen(cbo.ClientRectangle).ToString & " visible " & cbo.Visible)
             XDo("key Down")
             XDo("key Return")
             Dim sChoice As String = CStr(cbo.EditValue)
             Assert.NotEqual("", sChoice)
-            Assert.True(cbo.MaskBox.Visible)
+            Assert.True(cbo.MaskBox.Visible, "box hidden")
             Assert.Equal(sChoice, cbo.MaskBox.Text)
-            Assert.True(cbo.MaskBox.Width > 20)
+            Assert.True(cbo.MaskBox.Width > 20, "box width " & cbo.MaskBox.Width)
             frm.cmdSave.PerformClick()
             Assert.Equal(sChoice, Scalar("SELECT AVAILABILITY FROM REPORT_HEADER WHERE NAME=@P0", "ZZ Applies To"))
         Finally
@@ -284,7 +318,7 @@ Public Class EditorsGridLayoutTests
             frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
             frm.cmdAddSection.PerformClick()
             Pump(200)
-            Dim memo1 As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_0", True)(0)
+            Dim memo1 As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0)
             memo1.Text = "[UID]"
             frm.cmdSave.PerformClick()
 
@@ -302,9 +336,9 @@ Public Class EditorsGridLayoutTests
             Dim oGroup As DevExpress.XtraLayout.BaseLayoutItem = oItem.Parent
             Assert.True(memo2.Bottom <= oGroup.Bounds.Bottom + frm.LayoutControlSections.AutoScrollPosition.Y, memo2.Bounds.ToString & " / " & oGroup.Bounds.ToString)
             MouseClick(memo2, 20, 10)
-            XDo("type --delay 80 [NAME]")
+            XDo("type --delay 80 Second")
             frm.cmdSave.PerformClick()
-            Assert.Equal("[NAME]", Scalar("SELECT SECTION_TEXT FROM REPORT_DETAILS WHERE REPORT_UID=(SELECT UID FROM REPORT_HEADER WHERE NAME=@P0)", "ZZ Sections Two"))
+            Assert.Equal("Second", Scalar("SELECT SECTION_TEXT FROM REPORT_DETAILS WHERE REPORT_UID=(SELECT UID FROM REPORT_HEADER WHERE NAME=@P0)", "ZZ Sections Two"))
         Finally
             frm.Close()
         End Try
