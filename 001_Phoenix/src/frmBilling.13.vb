@@ -226,7 +226,7 @@ Partial Public Class frmBilling
 
         Me.cboDetailsPayType.EditValue = Convert.ToString(viewDetails.GetRowCellValue(iDetailRow, "PAY_TYPE"))
 
-        Me.lupDetailCode.EditValue = Convert.ToString(viewDetails.GetRowCellValue(iDetailRow, "TCode"))
+        Me.lupDetailCode.EditValue = Convert.ToString(viewDetails.GetRowCellValue(iDetailRow, "TRANSACTION_CODE"))
 
         If IsNumeric(viewDetails.GetRowCellValue(iDetailRow, "Provider")) Then
             Me.lupDetailProvider.EditValue = viewDetails.GetRowCellValue(iDetailRow, "Provider")
@@ -268,6 +268,8 @@ Partial Public Class frmBilling
             ' BeginUpdate and EndUpdate wrap all the cell writes so the grid redraws once instead
             ' of after each write.
             viewDetails.BeginUpdate()
+            ' The pane's code goes in first, as one typed in the grid's code cell (its type and defaults).
+            viewDetails.SetRowCellValue(iRow, "TRANSACTION_CODE", lupDetailCode.EditValue)
             ' blnLoading stays True for the whole block of writes and goes back to False before
             ' EndUpdate.
             blnLoading = True
