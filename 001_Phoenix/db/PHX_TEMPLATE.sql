@@ -1949,7 +1949,7 @@ GO
 /****** Object:  Table [dbo].[TASKS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[TASKS](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[AGE_BY] [int] NULL,
+	[AGE_BY] [nvarchar](255) NULL,
 	[AGE_FROM] [nvarchar](255) NULL,
 	[AGE_TO] [nvarchar](255) NULL,
 	[ASSIGNED_TO] [int] NULL,
@@ -2022,6 +2022,7 @@ CREATE TABLE [dbo].[TASKS](
 	[PAT_FROM] [int] NULL,
 	[PAT_TO] [int] NULL,
 	[PRIMARY_CLAIM_STATUS] [nvarchar](255) NULL,
+	[RESULTS_SQL] [nvarchar](max) NULL,
 	[SECONDARY_CLAIM_STATUS] [nvarchar](255) NULL,
 	[TASK_GROUP] [nvarchar](255) NULL,
 	[TASK_TYPE] [nvarchar](255) NULL,

@@ -323,6 +323,16 @@ Partial Public Class frmTaskCenter
         Else
             CreateTaskView(iTaskUID, txtAutoSQL.Text)
         End If
+        ' The generated text is kept with the task: Transmit Claims runs it as RESULTS_SQL.
+        Using cmdResultsSQL As New SqlCommand("UPDATE TASKS SET RESULTS_SQL=@RESULTS_SQL WHERE UID=@UID", cnLocal)
+            cmdResultsSQL.Parameters.AddWithValue("@RESULTS_SQL", txtAutoSQL.Text)
+            cmdResultsSQL.Parameters.AddWithValue("@UID", iTaskUID)
+            Try
+                cmdResultsSQL.ExecuteNonQuery()
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+        End Using
         ' The task group is reloaded so the list reflects the saved or newly created task.
         Call LoadTaskGroup()
         Return True
