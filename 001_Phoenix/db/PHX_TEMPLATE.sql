@@ -54,7 +54,7 @@ GO
 /****** Object:  Table [dbo].[ANSI_FILES]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ANSI_FILES](
 	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[BATCHID] [nvarchar](255) NULL,
+	[BATCHID] [int] NULL,
 	[EDI_UID] [int] NULL,
 	[FILE_DATE] [datetime] NULL,
 	[FILE_DIRECTION] [int] NULL,

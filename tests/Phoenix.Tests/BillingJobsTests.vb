@@ -37,6 +37,19 @@ Public Class BillingJobsTests
                    "SELECT PATIENT.LNAME, PATIENT.FNAME, BILLING_HEADER.DX1, BILLING_DETAIL_CHARGES.CPT, BILLING_DETAIL_CHARGES.POS, BILLING_DETAIL_CHARGES.AMOUNT FROM BILLING_DETAIL AS BILLING_DETAIL_CHARGES INNER JOIN BILLING_HEADER ON BILLING_HEADER.BILLING = BILLING_DETAIL_CHARGES.BILLING INNER JOIN PATIENT ON PATIENT.UID = BILLING_HEADER.PTID WHERE BILLING_DETAIL_CHARGES.INCLUDE_ON_CMS = 1 AND BILLING_DETAIL_CHARGES.CPT <> '' ORDER BY BILLING_DETAIL_CHARGES.ITEM_ORDER")
             Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, LAYOUT_XML, SQL) VALUES ('Statement', 'XML', 'Statements', '', @P0)",
                    "SELECT PTID, BILLING, CPT_DESCRIPTION, AMOUNT, BALANCE FROM BILLING_DETAIL WHERE BILLING > 0 ORDER BY ITEM_ORDER")
+            Scalar("INSERT INTO INSURANCE (QCODE, NAME, ADDRESS, CITY, STATE, ZIP, CLAIM_PAYER_ID) VALUES ('ACME', 'Acme Health', '9 Payer Way', 'Chicago', 'IL', '60601', 'ACME01')")
+            ' The practice's 837P, as File Maker stores it: its data and its sections.
+            Dim iForm As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, FILE_TYPE, SQL) VALUES ('837P', 'FILE', 'Transmit Claims', '837P', @P0); SELECT SCOPE_IDENTITY()",
+                "SELECT * FROM (SELECT BH.BILLING, CONVERT(DECIMAL(10,2), BH.CHARGES) AS CHARGES, BH.DX1, P.LNAME, P.FNAME, PR.LAST_NAME AS PROV_LAST, PR.FIRST_NAME AS PROV_FIRST, PR.NPI, PR.TAXID, I.NAME AS PAYER_NAME, I.CLAIM_PAYER_ID, " &
+                "BD.ITEM_ORDER, BD.CPT, CONVERT(DECIMAL(10,2), BD.AMOUNT) AS AMOUNT, CONVERT(INT, BD.UNITS) AS UNITS, BD.DOS_FROM, BD.POS FROM BILLING_HEADER BH INNER JOIN PATIENT P ON P.UID = BH.PTID INNER JOIN PROVIDER PR ON PR.UID = BH.PROVIDER " &
+                "INNER JOIN INSURANCE I ON I.UID = BH.PRI_INS INNER JOIN BILLING_DETAIL BD ON BD.BILLING = BH.BILLING AND BD.CPT <> '') AS CLAIM_LINES"))
+            For Each aSection As String() In {New String() {"Header", "{START OF FILE}", "0", "ISA*00*          *00*          *ZZ*PHXTEST        *ZZ*ACME01         *{DATEFORMAT(NOW,""yyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*^*00501*{BATCH_ID}*0*T*:~GS*HC*PHXTEST*ACME01*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*{BATCH_ID}*X*005010X222A1~ST*837*0001*005010X222A1~BHT*0019*00*{BATCH_ID}*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*CH~NM1*41*2*PHOENIX TEST*****46*PHXTEST~NM1*40*2*ACME HEALTH*****46*ACME01~HL*1**20*1~NM1*85*2*[PROV_LAST]*[PROV_FIRST]****XX*[NPI]~REF*EI*[TAXID]~"},
+                                              New String() {"Claim", "[BILLING]", "1", "HL*2*1*22*0~NM1*IL*1*[LNAME]*[FNAME]~NM1*PR*2*[PAYER_NAME]*****PI*[CLAIM_PAYER_ID]~CLM*[BILLING]*[CHARGES]***[POS]:B:1*Y*A*Y*Y~HI*ABK:{AlphaNumericOnly([DX1])}~"},
+                                              New String() {"Line", "", "0", "LX*[ITEM_ORDER]~SV1*HC:[CPT]*[AMOUNT]*UN*[UNITS]***1~DTP*472*D8*{DATEFORMAT([DOS_FROM],""yyyyMMdd"")}~"},
+                                              New String() {"Trailer", "{END OF FILE}", "0", "SE*0*0001~GE*1*{BATCH_ID}~IEA*1*{BATCH_ID}~"}}
+                Scalar("INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, GROUP_BY, GROUP_OPTION, SECTION_TEXT) VALUES (@P0, @P1, (SELECT COUNT(*) FROM REPORT_DETAILS WHERE REPORT_UID = @P0), @P2, @P3, @P4)", iForm, aSection(0), aSection(1), aSection(2), aSection(3))
+            Next
+            Scalar("UPDATE INSURANCE SET XMIT_FORM1 = @P0 WHERE QCODE = 'ACME'", iForm)
             modExpensiveTables.LoadDxCodesAsync()
         End If
         Dim dteUntil As Date = Now.AddSeconds(10)
@@ -55,6 +68,8 @@ Public Class BillingJobsTests
             Pump(500)
             frm.lupPatient.EditValue = iPtUID
             frm.lupProvider.EditValue = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE='DRB'"))
+            frm.lupPrimaryInsurance.EditValue = CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='ACME'"))
+            frm.txtPrimaryID.Text = "ACM123456"
             frm.tknDxCodes.EditValue = "M54.5"
             frm.gridDetails.Controls.OfType(Of DataGridView)().First().AllowUserToAddRows = False
             frm.viewDetails.AddNewRow()
@@ -153,14 +168,10 @@ Public Class BillingJobsTests
         Dim frm As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
         Try
             Pump(500)
-            ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 0)
-            frm.txtTaskDescription.Text = "Claims to send"
-            frm.cboTaskType.SelectedIndex = 0
-            frm.cmdSaveTask.PerformClick()
-            Pump(500)
+            AddTask(frm, "Claims to review", 0)
             NoBoxes(lstBoxes)
-            Assert.Equal("Claims", Scalar("SELECT TASK_TYPE FROM TASKS WHERE DESCRIPTION='Claims to send'"))
-            ShowTask(frm, "Claims to send", iBill)
+            Assert.Equal("Claims", Scalar("SELECT TASK_TYPE FROM TASKS WHERE DESCRIPTION='Claims to review'"))
+            ShowTask(frm, "Claims to review", iBill)
 
             ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Open Bill")
             Dim frmBill As frmBilling = frmMain.MdiChildren.OfType(Of frmBilling).Single()
@@ -181,11 +192,7 @@ Public Class BillingJobsTests
             frmXmit.Close()
 
             ' a statements task prints the patient's statement, exported to PDF
-            ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 0)
-            frm.txtTaskDescription.Text = "Statements to send"
-            frm.cboTaskType.SelectedIndex = 1
-            frm.cmdSaveTask.PerformClick()
-            Pump(500)
+            AddTask(frm, "Statements to send", 1)
             ShowTask(frm, "Statements to send", iBill)
             ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Print")
             Dim frmStatements As frmPrintStatements = frmMain.MdiChildren.OfType(Of frmPrintStatements).Single()
@@ -207,6 +214,103 @@ Public Class BillingJobsTests
             frm.Close()
             tmr.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Add Task, its description and type (0 claims, 1 statements), Save.</summary>
+    Private Sub AddTask(frm As frmTaskCenter, sTask As String, iType As Integer)
+        ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 0)
+        frm.txtTaskDescription.Text = sTask
+        frm.cboTaskType.SelectedIndex = iType
+        frm.cmdSaveTask.PerformClick()
+        Pump(500)
+    End Sub
+
+    ''' <summary>
+    ''' Transmit Claims: an SFTP connection saved on EDI Connections (the README's try server), the
+    ''' payer sending its claims through it; the screen lists the claims task's bills, and Transmit
+    ''' makes the bill's 837P with the practice's File Maker form and uploads it.
+    ''' </summary>
+    <Fact>
+    Public Sub TransmitClaimsSendsThe837POverSftp()
+        Dim iBill As Integer = SaveBill()
+        SftpServer()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        Try
+            Dim frmEdi As frmEDIConnection = CType(MainWindow.ClickItem(frmMain.cmdEDIConnections), frmEDIConnection)
+            Pump(300)
+            frmEdi.cmdAdd.PerformClick()
+            frmEdi.txtQCode.Text = "TRYSFTP"
+            frmEdi.txtConnectionName.Text = "Try clearinghouse"
+            frmEdi.txtSubmitterID.Text = "PHXTEST"
+            frmEdi.lupFileType.EditValue = "837P"
+            frmEdi.cboCommMethod.SelectedIndex = 0
+            frmEdi.txtCommunicationsAddress.Text = "127.0.0.1"
+            frmEdi.txtCommunicationsPort.Text = "2222"
+            frmEdi.txtUserName.Text = "phxtry"
+            frmEdi.txtPassword.Text = "phxtry-pw"
+            frmEdi.cmdSave.PerformClick()
+            Pump(300)
+            frmEdi.Close()
+            NoBoxes(lstBoxes)
+            Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP'"))
+            Assert.Equal("127.0.0.1", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
+            ' the payer's claims go through it (the Insurance screen's EDI setting)
+            Scalar("UPDATE INSURANCE SET CLAIM_EDI = @P0 WHERE QCODE = 'ACME'", iEdi)
+
+            Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frmTasks, "Claims to send", 0)
+            End Using
+            Dim iTask As Integer = CInt(Scalar("SELECT UID FROM TASKS WHERE DESCRIPTION='Claims to send'"))
+            Dim frm As frmTransmit = CType(MainWindow.ClickItem(frmMain.cmdTransmit), frmTransmit)
+            Try
+                Pump(500)
+                frm.cboTask.SelectedIndex = CType(frm.GetType().GetField("lstTaskUIDs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), List(Of Integer)).IndexOf(iTask)
+                Pump(300)
+                NoBoxes(lstBoxes)
+                Dim iRow As Integer = Enumerable.Range(0, frm.viewResults.DataRowCount).Single(Function(i) Not frm.viewResults.IsGroupRow(i) AndAlso Convert.ToString(frm.viewResults.GetRowCellValue(i, "BILLING")) = CStr(iBill))
+                frm.viewResults.ClearSelection()
+                frm.viewResults.SelectRow(iRow)
+                Dim lstBefore As String() = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*")
+                ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Transmit")
+                NoBoxes(lstBoxes)
+                Dim sFile As String = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*").Except(lstBefore).Single()
+                Dim sClaim As String = IO.File.ReadAllText(sFile)
+                Assert.StartsWith("ISA*00*", sClaim)
+                Assert.Contains("ST*837*0001*005010X222A1~", sClaim)
+                Assert.Contains("CLM*" & iBill & "*160.00***11:B:1*Y*A*Y*Y~", sClaim)
+                Assert.Contains("NM1*IL*1*PAYER*PAT~", sClaim)
+                Assert.Contains("SV1*HC:99213*100.00*UN*1***1~", sClaim)
+                Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
+                Assert.Contains("HI*ABK:M545~", sClaim)
+                Assert.Contains("SE*20*0001~", sClaim)
+                Assert.NotNull(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
+            Finally
+                frm.Close()
+            End Try
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The README's SFTP try server on 127.0.0.1:2222 (openssh's sshd, login phxtry), started with
+    ''' the README's settings when nothing answers there.
+    ''' </summary>
+    Private Sub SftpServer()
+        If TestDatabase.ServerAnswers(2222) Then Return
+        For Each sCommand As String In {"id phxtry >/dev/null 2>&1 || (useradd -m phxtry && echo 'phxtry:phxtry-pw' | chpasswd)",
+                                        "mkdir -p /run/sshd && printf 'ListenAddress 127.0.0.1\nPort 2222\nPasswordAuthentication yes\nSubsystem sftp internal-sftp\nPidFile /tmp/sshd_try.pid\n' > /tmp/sshd_try.conf && /usr/sbin/sshd -f /tmp/sshd_try.conf"}
+            Using p As Process = Process.Start("bash", "-c """ & sCommand & """")
+                p.WaitForExit()
+            End Using
+        Next
+        Dim dteUntil As Date = Now.AddSeconds(10)
+        Do Until TestDatabase.ServerAnswers(2222) OrElse Now > dteUntil
+            Threading.Thread.Sleep(100)
+        Loop
     End Sub
 
     ''' <summary>Clicks the task in the list; of its results, the bill alone is left selected.</summary>
