@@ -286,13 +286,73 @@ Public Class BillingJobsTests
                 Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
                 Assert.Contains("HI*ABK:M545~", sClaim)
                 Assert.Contains("SE*20*0001~", sClaim)
-                Assert.NotNull(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
+                Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
             Finally
                 frm.Close()
             End Try
         Finally
             tmr.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Autopost ERAs: the payer's 835 for the bill as the clearing house's download leaves it (an
+    ''' ERAS row); the screen lists it; with the twelve payment codes chosen (made on Transaction
+    ''' Codes), Review Payments lays out the bill's lines, and Post posts the payment and write-offs
+    ''' to the bill: its detail lines and balance, ERA_DETAILS and the ERA's POSTED_ON.
+    ''' </summary>
+    <Fact>
+    Public Sub AutopostPostsTheEraToTheBill()
+        Dim iBill As Integer = SaveBill()
+        Dim aCodes As String()() = {New String() {"INSPAY", "1"}, New String() {"INSPPAY", "4"}, New String() {"SECPAY", "2"}, New String() {"SECPPAY", "5"},
+                                    New String() {"TERPAY", "3"}, New String() {"TERPPAY", "6"}, New String() {"WOFF", "I"}, New String() {"WOFF2", "A"},
+                                    New String() {"ERANOTE", "N"}, New String() {"ERANOTE2", "N"}, New String() {"INSCB", "B"}, New String() {"ADJCB", "H"}}
+        For Each aCode As String() In aCodes
+            If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", aCode(0)) = 0 Then
+                Scalar("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE) VALUES (@P0, @P0, @P1, 0)", aCode(0), aCode(1))
+            End If
+        Next
+        Dim sDate As String = Today.ToString("yyyyMMdd")
+        Dim sERA As String = "ISA*00*          *00*          *ZZ*ACME01         *ZZ*PHXTEST        *" & Today.ToString("yyMMdd") & "*1200*^*00501*000000001*0*T*:~" &
+            "GS*HP*ACME01*PHXTEST*" & sDate & "*1200*1*X*005010X221A1~ST*835*0001~BPR*I*120.00*C*CHK************" & sDate & "~TRN*1*CHK" & iBill & "*1123456789~DTM*405*" & sDate & "~" &
+            "N1*PR*ACME HEALTH~N3*9 PAYER WAY~N4*CHICAGO*IL*60601~REF*2U*ACME01~N1*PE*BILL DOCTOR*XX*1234567893~LX*1~" &
+            "CLP*" & iBill & "*1*160*120**12*ACMECLAIM1~NM1*QC*1*PAYER*PAT****MI*ACM123456~DTM*232*" & sDate & "~" &
+            "SVC*HC:99213*100*80**1~DTM*472*" & sDate & "~CAS*CO*45*20~SVC*HC:72040*60*40**1~DTM*472*" & sDate & "~CAS*CO*45*20~" &
+            "SE*19*0001~GE*1*1~IEA*1*000000001~"
+        ' the clearing house's download, as it leaves the 835
+        Dim iEra As Integer = CInt(Scalar("INSERT INTO ERAS (AMOUNT, CHECK_DATE, CHECK_NUMBER, ERA_TEXT, FILE_NAME, PAYEE, PAYEE_NPI, PAYER, PAYER_ID, PAY_TYPE) " &
+                                          "VALUES (120, @P0, @P1, @P2, @P3, 'BILL DOCTOR', '1234567893', 'ACME HEALTH', 'ACME01', 'CHK'); SELECT SCOPE_IDENTITY()",
+                                          Today, "CHK" & iBill, sERA, "ERA_" & iBill & ".835"))
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
+        Try
+            Pump(300)
+            NoBoxes(lstBoxes)
+            Dim iRow As Integer = Enumerable.Range(0, frm.viewERAFiles.RowCount).Single(Function(i) CInt(frm.viewERAFiles.GetRowCellValue(i, "UID")) = iEra)
+            frm.viewERAFiles.FocusedRowHandle = iRow
+            frm.viewERAFiles.ClearSelection()
+            frm.viewERAFiles.SelectRow(iRow)
+            For Each cbo As DevExpress.XtraEditors.ComboBoxEdit In {frm.cboPIP, frm.cboPPIP, frm.cboSIP, frm.cboPSIP, frm.cboTIP, frm.cboPTIP, frm.cboWO1, frm.cboWO2, frm.cboNote1, frm.cboNote2, frm.cboICB, frm.cboACB}
+                cbo.SelectedIndex = If(cbo Is frm.cboNote2 OrElse cbo Is frm.cboWO2, cbo.Properties.Items.Count - 1, 0)
+            Next
+            frm.cmdNext.PerformClick()
+            Pump(300)
+            NoBoxes(lstBoxes)
+            Assert.True(frm.viewPaymentDetails.RowCount > 0)
+            frm.ckAgree.Checked = True
+            frm.viewPaymentDetails.SelectAll()
+            frm.cmdPost.PerformClick()
+            Pump(300)
+            NoBoxes(lstBoxes)
+        Finally
+            frm.Close()
+            tmr.Dispose()
+        End Try
+        Assert.IsType(Of Date)(Scalar("SELECT POSTED_ON FROM ERAS WHERE UID=@P0", iEra))
+        Assert.True(CInt(Scalar("SELECT COUNT(*) FROM ERA_DETAILS WHERE BILLING=@P0", iBill)) > 0)
+        Assert.Equal(120D, CDec(Scalar("SELECT PRIMARY_PAYMENTS FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
     End Sub
 
     ''' <summary>
