@@ -30,7 +30,7 @@ Public Class BillingJobsTests
             Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type, Include_On_CMS, Send_Description) VALUES ('OV1', '99213', 'Office visit', 'C', 100, 0, 1, 0)")
             Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type, Include_On_CMS, Send_Description) VALUES ('XR1', '72040', 'X-ray spine', 'C', 60, 0, 1, 0)")
             Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type) VALUES ('PPAY', '', 'Patient payment', 'P', 0, 1)")
-            Scalar("INSERT INTO DIAGNOSIS (QCODE, DESCRIPTION, ICD_CODE) VALUES ('M54.5', 'Low back pain', 'M54.5')")
+            Scalar("INSERT INTO DIAGNOSIS (QCODE, DESCRIPTION, ICD_CODE) VALUES ('J02.9', 'Acute pharyngitis', 'J02.9')")
             Scalar("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (13, '11', 'Office')")
             ' The practice's claim and statement forms, as the Report Designer stores them.
             Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, LAYOUT_XML, SQL) VALUES ('CMS 1500', 'XML', 'Claims', '', @P0)",
@@ -39,7 +39,7 @@ Public Class BillingJobsTests
                    "SELECT PTID, BILLING, CPT_DESCRIPTION, AMOUNT, BALANCE FROM BILLING_DETAIL WHERE BILLING > 0 ORDER BY ITEM_ORDER")
             Scalar("INSERT INTO INSURANCE (QCODE, NAME, ADDRESS, CITY, STATE, ZIP, CLAIM_PAYER_ID) VALUES ('ACME', 'Acme Health', '9 Payer Way', 'Chicago', 'IL', '60601', 'ACME01')")
             ' The practice's 837P, as File Maker stores it: its data and its sections.
-            Dim iForm As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, FILE_TYPE, SQL) VALUES ('837P', 'FILE', 'Transmit Claims', '837P', @P0); SELECT SCOPE_IDENTITY()",
+            Dim iForm As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, FILE_TYPE, SQL) VALUES ('Professional Claims 837P', 'FILE', 'Transmit Claims', '837P', @P0); SELECT SCOPE_IDENTITY()",
                 "SELECT * FROM (SELECT BH.BILLING, CONVERT(DECIMAL(10,2), BH.CHARGES) AS CHARGES, BH.DX1, P.LNAME, P.FNAME, PR.LAST_NAME AS PROV_LAST, PR.FIRST_NAME AS PROV_FIRST, PR.NPI, PR.TAXID, I.NAME AS PAYER_NAME, I.CLAIM_PAYER_ID, " &
                 "BD.ITEM_ORDER, BD.CPT, CONVERT(DECIMAL(10,2), BD.AMOUNT) AS AMOUNT, CONVERT(INT, BD.UNITS) AS UNITS, BD.DOS_FROM, BD.POS FROM BILLING_HEADER BH INNER JOIN PATIENT P ON P.UID = BH.PTID INNER JOIN PROVIDER PR ON PR.UID = BH.PROVIDER " &
                 "INNER JOIN INSURANCE I ON I.UID = BH.PRI_INS INNER JOIN BILLING_DETAIL BD ON BD.BILLING = BH.BILLING AND BD.CPT <> '') AS CLAIM_LINES"))
@@ -70,7 +70,7 @@ Public Class BillingJobsTests
             frm.lupProvider.EditValue = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE='DRB'"))
             frm.lupPrimaryInsurance.EditValue = CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='ACME'"))
             frm.txtPrimaryID.Text = "ACM123456"
-            frm.tknDxCodes.EditValue = "M54.5"
+            frm.tknDxCodes.EditValue = "J02.9"
             frm.gridDetails.Controls.OfType(Of DataGridView)().First().AllowUserToAddRows = False
             frm.viewDetails.AddNewRow()
             frm.viewDetails.SetRowCellValue(0, "Amount", 10D)
@@ -121,7 +121,7 @@ Public Class BillingJobsTests
         Assert.Equal({"We cannot save ths billing without any valid transaction codes"}, lstBoxes)
         Assert.Equal(160D, CDec(Scalar("SELECT CHARGES FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
         Assert.Equal(135D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
-        Assert.Equal("M54.5", Scalar("SELECT DX1 FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
+        Assert.Equal("J02.9", Scalar("SELECT DX1 FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
         Assert.Equal("11", Scalar("SELECT POS FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
 
         Dim tmr As Timer = Nothing
@@ -284,7 +284,7 @@ Public Class BillingJobsTests
                 Assert.Contains("NM1*IL*1*PAYER*PAT~", sClaim)
                 Assert.Contains("SV1*HC:99213*100.00*UN*1***1~", sClaim)
                 Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
-                Assert.Contains("HI*ABK:M545~", sClaim)
+                Assert.Contains("HI*ABK:J029~", sClaim)
                 Assert.Contains("SE*20*0001~", sClaim)
                 Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
             Finally
@@ -317,7 +317,7 @@ Public Class BillingJobsTests
             "GS*HP*ACME01*PHXTEST*" & sDate & "*1200*1*X*005010X221A1~ST*835*0001~BPR*I*120.00*C*CHK************" & sDate & "~TRN*1*CHK" & iBill & "*1123456789~DTM*405*" & sDate & "~" &
             "N1*PR*ACME HEALTH~N3*9 PAYER WAY~N4*CHICAGO*IL*60601~REF*2U*ACME01~N1*PE*BILL DOCTOR*XX*1234567893~LX*1~" &
             "CLP*" & iBill & "*1*160*120**12*ACMECLAIM1~NM1*QC*1*PAYER*PAT****MI*ACM123456~DTM*232*" & sDate & "~" &
-            "SVC*HC:99213*100*80**1~DTM*472*" & sDate & "~CAS*CO*45*20~SVC*HC:72040*60*40**1~DTM*472*" & sDate & "~CAS*CO*45*20~" &
+            "SVC*HC:99213*100*80**1~DTM*472*" & sDate & "~CAS*CO*253*20~SVC*HC:72040*60*40**1~DTM*472*" & sDate & "~CAS*CO*253*20~" &
             "SE*19*0001~GE*1*1~IEA*1*000000001~"
         ' the clearing house's download, as it leaves the 835
         Dim iEra As Integer = CInt(Scalar("INSERT INTO ERAS (AMOUNT, CHECK_DATE, CHECK_NUMBER, ERA_TEXT, FILE_NAME, PAYEE, PAYEE_NPI, PAYER, PAYER_ID, PAY_TYPE) " &
