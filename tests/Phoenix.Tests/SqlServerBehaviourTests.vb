@@ -71,6 +71,10 @@ Public Class SqlServerBehaviourTests
             frm.cmdSaveTask.PerformClick()
             Assert.Empty(lstTexts)
             Assert.Equal(0, CInt(Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")))
+            ' Deleted again with Delete Task (its question answered Yes), so no later screen meets it.
+            GetType(frmTaskCenter).GetMethod("lcgTasks_CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm,
+                {frm.lcgTasks, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs With {.Button = frm.lcgTasks.CustomHeaderButtons(2)}})
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS")))
         Finally
             tmr.Dispose()
             frm.Close()
@@ -85,8 +89,13 @@ Public Class SqlServerBehaviourTests
         Return frm
     End Function
 
-    ''' <summary>A mouse event on the scheduler at the middle of the day column's slot for dteTime.</summary>
+    ''' <summary>
+    ''' A mouse event on the scheduler at the middle of the day column's slot for dteTime, on the
+    ''' schedule as painted now (the scheduler finds an appointment where it last drew it).
+    ''' </summary>
     Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date)
+        frm.scheduleMain.Refresh()
+        Application.DoEvents()
         Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, 100, 36 + iRow * 22 + 11, 0)
         GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
