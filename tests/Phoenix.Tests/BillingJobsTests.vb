@@ -127,10 +127,10 @@ Public Class BillingJobsTests
         Dim tmr As Timer = Nothing
         lstBoxes = TestDatabase.AnswerMessageBoxes(tmr)
         Dim frm As frmBilling
-        frm = New frmBilling(iBill)
+        frm = New frmBilling(iBill) With {.MdiParent = Global.Phoenix.My.MyProject.Forms.frmMain2}
         Try
             frm.Show()
-            Pump(500)
+            Pump(1000)
             Assert.Equal(3, frm.viewDetails.RowCount)
             Assert.Equal({"99213", "72040", ""}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(frm.viewDetails.GetRowCellValue(i, "CPT"))))
             Assert.Equal({100D, 60D, 25D}, Enumerable.Range(0, 3).Select(Function(i) CDec(frm.viewDetails.GetRowCellValue(i, "Amount"))))

@@ -548,7 +548,7 @@ namespace DevExpress.XtraEditors.Repository
             var lb = new RepositoryItemLookUpEditBase { DataSource = dataSource, DisplayMember = DisplayMember, ValueMember = ValueMember };
             var made = new List<TokenEditToken>();
             foreach (var r in lb.GetRows())
-                made.Add(new TokenEditToken(Convert.ToString(lb.GetRowValue(r, ValueMember.Length > 0 ? ValueMember : DisplayMember)), lb.GetRowDisplayText(r)));
+                made.Add(new TokenEditToken(lb.GetRowDisplayText(r), lb.GetRowValue(r, ValueMember.Length > 0 ? ValueMember : DisplayMember)));
             Tokens.AddRange(made);
         }
     }
