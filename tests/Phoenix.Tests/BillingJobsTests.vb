@@ -208,6 +208,7 @@ Public Class BillingJobsTests
             Dim sText As String = IO.File.ReadAllText(sPdf, Text.Encoding.GetEncoding(1252))
             Assert.Contains("(Office visit)", sText)
             Assert.Contains("(Patient payment)", sText)
+            IO.File.Delete(sPdf)
             frmStatements.Close()
             NoBoxes(lstBoxes)
         Finally
@@ -239,6 +240,9 @@ Public Class BillingJobsTests
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         Try
             Dim frmEdi As frmEDIConnection = CType(MainWindow.ClickItem(frmMain.cmdEDIConnections), frmEDIConnection)
+            ' the name is echoed into the window title: the window is made the active one first, as a
+            ' click on it does (Mono's MDI title update needs an active child)
+            frmEdi.Activate()
             Pump(300)
             frmEdi.cmdAdd.PerformClick()
             frmEdi.txtQCode.Text = "TRYSFTP"
