@@ -226,8 +226,10 @@ Public Class PatientCodesAndClinicalTests
         End Using
         Dim frm As frmEligibility = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdCheckEligibility)
         Try
-            Assert.Contains(" (Practice)", CStr(frm.cboProvider.Properties.Items(0)))
-            frm.cboProvider.SelectedIndex = 0
+            ' Providers saved by other tests may be listed too: the practice is found among them.
+            Dim iPractice As Integer = frm.cboProvider.Properties.Items.Cast(Of Object).ToList.FindIndex(Function(o) CStr(o).Contains(" (Practice)"))
+            Assert.True(iPractice >= 0)
+            frm.cboProvider.SelectedIndex = iPractice
             frm.txtNewPatientInsName.Text = "ACME HEALTH"
             frm.txtNewPatientInsPayerID.Text = "12345"
             frm.txtNewPatientFirst.Text = "JOHN"
