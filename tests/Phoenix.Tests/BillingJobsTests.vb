@@ -211,10 +211,19 @@ Public Class BillingJobsTests
             IO.File.Delete(sPdf)
             frmStatements.Close()
             NoBoxes(lstBoxes)
+            DeleteTask(frm, "Statements to send")
+            DeleteTask(frm, "Claims to review")
         Finally
             frm.Close()
             tmr.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Delete Task on the task of that description (its question answered), so later screens meet no leftover task.</summary>
+    Private Sub DeleteTask(frm As frmTaskCenter, sTask As String)
+        frm.viewTasks.FocusedRowHandle = Enumerable.Range(0, frm.viewTasks.RowCount).Single(Function(i) CStr(frm.viewTasks.GetRowCellValue(i, "DESCRIPTION")) = sTask)
+        ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 2)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS WHERE DESCRIPTION=@P0", sTask)))
     End Sub
 
     ''' <summary>Add Task, its description and type (0 claims, 1 statements), Save.</summary>
@@ -294,6 +303,10 @@ Public Class BillingJobsTests
             Finally
                 frm.Close()
             End Try
+            Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                DeleteTask(frmTasks, "Claims to send")
+            End Using
         Finally
             tmr.Dispose()
         End Try
