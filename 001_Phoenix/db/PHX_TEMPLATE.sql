@@ -779,7 +779,7 @@ GO
 /****** Object:  Table [dbo].[ELIGIBILITY_DETAILS]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[ELIGIBILITY_DETAILS](
 	[AMOUNT] [money] NULL,
-	[AUTH_REQUIRED] [int] NULL,
+	[AUTH_REQUIRED] [nvarchar](1) NULL,
 	[BENEFIT_CODE] [nvarchar](255) NULL,
 	[BENEFIT_NAME] [nvarchar](255) NULL,
 	[COVERAGE_CODE] [nvarchar](255) NULL,
@@ -2000,7 +2000,8 @@ GO
 /****** Object:  Table [dbo].[Smartfills]    Script Date: 1/1/2025 12:00:00 AM ******/
 CREATE TABLE [dbo].[Smartfills](
 	[IDX] [nvarchar](255) NULL,
-	[AUTO] [nvarchar](255) NULL
+	[AUTO] [nvarchar](255) NULL,
+	[SmartFill] [nvarchar](max) NULL
 ) ON [PRIMARY]
 GO
 
