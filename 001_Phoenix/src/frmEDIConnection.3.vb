@@ -198,7 +198,7 @@ Partial Public Class frmEDIConnection
                         Using rdr As SqlClient.SqlDataReader = cmd.ExecuteReader
                             If rdr.HasRows Then
                                 rdr.Read()
-                                MsgBox("The Quick-Code '" & txtQCode.Text & "' has already been used to describe connection '" & rdr("NAME").ToString & " . Please select a unique Quick-Code", vbOKOnly, "Quick-Code must be Unique")
+                                MsgBox("The Quick-Code '" & txtQCode.Text & "' has already been used to describe connection '" & rdr("CX_NAME").ToString & " . Please select a unique Quick-Code", vbOKOnly, "Quick-Code must be Unique")
                                 rdr.Close()
                                 Exit Sub
                             End If
@@ -217,7 +217,7 @@ Partial Public Class frmEDIConnection
                         Using rdr As SqlClient.SqlDataReader = cmd.ExecuteReader
                             If rdr.HasRows Then
                                 rdr.Read()
-                                MsgBox("The Quick-Code '" & txtQCode.Text & "' has already been used to describe connection '" & rdr("NAME").ToString & " . Please select a unique Quick-Code", vbOKOnly, "Quick-Code must be Unique")
+                                MsgBox("The Quick-Code '" & txtQCode.Text & "' has already been used to describe connection '" & rdr("CX_NAME").ToString & " . Please select a unique Quick-Code", vbOKOnly, "Quick-Code must be Unique")
                                 rdr.Close()
                                 Exit Sub
                             End If

@@ -119,7 +119,8 @@ Partial Public Class frmPreferences
         GridToAutoChartFormula = ""
         For Each r As DataGridViewRow In flxAutoChart.Rows
             ' Skips the grid's blank new-row placeholder, so it never becomes an empty "||" entry.
-            If Not (r.IsNewRow) Then
+            ' Also skips an all-empty row: Mono's grid turns the placeholder into a real row when rows are added.
+            If Not (r.IsNewRow) AndAlso Convert.ToString(r.Cells(colACBFirstLast.Index).Value) & Convert.ToString(r.Cells(colACBNumber.Index).Value) & Convert.ToString(r.Cells(colACBField.Index).Value) <> "" Then
                 ' Each row is saved as "FirstLast|Number|Field" plus CRLF, for example
                 ' "First|5|Last Name" followed by CRLF. AutoChartToGrid reads this format back, so
                 ' a cell value containing "|" or a line break would shift the fields on reload.
