@@ -605,7 +605,7 @@ Partial Public Class frmBackup
                 td.Triggers.Add(tOnce)
             End If
             '-- add the execution steps
-            td.Actions.Add(New ExecAction(Application.ExecutablePath.ToString(), "-B" & Me.lblID.Text, My.Application.Info.DirectoryPath))
+            td.Actions.Add(New ExecAction(Application.ExecutablePath.ToString(), "-B" & Me.lblID.Text & " """ & cnLocal.Database & """", My.Application.Info.DirectoryPath))
 
             ' This replaces any user id set from the credentials option above, so the task is
             ' always registered under the current user's name in upper case.
@@ -630,7 +630,7 @@ Partial Public Class frmBackup
                     ' The action's text must match exactly, ignoring case, so the task for job 1
                     ' ("-B1") is never taken for job 12 ("-B12"). The executable is the one
                     ' AddScheduledTask registers, and only the root folder is searched.
-                    If ta.ToString.ToUpper = Application.ExecutablePath.ToUpper & " -B" & Me.lblID.Text Then
+                    If ta.ToString.ToUpper = (Application.ExecutablePath & " -B" & Me.lblID.Text & " """ & cnLocal.Database & """").ToUpper Then
                         ts.RootFolder.DeleteTask(taskFound.Name)
                     End If
                 Next

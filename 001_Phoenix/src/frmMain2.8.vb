@@ -457,6 +457,8 @@ Partial Public Class frmMain2
                 If args(i).ToString.StartsWith("-B") Then
                     If args(i).ToString().Length > 2 Then
                         gloBackupID = CInt(args(i).Substring(2))
+                        ' The job is in the practice database the Backup screen registered it from (the next argument).
+                        If i < j Then cnLocal.ChangeDatabase(args(i + 1))
                         Me.Visible = False
                         frmBackup.Show()
                     End If

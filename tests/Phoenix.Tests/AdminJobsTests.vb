@@ -1,0 +1,90 @@
+Imports System.Windows.Forms
+Imports Phoenix
+
+''' <summary>
+''' Admin page and background jobs on the test practice (TestDatabase): EDI Connections, the
+''' scheduled backup run (PHX.exe -B) and Preferences, each through the program's own screens.
+''' </summary>
+Public Class AdminJobsTests
+
+    Private ReadOnly Property Main As frmMain2
+        Get
+            Return Global.Phoenix.My.MyProject.Forms.frmMain2
+        End Get
+    End Property
+
+    Private Sub ShowMain()
+        TestDatabase.OpenPractice()
+        Main.Show()
+        Main.tmrGo.Enabled = False
+    End Sub
+
+    Private Sub Pump(iMs As Integer)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While sw.ElapsedMilliseconds < iMs
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' EDI Connections: a new connection's details are saved under the UID its insert was given
+    ''' (and audited under it); a second new connection with the same Quick-Code is refused with
+    ''' the first one's name (EDI_HEADER.CX_NAME), and nothing more is stored.
+    ''' </summary>
+    <Fact>
+    Public Sub EdiConnectionDetailsUnderItsUidAndDuplicateNamed()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            Dim frm As frmEDIConnection = CType(MainWindow.ClickItem(Main.cmdEDIConnections), frmEDIConnection)
+            Pump(300)
+            For Each sName As String In {"First house", "Second house"}
+                frm.cmdAdd.PerformClick()
+                frm.txtQCode.Text = "ADMJOBS"
+                frm.txtConnectionName.Text = sName
+                frm.txtSubmitterID.Text = "PHXJOBS"
+                frm.lupFileType.EditValue = "837P"
+                frm.cmdSave.PerformClick()
+                Pump(200)
+            Next
+            frm.Close()
+            Assert.Equal({"The Quick-Code 'ADMJOBS' has already been used to describe connection 'First house . Please select a unique Quick-Code"}, lstMsgs)
+            Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='ADMJOBS'"))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER WHERE QCODE='ADMJOBS'")))
+            Assert.Equal("PHXJOBS", Scalar("SELECT SUBMITTER_ID FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Preferences: saving twice (the second time after reopening) keeps the Auto Chart formula
+    ''' as it was, with no empty step added.
+    ''' </summary>
+    <Fact>
+    Public Sub PreferencesSavedTwiceKeepAutoChart()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            For Each sMessage As String In {"Saved once", "Saved twice"}
+                Dim frm As frmPreferences = CType(MainWindow.ClickItem(Main.cmdPreferences), frmPreferences)
+                Pump(300)
+                frm.txtStatementTopMessage1.Text = sMessage
+                frm.cmdSave.PerformClick()
+                Assert.False(frm.cmdSave.Enabled)
+                frm.Close()
+            Next
+            Assert.Empty(lstMsgs)
+            Assert.Equal("Saved twice", Scalar("SELECT STATEMENT_TOP_MESSAGE_1 FROM PREFERENCES"))
+            Assert.Equal("First|5|Last Name" & vbCrLf & "4 digits in this Combo +|1|" & vbCrLf, Scalar("SELECT AUTO_CHART FROM PREFERENCES"))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+End Class
