@@ -446,7 +446,7 @@ Partial Public Class frmMain2
 
 
         ' args(0) is the executable path, so scanning starts at 1. An argument such as "-B42" sets
-        ' gloBackupID to 42, hides the main window and shows frmBackup. CInt throws when the text
+        ' gloBackupID to 42 and hides the main window (frmBackup is shown below). CInt throws when the text
         ' after "-B" is not numeric. Startup continues after this loop.
         Dim args() As String = System.Environment.GetCommandLineArgs()
         gloBackupID = -1
@@ -460,7 +460,6 @@ Partial Public Class frmMain2
                         ' The job is in the practice database the Backup screen registered it from (the next argument).
                         If i < j Then cnLocal.ChangeDatabase(args(i + 1))
                         Me.Visible = False
-                        frmBackup.Show()
                     End If
 
                 End If
@@ -544,6 +543,10 @@ Partial Public Class frmMain2
                 Return
 
         End Select
+
+        ' A scheduled run (-B) shows the Backup screen once the licence is checked, and its timer runs the job
+        ' and closes the program: no update check or login (the login would move cnLocal off the practice).
+        If gloBackupID > -1 Then frmBackup.Show() : Return
 
         ' The update check completes before the login dialog appears. Install Now ends the program
         ' (Application.Exit closes this form): the start stops there, with no login.

@@ -87,4 +87,66 @@ Public Class AdminJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Scheduled backup: a job saved on the practice's Backup screen with a schedule and an SFTP
+    ''' upload (README's try server) registers its task; the program run as the task says
+    ''' (PHX.exe -B&lt;id&gt; and the practice) backs the practice up, uploads the file, logs the run
+    ''' as automatic (A) and exits by itself.
+    ''' </summary>
+    <Fact>
+    Public Sub ScheduledBackupRunsTheJobOfItsPracticeAndExits()
+        ShowMain()
+        If Not IO.File.Exists(IO.Path.Combine(gloLocalDataFolder, "phx.cfg")) Then
+            Using frmOptions As New frmDatabaseOptions
+                Dim csb As New SqlClient.SqlConnectionStringBuilder(gloConnectionString)
+                frmOptions.Show()
+                frmOptions.cboInstances.EditValue = csb.DataSource
+                frmOptions.txtSQLUser.EditValue = "sa"
+                frmOptions.txtSQLPassword.EditValue = csb.Password
+                frmOptions.cmdOK.PerformClick()
+                frmOptions.cmdSaveChanges.PerformClick()
+            End Using
+        End If
+        Dim sTasks As String = IO.Path.Combine(IO.Path.GetTempPath(), "phx-jobs-tasks-" & cnLocal.Database)
+        Environment.SetEnvironmentVariable("TASKSCHEDULER_FOLDER", sTasks)
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sId As String = ""
+        Try
+            Dim frm As New frmBackup
+            frm.Show()
+            frm.cmdNew.PerformClick()
+            frm.txtDescription.Text = "Nightly"
+            frm.optBackupSelected.Checked = True
+            frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+            frm.tabsBackup.SelectedIndex = 1
+            frm.txtFullPath.Text = "C:\tmp"
+            frm.cboFileName1.Text = cnLocal.Database
+            frm.txtRemoteDir.Text = "/tmp"
+            frm.ckFTP.Checked = True
+            frm.cboFTPType.SelectedIndex = 1
+            frm.txtFTPAddress.Text = "127.0.0.1"
+            frm.txtFTPPort.Text = "2222"
+            frm.txtFTPUser.Text = "phxtry"
+            frm.txtFTPPassword.Text = "phxtry-pw"
+            frm.tabsBackup.SelectedIndex = 2
+            frm.ckSchedule.Checked = True
+            frm.cmdSave.PerformClick()
+            sId = frm.lblID.Text
+            frm.Close()
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Empty(lstMsgs)
+        Dim sArgs As String = IO.File.ReadAllLines(IO.Directory.GetFiles(sTasks, "*.task").Single()).Single(Function(s) s.StartsWith("Action=")).Split(ControlChars.Tab)(1)
+        Assert.Equal("-B" & sId & " """ & cnLocal.Database & """", sArgs)
+
+        Using p As Process = Process.Start(New ProcessStartInfo("mono", """" & GetType(frmBackup).Assembly.Location & """ " & sArgs) With {.UseShellExecute = False})
+            Assert.True(p.WaitForExit(90000), "the run did not end")
+        End Using
+        Assert.Equal("A", Scalar("SELECT Backup_Run_Method FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
+        Assert.Equal("", Scalar("SELECT Error_Log FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
+        Assert.Single(IO.Directory.GetFiles("/home/phxtry", cnLocal.Database & "_SelectedDatabases_*.bak"))
+    End Sub
+
 End Class
