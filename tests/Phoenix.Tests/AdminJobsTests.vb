@@ -163,6 +163,26 @@ Public Class AdminJobsTests
         Assert.Equal("A", Scalar("SELECT Backup_Run_Method FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
         Assert.Equal("", Scalar("SELECT Error_Log FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
         Assert.Single(IO.Directory.GetFiles("/home/phxtry", cnLocal.Database & "_SelectedDatabases_*.bak"))
+
+        ' The job is deleted on its screen (answered Yes), so the other tests' jobs stay first on the practice.
+        Dim tmrYes As New Timer With {.Interval = 100}
+        AddHandler tmrYes.Tick, Sub()
+                                    For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
+                                        frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                    Next
+                                End Sub
+        tmrYes.Start()
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                Assert.Equal(sId, frm.lblID.Text)
+                frm.cmdDelete.PerformClick()
+            End Using
+        Finally
+            tmrYes.Dispose()
+        End Try
+        Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
     End Sub
 
 End Class

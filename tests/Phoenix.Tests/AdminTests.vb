@@ -106,7 +106,7 @@ Public Class AdminTests
         Using ts As New Microsoft.Win32.TaskScheduler.TaskService
             Dim lstActions As List(Of String) = ts.RootFolder.Tasks.SelectMany(Function(t) t.Definition.Actions.Select(Function(a) a.ToString)).ToList()
             Assert.Equal(1, lstActions.Count)
-            Assert.EndsWith(" -B" & sId, lstActions(0))
+            Assert.EndsWith(" -B" & sId & " """ & cnLocal.Database & """", lstActions(0))
         End Using
     End Sub
 
