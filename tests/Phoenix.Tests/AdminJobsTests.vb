@@ -1,0 +1,188 @@
+Imports System.Windows.Forms
+Imports Phoenix
+
+''' <summary>
+''' Admin page and background jobs on the test practice (TestDatabase): EDI Connections, the
+''' scheduled backup run (PHX.exe -B) and Preferences, each through the program's own screens.
+''' </summary>
+Public Class AdminJobsTests
+
+    Private ReadOnly Property Main As frmMain2
+        Get
+            Return Global.Phoenix.My.MyProject.Forms.frmMain2
+        End Get
+    End Property
+
+    Private Sub ShowMain()
+        TestDatabase.OpenPractice()
+        Main.Show()
+        Main.tmrGo.Enabled = False
+    End Sub
+
+    Private Sub Pump(iMs As Integer)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While sw.ElapsedMilliseconds < iMs
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>README's SFTP try server (127.0.0.1:2222, user phxtry), started when nothing answers there.</summary>
+    Private Sub SftpServer()
+        If TestDatabase.ServerAnswers(2222) Then Return
+        For Each sCommand As String In {"id phxtry >/dev/null 2>&1 || (useradd -m phxtry && echo 'phxtry:phxtry-pw' | chpasswd)",
+                                        "mkdir -p /run/sshd && printf 'ListenAddress 127.0.0.1\nPort 2222\nPasswordAuthentication yes\nSubsystem sftp internal-sftp\nPidFile /tmp/sshd_try.pid\n' > /tmp/sshd_try.conf && /usr/sbin/sshd -f /tmp/sshd_try.conf"}
+            Using p As Process = Process.Start("bash", "-c """ & sCommand & """")
+                p.WaitForExit()
+            End Using
+        Next
+        Dim dteUntil As Date = Now.AddSeconds(10)
+        Do Until TestDatabase.ServerAnswers(2222) OrElse Now > dteUntil
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' EDI Connections: a new connection's details are saved under the UID its insert was given
+    ''' (and audited under it); a second new connection with the same Quick-Code is refused with
+    ''' the first one's name (EDI_HEADER.CX_NAME), and nothing more is stored.
+    ''' </summary>
+    <Fact>
+    Public Sub EdiConnectionDetailsUnderItsUidAndDuplicateNamed()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            Dim frm As frmEDIConnection = CType(MainWindow.ClickItem(Main.cmdEDIConnections), frmEDIConnection)
+            Pump(300)
+            For Each sName As String In {"First house", "Second house"}
+                frm.cmdAdd.PerformClick()
+                frm.txtQCode.Text = "ADMJOBS"
+                frm.txtConnectionName.Text = sName
+                frm.txtSubmitterID.Text = "PHXJOBS"
+                frm.lupFileType.EditValue = "837P"
+                frm.cmdSave.PerformClick()
+                Pump(200)
+            Next
+            frm.Close()
+            Assert.Equal({"The Quick-Code 'ADMJOBS' has already been used to describe connection 'First house . Please select a unique Quick-Code"}, lstMsgs)
+            Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='ADMJOBS'"))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER WHERE QCODE='ADMJOBS'")))
+            Assert.Equal("PHXJOBS", Scalar("SELECT SUBMITTER_ID FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Preferences: saving twice (the second time after reopening) keeps the Auto Chart formula
+    ''' as it was, with no empty step added.
+    ''' </summary>
+    <Fact>
+    Public Sub PreferencesSavedTwiceKeepAutoChart()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            For Each sMessage As String In {"Saved once", "Saved twice"}
+                Dim frm As frmPreferences = CType(MainWindow.ClickItem(Main.cmdPreferences), frmPreferences)
+                Pump(300)
+                frm.txtStatementTopMessage1.Text = sMessage
+                frm.cmdSave.PerformClick()
+                Assert.False(frm.cmdSave.Enabled)
+                frm.Close()
+            Next
+            Assert.Empty(lstMsgs)
+            Assert.Equal("Saved twice", Scalar("SELECT STATEMENT_TOP_MESSAGE_1 FROM PREFERENCES"))
+            Assert.Equal("First|5|Last Name" & vbCrLf & "4 digits in this Combo +|1|" & vbCrLf, Scalar("SELECT AUTO_CHART FROM PREFERENCES"))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Scheduled backup: a job saved on the practice's Backup screen with a schedule and an SFTP
+    ''' upload (README's try server) registers its task; the program run as the task says
+    ''' (PHX.exe -B&lt;id&gt; and the practice) backs the practice up, uploads the file, logs the run
+    ''' as automatic (A) and exits by itself.
+    ''' </summary>
+    <Fact>
+    Public Sub ScheduledBackupRunsTheJobOfItsPracticeAndExits()
+        ShowMain()
+        SftpServer()
+        If Not IO.File.Exists(IO.Path.Combine(gloLocalDataFolder, "phx.cfg")) Then
+            Using frmOptions As New frmDatabaseOptions
+                Dim csb As New SqlClient.SqlConnectionStringBuilder(gloConnectionString)
+                frmOptions.Show()
+                frmOptions.cboInstances.EditValue = csb.DataSource
+                frmOptions.txtSQLUser.EditValue = "sa"
+                frmOptions.txtSQLPassword.EditValue = csb.Password
+                frmOptions.cmdOK.PerformClick()
+                frmOptions.cmdSaveChanges.PerformClick()
+            End Using
+        End If
+        Dim sTasks As String = IO.Path.Combine(IO.Path.GetTempPath(), "phx-jobs-tasks-" & cnLocal.Database)
+        Environment.SetEnvironmentVariable("TASKSCHEDULER_FOLDER", sTasks)
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sId As String = ""
+        Try
+            Dim frm As New frmBackup
+            frm.Show()
+            frm.cmdNew.PerformClick()
+            frm.txtDescription.Text = "Nightly"
+            frm.optBackupSelected.Checked = True
+            frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+            frm.tabsBackup.SelectedIndex = 1
+            frm.txtFullPath.Text = "C:\tmp"
+            frm.cboFileName1.Text = cnLocal.Database
+            frm.txtRemoteDir.Text = "/tmp"
+            frm.ckFTP.Checked = True
+            frm.cboFTPType.SelectedIndex = 1
+            frm.txtFTPAddress.Text = "127.0.0.1"
+            frm.txtFTPPort.Text = "2222"
+            frm.txtFTPUser.Text = "phxtry"
+            frm.txtFTPPassword.Text = "phxtry-pw"
+            frm.tabsBackup.SelectedIndex = 2
+            frm.ckSchedule.Checked = True
+            frm.cmdSave.PerformClick()
+            sId = frm.lblID.Text
+            frm.Close()
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Empty(lstMsgs)
+        Dim sArgs As String = IO.File.ReadAllLines(IO.Directory.GetFiles(sTasks, "*.task").Single()).Single(Function(s) s.StartsWith("Action=")).Split(ControlChars.Tab)(1)
+        Assert.Equal("-B" & sId & " """ & cnLocal.Database & """", sArgs)
+
+        Using p As Process = Process.Start(New ProcessStartInfo("mono", """" & GetType(frmBackup).Assembly.Location & """ " & sArgs) With {.UseShellExecute = False})
+            Assert.True(p.WaitForExit(90000), "the run did not end")
+        End Using
+        Assert.Equal("A", Scalar("SELECT Backup_Run_Method FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
+        Assert.Equal("", Scalar("SELECT Error_Log FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
+        Assert.Single(IO.Directory.GetFiles("/home/phxtry", cnLocal.Database & "_SelectedDatabases_*.bak"))
+
+        ' The job is deleted on its screen (answered Yes), so the other tests' jobs stay first on the practice.
+        Dim tmrYes As New Timer With {.Interval = 100}
+        AddHandler tmrYes.Tick, Sub()
+                                    For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
+                                        frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                    Next
+                                End Sub
+        tmrYes.Start()
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                Assert.Equal(sId, frm.lblID.Text)
+                frm.cmdDelete.PerformClick()
+            End Using
+        Finally
+            tmrYes.Dispose()
+        End Try
+        Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
+    End Sub
+
+End Class

@@ -1,0 +1,411 @@
+Imports System.Data.SqlClient
+Imports System.Windows.Forms
+Imports Phoenix
+
+''' <summary>
+''' The Billing jobs that follow from a saved bill, each opened from its ribbon item on the test
+''' practice (TestDatabase, MainWindow): Charges and Payments saves a bill with two charge lines
+''' and a payment; Task Manager lists it and opens it, prints its claim and statement; Transmit
+''' Claims sends its 837P over SFTP; Autopost ERAs posts an 835 for it.
+''' </summary>
+Public Class BillingJobsTests
+
+    Private Sub Pump(iMs As Integer)
+        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
+        Do While Now < dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' The codes a bill is made from (their own screens are other jobs' tests): a provider, a
+    ''' patient, two charge codes and a payment code, a diagnosis and place of service 11.
+    ''' </summary>
+    Private Function MakeCodes() As Integer
+        TestDatabase.GrantAllRights()
+        If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE='OV1'") = 0 Then
+            Scalar("INSERT INTO PROVIDER (QCODE, FULL_NAME, LAST_NAME, FIRST_NAME, NPI, TAXID) VALUES ('DRB', 'Bill Doctor', 'Doctor', 'Bill', '1234567893', '123456789')")
+            Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME, MIDDLE, ADDRESS, CITY, STATE, ZIP, DOB, SEX) VALUES ('BILLPT', 'Payer', 'Pat', '', '1 Main St', 'Springfield', 'IL', '62701', '1980-02-03', 1)")
+            Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type, Include_On_CMS, Send_Description) VALUES ('OV1', '99213', 'Office visit', 'C', 100, 0, 1, 0)")
+            Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type, Include_On_CMS, Send_Description) VALUES ('XR1', '72040', 'X-ray spine', 'C', 60, 0, 1, 0)")
+            Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type) VALUES ('PPAY', '', 'Patient payment', 'P', 0, 1)")
+            Scalar("INSERT INTO DIAGNOSIS (QCODE, DESCRIPTION, ICD_CODE) VALUES ('J02.9', 'Acute pharyngitis', 'J02.9')")
+            Scalar("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (13, '11', 'Office')")
+            ' The practice's claim and statement forms, as the Report Designer stores them.
+            Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, LAYOUT_XML, SQL) VALUES ('CMS 1500', 'XML', 'Claims', '', @P0)",
+                   "SELECT PATIENT.LNAME, PATIENT.FNAME, BILLING_HEADER.DX1, BILLING_DETAIL_CHARGES.CPT, BILLING_DETAIL_CHARGES.POS, BILLING_DETAIL_CHARGES.AMOUNT FROM BILLING_DETAIL AS BILLING_DETAIL_CHARGES INNER JOIN BILLING_HEADER ON BILLING_HEADER.BILLING = BILLING_DETAIL_CHARGES.BILLING INNER JOIN PATIENT ON PATIENT.UID = BILLING_HEADER.PTID WHERE BILLING_DETAIL_CHARGES.INCLUDE_ON_CMS = 1 AND BILLING_DETAIL_CHARGES.CPT <> '' ORDER BY BILLING_DETAIL_CHARGES.ITEM_ORDER")
+            Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, LAYOUT_XML, SQL) VALUES ('Statement', 'XML', 'Statements', '', @P0)",
+                   "SELECT PTID, BILLING, CPT_DESCRIPTION, AMOUNT, BALANCE FROM BILLING_DETAIL WHERE BILLING > 0 ORDER BY ITEM_ORDER")
+            Scalar("INSERT INTO INSURANCE (QCODE, NAME, ADDRESS, CITY, STATE, ZIP, CLAIM_PAYER_ID) VALUES ('ACME', 'Acme Health', '9 Payer Way', 'Chicago', 'IL', '60601', 'ACME01')")
+            ' The practice's 837P, as File Maker stores it: its data and its sections.
+            Dim iForm As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, FILE_TYPE, SQL) VALUES ('Professional Claims 837P', 'FILE', 'Transmit Claims', '837P', @P0); SELECT SCOPE_IDENTITY()",
+                "SELECT * FROM (SELECT BH.BILLING, CONVERT(DECIMAL(10,2), BH.CHARGES) AS CHARGES, BH.DX1, P.LNAME, P.FNAME, PR.LAST_NAME AS PROV_LAST, PR.FIRST_NAME AS PROV_FIRST, PR.NPI, PR.TAXID, I.NAME AS PAYER_NAME, I.CLAIM_PAYER_ID, " &
+                "BD.ITEM_ORDER, BD.CPT, CONVERT(DECIMAL(10,2), BD.AMOUNT) AS AMOUNT, CONVERT(INT, BD.UNITS) AS UNITS, BD.DOS_FROM, BD.POS FROM BILLING_HEADER BH INNER JOIN PATIENT P ON P.UID = BH.PTID INNER JOIN PROVIDER PR ON PR.UID = BH.PROVIDER " &
+                "INNER JOIN INSURANCE I ON I.UID = BH.PRI_INS INNER JOIN BILLING_DETAIL BD ON BD.BILLING = BH.BILLING AND BD.CPT <> '') AS CLAIM_LINES"))
+            For Each aSection As String() In {New String() {"Header", "{START OF FILE}", "0", "ISA*00*          *00*          *ZZ*PHXTEST        *ZZ*ACME01         *{DATEFORMAT(NOW,""yyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*^*00501*{BATCH_ID}*0*T*:~GS*HC*PHXTEST*ACME01*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*{BATCH_ID}*X*005010X222A1~ST*837*0001*005010X222A1~BHT*0019*00*{BATCH_ID}*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*CH~NM1*41*2*PHOENIX TEST*****46*PHXTEST~NM1*40*2*ACME HEALTH*****46*ACME01~HL*1**20*1~NM1*85*2*[PROV_LAST]*[PROV_FIRST]****XX*[NPI]~REF*EI*[TAXID]~"},
+                                              New String() {"Claim", "[BILLING]", "1", "HL*2*1*22*0~NM1*IL*1*[LNAME]*[FNAME]~NM1*PR*2*[PAYER_NAME]*****PI*[CLAIM_PAYER_ID]~CLM*[BILLING]*[CHARGES]***[POS]:B:1*Y*A*Y*Y~HI*ABK:{AlphaNumericOnly([DX1])}~"},
+                                              New String() {"Line", "", "0", "LX*[ITEM_ORDER]~SV1*HC:[CPT]*[AMOUNT]*UN*[UNITS]***1~DTP*472*D8*{DATEFORMAT([DOS_FROM],""yyyyMMdd"")}~"},
+                                              New String() {"Trailer", "{END OF FILE}", "0", "SE*0*0001~GE*1*{BATCH_ID}~IEA*1*{BATCH_ID}~"}}
+                Scalar("INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, GROUP_BY, GROUP_OPTION, SECTION_TEXT) VALUES (@P0, @P1, (SELECT COUNT(*) FROM REPORT_DETAILS WHERE REPORT_UID = @P0), @P2, @P3, @P4)", iForm, aSection(0), aSection(1), aSection(2), aSection(3))
+            Next
+            Scalar("UPDATE INSURANCE SET XMIT_FORM1 = @P0 WHERE QCODE = 'ACME'", iForm)
+            modExpensiveTables.LoadDxCodesAsync()
+        End If
+        Dim dteUntil As Date = Now.AddSeconds(10)
+        Do While (g_tblDxCodes Is Nothing OrElse g_tblDxCodes.Rows.Count = 0) AndAlso Now < dteUntil
+            Pump(50)
+        Loop
+        Return CInt(Scalar("SELECT UID FROM PATIENT WHERE QCODE='BILLPT'"))
+    End Function
+
+    Private Function SaveBill(Optional lstBoxes As List(Of String) = Nothing) As Integer
+        Dim iPtUID As Integer = MakeCodes()
+        Dim tmr As Timer = Nothing
+        Dim lstAnswered As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments), frmBilling)
+        Try
+            Pump(500)
+            frm.lupPatient.EditValue = iPtUID
+            frm.lupProvider.EditValue = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE='DRB'"))
+            frm.lupPrimaryInsurance.EditValue = CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='ACME'"))
+            frm.txtPrimaryID.Text = "ACM123456"
+            frm.tknDxCodes.EditValue = "J02.9"
+            frm.gridDetails.Controls.OfType(Of DataGridView)().First().AllowUserToAddRows = False
+            frm.viewDetails.AddNewRow()
+            frm.viewDetails.SetRowCellValue(0, "Amount", 10D)
+            frm.viewDetails.UpdateCurrentRow()
+            frm.cmdSave.PerformClick()
+            Pump(300)
+            lstBoxes?.AddRange(lstAnswered)
+            lstAnswered.Clear()
+            frm.viewDetails.SetRowCellValue(0, "TRANSACTION_CODE", UIDOf("OV1"))
+            frm.viewDetails.SetRowCellValue(0, "POS", "11")
+            frm.viewDetails.UpdateCurrentRow()
+
+            frm.viewDetails.AddNewRow()
+            frm.viewDetails.UpdateCurrentRow()
+            frm.ckMoreDetails.Checked = True
+            frm.lupDetailCode.EditValue = UIDOf("XR1")
+            frm.txtDetailAmount.EditValue = 60D
+            frm.txtDetailExtended.EditValue = 60D
+            frm.udDetailUnits.Value = 1
+            frm.cmdDetailsOK.PerformClick()
+            frm.viewDetails.UpdateCurrentRow()
+
+            frm.viewDetails.AddNewRow()
+            frm.viewDetails.SetRowCellValue(2, "TRANSACTION_CODE", UIDOf("PPAY"))
+            frm.viewDetails.SetRowCellValue(2, "Amount", 25D)
+            frm.viewDetails.UpdateCurrentRow()
+            Pump(100)
+            frm.cmdSave.PerformClick()
+            Pump(300)
+            NoBoxes(lstAnswered)
+            Return CInt(frm.txtBilling.Text)
+        Finally
+            frm.Close()
+            tmr.Dispose()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Charges and Payments (SaveBill): a line without a code is refused with the form's message;
+    ''' then a charge line from the grid's code cell with its place of service, a second from More
+    ''' Details (F4), a patient payment line; Save stores the bill, and the bill reopened shows its
+    ''' lines and balance.
+    ''' </summary>
+    <Fact>
+    Public Sub ChargesAndPaymentsSavedAndReopened()
+        Dim lstBoxes As New List(Of String)
+        Dim iBill As Integer = SaveBill(lstBoxes)
+        Assert.Equal({"We cannot save ths billing without any valid transaction codes"}, lstBoxes)
+        Assert.Equal(160D, CDec(Scalar("SELECT CHARGES FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        Assert.Equal(135D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        Assert.Equal("J02.9", Scalar("SELECT DX1 FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
+        Assert.Equal("11", Scalar("SELECT POS FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
+
+        Dim tmr As Timer = Nothing
+        lstBoxes = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling
+        frm = New frmBilling(iBill) With {.MdiParent = Global.Phoenix.My.MyProject.Forms.frmMain2}
+        Try
+            frm.Show()
+            Pump(1000)
+            Assert.Equal(3, frm.viewDetails.RowCount)
+            Assert.Equal({"99213", "72040", ""}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(frm.viewDetails.GetRowCellValue(i, "CPT"))))
+            Assert.Equal({100D, 60D, 25D}, Enumerable.Range(0, 3).Select(Function(i) CDec(frm.viewDetails.GetRowCellValue(i, "Amount"))))
+            Assert.Equal(135D, CDec(frm.txtBillingBalance.EditValue))
+            NoBoxes(lstBoxes)
+        Finally
+            frm.Close()
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    Private Function UIDOf(sCode As String) As Integer
+        Return CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sCode))
+    End Function
+
+    ''' <summary>Raises a header button of a layout group as its click does (the button by caption or index).</summary>
+    Private Sub ClickHeaderButton(frm As Form, sHandler As String, grp As DevExpress.XtraLayout.LayoutControlGroup, oButton As Object)
+        Dim btn As Object = If(TypeOf oButton Is Integer, grp.CustomHeaderButtons(CInt(oButton)),
+                               grp.CustomHeaderButtons.Cast(Of Object).First(Function(b) CStr(CallByName(CallByName(b, "Properties", CallType.Get), "Caption", CallType.Get)) = CStr(oButton)))
+        frm.GetType().GetMethod(sHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {grp, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(btn)})
+        Pump(300)
+    End Sub
+
+    ''' <summary>
+    ''' Task Manager: its load sets the form up; Add Task, a description and type, Save lists the task;
+    ''' a click on it shows the saved bill; Open Bill opens it, Print opens the claim print and
+    ''' Transmit the transmit screen for it.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskManagerListsTheBillAndOpensPrintsAndTransmitsIt()
+        Dim iBill As Integer = SaveBill()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        Dim frm As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+        Try
+            Pump(500)
+            AddTask(frm, "Claims to review", 0)
+            NoBoxes(lstBoxes)
+            Assert.Equal("Claims", Scalar("SELECT TASK_TYPE FROM TASKS WHERE DESCRIPTION='Claims to review'"))
+            ShowTask(frm, "Claims to review", iBill)
+
+            ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Open Bill")
+            Dim frmBill As frmBilling = frmMain.MdiChildren.OfType(Of frmBilling).Single()
+            Pump(300)
+            Assert.Equal(CStr(iBill), frmBill.txtBilling.Text)
+            frmBill.Close()
+
+            ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Print")
+            Dim frmClaims As frmPrintClaims = frmMain.MdiChildren.OfType(Of frmPrintClaims).Single()
+            Pump(500)
+            Dim tblClaim As DataTable = CType(ReportOf(frmClaims).DataSource, DataTable)
+            Assert.Equal({"99213", "72040"}, tblClaim.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CPT"))))
+            Assert.Equal("CMS 1500 with form Primary (" & iBill & ")", frmClaims.Text)
+            frmClaims.Close()
+
+            ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Transmit")
+            Dim frmXmit As frmTransmit = frmMain.MdiChildren.OfType(Of frmTransmit).Single()
+            frmXmit.Close()
+
+            ' a statements task prints the patient's statement, exported to PDF
+            AddTask(frm, "Statements to send", 1)
+            ShowTask(frm, "Statements to send", iBill)
+            ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Print")
+            Dim frmStatements As frmPrintStatements = frmMain.MdiChildren.OfType(Of frmPrintStatements).Single()
+            Pump(500)
+            Dim sFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SELRABEX", "PHX")
+            Dim dteBefore As Date = Now.AddSeconds(-1)
+            Try
+                frmStatements.cmdExportToPDF.PerformClick()
+            Catch ex As System.ComponentModel.Win32Exception
+                ' the PDF is written, then handed to the default viewer: this machine has none
+            End Try
+            Dim sPdf As String = IO.Directory.GetFiles(sFolder, "Statements_*.pdf").Single(Function(f) IO.File.GetLastWriteTime(f) >= dteBefore)
+            Dim sText As String = IO.File.ReadAllText(sPdf, Text.Encoding.GetEncoding(1252))
+            Assert.Contains("(Office visit)", sText)
+            Assert.Contains("(Patient payment)", sText)
+            IO.File.Delete(sPdf)
+            frmStatements.Close()
+            NoBoxes(lstBoxes)
+            DeleteTask(frm, "Statements to send")
+            DeleteTask(frm, "Claims to review")
+        Finally
+            frm.Close()
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Delete Task on the task of that description (its question answered), so later screens meet no leftover task.</summary>
+    Private Sub DeleteTask(frm As frmTaskCenter, sTask As String)
+        frm.viewTasks.FocusedRowHandle = Enumerable.Range(0, frm.viewTasks.RowCount).Single(Function(i) CStr(frm.viewTasks.GetRowCellValue(i, "DESCRIPTION")) = sTask)
+        ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 2)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS WHERE DESCRIPTION=@P0", sTask)))
+    End Sub
+
+    ''' <summary>Add Task, its description and type (0 claims, 1 statements), Save.</summary>
+    Private Sub AddTask(frm As frmTaskCenter, sTask As String, iType As Integer)
+        ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 0)
+        frm.txtTaskDescription.Text = sTask
+        frm.cboTaskType.SelectedIndex = iType
+        frm.cmdSaveTask.PerformClick()
+        Pump(500)
+    End Sub
+
+    ''' <summary>
+    ''' Transmit Claims: an SFTP connection saved on EDI Connections (the README's try server), the
+    ''' payer sending its claims through it; the screen lists the claims task's bills, and Transmit
+    ''' makes the bill's 837P with the practice's File Maker form and uploads it.
+    ''' </summary>
+    <Fact>
+    Public Sub TransmitClaimsSendsThe837POverSftp()
+        Dim iBill As Integer = SaveBill()
+        SftpServer()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        Try
+            Dim frmEdi As frmEDIConnection = CType(MainWindow.ClickItem(frmMain.cmdEDIConnections), frmEDIConnection)
+            ' the name is echoed into the window title: the window is made the active one first, as a
+            ' click on it does (Mono's MDI title update needs an active child)
+            frmEdi.Activate()
+            Pump(300)
+            frmEdi.cmdAdd.PerformClick()
+            frmEdi.txtQCode.Text = "TRYSFTP"
+            frmEdi.txtConnectionName.Text = "Try clearinghouse"
+            frmEdi.txtSubmitterID.Text = "PHXTEST"
+            frmEdi.lupFileType.EditValue = "837P"
+            frmEdi.cboCommMethod.SelectedIndex = 0
+            frmEdi.txtCommunicationsAddress.Text = "127.0.0.1"
+            frmEdi.txtCommunicationsPort.Text = "2222"
+            frmEdi.txtUserName.Text = "phxtry"
+            frmEdi.txtPassword.Text = "phxtry-pw"
+            frmEdi.cmdSave.PerformClick()
+            Pump(300)
+            frmEdi.Close()
+            NoBoxes(lstBoxes)
+            Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP'"))
+            Assert.Equal("127.0.0.1", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
+            ' the payer's claims go through it (the Insurance screen's EDI setting)
+            Scalar("UPDATE INSURANCE SET CLAIM_EDI = @P0 WHERE QCODE = 'ACME'", iEdi)
+
+            Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frmTasks, "Claims to send", 0)
+            End Using
+            Dim iTask As Integer = CInt(Scalar("SELECT UID FROM TASKS WHERE DESCRIPTION='Claims to send'"))
+            Dim frm As frmTransmit = CType(MainWindow.ClickItem(frmMain.cmdTransmit), frmTransmit)
+            Try
+                Pump(500)
+                frm.cboTask.SelectedIndex = CType(frm.GetType().GetField("lstTaskUIDs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), List(Of Integer)).IndexOf(iTask)
+                Pump(300)
+                NoBoxes(lstBoxes)
+                Dim iRow As Integer = Enumerable.Range(0, frm.viewResults.DataRowCount).Single(Function(i) Not frm.viewResults.IsGroupRow(i) AndAlso Convert.ToString(frm.viewResults.GetRowCellValue(i, "BILLING")) = CStr(iBill))
+                frm.viewResults.ClearSelection()
+                frm.viewResults.SelectRow(iRow)
+                Dim lstBefore As String() = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*")
+                ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Transmit")
+                NoBoxes(lstBoxes)
+                Dim sFile As String = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*").Except(lstBefore).Single()
+                Dim sClaim As String = IO.File.ReadAllText(sFile)
+                Assert.StartsWith("ISA*00*", sClaim)
+                Assert.Contains("ST*837*0001*005010X222A1~", sClaim)
+                Assert.Contains("CLM*" & iBill & "*160.00***11:B:1*Y*A*Y*Y~", sClaim)
+                Assert.Contains("NM1*IL*1*PAYER*PAT~", sClaim)
+                Assert.Contains("SV1*HC:99213*100.00*UN*1***1~", sClaim)
+                Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
+                Assert.Contains("HI*ABK:J029~", sClaim)
+                Assert.Contains("SE*20*0001~", sClaim)
+                Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
+            Finally
+                frm.Close()
+            End Try
+            Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                DeleteTask(frmTasks, "Claims to send")
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Autopost ERAs: the payer's 835 for the bill as the clearing house's download leaves it (an
+    ''' ERAS row); the screen lists it; with the twelve payment codes chosen (made on Transaction
+    ''' Codes), Review Payments lays out the bill's lines, and Post posts the payment and write-offs
+    ''' to the bill: its detail lines and balance, ERA_DETAILS and the ERA's POSTED_ON.
+    ''' </summary>
+    <Fact>
+    Public Sub AutopostPostsTheEraToTheBill()
+        Dim iBill As Integer = SaveBill()
+        Dim aCodes As String()() = {New String() {"INSPAY", "1"}, New String() {"INSPPAY", "4"}, New String() {"SECPAY", "2"}, New String() {"SECPPAY", "5"},
+                                    New String() {"TERPAY", "3"}, New String() {"TERPPAY", "6"}, New String() {"WOFF", "I"}, New String() {"WOFF2", "A"},
+                                    New String() {"ERANOTE", "N"}, New String() {"ERANOTE2", "N"}, New String() {"INSCB", "B"}, New String() {"ADJCB", "H"}}
+        For Each aCode As String() In aCodes
+            If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", aCode(0)) = 0 Then
+                Scalar("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE) VALUES (@P0, @P0, @P1, 0)", aCode(0), aCode(1))
+            End If
+        Next
+        Dim sDate As String = Today.ToString("yyyyMMdd")
+        Dim sERA As String = "ISA*00*          *00*          *ZZ*ACME01         *ZZ*PHXTEST        *" & Today.ToString("yyMMdd") & "*1200*^*00501*000000001*0*T*:~" &
+            "GS*HP*ACME01*PHXTEST*" & sDate & "*1200*1*X*005010X221A1~ST*835*0001~BPR*I*120.00*C*CHK************" & sDate & "~TRN*1*CHK" & iBill & "*1123456789~DTM*405*" & sDate & "~" &
+            "N1*PR*ACME HEALTH~N3*9 PAYER WAY~N4*CHICAGO*IL*60601~REF*2U*ACME01~N1*PE*BILL DOCTOR*XX*1234567893~LX*1~" &
+            "CLP*" & iBill & "*1*160*120**12*ACMECLAIM1~NM1*QC*1*PAYER*PAT****MI*ACM123456~DTM*232*" & sDate & "~" &
+            "SVC*HC:99213*100*80**1~DTM*472*" & sDate & "~CAS*CO*253*20~SVC*HC:72040*60*40**1~DTM*472*" & sDate & "~CAS*CO*253*20~" &
+            "SE*19*0001~GE*1*1~IEA*1*000000001~"
+        ' the clearing house's download, as it leaves the 835
+        Dim iEra As Integer = CInt(Scalar("INSERT INTO ERAS (AMOUNT, CHECK_DATE, CHECK_NUMBER, ERA_TEXT, FILE_NAME, PAYEE, PAYEE_NPI, PAYER, PAYER_ID, PAY_TYPE) " &
+                                          "VALUES (120, @P0, @P1, @P2, @P3, 'BILL DOCTOR', '1234567893', 'ACME HEALTH', 'ACME01', 'CHK'); SELECT SCOPE_IDENTITY()",
+                                          Today, "CHK" & iBill, sERA, "ERA_" & iBill & ".835"))
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
+        Try
+            Pump(300)
+            NoBoxes(lstBoxes)
+            Dim iRow As Integer = Enumerable.Range(0, frm.viewERAFiles.RowCount).Single(Function(i) CInt(frm.viewERAFiles.GetRowCellValue(i, "UID")) = iEra)
+            frm.viewERAFiles.FocusedRowHandle = iRow
+            frm.viewERAFiles.ClearSelection()
+            frm.viewERAFiles.SelectRow(iRow)
+            For Each cbo As DevExpress.XtraEditors.ComboBoxEdit In {frm.cboPIP, frm.cboPPIP, frm.cboSIP, frm.cboPSIP, frm.cboTIP, frm.cboPTIP, frm.cboWO1, frm.cboWO2, frm.cboNote1, frm.cboNote2, frm.cboICB, frm.cboACB}
+                cbo.SelectedIndex = If(cbo Is frm.cboNote2 OrElse cbo Is frm.cboWO2, cbo.Properties.Items.Count - 1, 0)
+            Next
+            frm.cmdNext.PerformClick()
+            Pump(300)
+            NoBoxes(lstBoxes)
+            Assert.True(frm.viewPaymentDetails.RowCount > 0)
+            frm.ckAgree.Checked = True
+            frm.viewPaymentDetails.SelectAll()
+            frm.cmdPost.PerformClick()
+            Pump(300)
+            NoBoxes(lstBoxes)
+        Finally
+            frm.Close()
+            tmr.Dispose()
+        End Try
+        Assert.IsType(Of Date)(Scalar("SELECT POSTED_ON FROM ERAS WHERE UID=@P0", iEra))
+        Assert.True(CInt(Scalar("SELECT COUNT(*) FROM ERA_DETAILS WHERE BILLING=@P0", iBill)) > 0)
+        Assert.Equal(120D, CDec(Scalar("SELECT PRIMARY_PAYMENTS FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+    End Sub
+
+    ''' <summary>
+    ''' The README's SFTP try server on 127.0.0.1:2222 (openssh's sshd, login phxtry), started with
+    ''' the README's settings when nothing answers there.
+    ''' </summary>
+    Private Sub SftpServer()
+        If TestDatabase.ServerAnswers(2222) Then Return
+        For Each sCommand As String In {"id phxtry >/dev/null 2>&1 || (useradd -m phxtry && echo 'phxtry:phxtry-pw' | chpasswd)",
+                                        "mkdir -p /run/sshd && printf 'ListenAddress 127.0.0.1\nPort 2222\nPasswordAuthentication yes\nSubsystem sftp internal-sftp\nPidFile /tmp/sshd_try.pid\n' > /tmp/sshd_try.conf && /usr/sbin/sshd -f /tmp/sshd_try.conf"}
+            Using p As Process = Process.Start("bash", "-c """ & sCommand & """")
+                p.WaitForExit()
+            End Using
+        Next
+        Dim dteUntil As Date = Now.AddSeconds(10)
+        Do Until TestDatabase.ServerAnswers(2222) OrElse Now > dteUntil
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ''' <summary>Clicks the task in the list; of its results, the bill alone is left selected.</summary>
+    Private Sub ShowTask(frm As frmTaskCenter, sTask As String, iBill As Integer)
+        frm.viewTasks.FocusedRowHandle = Enumerable.Range(0, frm.viewTasks.RowCount).Single(Function(i) CStr(frm.viewTasks.GetRowCellValue(i, "DESCRIPTION")) = sTask)
+        frm.GetType().GetMethod("viewTasks_RowClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.viewTasks, Nothing})
+        Pump(300)
+        Dim iRow As Integer = Enumerable.Range(0, frm.ViewResults.RowCount).Single(Function(i) CInt(frm.ViewResults.GetRowCellValue(i, "BILLING")) = iBill)
+        frm.ViewResults.ClearSelection()
+        frm.ViewResults.SelectRow(iRow)
+    End Sub
+
+    Private Function ReportOf(frm As Form) As DevExpress.XtraReports.UI.XtraReport
+        Return CType(frm.GetType().GetField("rptCurrent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), DevExpress.XtraReports.UI.XtraReport)
+    End Function
+
+    Private Sub NoBoxes(lstBoxes As List(Of String))
+        Assert.True(lstBoxes.Count = 0, String.Join(" / ", lstBoxes))
+    End Sub
+
+End Class
