@@ -6,8 +6,8 @@ Imports System.IO
 Public Class frmPDFViewer
     Inherits System.Windows.Forms.Form
 
-    ' Left-aligned: Mono's LinkLabel draws no text when it is centred.
-    Friend WithEvents lnkFile As New LinkLabel With {.Dock = DockStyle.Fill, .Padding = New Padding(20), .TextAlign = ContentAlignment.TopLeft}
+    ' Sized to its text at the top left: Mono's LinkLabel draws no text when it fills the form centred.
+    Friend WithEvents lnkFile As New LinkLabel With {.AutoSize = True, .Location = New Point(20, 20)}
     Private sFile As String = ""
 
     Public Sub New()
