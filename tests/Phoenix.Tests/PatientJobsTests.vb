@@ -406,6 +406,8 @@ Public Class PatientJobsTests
             Assert.Empty(Errors(Sub() GetType(frmLogin).GetMethod("cmdOK_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmL, {frmL.cmdOK, EventArgs.Empty})))
             Assert.NotNull(gloCurrentUserImportPath)
         End Using
+        ' as the main window does after a login (the signed-in user's code names the user whose import path is stored)
+        GetType(frmMain2).GetMethod("RefreshLoginState", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MainForm, Nothing)
         Dim sFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "phxdocs" & Guid.NewGuid().ToString("N").Substring(0, 6))
         IO.Directory.CreateDirectory(sFolder)
         Using bmp As New Drawing.Bitmap(40, 30)
