@@ -341,6 +341,13 @@ Public Class PatientJobsTests
                 frm.Close()
             End Using
         Finally
+            ' the practice's real-time connection is taken off again on Preferences (the stand-in stops here)
+            Using frmPref As frmPreferences = MainWindow.ClickItem(MainForm.cmdPreferences)
+                Pump(300)
+                frmPref.lupRTEligConnection.EditValue = Nothing
+                Errors(Sub() frmPref.cmdSave.PerformClick())
+                frmPref.Close()
+            End Using
             oServer.Kill()
             oServer.Dispose()
             IO.File.Delete(sCoverage)
