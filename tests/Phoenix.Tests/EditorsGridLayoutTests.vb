@@ -77,8 +77,9 @@ Public Class EditorsGridLayoutTests
             Assert.Empty(lstBoxes)
             Assert.Equal("Kept code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCKEEP"))
         Finally
-            tmr.Dispose()
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -107,8 +108,9 @@ Public Class EditorsGridLayoutTests
             Assert.Equal("Second jump code", Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", "TCJ2"))
             Assert.Empty(lstBoxes)
         Finally
-            tmr.Dispose()
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
@@ -255,9 +257,10 @@ Public Class EditorsGridLayoutTests
             Assert.Contains(lstBoxes, Function(s) s.Contains("The Quick Code is a required field"))
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE DESCRIPTION=@P0", "Noquickcode")))
         Finally
-            tmr.Dispose()
             frm.cmdSave.Enabled = False
             frm.Close()
+            Pump(300)
+            tmr.Dispose()
         End Try
     End Sub
 
