@@ -135,7 +135,7 @@ namespace DevExpress.XtraGrid
                 addingRow = true;
                 try { AllowUserToAddRows = false; v.AddNewRow(); }
                 finally { AllowUserToAddRows = true; addingRow = false; }
-                int y = Rows.Count - 2;
+                int y = CurrentCellAddress.Y >= 0 && CurrentCellAddress.Y < Rows.Count && !Rows[CurrentCellAddress.Y].IsNewRow ? CurrentCellAddress.Y : Rows.Count - 2;
                 if (y < 0 || Rows[y].IsNewRow || !Columns[columnIndex].Visible) return false;
                 return CurrentCellAddress == new Point(columnIndex, y) || base.SetCurrentCellAddressCore(columnIndex, y, setAnchorCellAddress, false, throughMouseClick);
             }
