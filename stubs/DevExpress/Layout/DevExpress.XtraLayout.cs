@@ -88,7 +88,7 @@ namespace DevExpress.XtraLayout
         internal bool HiddenSelf { get { return hidden || visibility == LayoutVisibility.Never; } }
         internal void Changed() { Owner?.RequestArrange(); }
 
-        protected override void Dispose(bool disposing) { Parent?.Items.Remove(this); base.Dispose(disposing); }
+        protected override void Dispose(bool disposing) { if (disposing) Parent?.Items.Remove(this); base.Dispose(disposing); }
         // Taken out of its group: its control (and those of its items) leave the layout control.
         internal virtual void Detach() { }
         internal bool autoSized;
