@@ -346,7 +346,7 @@ CREATE TABLE [dbo].[BILLING_DETAIL](
 	[RVU] [money] NULL,
 	[System_Date] [datetime] NULL,
 	[Taxable] [int] NULL,
-	[TRANSACTION_CODE] [int] NULL,
+	[TRANSACTION_CODE] [nvarchar](255) NULL,
 	[Units] [decimal](18, 4) NULL,
  CONSTRAINT [PK_BILLING_DETAIL_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
 ) ON [PRIMARY]
