@@ -99,7 +99,8 @@ Public Class DesignerAndFtpTests
         Dim iPort As Integer = StartRefusingFtpServer()
         Scalar("IF NOT EXISTS (SELECT 1 FROM PHX_SHARED.dbo.FILE_TYPES WHERE QCODE = 'PHXFT') INSERT INTO PHX_SHARED.dbo.FILE_TYPES (QCODE, DESCRIPTION) VALUES ('PHXFT', 'Test Claims')")
         Dim sName As String = "FTP " & Guid.NewGuid.ToString("N").Substring(0, 6)
-        Dim iEDI As Integer = CInt(Scalar("INSERT INTO EDI_HEADER (CX_NAME) VALUES (@P0); SELECT SCOPE_IDENTITY()", sName))
+        ' a connection as EDI Connections saves it: with its Quick-Code (that screen refuses one without)
+        Dim iEDI As Integer = CInt(Scalar("INSERT INTO EDI_HEADER (QCODE, CX_NAME) VALUES (@P0, @P1); SELECT SCOPE_IDENTITY()", sName.Replace(" ", ""), sName))
         Scalar("INSERT INTO EDI_DETAIL (EDI_UID, FILE_TYPE, COMM_METHOD, ADDRESS, PORT, USER_NAME, PASSWORD) VALUES (@P0, 'PHXFT', 2, '127.0.0.1', @P1, 'phx', 'wrong')", iEDI, iPort)
         Main.Show()
         Main.tmrGo.Enabled = False
