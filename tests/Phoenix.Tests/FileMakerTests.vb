@@ -80,7 +80,8 @@ Public Class FileMakerTests
     <Fact>
     Public Sub AddSaveReopenDelete()
         TestDatabase.OpenPractice()
-        Const sName As String = "ZZ File Maker Add"
+        ' File Maker lists its reports by name: this one sorts after the reports other tests leave, so Last shows it
+        Const sName As String = "ZZZ File Maker Add"
         Using frm As frmFileMaker = OpenFileMaker()
             frm.cmdAdd.PerformClick()
             frm.txtReportName.Text = sName
