@@ -152,7 +152,7 @@ Partial Public Class frmAddresses
 
         ' For a new entry, any existing row with the same quick code is a duplicate.
         If iAddressUID < 0 Then 'new record
-            sSQL = "SELECT QCODE FROM ADDRESS WHERE QCODE=@QCODE"
+            sSQL = "SELECT QCODE, FULL_NAME FROM ADDRESS WHERE QCODE=@QCODE"
 
             Using cmdCheckQCodeDupes As New SqlCommand(sSQL, cnLocal)
                 cmdCheckQCodeDupes.Parameters.AddWithValue("@QCODE", txtQCode.Text)

@@ -271,10 +271,11 @@ Partial Public Class frmFeeSchedules
         rowNewEffDate.CreateCells(flxDates)
         ' Each date range is a column in one row of buttons. The button shows the column Text, not
         ' this cell value.
-        For Each col As DataGridViewButtonColumn In flxDates.Columns
-            rowNewEffDate.Cells(col.Index).Value = col.HeaderText
-        Next
+        ' Mono's DataGridViewButtonCell takes no value on a row not yet in the grid: add the row first.
         flxDates.Rows.AddRange(rowNewEffDate)
+        For Each col As DataGridViewButtonColumn In flxDates.Columns
+            flxDates.Rows(0).Cells(col.Index).Value = col.HeaderText
+        Next
         ' This height matches lciDateSplit, so the single button row fills the layout item.
         flxDates.Rows(0).Height = 44
         flxDates.ColumnHeadersVisible = False
@@ -366,10 +367,11 @@ Partial Public Class frmFeeSchedules
         ' The button row is built after the query, so it must follow the columns added above.
         rowNewEffDate = New DataGridViewRow
         rowNewEffDate.CreateCells(flxDates)
-        For Each col As DataGridViewButtonColumn In flxDates.Columns
-            rowNewEffDate.Cells(col.Index).Value = col.HeaderText
-        Next
+        ' Mono's DataGridViewButtonCell takes no value on a row not yet in the grid: add the row first.
         flxDates.Rows.AddRange(rowNewEffDate)
+        For Each col As DataGridViewButtonColumn In flxDates.Columns
+            flxDates.Rows(0).Cells(col.Index).Value = col.HeaderText
+        Next
         flxDates.Rows(0).Height = 44
         flxDates.ColumnHeadersVisible = False
         flxDates.CurrentCell = flxDates.Rows(0).Cells(0)

@@ -93,6 +93,7 @@ Partial Public Class frmInsurance
             'Dropdowns and Other Params
             newrow.Item("INSURANCE_TYPE") = Me.lupInsType.EditValue
             newrow.Item("GROUP_NAME") = Me.txtGroupName.Text
+            newrow.Item("INACTIVE") = If(Me.chkInactive.Checked, 1, 0)
             If IsNumeric(Me.txtInsAppealDays.Text) Then newrow.Item("APPEAL_DAYS") = Me.txtInsAppealDays.Text
             If IsNumeric(Me.txtInsTimelyFilingDays.Text) Then newrow.Item("TIMELY_DAYS") = Me.txtInsTimelyFilingDays.Text
             If IsNumeric(Me.lupFeeSchedule.EditValue) Then newrow.Item("FEE_SCHEDULE") = Me.lupFeeSchedule.EditValue
@@ -183,6 +184,7 @@ Partial Public Class frmInsurance
 
             UpdateInsuranceField("INSURANCE_TYPE", Me.lupInsType.EditValue)
             UpdateInsuranceField("GROUP_NAME", Me.txtGroupName.Text)
+            UpdateInsuranceField("INACTIVE", If(Me.chkInactive.Checked, 1, 0))
 
             UpdateInsuranceField("CLAIM_PAYER_ID", Me.txtPayerID.Text)
             UpdateInsuranceField("ELIGIBILITY_PAYER_ID", Me.txtEliPayerID.Text)

@@ -68,7 +68,7 @@ Partial Public Class frmPractice
             End If
         End If
     End Sub
-    Private Sub frmPractice_Load(sender As Object, e As EventArgs)
+    Private Sub frmPractice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         txtZip.MaskBox.AutoCompleteSource = AutoCompleteSource.CustomSource
         txtZip.MaskBox.AutoCompleteCustomSource = acsZip

@@ -52,13 +52,13 @@ Partial Public Class frmPractice
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
 
     ''' <summary>
-    ''' Until they are assigned, the Boolean fields are False, the Integer fields are 0 and the
+    ''' Until they are assigned, the Boolean fields but blnCanSave are False, the Integer fields are 0 and the
     ''' DataTable fields are Nothing. Any code that reads them earlier has to handle those values.
     ''' </summary>
     Private blnLoading As Boolean
     Private sAuditDetails As String
     Private iCurrentLayoutUID As Integer
-    Private blnCanSave As Boolean
+    Private blnCanSave As Boolean = True
     Private blnUpdateZip As Boolean
     ''' <summary>
     ''' A value of 0 is the initial value here, so 0 cannot also be used to mean a real stored

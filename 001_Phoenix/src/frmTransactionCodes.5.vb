@@ -61,7 +61,7 @@ Partial Public Class frmTransactionCodes
                     Using readChk As SqlDataReader = cmdChk.ExecuteReader()
                         If readChk.HasRows Then
                             readChk.Read()
-                            MsgBox("The Quick-Code '" & lupQCODE.Text & "' has already been used to describe Transaction Code '" & readChk("NAME").ToString & " . Please select a unique Quick-Code", , "Quick-Code must be Unique")
+                            MsgBox("The Quick-Code '" & lupQCODE.Text & "' has already been used to describe Transaction Code '" & readChk("DESCRIPTION").ToString & " . Please select a unique Quick-Code", , "Quick-Code must be Unique")
                             readChk.Close() : Exit Sub
                         End If
                         readChk.Close()
