@@ -1,0 +1,237 @@
+Imports Phoenix
+
+''' <summary>
+''' The Billing setup screens save, reopen and edit their records: each job is opened from the main
+''' window on the test practice (TestDatabase), filled through its own controls, saved with its own
+''' button and read back from the database and from the form opened again.
+''' </summary>
+Public Class BillingSetupScreensTests
+
+    Private Shared Function Code(sPrefix As String) As String
+        Return sPrefix & New Random().Next(10000, 99999).ToString
+    End Function
+
+    ''' <summary>Answers every message box with its first button until tmr is disposed; collects their texts.</summary>
+    Private Shared Function Answer(ByRef tmr As Timer) As List(Of String)
+        Return TestDatabase.AnswerMessageBoxes(tmr)
+    End Function
+
+    ''' <summary>Saves a new transaction code on Transaction Codes and returns its UID.</summary>
+    Private Shared Function NewTransactionCode(sCode As String, sDescription As String) As Integer
+        Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        frm.lupQCODE.Text = sCode
+        frm.txtDescription.Text = sDescription
+        frm.cmdSave.PerformClick()
+        frm.Close()
+        Return CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sCode))
+    End Function
+
+    ''' <summary>
+    ''' Transaction Codes: an existing code given another code's quick code is refused by the
+    ''' duplicate check, whose message names the other code's description; nothing is written.
+    ''' </summary>
+    <Fact>
+    Public Sub TransactionCodeEditedToTakenCodeRefused()
+        TestDatabase.OpenPractice()
+        Dim sFirst As String = Code("TCA"), sSecond As String = Code("TCB")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+            frm.lupQCODE.Text = sFirst
+            frm.txtDescription.Text = "Flu shot"
+            frm.cmdSave.PerformClick()
+            frm.cmdAdd.PerformClick()
+            frm.lupQCODE.Text = sSecond
+            frm.txtDescription.Text = "Tetanus shot"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Dim iFirst As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sFirst))
+
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+            frm.lupQCODE.EditValue = iFirst
+            Assert.Equal("Flu shot", frm.txtDescription.Text)
+            ' typed in lower case, the other code's text is no row of the lookup; the database compares without case
+            frm.lupQCODE.Text = sSecond.ToLower()
+            frm.txtDescription.Text = "Flu shot, adult"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Single(lstMsgs)
+            Assert.Contains("Tetanus shot", lstMsgs(0))
+            Assert.Equal(sFirst, Scalar("SELECT QCODE FROM TRANSACTION_CODE WHERE UID=@P0", iFirst))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fee Schedules: Add clears the form for a new schedule, which is saved; a fee for a
+    ''' transaction code is added to it and shows again when the schedule is reopened.
+    ''' </summary>
+    <Fact>
+    Public Sub FeeScheduleAddedWithFeeAndReopened()
+        TestDatabase.OpenPractice()
+        Dim sCode As String = Code("FS"), sTC As String = Code("FTC")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim iTC As Integer = NewTransactionCode(sTC, "Office visit")
+            Dim frm As frmFeeSchedules = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
+            frm.cmdAdd.PerformClick()
+            Assert.Equal(1, frm.flxDates.Rows.Count)
+            frm.txtQCode.Text = sCode
+            frm.txtFeeScheduleName.EditValue = "Hand fees"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Dim iFee As Integer = CInt(Scalar("SELECT UID FROM FEE_HEADER WHERE QCODE=@P0", sCode))
+
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
+            frm.cmdLast.PerformClick()
+
+            ' the group's Add button, as the layout raises it
+            Dim btnAdd As Object = frm.lcgFeeSchedule.CustomHeaderButtons(0)
+            GetType(frmFeeSchedules).GetMethod("lcgFeeSchedule_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.lcgFeeSchedule, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(btnAdd)})
+            frm.lupTransactionCode.EditValue = iTC
+            frm.txtCharge.EditValue = 85
+            frm.cmdFSDOK.PerformClick()
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal(85D, CDec(Scalar("SELECT CHARGE FROM FEE_DETAIL WHERE FEE_UID=@P0 AND TC_UID=@P1", iFee, iTC)))
+
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
+            frm.cmdLast.PerformClick()
+            Assert.Equal("Hand fees", frm.txtFeeScheduleName.Text)
+            Assert.Contains(frm.flxFeeScheduleDetails.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)), Function(c) Convert.ToString(c.Value) = sTC)
+            frm.Close()
+            Assert.Empty(lstMsgs)
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Providers: a saved provider edited on the form keeps the edit when opened again.</summary>
+    <Fact>
+    Public Sub ProviderEditedAndReopened()
+        TestDatabase.OpenPractice()
+        Dim sCode As String = Code("PRV")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim frm As frmProvider = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
+            frm.lupQCODE.Text = sCode
+            frm.txtLastName.Text = "Edited"
+            frm.txtFirstName.Text = "Eve"
+            frm.txtFullName.Text = "Eve Edited MD"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
+            frm.lupQCODE.EditValue = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE=@P0", sCode))
+            frm.txtNPI.Text = "1234567893"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PROVIDER WHERE QCODE=@P0", sCode)))
+            Assert.Equal("1234567893", Scalar("SELECT NPI FROM PROVIDER WHERE QCODE=@P0", sCode))
+
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
+            frm.lupQCODE.EditValue = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE=@P0", sCode))
+            Assert.Equal("Eve Edited MD", frm.txtFullName.Text)
+            Assert.Equal("1234567893", frm.txtNPI.Text)
+            frm.Close()
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Facilities (frmAddresses "F"): two entries without Address 1 are both saved; a third with
+    ''' the first one's quick code is refused with a message naming the first one.
+    ''' </summary>
+    <Fact>
+    Public Sub FacilityDuplicateQuickCodeRefused()
+        TestDatabase.OpenPractice()
+        Dim sFirst As String = Code("FAC"), sSecond As String = Code("FAD")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim frm As frmAddresses = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuFacilities)
+            For Each sEntry As String In {sFirst & "|North Clinic", sSecond & "|South Clinic", sFirst & "|East Clinic"}
+                frm.cmdAdd.PerformClick()
+                frm.txtQCode.Text = sEntry.Split("|"c)(0)
+                frm.txtFullName.Text = sEntry.Split("|"c)(1)
+                frm.cmdSave.PerformClick()
+            Next
+            frm.Close()
+            Assert.Contains(lstMsgs, Function(s) s.Contains("has already been used") AndAlso s.Contains("North Clinic"))
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ADDRESS WHERE ADDRESS_TYPE='F' AND QCODE IN (@P0, @P1)", sFirst, sSecond)))
+            Assert.Equal("North Clinic", Scalar("SELECT FULL_NAME FROM ADDRESS WHERE QCODE=@P0", sFirst))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Practice: an edited name lights Save; the practice's name, NPI and tax id are saved and
+    ''' shown when Practice is opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub PracticeSavedAndReopened()
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        TestDatabase.OpenPractice()
+        Dim sName As String = Code("Hand Practice ")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim frm As frmPractice = MainWindow.ClickItem(frmMain.cmdPractice)
+            Assert.False(frm.cmdSave.Enabled)
+            frm.txtFullName.Text = sName
+            frm.txtNPI.Text = "1234567893"
+            frm.txtTaxID.Text = "123456789"
+            Assert.True(frm.cmdSave.Enabled)
+            frm.cmdSave.PerformClick()
+            Assert.Empty(lstMsgs)
+            Assert.Equal("1234567893", Scalar("SELECT NPI FROM PRACTICE WHERE NAME=@P0", sName))
+
+            frm = MainWindow.ClickItem(frmMain.cmdPractice)
+            Assert.Equal(sName, frm.txtFullName.Text)
+            Assert.Equal("1234567893", frm.txtNPI.Text)
+            frm.Close()
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Insurance: Inactive ticked is stored, shows ticked on reopening, and clearing it is stored.</summary>
+    <Fact>
+    Public Sub InsuranceInactiveSavedAndReopened()
+        TestDatabase.OpenPractice()
+        Dim sCode As String = Code("INA")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim frm As frmInsurance = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
+            frm.cmdAdd.PerformClick()
+            frm.txtQCode.Text = sCode
+            frm.txtInsName.Text = "Closed Mutual"
+            frm.chkInactive.Checked = True
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Equal(1, CInt(Scalar("SELECT INACTIVE FROM INSURANCE WHERE QCODE=@P0", sCode)))
+
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
+            frm.cmdLast.PerformClick()
+            Assert.Equal(sCode, frm.txtQCode.Text)
+            Assert.True(frm.chkInactive.Checked)
+            frm.chkInactive.Checked = False
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal(0, CInt(Scalar("SELECT INACTIVE FROM INSURANCE WHERE QCODE=@P0", sCode)))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+End Class
