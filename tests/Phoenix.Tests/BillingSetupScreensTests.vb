@@ -67,12 +67,13 @@ Public Class BillingSetupScreensTests
 
     ''' <summary>
     ''' Fee Schedules: Add clears the form for a new schedule, which is saved; a fee for a
-    ''' transaction code is added to it and shows again when the schedule is reopened.
+    ''' transaction code added to it straight away is stored under that schedule and shows again
+    ''' when the schedule is reopened.
     ''' </summary>
     <Fact>
     Public Sub FeeScheduleAddedWithFeeAndReopened()
         TestDatabase.OpenPractice()
-        Dim sCode As String = Code("FS"), sTC As String = Code("FTC")
+        Dim sCode As String = Code("ZFS"), sTC As String = Code("FTC")
         Dim tmr As Timer = Nothing
         Dim lstMsgs As List(Of String) = Answer(tmr)
         Try
@@ -83,11 +84,7 @@ Public Class BillingSetupScreensTests
             frm.txtQCode.Text = sCode
             frm.txtFeeScheduleName.EditValue = "Hand fees"
             frm.cmdSave.PerformClick()
-            frm.Close()
             Dim iFee As Integer = CInt(Scalar("SELECT UID FROM FEE_HEADER WHERE QCODE=@P0", sCode))
-
-            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
-            frm.cmdLast.PerformClick()
 
             ' the group's Add button, as the layout raises it
             Dim btnAdd As Object = frm.lcgFeeSchedule.CustomHeaderButtons(0)
@@ -110,7 +107,7 @@ Public Class BillingSetupScreensTests
         End Try
     End Sub
 
-    ''' <summary>Providers: a saved provider edited on the form keeps the edit when opened again.</summary>
+    ''' <summary>Providers: a saved provider opened and edited keeps the edit when opened again.</summary>
     <Fact>
     Public Sub ProviderEditedAndReopened()
         TestDatabase.OpenPractice()
@@ -207,7 +204,7 @@ Public Class BillingSetupScreensTests
     <Fact>
     Public Sub InsuranceInactiveSavedAndReopened()
         TestDatabase.OpenPractice()
-        Dim sCode As String = Code("INA")
+        Dim sCode As String = Code("ZZI")
         Dim tmr As Timer = Nothing
         Dim lstMsgs As List(Of String) = Answer(tmr)
         Try
