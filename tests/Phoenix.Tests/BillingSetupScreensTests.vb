@@ -204,7 +204,7 @@ Public Class BillingSetupScreensTests
     <Fact>
     Public Sub InsuranceInactiveSavedAndReopened()
         TestDatabase.OpenPractice()
-        Dim sCode As String = Code("ZZI")
+        Dim sCode As String = Code("0IN")
         Dim tmr As Timer = Nothing
         Dim lstMsgs As List(Of String) = Answer(tmr)
         Try
@@ -218,7 +218,7 @@ Public Class BillingSetupScreensTests
             Assert.Equal(1, CInt(Scalar("SELECT INACTIVE FROM INSURANCE WHERE QCODE=@P0", sCode)))
 
             frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
-            frm.cmdLast.PerformClick()
+            frm.cmdFirst.PerformClick()
             Assert.Equal(sCode, frm.txtQCode.Text)
             Assert.True(frm.chkInactive.Checked)
             frm.chkInactive.Checked = False
