@@ -98,6 +98,7 @@ Public Class BillingSetupScreensTests
 
             frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
             frm.cmdLast.PerformClick()
+            Application.DoEvents()
             Assert.Equal("Hand fees", frm.txtFeeScheduleName.Text)
             Assert.Contains(frm.flxFeeScheduleDetails.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)), Function(c) Convert.ToString(c.Value) = sTC)
             frm.Close()
