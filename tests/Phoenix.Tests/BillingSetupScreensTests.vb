@@ -77,7 +77,7 @@ Public Class BillingSetupScreensTests
         Dim tmr As Timer = Nothing
         Dim lstMsgs As List(Of String) = Answer(tmr)
         Try
-            Dim iTC As Integer = NewTransactionCode(sTC, "Office visit")
+            Dim iTC As Integer = NewTransactionCode(sTC, "Fee test code")
             Dim frm As frmFeeSchedules = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
             frm.cmdAdd.PerformClick()
             Assert.Equal(1, frm.flxDates.Rows.Count)
