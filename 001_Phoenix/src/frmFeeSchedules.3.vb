@@ -144,7 +144,10 @@ Partial Public Class frmFeeSchedules
         cmbFeeSchedules = New SqlClient.SqlCommandBuilder(daFeeSchedules)
         daFeeSchedules.UpdateCommand = cmbFeeSchedules.GetUpdateCommand
         daFeeSchedules.DeleteCommand = cmbFeeSchedules.GetDeleteCommand
-        daFeeSchedules.InsertCommand = cmbFeeSchedules.GetInsertCommand
+        daFeeSchedules.InsertCommand = cmbFeeSchedules.GetInsertCommand.Clone
+        ' A copy of the builder's insert (which returns nothing and is rebuilt by the builder) reads the new UID back.
+        daFeeSchedules.InsertCommand.CommandText &= "; SELECT UID FROM FEE_HEADER WHERE UID = SCOPE_IDENTITY()"
+        daFeeSchedules.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
         ' This replaces any key the schema supplied with the second column of SELECT *, so
         ' reordering FEE_HEADER's columns changes the key.
         tblFeeSchedules.PrimaryKey = {tblFeeSchedules.Columns(1)}
@@ -271,10 +274,11 @@ Partial Public Class frmFeeSchedules
         rowNewEffDate.CreateCells(flxDates)
         ' Each date range is a column in one row of buttons. The button shows the column Text, not
         ' this cell value.
-        For Each col As DataGridViewButtonColumn In flxDates.Columns
-            rowNewEffDate.Cells(col.Index).Value = col.HeaderText
-        Next
+        ' Mono's DataGridViewButtonCell takes no value on a row not yet in the grid: add the row first.
         flxDates.Rows.AddRange(rowNewEffDate)
+        For Each col As DataGridViewButtonColumn In flxDates.Columns
+            flxDates.Rows(0).Cells(col.Index).Value = col.HeaderText
+        Next
         ' This height matches lciDateSplit, so the single button row fills the layout item.
         flxDates.Rows(0).Height = 44
         flxDates.ColumnHeadersVisible = False
@@ -366,10 +370,11 @@ Partial Public Class frmFeeSchedules
         ' The button row is built after the query, so it must follow the columns added above.
         rowNewEffDate = New DataGridViewRow
         rowNewEffDate.CreateCells(flxDates)
-        For Each col As DataGridViewButtonColumn In flxDates.Columns
-            rowNewEffDate.Cells(col.Index).Value = col.HeaderText
-        Next
+        ' Mono's DataGridViewButtonCell takes no value on a row not yet in the grid: add the row first.
         flxDates.Rows.AddRange(rowNewEffDate)
+        For Each col As DataGridViewButtonColumn In flxDates.Columns
+            flxDates.Rows(0).Cells(col.Index).Value = col.HeaderText
+        Next
         flxDates.Rows(0).Height = 44
         flxDates.ColumnHeadersVisible = False
         flxDates.CurrentCell = flxDates.Rows(0).Cells(0)
