@@ -256,8 +256,13 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (!unbound.TryGetValue(row, out var d)) unbound[row] = d = new Dictionary<string, object>();
                 d[c.FieldName] = t.Rows[e.RowIndex].Cells[e.ColumnIndex].Value;
             }
-            CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(h, c, GetRowCellValue(h, c.FieldName)));
+            // A handler that commits the row (UpdateCurrentRow) commits this cell again: that is not a second change.
+            var key = (e.RowIndex, e.ColumnIndex);
+            if (!raisingCells.Add(key)) return;
+            try { CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(h, c, GetRowCellValue(h, c.FieldName))); }
+            finally { raisingCells.Remove(key); }
         }
+        private readonly HashSet<(int, int)> raisingCells = new HashSet<(int, int)>();
 
         private void OnDirtyStateChanged(object sender, EventArgs e)
         {
