@@ -154,6 +154,8 @@ Partial Public Class frmFileMaker
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
         If SaveFirst() Then
             ClearFields()
+            ' Clearing fires the editors' TextChanged handlers: the new record starts unchanged.
+            cmdSave.Enabled = False
             ' SaveFields inserts a new report while iUID is -1.
             iUID = -1
             txtReportName.Focus()

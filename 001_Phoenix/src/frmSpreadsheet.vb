@@ -1,31 +1,65 @@
 Imports System.IO
+Imports MiniExcelLibs
 
 ''' <summary>
-''' A workbook exported from a grid (xlsx): the link opens it in the system's spreadsheet program.
+''' The program's spreadsheet window: the workbook it is given (an xlsx stream), or an empty one, shown
+''' as cells the user can read and edit; Save As writes the cells to an xlsx file.
 ''' </summary>
 Public Class frmSpreadsheet
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lnkFile As New LinkLabel With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Text = "No workbook"}
-    Private sFile As String = ""
+    Friend WithEvents flxCells As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False}
+    Friend WithEvents cmdSaveAs As New Button With {.Dock = DockStyle.Top, .Text = "Save As..."}
+    Friend dlgSave As New SaveFileDialog With {.Filter = "Excel Workbook (*.xlsx)|*.xlsx", .DefaultExt = "xlsx"}
+    Friend tblCells As New DataTable
 
     Public Sub New(ByVal stmData As Stream, ByVal frmCalling As Form)
         Name = "frmSpreadsheet"
         Text = "Spreadsheet"
-        Size = New Size(500, 200)
-        Controls.Add(lnkFile)
-        ' Callers dispose the stream right after Show, so it is copied out here.
+        Size = New Size(900, 600)
+        Controls.Add(flxCells)
+        Controls.Add(cmdSaveAs)
+        ' Callers dispose the stream right after Show, so the cells are read here. Each row comes keyed
+        ' by its column letters (A, B, ...).
+        Dim lstRows As New List(Of IDictionary(Of String, Object))
         If stmData IsNot Nothing Then
-            sFile = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N") & ".xlsx")
-            Using fs As New FileStream(sFile, FileMode.Create)
-                stmData.CopyTo(fs)
-            End Using
-            lnkFile.Text = Path.GetFileName(sFile)
+            For Each objRow As IDictionary(Of String, Object) In MiniExcel.Query(stmData, excelType:=ExcelType.XLSX)
+                lstRows.Add(objRow)
+            Next
         End If
+        If lstRows.Count > 0 Then
+            For Each sColumn As String In lstRows(0).Keys
+                tblCells.Columns.Add(sColumn, GetType(Object))
+            Next
+        Else
+            For iCol As Integer = 0 To 25
+                tblCells.Columns.Add(Chr(65 + iCol), GetType(Object))
+            Next
+        End If
+        For Each objRow As IDictionary(Of String, Object) In lstRows
+            Dim rowNew As DataRow = tblCells.NewRow
+            For Each sColumn As String In objRow.Keys
+                If tblCells.Columns.Contains(sColumn) AndAlso objRow(sColumn) IsNot Nothing Then rowNew(sColumn) = objRow(sColumn)
+            Next
+            tblCells.Rows.Add(rowNew)
+        Next
+        ' Empty rows to type in (the grid adds no rows itself).
+        Do While tblCells.Rows.Count < 100
+            tblCells.Rows.Add(tblCells.NewRow)
+        Loop
+        flxCells.DataSource = tblCells
+        For Each col As DataGridViewColumn In flxCells.Columns
+            col.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
     End Sub
 
-    Private Sub lnkFile_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkFile.LinkClicked
-        If sFile <> "" Then Process.Start(New ProcessStartInfo(sFile) With {.UseShellExecute = True})
+    Private Sub cmdSaveAs_Click(sender As Object, e As EventArgs) Handles cmdSaveAs.Click
+        flxCells.EndEdit()
+        If dlgSave.ShowDialog(Me) = DialogResult.OK Then
+            ' The column letters are not written as a header row: the cells are the workbook.
+            MiniExcel.SaveAs(dlgSave.FileName, tblCells, printHeader:=False, overwriteFile:=True)
+            Text = "Spreadsheet - " & Path.GetFileName(dlgSave.FileName)
+        End If
     End Sub
 
 End Class
