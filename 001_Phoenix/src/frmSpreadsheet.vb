@@ -10,7 +10,8 @@ Public Class frmSpreadsheet
 
     Friend WithEvents flxCells As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False}
     Friend WithEvents cmdSaveAs As New Button With {.Dock = DockStyle.Top, .Text = "Save As..."}
-    Friend dlgSave As New SaveFileDialog With {.Filter = "Excel Workbook (*.xlsx)|*.xlsx", .DefaultExt = "xlsx"}
+    ' The documents folder to start in (Mono's dialog otherwise starts in ~/Desktop, which may not exist).
+    Friend dlgSave As New SaveFileDialog With {.Filter = "Excel Workbook (*.xlsx)|*.xlsx", .DefaultExt = "xlsx", .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)}
     Friend tblCells As New DataTable
 
     Public Sub New(ByVal stmData As Stream, ByVal frmCalling As Form)

@@ -1,0 +1,85 @@
+Imports System.Windows.Forms
+Imports Phoenix
+
+''' <summary>
+''' Reports-page jobs on a test practice (TestDatabase): the Spreadsheets window, and File Maker's
+''' Add followed by navigation.
+''' </summary>
+Public Class ReportsJobsTests
+
+    ''' <summary>All controls of a form, nested ones included.</summary>
+    Private Shared Function AllControls(ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>Types sFile into the name box of the next file dialog (Mono's DialogForm) and presses its Save button.</summary>
+    Private Sub AnswerSaveDialog(sFile As String)
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If frm.GetType.Name <> "DialogForm" Then Continue For
+                                     Dim btnSave As Button = AllControls(frm).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
+                                     Dim cboName As ComboBox = AllControls(frm).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                     If btnSave Is Nothing OrElse cboName Is Nothing Then Continue For
+                                     tmr.Dispose()
+                                     cboName.Text = sFile
+                                     btnSave.PerformClick()
+                                     Return
+                                 Next
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Spreadsheets opens an empty workbook as cells; values typed in are saved as xlsx through Save
+    ''' As, and the window given that file shows them again in their cells.
+    ''' </summary>
+    <Fact>
+    Public Sub SpreadsheetsTypesSavesAndReopensWorkbook()
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "sheet-" & Guid.NewGuid.ToString("N") & ".xlsx")
+        Using frm As frmSpreadsheet = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdSheets)
+            Assert.Equal("A", frm.flxCells.Columns(0).HeaderText)
+            Assert.True(frm.flxCells.Rows.Cast(Of DataGridViewRow).All(Function(r) r.Cells.Cast(Of DataGridViewCell).All(Function(c) IsDBNull(c.Value) OrElse c.Value Is Nothing)))
+            frm.flxCells.Rows(0).Cells(0).Value = "Patient"
+            frm.flxCells.Rows(0).Cells(1).Value = "Balance"
+            frm.flxCells.Rows(1).Cells(0).Value = "Smith"
+            frm.flxCells.Rows(1).Cells(1).Value = 12.5
+            AnswerSaveDialog(sFile)
+            frm.cmdSaveAs.PerformClick()
+        End Using
+        Assert.True(IO.File.Exists(sFile))
+        Using stm As IO.Stream = IO.File.OpenRead(sFile), frm As New frmSpreadsheet(stm, Nothing)
+            frm.Show()
+            Assert.Equal("Patient", frm.flxCells.Rows(0).Cells(0).Value)
+            Assert.Equal("Balance", frm.flxCells.Rows(0).Cells(1).Value)
+            Assert.Equal("Smith", frm.flxCells.Rows(1).Cells(0).Value)
+            Assert.Equal(12.5, CDbl(frm.flxCells.Rows(1).Cells(1).Value))
+        End Using
+        IO.File.Delete(sFile)
+    End Sub
+
+    ''' <summary>
+    ''' After Add, the cleared record is unchanged: Save stays off and Next moves on without asking
+    ''' to save first.
+    ''' </summary>
+    <Fact>
+    Public Sub FileMakerAddThenNextAsksNothing()
+        TestDatabase.OpenPractice()
+        Dim tmr As Timer = Nothing
+        Using frm As New frmFileMaker
+            frm.Show()
+            Dim dteUntil As Date = Now.AddSeconds(30)
+            Do While frm.tmrGo.Enabled AndAlso Now < dteUntil
+                Application.DoEvents()
+            Loop
+            frm.cmdAdd.PerformClick()
+            Assert.Equal("", frm.txtReportName.Text)
+            Assert.False(frm.cmdSave.Enabled)
+            Dim lstAsked As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+            frm.cmdNext.PerformClick()
+            tmr.Dispose()
+            Assert.Empty(lstAsked)
+        End Using
+    End Sub
+
+End Class
