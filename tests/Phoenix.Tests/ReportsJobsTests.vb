@@ -22,6 +22,14 @@ Public Class ReportsJobsTests
                                      Dim cboName As ComboBox = AllControls(frm).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                                      If btnSave Is Nothing OrElse cboName Is Nothing Then Continue For
                                      tmr.Dispose()
+                                     ' Save adds the file to Mono's ~/.recently-used list and fails on a list left
+                                     ' broken (two programs writing it at once): such a list is dropped first.
+                                     Dim sRecent As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".recently-used")
+                                     Try
+                                         If IO.File.Exists(sRecent) Then Call New Xml.XmlDocument().Load(sRecent)
+                                     Catch ex As Xml.XmlException
+                                         IO.File.Delete(sRecent)
+                                     End Try
                                      cboName.Text = sFile
                                      btnSave.PerformClick()
                                      Return
