@@ -68,11 +68,14 @@ Public Class ReportsJobsTests
 
     ''' <summary>
     ''' After Add, the cleared record is unchanged: Save stays off and Next moves on without asking
-    ''' to save first.
+    ''' to save first. A report is saved on the form first, so Add clears a shown record.
     ''' </summary>
     <Fact>
     Public Sub FileMakerAddThenNextAsksNothing()
         TestDatabase.OpenPractice()
+        ' With the right to save, a changed record turns Save on.
+        TestDatabase.GrantAllRights()
+        Const sName As String = "ZZ Reports Jobs Add"
         Dim tmr As Timer = Nothing
         Using frm As New frmFileMaker
             frm.Show()
@@ -81,13 +84,24 @@ Public Class ReportsJobsTests
                 Application.DoEvents()
             Loop
             frm.cmdAdd.PerformClick()
+            frm.txtReportName.Text = sName
+            frm.cboReportAppliesTo.EditValue = "Transmit Claims"
+            frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+
+            frm.cmdAdd.PerformClick()
             Assert.Equal("", frm.txtReportName.Text)
             Assert.False(frm.cmdSave.Enabled)
             Dim lstAsked As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
             frm.cmdNext.PerformClick()
-            tmr.Dispose()
+            frm.cmdLast.PerformClick()
             Assert.Empty(lstAsked)
+            Assert.Equal(sName, frm.txtReportName.Text)
+            frm.cmdDelete.PerformClick()
+            tmr.Dispose()
         End Using
+        Assert.Null(TestDatabase.Scalar("SELECT UID FROM REPORT_HEADER WHERE NAME = @P0", sName))
     End Sub
 
 End Class
