@@ -6,7 +6,8 @@ Imports System.IO
 Public Class frmPDFViewer
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lnkFile As New LinkLabel With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
+    ' Sized to its text at the top left: Mono's LinkLabel draws no text when it fills the form centred.
+    Friend WithEvents lnkFile As New LinkLabel With {.AutoSize = True, .Location = New Point(20, 20)}
     Private sFile As String = ""
 
     Public Sub New()

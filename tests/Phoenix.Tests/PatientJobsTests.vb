@@ -1,0 +1,476 @@
+Imports System.Reflection
+Imports Phoenix
+
+''' <summary>
+''' The Patients page's jobs as the program joins them: the first patient of a new practice,
+''' patients with a case (found again by F3, edited), guarantors, supporting documents, Patient
+''' Notes and Check Eligibility (against stubs/Eligibility), each started from its ribbon item.
+''' </summary>
+Public Class PatientJobsTests
+
+    Private Shared Function MainForm() As frmMain2
+        Return Global.Phoenix.My.MyProject.Forms.frmMain2
+    End Function
+
+    Private Shared Sub Pump(Optional iMs As Integer = 100)
+        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While Now < dteUntil
+    End Sub
+
+    Private Shared Sub WaitFor(fDone As Func(Of Boolean))
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do Until fDone() OrElse Now > dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(fDone())
+    End Sub
+
+    ''' <summary>The texts of the message boxes answered during the last Errors call.</summary>
+    Private Shared lstBoxes As New List(Of String)
+
+    ''' <summary>
+    ''' Runs act with errors that reach Mono's message loop collected (they would end the program)
+    ''' and message boxes answered with their first button (their texts in lstBoxes).
+    ''' </summary>
+    Private Shared Function Errors(act As Action) As List(Of String)
+        Dim lstErrors As New List(Of String)
+        Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString)
+        Dim tmr As Timer = Nothing
+        lstBoxes = AnswerMessageBoxes(tmr)
+        AddHandler Application.ThreadException, oCatch
+        Try
+            act()
+            Pump()
+        Finally
+            RemoveHandler Application.ThreadException, oCatch
+            tmr.Dispose()
+        End Try
+        Return lstErrors
+    End Function
+
+    ''' <summary>Opens Patients from the ribbon and lets its one-time load (tmrGo) run.</summary>
+    Private Shared Function OpenPatients() As frmPatient
+        WaitFor(Function() g_tblDxCodes IsNot Nothing)
+        Dim frm As frmPatient = Nothing
+        Assert.Empty(Errors(Sub()
+                                frm = MainWindow.ClickItem(MainForm.cmdPatients)
+                                WaitFor(Function() Not frm.tmrGo.Enabled)
+                            End Sub))
+        Return frm
+    End Function
+
+    ''' <summary>Clicks header button iButton of a layout group through the handlers the form joined to it.</summary>
+    Private Shared Sub ClickHeaderButton(grp As DevExpress.XtraLayout.LayoutGroup, iButton As Integer)
+        Dim oHandler As [Delegate] = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grp), [Delegate])
+        Assert.NotNull(oHandler)
+        oHandler.DynamicInvoke(grp, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(grp.CustomHeaderButtons(iButton)))
+    End Sub
+
+    ''' <summary>Adds an insurance company on the Insurance screen and returns its UID.</summary>
+    Private Shared Function AddInsurance(sQCode As String, sName As String) As Integer
+        Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
+            Pump(300)
+            frm.cmdAdd.PerformClick()
+            frm.txtQCode.Text = sQCode
+            frm.txtInsName.Text = sName
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            frm.Close()
+        End Using
+        Return CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE=@P0", sQCode))
+    End Function
+
+    ''' <summary>Fills a patient's demographics and a case with a primary insurance on the open form.</summary>
+    Private Shared Sub TypePatient(frm As frmPatient, sLast As String, sFirst As String, iInsUID As Integer, sMemberID As String)
+        frm.txtLastName.Text = sLast
+        frm.txtFirstName.Text = sFirst
+        frm.dtpDOB.EditValue = New Date(1970, 5, 6)
+        frm.cboGender.SelectedIndex = 1
+        frm.txtAddress1.Text = "12 Elm St"
+        frm.txtCaseDescription.Text = "Back pain"
+        frm.lupCasePrimaryInsurance.EditValue = iInsUID
+        frm.txtCasePrimaryID.Text = sMemberID
+    End Sub
+
+    ''' <summary>
+    ''' A new practice has no patients: Patients opens on empty fields and the first patient,
+    ''' typed without Add Patient, saves with its first case.
+    ''' </summary>
+    <Fact>
+    Public Sub FirstPatientOfNewPracticeSaves()
+        TestDatabase.GrantAllRights()
+        Dim sShared As String = TestDatabase.OpenPractice()
+        Dim sName As String = "PHXFIRST_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Using frmNew As New frmNewPractice
+            frmNew.Show()
+            frmNew.txtPracticeName.Text = sName.Replace("_", " ")
+            frmNew.cmdOK.PerformClick()
+            Assert.Equal(DialogResult.OK, frmNew.DialogResult)
+        End Using
+        cnLocal.ChangeDatabase(sName)
+        Try
+            Using frm As frmPatient = OpenPatients()
+                frm.txtLastName.Text = "Firstly"
+                frm.txtFirstName.Text = "Fiona"
+                frm.dtpDOB.EditValue = New Date(1980, 3, 4)
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                Assert.False(frm.cmdSave.Enabled)
+                frm.Close()
+            End Using
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT WHERE LNAME='Firstly'")))
+            ' the patient's chart number is its own (the preferences' rule: first letters of the last name), not its case's code
+            Assert.StartsWith("FIRST", CStr(Scalar("SELECT QCODE FROM PATIENT WHERE LNAME='Firstly'")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_CASE WHERE PTID=(SELECT UID FROM PATIENT WHERE LNAME='Firstly')")))
+        Finally
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Two patients, each with a case on an insurance, saved; F3 finds the first again, its case
+    ''' shows the insurance, an edit of its address is saved to the same row.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientsWithCasesFoundByLookupAndEdited()
+        TestDatabase.GrantAllRights()
+        Dim iIns As Integer = AddInsurance("CASEINS", "Case Mutual")
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            For Each a In {({"Casey", "Carla", "CM100"}), ({"Dunn", "Dora", "CM200"})}
+                frm.cmdSave.Enabled = False
+                frm.cmdAdd.PerformClick()
+                TypePatient(frm, a(0), a(1), iIns, a(2))
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                Assert.False(frm.cmdSave.Enabled)
+            Next
+            Dim iCasey As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Casey'"))
+            Assert.Equal(iIns, CInt(Scalar("SELECT PRI_INS FROM PATIENT_CASE WHERE PTID=@P0", iCasey)))
+            Assert.Equal("CM100", Scalar("SELECT PRIINSID FROM PATIENT_CASE WHERE PTID=@P0", iCasey))
+
+            ' F3: the lookup lists the patients; the first one is taken.
+            Dim tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     Dim frmLook As frmLookup2 = Application.OpenForms.OfType(Of frmLookup2).FirstOrDefault()
+                                     ' the lookup reads its rows on its own timer once shown
+                                     If frmLook Is Nothing OrElse Not frmLook.Visible OrElse frmLook.gridViewLookup.RowCount = 0 Then Exit Sub
+                                     tmr.Stop()
+                                     Dim v = frmLook.gridViewLookup
+                                     For i As Integer = 0 To v.RowCount - 1
+                                         If CStr(v.GetRowCellValue(i, "LNAME")) = "Casey" Then v.FocusedRowHandle = i
+                                     Next
+                                     frmLook.cmdOK.PerformClick()
+                                 End Sub
+            tmr.Start()
+            Assert.Empty(Errors(Sub() frm.cmdLookup.PerformClick()))
+            tmr.Dispose()
+            Assert.Equal("Casey", frm.txtLastName.Text)
+            Assert.Equal(iIns, CInt(frm.lupCasePrimaryInsurance.EditValue))
+            Assert.Equal("CM100", frm.txtCasePrimaryID.Text)
+
+            frm.txtAddress1.Text = "99 Oak Ave"
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Assert.Equal("99 Oak Ave", Scalar("SELECT ADDRESS FROM PATIENT WHERE UID=@P0", iCasey))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT WHERE LNAME='Casey'")))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A guarantor added on Guarantors is offered on a patient's case as its responsible party,
+    ''' kept there, and shown again when Guarantors is reopened.
+    ''' </summary>
+    <Fact>
+    Public Sub GuarantorAddedLinkedToPatientAndReopened()
+        TestDatabase.GrantAllRights()
+        Using frmG As frmGuarantor = MainWindow.ClickItem(MainForm.cmdGuarantors)
+            Pump(300)
+            frmG.cmdAdd.PerformClick()
+            frmG.txtLastName.Text = "Payne"
+            frmG.txtFirstName.Text = "Gary"
+            frmG.txtAddress1.Text = "5 Bank St"
+            frmG.txtHomePhone.Text = "5551234567"
+            Assert.Empty(Errors(Sub() frmG.cmdSave.PerformClick()))
+            Assert.False(frmG.cmdSave.Enabled)
+            frmG.Close()
+        End Using
+        Dim iGuar As Integer = CInt(Scalar("SELECT UID FROM GUARANTOR WHERE LNAME='Payne'"))
+
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Ward"
+            frm.txtFirstName.Text = "Willa"
+            frm.dtpDOB.EditValue = New Date(2010, 1, 2)
+            frm.cboCaseResponsibleParty.SelectedIndex = 2
+            frm.lupRPGuarantor.EditValue = iGuar
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Assert.Equal(iGuar, CInt(Scalar("SELECT RESPONSIBLE_GUARANTOR FROM PATIENT_CASE WHERE PTID=(SELECT UID FROM PATIENT WHERE LNAME='Ward')")))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+
+        Using frmG As frmGuarantor = MainWindow.ClickItem(MainForm.cmdGuarantors)
+            Pump(300)
+            Do Until frmG.txtLastName.Text = "Payne" OrElse Not frmG.cmdNext.Enabled
+                frmG.cmdNext.PerformClick()
+            Loop
+            Assert.Equal("Payne", frmG.txtLastName.Text)
+            Assert.Equal("5 Bank St", frmG.txtAddress1.Text)
+            frmG.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Patient Notes: a patient chosen, Add, a title and a body typed, Save; a double click on
+    ''' the note's row shows its title and body again.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientNoteSavedAndShownAgain()
+        TestDatabase.GrantAllRights()
+        Dim frmP As frmPatient = OpenPatients()
+        frmP.cmdSave.Enabled = False
+        frmP.cmdAdd.PerformClick()
+        frmP.txtLastName.Text = "Noted"
+        frmP.txtFirstName.Text = "Nell"
+        frmP.dtpDOB.EditValue = New Date(1990, 7, 8)
+        Assert.Empty(Errors(Sub() frmP.cmdSave.PerformClick()))
+        frmP.Close()
+        Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Noted'"))
+
+        Using frm As frmPatientNotes = MainWindow.ClickItem(MainForm.cmdPatientNotes)
+            Pump(300)
+            frm.sluPatient.EditValue = iPt
+            ClickHeaderButton(frm.lcgPatientNotes, 0)
+            Dim sTitle As String = "Phone call with the patient's employer about the return to work date"
+            frm.txtTitle.Text = sTitle
+            frm.rtfNote.Text = "Employer agrees to light duty from Monday."
+            Assert.True(frm.cmdSaveNote.Enabled)
+            Assert.Empty(Errors(Sub() frm.cmdSaveNote.PerformClick()))
+            Assert.Equal(sTitle, Scalar("SELECT TITLE FROM PATIENT_NOTES WHERE PTID=@P0", iPt))
+
+            frm.txtTitle.Text = ""
+            frm.rtfNote.Text = ""
+            frm.cmdSaveNote.Enabled = False
+            Assert.Equal(1, frm.flxPatientNotes.Rows.Count - If(frm.flxPatientNotes.AllowUserToAddRows, 1, 0))
+            frm.flxPatientNotes.Rows(0).Selected = True
+            Assert.Empty(Errors(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxPatientNotes, {New DataGridViewCellEventArgs(1, 0)})))
+            Assert.Equal(sTitle, frm.txtTitle.Text)
+            Assert.Contains("Employer agrees to light duty from Monday.", frm.rtfNote.Text)
+            frm.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Checks eligibility on the New Patient tab for one subscriber and returns the stored ELIGIBILITY row's UID.</summary>
+    Private Shared Function CheckNewPatient(frm As frmEligibility, iIns As Integer, sLast As String, sFirst As String, sMemberID As String) As Integer
+        frm.txtProviderLast.Text = "Healer"
+        frm.txtProviderFirst.Text = "Hana"
+        frm.txtProviderNPI.Text = "1234567893"
+        frm.txtProviderTaxID.Text = "123456789"
+        frm.lupInsurance.EditValue = iIns
+        frm.txtNewPatientLast.Text = sLast
+        frm.txtNewPatientFirst.Text = sFirst
+        frm.dtpNewPatientDOB.EditValue = New Date(1970, 1, 1)
+        frm.cboNewPatientGender.SelectedIndex = 1
+        frm.txtNewPatientSubscriberID.Text = sMemberID
+        Assert.Empty(Errors(Sub() frm.cmdNewPatientCheckNow.PerformClick()))
+        Assert.Empty(lstBoxes)
+        Return CInt(Scalar("SELECT MAX(UID) FROM ELIGIBILITY WHERE PATIENT_ID=@P0", sMemberID))
+    End Function
+
+    ''' <summary>
+    ''' Check Eligibility against the clearing-house stand-in (stubs/Eligibility), reached by the
+    ''' address of the practice's real-time EDI connection set on EDI Connections and Preferences:
+    ''' a subscriber in its coverage file comes back covered, one who is not comes back without
+    ''' coverage; both answers are shown and kept with the check.
+    ''' </summary>
+    <Fact>
+    Public Sub EligibilityCheckedAgainstClearingHouse()
+        TestDatabase.GrantAllRights()
+        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListen.Start()
+        Dim iPort As Integer = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port
+        oListen.Stop()
+        Dim sCoverage As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sCoverage, "ELG111, COVERED, CARL, GOLD PPO, 25, 20260101" & vbLf)
+        Dim oServer As Process = Process.Start(New ProcessStartInfo("python3", """" & IO.Path.Combine(TestDatabase.RepositoryFolder(), "stubs", "Eligibility", "eligibility_server.py") & """ --coverage " & sCoverage & " --port " & iPort) With {.UseShellExecute = False})
+        Try
+            WaitFor(Function() TestDatabase.ServerAnswers(iPort))
+            Dim iIns As Integer = AddInsurance("ELIGINS", "Eligible Health")
+
+            Using frmEDI As frmEDIConnection = MainWindow.ClickItem(MainForm.cmdEDIConnections)
+                Pump(300)
+                frmEDI.cmdAdd.PerformClick()
+                Assert.Empty(Errors(Sub() frmEDI.lupFileType.EditValue = "270"))
+                frmEDI.txtQCode.Text = "RTSTANDIN"
+                frmEDI.txtConnectionName.Text = "Real-time stand-in"
+                frmEDI.cboCommMethod.SelectedIndex = 4
+                frmEDI.txtCommunicationsAddress.Text = "http://127.0.0.1:" & iPort & "/"
+                Assert.Empty(Errors(Sub() frmEDI.cmdSave.PerformClick()))
+                frmEDI.Close()
+            End Using
+            Dim iEDI As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='RTSTANDIN'"))
+            Assert.Equal("http://127.0.0.1:" & iPort & "/", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='270'", iEDI))
+
+            Using frmPref As frmPreferences = MainWindow.ClickItem(MainForm.cmdPreferences)
+                Pump(300)
+                frmPref.lupRTEligConnection.EditValue = iEDI
+                Assert.Empty(Errors(Sub() frmPref.cmdSave.PerformClick()))
+                frmPref.Close()
+            End Using
+
+            Using frm As frmEligibility = MainWindow.ClickItem(MainForm.cmdCheckEligibility)
+                Pump(300)
+                Dim iCovered As Integer = CheckNewPatient(frm, iIns, "Covered", "Carl", "ELG111")
+                Assert.Contains("EB*1*IND*30**GOLD PPO", frm.txt271.Text)
+                Assert.Contains("Active coverage", Scalar("SELECT RESPONSE_HTML FROM ELIGIBILITY WHERE UID=@P0", iCovered).ToString)
+                Assert.Contains("EB*1*IND*30**GOLD PPO", Scalar("SELECT FILE_271 FROM ELIGIBILITY WHERE UID=@P0", iCovered).ToString)
+                Assert.Equal("1", Scalar("SELECT BENEFIT_CODE FROM ELIGIBILITY_DETAILS WHERE HEADER_UID=@P0 AND SERVICE_TYPE_CODE='30'", iCovered).ToString)
+
+                Dim iNone As Integer = CheckNewPatient(frm, iIns, "Nobody", "Nora", "ELG999")
+                Assert.Contains("EB*6*IND*30", frm.txt271.Text)
+                Assert.Contains("No active coverage", Scalar("SELECT RESPONSE_HTML FROM ELIGIBILITY WHERE UID=@P0", iNone).ToString)
+                Assert.Equal("6", Scalar("SELECT BENEFIT_CODE FROM ELIGIBILITY_DETAILS WHERE HEADER_UID=@P0 AND SERVICE_TYPE_CODE='30'", iNone).ToString)
+                frm.Close()
+            End Using
+        Finally
+            ' the practice's real-time connection is taken off again on Preferences (the stand-in stops here)
+            Using frmPref As frmPreferences = MainWindow.ClickItem(MainForm.cmdPreferences)
+                Pump(300)
+                frmPref.lupRTEligConnection.EditValue = Nothing
+                Errors(Sub() frmPref.cmdSave.PerformClick())
+                frmPref.Close()
+            End Using
+            oServer.Kill()
+            oServer.Dispose()
+            IO.File.Delete(sCoverage)
+        End Try
+    End Sub
+
+    Private Shared Function AllControls(ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Answers the dialogs an attach opens as the user does: the file dialog gets sFile typed as
+    ''' its file name and Open, the description box (InputBox) its OK; the texts of message boxes
+    ''' are collected (and answered with their first button).
+    ''' </summary>
+    Private Shared Function AnswerAttachDialogs(ByRef tmr As Timer, sFile As String) As List(Of String)
+        Dim lstSeen As New List(Of String)
+        ' Mono's file dialog rewrites its history ~/.recently-used on Open without truncating it, so
+        ' a shorter list leaves the file unreadable and the next Open throws: it starts empty here.
+        IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".recently-used"))
+        tmr = New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 ' a message box first: the file dialog itself may show one (Mono's, for a missing Desktop folder)
+                                 Dim lstOpen As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
+                                 Dim frmBox As Form = lstOpen.FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
+                                 If frmBox IsNot Nothing Then
+                                     Dim sText As String = CStr(frmBox.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox))
+                                     If Not sText.Contains("does not exist") Then lstSeen.Add(sText)
+                                     frmBox.Controls.OfType(Of Button).First().PerformClick()
+                                     Exit Sub
+                                 End If
+                                 For Each frm As Form In lstOpen
+                                     If Not frm.Modal Then Continue For
+                                     Dim lstAll As List(Of Control) = AllControls(frm).ToList()
+                                     Dim cboName As ComboBox = lstAll.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                     If cboName IsNot Nothing Then
+                                         lstSeen.Add("file dialog")
+                                         cboName.Text = sFile
+                                         lstAll.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                     ElseIf lstAll.OfType(Of TextBox).Any() Then
+                                         lstSeen.Add("input: " & frm.Text)
+                                         lstAll.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return lstSeen
+    End Function
+
+    ''' <summary>
+    ''' Supporting documents: the Documents group's Add attaches a JPG, a text file and a PDF to a
+    ''' saved patient (the folder they came from becomes the user's import path), and its Edit
+    ''' button opens each in its viewer.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentsAttachedAndOpenedInTheirViewers()
+        TestDatabase.GrantAllRights()
+        ' The administrator signs in (the login reads the user's import path); its OK handler is
+        ' called on the unshown form, whose Load would move the connection to PHX_SHARED.
+        Using frmL As New frmLogin
+            frmL.txtUserName.Text = "ADMIN"
+            frmL.txtPassword.Text = "phoenix"
+            Assert.Empty(Errors(Sub() GetType(frmLogin).GetMethod("cmdOK_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmL, {frmL.cmdOK, EventArgs.Empty})))
+            Assert.NotNull(gloCurrentUserImportPath)
+        End Using
+        ' as the main window does after a login (the signed-in user's code names the user whose import path is stored)
+        GetType(frmMain2).GetMethod("RefreshLoginState", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MainForm, Nothing)
+        Dim sFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "phxdocs" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        IO.Directory.CreateDirectory(sFolder)
+        Using bmp As New Drawing.Bitmap(40, 30)
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                g.Clear(Drawing.Color.SteelBlue)
+            End Using
+            bmp.Save(IO.Path.Combine(sFolder, "xray.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        IO.File.WriteAllText(IO.Path.Combine(sFolder, "referral.txt"), "Referral for physical therapy.")
+        IO.File.WriteAllText(IO.Path.Combine(sFolder, "report.pdf"), "%PDF-1.4" & vbLf & "1 0 obj << /Type /Catalog >> endobj" & vbLf & "%%EOF" & vbLf)
+
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Papers"
+            frm.txtFirstName.Text = "Pia"
+            frm.dtpDOB.EditValue = New Date(1985, 2, 3)
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Papers'"))
+
+            For Each sName As String In {"xray.jpg", "referral.txt", "report.pdf"}
+                Dim tmr As Timer = Nothing
+                Dim lstSeen As List(Of String) = AnswerAttachDialogs(tmr, IO.Path.Combine(sFolder, sName))
+                Try
+                    Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgDocs, 0)))
+                Finally
+                    tmr.Dispose()
+                End Try
+                Assert.Equal(2, lstSeen.Count)
+            Next
+            Assert.Equal(sFolder, Scalar("SELECT DEFAULT_IMPORT_PATH FROM PHX_SHARED.dbo.USERS WHERE QCODE='ADMIN'"))
+            Assert.Equal("Image Document PDF", String.Join(" ", frm.flxSupportingDocs.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(frm.colDocumentType.Index).Value))))
+            Assert.Equal(3, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_DOCUMENTS WHERE PATIENT_UID=@P0", iPt)))
+
+            Dim lstBefore As List(Of Form) = MainForm.MdiChildren.ToList()
+            For i As Integer = 0 To 2
+                frm.flxSupportingDocs.CurrentCell = frm.flxSupportingDocs.Rows(i).Cells(frm.colDocumentName.Index)
+                Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgDocs, 2)))
+            Next
+            Dim lstViewers As List(Of Form) = MainForm.MdiChildren.Where(Function(f) Not lstBefore.Contains(f)).ToList()
+            Dim frmImage As frmImageViewer = lstViewers.OfType(Of frmImageViewer).Single()
+            Assert.Equal(40, frmImage.picImage.Image.Width)
+            Dim frmDoc As frmDocumentViewer = lstViewers.OfType(Of frmDocumentViewer).Single()
+            Assert.Contains("Referral for physical therapy.", frmDoc.rtfDocument.Text)
+            Dim frmPdf As frmPDFViewer = lstViewers.OfType(Of frmPDFViewer).Single()
+            Assert.EndsWith("report.pdf", frmPdf.lnkFile.Text)
+            Assert.Equal("PDF for Papers, Pia", frmPdf.Text)
+            For Each f As Form In lstViewers
+                f.Close()
+            Next
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+            IO.Directory.Delete(sFolder, True)
+        End Try
+    End Sub
+
+End Class
