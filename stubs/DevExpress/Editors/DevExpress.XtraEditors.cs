@@ -287,6 +287,8 @@ namespace DevExpress.XtraEditors
         void CommitText()
         {
             if (mask == null) return;
+            // an empty box left over no value was not edited: the real editor raises no EditValueChanged
+            if (box.Text.Length == 0 && (EditValue == null || EditValue is DBNull)) return;
             bool ok;
             object v = mask.Parse(box.Text, out ok);
             if (ok) SetEditValue(v, true, false);
