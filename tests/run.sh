@@ -3,7 +3,8 @@
 # Last line: "N passed, N failed" (the runners' counts); exits non-zero on a build error, a failed test or
 # a runner that ends without its summary (a crash or a hang stopped by the timeout).
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all LANG=${LANG:-en_US.UTF-8}
+# MONO_WINFORMS_XIM_STYLE=disabled: Mono's X input method can corrupt its heap when many windows come and go (a native crash in XCreateIC).
+export MONO_IOMAP=all MONO_WINFORMS_XIM_STYLE=disabled LANG=${LANG:-en_US.UTF-8}
 dotnet build Phoenix.sln -c Debug -v q -nologo || { echo "0 passed, 1 failed"; exit 1; }
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 # The forms need a display: each runner gets its own Xvfb.
