@@ -27,21 +27,6 @@ Public Class AdminJobsTests
         Loop
     End Sub
 
-    ''' <summary>README's SFTP try server (127.0.0.1:2222, user phxtry), started when nothing answers there.</summary>
-    Private Sub SftpServer()
-        If TestDatabase.ServerAnswers(2222) Then Return
-        For Each sCommand As String In {"id phxtry >/dev/null 2>&1 || (useradd -m phxtry && echo 'phxtry:phxtry-pw' | chpasswd)",
-                                        "mkdir -p /run/sshd && printf 'ListenAddress 127.0.0.1\nPort 2222\nPasswordAuthentication yes\nSubsystem sftp internal-sftp\nPidFile /tmp/sshd_try.pid\n' > /tmp/sshd_try.conf && /usr/sbin/sshd -f /tmp/sshd_try.conf"}
-            Using p As Process = Process.Start("bash", "-c """ & sCommand & """")
-                p.WaitForExit()
-            End Using
-        Next
-        Dim dteUntil As Date = Now.AddSeconds(10)
-        Do Until TestDatabase.ServerAnswers(2222) OrElse Now > dteUntil
-            Threading.Thread.Sleep(100)
-        Loop
-    End Sub
-
     ''' <summary>
     ''' EDI Connections: a new connection's details are saved under the UID its insert was given
     ''' (and audited under it); a second new connection with the same Quick-Code is refused with

@@ -372,24 +372,6 @@ Public Class BillingJobsTests
         Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
     End Sub
 
-    ''' <summary>
-    ''' The README's SFTP try server on 127.0.0.1:2222 (openssh's sshd, login phxtry), started with
-    ''' the README's settings when nothing answers there.
-    ''' </summary>
-    Private Sub SftpServer()
-        If TestDatabase.ServerAnswers(2222) Then Return
-        For Each sCommand As String In {"id phxtry >/dev/null 2>&1 || (useradd -m phxtry && echo 'phxtry:phxtry-pw' | chpasswd)",
-                                        "mkdir -p /run/sshd && printf 'ListenAddress 127.0.0.1\nPort 2222\nPasswordAuthentication yes\nSubsystem sftp internal-sftp\nPidFile /tmp/sshd_try.pid\n' > /tmp/sshd_try.conf && /usr/sbin/sshd -f /tmp/sshd_try.conf"}
-            Using p As Process = Process.Start("bash", "-c """ & sCommand & """")
-                p.WaitForExit()
-            End Using
-        Next
-        Dim dteUntil As Date = Now.AddSeconds(10)
-        Do Until TestDatabase.ServerAnswers(2222) OrElse Now > dteUntil
-            Threading.Thread.Sleep(100)
-        Loop
-    End Sub
-
     ''' <summary>Clicks the task in the list; of its results, the bill alone is left selected.</summary>
     Private Sub ShowTask(frm As frmTaskCenter, sTask As String, iBill As Integer)
         frm.viewTasks.FocusedRowHandle = Enumerable.Range(0, frm.viewTasks.RowCount).Single(Function(i) CStr(frm.viewTasks.GetRowCellValue(i, "DESCRIPTION")) = sTask)

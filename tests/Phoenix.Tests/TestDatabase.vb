@@ -123,6 +123,24 @@ Public Module TestDatabase
         sPracticeDbName = ""
     End Sub
 
+    ''' <summary>
+    ''' The README's SFTP try server on 127.0.0.1:2222 (openssh's sshd, login phxtry), started with
+    ''' the README's settings when nothing answers there.
+    ''' </summary>
+    Public Sub SftpServer()
+        If TestDatabase.ServerAnswers(2222) Then Return
+        For Each sCommand As String In {"id phxtry >/dev/null 2>&1 || (useradd -m phxtry && echo 'phxtry:phxtry-pw' | chpasswd)",
+                                        "mkdir -p /run/sshd && printf 'ListenAddress 127.0.0.1\nPort 2222\nPasswordAuthentication yes\nSubsystem sftp internal-sftp\nPidFile /tmp/sshd_try.pid\n' > /tmp/sshd_try.conf && /usr/sbin/sshd -f /tmp/sshd_try.conf"}
+            Using p As Process = Process.Start("bash", "-c """ & sCommand & """")
+                p.WaitForExit()
+            End Using
+        Next
+        Dim dteUntil As Date = Now.AddSeconds(10)
+        Do Until TestDatabase.ServerAnswers(2222) OrElse Now > dteUntil
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
+
     Public Function ServerAnswers(iPort As Integer) As Boolean
         Try
             Using oClient As New Net.Sockets.TcpClient("127.0.0.1", iPort)
