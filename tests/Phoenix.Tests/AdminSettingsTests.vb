@@ -94,21 +94,24 @@ Public Class AdminSettingsTests
         End Try
     End Sub
 
-    ''' <summary>User Preferences: the current user's saved setting is listed, and Reset removes it.</summary>
+    ''' <summary>
+    ''' User Preferences: the current user's saved setting (the menu style chosen on the main
+    ''' window, which saves the UI settings) is listed, and Reset removes it.
+    ''' </summary>
     <Fact>
     Public Sub UserPreferencesResetRemovesSetting()
         ShowMain()
-        Scalar("INSERT INTO USER_SETTINGS (USER_CODE, AREA, SELECTION, INT_VALUE) VALUES (@P0, 'frmPatient', 'LAYOUT', 3)", "ADMIN")
+        Main.mnuUIDefault.Checked = Not Main.mnuUIDefault.Checked
         Dim frm As frmUserPreferences = MainWindow.ClickItem(Main.cmdUserPreferences)
         Try
-            Dim row As DataGridViewRow = frm.flxSettings.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("AREA").Value) = "frmPatient")
+            Dim row As DataGridViewRow = frm.flxSettings.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("AREA").Value) = "UI" AndAlso CStr(r.Cells("SELECTION").Value) = "MENU")
             frm.flxSettings.CurrentCell = row.Cells(0)
             frm.cmdReset.PerformClick()
-            Assert.DoesNotContain(frm.flxSettings.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("AREA").Value) = "frmPatient")
+            Assert.DoesNotContain(frm.flxSettings.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("AREA").Value) = "UI" AndAlso CStr(r.Cells("SELECTION").Value) = "MENU")
         Finally
             frm.Close()
         End Try
-        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM USER_SETTINGS WHERE USER_CODE=@P0 AND AREA='frmPatient'", "ADMIN")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM USER_SETTINGS WHERE USER_CODE=@P0 AND AREA='UI' AND SELECTION='MENU'", "ADMIN")))
     End Sub
 
     ''' <summary>
@@ -151,17 +154,29 @@ Public Class AdminSettingsTests
     End Sub
 
     ''' <summary>
-    ''' Custom Fields: the fields of the Patient form are listed, and closing right after opening
-    ''' asks nothing (the form has no unsaved-changes prompt).
+    ''' Custom Fields: a field of the Patient form added there (its Add header button, details, OK)
+    ''' is listed on reopening, and closing right after opening asks nothing (the form has no
+    ''' unsaved-changes prompt).
     ''' </summary>
     <Fact>
     Public Sub CustomFieldsListAndCloseQuietly()
         ShowMain()
-        Scalar("INSERT INTO CUSTOM_FIELDS (FORM, CAPTION, CONTROL_TYPE, CONTROL_NAME, TABLENAME, FIELD, DATATYPE, MAXLENGTH) VALUES ('Patient', 'Referral Source', 'txt', 'txtReferralSource', 'Patient', 'ReferralSource', 'nvarchar(50)', 50)")
         Dim tmrAnswer As Timer = Nothing
         Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
         Try
             Dim frm As frmCustomFields = MainWindow.ClickItem(Main.cmdCustomFields)
+            Dim oHandler As [Delegate] = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm.lcgFlxFields), [Delegate])
+            oHandler.DynamicInvoke(frm.lcgFlxFields, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgFlxFields.CustomHeaderButtons(0)))
+            frm.txtCaption.Text = "Referral Source"
+            frm.txtFieldName.Text = "ReferralSource"
+            frm.txtFieldLength.Text = "50"
+            Pump(200)
+            frm.cmdDetailsOK.PerformClick()
+            frm.Close()
+            Pump(300)
+            Assert.Empty(lstMsgs)
+
+            frm = MainWindow.ClickItem(Main.cmdCustomFields)
             Dim row As DataGridViewRow = frm.flxFields.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(frm.colCaption.Index).Value) = "Referral Source")
             Assert.Equal("Textbox", row.Cells(frm.colControlType.Index).Value)
             frm.Close()

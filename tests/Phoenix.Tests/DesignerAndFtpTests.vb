@@ -95,13 +95,29 @@ Public Class DesignerAndFtpTests
     ''' </summary>
     <Fact>
     Public Sub FtpFlyoutConnectsToChosenEdiConnection()
-        TestDatabase.OpenPractice()
+        TestDatabase.GrantAllRights()
         Dim iPort As Integer = StartRefusingFtpServer()
-        Scalar("IF NOT EXISTS (SELECT 1 FROM PHX_SHARED.dbo.FILE_TYPES WHERE QCODE = 'PHXFT') INSERT INTO PHX_SHARED.dbo.FILE_TYPES (QCODE, DESCRIPTION) VALUES ('PHXFT', 'Test Claims')")
         Dim sName As String = "FTP " & Guid.NewGuid.ToString("N").Substring(0, 6)
-        ' a connection as EDI Connections saves it: with its Quick-Code (that screen refuses one without)
-        Dim iEDI As Integer = CInt(Scalar("INSERT INTO EDI_HEADER (QCODE, CX_NAME) VALUES (@P0, @P1); SELECT SCOPE_IDENTITY()", sName.Replace(" ", ""), sName))
-        Scalar("INSERT INTO EDI_DETAIL (EDI_UID, FILE_TYPE, COMM_METHOD, ADDRESS, PORT, USER_NAME, PASSWORD) VALUES (@P0, 'PHXFT', 2, '127.0.0.1', @P1, 'phx', 'wrong')", iEDI, iPort)
+        ' the connection saved on EDI Connections, for the seeded file type 837P
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrAnswer)
+        Using frmEDI As frmEDIConnection = MainWindow.ClickItem(Main.cmdEDIConnections)
+            Pump()
+            frmEDI.cmdAdd.PerformClick()
+            frmEDI.lupFileType.EditValue = "837P"
+            frmEDI.txtQCode.Text = sName.Replace(" ", "")
+            frmEDI.txtConnectionName.Text = sName
+            frmEDI.cboCommMethod.SelectedIndex = 2
+            frmEDI.txtCommunicationsAddress.Text = "127.0.0.1"
+            frmEDI.txtCommunicationsPort.Text = CStr(iPort)
+            frmEDI.txtUserName.Text = "phx"
+            frmEDI.txtPassword.Text = "wrong"
+            frmEDI.cmdSave.PerformClick()
+            Pump()
+            frmEDI.Close()
+        End Using
+        tmrAnswer.Dispose()
+        Assert.Empty(lstMsgs)
         Main.Show()
         Main.tmrGo.Enabled = False
         Main.SetPracticeState(True)
@@ -112,7 +128,7 @@ Public Class DesignerAndFtpTests
         Try
             Assert.True(Main.flyPanelInterop.Visible)
             Assert.False(Main.splitFTPSettings.Collapsed)
-            Main.cboServer.SelectedIndex = Main.cboServer.Items.IndexOf(sName & " - Test Claims")
+            Main.cboServer.SelectedIndex = Main.cboServer.Items.IndexOf(sName & " - Professional Claims (837P)")
             Assert.Equal("127.0.0.1", Main.txtFTPAddress.Text)
             Assert.Equal("FTP", Main.cboFTPType.Text)
             Assert.True(Main.cmdConnect.Enabled)

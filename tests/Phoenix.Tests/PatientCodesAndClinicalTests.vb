@@ -9,10 +9,13 @@ Imports Phoenix
 Public Class PatientCodesAndClinicalTests
     Implements IDisposable
 
-    ' The rights a test sets are put back after it, so other tests see the ones they started with.
+    ' The rights a test sets are put back after it (every right saved again in the Security
+    ' Center), so other tests see the ones they started with.
     Private ReadOnly dicRightsBefore As Dictionary(Of String, Integer) = dicUserSecurity
+    Private blnRightsSet As Boolean = False
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        If blnRightsSet Then TestDatabase.GrantAllRights()
         dicUserSecurity = dicRightsBefore
     End Sub
 
@@ -54,18 +57,22 @@ Public Class PatientCodesAndClinicalTests
     End Function
 
     ''' <summary>
-    ''' Rights as an administrator sets them on screen: the named forms' nodes of the security tree
-    ''' checked with the named leaves, signed by CreateSecurityToken and read back as at login.
+    ''' Rights as an administrator sets them on screen: Security Center > Master User List > Edit >
+    ''' Practice Settings, only the named forms' nodes of the security tree checked with the named
+    ''' leaves, Save; the saved token is then read back as at login.
     ''' </summary>
     Private Sub SetRights(ParamArray sFormAndLeaves() As String)
-        TestDatabase.OpenPractice()
-        Dim sSignature As String = ""
-        Using fsc As New frmSecurityCenter("", Nothing)
+        blnRightsSet = True
+        Dim tmr As Timer = Nothing
+        TestDatabase.AnswerMessageBoxes(tmr)
+        Dim fsc As frmSecurityCenter = TestDatabase.OpenPracticeSettings("ADMIN")
+        Try
             Dim lstAll As New List(Of TreeNode)
             Dim stk As New Stack(Of TreeNode)(fsc.tvwSecurityProfile.Nodes.Cast(Of TreeNode))
             Do While stk.Count > 0
                 Dim nod As TreeNode = stk.Pop()
                 lstAll.Add(nod)
+                nod.Checked = False
                 For Each nodChild As TreeNode In nod.Nodes
                     stk.Push(nodChild)
                 Next
@@ -73,16 +80,23 @@ Public Class PatientCodesAndClinicalTests
             For Each sEntry As String In sFormAndLeaves
                 Dim sParts() As String = sEntry.Split(":"c)
                 Dim nodForm As TreeNode = lstAll.First(Function(n) Object.Equals(n.Tag, sParts(0)))
+                If nodForm.Parent IsNot Nothing Then nodForm.Parent.Checked = True
                 nodForm.Checked = True
                 For Each nodLeaf As TreeNode In nodForm.Nodes
                     nodLeaf.Checked = sParts.Skip(1).Contains(nodLeaf.Text)
                 Next
             Next
-            Dim sToken As String = modSecurityToken.CreateSecurityToken(fsc.tvwSecurityProfile, "ADMIN", sSignature)
-            Dim sPlain As String = AES_Decrypt(sToken, gloAESPassword)
-            Assert.True(modSecurityToken.VerifySignature("ADMIN" & ChrW(30) & sPlain, sSignature))
-            dicUserSecurity = modSecurityToken.DeserializeToken(sPlain)
-        End Using
+            fsc.cmdSavePracticeSettings.PerformClick()
+            Assert.False(fsc.cmdSavePracticeSettings.Enabled, "Practice Settings not saved")
+        Finally
+            fsc.Close()
+            tmr.Dispose()
+        End Try
+        Dim sToken As String = CStr(TestDatabase.Scalar("SELECT SECURITY_TOKEN FROM USER_SECURITY WHERE USER_QCODE=@P0", "ADMIN"))
+        Dim sSignature As String = CStr(TestDatabase.Scalar("SELECT TOKEN_SIGNATURE FROM USER_SECURITY WHERE USER_QCODE=@P0", "ADMIN"))
+        Dim sPlain As String = AES_Decrypt(sToken, gloAESPassword)
+        Assert.True(modSecurityToken.VerifySignature("ADMIN" & ChrW(30) & sPlain, sSignature))
+        dicUserSecurity = modSecurityToken.DeserializeToken(sPlain)
     End Sub
 
     ''' <summary>
@@ -196,12 +210,22 @@ Public Class PatientCodesAndClinicalTests
     ''' </summary>
     <Fact>
     Public Sub PatientCategoriesLoadsBothCategoryLists()
-        TestDatabase.OpenPractice()
-        ' A new practice has the CATEGORY1 and CATEGORY2 lists (PHX_TEMPLATE's seed rows).
-        Using cmd As New SqlCommand("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES ((SELECT UID FROM PICKLIST_HEADERS WHERE QCODE='CATEGORY1'), 'VIP', 'Very important')", cnLocal)
-            cmd.ExecuteNonQuery()
-        End Using
+        TestDatabase.GrantAllRights()
+        ' A new practice has the CATEGORY1 and CATEGORY2 lists (PHX_TEMPLATE's seed rows); an item
+        ' typed in the first list's grid and saved.
         Dim frm As frmPicklists = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientCategories)
+        Dim flx As DataGridView = frm.flxPicklistItems
+        Dim iRow As Integer = flx.NewRowIndex
+        For Each a In {({frm.colQCode.Index, "VIP"}), ({frm.colDescription.Index, "Very important"})}
+            flx.CurrentCell = flx.Rows(iRow).Cells(CInt(a(0)))
+            flx.BeginEdit(True)
+            flx.EditingControl.Text = CStr(a(1))
+            flx.EndEdit()
+        Next
+        frm.cmdSave.PerformClick()
+        Assert.False(frm.cmdSave.Enabled)
+        frm.Close()
+        frm = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientCategories)
         Try
             Dim tbl As DataTable = frm.lupQCODE.Properties.DataSource
             Assert.Equal({"CATEGORY1", "CATEGORY2"}, tbl.Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString).OrderBy(Function(s) s).ToArray())
@@ -220,10 +244,8 @@ Public Class PatientCodesAndClinicalTests
     ''' </summary>
     <Fact>
     Public Sub EligibilityBuilds270AndStopsWithoutConnection()
-        TestDatabase.OpenPractice()
-        Using cmd As New SqlCommand("IF NOT EXISTS (SELECT 1 FROM PRACTICE) INSERT INTO PRACTICE (NAME, NPI, TAXID) VALUES ('Test Clinic', '1234567893', '123456789')", cnLocal)
-            cmd.ExecuteNonQuery()
-        End Using
+        TestDatabase.GrantAllRights()
+        SetupThroughScreens2.EnterPracticeDetails("Test Clinic", "1234567893", "123456789")
         Dim frm As frmEligibility = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdCheckEligibility)
         Try
             ' Providers saved by other tests may be listed too: the practice is found among them.
@@ -253,6 +275,8 @@ Public Class PatientCodesAndClinicalTests
     <Fact>
     Public Sub ClinicalPicklistsShowTheirRows()
         TestDatabase.OpenPractice()
+        ' Written by SQL: no screen can save these rows. Their editors (on the hidden Clinical page)
+        ' read Save from the security tree, which has no node for them, so no user may save there.
         Using cmd As New SqlCommand("DELETE FROM PK_UNITS; DELETE FROM PK_OTHER; " &
                                     "INSERT INTO PK_UNITS (SORT, ITEM) VALUES (2, 'Minutes'); INSERT INTO PK_UNITS (SORT, ITEM) VALUES (1, 'Units'); " &
                                     "INSERT INTO PK_OTHER (SORT, ITEM) VALUES (0, 'Other A'); " &

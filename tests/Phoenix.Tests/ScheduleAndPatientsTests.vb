@@ -48,12 +48,20 @@ Public Class ScheduleAndPatientsTests
     ''' </summary>
     <Fact>
     Public Sub ScheduleShowsStoredAppointmentAndSavesOneMadeOnScreen()
-        TestDatabase.OpenPractice()
-        Dim iPtUID As Integer = CInt(Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME) VALUES ('SCHED1', 'Planner', 'Pat'); SELECT SCOPE_IDENTITY()"))
-        Scalar("INSERT INTO APPOINTMENTS (PTID, APPT_FOR, APPT_START, APPT_END) VALUES (@P0, 'Stored Visit', @P1, @P2)", iPtUID, Today.AddHours(10), Today.AddHours(10.5))
-
+        TestDatabase.GrantAllRights()
+        Dim iPtUID As Integer = SetupThroughScreens2.AddPatient("Planner", "Pat")
+        ' the appointment stored before: made at 10:00 on the schedule, which is then closed
         Dim frm As frmSchedule = OpenSchedule()
-        Assert.Contains("Stored Visit", frm.scheduleMain.ActiveView.GetAppointments().Select(Function(a) a.Subject))
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(10))
+        MouseOnSlot(frm, "OnMouseDoubleClick", Today.AddHours(10))
+        Dim frmStored As frmApptDetails = Application.OpenForms.OfType(Of frmApptDetails).Single()
+        frmStored.cboPatient.SelectedValue = iPtUID
+        frmStored.cmdSave.PerformClick()
+        frm.Close()
+        Dim sStored As String = CStr(Scalar("SELECT APPT_FOR FROM APPOINTMENTS WHERE PTID=@P0 AND APPT_START=@P1", iPtUID, Today.AddHours(10)))
+
+        frm = OpenSchedule()
+        Assert.Contains(sStored, frm.scheduleMain.ActiveView.GetAppointments().Select(Function(a) a.Subject))
 
         MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9))
         MouseOnSlot(frm, "OnMouseDoubleClick", Today.AddHours(9))

@@ -31,9 +31,9 @@ Public Class ScheduleJobsTests
         End Using
     End Function
 
-    ''' <summary>A patient of its own (rows of PATIENT are written by SQL as in the schedule's other tests).</summary>
+    ''' <summary>A patient of its own, added on Patients.</summary>
     Private Shared Function NewPatient(sLastName As String) As Integer
-        Return CInt(Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME) VALUES (@P0, @P1, 'Pat'); SELECT SCOPE_IDENTITY()", sLastName.ToUpper, sLastName))
+        Return SetupThroughScreens2.AddPatient(sLastName, "Pat")
     End Function
 
     Private Shared Function OpenSchedule() As frmSchedule
@@ -127,8 +127,9 @@ Public Class ScheduleJobsTests
     Public Sub AppointmentFormShowsStartAndEnd()
         TestDatabase.GrantAllRights()
         AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room S")
+        Dim iPtUID As Integer = NewPatient("Timeslot")
         Dim frm As frmSchedule = OpenSchedule()
-        Using frmAppt As frmApptDetails = MakeAppointment(frm, NewPatient("Jobstime"), Today.AddHours(11), ResourceUID("Jobs Room S"))
+        Using frmAppt As frmApptDetails = MakeAppointment(frm, iPtUID, Today.AddHours(11), ResourceUID("Jobs Room S"))
             Assert.Equal(Today.AddHours(11).ToString("MM/dd/yyyy hh:mm tt"), frmAppt.dtpStart.Text)
             Assert.Equal(Today.AddHours(11.25).ToString("MM/dd/yyyy hh:mm tt"), frmAppt.dtpEnd.Text)
         End Using
@@ -228,8 +229,9 @@ Public Class ScheduleJobsTests
     Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
         TestDatabase.GrantAllRights()
         AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room F")
+        Dim iPtUID As Integer = NewPatient("Jobsfront")
         Dim frm As frmSchedule = OpenSchedule()
-        Using frmAppt As frmApptDetails = MakeAppointment(frm, NewPatient("Jobsfront"), Today.AddHours(12), ResourceUID("Jobs Room F"))
+        Using frmAppt As frmApptDetails = MakeAppointment(frm, iPtUID, Today.AddHours(12), ResourceUID("Jobs Room F"))
             Assert.Same(Global.Phoenix.My.MyProject.Forms.frmMain2, frmAppt.Owner)
         End Using
         frm.Close()
