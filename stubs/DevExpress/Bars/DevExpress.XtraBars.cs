@@ -474,6 +474,9 @@ namespace DevExpress.XtraBars
             if (drop == null)
             {
                 Parent?.Controls.Remove(this);
+                // Mono's ToolStripControlHost keeps the hosted control's own Location: the panel's place on
+                // its form would put its buttons outside the drop-down, which then shows empty.
+                Location = Point.Empty;
                 drop = new ToolStripDropDown { Padding = Padding.Empty };
                 drop.Items.Add(new ToolStripControlHost(this) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = Size });
             }
