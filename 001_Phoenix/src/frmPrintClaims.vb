@@ -206,7 +206,8 @@ Public Class frmPrintClaims
         rptCurrent.Tag = iReportUID
 
         If sLayout <> "" Then
-            Dim sReportPath As String = "C:\ProgramData\SELRABEX\Phoenix\ViewRpt.xml"
+            ' the program's data folder (C:\ProgramData\SELRABEX\Phoenix on Windows, made by frmMain2_Load): Mono reads a "C:\" path as a folder below the working one
+            Dim sReportPath As String = gloLocalDataFolder & "ViewRpt.xml"
             If File.Exists(sReportPath) Then
                 File.Delete(sReportPath)
             End If

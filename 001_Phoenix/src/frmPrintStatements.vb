@@ -143,7 +143,8 @@ Public Class frmPrintStatements
         ' layout is stored, the previous layout stays.
         If Not sLayout = "" Then
             'write a manual XML file to make sure we are loading bound fields to the report
-            Dim sFilePath As String = "C:\ProgramData\SELRABEX\Phoenix\ViewStatement.xml"
+            ' the program's data folder (C:\ProgramData\SELRABEX\Phoenix on Windows, made by frmMain2_Load): Mono reads a "C:\" path as a folder below the working one
+            Dim sFilePath As String = gloLocalDataFolder & "ViewStatement.xml"
             If IO.File.Exists(sFilePath) Then
                 IO.File.Delete(sFilePath)
             End If

@@ -19,44 +19,44 @@ Public Class BillingJobsTests
     End Sub
 
     ''' <summary>
-    ''' The codes a bill is made from (their own screens are other jobs' tests): a provider, a
-    ''' patient, two charge codes and a payment code, a diagnosis and place of service 11.
+    ''' The codes a bill is made from, each through its own screen (SetupThroughScreens): a
+    ''' provider, two charge codes and a payment code, a diagnosis, the practice's claim and
+    ''' statement forms (Report Designer) and 837P (File Maker), the try clearing house's SFTP
+    ''' connection (EDI Connections), the payer sending its claims there (Insurance) and a patient.
+    ''' Place of service 11 is the seed's.
     ''' </summary>
     Private Function MakeCodes() As Integer
         TestDatabase.GrantAllRights()
         If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE='OV1'") = 0 Then
-            Scalar("INSERT INTO PROVIDER (QCODE, FULL_NAME, LAST_NAME, FIRST_NAME, NPI, TAXID) VALUES ('DRB', 'Bill Doctor', 'Doctor', 'Bill', '1234567893', '123456789')")
-            Scalar("INSERT INTO PATIENT (QCODE, LNAME, FNAME, MIDDLE, ADDRESS, CITY, STATE, ZIP, DOB, SEX) VALUES ('BILLPT', 'Payer', 'Pat', '', '1 Main St', 'Springfield', 'IL', '62701', '1980-02-03', 1)")
-            Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type, Include_On_CMS, Send_Description) VALUES ('OV1', '99213', 'Office visit', 'C', 100, 0, 1, 0)")
-            Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type, Include_On_CMS, Send_Description) VALUES ('XR1', '72040', 'X-ray spine', 'C', 60, 0, 1, 0)")
-            Scalar("INSERT INTO TRANSACTION_CODE (QCODE, CPT, DESCRIPTION, CODE_TYPE, CHARGE, Payment_Type) VALUES ('PPAY', '', 'Patient payment', 'P', 0, 1)")
-            Scalar("INSERT INTO DIAGNOSIS (QCODE, DESCRIPTION, ICD_CODE) VALUES ('J02.9', 'Acute pharyngitis', 'J02.9')")
-            Scalar("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (13, '11', 'Office')")
-            ' The practice's claim and statement forms, as the Report Designer stores them.
-            Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, LAYOUT_XML, SQL) VALUES ('CMS 1500', 'XML', 'Claims', '', @P0)",
-                   "SELECT PATIENT.LNAME, PATIENT.FNAME, BILLING_HEADER.DX1, BILLING_DETAIL_CHARGES.CPT, BILLING_DETAIL_CHARGES.POS, BILLING_DETAIL_CHARGES.AMOUNT FROM BILLING_DETAIL AS BILLING_DETAIL_CHARGES INNER JOIN BILLING_HEADER ON BILLING_HEADER.BILLING = BILLING_DETAIL_CHARGES.BILLING INNER JOIN PATIENT ON PATIENT.UID = BILLING_HEADER.PTID WHERE BILLING_DETAIL_CHARGES.INCLUDE_ON_CMS = 1 AND BILLING_DETAIL_CHARGES.CPT <> '' ORDER BY BILLING_DETAIL_CHARGES.ITEM_ORDER")
-            Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, LAYOUT_XML, SQL) VALUES ('Statement', 'XML', 'Statements', '', @P0)",
-                   "SELECT PTID, BILLING, CPT_DESCRIPTION, AMOUNT, BALANCE FROM BILLING_DETAIL WHERE BILLING > 0 ORDER BY ITEM_ORDER")
-            Scalar("INSERT INTO INSURANCE (QCODE, NAME, ADDRESS, CITY, STATE, ZIP, CLAIM_PAYER_ID) VALUES ('ACME', 'Acme Health', '9 Payer Way', 'Chicago', 'IL', '60601', 'ACME01')")
-            ' The practice's 837P, as File Maker stores it: its data and its sections.
-            Dim iForm As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, FILE_TYPE, SQL) VALUES ('Professional Claims 837P', 'FILE', 'Transmit Claims', '837P', @P0); SELECT SCOPE_IDENTITY()",
+            SetupThroughScreens.lstBoxes.Clear()
+            MakeProvider("DRB", "Bill", "Doctor", "1234567893", "123456789")
+            MakeTransactionCode("OV1", "Office visit", 0, "99213", 100D)
+            MakeTransactionCode("XR1", "X-ray spine", 0, "72040", 60D)
+            MakeTransactionCode("PPAY", "Patient payment", 2)
+            MakeDiagnosis("J02.9", "Acute pharyngitis")
+            MakeReport("CMS 1500", "Claims", "SELECT PATIENT.LNAME, PATIENT.FNAME, BILLING_HEADER.DX1, BILLING_DETAIL_CHARGES.CPT, BILLING_DETAIL_CHARGES.POS, BILLING_DETAIL_CHARGES.AMOUNT FROM BILLING_DETAIL AS BILLING_DETAIL_CHARGES INNER JOIN BILLING_HEADER ON BILLING_HEADER.BILLING = BILLING_DETAIL_CHARGES.BILLING INNER JOIN PATIENT ON PATIENT.UID = BILLING_HEADER.PTID WHERE BILLING_DETAIL_CHARGES.INCLUDE_ON_CMS = 1 AND BILLING_DETAIL_CHARGES.CPT <> '' ORDER BY BILLING_DETAIL_CHARGES.ITEM_ORDER")
+            MakeReport("Statement", "Statements", "SELECT PTID, BILLING, CPT_DESCRIPTION, AMOUNT, BALANCE FROM BILLING_DETAIL WHERE BILLING > 0 ORDER BY ITEM_ORDER")
+            Dim iForm As Integer = MakeFileForm("Professional Claims 837P", "837P",
                 "SELECT * FROM (SELECT BH.BILLING, CONVERT(DECIMAL(10,2), BH.CHARGES) AS CHARGES, BH.DX1, P.LNAME, P.FNAME, PR.LAST_NAME AS PROV_LAST, PR.FIRST_NAME AS PROV_FIRST, PR.NPI, PR.TAXID, I.NAME AS PAYER_NAME, I.CLAIM_PAYER_ID, " &
                 "BD.ITEM_ORDER, BD.CPT, CONVERT(DECIMAL(10,2), BD.AMOUNT) AS AMOUNT, CONVERT(INT, BD.UNITS) AS UNITS, BD.DOS_FROM, BD.POS FROM BILLING_HEADER BH INNER JOIN PATIENT P ON P.UID = BH.PTID INNER JOIN PROVIDER PR ON PR.UID = BH.PROVIDER " &
-                "INNER JOIN INSURANCE I ON I.UID = BH.PRI_INS INNER JOIN BILLING_DETAIL BD ON BD.BILLING = BH.BILLING AND BD.CPT <> '') AS CLAIM_LINES"))
-            For Each aSection As String() In {New String() {"Header", "{START OF FILE}", "0", "ISA*00*          *00*          *ZZ*PHXTEST        *ZZ*ACME01         *{DATEFORMAT(NOW,""yyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*^*00501*{BATCH_ID}*0*T*:~GS*HC*PHXTEST*ACME01*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*{BATCH_ID}*X*005010X222A1~ST*837*0001*005010X222A1~BHT*0019*00*{BATCH_ID}*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*CH~NM1*41*2*PHOENIX TEST*****46*PHXTEST~NM1*40*2*ACME HEALTH*****46*ACME01~HL*1**20*1~NM1*85*2*[PROV_LAST]*[PROV_FIRST]****XX*[NPI]~REF*EI*[TAXID]~"},
-                                              New String() {"Claim", "[BILLING]", "1", "HL*2*1*22*0~NM1*IL*1*[LNAME]*[FNAME]~NM1*PR*2*[PAYER_NAME]*****PI*[CLAIM_PAYER_ID]~CLM*[BILLING]*[CHARGES]***[POS]:B:1*Y*A*Y*Y~HI*ABK:{AlphaNumericOnly([DX1])}~"},
-                                              New String() {"Line", "", "0", "LX*[ITEM_ORDER]~SV1*HC:[CPT]*[AMOUNT]*UN*[UNITS]***1~DTP*472*D8*{DATEFORMAT([DOS_FROM],""yyyyMMdd"")}~"},
-                                              New String() {"Trailer", "{END OF FILE}", "0", "SE*0*0001~GE*1*{BATCH_ID}~IEA*1*{BATCH_ID}~"}}
-                Scalar("INSERT INTO REPORT_DETAILS (REPORT_UID, SECTION_NAME, SECTION_ORDER, GROUP_BY, GROUP_OPTION, SECTION_TEXT) VALUES (@P0, @P1, (SELECT COUNT(*) FROM REPORT_DETAILS WHERE REPORT_UID = @P0), @P2, @P3, @P4)", iForm, aSection(0), aSection(1), aSection(2), aSection(3))
-            Next
-            Scalar("UPDATE INSURANCE SET XMIT_FORM1 = @P0 WHERE QCODE = 'ACME'", iForm)
+                "INNER JOIN INSURANCE I ON I.UID = BH.PRI_INS INNER JOIN BILLING_DETAIL BD ON BD.BILLING = BH.BILLING AND BD.CPT <> '') AS CLAIM_LINES",
+                {New String() {"Header", "{START OF FILE}", "0", "ISA*00*          *00*          *ZZ*PHXTEST        *ZZ*ACME01         *{DATEFORMAT(NOW,""yyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*^*00501*{BATCH_ID}*0*T*:~GS*HC*PHXTEST*ACME01*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*{BATCH_ID}*X*005010X222A1~ST*837*0001*005010X222A1~BHT*0019*00*{BATCH_ID}*{DATEFORMAT(NOW,""yyyyMMdd"")}*{DATEFORMAT(NOW,""HHmm"")}*CH~NM1*41*2*PHOENIX TEST*****46*PHXTEST~NM1*40*2*ACME HEALTH*****46*ACME01~HL*1**20*1~NM1*85*2*[PROV_LAST]*[PROV_FIRST]****XX*[NPI]~REF*EI*[TAXID]~"},
+                 New String() {"Claim", "[BILLING]", "1", "HL*2*1*22*0~NM1*IL*1*[LNAME]*[FNAME]~NM1*PR*2*[PAYER_NAME]*****PI*[CLAIM_PAYER_ID]~CLM*[BILLING]*[CHARGES]***[POS]:B:1*Y*A*Y*Y~HI*ABK:{AlphaNumericOnly([DX1])}~"},
+                 New String() {"Line", "", "0", "LX*[ITEM_ORDER]~SV1*HC:[CPT]*[AMOUNT]*UN*[UNITS]***1~DTP*472*D8*{DATEFORMAT([DOS_FROM],""yyyyMMdd"")}~"},
+                 New String() {"Trailer", "{END OF FILE}", "0", "SE*0*0001~GE*1*{BATCH_ID}~IEA*1*{BATCH_ID}~"}})
+            Dim iEdi As Integer = MakeEdiConnection("TRYSFTP", "Try clearinghouse", "PHXTEST", "837P", "127.0.0.1", "2222", "phxtry", "phxtry-pw")
+            Dim iIns As Integer = MakeInsurance("ACME", "Acme Health", "9 Payer Way", "Chicago", "IL", "60601", "ACME01", iForm, iEdi)
+            MakePatient("Payer", "Pat", New Date(1980, 2, 3), 1, "1 Main St", "Springfield", "IL", "62701", iIns, "ACM123456")
+            ' Patients saves a new patient's first case, then its claim dates with the case key
+            ' still unset: that message is left to the Patients screen's own issue
+            NoBoxes(SetupThroughScreens.lstBoxes.Where(Function(s) s <> "Patients: Please save this patient case before attempting to add dates to it!").ToList())
             modExpensiveTables.LoadDxCodesAsync()
         End If
         Dim dteUntil As Date = Now.AddSeconds(10)
         Do While (g_tblDxCodes Is Nothing OrElse g_tblDxCodes.Rows.Count = 0) AndAlso Now < dteUntil
             Pump(50)
         Loop
-        Return CInt(Scalar("SELECT UID FROM PATIENT WHERE QCODE='BILLPT'"))
+        Return CInt(Scalar("SELECT MAX(UID) FROM PATIENT WHERE LNAME='Payer' AND FNAME='Pat'"))
     End Function
 
     Private Function SaveBill(Optional lstBoxes As List(Of String) = Nothing) As Integer
@@ -248,29 +248,10 @@ Public Class BillingJobsTests
         Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         Try
-            Dim frmEdi As frmEDIConnection = CType(MainWindow.ClickItem(frmMain.cmdEDIConnections), frmEDIConnection)
-            ' the name is echoed into the window title: the window is made the active one first, as a
-            ' click on it does (Mono's MDI title update needs an active child)
-            frmEdi.Activate()
-            Pump(300)
-            frmEdi.cmdAdd.PerformClick()
-            frmEdi.txtQCode.Text = "TRYSFTP"
-            frmEdi.txtConnectionName.Text = "Try clearinghouse"
-            frmEdi.txtSubmitterID.Text = "PHXTEST"
-            frmEdi.lupFileType.EditValue = "837P"
-            frmEdi.cboCommMethod.SelectedIndex = 0
-            frmEdi.txtCommunicationsAddress.Text = "127.0.0.1"
-            frmEdi.txtCommunicationsPort.Text = "2222"
-            frmEdi.txtUserName.Text = "phxtry"
-            frmEdi.txtPassword.Text = "phxtry-pw"
-            frmEdi.cmdSave.PerformClick()
-            Pump(300)
-            frmEdi.Close()
-            NoBoxes(lstBoxes)
+            ' the connection saved on EDI Connections and chosen on Insurance (MakeCodes)
             Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP'"))
             Assert.Equal("127.0.0.1", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
-            ' the payer's claims go through it (the Insurance screen's EDI setting)
-            Scalar("UPDATE INSURANCE SET CLAIM_EDI = @P0 WHERE QCODE = 'ACME'", iEdi)
+            Assert.Equal(iEdi, CInt(Scalar("SELECT CLAIM_EDI FROM INSURANCE WHERE QCODE='ACME'")))
 
             Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
                 Pump(500)
@@ -321,13 +302,11 @@ Public Class BillingJobsTests
     <Fact>
     Public Sub AutopostPostsTheEraToTheBill()
         Dim iBill As Integer = SaveBill()
-        Dim aCodes As String()() = {New String() {"INSPAY", "1"}, New String() {"INSPPAY", "4"}, New String() {"SECPAY", "2"}, New String() {"SECPPAY", "5"},
-                                    New String() {"TERPAY", "3"}, New String() {"TERPPAY", "6"}, New String() {"WOFF", "I"}, New String() {"WOFF2", "A"},
-                                    New String() {"ERANOTE", "N"}, New String() {"ERANOTE2", "N"}, New String() {"INSCB", "B"}, New String() {"ADJCB", "H"}}
+        Dim aCodes As String()() = {New String() {"INSPAY", "1"}, New String() {"INSPPAY", "8"}, New String() {"SECPAY", "5"}, New String() {"SECPPAY", "9"},
+                                    New String() {"TERPAY", "7"}, New String() {"TERPPAY", "10"}, New String() {"WOFF", "6"}, New String() {"WOFF2", "4"},
+                                    New String() {"ERANOTE", "16"}, New String() {"ERANOTE2", "16"}, New String() {"INSCB", "11"}, New String() {"ADJCB", "3"}}
         For Each aCode As String() In aCodes
-            If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", aCode(0)) = 0 Then
-                Scalar("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE) VALUES (@P0, @P0, @P1, 0)", aCode(0), aCode(1))
-            End If
+            If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", aCode(0)) = 0 Then MakeTransactionCode(aCode(0), aCode(0), CInt(aCode(1)))
         Next
         Dim sDate As String = Today.ToString("yyyyMMdd")
         Dim sERA As String = "ISA*00*          *00*          *ZZ*ACME01         *ZZ*PHXTEST        *" & Today.ToString("yyMMdd") & "*1200*^*00501*000000001*0*T*:~" &
