@@ -88,10 +88,11 @@ Public Class BillingSetupTests
     <Fact>
     Public Sub InsuranceLookupsSavedAndShownOnReopen()
         OpenMain()
-        Exec("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (4, 'CI', 'Commercial'); " &
-             "INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (4, 'MB', 'Medicare Part B'); " &
-             "INSERT INTO FEE_HEADER (NAME, QCODE) VALUES ('Standard fees', 'STD'); " &
-             "INSERT INTO FEE_HEADER (NAME, QCODE) VALUES ('Workers comp fees', 'WC')")
+        SetupThroughScreens.lstBoxes.Clear()
+        MakePicklistItems(4, "CI|Commercial", "MB|Medicare Part B")
+        MakeFeeSchedule("STD", "Standard fees")
+        MakeFeeSchedule("WC", "Workers comp fees")
+        Assert.Empty(SetupThroughScreens.lstBoxes)
         Dim frm As frmInsurance = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
         Pump(500)
         frm.cmdAdd.PerformClick()
@@ -119,8 +120,9 @@ Public Class BillingSetupTests
     <Fact>
     Public Sub AddressQualifiersSavedAndShownOnReopen()
         OpenMain()
-        Exec("INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (3, '0B', 'State License'); " &
-             "INSERT INTO PICKLIST_ITEMS (PICKLIST_UID, QCODE, DESCRIPTION) VALUES (3, '1G', 'UPIN')")
+        SetupThroughScreens.lstBoxes.Clear()
+        MakePicklistItems(3, "0B|State License", "1G|UPIN")
+        Assert.Empty(SetupThroughScreens.lstBoxes)
         Dim frm As frmAddresses = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuOutsideProviders)
         Pump(300)
         frm.cmdAdd.PerformClick()
@@ -207,8 +209,10 @@ Public Class BillingSetupTests
     <Fact>
     Public Sub DiagnosisSearchListsMatchingCodes()
         OpenMain()
-        Exec("INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('M54.50', 'M54.50', 'Low back pain', 'Low back pain, unspecified'); " &
-             "INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('R51.9', 'R51.9', 'Headache', '')")
+        SetupThroughScreens.lstBoxes.Clear()
+        MakeDiagnosis("M54.50", "Low back pain", "Low back pain, unspecified")
+        MakeDiagnosis("R51.9", "Headache")
+        Assert.Empty(SetupThroughScreens.lstBoxes)
         Dim frm As frmDiagnosisCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuDxCodes)
         Pump(300)
         frm.cmdSearchNIH.PerformClick()

@@ -59,12 +59,11 @@ Public Class BillingTests
     <Fact>
     Public Sub ReasonCodesListSortFocusAndExceptionSave()
         TestDatabase.OpenPractice()
-        Using cmd As New SqlCommand("DELETE FROM ERA_REASON_EXCEPTIONS; DELETE FROM ERA_REASON_CODES; " &
-                                    "INSERT INTO ERA_REASON_CODES (QCODE, Long_Description, Short_Description, Payment_Action, Adjustment_Action, Print_On_Statement) VALUES ('PR-1', 'Deductible amount', 'Deductible', 1, 2, 1); " &
-                                    "INSERT INTO ERA_REASON_CODES (QCODE, Long_Description, Short_Description, Payment_Action, Adjustment_Action, Print_On_Statement) VALUES ('CO-45', 'Charge exceeds fee schedule', 'Fee schedule', 0, 0, 1); " &
-                                    "INSERT INTO ERA_REASON_CODES (QCODE, Long_Description, Short_Description, Payment_Action, Adjustment_Action, Print_On_Statement) VALUES ('CO-97', 'Included in another service', 'Bundled', 2, 8, 0)", cnLocal)
-            cmd.ExecuteNonQuery()
-        End Using
+        SetupThroughScreens.lstBoxes.Clear()
+        MakeReasonCode("PR-1", "Deductible amount", "Deductible", 1, 2, True)
+        MakeReasonCode("CO-45", "Charge exceeds fee schedule", "Fee schedule", 0, 0, True)
+        MakeReasonCode("CO-97", "Included in another service", "Bundled", 2, 8, False)
+        Assert.Empty(SetupThroughScreens.lstBoxes)
         Dim frm As frmERAReasonCodes = Nothing
         Dim lstBoxes As List(Of String) = MessageBoxesDuring(Sub() frm = CType(Open(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdERAReasonCodes), frmERAReasonCodes))
         Try

@@ -76,8 +76,8 @@ Public Module SetupThroughScreens
         Return CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sQCode))
     End Function
 
-    ''' <summary>Diagnosis Codes: Add, the new row's code and description, Save.</summary>
-    Public Sub MakeDiagnosis(sCode As String, sDescription As String)
+    ''' <summary>Diagnosis Codes: Add, the new row's code and descriptions, Save.</summary>
+    Public Sub MakeDiagnosis(sCode As String, sDescription As String, Optional sOfficial As String = "")
         Answered("Diagnosis Codes", Sub()
                      Dim frm As frmDiagnosisCodes = MainWindow.ClickItem(Main.mnuDxCodes)
                      Pump(300)
@@ -85,6 +85,7 @@ Public Module SetupThroughScreens
                      frm.viewDX.SetFocusedRowCellValue("QCODE", sCode)
                      frm.viewDX.SetFocusedRowCellValue("ICD_CODE", sCode)
                      frm.viewDX.SetFocusedRowCellValue("DESCRIPTION", sDescription)
+                     frm.viewDX.SetFocusedRowCellValue("OFFICIAL_DESCRIPTION", sOfficial)
                      frm.cmdSave.PerformClick()
                      frm.Close()
                  End Sub)
@@ -227,5 +228,53 @@ Public Module SetupThroughScreens
                  End Sub)
         Return CInt(Scalar("SELECT MAX(UID) FROM PATIENT WHERE LNAME=@P0 AND FNAME=@P1", sLast, sFirst))
     End Function
+
+    ''' <summary>Picklists: the list of that UID chosen, each code and description typed on a new row, Save.</summary>
+    Public Sub MakePicklistItems(iPicklistUID As Integer, ParamArray aItems As String())
+        Answered("Picklists", Sub()
+                                  Dim frm As frmPicklists = MainWindow.ClickItem(Main.cmdPicklists)
+                                  Pump(300)
+                                  frm.lupQCODE.EditValue = iPicklistUID
+                                  For Each sItem As String In aItems
+                                      Dim iRow As Integer = frm.flxPicklistItems.Rows.Add()
+                                      frm.flxPicklistItems.Rows(iRow).Cells(frm.colQCode.Index).Value = sItem.Split("|"c)(0)
+                                      frm.flxPicklistItems.Rows(iRow).Cells(frm.colDescription.Index).Value = sItem.Split("|"c)(1)
+                                  Next
+                                  frm.cmdSave.PerformClick()
+                                  frm.Close()
+                              End Sub)
+    End Sub
+
+    ''' <summary>Fee Schedules: Add, the schedule's quick code and name, Save.</summary>
+    Public Function MakeFeeSchedule(sQCode As String, sName As String) As Integer
+        Answered("Fee Schedules", Sub()
+                                      Dim frm As frmFeeSchedules = MainWindow.ClickItem(Main.cmdFeeScedules)
+                                      frm.cmdAdd.PerformClick()
+                                      frm.txtQCode.Text = sQCode
+                                      frm.txtFeeScheduleName.EditValue = sName
+                                      frm.cmdSave.PerformClick()
+                                      frm.Close()
+                                  End Sub)
+        Return CInt(Scalar("SELECT UID FROM FEE_HEADER WHERE QCODE=@P0", sQCode))
+    End Function
+
+    ''' <summary>
+    ''' ERA Reason Codes: Add, the code, its official and short descriptions, payment and adjustment
+    ''' actions (the lists' indexes) and Print On Statement, Save.
+    ''' </summary>
+    Public Sub MakeReasonCode(sCode As String, sOfficial As String, sShort As String, iPaymentAction As Integer, iAdjAction As Integer, blnPrint As Boolean)
+        Answered("ERA Reason Codes", Sub()
+                                         Dim frm As frmERAReasonCodes = MainWindow.ClickItem(Main.cmdERAReasonCodes)
+                                         frm.cmdAddReasonCode.PerformClick()
+                                         frm.txtReasonCode.EditValue = sCode
+                                         frm.txtOfficialDescription.EditValue = sOfficial
+                                         frm.txtShortDescription.EditValue = sShort
+                                         frm.cboReasonCodePaymentAction.SelectedIndex = iPaymentAction
+                                         frm.cboReasonCodeAdjAction.SelectedIndex = iAdjAction
+                                         frm.ckPrintOnStatement.Checked = blnPrint
+                                         frm.cmdSave.PerformClick()
+                                         frm.Close()
+                                     End Sub)
+    End Sub
 
 End Module
