@@ -85,7 +85,7 @@ Module modBilling
 
             ' Only the first row in descending FILE_TYPE order is used. With no row, nothing is
             ' written, stored or sent, and no message appears.
-            Using cmTemp As New SqlCommand("SELECT TOP 1 * FROM EDI_DETAIL WHERE EDI_UID=@EDI_UID AND FILE_TYPE = '837P' OR FILE_TYPE = (SELECT FILE_TYPE FROM REPORT_HEADER WHERE UID=@REPORTUID) ORDER BY FILE_TYPE DESC", cnLocal)
+            Using cmTemp As New SqlCommand("SELECT TOP 1 * FROM EDI_DETAIL WHERE EDI_UID=@EDI_UID AND (FILE_TYPE = '837P' OR FILE_TYPE = (SELECT FILE_TYPE FROM REPORT_HEADER WHERE UID=@REPORTUID)) ORDER BY FILE_TYPE DESC", cnLocal)
                 cmTemp.Parameters.AddWithValue("@EDI_UID", iEDIUID)
                 cmTemp.Parameters.AddWithValue("@REPORTUID", iReportUID)
 
