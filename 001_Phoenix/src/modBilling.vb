@@ -1450,8 +1450,8 @@ Module modBilling
             If sLines(i).Length > 2 Then
                 Select Case sLines(i).Substring(0, 3)
                     Case "SE*"
-                        'Validate the SE Counts
-                        sLines(i) = InsertFieldValue(1, 0, sLines(i), CStr(UBound(sLines) - 3))
+                        'Validate the SE Counts: ST through SE, so every entry but ISA, GS, GE, IEA and the empty last one
+                        sLines(i) = InsertFieldValue(1, 0, sLines(i), CStr(UBound(sLines) - 4))
 
                     Case "SV1", "SV2"
                         'Validate the Grand Total

@@ -279,7 +279,7 @@ Public Class BillingJobsTests
                 Assert.Contains("SV1*HC:99213*100.00*UN*1***1~", sClaim)
                 Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
                 Assert.Contains("HI*ABK:J029~", sClaim)
-                Assert.Contains("SE*20*0001~", sClaim)
+                Assert.Contains("SE*19*0001~", sClaim)
                 Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
             Finally
                 frm.Close()
