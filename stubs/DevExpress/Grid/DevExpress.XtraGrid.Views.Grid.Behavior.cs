@@ -105,7 +105,9 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (c == null) return;
             var dc = Table.Columns[e.ColumnIndex];
             if (string.IsNullOrEmpty(dc.DataPropertyName) && h >= 0) e.Value = GetRowCellValue(h, c.FieldName);
-            if (dc is DataGridViewTextBoxColumn && c.ColumnEdit != null && c.ColumnEdit.GetType().Name.Contains("LookUp"))
+            // A lookup cell shows the display text of the row its key names, matched as the lookup matches keys (the key
+            // "1" of a text column names the row whose int key is 1; Mono's combo cell compares them by type and shows "1").
+            if ((dc is DataGridViewTextBoxColumn || dc is DataGridViewComboBoxColumn) && c.ColumnEdit != null && c.ColumnEdit.GetType().Name.Contains("LookUp"))
             {
                 var m = c.ColumnEdit.GetType().GetMethod("GetDisplayText", new[] { typeof(object) });
                 if (m != null) { try { e.Value = Convert.ToString(m.Invoke(c.ColumnEdit, new[] { e.Value })); e.FormattingApplied = true; } catch (Exception) { } }

@@ -197,7 +197,7 @@ namespace DevExpress.XtraGrid.Views.Grid
     public partial class GridView : BaseView, ISupportInitialize
     {
         private GridControl grid;
-        private IList list;
+        private IList list, bound;
         private DataView dataView;
         private string baseRowFilter;
         private string activeFilter;
@@ -298,6 +298,8 @@ namespace DevExpress.XtraGrid.Views.Grid
             else if (src is IEnumerable en && !(src is string)) list = en.Cast<object>().ToList();
             else list = null;
             dataView = list as DataView;
+            (bound as GridViewList)?.Detach();
+            bound = dataView != null ? new GridViewList(dataView) : list;
             baseRowFilter = dataView?.RowFilter ?? "";
             activeFilter = null;
             unbound.Clear();
@@ -307,7 +309,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (t != null) t.DataSource = null;
                 if (list != null && Columns.Count == 0 && OptionsBehavior.AutoPopulateColumns) PopulateColumnsCore();
                 RebuildColumns();
-                if (t != null) t.DataSource = list;
+                if (t != null) t.DataSource = bound;
                 ApplyFilter(false);
                 foreach (var c in Columns) if (c.SortOrder != DevExpress.Data.ColumnSortOrder.None) ApplySort(c);
             }
@@ -609,7 +611,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             {
                 var t = Table;
                 if (t == null || list == null || t.BindingContext == null) return null;
-                return t.BindingContext[list] as CurrencyManager;
+                return t.BindingContext[bound] as CurrencyManager;
             }
         }
 
@@ -618,7 +620,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!(list is IBindingList bl) || !bl.AllowNew) return;
             CloseEditor();
             var cm = Manager;
-            if (cm != null && Table.DataSource == list) cm.AddNew(); else bl.AddNew();
+            if (cm != null && Table.DataSource == bound) cm.AddNew(); else bl.AddNew();
             int h = list.Count - 1;
             FocusRow(h);
             focused = h;

@@ -1,7 +1,10 @@
 // Stand-in for the DevExpress WinForms grid (not to be had here): GridControl, a control holding a
 // DataGridView (and a find panel above it) that its main GridView binds to the DataSource.
 using System;
+using System.Collections;
 using System.Collections.Generic;
+using System.ComponentModel;
+using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
 using DevExpress.XtraGrid.Views.Base;
@@ -144,5 +147,59 @@ namespace DevExpress.XtraGrid
 
         protected override void OnLeave(EventArgs e) { Leaving = true; try { base.OnLeave(e); } finally { Leaving = false; } }
         protected override void OnValidating(System.ComponentModel.CancelEventArgs e) { Leaving = true; try { base.OnValidating(e); } finally { Leaving = false; } }
+    }
+    // The DataView as the DataGridView sees it. Mono's DataView raises ItemAdded a second time when a row made by
+    // AddNew is committed (.NET does not), and Mono's DataGridView adds a row for each ItemAdded: a blank row showed
+    // under the committed one and clicks landed a row off. An ItemAdded that adds no row is passed on as a change.
+    internal class GridViewList : IBindingList, ITypedList
+    {
+        private readonly DataView view;
+        private int count;
+
+        public GridViewList(DataView view) { this.view = view; count = view.Count; view.ListChanged += OnViewChanged; }
+
+        internal void Detach() { view.ListChanged -= OnViewChanged; }
+
+        private void OnViewChanged(object sender, ListChangedEventArgs e)
+        {
+            bool again = e.ListChangedType == ListChangedType.ItemAdded && view.Count == count;
+            count = view.Count;
+            ListChanged?.Invoke(this, again ? new ListChangedEventArgs(ListChangedType.ItemChanged, e.NewIndex) : e);
+        }
+
+        public event ListChangedEventHandler ListChanged;
+        private IBindingList Inner { get { return view; } }
+        public bool AllowNew { get { return Inner.AllowNew; } }
+        public bool AllowEdit { get { return Inner.AllowEdit; } }
+        public bool AllowRemove { get { return Inner.AllowRemove; } }
+        public bool SupportsChangeNotification { get { return true; } }
+        public bool SupportsSearching { get { return Inner.SupportsSearching; } }
+        public bool SupportsSorting { get { return Inner.SupportsSorting; } }
+        public bool IsSorted { get { return Inner.IsSorted; } }
+        public PropertyDescriptor SortProperty { get { return Inner.SortProperty; } }
+        public ListSortDirection SortDirection { get { return Inner.SortDirection; } }
+        public object AddNew() { return Inner.AddNew(); }
+        public void AddIndex(PropertyDescriptor property) { Inner.AddIndex(property); }
+        public void ApplySort(PropertyDescriptor property, ListSortDirection direction) { Inner.ApplySort(property, direction); }
+        public int Find(PropertyDescriptor property, object key) { return Inner.Find(property, key); }
+        public void RemoveIndex(PropertyDescriptor property) { Inner.RemoveIndex(property); }
+        public void RemoveSort() { Inner.RemoveSort(); }
+        public object this[int index] { get { return view[index]; } set { throw new NotSupportedException(); } }
+        public bool IsReadOnly { get { return false; } }
+        public bool IsFixedSize { get { return false; } }
+        public int Count { get { return view.Count; } }
+        public object SyncRoot { get { return this; } }
+        public bool IsSynchronized { get { return false; } }
+        public int Add(object value) { return Inner.Add(value); }
+        public void Clear() { Inner.Clear(); }
+        public bool Contains(object value) { return Inner.Contains(value); }
+        public int IndexOf(object value) { return Inner.IndexOf(value); }
+        public void Insert(int index, object value) { Inner.Insert(index, value); }
+        public void Remove(object value) { Inner.Remove(value); }
+        public void RemoveAt(int index) { Inner.RemoveAt(index); }
+        public void CopyTo(Array array, int index) { Inner.CopyTo(array, index); }
+        public IEnumerator GetEnumerator() { return view.GetEnumerator(); }
+        public string GetListName(PropertyDescriptor[] listAccessors) { return ((ITypedList)view).GetListName(listAccessors); }
+        public PropertyDescriptorCollection GetItemProperties(PropertyDescriptor[] listAccessors) { return ((ITypedList)view).GetItemProperties(listAccessors); }
     }
 }
