@@ -145,6 +145,30 @@ namespace DevExpress.XtraGrid
             return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
         }
 
+        // Mono's DataGridView also enters a cell's editor on the key-up of a key that enters it (F4 in a combo cell), so
+        // F4 that the form's KeyPreview took (frmBilling's More Details) opened the code cell and left its first code
+        // there. A key-up outside an editor is only raised as KeyUp, as the grid is given it in .NET.
+        protected override bool ProcessKeyEventArgs(ref Message m)
+        {
+            if ((m.Msg == 0x101 || m.Msg == 0x105) && !IsCurrentCellInEditMode)
+            {
+                var e = new KeyEventArgs((Keys)m.WParam.ToInt32() | ModifierKeys);
+                OnKeyUp(e);
+                return e.Handled;
+            }
+            return base.ProcessKeyEventArgs(ref m);
+        }
+
+        // Mono's DataGridView keeps the keys of its cell editor from its parents (its ProcessKeyPreview does not ask them).
+        // As around a DevExpress in-place editor, the form's KeyPreview sees them first (frmBilling's F4 More Details).
+        protected override bool ProcessKeyPreview(ref Message m)
+        {
+            var args = new object[] { m };
+            if (Parent != null && (bool)ParentPreview.Invoke(Parent, args)) { m = (Message)args[0]; return true; }
+            return base.ProcessKeyPreview(ref m);
+        }
+        static readonly System.Reflection.MethodInfo ParentPreview = typeof(Control).GetMethod("ProcessKeyPreview", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+
         protected override void OnLeave(EventArgs e) { Leaving = true; try { base.OnLeave(e); } finally { Leaving = false; } }
         protected override void OnValidating(System.ComponentModel.CancelEventArgs e) { Leaving = true; try { base.OnValidating(e); } finally { Leaving = false; } }
     }
