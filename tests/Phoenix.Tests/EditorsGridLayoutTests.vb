@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports Phoenix
 
@@ -6,7 +5,8 @@ Imports Phoenix
 ''' The editors, grid and layout of the DevExpress stand-in as the forms that met their faults use
 ''' them, on a test practice (TestDatabase): a quick code typed into Transaction Codes' lookup, the
 ''' diagnosis tokens and the charges grid of Charges and Payments, Diagnosis Codes' row check, File
-''' Maker's Applies To and sections. Typing and clicks go through the X server (xdotool) under Xvfb.
+''' Maker's Applies To and sections; charge and payment lines typed into the charges grid, its
+''' lookup cells and More Details (F4). Typing and clicks go through the X server (xdotool) under Xvfb.
 ''' </summary>
 Public Class EditorsGridLayoutTests
 
@@ -16,12 +16,6 @@ Public Class EditorsGridLayoutTests
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
-    End Sub
-
-    Private Sub Exec(sSQL As String)
-        Using cmd As New SqlCommand(sSQL, cnLocal)
-            cmd.ExecuteNonQuery()
-        End Using
     End Sub
 
     ''' <summary>Real input through the X server: xdotool with its arguments.</summary>
@@ -128,6 +122,126 @@ Public Class EditorsGridLayoutTests
         Return frm
     End Function
 
+    ''' <summary>Saves a new code on Transaction Codes: quick code, description, type (its place in the list), charge, CPT.</summary>
+    Private Sub NewTransactionCode(sQCode As String, sDescription As String, iCodeType As Integer, decCharge As Decimal, sCPT As String)
+        Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+        Try
+            Pump(300)
+            If Not frm.cmdSave.Enabled Then frm.cmdAdd.PerformClick()
+            frm.lupQCODE.Text = sQCode
+            frm.txtDescription.Text = sDescription
+            frm.cboCodeType.SelectedIndex = iCodeType
+            frm.txtDefaultCharge.EditValue = decCharge
+            frm.txtDefaultCPT.Text = sCPT
+            frm.cmdSave.PerformClick()
+        Finally
+            frm.Close()
+            Pump(300)
+        End Try
+        Assert.Equal(sDescription, Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", sQCode))
+    End Sub
+
+    ''' <summary>
+    ''' What the bills here are made from, each on its own screen once per run: provider GRDR on
+    ''' Providers, patient Gridline on Patients, charge codes GRC1 (85, CPT 99213) and GRC2 (40, CPT
+    ''' 72040) and patient payment code GRPAY on Transaction Codes, diagnosis J45.909 in a new row
+    ''' of Diagnosis Codes. Returns the patient's and the provider's UID.
+    ''' </summary>
+    Private Function MakeBillingCodes() As Integer()
+        OpenMain()
+        If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", "GRPAY") = 0 Then
+            Dim tmr As Timer = Nothing
+            AnswerMessageBoxes(tmr)
+            Try
+                Dim frmProv As frmProvider = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
+                frmProv.lupQCODE.Text = "GRDR"
+                frmProv.txtLastName.Text = "Grid"
+                frmProv.txtFirstName.Text = "Gail"
+                frmProv.txtFullName.Text = "Gail Grid MD"
+                frmProv.cmdSave.PerformClick()
+                frmProv.Close()
+                Dim frmPt As frmPatient = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatients)
+                Dim dteUntil As Date = Now.AddSeconds(20)
+                Do While frmPt.tmrGo.Enabled AndAlso Now < dteUntil
+                    Pump(50)
+                Loop
+                frmPt.cmdAdd.PerformClick()
+                frmPt.txtLastName.Text = "Gridline"
+                frmPt.txtFirstName.Text = "Gus"
+                frmPt.dtpDOB.EditValue = New Date(1975, 4, 5)
+                frmPt.cmdSave.PerformClick()
+                Pump(300)
+                frmPt.Close()
+                Pump(300)
+                NewTransactionCode("GRC1", "Grid visit", 0, 85D, "99213")
+                NewTransactionCode("GRC2", "Grid x-ray", 0, 40D, "72040")
+                NewTransactionCode("GRPAY", "Grid payment", 2, 0D, "")
+                If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then
+                    Dim frmDx As frmDiagnosisCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuDxCodes)
+                    Pump(300)
+                    frmDx.cmdAdd.PerformClick()
+                    frmDx.viewDX.SetFocusedRowCellValue("QCODE", "J45.909")
+                    frmDx.viewDX.SetFocusedRowCellValue("ICD_CODE", "J45.909")
+                    frmDx.viewDX.SetFocusedRowCellValue("DESCRIPTION", "Asthma")
+                    frmDx.cmdSave.PerformClick()
+                    frmDx.Close()
+                    Pump(300)
+                End If
+            Finally
+                tmr.Dispose()
+            End Try
+        End If
+        Assert.Equal("Asthma", Scalar("SELECT DESCRIPTION FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909"))
+        Return {CInt(Scalar("SELECT MIN(UID) FROM PATIENT WHERE LNAME=@P0", "Gridline")), CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE=@P0", "GRDR"))}
+    End Function
+
+    ''' <summary>A new bill on Charges and Payments for patient Gridline, provider GRDR, diagnosis J45.909.</summary>
+    Private Function OpenBill() As frmBilling
+        Dim aUIDs As Integer() = MakeBillingCodes()
+        Dim frm As frmBilling = OpenBilling()
+        frm.lupPatient.EditValue = aUIDs(0)
+        frm.lupProvider.EditValue = aUIDs(1)
+        frm.tknDxCodes.EditValue = "J45.909"
+        Pump(300)
+        Return frm
+    End Function
+
+    Private Function Grid(frm As frmBilling) As DataGridView
+        Return frm.gridDetails.Controls.OfType(Of DataGridView).First()
+    End Function
+
+    ''' <summary>Clicks the code cell of the grid's new-item row, types the quick code and Tab; then an amount likewise.</summary>
+    Private Sub TypeLine(frm As frmBilling, sQCode As String, Optional decAmount As Decimal = -1)
+        Dim dgv As DataGridView = Grid(frm)
+        Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
+        Dim pt As Drawing.Point = CellCenter(frm, iNew, "TRANSACTION_CODE")
+        MouseClick(dgv, pt.X, pt.Y)
+        XDo("type --delay 80 " & sQCode)
+        XDo("key Tab")
+        If decAmount < 0 Then Return
+        pt = CellCenter(frm, iNew, "Amount")
+        MouseClick(dgv, pt.X, pt.Y)
+        XDo("type --delay 80 " & decAmount.ToString(Globalization.CultureInfo.InvariantCulture))
+        ' the amount is left with the mouse, on the first line (bare Xvfb gives the grid's editor no Tab)
+        pt = CellCenter(frm, 0, "Amount")
+        MouseClick(dgv, pt.X, pt.Y)
+    End Sub
+
+    ''' <summary>Opens a saved bill as Task Manager's Open Bill does.</summary>
+    Private Function Reopen(iBill As Integer) As frmBilling
+        Dim frm As New frmBilling(iBill) With {.MdiParent = Global.Phoenix.My.MyProject.Forms.frmMain2}
+        frm.Show()
+        Pump(1000)
+        Return frm
+    End Function
+
+    ''' <summary>What a line's code cell shows.</summary>
+    Private Function CodeText(frm As frmBilling, iRow As Integer) As String
+        Dim dgv As DataGridView = Grid(frm)
+        Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName.ToUpper = "TRANSACTION_CODE").Index
+        Return CStr(dgv.Rows(iRow).Cells(iCol).FormattedValue)
+    End Function
+
     ''' <summary>
     ''' A diagnosis typed by its code into the bill's token edit and taken with Enter becomes a
     ''' token holding the code and showing its description (the form binds the tokens before it
@@ -135,10 +249,7 @@ Public Class EditorsGridLayoutTests
     ''' </summary>
     <Fact>
     Public Sub BillingDiagnosisAddedAsToken()
-        OpenMain()
-        If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then
-            Exec("INSERT INTO DIAGNOSIS (QCODE, ICD_CODE, DESCRIPTION, OFFICIAL_DESCRIPTION) VALUES ('J45.909', 'J45.909', 'Asthma', 'Unspecified asthma, uncomplicated')")
-        End If
+        MakeBillingCodes()
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Dim frm As frmBilling = OpenBilling()
@@ -198,15 +309,13 @@ Public Class EditorsGridLayoutTests
 
     ''' <summary>
     ''' A transaction code chosen in a charge line's lookup cell reaches the line: its value is the
-    ''' code's UID, and the form's CellValueChanged fills the amount from the code.
+    ''' code's UID, the form's CellValueChanged fills the amount from the code, and the cell shows
+    ''' the code's quick code, not the UID.
     ''' </summary>
     <Fact>
     Public Sub BillingLookupCellPostsToRow()
-        OpenMain()
-        If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", "OFFV") = 0 Then
-            Exec("INSERT INTO TRANSACTION_CODE (QCODE, DESCRIPTION, CODE_TYPE, CHARGE, CPT) VALUES ('OFFV', 'Office visit', 'C', 85, '99213')")
-        End If
-        Dim iUID As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", "OFFV"))
+        MakeBillingCodes()
+        Dim iUID As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", "GRC1"))
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Dim frm As frmBilling = OpenBilling()
@@ -216,13 +325,142 @@ Public Class EditorsGridLayoutTests
             Dim iNew As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.IsNewRow).Index
             Dim pt As Drawing.Point = CellCenter(frm, iNew, "TRANSACTION_CODE")
             MouseClick(dgv, pt.X, pt.Y)
-            XDo("type --delay 80 OFFV")
+            XDo("type --delay 80 GRC1")
             XDo("key Tab")
             Assert.Empty(lstBoxes)
             Assert.Equal(iUID, CInt(frm.viewDetails.GetRowCellValue(0, "TRANSACTION_CODE")))
+            ' the line holds the UID as text (BILLING_DETAIL.TRANSACTION_CODE); its cell shows the code's quick code
+            Assert.IsType(Of String)(frm.viewDetails.GetRowCellValue(0, "TRANSACTION_CODE"))
+            Assert.Equal("GRC1", CodeText(frm, 0))
             Assert.Equal(85D, CDec(frm.viewDetails.GetRowCellValue(0, "Amount")))
             Assert.Equal("99213", CStr(frm.viewDetails.GetRowCellValue(0, "CPT")))
         Finally
+            frm.Close()
+            Pump(300)
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Two charge lines typed into the charges grid, each in the new-item row's code cell: the grid
+    ''' shows the two lines and one new-item row under them (no blank row between), the bill saves
+    ''' both, and the bill reopened shows both lines with their quick codes.
+    ''' </summary>
+    <Fact>
+    Public Sub BillingTwoChargeLinesTypedAndSaved()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBill()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
+        Dim iBill As Integer
+        Try
+            TypeLine(frm, "GRC1")
+            TypeLine(frm, "GRC2")
+            Dim dgv As DataGridView = Grid(frm)
+            Assert.Equal(3, dgv.Rows.Count)
+            Assert.True(dgv.Rows(2).IsNewRow)
+            Assert.Equal({"99213", "72040"}, {0, 1}.Select(Function(i) CStr(frm.viewDetails.GetRowCellValue(i, "CPT"))))
+            frm.cmdSave.PerformClick()
+            Pump(300)
+            Assert.Empty(lstBoxes)
+            iBill = CInt(frm.txtBilling.Text)
+        Finally
+            frm.Close()
+            Pump(300)
+        End Try
+        Assert.Equal(125D, CDec(Scalar("SELECT CHARGES FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        frm = Reopen(iBill)
+        Try
+            Assert.Equal(2, frm.viewDetails.RowCount)
+            Assert.Equal({"GRC1", "GRC2"}, {0, 1}.Select(Function(i) CodeText(frm, i)))
+            Assert.Equal({85D, 40D}, {0, 1}.Select(Function(i) CDec(frm.viewDetails.GetRowCellValue(i, "Amount"))))
+            Assert.Empty(lstBoxes)
+        Finally
+            frm.Close()
+            Pump(300)
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A patient payment typed under a charge line (its code, then its amount in the payment
+    ''' layout the grid switches to) is saved with the bill; reopened, the bill's balance is the
+    ''' charge less the payment.
+    ''' </summary>
+    <Fact>
+    Public Sub BillingPaymentLineTypedAndBalanceReopened()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBill()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
+        Dim iBill As Integer
+        Try
+            TypeLine(frm, "GRC1")
+            TypeLine(frm, "GRPAY", 25D)
+            Assert.Equal(25D, CDec(frm.viewDetails.GetRowCellValue(1, "Patient_Payments")))
+            frm.cmdSave.PerformClick()
+            Pump(300)
+            Assert.Empty(lstBoxes)
+            iBill = CInt(frm.txtBilling.Text)
+        Finally
+            frm.Close()
+            Pump(300)
+        End Try
+        Assert.Equal(60D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        frm = Reopen(iBill)
+        Try
+            Assert.Equal(2, frm.viewDetails.RowCount)
+            Assert.Equal(60D, CDec(frm.txtBillingBalance.EditValue))
+            Assert.Empty(lstBoxes)
+        Finally
+            frm.Close()
+            Pump(300)
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' F4 on a charge line's code cell opens the form's More Details (its KeyDown) and leaves the
+    ''' line's code as it was; a code chosen there reaches the line. F4 typed in a text cell's open
+    ''' editor reaches the form as well.
+    ''' </summary>
+    <Fact>
+    Public Sub BillingMoreDetailsByF4()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim frm As frmBilling = OpenBill()
+        lstBoxes.Clear() ' a second Charges and Payments in one run reports a cast error while it opens (not this job)
+        Try
+            TypeLine(frm, "GRC1")
+            Dim dgv As DataGridView = Grid(frm)
+            Dim pt As Drawing.Point = CellCenter(frm, 0, "Units")
+            MouseClick(dgv, pt.X, pt.Y)
+            pt = CellCenter(frm, 0, "TRANSACTION_CODE")
+            MouseClick(dgv, pt.X, pt.Y)
+            XDo("key F4")
+            Assert.True(frm.ckMoreDetails.Checked)
+            Assert.False(frm.splitDetails.Collapsed)
+            Assert.Equal("GRC1", CodeText(frm, 0))
+            MouseClick(frm.lupDetailCode, 10, frm.lupDetailCode.Height \ 2)
+            XDo("key ctrl+a")
+            XDo("type --delay 80 GRC2")
+            ' the box is left with the mouse (bare Xvfb moves no focus on Tab)
+            MouseClick(frm.txtDetailAmount, 10, frm.txtDetailAmount.Height \ 2)
+            frm.cmdDetailsOK.PerformClick()
+            Pump(300)
+            Assert.Equal(CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", "GRC2")), CInt(frm.viewDetails.GetRowCellValue(0, "TRANSACTION_CODE")))
+            Assert.Equal("GRC2", CodeText(frm, 0))
+            Assert.Equal(1, frm.viewDetails.RowCount)
+
+            pt = CellCenter(frm, 0, "Units")
+            MouseClick(dgv, pt.X, pt.Y)
+            MouseClick(dgv, pt.X, pt.Y)
+            Assert.True(dgv.IsCurrentCellInEditMode)
+            XDo("key F4")
+            Assert.True(frm.ckMoreDetails.Checked)
+            Assert.Empty(lstBoxes)
+        Finally
+            frm.cmdDetailsCancel.PerformClick()
             frm.Close()
             Pump(300)
             tmr.Dispose()

@@ -288,7 +288,30 @@ namespace DevExpress.XtraGrid.Views.Grid
             e.Cancel = a.Cancel;
         }
 
-        private void OnEditingControlShowing(object sender, DataGridViewEditingControlShowingEventArgs e) { ShownEditor?.Invoke(this, EventArgs.Empty); }
+        private void OnEditingControlShowing(object sender, DataGridViewEditingControlShowingEventArgs e)
+        {
+            if (e.Control is ComboBox cb && ColumnAt(Table.CurrentCell.ColumnIndex)?.ColumnEdit is DevExpress.XtraEditors.Repository.RepositoryItemLookUpEditBase)
+            {
+                lookupTyped = "";
+                cb.KeyPress -= OnLookupKeyPress;
+                cb.KeyPress += OnLookupKeyPress;
+            }
+            ShownEditor?.Invoke(this, EventArgs.Empty);
+        }
+
+        // Mono's list-style combo takes each typed key as a search of its own (GRC1 typed chose GRC2). As the lookup's
+        // AutoComplete, the keys typed into the cell so far choose the first row whose text starts with them.
+        private string lookupTyped = "";
+        private void OnLookupKeyPress(object sender, KeyPressEventArgs e)
+        {
+            var cb = (ComboBox)sender;
+            if (e.KeyChar == '\b' && lookupTyped.Length > 0) lookupTyped = lookupTyped.Substring(0, lookupTyped.Length - 1);
+            else if (char.IsControl(e.KeyChar)) return;
+            else lookupTyped += e.KeyChar;
+            e.Handled = true;
+            for (int i = 0; i < cb.Items.Count && lookupTyped.Length > 0; i++)
+                if (cb.GetItemText(cb.Items[i]).StartsWith(lookupTyped, StringComparison.OrdinalIgnoreCase)) { cb.SelectedIndex = i; return; }
+        }
         private void OnCellEndEdit(object sender, DataGridViewCellEventArgs e) { HiddenEditor?.Invoke(this, EventArgs.Empty); }
 
         private void OnCellValidating(object sender, DataGridViewCellValidatingEventArgs e)

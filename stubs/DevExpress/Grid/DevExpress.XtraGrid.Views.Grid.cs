@@ -570,6 +570,15 @@ namespace DevExpress.XtraGrid.Views.Grid
             string field = FieldOf(fieldOrColumn);
             object row = GetRow(rowHandle);
             if (row == null) return;
+            // A value set on the cell whose editor is open replaces the editor's, which would otherwise be written back
+            // over it when the editor closes (More Details' code on a line whose code cell was open).
+            var t = Table;
+            var edited = fieldOrColumn as GridColumn ?? Columns.ColumnByFieldName(field);
+            if (t != null && t.IsCurrentCellInEditMode && edited?.GridCol != null && t.CurrentCell.ColumnIndex == edited.GridCol.Index && t.CurrentCell.RowIndex == GridRowOf(rowHandle))
+            {
+                t.CancelEdit();
+                t.EndEdit();
+            }
             object old = GetRowCellValue(rowHandle, field);
             if (row is DataRowView drv && drv.Row.Table.Columns.Contains(field))
             {

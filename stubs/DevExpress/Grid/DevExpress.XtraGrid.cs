@@ -160,11 +160,14 @@ namespace DevExpress.XtraGrid
         }
 
         // Mono's DataGridView keeps the keys of its cell editor from its parents (its ProcessKeyPreview does not ask them).
-        // As around a DevExpress in-place editor, the form's KeyPreview sees them first (frmBilling's F4 More Details).
+        // As around a DevExpress in-place editor, the form's KeyPreview sees a function key or a Ctrl/Alt key first
+        // (frmBilling's F4 More Details, F2 Save); the keys that move in the grid stay the grid's.
         protected override bool ProcessKeyPreview(ref Message m)
         {
+            Keys key = (Keys)(m.WParam.ToInt64() & 0xFFFF);
+            bool forForm = (m.Msg == 0x100 || m.Msg == 0x104) && (key >= Keys.F1 && key <= Keys.F24 || (ModifierKeys & (Keys.Control | Keys.Alt)) != 0);
             var args = new object[] { m };
-            if (Parent != null && (bool)ParentPreview.Invoke(Parent, args)) { m = (Message)args[0]; return true; }
+            if (forForm && Parent != null && (bool)ParentPreview.Invoke(Parent, args)) { m = (Message)args[0]; return true; }
             return base.ProcessKeyPreview(ref m);
         }
         static readonly System.Reflection.MethodInfo ParentPreview = typeof(Control).GetMethod("ProcessKeyPreview", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
