@@ -122,77 +122,23 @@ Public Class EditorsGridLayoutTests
         Return frm
     End Function
 
-    ''' <summary>Saves a new code on Transaction Codes: quick code, description, type (its place in the list), charge, CPT.</summary>
-    Private Sub NewTransactionCode(sQCode As String, sDescription As String, iCodeType As Integer, decCharge As Decimal, sCPT As String)
-        Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
-        Try
-            Pump(300)
-            If Not frm.cmdSave.Enabled Then frm.cmdAdd.PerformClick()
-            frm.lupQCODE.Text = sQCode
-            frm.txtDescription.Text = sDescription
-            frm.cboCodeType.SelectedIndex = iCodeType
-            frm.txtDefaultCharge.EditValue = decCharge
-            frm.txtDefaultCPT.Text = sCPT
-            frm.cmdSave.PerformClick()
-        Finally
-            frm.Close()
-            Pump(300)
-        End Try
-        Assert.Equal(sDescription, Scalar("SELECT DESCRIPTION FROM TRANSACTION_CODE WHERE QCODE=@P0", sQCode))
-    End Sub
-
     ''' <summary>
-    ''' What the bills here are made from, each on its own screen once per run: provider GRDR on
-    ''' Providers, patient Gridline on Patients, charge codes GRC1 (85, CPT 99213) and GRC2 (40, CPT
-    ''' 72040) and patient payment code GRPAY on Transaction Codes, diagnosis J45.909 in a new row
-    ''' of Diagnosis Codes. Returns the patient's and the provider's UID.
+    ''' What the bills here are made from, on their own screens once per run (SetupThroughScreens):
+    ''' provider GRDR, patient Gridline, charge codes GRC1 (85, CPT 99213) and GRC2 (40, CPT 72040),
+    ''' patient payment code GRPAY, diagnosis J45.909. Returns the patient's and the provider's UID.
     ''' </summary>
     Private Function MakeBillingCodes() As Integer()
         OpenMain()
         If Scalar("SELECT COUNT(*) FROM TRANSACTION_CODE WHERE QCODE=@P0", "GRPAY") = 0 Then
-            Dim tmr As Timer = Nothing
-            AnswerMessageBoxes(tmr)
-            Try
-                Dim frmProv As frmProvider = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
-                frmProv.lupQCODE.Text = "GRDR"
-                frmProv.txtLastName.Text = "Grid"
-                frmProv.txtFirstName.Text = "Gail"
-                frmProv.txtFullName.Text = "Gail Grid MD"
-                frmProv.cmdSave.PerformClick()
-                frmProv.Close()
-                Dim frmPt As frmPatient = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatients)
-                Dim dteUntil As Date = Now.AddSeconds(20)
-                Do While frmPt.tmrGo.Enabled AndAlso Now < dteUntil
-                    Pump(50)
-                Loop
-                frmPt.cmdAdd.PerformClick()
-                frmPt.txtLastName.Text = "Gridline"
-                frmPt.txtFirstName.Text = "Gus"
-                frmPt.dtpDOB.EditValue = New Date(1975, 4, 5)
-                frmPt.cmdSave.PerformClick()
-                Pump(300)
-                frmPt.Close()
-                Pump(300)
-                NewTransactionCode("GRC1", "Grid visit", 0, 85D, "99213")
-                NewTransactionCode("GRC2", "Grid x-ray", 0, 40D, "72040")
-                NewTransactionCode("GRPAY", "Grid payment", 2, 0D, "")
-                If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then
-                    Dim frmDx As frmDiagnosisCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuDxCodes)
-                    Pump(300)
-                    frmDx.cmdAdd.PerformClick()
-                    frmDx.viewDX.SetFocusedRowCellValue("QCODE", "J45.909")
-                    frmDx.viewDX.SetFocusedRowCellValue("ICD_CODE", "J45.909")
-                    frmDx.viewDX.SetFocusedRowCellValue("DESCRIPTION", "Asthma")
-                    frmDx.cmdSave.PerformClick()
-                    frmDx.Close()
-                    Pump(300)
-                End If
-            Finally
-                tmr.Dispose()
-            End Try
+            SetupThroughScreens.MakeProvider("GRDR", "Gail", "Grid", "1234567893", "123456789")
+            SetupThroughScreens.MakePatient("Gridline", "Gus", New Date(1975, 4, 5), 1, "3 Row St", "Springfield", "IL", "62701")
+            SetupThroughScreens.MakeTransactionCode("GRC1", "Grid visit", 0, "99213", 85D)
+            SetupThroughScreens.MakeTransactionCode("GRC2", "Grid x-ray", 0, "72040", 40D)
+            SetupThroughScreens.MakeTransactionCode("GRPAY", "Grid payment", 2)
+            If Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909") = 0 Then SetupThroughScreens.MakeDiagnosis("J45.909", "Asthma")
         End If
         Assert.Equal("Asthma", Scalar("SELECT DESCRIPTION FROM DIAGNOSIS WHERE QCODE=@P0", "J45.909"))
-        Return {CInt(Scalar("SELECT MIN(UID) FROM PATIENT WHERE LNAME=@P0", "Gridline")), CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE=@P0", "GRDR"))}
+        Return {CInt(Scalar("SELECT MAX(UID) FROM PATIENT WHERE LNAME=@P0", "Gridline")), CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE=@P0", "GRDR"))}
     End Function
 
     ''' <summary>A new bill on Charges and Payments for patient Gridline, provider GRDR, diagnosis J45.909.</summary>
