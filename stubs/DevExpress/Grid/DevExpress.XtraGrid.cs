@@ -175,6 +175,7 @@ namespace DevExpress.XtraGrid
         protected override void OnLeave(EventArgs e) { Leaving = true; try { base.OnLeave(e); } finally { Leaving = false; } }
         protected override void OnValidating(System.ComponentModel.CancelEventArgs e) { Leaving = true; try { base.OnValidating(e); } finally { Leaving = false; } }
     }
+
     // The DataView as the DataGridView sees it. Mono's DataView raises ItemAdded a second time when a row made by
     // AddNew is committed (.NET does not), and Mono's DataGridView adds a row for each ItemAdded: a blank row showed
     // under the committed one and clicks landed a row off. An ItemAdded that adds no row is passed on as a change.
