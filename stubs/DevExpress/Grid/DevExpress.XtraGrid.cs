@@ -1,7 +1,10 @@
 // Stand-in for the DevExpress WinForms grid (not to be had here): GridControl, a control holding a
 // DataGridView (and a find panel above it) that its main GridView binds to the DataSource.
 using System;
+using System.Collections;
 using System.Collections.Generic;
+using System.ComponentModel;
+using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
 using DevExpress.XtraGrid.Views.Base;
@@ -142,7 +145,89 @@ namespace DevExpress.XtraGrid
             return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
         }
 
+        // Mono's DataGridView also enters a cell's editor on the key-up of a key that enters it (F4 in a combo cell), so
+        // F4 that the form's KeyPreview took (frmBilling's More Details) opened the code cell and left its first code
+        // there. A key-up outside an editor is only raised as KeyUp, as the grid is given it in .NET.
+        protected override bool ProcessKeyEventArgs(ref Message m)
+        {
+            if ((m.Msg == 0x101 || m.Msg == 0x105) && !IsCurrentCellInEditMode)
+            {
+                var e = new KeyEventArgs((Keys)m.WParam.ToInt32() | ModifierKeys);
+                OnKeyUp(e);
+                return e.Handled;
+            }
+            return base.ProcessKeyEventArgs(ref m);
+        }
+
+        // Mono's DataGridView keeps the keys of its cell editor from its parents (its ProcessKeyPreview does not ask them).
+        // As around a DevExpress in-place editor, the form's KeyPreview sees a function key or a Ctrl/Alt key first
+        // (frmBilling's F4 More Details, F2 Save); the keys that move in the grid stay the grid's.
+        protected override bool ProcessKeyPreview(ref Message m)
+        {
+            Keys key = (Keys)(m.WParam.ToInt64() & 0xFFFF);
+            bool forForm = (m.Msg == 0x100 || m.Msg == 0x104) && (key >= Keys.F1 && key <= Keys.F24 || (ModifierKeys & (Keys.Control | Keys.Alt)) != 0);
+            var args = new object[] { m };
+            if (forForm && Parent != null && (bool)ParentPreview.Invoke(Parent, args)) { m = (Message)args[0]; return true; }
+            return base.ProcessKeyPreview(ref m);
+        }
+        static readonly System.Reflection.MethodInfo ParentPreview = typeof(Control).GetMethod("ProcessKeyPreview", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+
         protected override void OnLeave(EventArgs e) { Leaving = true; try { base.OnLeave(e); } finally { Leaving = false; } }
         protected override void OnValidating(System.ComponentModel.CancelEventArgs e) { Leaving = true; try { base.OnValidating(e); } finally { Leaving = false; } }
+    }
+
+    // The DataView as the DataGridView sees it. Mono's DataView raises ItemAdded a second time when a row made by
+    // AddNew is committed (.NET does not), and Mono's DataGridView adds a row for each ItemAdded: a blank row showed
+    // under the committed one and clicks landed a row off. An ItemAdded that adds no row is passed on as a change.
+    internal class GridViewList : IBindingList, ITypedList
+    {
+        private readonly DataView view;
+        private int count;
+
+        public GridViewList(DataView view) { this.view = view; count = view.Count; view.ListChanged += OnViewChanged; }
+
+        internal void Detach() { view.ListChanged -= OnViewChanged; }
+
+        private void OnViewChanged(object sender, ListChangedEventArgs e)
+        {
+            bool again = e.ListChangedType == ListChangedType.ItemAdded && view.Count == count;
+            count = view.Count;
+            ListChanged?.Invoke(this, again ? new ListChangedEventArgs(ListChangedType.ItemChanged, e.NewIndex) : e);
+        }
+
+        public event ListChangedEventHandler ListChanged;
+        private IBindingList Inner { get { return view; } }
+        public bool AllowNew { get { return Inner.AllowNew; } }
+        public bool AllowEdit { get { return Inner.AllowEdit; } }
+        public bool AllowRemove { get { return Inner.AllowRemove; } }
+        public bool SupportsChangeNotification { get { return true; } }
+        public bool SupportsSearching { get { return Inner.SupportsSearching; } }
+        public bool SupportsSorting { get { return Inner.SupportsSorting; } }
+        public bool IsSorted { get { return Inner.IsSorted; } }
+        public PropertyDescriptor SortProperty { get { return Inner.SortProperty; } }
+        public ListSortDirection SortDirection { get { return Inner.SortDirection; } }
+        public object AddNew() { return Inner.AddNew(); }
+        public void AddIndex(PropertyDescriptor property) { Inner.AddIndex(property); }
+        public void ApplySort(PropertyDescriptor property, ListSortDirection direction) { Inner.ApplySort(property, direction); }
+        public int Find(PropertyDescriptor property, object key) { return Inner.Find(property, key); }
+        public void RemoveIndex(PropertyDescriptor property) { Inner.RemoveIndex(property); }
+        public void RemoveSort() { Inner.RemoveSort(); }
+        public object this[int index] { get { return view[index]; } set { throw new NotSupportedException(); } }
+        public bool IsReadOnly { get { return false; } }
+        public bool IsFixedSize { get { return false; } }
+        public int Count { get { return view.Count; } }
+        public object SyncRoot { get { return this; } }
+        public bool IsSynchronized { get { return false; } }
+        public int Add(object value) { return Inner.Add(value); }
+        public void Clear() { Inner.Clear(); }
+        public bool Contains(object value) { return Inner.Contains(value); }
+        public int IndexOf(object value) { return Inner.IndexOf(value); }
+        public void Insert(int index, object value) { Inner.Insert(index, value); }
+        public void Remove(object value) { Inner.Remove(value); }
+        public void RemoveAt(int index) { Inner.RemoveAt(index); }
+        public void CopyTo(Array array, int index) { Inner.CopyTo(array, index); }
+        public IEnumerator GetEnumerator() { return view.GetEnumerator(); }
+        public string GetListName(PropertyDescriptor[] listAccessors) { return ((ITypedList)view).GetListName(listAccessors); }
+        public PropertyDescriptorCollection GetItemProperties(PropertyDescriptor[] listAccessors) { return ((ITypedList)view).GetItemProperties(listAccessors); }
     }
 }
