@@ -85,7 +85,7 @@ Module modBilling
 
             ' Only the first row in descending FILE_TYPE order is used. With no row, nothing is
             ' written, stored or sent, and no message appears.
-            Using cmTemp As New SqlCommand("SELECT TOP 1 * FROM EDI_DETAIL WHERE EDI_UID=@EDI_UID AND FILE_TYPE = '837P' OR FILE_TYPE = (SELECT FILE_TYPE FROM REPORT_HEADER WHERE UID=@REPORTUID) ORDER BY FILE_TYPE DESC", cnLocal)
+            Using cmTemp As New SqlCommand("SELECT TOP 1 * FROM EDI_DETAIL WHERE EDI_UID=@EDI_UID AND (FILE_TYPE = '837P' OR FILE_TYPE = (SELECT FILE_TYPE FROM REPORT_HEADER WHERE UID=@REPORTUID)) ORDER BY FILE_TYPE DESC", cnLocal)
                 cmTemp.Parameters.AddWithValue("@EDI_UID", iEDIUID)
                 cmTemp.Parameters.AddWithValue("@REPORTUID", iReportUID)
 
@@ -1450,8 +1450,8 @@ Module modBilling
             If sLines(i).Length > 2 Then
                 Select Case sLines(i).Substring(0, 3)
                     Case "SE*"
-                        'Validate the SE Counts
-                        sLines(i) = InsertFieldValue(1, 0, sLines(i), CStr(UBound(sLines) - 3))
+                        'Validate the SE Counts: ST through SE, so every entry but ISA, GS, GE, IEA and the empty last one
+                        sLines(i) = InsertFieldValue(1, 0, sLines(i), CStr(UBound(sLines) - 4))
 
                     Case "SV1", "SV2"
                         'Validate the Grand Total

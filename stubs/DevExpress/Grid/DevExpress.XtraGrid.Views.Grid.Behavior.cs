@@ -105,7 +105,9 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (c == null) return;
             var dc = Table.Columns[e.ColumnIndex];
             if (string.IsNullOrEmpty(dc.DataPropertyName) && h >= 0) e.Value = GetRowCellValue(h, c.FieldName);
-            if (dc is DataGridViewTextBoxColumn && c.ColumnEdit != null && c.ColumnEdit.GetType().Name.Contains("LookUp"))
+            // A lookup cell shows the display text of the row its key names, matched as the lookup matches keys (the key
+            // "1" of a text column names the row whose int key is 1; Mono's combo cell compares them by type and shows "1").
+            if ((dc is DataGridViewTextBoxColumn || dc is DataGridViewComboBoxColumn) && c.ColumnEdit != null && c.ColumnEdit.GetType().Name.Contains("LookUp"))
             {
                 var m = c.ColumnEdit.GetType().GetMethod("GetDisplayText", new[] { typeof(object) });
                 if (m != null) { try { e.Value = Convert.ToString(m.Invoke(c.ColumnEdit, new[] { e.Value })); e.FormattingApplied = true; } catch (Exception) { } }
@@ -286,7 +288,30 @@ namespace DevExpress.XtraGrid.Views.Grid
             e.Cancel = a.Cancel;
         }
 
-        private void OnEditingControlShowing(object sender, DataGridViewEditingControlShowingEventArgs e) { ShownEditor?.Invoke(this, EventArgs.Empty); }
+        private void OnEditingControlShowing(object sender, DataGridViewEditingControlShowingEventArgs e)
+        {
+            if (e.Control is ComboBox cb && ColumnAt(Table.CurrentCell.ColumnIndex)?.ColumnEdit is DevExpress.XtraEditors.Repository.RepositoryItemLookUpEditBase)
+            {
+                lookupTyped = "";
+                cb.KeyPress -= OnLookupKeyPress;
+                cb.KeyPress += OnLookupKeyPress;
+            }
+            ShownEditor?.Invoke(this, EventArgs.Empty);
+        }
+
+        // Mono's list-style combo takes each typed key as a search of its own (GRC1 typed chose GRC2). As the lookup's
+        // AutoComplete, the keys typed into the cell so far choose the first row whose text starts with them.
+        private string lookupTyped = "";
+        private void OnLookupKeyPress(object sender, KeyPressEventArgs e)
+        {
+            var cb = (ComboBox)sender;
+            if (e.KeyChar == '\b' && lookupTyped.Length > 0) lookupTyped = lookupTyped.Substring(0, lookupTyped.Length - 1);
+            else if (char.IsControl(e.KeyChar)) return;
+            else lookupTyped += e.KeyChar;
+            e.Handled = true;
+            for (int i = 0; i < cb.Items.Count && lookupTyped.Length > 0; i++)
+                if (cb.GetItemText(cb.Items[i]).StartsWith(lookupTyped, StringComparison.OrdinalIgnoreCase)) { cb.SelectedIndex = i; return; }
+        }
         private void OnCellEndEdit(object sender, DataGridViewCellEventArgs e) { HiddenEditor?.Invoke(this, EventArgs.Empty); }
 
         private void OnCellValidating(object sender, DataGridViewCellValidatingEventArgs e)
