@@ -28,8 +28,10 @@ Public Class DesignerAndFtpTests
     ''' </summary>
     <Fact>
     Public Sub ReportDesignerOpensReportAndSavesLayout()
-        TestDatabase.OpenPractice()
-        Scalar("IF NOT EXISTS (SELECT 1 FROM WORK_STATUS WHERE QCODE = 'RDFT') INSERT INTO WORK_STATUS (QCODE, DESCRIPTION) VALUES ('RDFT', 'RDFT')")
+        TestDatabase.GrantAllRights()
+        SetupThroughScreens2.AddWorkStatus("RDFT", "RDFT")
+        ' Written by SQL: a layout with a label bound to [QCODE] is drawn on the designer's surface,
+        ' which the DevExpress stand-in renders but lets no one draw on.
         Dim sName As String = "RD Layout " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim iUID As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL, LAYOUT_XML) VALUES (@P0, 'XML', 'Reports', 'SELECT QCODE FROM WORK_STATUS WHERE QCODE = ''RDFT''', @P1); SELECT SCOPE_IDENTITY()",
                                           sName, "<Report DisplayName=""Old"" Name=""rpt""><Band Kind=""Detail"" HeightF=""25""><Label Name=""lblCode"" Text=""[QCODE]"" X=""0"" Y=""0"" W=""100"" H=""25"" Font="""" /></Band></Report>"))

@@ -212,20 +212,9 @@ Public Class PatientCodesAndClinicalTests
     Public Sub PatientCategoriesLoadsBothCategoryLists()
         TestDatabase.GrantAllRights()
         ' A new practice has the CATEGORY1 and CATEGORY2 lists (PHX_TEMPLATE's seed rows); an item
-        ' typed in the first list's grid and saved.
+        ' added to the first on Picklists.
+        SetupThroughScreens.MakePicklistItems(CInt(Scalar("SELECT UID FROM PICKLIST_HEADERS WHERE QCODE='CATEGORY1'")), "VIP|Very important")
         Dim frm As frmPicklists = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientCategories)
-        Dim flx As DataGridView = frm.flxPicklistItems
-        Dim iRow As Integer = flx.NewRowIndex
-        For Each a In {({frm.colQCode.Index, "VIP"}), ({frm.colDescription.Index, "Very important"})}
-            flx.CurrentCell = flx.Rows(iRow).Cells(CInt(a(0)))
-            flx.BeginEdit(True)
-            flx.EditingControl.Text = CStr(a(1))
-            flx.EndEdit()
-        Next
-        frm.cmdSave.PerformClick()
-        Assert.False(frm.cmdSave.Enabled)
-        frm.Close()
-        frm = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientCategories)
         Try
             Dim tbl As DataTable = frm.lupQCODE.Properties.DataSource
             Assert.Equal({"CATEGORY1", "CATEGORY2"}, tbl.Rows.Cast(Of DataRow).Select(Function(r) r("QCODE").ToString).OrderBy(Function(s) s).ToArray())

@@ -29,16 +29,17 @@ Public Class ReportsAndHelpTests
         Next
     End Sub
 
-    ''' <summary>Two work statuses, RHFT and RHPT, for the reports to list.</summary>
+    ''' <summary>Two work statuses, RHFT and RHPT, for the reports to list, saved on Work Status.</summary>
     Private Sub AddWorkStatuses()
+        TestDatabase.GrantAllRights()
         For Each sCode As String In {"RHFT", "RHPT"}
-            Scalar("IF NOT EXISTS (SELECT 1 FROM WORK_STATUS WHERE QCODE = @P0) INSERT INTO WORK_STATUS (QCODE, DESCRIPTION) VALUES (@P0, @P0)", sCode)
+            SetupThroughScreens2.AddWorkStatus(sCode, sCode)
         Next
     End Sub
 
-    ''' <summary>A report on the Reports page listing the RH work statuses; returns its UID.</summary>
+    ''' <summary>A report on the Reports page listing the RH work statuses, made in the Report Designer; returns its UID.</summary>
     Private Function AddReport(sName As String, iCore As Integer, iFavorite As Integer) As Integer
-        Return CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, CORE, FAVORITE, SQL) VALUES (@P0, 'REPORT', 'Reports', @P1, @P2, 'SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE ''RH%'' ORDER BY QCODE'); SELECT SCOPE_IDENTITY()", sName, iCore, iFavorite))
+        Return SetupThroughScreens2.MakeMarkedReport(sName, "SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE 'RH%' ORDER BY QCODE", iCore = 1, iFavorite = 1)
     End Function
 
     Private Function ReportRows(frm As frmPrintReports) As List(Of String)

@@ -49,7 +49,7 @@ Public Class ScheduleAndPatientsTests
     <Fact>
     Public Sub ScheduleShowsStoredAppointmentAndSavesOneMadeOnScreen()
         TestDatabase.GrantAllRights()
-        Dim iPtUID As Integer = SetupThroughScreens2.AddPatient("Planner", "Pat")
+        Dim iPtUID As Integer = SetupThroughScreens.MakePatient("Planner", "Pat", New Date(1970, 5, 6), 1, "", "", "", "")
         ' the appointment stored before: made at 10:00 on the schedule, which is then closed
         Dim frm As frmSchedule = OpenSchedule()
         MouseOnSlot(frm, "OnMouseDown", Today.AddHours(10))

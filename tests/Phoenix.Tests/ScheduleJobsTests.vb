@@ -33,7 +33,7 @@ Public Class ScheduleJobsTests
 
     ''' <summary>A patient of its own, added on Patients.</summary>
     Private Shared Function NewPatient(sLastName As String) As Integer
-        Return SetupThroughScreens2.AddPatient(sLastName, "Pat")
+        Return SetupThroughScreens.MakePatient(sLastName, "Pat", New Date(1970, 5, 6), 1, "", "", "", "")
     End Function
 
     Private Shared Function OpenSchedule() As frmSchedule

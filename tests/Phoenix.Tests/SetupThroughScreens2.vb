@@ -13,49 +13,13 @@ Public Module SetupThroughScreens2
         End Get
     End Property
 
-    Private Sub WaitFor(fDone As Func(Of Boolean))
-        Dim dteUntil As Date = Now.AddSeconds(30)
-        Do Until fDone() OrElse Now > dteUntil
+    Private Sub Pump(iMs As Integer)
+        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
+        Do While Now < dteUntil
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
-        Assert.True(fDone())
     End Sub
-
-    ''' <summary>Patients > Add Patient: a patient typed with its name and birth date and saved; returns its UID.</summary>
-    Public Function AddPatient(sLast As String, sFirst As String) As Integer
-        TestDatabase.OpenPractice()
-        ' the patient form waits for the diagnosis codes the practice's opening loads
-        WaitFor(Function() g_tblDxCodes IsNot Nothing)
-        ' An error left to Mono's message loop ends the program (Application.Exit): caught here, it fails the test.
-        Dim lstErrors As New List(Of String)
-        Dim oCatch As Threading.ThreadExceptionEventHandler = Sub(sender, e) lstErrors.Add(e.Exception.ToString)
-        AddHandler Application.ThreadException, oCatch
-        Dim tmrAnswer As Timer = Nothing
-        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrAnswer)
-        Try
-            Using frm As frmPatient = MainWindow.ClickItem(Main.cmdPatients)
-                WaitFor(Function() Not frm.tmrGo.Enabled)
-                ' Mono's grid starts editing the warnings grid's new row as it appears, which turns Save on.
-                frm.cmdSave.Enabled = False
-                frm.cmdAdd.PerformClick()
-                frm.txtLastName.Text = sLast
-                frm.txtFirstName.Text = sFirst
-                frm.dtpDOB.EditValue = New Date(1970, 5, 6)
-                frm.cmdSave.PerformClick()
-                ' (Mono's grid may turn Save on again as the saved patient is shown: closed unasked.)
-                frm.cmdSave.Enabled = False
-                frm.Close()
-                Application.DoEvents()
-            End Using
-        Finally
-            RemoveHandler Application.ThreadException, oCatch
-        End Try
-        Assert.Empty(lstErrors)
-        Dim oUID As Object = Scalar("SELECT MAX(UID) FROM PATIENT WHERE LNAME=@P0 AND FNAME=@P1", sLast, sFirst)
-        Assert.False(IsDBNull(oUID), "patient not saved: " & String.Join(" | ", lstMsgs))
-        Return CInt(oUID)
-    End Function
 
     ''' <summary>Work Status > New: a work status code saved, unless the practice has it already.</summary>
     Public Sub AddWorkStatus(sQCode As String, sDescription As String)
@@ -82,5 +46,32 @@ Public Module SetupThroughScreens2
             frm.Close()
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Report Designer: New Report, its options (name, available for Reports, Core and Favorite
+    ''' ticked as asked, SQL) and the options' Save; returns its UID.
+    ''' </summary>
+    Public Function MakeMarkedReport(sName As String, sSQL As String, blnCore As Boolean, blnFavorite As Boolean) As Integer
+        Dim tmr As Timer = Nothing
+        TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Dim frm As frmReportDesigner = MainWindow.ClickItem(Main.cmdReportDesigner)
+            Pump(300)
+            frm.cmdNewReport.PerformClick()
+            Pump(300)
+            Dim frmOptions As frmReportOptions = frm.dicOpenReports.Values.Last().OptionsForm
+            frmOptions.txtReportName.Text = sName
+            frmOptions.cboReportAvailableFor.EditValue = "Reports"
+            frmOptions.ckCore.Checked = blnCore
+            frmOptions.ckFavorite.Checked = blnFavorite
+            frmOptions.txtSQL.Text = sSQL
+            frmOptions.cmdSave.PerformClick()
+            Pump(200)
+            frm.Close()
+        Finally
+            tmr.Dispose()
+        End Try
+        Return CInt(Scalar("SELECT UID FROM REPORT_HEADER WHERE NAME=@P0", sName))
+    End Function
 
 End Module
