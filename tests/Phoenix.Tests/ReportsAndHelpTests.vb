@@ -101,6 +101,8 @@ Public Class ReportsAndHelpTests
         ShowMain()
         AddWorkStatuses()
         Dim iUID As Integer = AddReport("RH Range", 0, 0)
+        ' Written by SQL still: the options form's range editor was not driven here in time (a try
+        ' left the designer waiting on close).
         Scalar("INSERT INTO REPORT_RANGES (REPORT_UID, RANGE_ORDER, RANGE_TYPE, RANGE_LABEL, RANGE_FIELD, ALLOW_EXCLUDE, MULTI_SELECT, IS_REQUIRED) VALUES (@P0, 0, 0, 'Code', 'QCODE', 1, 3, 0)", iUID)
 
         Using frm As frmPrintReports = MainWindow.ClickItem(Main.cmdPrintReports)
