@@ -47,6 +47,8 @@ Public Module SetupThroughScreens
                      frm.txtFullName.Text = sFirst & " " & sLast
                      frm.txtNPI.Text = sNPI
                      frm.txtTaxID.Text = sTaxID
+                     ' leaving the Tax ID box picks Tax ID (txtTaxID_LostFocus), as a user's Tab does
+                     If sTaxID <> "" Then frm.cboUseTaxID.SelectedIndex = 1
                      frm.cmdSave.PerformClick()
                      frm.Close()
                  End Sub)
