@@ -24,27 +24,40 @@ Public Module SetupThroughScreens2
     ''' <summary>Work Status > New: a work status code saved, unless the practice has it already.</summary>
     Public Sub AddWorkStatus(sQCode As String, sDescription As String)
         If CInt(Scalar("SELECT COUNT(*) FROM WORK_STATUS WHERE QCODE=@P0", sQCode)) > 0 Then Return
-        Using frm As frmWorkStatus = MainWindow.ClickItem(Main.cmdWorkStatus)
-            frm.cmdNew.PerformClick()
-            frm.txtQCode.Text = sQCode
-            frm.txtDescription.Text = sDescription
-            frm.cmdSave.PerformClick()
-            Assert.False(frm.cmdSave.Enabled, "work status not saved")
-            frm.Close()
-        End Using
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmWorkStatus = MainWindow.ClickItem(Main.cmdWorkStatus)
+                ' an empty list opens on a blank new code already
+                If frm.txtQCode.Text <> "" Then frm.cmdNew.PerformClick()
+                frm.txtQCode.Text = sQCode
+                frm.txtDescription.Text = sDescription
+                frm.cmdSave.PerformClick()
+                Assert.False(frm.cmdSave.Enabled, "work status not saved: " & String.Join(" | ", lstMsgs))
+                frm.Close()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
     End Sub
 
     ''' <summary>Practice: the practice's name, NPI and tax id typed and saved, when it has no details yet.</summary>
     Public Sub EnterPracticeDetails(sName As String, sNPI As String, sTaxID As String)
         If CInt(Scalar("SELECT COUNT(*) FROM PRACTICE")) > 0 Then Return
-        Using frm As frmPractice = MainWindow.ClickItem(Main.cmdPractice)
-            frm.txtFullName.Text = sName
-            frm.txtNPI.Text = sNPI
-            frm.txtTaxID.Text = sTaxID
-            frm.cmdSave.PerformClick()
-            Assert.False(frm.cmdSave.Enabled, "practice not saved")
-            frm.Close()
-        End Using
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmPractice = MainWindow.ClickItem(Main.cmdPractice)
+                frm.txtFullName.Text = sName
+                frm.txtNPI.Text = sNPI
+                frm.txtTaxID.Text = sTaxID
+                frm.cmdSave.PerformClick()
+                Assert.False(frm.cmdSave.Enabled, "practice not saved: " & String.Join(" | ", lstMsgs))
+                frm.Close()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
