@@ -468,6 +468,8 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!Appearance.Empty.BackColor.IsEmpty) t.BackgroundColor = Appearance.Empty.BackColor;
             if (!Appearance.SelectedRow.BackColor.IsEmpty) t.DefaultCellStyle.SelectionBackColor = Appearance.SelectedRow.BackColor;
             if (!Appearance.FocusedRow.BackColor.IsEmpty) t.DefaultCellStyle.SelectionBackColor = Appearance.FocusedRow.BackColor;
+            // A see-through (alpha 0) selection back colour leaves the row's own back colour showing: its text keeps the row's fore colour, not white.
+            if (t.DefaultCellStyle.SelectionBackColor.A == 0) t.DefaultCellStyle.SelectionForeColor = t.DefaultCellStyle.ForeColor;
         }
 
         internal void SetVisible(GridColumn c, bool visible, int index)
