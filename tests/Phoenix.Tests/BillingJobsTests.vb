@@ -172,6 +172,10 @@ Public Class BillingJobsTests
             NoBoxes(lstBoxes)
             Assert.Equal("Claims", Scalar("SELECT TASK_TYPE FROM TASKS WHERE DESCRIPTION='Claims to review'"))
             ShowTask(frm, "Claims to review", iBill)
+            ' the selected bill's row is drawn readable: its see-through selection shows the row's back colour under the text
+            Dim cellBill As DataGridViewCell = frm.GridResults.Controls.OfType(Of DataGridView).Single().SelectedRows.Cast(Of DataGridViewRow).Single().Cells.Cast(Of DataGridViewCell).Single(Function(c) c.OwningColumn.DataPropertyName = "BILLING")
+            Assert.Equal(CStr(iBill), CStr(cellBill.FormattedValue))
+            Assert.NotEqual(If(cellBill.InheritedStyle.SelectionBackColor.A = 0, cellBill.InheritedStyle.BackColor, cellBill.InheritedStyle.SelectionBackColor).ToArgb(), cellBill.InheritedStyle.SelectionForeColor.ToArgb())
 
             ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Open Bill")
             Dim frmBill As frmBilling = frmMain.MdiChildren.OfType(Of frmBilling).Single()
