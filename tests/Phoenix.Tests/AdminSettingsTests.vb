@@ -43,14 +43,6 @@ Public Class AdminSettingsTests
         If exFailed IsNot Nothing Then Throw New Exception(exFailed.ToString, exFailed)
     End Sub
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     ''' <summary>
     ''' Preferences: clicking a page in the accordion opens that group and folds the others, and a
     ''' statement message typed there is saved to PREFERENCES (the saved chart formula lets Save

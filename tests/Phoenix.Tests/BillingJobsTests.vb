@@ -10,14 +10,6 @@ Imports Phoenix
 ''' </summary>
 Public Class BillingJobsTests
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     ''' <summary>
     ''' The codes a bill is made from, each through its own screen (SetupThroughScreens): a
     ''' provider, two charge codes and a payment code, a diagnosis, the practice's claim and

@@ -9,14 +9,6 @@ Imports Phoenix
 ''' </summary>
 Public Class BillingSetupTests
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     Private Sub Shot(sName As String)
         Using p As Process = Process.Start("import", "-window root " & IO.Path.Combine(IO.Path.GetTempPath(), sName & ".png"))
             p.WaitForExit()

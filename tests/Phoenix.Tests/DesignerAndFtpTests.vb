@@ -29,7 +29,7 @@ Public Class DesignerAndFtpTests
     <Fact>
     Public Sub ReportDesignerOpensReportAndSavesLayout()
         TestDatabase.GrantAllRights()
-        SetupThroughScreens2.AddWorkStatus("RDFT", "RDFT")
+        SetupThroughScreens.AddWorkStatus("RDFT", "RDFT")
         ' Written by SQL: a layout with a label bound to [QCODE] is drawn on the designer's surface,
         ' which the DevExpress stand-in renders but lets no one draw on.
         Dim sName As String = "RD Layout " & Guid.NewGuid.ToString("N").Substring(0, 6)

@@ -10,14 +10,6 @@ Imports Phoenix
 ''' </summary>
 Public Class EditorsGridLayoutTests
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     ''' <summary>Real input through the X server: xdotool with its arguments.</summary>
     Private Sub XDo(sArgs As String)
         Using p As Process = Process.Start("xdotool", sArgs)

@@ -228,12 +228,4 @@ Public Class FileMakerTests
         End Try
     End Sub
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
 End Class

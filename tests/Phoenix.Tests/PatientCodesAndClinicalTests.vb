@@ -234,7 +234,7 @@ Public Class PatientCodesAndClinicalTests
     <Fact>
     Public Sub EligibilityBuilds270AndStopsWithoutConnection()
         TestDatabase.GrantAllRights()
-        SetupThroughScreens2.EnterPracticeDetails("Test Clinic", "1234567893", "123456789")
+        SetupThroughScreens.EnterPracticeDetails("Test Clinic", "1234567893", "123456789")
         Dim frm As frmEligibility = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdCheckEligibility)
         Try
             ' Providers saved by other tests may be listed too: the practice is found among them.

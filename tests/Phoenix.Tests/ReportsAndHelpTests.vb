@@ -33,13 +33,13 @@ Public Class ReportsAndHelpTests
     Private Sub AddWorkStatuses()
         TestDatabase.GrantAllRights()
         For Each sCode As String In {"RHFT", "RHPT"}
-            SetupThroughScreens2.AddWorkStatus(sCode, sCode)
+            SetupThroughScreens.AddWorkStatus(sCode, sCode)
         Next
     End Sub
 
     ''' <summary>A report on the Reports page listing the RH work statuses, made in the Report Designer; returns its UID.</summary>
     Private Function AddReport(sName As String, iCore As Integer, iFavorite As Integer) As Integer
-        Return SetupThroughScreens2.MakeMarkedReport(sName, "SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE 'RH%' ORDER BY QCODE", iCore = 1, iFavorite = 1)
+        Return SetupThroughScreens.MakeReport(sName, "Reports", "SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE 'RH%' ORDER BY QCODE", iCore = 1, iFavorite = 1)
     End Function
 
     Private Function ReportRows(frm As frmPrintReports) As List(Of String)

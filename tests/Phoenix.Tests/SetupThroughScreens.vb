@@ -11,14 +11,6 @@ Public Module SetupThroughScreens
 
     Public lstBoxes As New List(Of String)
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     Private Function Main() As frmMain2
         Return Global.Phoenix.My.MyProject.Forms.frmMain2
     End Function
@@ -94,10 +86,10 @@ Public Module SetupThroughScreens
     End Sub
 
     ''' <summary>
-    ''' Report Designer: New Report, its options (name, Available For, SQL) and the options' Save;
-    ''' the layout stored is the new report's own.
+    ''' Report Designer: New Report, its options (name, Available For, Core and Favorite as asked, SQL)
+    ''' and the options' Save; the layout stored is the new report's own.
     ''' </summary>
-    Public Function MakeReport(sName As String, sAvailableFor As String, sSQL As String) As Integer
+    Public Function MakeReport(sName As String, sAvailableFor As String, sSQL As String, Optional blnCore As Boolean = False, Optional blnFavorite As Boolean = False) As Integer
         Answered("Report Designer", Sub()
                      Dim frm As frmReportDesigner = MainWindow.ClickItem(Main.cmdReportDesigner)
                      Pump(300)
@@ -106,6 +98,8 @@ Public Module SetupThroughScreens
                      Dim frmOptions As frmReportOptions = frm.dicOpenReports.Values.Last().OptionsForm
                      frmOptions.txtReportName.Text = sName
                      frmOptions.cboReportAvailableFor.EditValue = sAvailableFor
+                     frmOptions.ckCore.Checked = blnCore
+                     frmOptions.ckFavorite.Checked = blnFavorite
                      frmOptions.txtSQL.Text = sSQL
                      frmOptions.cmdSave.PerformClick()
                      Pump(200)
@@ -277,6 +271,45 @@ Public Module SetupThroughScreens
                                          frm.cmdSave.PerformClick()
                                          frm.Close()
                                      End Sub)
+    End Sub
+
+    ''' <summary>Work Status > New: a work status code saved, unless the practice has it already.</summary>
+    Public Sub AddWorkStatus(sQCode As String, sDescription As String)
+        If CInt(Scalar("SELECT COUNT(*) FROM WORK_STATUS WHERE QCODE=@P0", sQCode)) > 0 Then Return
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmWorkStatus = MainWindow.ClickItem(Main.cmdWorkStatus)
+                ' an empty list opens on a blank new code already
+                If frm.txtQCode.Text <> "" Then frm.cmdNew.PerformClick()
+                frm.txtQCode.Text = sQCode
+                frm.txtDescription.Text = sDescription
+                frm.cmdSave.PerformClick()
+                Assert.False(frm.cmdSave.Enabled, "work status not saved: " & String.Join(" | ", lstMsgs))
+                frm.Close()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Practice: the practice's name, NPI and tax id typed and saved, when it has no details yet.</summary>
+    Public Sub EnterPracticeDetails(sName As String, sNPI As String, sTaxID As String)
+        If CInt(Scalar("SELECT COUNT(*) FROM PRACTICE")) > 0 Then Return
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmPractice = MainWindow.ClickItem(Main.cmdPractice)
+                frm.txtFullName.Text = sName
+                frm.txtNPI.Text = sNPI
+                frm.txtTaxID.Text = sTaxID
+                frm.cmdSave.PerformClick()
+                Assert.False(frm.cmdSave.Enabled, "practice not saved: " & String.Join(" | ", lstMsgs))
+                frm.Close()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
     End Sub
 
 End Module

@@ -15,14 +15,6 @@ Public Class TabbedWindowsAndRibbonTests
         End Get
     End Property
 
-    Private Sub Pump(iMs As Integer)
-        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
-        Do While Now < dteUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     Private Sub XDo(sArgs As String)
         Using p As Process = Process.Start("xdotool", sArgs)
             p.WaitForExit()

@@ -185,4 +185,13 @@ Public Module TestDatabase
         Return lstTexts
     End Function
 
+    ''' <summary>Lets the message loop run for iMs milliseconds, so forms draw and timers tick.</summary>
+    Public Sub Pump(iMs As Integer)
+        Dim dteUntil As Date = Now.AddMilliseconds(iMs)
+        Do While Now < dteUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
 End Module
