@@ -632,14 +632,16 @@ namespace DevExpress.XtraGrid.Views.Grid
                     using (var f = new Font("Arial", 8))
                     using (var bold = new Font("Arial", 8, FontStyle.Bold))
                     {
-                        var r = e.MarginBounds;
+                        DevExpress.XtraPrinting.PrintUnits.Begin(e.Graphics);
+                        var r = DevExpress.XtraPrinting.PrintUnits.ToPoints(e.MarginBounds);
+                        var fmt = DevExpress.XtraPrinting.PrintUnits.TextFormat;
                         int n = Math.Max(rows[0].Length, 1);
                         float w = r.Width / (float)n, y = r.Top, lh = f.GetHeight(e.Graphics) + 2;
-                        for (int i = 0; i < rows[0].Length; i++) e.Graphics.DrawString(rows[0][i], bold, Brushes.Black, new RectangleF(r.Left + i * w, y, w, lh));
+                        for (int i = 0; i < rows[0].Length; i++) e.Graphics.DrawString(rows[0][i], bold, Brushes.Black, new RectangleF(r.Left + i * w, y, w, lh), fmt);
                         y += lh;
                         while (next < rows.Count && y + lh <= r.Bottom)
                         {
-                            for (int i = 0; i < rows[next].Length; i++) e.Graphics.DrawString(rows[next][i], f, Brushes.Black, new RectangleF(r.Left + i * w, y, w, lh));
+                            for (int i = 0; i < rows[next].Length; i++) e.Graphics.DrawString(rows[next][i], f, Brushes.Black, new RectangleF(r.Left + i * w, y, w, lh), fmt);
                             y += lh; next++;
                         }
                         e.HasMorePages = next < rows.Count;

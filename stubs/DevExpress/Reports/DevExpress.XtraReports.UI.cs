@@ -19,6 +19,7 @@ using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using System.Xml.Linq;
 using DevExpress.Utils;
+using DevExpress.XtraPrinting;
 using DevExpress.XtraReports.Parameters;
 
 namespace DevExpress.XtraReports.UI
@@ -278,12 +279,11 @@ namespace DevExpress.XtraReports.UI
 
         internal void EnsureDocument() { if (Pages.Count == 0) CreateDocument(); }
 
-        /// <summary>Draws one page in 1/100 inch units.</summary>
-        internal void DrawPage(Graphics g, int index)
+        /// <summary>Draws one page in 1/100 inch units (on a printed page, in points: PrintUnits), the same texts on both.</summary>
+        internal void DrawPage(Graphics g, int index, bool printed = false)
         {
-            var fmt = new StringFormat { Trimming = StringTrimming.EllipsisCharacter };
             foreach (var t in Pages[index])
-                g.DrawString(t.Text, t.Font, Brushes.Black, t.Bounds, fmt);
+                g.DrawString(t.Text, t.Font, Brushes.Black, printed ? PrintUnits.ToPoints(t.Bounds) : t.Bounds, PrintUnits.TextFormat);
         }
 
         // ---- printing ----
@@ -292,10 +292,13 @@ namespace DevExpress.XtraReports.UI
             EnsureDocument();
             int next = 0;
             var doc = new PrintDocument { DocumentName = DisplayName };
+            // The pages are laid out on letter paper; the printer's own default may be another (cups-pdf's is A4).
+            var letter = doc.PrinterSettings.PaperSizes.Cast<PaperSize>().FirstOrDefault(p => p.Kind == PaperKind.Letter);
+            if (letter != null) doc.DefaultPageSettings.PaperSize = letter;
             doc.PrintPage += (s, e) =>
             {
-                e.Graphics.PageUnit = GraphicsUnit.Display;
-                DrawPage(e.Graphics, next++);
+                PrintUnits.Begin(e.Graphics);
+                DrawPage(e.Graphics, next++, true);
                 e.HasMorePages = next < Pages.Count;
             };
             return doc;

@@ -113,9 +113,11 @@ namespace DevExpress.XtraRichEdit
             var doc = new System.Drawing.Printing.PrintDocument();
             doc.PrintPage += (s, e) =>
             {
-                float y = e.MarginBounds.Top, h = Font.GetHeight(e.Graphics);
-                while (next < lines.Length && y + h <= e.MarginBounds.Bottom)
-                    e.Graphics.DrawString(lines[next++], Font, Brushes.Black, e.MarginBounds.Left, (y += h) - h);
+                DevExpress.XtraPrinting.PrintUnits.Begin(e.Graphics);
+                var m = DevExpress.XtraPrinting.PrintUnits.ToPoints(e.MarginBounds);
+                float y = m.Top, h = Font.GetHeight(e.Graphics);
+                while (next < lines.Length && y + h <= m.Bottom)
+                    e.Graphics.DrawString(lines[next++], Font, Brushes.Black, m.Left, (y += h) - h);
                 e.HasMorePages = next < lines.Length;
                 if (!e.HasMorePages) next = 0;
             };

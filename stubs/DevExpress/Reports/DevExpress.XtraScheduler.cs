@@ -411,6 +411,8 @@ namespace DevExpress.XtraScheduler
     public class SchedulerControl : Control, ISupportInitialize
     {
         const int HeaderHeight = 36, RulerWidth = 56, RowHeight = 22;
+        /// <summary>The texts' format: none on screen, PrintUnits' (unclipped) while the view is printed.</summary>
+        StringFormat textFormat;
         SchedulerStorage storage;
         DateTime start = DateTime.Today;
         SchedulerViewType viewType;
@@ -519,7 +521,7 @@ namespace DevExpress.XtraScheduler
                 var head = cols[c].Item1.ToString("ddd M/d") + (cols[c].Item2.Caption.Length > 0 ? "\n" + cols[c].Item2.Caption : "");
                 g.FillRectangle(Brushes.Lavender, x, 0, w, HeaderHeight);
                 g.DrawRectangle(Pens.Silver, x, 0, w, HeaderHeight);
-                g.DrawString(head, Font, Brushes.Black, new RectangleF(x + 2, 2, w - 4, HeaderHeight - 4));
+                g.DrawString(head, Font, Brushes.Black, new RectangleF(x + 2, 2, w - 4, HeaderHeight - 4), textFormat);
             }
             for (int r = 0; r < rows; r++)
             {
@@ -554,7 +556,7 @@ namespace DevExpress.XtraScheduler
             float x = rect.X + 2;
             foreach (var i in images.ImageInfoList.Where(i => i.Image != null)) { g.DrawImage(i.Image, x, rect.Y + 2, 14, 14); x += 16; }
             var type = storage != null && label >= 0 && label < storage.Appointments.Labels.Count ? " (" + storage.Appointments.Labels[label].DisplayName + ")" : "";
-            g.DrawString(a.Start.ToString("h:mm") + " " + a.Subject + type, Font, Brushes.Black, new RectangleF(x, rect.Y + 2, rect.Right - x - 2, rect.Height - 4));
+            g.DrawString(a.Start.ToString("h:mm") + " " + a.Subject + type, Font, Brushes.Black, new RectangleF(x, rect.Y + 2, rect.Right - x - 2, rect.Height - 4), textFormat);
         }
 
         Appointment HitAppointment(Point p) { return shown.LastOrDefault(s => s.Item1.Contains(p))?.Item2; }
@@ -631,18 +633,22 @@ namespace DevExpress.XtraScheduler
 
         protected override void OnResize(EventArgs e) { base.OnResize(e); Invalidate(); }
 
-        /// <summary>Previews the visible grid as printed.</summary>
+        /// <summary>Previews the visible grid as printed: the view drawn again on the page, scaled to its margins, its texts as text.</summary>
         public void ShowPrintPreview()
         {
             var doc = new System.Drawing.Printing.PrintDocument();
             doc.PrintPage += (s, e) =>
             {
-                using (var bmp = new Bitmap(Math.Max(1, Width), Math.Max(1, Height)))
-                {
-                    DrawToBitmap(bmp, new Rectangle(Point.Empty, bmp.Size));
-                    float k = Math.Min(e.MarginBounds.Width / (float)bmp.Width, e.MarginBounds.Height / (float)bmp.Height);
-                    e.Graphics.DrawImage(bmp, e.MarginBounds.X, e.MarginBounds.Y, bmp.Width * k, bmp.Height * k);
-                }
+                var g = e.Graphics;
+                DevExpress.XtraPrinting.PrintUnits.Begin(g);
+                var m = DevExpress.XtraPrinting.PrintUnits.ToPoints(e.MarginBounds);
+                float k = Math.Min(m.Width / Math.Max(1, ClientSize.Width), m.Height / Math.Max(1, ClientSize.Height));
+                var state = g.Save();
+                g.TranslateTransform(m.X, m.Y);
+                g.ScaleTransform(k, k);
+                textFormat = DevExpress.XtraPrinting.PrintUnits.TextFormat;
+                try { OnPaint(new PaintEventArgs(g, ClientRectangle)); }
+                finally { textFormat = null; g.Restore(state); }
             };
             using (var dlg = new PrintPreviewDialog { Document = doc }) dlg.ShowDialog(FindForm());
         }
