@@ -93,6 +93,43 @@ Public Class ReportsAndHelpTests
     End Sub
 
     ''' <summary>
+    ''' Quick Print of a report run from All Reports prints its rows on the machine's default printer
+    ''' (README: CUPS with its PDF printer): the page lands as a PDF in the user's ~/PDF (cups-pdf's Out
+    ''' folder), whose text holds the rows; the form stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickPrintPrintsTheReportToThePrinter()
+        ShowMain()
+        AddWorkStatuses()
+        Dim iUID As Integer = AddReport("RH Print " & Guid.NewGuid.ToString("N").Substring(0, 6), 0, 0)
+        Dim sFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim lstBefore As String() = If(IO.Directory.Exists(sFolder), IO.Directory.GetFiles(sFolder), {})
+        Using frm As frmPrintReports = MainWindow.ClickItem(Main.cmdPrintReports)
+            frm.barlupReport.EditValue = iUID
+            frm.cmdRunReport.PerformClick()
+            Pump()
+            frm.cmdQuickPrint.PerformClick()
+            ' CUPS prints in the background: the PDF is waited for until its text reads whole.
+            Dim sText As String = ""
+            Dim dteUntil As Date = Now.AddSeconds(60)
+            Do While Not sText.Contains("RHPT") AndAlso Now < dteUntil
+                TestDatabase.Pump(500)
+                For Each sPdf As String In If(IO.Directory.Exists(sFolder), IO.Directory.GetFiles(sFolder, "*.pdf"), {}).Except(lstBefore)
+                    Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & sPdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+                        sText = p.StandardOutput.ReadToEnd()
+                        p.WaitForExit()
+                    End Using
+                    If sText.Contains("RHPT") Then IO.File.Delete(sPdf)
+                Next
+            Loop
+            Assert.Contains("QCODE", sText)
+            Assert.Contains("RHFT", sText)
+            Assert.Contains("RHPT", sText)
+            Assert.True(frm.Visible)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A text range of the report narrows the rows to the value typed in it; with Exclude chosen it
     ''' leaves that value out.
     ''' </summary>
