@@ -624,7 +624,6 @@ namespace DevExpress.XtraGrid.Views.Grid
             var rows = ExportRows(out _);
             int next = 0;
             using (var doc = new System.Drawing.Printing.PrintDocument())
-            using (var dlg = new PrintPreviewDialog { Document = doc, Width = 900, Height = 700 })
             {
                 doc.BeginPrint += (s, e) => next = 1;
                 doc.PrintPage += (s, e) =>
@@ -632,9 +631,9 @@ namespace DevExpress.XtraGrid.Views.Grid
                     using (var f = new Font("Arial", 8))
                     using (var bold = new Font("Arial", 8, FontStyle.Bold))
                     {
-                        DevExpress.XtraPrinting.PrintUnits.Begin(e.Graphics);
-                        var r = DevExpress.XtraPrinting.PrintUnits.ToPoints(e.MarginBounds);
-                        var fmt = DevExpress.XtraPrinting.PrintUnits.TextFormat;
+                        DevExpress.XtraPrinting.PrintPages.Begin(s, e.Graphics);
+                        var r = e.MarginBounds;
+                        var fmt = DevExpress.XtraPrinting.PrintPages.TextFormat;
                         int n = Math.Max(rows[0].Length, 1);
                         float w = r.Width / (float)n, y = r.Top, lh = f.GetHeight(e.Graphics) + 2;
                         for (int i = 0; i < rows[0].Length; i++) e.Graphics.DrawString(rows[0][i], bold, Brushes.Black, new RectangleF(r.Left + i * w, y, w, lh), fmt);
@@ -647,7 +646,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                         e.HasMorePages = next < rows.Count;
                     }
                 };
-                dlg.ShowDialog(grid?.FindForm());
+                DevExpress.XtraPrinting.PrintPages.ShowPreview(doc, grid?.FindForm());
             }
         }
     }

@@ -1,26 +1,67 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton. PrintUnits is
-// this stand-in's own: how its printed pages (reports, grids, rich text, the scheduler) are drawn on a printer's page.
+// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton. PrintPages is
+// this stand-in's own: how its printed pages (reports, grids, rich text, the scheduler) reach the printer and the
+// print preview window that the grid, rich text and scheduler show.
 using System.Drawing;
+using System.Drawing.Printing;
+using System.Windows.Forms;
 
 namespace DevExpress.XtraPrinting
 {
     /// <summary>
-    /// A printed page is drawn in points: Mono's printer Graphics (libgdiplus over cairo) draws in points whatever
-    /// PageUnit says, and drops the text of a DrawString whose layout rectangle it clips (its clip bounds are empty),
-    /// so text is laid out unclipped (NoClip) and trimmed to its rectangle. PageUnit Point is the same on .NET and in
-    /// Mono's print preview. Page bounds (1/100 inch) become points through ToPoints.
+    /// A printed page is drawn in 1/100 inch, as .NET's print Graphics has it (PageUnit Display), its text unclipped
+    /// and trimmed to its rectangle. Mono's printer Graphics (libgdiplus over cairo; not its preview) draws in points
+    /// whatever PageUnit says, sizes fonts at 96 dpi, and drops the text of a DrawString whose layout rectangle it
+    /// clips (its clip bounds are empty): a scale of 0.72 brings it to 1/100 inch, its fonts then at 96/100 of their
+    /// size as in Mono's preview (a bitmap of 1/100 inch pixels whose fonts are sized at 96 dpi), and text is NoClip.
     /// </summary>
-    internal static class PrintUnits
+    internal static class PrintPages
     {
-        internal const float PointsPerHundredth = 0.72f;
         internal static readonly StringFormat TextFormat = new StringFormat(StringFormatFlags.NoClip) { Trimming = StringTrimming.EllipsisCharacter };
+        static readonly bool Mono = System.Type.GetType("Mono.Runtime") != null;
 
-        internal static void Begin(Graphics g) { g.PageUnit = GraphicsUnit.Point; }
-
-        internal static RectangleF ToPoints(RectangleF r)
+        /// <summary>Sets up a page's Graphics (sender: the PrintDocument printing it) for drawing in 1/100 inch.</summary>
+        internal static void Begin(object sender, Graphics g)
         {
-            float k = PointsPerHundredth;
-            return new RectangleF(r.X * k, r.Y * k, r.Width * k, r.Height * k);
+            g.PageUnit = GraphicsUnit.Display;
+            if (Mono && !((sender as PrintDocument)?.PrintController?.IsPreview ?? false)) g.ScaleTransform(0.72f, 0.72f);
+        }
+
+        /// <summary>The print dialog (printer, copies); OK prints the document there.</summary>
+        internal static DialogResult PrintWithDialog(PrintDocument doc, IWin32Window owner)
+        {
+            using (var dlg = new PrintDialog { Document = doc, UseEXDialog = true })
+            {
+                var result = dlg.ShowDialog(owner);
+                if (result == DialogResult.OK) PrintOut(doc);
+                return result;
+            }
+        }
+
+        /// <summary>Prints on the printer: Mono's PrintPreviewControl leaves its preview controller on the document.</summary>
+        static void PrintOut(PrintDocument doc)
+        {
+            var controller = doc.PrintController;
+            doc.PrintController = new StandardPrintController();
+            try { doc.Print(); }
+            finally { doc.PrintController = controller; }
+        }
+
+        /// <summary>
+        /// The print preview window: the pages, Print (the print dialog), Quick Print (the default printer) and Close.
+        /// Mono's PrintPreviewDialog is not used: its Print button only writes "do print here" to the console.
+        /// </summary>
+        internal static void ShowPreview(PrintDocument doc, IWin32Window owner)
+        {
+            using (var form = new Form { Text = "Print Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterParent, ShowInTaskbar = false })
+            {
+                var bar = new ToolStrip { Dock = DockStyle.Top };
+                bar.Items.Add("Print", null, (s, e) => PrintWithDialog(doc, form));
+                bar.Items.Add("Quick Print", null, (s, e) => PrintOut(doc));
+                bar.Items.Add("Close", null, (s, e) => form.Close());
+                form.Controls.Add(new PrintPreviewControl { Document = doc, Dock = DockStyle.Fill, AutoZoom = true });
+                form.Controls.Add(bar);
+                form.ShowDialog(owner);
+            }
         }
     }
 

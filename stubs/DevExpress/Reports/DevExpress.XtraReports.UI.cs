@@ -279,11 +279,11 @@ namespace DevExpress.XtraReports.UI
 
         internal void EnsureDocument() { if (Pages.Count == 0) CreateDocument(); }
 
-        /// <summary>Draws one page in 1/100 inch units (on a printed page, in points: PrintUnits), the same texts on both.</summary>
-        internal void DrawPage(Graphics g, int index, bool printed = false)
+        /// <summary>Draws one page in 1/100 inch units, on the screen and on a printed page alike (PrintPages).</summary>
+        internal void DrawPage(Graphics g, int index)
         {
             foreach (var t in Pages[index])
-                g.DrawString(t.Text, t.Font, Brushes.Black, printed ? PrintUnits.ToPoints(t.Bounds) : t.Bounds, PrintUnits.TextFormat);
+                g.DrawString(t.Text, t.Font, Brushes.Black, t.Bounds, PrintPages.TextFormat);
         }
 
         // ---- printing ----
@@ -297,8 +297,8 @@ namespace DevExpress.XtraReports.UI
             if (letter != null) doc.DefaultPageSettings.PaperSize = letter;
             doc.PrintPage += (s, e) =>
             {
-                PrintUnits.Begin(e.Graphics);
-                DrawPage(e.Graphics, next++, true);
+                PrintPages.Begin(s, e.Graphics);
+                DrawPage(e.Graphics, next++);
                 e.HasMorePages = next < Pages.Count;
             };
             return doc;
@@ -312,16 +312,7 @@ namespace DevExpress.XtraReports.UI
             doc.Print();
         }
 
-        public DialogResult PrintDialog()
-        {
-            var doc = MakePrintDocument();
-            using (var dlg = new System.Windows.Forms.PrintDialog { Document = doc, UseEXDialog = true })
-            {
-                var result = dlg.ShowDialog();
-                if (result == DialogResult.OK) doc.Print();
-                return result;
-            }
-        }
+        public DialogResult PrintDialog() { return PrintPages.PrintWithDialog(MakePrintDocument(), null); }
 
         // ---- PDF ----
         public void ExportToPdf(string fileName) { using (var fs = File.Create(fileName)) ExportToPdf(fs); }

@@ -113,20 +113,15 @@ namespace DevExpress.XtraRichEdit
             var doc = new System.Drawing.Printing.PrintDocument();
             doc.PrintPage += (s, e) =>
             {
-                DevExpress.XtraPrinting.PrintUnits.Begin(e.Graphics);
-                var m = DevExpress.XtraPrinting.PrintUnits.ToPoints(e.MarginBounds);
-                float y = m.Top, h = Font.GetHeight(e.Graphics);
-                while (next < lines.Length && y + h <= m.Bottom)
-                    e.Graphics.DrawString(lines[next++], Font, Brushes.Black, m.Left, (y += h) - h);
+                DevExpress.XtraPrinting.PrintPages.Begin(s, e.Graphics);
+                float y = e.MarginBounds.Top, h = Font.GetHeight(e.Graphics);
+                while (next < lines.Length && y + h <= e.MarginBounds.Bottom)
+                    e.Graphics.DrawString(lines[next++], Font, Brushes.Black, e.MarginBounds.Left, (y += h) - h);
                 e.HasMorePages = next < lines.Length;
                 if (!e.HasMorePages) next = 0;
             };
-            if (dialog)
-            {
-                using (var pd = new PrintDialog { Document = doc })
-                    if (pd.ShowDialog(FindForm()) == DialogResult.OK) doc.Print();
-            }
-            else using (var pv = new PrintPreviewDialog { Document = doc }) pv.ShowDialog(FindForm());
+            if (dialog) DevExpress.XtraPrinting.PrintPages.PrintWithDialog(doc, FindForm());
+            else DevExpress.XtraPrinting.PrintPages.ShowPreview(doc, FindForm());
         }
 
         /// <summary>Turns one style of the selection's font on or off (bar items call it).</summary>

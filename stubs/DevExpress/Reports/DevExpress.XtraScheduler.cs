@@ -411,7 +411,7 @@ namespace DevExpress.XtraScheduler
     public class SchedulerControl : Control, ISupportInitialize
     {
         const int HeaderHeight = 36, RulerWidth = 56, RowHeight = 22;
-        /// <summary>The texts' format: none on screen, PrintUnits' (unclipped) while the view is printed.</summary>
+        /// <summary>The texts' format: none on screen, PrintPages' (unclipped) while the view is printed.</summary>
         StringFormat textFormat;
         SchedulerStorage storage;
         DateTime start = DateTime.Today;
@@ -637,20 +637,21 @@ namespace DevExpress.XtraScheduler
         public void ShowPrintPreview()
         {
             var doc = new System.Drawing.Printing.PrintDocument();
+            doc.DefaultPageSettings.Landscape = ClientSize.Width > ClientSize.Height;
             doc.PrintPage += (s, e) =>
             {
                 var g = e.Graphics;
-                DevExpress.XtraPrinting.PrintUnits.Begin(g);
-                var m = DevExpress.XtraPrinting.PrintUnits.ToPoints(e.MarginBounds);
-                float k = Math.Min(m.Width / Math.Max(1, ClientSize.Width), m.Height / Math.Max(1, ClientSize.Height));
+                DevExpress.XtraPrinting.PrintPages.Begin(s, g);
+                var m = e.MarginBounds;
+                float k = Math.Min(m.Width / (float)Math.Max(1, ClientSize.Width), m.Height / (float)Math.Max(1, ClientSize.Height));
                 var state = g.Save();
                 g.TranslateTransform(m.X, m.Y);
                 g.ScaleTransform(k, k);
-                textFormat = DevExpress.XtraPrinting.PrintUnits.TextFormat;
+                textFormat = DevExpress.XtraPrinting.PrintPages.TextFormat;
                 try { OnPaint(new PaintEventArgs(g, ClientRectangle)); }
                 finally { textFormat = null; g.Restore(state); }
             };
-            using (var dlg = new PrintPreviewDialog { Document = doc }) dlg.ShowDialog(FindForm());
+            DevExpress.XtraPrinting.PrintPages.ShowPreview(doc, FindForm());
         }
     }
 
