@@ -9,10 +9,11 @@ namespace DevExpress.XtraPrinting
 {
     /// <summary>
     /// A printed page is drawn in 1/100 inch, as .NET's print Graphics has it (PageUnit Display), its text unclipped
-    /// and trimmed to its rectangle. Mono's printer Graphics (libgdiplus over cairo; not its preview) draws in points
-    /// whatever PageUnit says, sizes fonts at 96 dpi, and drops the text of a DrawString whose layout rectangle it
-    /// clips (its clip bounds are empty): a scale of 0.72 brings it to 1/100 inch, its fonts then at 96/100 of their
-    /// size as in Mono's preview (a bitmap of 1/100 inch pixels whose fonts are sized at 96 dpi), and text is NoClip.
+    /// and trimmed to its rectangle. Mono's printer Graphics (libgdiplus over cairo; not its preview) draws text in
+    /// points whatever PageUnit says, with fonts sized at 96 dpi, and drops the text of a DrawString whose layout
+    /// rectangle it clips (its clip bounds are empty); with PageUnit Point its shapes and text agree, and a scale of
+    /// 0.72 brings both to 1/100 inch, fonts then at 96/100 of their size as in Mono's preview (a bitmap of 1/100 inch
+    /// pixels whose fonts are sized at 96 dpi).
     /// </summary>
     internal static class PrintPages
     {
@@ -22,8 +23,9 @@ namespace DevExpress.XtraPrinting
         /// <summary>Sets up a page's Graphics (sender: the PrintDocument printing it) for drawing in 1/100 inch.</summary>
         internal static void Begin(object sender, Graphics g)
         {
-            g.PageUnit = GraphicsUnit.Display;
-            if (Mono && !((sender as PrintDocument)?.PrintController?.IsPreview ?? false)) g.ScaleTransform(0.72f, 0.72f);
+            if (!Mono || ((sender as PrintDocument)?.PrintController?.IsPreview ?? false)) { g.PageUnit = GraphicsUnit.Display; return; }
+            g.PageUnit = GraphicsUnit.Point;
+            g.ScaleTransform(0.72f, 0.72f);
         }
 
         /// <summary>The print dialog (printer, copies); OK prints the document there.</summary>

@@ -637,7 +637,6 @@ namespace DevExpress.XtraScheduler
         public void ShowPrintPreview()
         {
             var doc = new System.Drawing.Printing.PrintDocument();
-            doc.DefaultPageSettings.Landscape = ClientSize.Width > ClientSize.Height;
             doc.PrintPage += (s, e) =>
             {
                 var g = e.Graphics;
