@@ -36,31 +36,54 @@ Public Class frmTableGrid
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        flxData.DataSource = tblData
+        ' The grid holds the rows itself and Save writes them back into the table: Mono's grid bound
+        ' to the table ends the program when a row typed into its new row is committed.
+        For Each col As DataColumn In tblData.Columns
+            flxData.Columns.Add(New DataGridViewTextBoxColumn With {.Name = col.ColumnName, .HeaderText = col.ColumnName, .ValueType = col.DataType, .ReadOnly = col.ReadOnly Or col.AutoIncrement})
+        Next
+        ShowRows()
         flxData.ReadOnly = Not HasPermission(dicUserSecurity, Name, PERM_EDIT)
         flxData.AllowUserToAddRows = HasPermission(dicUserSecurity, Name, PERM_ADD)
         flxData.AllowUserToDeleteRows = HasPermission(dicUserSecurity, Name, PERM_DELETE)
     End Sub
 
-    Private Sub flxData_Changed(sender As Object, e As EventArgs) Handles flxData.CellValueChanged, flxData.UserDeletedRow
-        cmdSave.Enabled = True
+    ''' <summary>Shows the table's rows in the grid, each grid row's Tag being its DataRow.</summary>
+    Private Sub ShowRows()
+        flxData.Rows.Clear()
+        For Each row As DataRow In tblData.Rows
+            flxData.Rows(flxData.Rows.Add(row.ItemArray)).Tag = row
+        Next
+        cmdSave.Enabled = False
     End Sub
 
-    Private Sub flxData_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles flxData.CellValidating
-        ' Mono's grid ends the program when an erased cell of its new row is committed (Tab): that edit stays open.
-        e.Cancel = flxData.Rows(e.RowIndex).IsNewRow AndAlso Convert.ToString(e.FormattedValue) = ""
+    ' RowsRemoved: Mono's grid raises no UserDeletedRow for the Delete key.
+    Private Sub flxData_Changed(sender As Object, e As EventArgs) Handles flxData.CellValueChanged, flxData.RowsRemoved
+        cmdSave.Enabled = True
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         flxData.EndEdit()
+        ' The grid's rows back into the table: a row gone from the grid is deleted, a row typed in
+        ' is added (one left empty is not), and each value the user changed is set.
+        For Each row As DataRow In tblData.Select()
+            If Not flxData.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Tag Is row) Then row.Delete()
+        Next
+        For Each gridRow As DataGridViewRow In flxData.Rows
+            If gridRow.IsNewRow OrElse (gridRow.Tag Is Nothing AndAlso gridRow.Cells.Cast(Of DataGridViewCell).All(Function(c) Convert.ToString(c.Value) = "")) Then Continue For
+            Dim row As DataRow = If(gridRow.Tag, tblData.NewRow())
+            For Each col As DataColumn In tblData.Columns
+                Dim oValue As Object = If(Convert.ToString(gridRow.Cells(col.ColumnName).Value) = "", DBNull.Value, gridRow.Cells(col.ColumnName).Value)
+                If Not (col.ReadOnly Or col.AutoIncrement) AndAlso Not row(col).Equals(oValue) Then row(col) = oValue
+            Next
+            If row.RowState = DataRowState.Detached Then tblData.Rows.Add(row)
+            gridRow.Tag = row
+        Next
         Try
             DA.Update(tblData)
             ' Reloaded so new rows carry the keys the database gave them.
-            ' A new table: Mono's grid shows only part of a table cleared and filled again under it.
-            tblData = New DataTable
+            tblData.Clear()
             DA.Fill(tblData)
-            flxData.DataSource = tblData
-            cmdSave.Enabled = False
+            ShowRows()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

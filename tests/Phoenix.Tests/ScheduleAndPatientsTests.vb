@@ -76,27 +76,6 @@ Public Class ScheduleAndPatientsTests
     End Sub
 
     ''' <summary>
-    ''' Adds a row to a code table's grid (frmTableGrid) opened from the ribbon, as typed in the
-    ''' grid, and saves it with the form's Save. The grid must be open for adding and editing
-    ''' to a user with every right.
-    ''' </summary>
-    Private Shared Sub AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object)
-        Using frm As frmTableGrid = MainWindow.ClickItem(oItem)
-            Assert.False(frm.flxData.ReadOnly)
-            Assert.True(frm.flxData.AllowUserToAddRows)
-            Dim tbl As DataTable = frm.flxData.DataSource
-            Dim row As DataRow = tbl.NewRow()
-            tbl.Rows.Add(row)
-            For i As Integer = 0 To aColumnValues.Length - 1 Step 2
-                frm.flxData.Rows(tbl.Rows.IndexOf(row)).Cells(aColumnValues(i)).Value = aColumnValues(i + 1)
-            Next
-            Assert.True(frm.cmdSave.Enabled)
-            frm.cmdSave.PerformClick()
-            Assert.False(frm.cmdSave.Enabled)
-        End Using
-    End Sub
-
-    ''' <summary>
     ''' A resource, an appointment type and a status saved on their own forms are read by the
     ''' schedule: the resource as a column, the type as a label and the status as a status, with
     ''' the colours named on the forms.
@@ -105,9 +84,9 @@ Public Class ScheduleAndPatientsTests
     Public Sub CodesSavedOnTheirFormsReachTheSchedule()
         TestDatabase.GrantAllRights()
         Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
-        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Room Codes")
-        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Consult Codes", "MenuCaption", "Consult", "ApptColor", "Red")
-        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Arrived Codes", "StatusColor", "Green")
+        ScheduleJobsTests.AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Room Codes")
+        ScheduleJobsTests.AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Consult Codes", "MenuCaption", "Consult", "ApptColor", "Red")
+        ScheduleJobsTests.AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Arrived Codes", "StatusColor", "Green")
 
         Dim frm As frmSchedule = OpenSchedule()
         Assert.Contains("Room Codes", frm.SchedulerStorage1.Resources.Items.Select(Function(r) r.Caption))

@@ -17,19 +17,25 @@ Public Class ScheduleJobsTests
         Assert.True(fDone())
     End Sub
 
-    ''' <summary>Adds one row on a code table's grid opened from the ribbon, saves it, and returns the grid's rows after the save.</summary>
-    Private Shared Function AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object) As Integer
+    ''' <summary>Types one row into the new row of a code table's grid opened from the ribbon, saves it, and returns the grid's rows after the save.</summary>
+    Friend Shared Function AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object) As Integer
         Using frm As frmTableGrid = MainWindow.ClickItem(oItem)
-            Dim tbl As DataTable = frm.flxData.DataSource
-            Dim row As DataRow = tbl.NewRow()
-            tbl.Rows.Add(row)
+            Dim iRow As Integer = frm.flxData.NewRowIndex
             For i As Integer = 0 To aColumnValues.Length - 1 Step 2
-                frm.flxData.Rows(tbl.Rows.IndexOf(row)).Cells(aColumnValues(i)).Value = aColumnValues(i + 1)
+                TypeInCell(frm, iRow, aColumnValues(i), aColumnValues(i + 1), Keys.Tab)
             Next
             frm.cmdSave.PerformClick()
             Return frm.flxData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
         End Using
     End Function
+
+    ''' <summary>The cell made current, sText typed into it, then the key (Keys.None: none).</summary>
+    Private Shared Sub TypeInCell(frm As frmTableGrid, iRow As Integer, sColumn As String, sText As String, eKey As Keys)
+        frm.flxData.CurrentCell = frm.flxData.Rows(iRow).Cells(sColumn)
+        frm.flxData.BeginEdit(True)
+        frm.flxData.EditingControl.Text = sText
+        If eKey <> Keys.None Then GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {eKey})
+    End Sub
 
     ''' <summary>A patient of its own, added on Patients.</summary>
     Private Shared Function NewPatient(sLastName As String) As Integer
@@ -207,23 +213,6 @@ Public Class ScheduleJobsTests
         Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM RESOURCES")), iShown)
     End Sub
 
-    ''' <summary>Item 6: a cell of the grid's new row clicked, typed in and erased again, then Tab (Mono's grid ended the program here): the edit stays open.</summary>
-    <Fact>
-    Public Sub ErasedCellOfTheNewRowAndTabKeepTheEditOpen()
-        TestDatabase.GrantAllRights()
-        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E1")
-        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E2")
-        Using frm As frmTableGrid = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources)
-            Dim rct As Drawing.Rectangle = frm.flxData.GetCellDisplayRectangle(frm.flxData.Columns("RESOURCE_NAME").Index, frm.flxData.NewRowIndex, False)
-            GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {New MouseEventArgs(MouseButtons.Left, 1, rct.X + 5, rct.Y + 5, 0)})
-            frm.flxData.BeginEdit(True)
-            frm.flxData.EditingControl.Text = "Jobs Room E"
-            frm.flxData.EditingControl.Text = ""
-            GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {Keys.Tab})
-            Assert.True(frm.flxData.IsCurrentCellInEditMode)
-        End Using
-    End Sub
-
     ''' <summary>Item 7: the appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
     <Fact>
     Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
@@ -235,6 +224,33 @@ Public Class ScheduleJobsTests
             Assert.Same(Global.Phoenix.My.MyProject.Forms.frmMain2, frmAppt.Owner)
         End Using
         frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Issue 36 item 1: on a code grid a row deleted with the Delete key turns Save on; an edit
+    ''' saved while the cursor is still in its cell, and an emptied cell of the new row left with
+    ''' Tab, are saved as typed: the reopened grid shows the stored rows, none of them blank.
+    ''' </summary>
+    <Fact>
+    Public Sub CodeGridSavesTheEditAndTheDeletionAndNoBlankRow()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Grid Arrived", "StatusColor", "Green")
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Grid Gone", "StatusColor", "Red")
+        Using frm As frmTableGrid = MainWindow.ClickItem(fm.cmdApptStatusCodes)
+            Dim fRow = Function(sName As String) frm.flxData.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DisplayName").Value) = sName)
+            fRow("Grid Gone").Selected = True
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {New KeyEventArgs(Keys.Delete)})
+            Assert.True(frm.cmdSave.Enabled)
+            TypeInCell(frm, frm.flxData.NewRowIndex, "DisplayName", "", Keys.Tab)
+            TypeInCell(frm, fRow("Grid Arrived").Index, "StatusColor", "Blue", Keys.None)
+            frm.cmdSave.PerformClick()
+        End Using
+        Assert.Equal("Blue", CStr(Scalar("SELECT StatusColor FROM Appointment_Status WHERE DisplayName=@P0", "Grid Arrived")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Appointment_Status WHERE DisplayName=@P0 OR DisplayName IS NULL", "Grid Gone")))
+        Using frm As frmTableGrid = MainWindow.ClickItem(fm.cmdApptStatusCodes)
+            Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM Appointment_Status")), frm.flxData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        End Using
     End Sub
 
 End Class
