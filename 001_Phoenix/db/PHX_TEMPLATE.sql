@@ -2112,16 +2112,11 @@ CREATE TABLE [dbo].[TASK_FIELDS](
 ) ON [PRIMARY]
 GO
 
-/****** Object:  Table [dbo].[tblAppointments]    Script Date: 1/1/2025 12:00:00 AM ******/
-CREATE TABLE [dbo].[tblAppointments](
-	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[Alarm_Time] [datetime] NULL,
-	[Appt_Start] [datetime] NULL,
-	[Reminder_Info] [nvarchar](255) NULL,
-	[Resources] [nvarchar](255) NULL,
-	[Resources_XML] [nvarchar](max) NULL,
- CONSTRAINT [PK_tblAppointments_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
-) ON [PRIMARY]
+/****** Object:  View [dbo].[tblAppointments]    Script Date: 1/1/2025 12:00:00 AM ******/
+CREATE VIEW [dbo].[tblAppointments]
+AS
+SELECT [UID], [Alarm_Time], [APPT_START], [Reminder_Info], [RESOURCES], [Resources_XML]
+FROM [dbo].[APPOINTMENTS]
 GO
 
 /****** Object:  Table [dbo].[TEXT_FILES]    Script Date: 1/1/2025 12:00:00 AM ******/

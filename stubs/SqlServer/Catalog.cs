@@ -68,10 +68,16 @@ BEGIN
    WHERE ns.nspname = s AND c.relname = p[array_length(p, 1)] AND c.relkind IN ('r', 'v', 'p', 'm');
   RETURN r;
 END $$;
+-- the table whose identity IDENT_CURRENT reports: a view's one base table (none for a view that joins several)
+CREATE OR REPLACE FUNCTION public.phx_ident_table(r oid) RETURNS oid LANGUAGE sql STABLE AS $$
+  SELECT CASE WHEN (SELECT relkind FROM pg_class WHERE oid = r) <> 'v' THEN r ELSE
+    (SELECT CASE WHEN count(DISTINCT d.refobjid) = 1 THEN min(d.refobjid) END FROM pg_rewrite w JOIN pg_depend d
+      ON d.classid = 'pg_rewrite'::regclass AND d.objid = w.oid AND d.refclassid = 'pg_class'::regclass
+     WHERE w.ev_class = r AND d.refobjid <> r) END $$;
 CREATE OR REPLACE FUNCTION public.ident_current(n text) RETURNS numeric LANGUAGE sql STABLE AS $$
-  SELECT coalesce(pg_sequence_last_value(pg_get_serial_sequence(public.phx_table(n)::regclass::text, a.attname)),
-    (SELECT seqstart FROM pg_sequence WHERE seqrelid = pg_get_serial_sequence(public.phx_table(n)::regclass::text, a.attname)::regclass))::numeric
-  FROM pg_attribute a WHERE a.attrelid = public.phx_table(n) AND a.attidentity <> '' $$;
+  SELECT coalesce(pg_sequence_last_value(pg_get_serial_sequence(t.r::regclass::text, a.attname)),
+    (SELECT seqstart FROM pg_sequence WHERE seqrelid = pg_get_serial_sequence(t.r::regclass::text, a.attname)::regclass))::numeric
+  FROM (SELECT public.phx_ident_table(public.phx_table(n)) AS r) t JOIN pg_attribute a ON a.attrelid = t.r AND a.attidentity <> '' $$;
 CREATE OR REPLACE FUNCTION public.object_id(n text, t text DEFAULT NULL) RETURNS int LANGUAGE plpgsql STABLE AS $$
 DECLARE p text[]; s text; r int;
 BEGIN

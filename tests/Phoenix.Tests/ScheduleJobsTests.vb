@@ -142,7 +142,11 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
-    ''' <summary>Item 4: an appointment dragged to a later slot is stored at its new time and found there when the schedule is opened again.</summary>
+    ''' <summary>
+    ''' Item 4: an appointment dragged to a later slot is stored at its new time and found there
+    ''' when the schedule is opened again. Issue 36 item 3: the move shows no message, and the
+    ''' appointment read back through tblAppointments gets its reminder's Alarm_Time and Resources.
+    ''' </summary>
     <Fact>
     Public Sub DraggedAppointmentIsSavedAtItsNewTime()
         TestDatabase.GrantAllRights()
@@ -151,10 +155,12 @@ Public Class ScheduleJobsTests
         Dim iPtUID As Integer = NewPatient("Jobsdrag")
         Dim frm As frmSchedule = OpenSchedule()
         MakeAppointment(frm, iPtUID, Today.AddHours(13), iRoom).cmdSave.PerformClick()
+        ' No screen of the program sets the reminder: written here, then read by Refresh.
+        Scalar("UPDATE APPOINTMENTS SET Reminder_Info=@P0 WHERE PTID=@P1", "1 Hour", iPtUID)
+        frm.cmdRefresh.PerformClick()
 
-        ' After an update the schedule reads tblAppointments, which no screen fills: its message is answered.
         Dim tmr As Timer = Nothing
-        AnswerMessageBoxes(tmr)
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             MouseOnSlot(frm, "OnMouseDown", Today.AddHours(13), iRoom)
             MouseOnSlot(frm, "OnMouseUp", Today.AddHours(14.5), iRoom)
@@ -162,7 +168,10 @@ Public Class ScheduleJobsTests
             tmr.Dispose()
             frm.Close()
         End Try
+        Assert.Empty(lstBoxes)
         Assert.Equal(Today.AddHours(14.5), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(Today.AddHours(13.5), CDate(Scalar("SELECT Alarm_Time FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(" |" & iRoom & "| ", CStr(Scalar("SELECT RESOURCES FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
 
         frm = OpenSchedule()
         Assert.Equal(Today.AddHours(14.5), frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID).Start)

@@ -135,9 +135,9 @@ Public Class SqlServerBehaviourTests
     End Sub
 
     ''' <summary>
-    ''' After a drag the schedule reads IDENT_CURRENT('tblAppointments'), a table no screen fills:
-    ''' SQL Server gives its seed, the save goes on, and a second drag of the same appointment is
-    ''' stored too.
+    ''' After a drag the schedule reads IDENT_CURRENT('tblAppointments'), the view of the
+    ''' appointments, and updates that row: the save goes on, and a second drag of the same
+    ''' appointment is stored too.
     ''' </summary>
     <Fact>
     Public Sub AppointmentDraggedTwiceKeepsItsLastTime()
