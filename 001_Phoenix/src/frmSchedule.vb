@@ -153,6 +153,7 @@ Public Class frmSchedule
             mnuAddNewComplete.Name = "mnuComplete_" & i
             mnuAddNewComplete.Tag = i
             mnuAddNewComplete.Text = CType(SchedulerStorage1.Appointments.Statuses.GetByIndex(i), UserInterfaceObject).MenuCaption.ToString
+            AddHandler mnuAddNewComplete.Click, AddressOf mnuCompleteX_Click
             mnuCompleteAppt.DropDownItems.Add(mnuAddNewComplete)
         Next
 
@@ -690,6 +691,12 @@ Public Class frmSchedule
     Private Sub gridApptsContextMenu_Opening(sender As Object, e As CancelEventArgs) Handles gridApptsContextMenu.Opening
         ' The menu belongs to an appointment: a right-click on an empty slot shows none.
         e.Cancel = scheduleMain.SelectedAppointments.Count = 0
+    End Sub
+
+    Private Sub mnuCompleteX_Click(sender As Object, e As EventArgs)
+        ' The sender's Tag is the status's index, the key the storage maps to STATUS: the changed
+        ' appointment raises AppointmentsChanged, which saves it.
+        scheduleMain.SelectedAppointments(0).StatusKey = sender.Tag
     End Sub
 
     Private Sub mnuOpenPatient_Click(sender As Object, e As EventArgs) Handles mnuOpenPatient.Click

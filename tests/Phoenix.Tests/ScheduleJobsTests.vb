@@ -72,6 +72,11 @@ Public Class ScheduleJobsTests
         Return frmAppt
     End Function
 
+    ''' <summary>The schedule's one appointment of the patient.</summary>
+    Private Shared Function AppointmentOf(frm As frmSchedule, iPtUID As Integer) As DevExpress.XtraScheduler.Appointment
+        Return frm.SchedulerStorage1.Appointments.Items.Single(Function(a) Equals(a.GetValue(frm.SchedulerStorage1, "PTID"), iPtUID))
+    End Function
+
     Private Shared Function ResourceUID(sName As String) As Integer
         Return CInt(Scalar("SELECT MAX(UID) FROM RESOURCES WHERE RESOURCE_NAME=@P0", sName))
     End Function
@@ -93,7 +98,7 @@ Public Class ScheduleJobsTests
         MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoomB).cmdSave.PerformClick()
 
         Assert.Contains("Value=""" & iRoomB & """", CStr(Scalar("SELECT Resources_XML FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
-        Dim oAppt = frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID)
+        Dim oAppt = AppointmentOf(frm, iPtUID)
         Assert.Equal(iRoomB, CInt(oAppt.ResourceId))
         frm.Close()
     End Sub
@@ -174,7 +179,7 @@ Public Class ScheduleJobsTests
         Assert.Equal(" |" & iRoom & "| ", CStr(Scalar("SELECT RESOURCES FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
 
         frm = OpenSchedule()
-        Assert.Equal(Today.AddHours(14.5), frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID).Start)
+        Assert.Equal(Today.AddHours(14.5), AppointmentOf(frm, iPtUID).Start)
         frm.Close()
     End Sub
 
@@ -260,6 +265,43 @@ Public Class ScheduleJobsTests
         Using frm As frmTableGrid = MainWindow.ClickItem(fm.cmdApptStatusCodes)
             Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM Appointment_Status")), frm.flxData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Issue 36 item 2: a status chosen under Complete Appointment in an appointment's menu is
+    ''' stored and comes back when the schedule is reopened; a copy pasted with Ctrl+C, Ctrl+V on
+    ''' another slot keeps the type and the status.
+    ''' </summary>
+    <Fact>
+    Public Sub StatusChosenFromTheMenuIsKeptAndPastedWithTheType()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Jobs Arrived", "StatusColor", "Green")
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Visit", "MenuCaption", "Visit", "ApptColor", "Khaki")
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room C")
+        Dim iRoom As Integer = ResourceUID("Jobs Room C")
+        Dim iPtUID As Integer = NewPatient("Jobsstatus")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(16), iRoom, "Jobs Visit").cmdSave.PerformClick()
+
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoom, MouseButtons.Right)
+        frm.mnuCompleteAppt.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Jobs Arrived").PerformClick()
+        Dim iStatus As Integer = CInt(Scalar("SELECT STATUS FROM APPOINTMENTS WHERE PTID=@P0", iPtUID))
+        Assert.Equal("Jobs Arrived", frm.SchedulerStorage1.Appointments.Statuses(iStatus).DisplayName)
+
+        ' The copy is pasted on the selected day at its own time; it takes no patient (PTID is no mapped field).
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoom)
+        For Each eKey As Keys In {Keys.Control Or Keys.C, Keys.Control Or Keys.V}
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(eKey)})
+        Next
+        frm.Close()
+        Dim sFor As String = CStr(Scalar("SELECT APPT_FOR FROM APPOINTMENTS WHERE PTID=@P0", iPtUID))
+        Assert.Equal(CStr(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)), CStr(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
+        Assert.Equal(iStatus, CInt(Scalar("SELECT STATUS FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
+
+        frm = OpenSchedule()
+        Assert.Equal(iStatus, CInt(AppointmentOf(frm, iPtUID).StatusKey))
+        frm.Close()
     End Sub
 
 End Class

@@ -1,8 +1,9 @@
 // Stand-in for DevExpress.XtraScheduler (the appointment book). SchedulerStorage reads appointments and resources
 // from its data sources through the field mappings and writes changes back into the rows (then raises
 // AppointmentsInserted/Changed/Deleted so the program saves them). SchedulerControl draws the visible days as a time
-// grid (a column per day, or per day and resource), shows the storage's appointments (time, subject, label name), selects, moves them by drag,
-// and raises EditAppointmentFormShowing on a double click (after AllowAppointmentCreate for a new one).
+// grid (a column per day, or per day and resource), shows the storage's appointments (time, subject, label name and
+// colour, a strip of the status's colour), selects, moves them by drag, and raises EditAppointmentFormShowing on a
+// double click (after AllowAppointmentCreate for a new one).
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -89,12 +90,17 @@ namespace DevExpress.XtraScheduler
     public class Appointment
     {
         internal DataRow Row;
-        public DateTime Start { get; set; }
-        public DateTime End { get; set; }
+        internal AppointmentStorage Storage;
+        DateTime start, end;
+        object statusKey;
+        /// <summary>Setting it keeps the Duration: End = Start + Duration.</summary>
+        public DateTime Start { get { return start; } set { end = value + (end - start); start = value; } }
+        public DateTime End { get { return end; } set { end = value; } }
         public string Subject { get; set; } = "";
         public string Description { get; set; } = "";
         public object LabelKey { get; set; }
-        public object StatusKey { get; set; }
+        /// <summary>The status's key (its index among the storage's statuses); set on a stored appointment, the storage writes it and raises AppointmentsChanged.</summary>
+        public object StatusKey { get { return statusKey; } set { statusKey = value; Storage?.Change(this); } }
         public List<object> ResourceIds { get; } = new List<object>();
         public object ResourceId
         {
@@ -226,6 +232,7 @@ namespace DevExpress.XtraScheduler
             foreach (Match m in Regex.Matches(Convert.ToString(DataRows.Get(row, Mappings.ResourceId)), "Value=\"([^\"]*)\""))
                 a.ResourceIds.Add(int.TryParse(m.Groups[1].Value, out var id) ? (object)id : m.Groups[1].Value);
             foreach (var f in CustomFieldMappings) a.CustomFields[f.Name] = DataRows.Get(row, f.Member);
+            a.Storage = this;
             return a;
         }
 
@@ -236,6 +243,8 @@ namespace DevExpress.XtraScheduler
             DataRows.Set(row, Mappings.End, a.End);
             DataRows.Set(row, Mappings.Subject, a.Subject);
             DataRows.Set(row, Mappings.Description, a.Description);
+            DataRows.Set(row, Mappings.Label, a.LabelKey);
+            DataRows.Set(row, Mappings.Status, a.StatusKey);
             var xml = "<ResourceIds>" + string.Concat(a.ResourceIds.Select(id => "<ResourceId Type=\"" + id.GetType().FullName + "\" Value=\"" + id + "\" />")) + "</ResourceIds>";
             DataRows.Set(row, Mappings.ResourceId, xml);
             foreach (var f in CustomFieldMappings)
@@ -252,6 +261,7 @@ namespace DevExpress.XtraScheduler
                 Write(a);
                 table.Rows.Add(a.Row);
             }
+            a.Storage = this;
             Items.Add(a);
             owner.Raise(0, a);
             return Items.Count - 1;
@@ -260,6 +270,7 @@ namespace DevExpress.XtraScheduler
         public void Remove(Appointment a)
         {
             Items.Remove(a);
+            a.Storage = null;
             a.Row?.Delete();
             owner.Raise(2, a);
         }
@@ -540,20 +551,30 @@ namespace DevExpress.XtraScheduler
                 }
         }
 
+        /// <summary>The label or status whose key (its index in the list) is given, or null.</summary>
+        static UserInterfaceObject ByKey(AppointmentLabelCollection list, object key)
+        {
+            int i = key is int k ? k : int.TryParse(Convert.ToString(key), out var p) ? p : -1;
+            return i >= 0 && i < list.Count ? list[i] : null;
+        }
+
         void DrawAppointment(Graphics g, Appointment a, RectangleF rect)
         {
             var info = new AppointmentViewInfo(a);
-            int label = a.LabelKey is int li ? li : int.TryParse(Convert.ToString(a.LabelKey), out var lp) ? lp : -1;
-            info.Appearance.BackColor = storage != null && label >= 0 && label < storage.Appointments.Labels.Count ? storage.Appointments.Labels[label].Color : Color.LightYellow;
+            var label = storage == null ? null : ByKey(storage.Appointments.Labels, a.LabelKey);
+            var status = storage == null ? null : ByKey(storage.Appointments.Statuses, a.StatusKey);
+            info.Appearance.BackColor = label?.Color ?? Color.LightYellow;
             AppointmentViewInfoCustomizing?.Invoke(this, new AppointmentViewInfoCustomizingEventArgs(info));
             var images = new AppointmentImagesEventArgs(info);
             InitAppointmentImages?.Invoke(this, images);
             var back = info.Appearance.BackColor.A == 0 ? Color.LightYellow : info.Appearance.BackColor;
             using (var b = new SolidBrush(back)) g.FillRectangle(b, rect);
+            // the status: a strip of its colour along the left edge
+            if (status != null) using (var b = new SolidBrush(status.Color)) g.FillRectangle(b, rect.X, rect.Y, 6, rect.Height);
             g.DrawRectangle(SelectedAppointments.Contains(a) ? Pens.Blue : Pens.Gray, rect.X, rect.Y, rect.Width, rect.Height);
-            float x = rect.X + 2;
+            float x = rect.X + (status != null ? 8 : 2);
             foreach (var i in images.ImageInfoList.Where(i => i.Image != null)) { g.DrawImage(i.Image, x, rect.Y + 2, 14, 14); x += 16; }
-            var type = storage != null && label >= 0 && label < storage.Appointments.Labels.Count ? " (" + storage.Appointments.Labels[label].DisplayName + ")" : "";
+            var type = label != null ? " (" + label.DisplayName + ")" : "";
             g.DrawString(a.Start.ToString("h:mm") + " " + a.Subject + type, Font, Brushes.Black, new RectangleF(x, rect.Y + 2, rect.Right - x - 2, rect.Height - 4));
         }
 
@@ -598,7 +619,7 @@ namespace DevExpress.XtraScheduler
             var to = HitCell(e.Location, out var toSlot);
             if (from == null || to == null) return;
             var shift = toSlot.Start - fromSlot.Start;
-            a.Start += shift; a.End += shift;
+            a.Start += shift;
             if (to.Item2 != Resource.Empty && !Equals(from.Item2.Id, to.Item2.Id)) a.ResourceId = to.Item2.Id;
             storage.Appointments.Change(a);
         }
