@@ -298,7 +298,8 @@ Public Class frmSchedule
         End If
     End Sub
 
-    Private Sub cboViewBy_Click(sender As Object, e As EventArgs) Handles cboViewBy.Click
+    ' SelectedIndexChanged: Mono's ToolStripComboBox raises no Click (it also applies the default view at Load).
+    Private Sub cboViewBy_Click(sender As Object, e As EventArgs) Handles cboViewBy.Click, cboViewBy.SelectedIndexChanged
 
         ' The indexes follow the designer items: Day View, Week View, Work Week, Month, Work
         ' Month.

@@ -1,9 +1,10 @@
 // Stand-in for DevExpress.XtraScheduler (the appointment book). SchedulerStorage reads appointments and resources
 // from its data sources through the field mappings and writes changes back into the rows (then raises
 // AppointmentsInserted/Changed/Deleted so the program saves them). SchedulerControl draws the visible days as a time
-// grid (a column per day, or per day and resource), shows the storage's appointments (time, subject, label name and
-// colour, a strip of the status's colour), selects, moves them by drag, and raises EditAppointmentFormShowing on a
-// double click (after AllowAppointmentCreate for a new one).
+// grid (a column per day, or per day and resource; the month view five weeks of day cells), shows the storage's
+// appointments (time, subject, label name and colour, a strip of the status's colour), selects, moves them by drag,
+// and raises EditAppointmentFormShowing on a double click (after AllowAppointmentCreate for a new one). DateNavigator
+// is the month calendar that follows the scheduler's first visible day and sets it to a day clicked.
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -454,8 +455,11 @@ namespace DevExpress.XtraScheduler
         }
         void OnDataChanged(object s, EventArgs e) { SelectedAppointments.RemoveAll(a => !storage.Appointments.Items.Contains(a)); Invalidate(); }
 
-        public DateTime Start { get { return start; } set { start = value.Date; Invalidate(); } }
-        public SchedulerViewType ActiveViewType { get { return viewType; } set { viewType = value; Invalidate(); } }
+        public DateTime Start { get { return start; } set { start = value.Date; VisibleDaysChanged(); } }
+        public SchedulerViewType ActiveViewType { get { return viewType; } set { viewType = value; VisibleDaysChanged(); } }
+        /// <summary>Raised when Start or the view changes the visible days (its date navigator follows).</summary>
+        internal event EventHandler VisibleIntervalChanged;
+        void VisibleDaysChanged() { Invalidate(); VisibleIntervalChanged?.Invoke(this, EventArgs.Empty); }
         public SchedulerGroupType GroupType { get { return groupType; } set { groupType = value; Invalidate(); } }
         public SchedulerViewRepository Views { get; }
         public SchedulerViewBase DayView => Views.DayView;
@@ -485,8 +489,9 @@ namespace DevExpress.XtraScheduler
                 case SchedulerViewType.Day: days.Add(start); break;
                 case SchedulerViewType.WorkWeek: for (int i = 1; i <= 5; i++) days.Add(weekStart.AddDays(i)); break;
                 default:
-                    for (int i = 0; i < 7; i++)
-                        if (ActiveView.ShowWeekend || (i != 0 && i != 6)) days.Add(weekStart.AddDays(i));
+                    // Month: five weeks from the week of Start
+                    for (int i = 0; i < (viewType == SchedulerViewType.Month ? 35 : 7); i++)
+                        if (ActiveView.ShowWeekend || (i % 7 != 0 && i % 7 != 6)) days.Add(weekStart.AddDays(i));
                     break;
             }
             return days;
@@ -511,6 +516,7 @@ namespace DevExpress.XtraScheduler
             float w = ColumnWidth(cols.Count);
             int rows = (ClientSize.Height - HeaderHeight) / RowHeight + 1;
             shown.Clear();
+            if (viewType == SchedulerViewType.Month) { PaintMonth(g); return; }
             for (int c = 0; c < cols.Count; c++)
             {
                 float x = RulerWidth + c * w;
@@ -551,6 +557,42 @@ namespace DevExpress.XtraScheduler
                 }
         }
 
+        /// <summary>The cell of the k-th visible day in the month view: a row per week under the weekday names.</summary>
+        RectangleF MonthCell(int k, int perWeek)
+        {
+            float w = ClientSize.Width / (float)perWeek, h = (ClientSize.Height - HeaderHeight) / 5f;
+            return new RectangleF(k % perWeek * w, HeaderHeight + k / perWeek * h, w, h);
+        }
+
+        void PaintMonth(Graphics g)
+        {
+            var days = VisibleDays();
+            int per = days.Count / 5;
+            var apps = storage == null ? new AppointmentBaseCollection() : ActiveView.GetAppointments();
+            for (int k = 0; k < days.Count; k++)
+            {
+                var cell = MonthCell(k, per);
+                if (k < per)
+                {
+                    g.FillRectangle(Brushes.Lavender, cell.X, 0, cell.Width, HeaderHeight);
+                    g.DrawRectangle(Pens.Silver, cell.X, 0, cell.Width, HeaderHeight);
+                    g.DrawString(days[k].ToString("dddd"), Font, Brushes.Black, cell.X + 2, 2);
+                }
+                var back = days[k] == SelectedInterval.Start.Date ? Color.LightSteelBlue : days[k].Month == start.Month ? Color.White : Color.FromArgb(238, 238, 238);
+                using (var b = new SolidBrush(back)) g.FillRectangle(b, cell);
+                g.DrawRectangle(Pens.Gainsboro, cell.X, cell.Y, cell.Width, cell.Height);
+                g.DrawString(days[k].ToString(k == 0 || days[k].Day == 1 ? "MMM d" : "%d"), Font, Brushes.Black, cell.X + 2, cell.Y + 2);
+                float y = cell.Y + RowHeight;
+                foreach (var a in apps.Where(a => a.Start.Date == days[k]).OrderBy(a => a.Start))
+                {
+                    var rect = new RectangleF(cell.X + 2, y, cell.Width - 4, RowHeight - 2);
+                    DrawAppointment(g, a, rect);
+                    shown.Add(Tuple.Create(rect, a));
+                    y += RowHeight;
+                }
+            }
+        }
+
         /// <summary>The label or status whose key (its index in the list) is given, or null.</summary>
         static UserInterfaceObject ByKey(AppointmentLabelCollection list, object key)
         {
@@ -584,6 +626,15 @@ namespace DevExpress.XtraScheduler
         Tuple<DateTime, Resource> HitCell(Point p, out TimeInterval interval)
         {
             interval = null;
+            if (viewType == SchedulerViewType.Month)
+            {
+                // a day of the month view: its slot at the start of the work time
+                var days = VisibleDays();
+                int k = Enumerable.Range(0, days.Count).Where(i => MonthCell(i, days.Count / 5).Contains(p)).DefaultIfEmpty(-1).First();
+                if (k < 0) return null;
+                interval = new TimeInterval(days[k] + ActiveView.WorkTime.Start, days[k] + ActiveView.WorkTime.Start + Scale);
+                return Tuple.Create(days[k], Resource.Empty);
+            }
             var cols = Columns();
             int c = (int)((p.X - RulerWidth) / ColumnWidth(cols.Count));
             if (p.X < RulerWidth || p.Y < HeaderHeight || c >= cols.Count) return null;
@@ -669,20 +720,73 @@ namespace DevExpress.XtraScheduler
         }
     }
 
-    /// <summary>A month calendar whose chosen day becomes its scheduler's first visible day.</summary>
-    public class DateNavigator : MonthCalendar, ISupportInitialize
+    /// <summary>
+    /// The month calendar beside a scheduler: it shows the month of the scheduler's first visible day with its days
+    /// (the visible days marked, today framed) and follows the scheduler; the arrows page through the months, and a
+    /// day clicked becomes the scheduler's first visible day.
+    /// </summary>
+    public class DateNavigator : Control, ISupportInitialize
     {
-        public DateNavigator() { MaxSelectionCount = 1; DateChanged += (s, e) => { if (SchedulerControl != null) SchedulerControl.Start = SelectionStart; }; }
+        const int HeadHeight = 22, RowHeight = 20;
+        SchedulerControl scheduler;
+        DateTime selected = DateTime.Today, month = new DateTime(DateTime.Today.Year, DateTime.Today.Month, 1);
+
+        public DateNavigator() { DoubleBuffered = true; BackColor = Color.White; }
         public void BeginInit() { }
         public void EndInit() { }
-        public SchedulerControl SchedulerControl { get; set; }
         public CalendarTimeProperties CalendarTimeProperties { get; } = new CalendarTimeProperties();
-        public DateTime DateTime { get { return SelectionStart; } set { SetDate(value); } }
-        public object EditValue { get { return SelectionStart; } set { if (value is DateTime d) SetDate(d); } }
-        public new DayOfWeek FirstDayOfWeek
+        public DayOfWeek FirstDayOfWeek { get; set; } = DayOfWeek.Sunday;
+        /// <summary>The selected day; its month is shown.</summary>
+        public DateTime DateTime { get { return selected; } set { selected = value.Date; month = new DateTime(selected.Year, selected.Month, 1); Invalidate(); } }
+        public object EditValue { get { return DateTime; } set { if (value is DateTime d) DateTime = d; } }
+        public SchedulerControl SchedulerControl
         {
-            get { return (DayOfWeek)(((int)base.FirstDayOfWeek + 1) % 7); }
-            set { base.FirstDayOfWeek = (Day)(((int)value + 6) % 7); }
+            get { return scheduler; }
+            set
+            {
+                if (scheduler != null) scheduler.VisibleIntervalChanged -= Follow;
+                scheduler = value;
+                if (scheduler != null) { scheduler.VisibleIntervalChanged += Follow; Follow(scheduler, EventArgs.Empty); }
+            }
+        }
+        void Follow(object sender, EventArgs e) { DateTime = scheduler.Start; }
+
+        DateTime FirstShown => month.AddDays(-(((int)month.DayOfWeek - (int)FirstDayOfWeek + 7) % 7));
+        float CellWidth => ClientSize.Width / 7f;
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            var g = e.Graphics;
+            var visible = scheduler != null ? scheduler.VisibleDays() : new List<DateTime> { selected };
+            g.FillRectangle(Brushes.SteelBlue, 0, 0, ClientSize.Width, HeadHeight);
+            var center = new StringFormat { Alignment = StringAlignment.Center, LineAlignment = StringAlignment.Center };
+            g.DrawString("<", Font, Brushes.White, new RectangleF(0, 0, HeadHeight, HeadHeight), center);
+            g.DrawString(">", Font, Brushes.White, new RectangleF(ClientSize.Width - HeadHeight, 0, HeadHeight, HeadHeight), center);
+            g.DrawString(month.ToString("MMMM yyyy"), Font, Brushes.White, new RectangleF(0, 0, ClientSize.Width, HeadHeight), center);
+            for (int i = 0; i < 49; i++)
+            {
+                var cell = new RectangleF(i % 7 * CellWidth, HeadHeight + i / 7 * RowHeight, CellWidth, RowHeight);
+                var day = FirstShown.AddDays(i - 7);
+                if (i < 7) { g.DrawString(day.AddDays(7).ToString("ddd").Substring(0, 2), Font, Brushes.DimGray, cell, center); continue; }
+                if (visible.Contains(day)) g.FillRectangle(Brushes.LightSteelBlue, cell);
+                if (day == DateTime.Today) g.DrawRectangle(Pens.Red, cell.X, cell.Y, cell.Width - 1, cell.Height - 1);
+                g.DrawString(day.Day.ToString(), Font, day.Month == month.Month ? Brushes.Black : Brushes.DarkGray, cell, center);
+            }
+        }
+
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            base.OnMouseDown(e);
+            if (e.Y < HeadHeight)
+            {
+                if (e.X < HeadHeight || e.X > ClientSize.Width - HeadHeight) { month = month.AddMonths(e.X < HeadHeight ? -1 : 1); Invalidate(); }
+                return;
+            }
+            int row = (e.Y - HeadHeight) / RowHeight - 1, col = (int)(e.X / CellWidth);
+            if (row < 0 || row > 5 || col > 6) return;
+            DateTime = FirstShown.AddDays(row * 7 + col);
+            if (scheduler != null) scheduler.Start = selected;
         }
     }
 
