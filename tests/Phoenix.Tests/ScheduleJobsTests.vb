@@ -269,8 +269,8 @@ Public Class ScheduleJobsTests
 
     ''' <summary>
     ''' Issue 36 item 2: a status chosen under Complete Appointment in an appointment's menu is
-    ''' stored and comes back when the schedule is reopened; a copy pasted with Ctrl+C, Ctrl+V on
-    ''' another slot keeps the type and the status.
+    ''' stored and comes back when the schedule is reopened; a copy pasted with Ctrl+C, Ctrl+V keeps
+    ''' the type and the status.
     ''' </summary>
     <Fact>
     Public Sub StatusChosenFromTheMenuIsKeptAndPastedWithTheType()
