@@ -386,6 +386,9 @@ Partial Public Class frmProvider
             If tblProvider.Rows.Count > 0 Then
                 iCurrentRow = 0
                 FillFields()
+            Else
+                ' No provider to show: the form starts cleared for a new one, as Add leaves it.
+                ClearFields()
             End If
         End If
     End Sub

@@ -280,6 +280,7 @@ Partial Public Class frmProvider
             ' The new UID is read from the row after Update. The adapter's insert must return it
             ' into the row, or Convert.ToInt32 throws on DBNull before the audit.
             iProviderUID = System.Convert.ToInt32(drProvider.Item("UID"))
+            iCurrentRow = tblProvider.Rows.IndexOf(drProvider)
             AuditTrail("PROVIDER", "A", "PROVIDER", iProviderUID, "ADDED PROVIDER " + txtFullName.Text, "", "", "")
 
         Else

@@ -229,6 +229,9 @@ Partial Public Class frmTransactionCodes
             If tblTransCodes.Rows.Count > 0 Then
                 iCurrentRow = 0
                 FillFields()
+            Else
+                ' No code to show: the form starts cleared for a new one, as Add leaves it.
+                ClearFields()
             End If
         End If
     End Sub

@@ -223,6 +223,7 @@ Partial Public Class frmTransactionCodes
             ' row's UID. The audit entry, SaveCustomFields and the billing refresh all use this
             ' value, so this order must stay.
             iCodeUID = Convert.ToInt32(rowCurr.Item("UID"))
+            iCurrentRow = tblTransCodes.Rows.IndexOf(rowCurr)
             AuditTrail("Transaction_Code", "A", "Transaction Code", iCodeUID, "ADDED Transaction Code " & txtDescription.Text, "", "", "")
 
         Else

@@ -1401,7 +1401,7 @@ Module modMain
 
 
     Public Function SearchNPI(Optional ByVal npi As String = "", Optional ByVal firstName As String = "", Optional ByVal lastName As String = "", Optional ByVal organizationName As String = "", Optional ByVal city As String = "", Optional ByVal state As String = "", Optional ByVal zip As String = "") As DataTable
-        Dim baseUrl As String = "https://npiregistry.cms.hhs.gov/api/?version=2.1"
+        Dim baseUrl As String = My.Settings.NpiRegistryUrl
         Dim queryParams As String = ""
 
         If Not String.IsNullOrWhiteSpace(npi) Then queryParams &= "&number=" & Uri.EscapeDataString(npi)

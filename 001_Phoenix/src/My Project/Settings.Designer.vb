@@ -38,6 +38,14 @@ Namespace My
                 Return CType(Me("UpdateBaseUrl"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://npiregistry.cms.hhs.gov/api/?version=2.1")>
+        Public ReadOnly Property NpiRegistryUrl() As String
+            Get
+                Return CType(Me("NpiRegistryUrl"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
