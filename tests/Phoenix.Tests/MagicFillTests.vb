@@ -22,10 +22,7 @@ Public Class MagicFillTests
     <Fact>
     Public Sub ProviderMagicFillFillsFromRegistry()
         TestDatabase.OpenPractice()
-        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        oListen.Start()
-        Dim iPort As Integer = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port
-        oListen.Stop()
+        Dim iPort As Integer
         Dim sData As String = IO.Path.GetTempFileName()
         Dim sNPI As String = "1" & New Random().Next(100000000, 999999999)
         Dim sOldUrl As String = Phoenix.My.MySettings.Default.NpiRegistryUrl
@@ -41,11 +38,7 @@ Public Class MagicFillTests
             IO.File.WriteAllLines(sData, {"""NPI"",""Entity Type Code""",
                                           NpiRow(sNPI, "QUINTA", "XYLANDER", frm.txtCity.Text, frm.txtState.Text, frm.txtZip.Text.Replace("-", "")),
                                           NpiRow("1" & (CLng(sNPI.Substring(1)) + 1), "QUINN", "XYLANDER", frm.txtCity.Text, frm.txtState.Text, frm.txtZip.Text.Replace("-", ""))})
-            oServer = Process.Start(New ProcessStartInfo("python3", """" & IO.Path.Combine(TestDatabase.RepositoryFolder(), "stubs", "NpiRegistry", "npi_registry.py") & """ --data " & sData & " --port " & iPort) With {.UseShellExecute = False})
-            Dim dteUntil As Date = Now.AddSeconds(10)
-            Do Until TestDatabase.ServerAnswers(iPort) OrElse Now > dteUntil
-                Pump(100)
-            Loop
+            oServer = TestDatabase.StartStandIn(IO.Path.Combine("NpiRegistry", "npi_registry.py"), "--data " & sData, iPort)
             Phoenix.My.MySettings.Default("NpiRegistryUrl") = "http://127.0.0.1:" & iPort & "/api/?version=2.1"
 
             frm.txtNPI.Focus()

@@ -82,6 +82,13 @@ Public Class NewRecordTests
         End Try
     End Sub
 
+    ''' <summary>A setup screen just opened on an empty list: Save is off; then Add.</summary>
+    Private Shared Sub SaveOffThenAdd(cmdSave As Object, cmdAdd As Object)
+        Pump(300)
+        Assert.False(cmdSave.Enabled)
+        cmdAdd.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' A new practice: Providers and Transaction Codes open on their empty lists with Save off, so
     ''' Add asks nothing, and the first provider and code are saved.
@@ -94,9 +101,7 @@ Public Class NewRecordTests
         Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
         Try
             Dim frm As frmProvider = MainWindow.ClickItem(Main.mnuProviders)
-            Pump(300)
-            Assert.False(frm.cmdSave.Enabled)
-            frm.cmdAdd.PerformClick()
+            SaveOffThenAdd(frm.cmdSave, frm.cmdAdd)
             frm.lupQCODE.Text = "FIRSTPRV"
             frm.txtFirstName.Text = "Fay"
             frm.txtLastName.Text = "First"
@@ -105,9 +110,7 @@ Public Class NewRecordTests
             frm.Close()
 
             Dim frmCodes As frmTransactionCodes = MainWindow.ClickItem(Main.cmdTransactionCodes)
-            Pump(300)
-            Assert.False(frmCodes.cmdSave.Enabled)
-            frmCodes.cmdAdd.PerformClick()
+            SaveOffThenAdd(frmCodes.cmdSave, frmCodes.cmdAdd)
             frmCodes.lupQCODE.Text = "FIRSTTC"
             frmCodes.txtDescription.Text = "First code"
             frmCodes.cmdSave.PerformClick()

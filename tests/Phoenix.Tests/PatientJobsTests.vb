@@ -294,15 +294,12 @@ Public Class PatientJobsTests
     <Fact>
     Public Sub EligibilityCheckedAgainstClearingHouse()
         TestDatabase.GrantAllRights()
-        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        oListen.Start()
-        Dim iPort As Integer = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port
-        oListen.Stop()
         Dim sCoverage As String = IO.Path.GetTempFileName()
         IO.File.WriteAllText(sCoverage, "ELG111, COVERED, CARL, GOLD PPO, 25, 20260101" & vbLf)
-        Dim oServer As Process = Process.Start(New ProcessStartInfo("python3", """" & IO.Path.Combine(TestDatabase.RepositoryFolder(), "stubs", "Eligibility", "eligibility_server.py") & """ --coverage " & sCoverage & " --port " & iPort) With {.UseShellExecute = False})
+        Dim iPort As Integer
+        Dim oServer As Process = TestDatabase.StartStandIn(IO.Path.Combine("Eligibility", "eligibility_server.py"), "--coverage " & sCoverage, iPort)
         Try
-            WaitFor(Function() TestDatabase.ServerAnswers(iPort))
+            Assert.True(TestDatabase.ServerAnswers(iPort))
             Dim iIns As Integer = AddInsurance("ELIGINS", "Eligible Health")
 
             Using frmEDI As frmEDIConnection = MainWindow.ClickItem(MainForm.cmdEDIConnections)

@@ -141,6 +141,23 @@ Public Module TestDatabase
         Loop
     End Sub
 
+    ''' <summary>
+    ''' Starts a Python stand-in of stubs/ (sScript, its path there) with its arguments on a free port
+    ''' of 127.0.0.1, returned in iPort, and waits until it answers; the caller ends the process.
+    ''' </summary>
+    Public Function StartStandIn(sScript As String, sArgs As String, ByRef iPort As Integer) As Process
+        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListen.Start()
+        iPort = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port
+        oListen.Stop()
+        Dim oServer As Process = Process.Start(New ProcessStartInfo("python3", """" & IO.Path.Combine(RepositoryFolder(), "stubs", sScript) & """ " & sArgs & " --port " & iPort) With {.UseShellExecute = False})
+        Dim dteUntil As Date = Now.AddSeconds(30)
+        Do Until ServerAnswers(iPort) OrElse Now > dteUntil
+            Threading.Thread.Sleep(100)
+        Loop
+        Return oServer
+    End Function
+
     Public Function ServerAnswers(iPort As Integer) As Boolean
         Try
             Using oClient As New Net.Sockets.TcpClient("127.0.0.1", iPort)

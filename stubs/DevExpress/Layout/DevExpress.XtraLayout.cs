@@ -789,6 +789,7 @@ namespace DevExpress.XtraLayout
             try
             {
                 dirty = false;
+                FitRoot();
                 root.Measure();
                 root.Place(root.Location, true);
                 foreach (var h in HiddenItems.Where(h => h.Parent == null)) { h.owner = this; h.Measure(); h.Place(Point.Empty, false); }
@@ -796,6 +797,38 @@ namespace DevExpress.XtraLayout
             }
             finally { ResumeLayout(false); arranging = false; }
             Invalidate();
+        }
+
+        // DevExpress fits the root group to the layout control. The stand-in keeps the designer's places (a form opens
+        // at the size it was designed at), except in a layout control the designer stored with no size (designed with
+        // its panel collapsed, as the NPI search panels): there the root's items share the client area's extra width
+        // in proportion, and those whose control has no fixed height (a grid) take its extra height.
+        bool storedEmpty;
+        Dictionary<BaseLayoutItem, Rectangle> designed;
+        protected override void OnSizeChanged(EventArgs e) { if (updates > 0 && Size.IsEmpty) storedEmpty = true; base.OnSizeChanged(e); }
+        protected override void OnResize(EventArgs e) { if (storedEmpty) dirty = true; base.OnResize(e); }
+
+        void FitRoot()
+        {
+            if (!storedEmpty || ClientSize.Width == 0 || root.Items.Count == 0) return;
+            if (designed == null) designed = root.Items.Concat(new[] { root }).ToDictionary(i => i, i => new Rectangle(i.Location, i.Size));
+            var items = root.Items.Where(designed.ContainsKey).ToList();
+            Rectangle r0 = designed[root];
+            int w0 = items.Max(i => designed[i].Right), h0 = items.Max(i => designed[i].Bottom);
+            double fx = Math.Max(1.0, (double)(ClientSize.Width - (r0.Width - w0)) / Math.Max(1, w0));
+            int dy = Math.Max(0, ClientSize.Height - r0.Height);
+            var grow = items.Where(i => i is LayoutControlItem c && c.Control != null && !(c.Control is XtraEditors.BaseEdit && !(c.Control is XtraEditors.MemoEdit))
+                                        && !(c.Control is XtraEditors.SimpleButton) && !(c.Control is XtraEditors.LabelControl)).ToList();
+            int growTop = grow.Count == 0 ? h0 : grow.Min(i => designed[i].Y);
+            int growBottom = grow.Count == 0 ? h0 : grow.Where(i => designed[i].Y == growTop).Max(i => designed[i].Bottom);
+            foreach (var i in items)
+            {
+                Rectangle d = designed[i];
+                int x = (int)(d.X * fx);
+                i.Location = new Point(x, d.Y >= growBottom ? d.Y + dy : d.Y);
+                i.Size = new Size((int)(d.Right * fx) - x, grow.Contains(i) && d.Y == growTop ? d.Height + dy : d.Height);
+            }
+            root.Size = new Size(r0.Width - w0 + (int)(w0 * fx), r0.Height + (grow.Count == 0 ? 0 : dy));
         }
 
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); EnsureArranged(); }
