@@ -1,7 +1,8 @@
 // Stand-in for DevExpress.XtraLayout (the layout control of the DevExpress WinForms suite, not to be had here).
 // LayoutControl places each item's control where the designer stored it (Location/Size inside the parent group),
 // paints captions beside the controls, frames groups and draws the tabs of tabbed groups. Hidden items and
-// collapsed groups give up their height: what lies below them moves up.
+// collapsed groups give up their height: what lies below them moves up. A layout control stored with no size fits its
+// root to its client area.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -801,8 +802,9 @@ namespace DevExpress.XtraLayout
 
         // DevExpress fits the root group to the layout control. The stand-in keeps the designer's places (a form opens
         // at the size it was designed at), except in a layout control the designer stored with no size (designed with
-        // its panel collapsed, as the NPI search panels): there the root's items share the client area's extra width
-        // in proportion, and those whose control has no fixed height (a grid) take its extra height.
+        // its panel collapsed, as the NPI search panels): there the items share the client area's extra width in
+        // proportion, and those whose control has no fixed height (a grid), with the groups holding them, take its
+        // extra height.
         bool storedEmpty;
         Dictionary<BaseLayoutItem, Rectangle> designed;
         protected override void OnSizeChanged(EventArgs e) { if (updates > 0 && Size.IsEmpty) storedEmpty = true; base.OnSizeChanged(e); }
@@ -811,24 +813,38 @@ namespace DevExpress.XtraLayout
         void FitRoot()
         {
             if (!storedEmpty || ClientSize.Width == 0 || root.Items.Count == 0) return;
-            if (designed == null) designed = root.Items.Concat(new[] { root }).ToDictionary(i => i, i => new Rectangle(i.Location, i.Size));
-            var items = root.Items.Where(designed.ContainsKey).ToList();
+            if (designed == null) designed = Flatten(root).Distinct().ToDictionary(i => i, i => new Rectangle(i.Location, i.Size));
             Rectangle r0 = designed[root];
-            int w0 = items.Max(i => designed[i].Right), h0 = items.Max(i => designed[i].Bottom);
-            double fx = Math.Max(1.0, (double)(ClientSize.Width - (r0.Width - w0)) / Math.Max(1, w0));
-            int dy = Math.Max(0, ClientSize.Height - r0.Height);
-            var grow = items.Where(i => i is LayoutControlItem c && c.Control != null && !(c.Control is XtraEditors.BaseEdit && !(c.Control is XtraEditors.MemoEdit))
-                                        && !(c.Control is XtraEditors.SimpleButton) && !(c.Control is XtraEditors.LabelControl)).ToList();
-            int growTop = grow.Count == 0 ? h0 : grow.Min(i => designed[i].Y);
-            int growBottom = grow.Count == 0 ? h0 : grow.Where(i => designed[i].Y == growTop).Max(i => designed[i].Bottom);
+            Fit(root, Math.Max(r0.Width, ClientSize.Width), root.Items.Any(Grows) ? Math.Max(0, ClientSize.Height - r0.Height) : 0);
+        }
+
+        // The group takes width w and dy more height; its items are spread over its width, margins kept.
+        void Fit(LayoutGroup g, int w, int dy)
+        {
+            Rectangle r0 = designed[g];
+            var items = g.Items.Where(designed.ContainsKey).ToList();
+            g.Size = new Size(w, r0.Height + dy);
+            if (items.Count == 0) return;
+            int w0 = items.Max(i => designed[i].Right);
+            double fx = Math.Max(1.0, (double)(w - (r0.Width - w0)) / Math.Max(1, w0));
+            var grow = items.Where(Grows).ToList();
+            int growTop = grow.Count == 0 ? int.MaxValue : grow.Min(i => designed[i].Y);
+            int growBottom = grow.Count == 0 ? int.MaxValue : grow.Where(i => designed[i].Y == growTop).Max(i => designed[i].Bottom);
             foreach (var i in items)
             {
                 Rectangle d = designed[i];
-                int x = (int)(d.X * fx);
+                int x = (int)(d.X * fx), h = grow.Contains(i) && d.Y == growTop ? dy : 0;
                 i.Location = new Point(x, d.Y >= growBottom ? d.Y + dy : d.Y);
-                i.Size = new Size((int)(d.Right * fx) - x, grow.Contains(i) && d.Y == growTop ? d.Height + dy : d.Height);
+                if (i is LayoutGroup sub) Fit(sub, (int)(d.Right * fx) - x, h);
+                else i.Size = new Size((int)(d.Right * fx) - x, d.Height + h);
             }
-            root.Size = new Size(r0.Width - w0 + (int)(w0 * fx), r0.Height + (grow.Count == 0 ? 0 : dy));
+        }
+
+        static bool Grows(BaseLayoutItem i)
+        {
+            if (i is LayoutGroup g) return g.Items.Any(Grows);
+            var c = (i as LayoutControlItem)?.Control;
+            return c != null && !(c is XtraEditors.BaseEdit && !(c is XtraEditors.MemoEdit)) && !(c is XtraEditors.SimpleButton) && !(c is XtraEditors.LabelControl);
         }
 
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); EnsureArranged(); }
