@@ -1,8 +1,10 @@
 // Stand-in for DevExpress.XtraScheduler (the appointment book). SchedulerStorage reads appointments and resources
 // from its data sources through the field mappings and writes changes back into the rows (then raises
 // AppointmentsInserted/Changed/Deleted so the program saves them). SchedulerControl draws the visible days as a time
-// grid (a column per day, or per day and resource), shows the storage's appointments (time, subject, label name), selects, moves them by drag,
-// and raises EditAppointmentFormShowing on a double click (after AllowAppointmentCreate for a new one).
+// grid (a column per day, or per day and resource; the month view five weeks of day cells), shows the storage's
+// appointments (time, subject, label name and colour, a strip of the status's colour), selects, moves them by drag,
+// and raises EditAppointmentFormShowing on a double click (after AllowAppointmentCreate for a new one). DateNavigator
+// is the month calendar that follows the scheduler's first visible day and sets it to a day clicked.
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -89,12 +91,17 @@ namespace DevExpress.XtraScheduler
     public class Appointment
     {
         internal DataRow Row;
-        public DateTime Start { get; set; }
-        public DateTime End { get; set; }
+        internal AppointmentStorage Storage;
+        DateTime start, end;
+        object statusKey;
+        /// <summary>Setting it keeps the Duration: End = Start + Duration.</summary>
+        public DateTime Start { get { return start; } set { end = value + (end - start); start = value; } }
+        public DateTime End { get { return end; } set { end = value; } }
         public string Subject { get; set; } = "";
         public string Description { get; set; } = "";
         public object LabelKey { get; set; }
-        public object StatusKey { get; set; }
+        /// <summary>The status's key (its index among the storage's statuses); set on a stored appointment, the storage writes it and raises AppointmentsChanged.</summary>
+        public object StatusKey { get { return statusKey; } set { statusKey = value; Storage?.Change(this); } }
         public List<object> ResourceIds { get; } = new List<object>();
         public object ResourceId
         {
@@ -226,6 +233,7 @@ namespace DevExpress.XtraScheduler
             foreach (Match m in Regex.Matches(Convert.ToString(DataRows.Get(row, Mappings.ResourceId)), "Value=\"([^\"]*)\""))
                 a.ResourceIds.Add(int.TryParse(m.Groups[1].Value, out var id) ? (object)id : m.Groups[1].Value);
             foreach (var f in CustomFieldMappings) a.CustomFields[f.Name] = DataRows.Get(row, f.Member);
+            a.Storage = this;
             return a;
         }
 
@@ -236,6 +244,8 @@ namespace DevExpress.XtraScheduler
             DataRows.Set(row, Mappings.End, a.End);
             DataRows.Set(row, Mappings.Subject, a.Subject);
             DataRows.Set(row, Mappings.Description, a.Description);
+            DataRows.Set(row, Mappings.Label, a.LabelKey);
+            DataRows.Set(row, Mappings.Status, a.StatusKey);
             var xml = "<ResourceIds>" + string.Concat(a.ResourceIds.Select(id => "<ResourceId Type=\"" + id.GetType().FullName + "\" Value=\"" + id + "\" />")) + "</ResourceIds>";
             DataRows.Set(row, Mappings.ResourceId, xml);
             foreach (var f in CustomFieldMappings)
@@ -252,6 +262,7 @@ namespace DevExpress.XtraScheduler
                 Write(a);
                 table.Rows.Add(a.Row);
             }
+            a.Storage = this;
             Items.Add(a);
             owner.Raise(0, a);
             return Items.Count - 1;
@@ -260,6 +271,7 @@ namespace DevExpress.XtraScheduler
         public void Remove(Appointment a)
         {
             Items.Remove(a);
+            a.Storage = null;
             a.Row?.Delete();
             owner.Raise(2, a);
         }
@@ -445,8 +457,11 @@ namespace DevExpress.XtraScheduler
         }
         void OnDataChanged(object s, EventArgs e) { SelectedAppointments.RemoveAll(a => !storage.Appointments.Items.Contains(a)); Invalidate(); }
 
-        public DateTime Start { get { return start; } set { start = value.Date; Invalidate(); } }
-        public SchedulerViewType ActiveViewType { get { return viewType; } set { viewType = value; Invalidate(); } }
+        public DateTime Start { get { return start; } set { start = value.Date; VisibleDaysChanged(); } }
+        public SchedulerViewType ActiveViewType { get { return viewType; } set { viewType = value; VisibleDaysChanged(); } }
+        /// <summary>Raised when Start or the view changes the visible days (its date navigator follows).</summary>
+        internal event EventHandler VisibleIntervalChanged;
+        void VisibleDaysChanged() { Invalidate(); VisibleIntervalChanged?.Invoke(this, EventArgs.Empty); }
         public SchedulerGroupType GroupType { get { return groupType; } set { groupType = value; Invalidate(); } }
         public SchedulerViewRepository Views { get; }
         public SchedulerViewBase DayView => Views.DayView;
@@ -476,8 +491,9 @@ namespace DevExpress.XtraScheduler
                 case SchedulerViewType.Day: days.Add(start); break;
                 case SchedulerViewType.WorkWeek: for (int i = 1; i <= 5; i++) days.Add(weekStart.AddDays(i)); break;
                 default:
-                    for (int i = 0; i < 7; i++)
-                        if (ActiveView.ShowWeekend || (i != 0 && i != 6)) days.Add(weekStart.AddDays(i));
+                    // Month: five weeks from the week of Start
+                    for (int i = 0; i < (viewType == SchedulerViewType.Month ? 35 : 7); i++)
+                        if (ActiveView.ShowWeekend || (i % 7 != 0 && i % 7 != 6)) days.Add(weekStart.AddDays(i));
                     break;
             }
             return days;
@@ -502,6 +518,7 @@ namespace DevExpress.XtraScheduler
             float w = ColumnWidth(cols.Count);
             int rows = (ClientSize.Height - HeaderHeight) / RowHeight + 1;
             shown.Clear();
+            if (viewType == SchedulerViewType.Month) { PaintMonth(g); return; }
             for (int c = 0; c < cols.Count; c++)
             {
                 float x = RulerWidth + c * w;
@@ -542,20 +559,66 @@ namespace DevExpress.XtraScheduler
                 }
         }
 
+        /// <summary>The cell of the k-th visible day in the month view: a row per week under the weekday names.</summary>
+        RectangleF MonthCell(int k, int perWeek)
+        {
+            float w = ClientSize.Width / (float)perWeek, h = (ClientSize.Height - HeaderHeight) / 5f;
+            return new RectangleF(k % perWeek * w, HeaderHeight + k / perWeek * h, w, h);
+        }
+
+        void PaintMonth(Graphics g)
+        {
+            var days = VisibleDays();
+            int per = days.Count / 5;
+            var apps = storage == null ? new AppointmentBaseCollection() : ActiveView.GetAppointments();
+            for (int k = 0; k < days.Count; k++)
+            {
+                var cell = MonthCell(k, per);
+                if (k < per)
+                {
+                    g.FillRectangle(Brushes.Lavender, cell.X, 0, cell.Width, HeaderHeight);
+                    g.DrawRectangle(Pens.Silver, cell.X, 0, cell.Width, HeaderHeight);
+                    g.DrawString(days[k].ToString("dddd"), Font, Brushes.Black, cell.X + 2, 2);
+                }
+                var back = days[k] == SelectedInterval.Start.Date ? Color.LightSteelBlue : days[k].Month == start.Month ? Color.White : Color.FromArgb(238, 238, 238);
+                using (var b = new SolidBrush(back)) g.FillRectangle(b, cell);
+                g.DrawRectangle(Pens.Gainsboro, cell.X, cell.Y, cell.Width, cell.Height);
+                g.DrawString(days[k].ToString(k == 0 || days[k].Day == 1 ? "MMM d" : "%d"), Font, Brushes.Black, cell.X + 2, cell.Y + 2);
+                float y = cell.Y + RowHeight;
+                foreach (var a in apps.Where(a => a.Start.Date == days[k]).OrderBy(a => a.Start))
+                {
+                    var rect = new RectangleF(cell.X + 2, y, cell.Width - 4, RowHeight - 2);
+                    DrawAppointment(g, a, rect);
+                    shown.Add(Tuple.Create(rect, a));
+                    y += RowHeight;
+                }
+            }
+        }
+
+        /// <summary>The label or status whose key (its index in the list) is given, or null.</summary>
+        static UserInterfaceObject ByKey(AppointmentLabelCollection list, object key)
+        {
+            int i = key is int k ? k : int.TryParse(Convert.ToString(key), out var p) ? p : -1;
+            return i >= 0 && i < list.Count ? list[i] : null;
+        }
+
         void DrawAppointment(Graphics g, Appointment a, RectangleF rect)
         {
             var info = new AppointmentViewInfo(a);
-            int label = a.LabelKey is int li ? li : int.TryParse(Convert.ToString(a.LabelKey), out var lp) ? lp : -1;
-            info.Appearance.BackColor = storage != null && label >= 0 && label < storage.Appointments.Labels.Count ? storage.Appointments.Labels[label].Color : Color.LightYellow;
+            var label = storage == null ? null : ByKey(storage.Appointments.Labels, a.LabelKey);
+            var status = storage == null ? null : ByKey(storage.Appointments.Statuses, a.StatusKey);
+            info.Appearance.BackColor = label?.Color ?? Color.LightYellow;
             AppointmentViewInfoCustomizing?.Invoke(this, new AppointmentViewInfoCustomizingEventArgs(info));
             var images = new AppointmentImagesEventArgs(info);
             InitAppointmentImages?.Invoke(this, images);
             var back = info.Appearance.BackColor.A == 0 ? Color.LightYellow : info.Appearance.BackColor;
             using (var b = new SolidBrush(back)) g.FillRectangle(b, rect);
+            // the status: a strip of its colour along the left edge
+            if (status != null) using (var b = new SolidBrush(status.Color)) g.FillRectangle(b, rect.X, rect.Y, 6, rect.Height);
             g.DrawRectangle(SelectedAppointments.Contains(a) ? Pens.Blue : Pens.Gray, rect.X, rect.Y, rect.Width, rect.Height);
-            float x = rect.X + 2;
+            float x = rect.X + (status != null ? 8 : 2);
             foreach (var i in images.ImageInfoList.Where(i => i.Image != null)) { g.DrawImage(i.Image, x, rect.Y + 2, 14, 14); x += 16; }
-            var type = storage != null && label >= 0 && label < storage.Appointments.Labels.Count ? " (" + storage.Appointments.Labels[label].DisplayName + ")" : "";
+            var type = label != null ? " (" + label.DisplayName + ")" : "";
             g.DrawString(a.Start.ToString("h:mm") + " " + a.Subject + type, Font, Brushes.Black, new RectangleF(x, rect.Y + 2, rect.Right - x - 2, rect.Height - 4), textFormat);
         }
 
@@ -565,6 +628,15 @@ namespace DevExpress.XtraScheduler
         Tuple<DateTime, Resource> HitCell(Point p, out TimeInterval interval)
         {
             interval = null;
+            if (viewType == SchedulerViewType.Month)
+            {
+                // a day of the month view: its slot at the start of the work time
+                var days = VisibleDays();
+                int k = Enumerable.Range(0, days.Count).Where(i => MonthCell(i, days.Count / 5).Contains(p)).DefaultIfEmpty(-1).First();
+                if (k < 0) return null;
+                interval = new TimeInterval(days[k] + ActiveView.WorkTime.Start, days[k] + ActiveView.WorkTime.Start + Scale);
+                return Tuple.Create(days[k], Resource.Empty);
+            }
             var cols = Columns();
             int c = (int)((p.X - RulerWidth) / ColumnWidth(cols.Count));
             if (p.X < RulerWidth || p.Y < HeaderHeight || c >= cols.Count) return null;
@@ -600,7 +672,7 @@ namespace DevExpress.XtraScheduler
             var to = HitCell(e.Location, out var toSlot);
             if (from == null || to == null) return;
             var shift = toSlot.Start - fromSlot.Start;
-            a.Start += shift; a.End += shift;
+            a.Start += shift;
             if (to.Item2 != Resource.Empty && !Equals(from.Item2.Id, to.Item2.Id)) a.ResourceId = to.Item2.Id;
             storage.Appointments.Change(a);
         }
@@ -654,20 +726,73 @@ namespace DevExpress.XtraScheduler
         }
     }
 
-    /// <summary>A month calendar whose chosen day becomes its scheduler's first visible day.</summary>
-    public class DateNavigator : MonthCalendar, ISupportInitialize
+    /// <summary>
+    /// The month calendar beside a scheduler: it shows the month of the scheduler's first visible day with its days
+    /// (the visible days marked, today framed) and follows the scheduler; the arrows page through the months, and a
+    /// day clicked becomes the scheduler's first visible day.
+    /// </summary>
+    public class DateNavigator : Control, ISupportInitialize
     {
-        public DateNavigator() { MaxSelectionCount = 1; DateChanged += (s, e) => { if (SchedulerControl != null) SchedulerControl.Start = SelectionStart; }; }
+        const int HeadHeight = 22, RowHeight = 20;
+        SchedulerControl scheduler;
+        DateTime selected = DateTime.Today, month = new DateTime(DateTime.Today.Year, DateTime.Today.Month, 1);
+
+        public DateNavigator() { DoubleBuffered = true; BackColor = Color.White; }
         public void BeginInit() { }
         public void EndInit() { }
-        public SchedulerControl SchedulerControl { get; set; }
         public CalendarTimeProperties CalendarTimeProperties { get; } = new CalendarTimeProperties();
-        public DateTime DateTime { get { return SelectionStart; } set { SetDate(value); } }
-        public object EditValue { get { return SelectionStart; } set { if (value is DateTime d) SetDate(d); } }
-        public new DayOfWeek FirstDayOfWeek
+        public DayOfWeek FirstDayOfWeek { get; set; } = DayOfWeek.Sunday;
+        /// <summary>The selected day; its month is shown.</summary>
+        public DateTime DateTime { get { return selected; } set { selected = value.Date; month = new DateTime(selected.Year, selected.Month, 1); Invalidate(); } }
+        public object EditValue { get { return DateTime; } set { if (value is DateTime d) DateTime = d; } }
+        public SchedulerControl SchedulerControl
         {
-            get { return (DayOfWeek)(((int)base.FirstDayOfWeek + 1) % 7); }
-            set { base.FirstDayOfWeek = (Day)(((int)value + 6) % 7); }
+            get { return scheduler; }
+            set
+            {
+                if (scheduler != null) scheduler.VisibleIntervalChanged -= Follow;
+                scheduler = value;
+                if (scheduler != null) { scheduler.VisibleIntervalChanged += Follow; Follow(scheduler, EventArgs.Empty); }
+            }
+        }
+        void Follow(object sender, EventArgs e) { DateTime = scheduler.Start; }
+
+        DateTime FirstShown => month.AddDays(-(((int)month.DayOfWeek - (int)FirstDayOfWeek + 7) % 7));
+        float CellWidth => ClientSize.Width / 7f;
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            var g = e.Graphics;
+            var visible = scheduler != null ? scheduler.VisibleDays() : new List<DateTime> { selected };
+            g.FillRectangle(Brushes.SteelBlue, 0, 0, ClientSize.Width, HeadHeight);
+            var center = new StringFormat { Alignment = StringAlignment.Center, LineAlignment = StringAlignment.Center };
+            g.DrawString("<", Font, Brushes.White, new RectangleF(0, 0, HeadHeight, HeadHeight), center);
+            g.DrawString(">", Font, Brushes.White, new RectangleF(ClientSize.Width - HeadHeight, 0, HeadHeight, HeadHeight), center);
+            g.DrawString(month.ToString("MMMM yyyy"), Font, Brushes.White, new RectangleF(0, 0, ClientSize.Width, HeadHeight), center);
+            for (int i = 0; i < 49; i++)
+            {
+                var cell = new RectangleF(i % 7 * CellWidth, HeadHeight + i / 7 * RowHeight, CellWidth, RowHeight);
+                var day = FirstShown.AddDays(i - 7);
+                if (i < 7) { g.DrawString(day.AddDays(7).ToString("ddd").Substring(0, 2), Font, Brushes.DimGray, cell, center); continue; }
+                if (visible.Contains(day)) g.FillRectangle(Brushes.LightSteelBlue, cell);
+                if (day == DateTime.Today) g.DrawRectangle(Pens.Red, cell.X, cell.Y, cell.Width - 1, cell.Height - 1);
+                g.DrawString(day.Day.ToString(), Font, day.Month == month.Month ? Brushes.Black : Brushes.DarkGray, cell, center);
+            }
+        }
+
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            base.OnMouseDown(e);
+            if (e.Y < HeadHeight)
+            {
+                if (e.X < HeadHeight || e.X > ClientSize.Width - HeadHeight) { month = month.AddMonths(e.X < HeadHeight ? -1 : 1); Invalidate(); }
+                return;
+            }
+            int row = (e.Y - HeadHeight) / RowHeight - 1, col = (int)(e.X / CellWidth);
+            if (row < 0 || row > 5 || col > 6) return;
+            DateTime = FirstShown.AddDays(row * 7 + col);
+            if (scheduler != null) scheduler.Start = selected;
         }
     }
 
