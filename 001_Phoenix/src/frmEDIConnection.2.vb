@@ -138,8 +138,10 @@ Partial Public Class frmEDIConnection
             lupFileType.Properties.ValueMember = "QCODE"
 
             LoadInsuranceCompanies()
-            ' Filling the lists above raises their change handlers; nothing is edited yet.
+            ' Filling the lists above raises their change handlers; nothing is edited yet. The
+            ' form then starts a new connection as Add does (iEDICxUID -1: Save inserts it).
             cmdSave.Enabled = False
+            ClearFields("A")
         End If
 
         ' The ANSIFILES folder is the default file path that ClearFields puts in txtFilePath, so
