@@ -146,6 +146,16 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         private void OnCellPainting(object sender, DataGridViewCellPaintingEventArgs e)
         {
+            // The selector's tick is the row's selection (Mono's check-box cell draws its own Value, which this
+            // unbound column never holds).
+            if (e.RowIndex >= 0 && IsSelectorColumn(e.ColumnIndex))
+            {
+                e.PaintBackground(e.ClipBounds, (e.State & DataGridViewElementStates.Selected) != 0);
+                var box = new Point(e.CellBounds.X + (e.CellBounds.Width - 13) / 2, e.CellBounds.Y + (e.CellBounds.Height - 13) / 2);
+                CheckBoxRenderer.DrawCheckBox(e.Graphics, box, IsRowSelected(HandleOf(e.RowIndex)) ? System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal : System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal);
+                e.Handled = true;
+                return;
+            }
             if (CustomDrawCell == null || e.RowIndex < 0) return;
             var c = ColumnAt(e.ColumnIndex);
             if (c == null) return;

@@ -206,6 +206,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         private int muted, lastRow = -1;
         private readonly Dictionary<object, Dictionary<string, object>> unbound = new Dictionary<object, Dictionary<string, object>>();
         private DataGridViewCheckBoxColumn selectorCol;
+        // The rows ticked in the check-box selector column when no CheckBoxSelectorField holds the ticks: as in
+        // DevExpress, the ticks are the selection, apart from the row the grid's own click highlights.
+        private readonly HashSet<object> ticked = new HashSet<object>();
 
         public GridView()
         {
@@ -303,6 +306,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             baseRowFilter = dataView?.RowFilter ?? "";
             activeFilter = null;
             unbound.Clear();
+            ticked.Clear();
             muted++;
             try
             {
@@ -765,6 +769,8 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         internal bool IsSelectorColumn(int columnIndex) { return selectorCol != null && columnIndex == selectorCol.Index; }
 
+        private object TickKey(int rowHandle) { object row = GetRow(rowHandle); return (row as DataRowView)?.Row ?? row; }
+
         public bool IsRowSelected(int rowHandle)
         {
             if (!string.IsNullOrEmpty(SelectorField))
@@ -772,6 +778,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 object v = GetRowCellValue(rowHandle, SelectorField);
                 return v is bool b ? b : v != null && v != DBNull.Value && Convert.ToInt64(v) != 0;
             }
+            if (selectorCol != null) return TickKey(rowHandle) != null && ticked.Contains(TickKey(rowHandle));
             int r = GridRowOf(rowHandle);
             if (r >= 0) return Table.Rows[r].Selected;
             return (Table == null || Table.Rows.Count == 0) && rowHandle == FocusedRowHandle && GetRow(rowHandle) != null;
@@ -780,7 +787,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int[] GetSelectedRows()
         {
             var t = Table;
-            if (string.IsNullOrEmpty(SelectorField) && t != null && t.Rows.Count > 0)
+            if (selectorCol == null && t != null && t.Rows.Count > 0)
                 return t.SelectedRows.Cast<DataGridViewRow>().Select(r => HandleOf(r.Index)).Where(h => h >= 0).OrderBy(h => h).ToArray();
             var res = new List<int>();
             for (int i = 0; i < RowCount; i++) if (IsRowSelected(i)) res.Add(i);
@@ -807,6 +814,14 @@ namespace DevExpress.XtraGrid.Views.Grid
                 muted++;
                 try { SetRowCellValue(rowHandle, SelectorField, on); } finally { muted--; }
                 Table?.InvalidateRow(rowHandle);
+            }
+            else if (selectorCol != null)
+            {
+                object key = TickKey(rowHandle);
+                if (key == null) return;
+                if (on) ticked.Add(key); else ticked.Remove(key);
+                int r = GridRowOf(rowHandle);
+                if (r >= 0) Table.InvalidateRow(r);
             }
             else
             {

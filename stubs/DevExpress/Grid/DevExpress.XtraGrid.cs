@@ -124,6 +124,19 @@ namespace DevExpress.XtraGrid
             base.OnCellMouseDown(e);
         }
 
+        // Space on the selector cell ticks or unticks its row, as a click there does.
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            var v = View;
+            if (v != null && e.KeyData == Keys.Space && CurrentCell != null && v.IsSelectorColumn(CurrentCell.ColumnIndex))
+            {
+                v.ToggleSelected(CurrentCell.RowIndex);
+                e.Handled = true;
+                return;
+            }
+            base.OnKeyDown(e);
+        }
+
         // A move to another row asks the view first (BeforeLeaveRow may keep the row).
         protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
         {
