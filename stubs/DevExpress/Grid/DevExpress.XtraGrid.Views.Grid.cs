@@ -207,7 +207,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         private readonly Dictionary<object, Dictionary<string, object>> unbound = new Dictionary<object, Dictionary<string, object>>();
         private DataGridViewCheckBoxColumn selectorCol;
         // The rows ticked in the check-box selector column when no CheckBoxSelectorField holds the ticks: as in
-        // DevExpress, the ticks are the selection, apart from the row the grid's own click highlights.
+        // DevExpress, the ticks are the selection; a click outside the selector only moves the focus.
         private readonly HashSet<object> ticked = new HashSet<object>();
 
         public GridView()
@@ -813,24 +813,22 @@ namespace DevExpress.XtraGrid.Views.Grid
             {
                 muted++;
                 try { SetRowCellValue(rowHandle, SelectorField, on); } finally { muted--; }
-                Table?.InvalidateRow(rowHandle);
             }
             else if (selectorCol != null)
             {
                 object key = TickKey(rowHandle);
                 if (key == null) return;
                 if (on) ticked.Add(key); else ticked.Remove(key);
-                int r = GridRowOf(rowHandle);
-                if (r >= 0) Table.InvalidateRow(r);
             }
-            else
+            // the grid's own row selection shows it (until the grid's own click moves it)
+            int r = GridRowOf(rowHandle);
+            if (r >= 0)
             {
-                int r = GridRowOf(rowHandle);
-                if (r < 0) return;
                 muted++;
                 try { Table.Rows[r].Selected = on; } finally { muted--; }
                 Table.InvalidateRow(r);
             }
+            else if (selectorCol == null) return;
             if (raise) RaiseSelectionChanged(on ? CollectionChangeAction.Add : CollectionChangeAction.Remove, rowHandle);
         }
 
