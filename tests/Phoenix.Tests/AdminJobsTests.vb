@@ -97,17 +97,7 @@ Public Class AdminJobsTests
     Public Sub ScheduledBackupRunsTheJobOfItsPracticeAndExits()
         ShowMain()
         SftpServer()
-        If Not IO.File.Exists(IO.Path.Combine(gloLocalDataFolder, "phx.cfg")) Then
-            Using frmOptions As New frmDatabaseOptions
-                Dim csb As New SqlClient.SqlConnectionStringBuilder(gloConnectionString)
-                frmOptions.Show()
-                frmOptions.cboInstances.EditValue = csb.DataSource
-                frmOptions.txtSQLUser.EditValue = "sa"
-                frmOptions.txtSQLPassword.EditValue = csb.Password
-                frmOptions.cmdOK.PerformClick()
-                frmOptions.cmdSaveChanges.PerformClick()
-            End Using
-        End If
+        SaveDatabaseOptions()
         Dim sTasks As String = IO.Path.Combine(IO.Path.GetTempPath(), "phx-jobs-tasks-" & cnLocal.Database)
         Environment.SetEnvironmentVariable("TASKSCHEDULER_FOLDER", sTasks)
         Dim tmr As Timer = Nothing

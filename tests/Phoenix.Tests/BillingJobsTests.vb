@@ -36,7 +36,7 @@ Public Class BillingJobsTests
                  New String() {"Claim", "[BILLING]", "1", "HL*2*1*22*0~NM1*IL*1*[LNAME]*[FNAME]~NM1*PR*2*[PAYER_NAME]*****PI*[CLAIM_PAYER_ID]~CLM*[BILLING]*[CHARGES]***[POS]:B:1*Y*A*Y*Y~HI*ABK:{AlphaNumericOnly([DX1])}~"},
                  New String() {"Line", "", "0", "LX*[ITEM_ORDER]~SV1*HC:[CPT]*[AMOUNT]*UN*[UNITS]***1~DTP*472*D8*{DATEFORMAT([DOS_FROM],""yyyyMMdd"")}~"},
                  New String() {"Trailer", "{END OF FILE}", "0", "SE*0*0001~GE*1*{BATCH_ID}~IEA*1*{BATCH_ID}~"}})
-            Dim iEdi As Integer = MakeEdiConnection("TRYSFTP", "Try clearinghouse", "PHXTEST", "837P", "127.0.0.1", "2222", "phxtry", "phxtry-pw")
+            Dim iEdi As Integer = MakeEdiConnection("TRYSFTP", "Try clearinghouse", "PHXTEST", "837P", "127.0.0.1", "2222", "phxtry", "phxtry-pw", EraFolder())
             Dim iIns As Integer = MakeInsurance("ACME", "Acme Health", "9 Payer Way", "Chicago", "IL", "60601", "ACME01", iForm, iEdi)
             MakePatient("Payer", "Pat", New Date(1980, 2, 3), 1, "1 Main St", "Springfield", "IL", "62701", iIns, "ACM123456")
             ' Patients saves a new patient's first case, then its claim dates with the case key
@@ -222,11 +222,12 @@ Public Class BillingJobsTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS WHERE DESCRIPTION=@P0", sTask)))
     End Sub
 
-    ''' <summary>Add Task, its description and type (0 claims, 1 statements), Save.</summary>
-    Private Sub AddTask(frm As frmTaskCenter, sTask As String, iType As Integer)
+    ''' <summary>Add Task, its description and type (0 claims, 1 statements), the other fields fillIn fills, Save.</summary>
+    Private Sub AddTask(frm As frmTaskCenter, sTask As String, iType As Integer, Optional fillIn As Action = Nothing)
         ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 0)
         frm.txtTaskDescription.Text = sTask
         frm.cboTaskType.SelectedIndex = iType
+        fillIn?.Invoke()
         frm.cmdSaveTask.PerformClick()
         Pump(500)
     End Sub
@@ -239,23 +240,41 @@ Public Class BillingJobsTests
     <Fact>
     Public Sub TransmitClaimsSendsThe837POverSftp()
         Dim iBill As Integer = SaveBill()
+        ' the connection saved on EDI Connections and chosen on Insurance (MakeCodes)
+        Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP'"))
+        Assert.Equal("127.0.0.1", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
+        Assert.Equal(iEdi, CInt(Scalar("SELECT CLAIM_EDI FROM INSURANCE WHERE QCODE='ACME'")))
+        Dim sFile As String = TransmitBill(iBill)
+        Dim sClaim As String = IO.File.ReadAllText(sFile)
+        Assert.StartsWith("ISA*00*", sClaim)
+        Assert.Contains("ST*837*0001*005010X222A1~", sClaim)
+        Assert.Contains("CLM*" & iBill & "*160.00***11:B:1*Y*A*Y*Y~", sClaim)
+        Assert.Contains("NM1*IL*1*PAYER*PAT~", sClaim)
+        Assert.Contains("SV1*HC:99213*100.00*UN*1***1~", sClaim)
+        Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
+        Assert.Contains("HI*ABK:J029~", sClaim)
+        Assert.Contains("SE*19*0001~", sClaim)
+        Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
+    End Sub
+
+    ''' <summary>
+    ''' A claims task made on Task Manager and chosen on Transmit Claims; of its results the bill
+    ''' alone ticked, Transmit (its 837P uploaded, the connection's downloads taken); the task deleted
+    ''' again. Returns the uploaded file.
+    ''' </summary>
+    Private Function TransmitBill(iBill As Integer) As String
         SftpServer()
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
         Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
         Try
-            ' the connection saved on EDI Connections and chosen on Insurance (MakeCodes)
-            Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP'"))
-            Assert.Equal("127.0.0.1", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
-            Assert.Equal(iEdi, CInt(Scalar("SELECT CLAIM_EDI FROM INSURANCE WHERE QCODE='ACME'")))
-
             Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
                 Pump(500)
                 AddTask(frmTasks, "Claims to send", 0)
             End Using
             Dim iTask As Integer = CInt(Scalar("SELECT UID FROM TASKS WHERE DESCRIPTION='Claims to send'"))
-            Dim frm As frmTransmit = CType(MainWindow.ClickItem(frmMain.cmdTransmit), frmTransmit)
-            Try
+            Dim lstBefore As String() = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*")
+            Using frm As frmTransmit = CType(MainWindow.ClickItem(frmMain.cmdTransmit), frmTransmit)
                 Pump(500)
                 frm.cboTask.SelectedIndex = CType(frm.GetType().GetField("lstTaskUIDs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), List(Of Integer)).IndexOf(iTask)
                 Pump(300)
@@ -263,37 +282,31 @@ Public Class BillingJobsTests
                 Dim iRow As Integer = Enumerable.Range(0, frm.viewResults.DataRowCount).Single(Function(i) Not frm.viewResults.IsGroupRow(i) AndAlso Convert.ToString(frm.viewResults.GetRowCellValue(i, "BILLING")) = CStr(iBill))
                 frm.viewResults.ClearSelection()
                 frm.viewResults.SelectRow(iRow)
-                Dim lstBefore As String() = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*")
                 ClickHeaderButton(frm, "lcgResults_CustomButtonClick", frm.lcgResults, "Transmit")
                 NoBoxes(lstBoxes)
-                Dim sFile As String = IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*").Except(lstBefore).Single()
-                Dim sClaim As String = IO.File.ReadAllText(sFile)
-                Assert.StartsWith("ISA*00*", sClaim)
-                Assert.Contains("ST*837*0001*005010X222A1~", sClaim)
-                Assert.Contains("CLM*" & iBill & "*160.00***11:B:1*Y*A*Y*Y~", sClaim)
-                Assert.Contains("NM1*IL*1*PAYER*PAT~", sClaim)
-                Assert.Contains("SV1*HC:99213*100.00*UN*1***1~", sClaim)
-                Assert.Contains("SV1*HC:72040*60.00*UN*1***1~", sClaim)
-                Assert.Contains("HI*ABK:J029~", sClaim)
-                Assert.Contains("SE*19*0001~", sClaim)
-                Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
-            Finally
-                frm.Close()
-            End Try
+            End Using
             Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
                 Pump(500)
                 DeleteTask(frmTasks, "Claims to send")
             End Using
+            Return IO.Directory.GetFiles("/home/phxtry", "CLAIMS_*").Except(lstBefore).Single()
         Finally
             tmr.Dispose()
         End Try
-    End Sub
+    End Function
+
+    ''' <summary>The folder of the try server (under phxtry's home) the practice's 835s are left in.</summary>
+    Private Function EraFolder() As String
+        Return "era_" & cnLocal.Database.ToLower()
+    End Function
 
     ''' <summary>
-    ''' Autopost ERAs: the payer's 835 for the bill as the clearing house's download leaves it (an
-    ''' ERAS row); the screen lists it; with the twelve payment codes chosen (made on Transaction
-    ''' Codes), Review Payments lays out the bill's lines, and Post posts the payment and write-offs
-    ''' to the bill: its detail lines and balance, ERA_DETAILS and the ERA's POSTED_ON.
+    ''' Autopost ERAs: the payer's 835 for the bill left by the clearing house in the connection's
+    ''' download folder; Transmit of the bill downloads it and the master database process
+    ''' (stubs/MasterDbProcess) makes its ERAS row from the file's segments; the screen lists it; with
+    ''' the twelve payment codes chosen (made on Transaction Codes), Review Payments lays out the
+    ''' bill's lines, and Post posts the payment and write-offs to the bill: its detail lines and
+    ''' balance, ERA_DETAILS and the ERA's POSTED_ON.
     ''' </summary>
     <Fact>
     Public Sub AutopostPostsTheEraToTheBill()
@@ -311,10 +324,23 @@ Public Class BillingJobsTests
             "CLP*" & iBill & "*1*160*120**12*ACMECLAIM1~NM1*QC*1*PAYER*PAT****MI*ACM123456~DTM*232*" & sDate & "~" &
             "SVC*HC:99213*100*80**1~DTM*472*" & sDate & "~CAS*CO*253*20~SVC*HC:72040*60*40**1~DTM*472*" & sDate & "~CAS*CO*253*20~" &
             "SE*19*0001~GE*1*1~IEA*1*000000001~"
-        ' the clearing house's download, as it leaves the 835
-        Dim iEra As Integer = CInt(Scalar("INSERT INTO ERAS (AMOUNT, CHECK_DATE, CHECK_NUMBER, ERA_TEXT, FILE_NAME, PAYEE, PAYEE_NPI, PAYER, PAYER_ID, PAY_TYPE) " &
-                                          "VALUES (120, @P0, @P1, @P2, @P3, 'BILL DOCTOR', '1234567893', 'ACME HEALTH', 'ACME01', 'CHK'); SELECT SCOPE_IDENTITY()",
-                                          Today, "CHK" & iBill, sERA, "ERA_" & iBill & ".835"))
+        ' the clearing house leaves the 835 for the connection to take (and delete)
+        Dim sFolder As String = IO.Path.Combine("/home/phxtry", EraFolder())
+        IO.Directory.CreateDirectory(sFolder)
+        Process.Start("chown", "phxtry " & sFolder).WaitForExit()
+        IO.File.WriteAllText(IO.Path.Combine(sFolder, "ERA_" & iBill & ".835"), sERA)
+        TransmitBill(iBill)
+        Assert.False(IO.File.Exists(IO.Path.Combine(sFolder, "ERA_" & iBill & ".835")))
+        SaveDatabaseOptions()
+        Using p As Process = Process.Start("mono", """" & IO.Path.Combine(RepositoryFolder(), "stubs", "MasterDbProcess", "bin", "Debug", "net48", "MasterDbProcess.exe") & """")
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+        Dim iEra As Integer = CInt(Scalar("SELECT UID FROM ERAS WHERE FILE_NAME=@P0", "ERA_" & iBill & ".835"))
+        Assert.Equal({"ACME HEALTH", "ACME01", "BILL DOCTOR", "1234567893", "CHK" & iBill, "CHK"},
+                     {"PAYER", "PAYER_ID", "PAYEE", "PAYEE_NPI", "CHECK_NUMBER", "PAY_TYPE"}.Select(Function(c) CStr(Scalar("SELECT " & c & " FROM ERAS WHERE UID=@P0", iEra))))
+        Assert.Equal(120D, CDec(Scalar("SELECT AMOUNT FROM ERAS WHERE UID=@P0", iEra)))
+        Assert.Equal(Today, CDate(Scalar("SELECT CHECK_DATE FROM ERAS WHERE UID=@P0", iEra)))
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
         Dim frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
@@ -355,6 +381,67 @@ Public Class BillingJobsTests
         Dim iRow As Integer = Enumerable.Range(0, frm.ViewResults.RowCount).Single(Function(i) CInt(frm.ViewResults.GetRowCellValue(i, "BILLING")) = iBill)
         frm.ViewResults.ClearSelection()
         frm.ViewResults.SelectRow(iRow)
+    End Sub
+
+    ''' <summary>
+    ''' EDI Connections on a new practice, which has none: the screen opens on a new connection, and
+    ''' the first one, filled in and saved by Save alone (no Add), is stored and shown on reopening.
+    ''' </summary>
+    <Fact>
+    Public Sub FirstEdiConnectionSavedBySaveAlone()
+        TestDatabase.GrantAllRights()
+        Dim sShared As String = TestDatabase.OpenPractice()
+        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXEDI_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
+                Pump(300)
+                frm.txtQCode.Text = "FIRSTCX"
+                frm.txtConnectionName.Text = "First clearinghouse"
+                frm.txtSubmitterID.Text = "FIRST01"
+                frm.txtCommunicationsAddress.Text = "127.0.0.1"
+                frm.cmdSave.PerformClick()
+                Pump(300)
+                Assert.False(frm.cmdSave.Enabled)
+            End Using
+            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
+                Pump(300)
+                Assert.Equal({"FIRSTCX", "First clearinghouse", "FIRST01", "127.0.0.1"}, {frm.txtQCode.Text, frm.txtConnectionName.Text, frm.txtSubmitterID.Text, frm.txtCommunicationsAddress.Text})
+            End Using
+            NoBoxes(lstBoxes)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER")))
+        Finally
+            tmr.Dispose()
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Task Manager: a claims task for the bill's payer alone (primary insurance from ACME to ACME)
+    ''' is saved with that range and lists the payer's bills.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskOfAnInsuranceRangeSavedAndListsItsBills()
+        Dim iBill As Integer = SaveBill()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frm, "Acme claims", 0, Sub()
+                                                   frm.sluIns1From.EditValue = "ACME"
+                                                   frm.sluIns1To.EditValue = "ACME"
+                                               End Sub)
+                NoBoxes(lstBoxes)
+                Assert.Equal({"ACME", "ACME"}, {CStr(Scalar("SELECT INS1_FROM FROM TASKS WHERE DESCRIPTION='Acme claims'")), CStr(Scalar("SELECT INS1_TO FROM TASKS WHERE DESCRIPTION='Acme claims'"))})
+                ShowTask(frm, "Acme claims", iBill)
+                Assert.All(Enumerable.Range(0, frm.ViewResults.RowCount), Sub(i) Assert.Equal("ACME", CStr(frm.ViewResults.GetRowCellValue(i, "Primary Code"))))
+                DeleteTask(frm, "Acme claims")
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
     End Sub
 
     Private Function ReportOf(frm As Form) As DevExpress.XtraReports.UI.XtraReport

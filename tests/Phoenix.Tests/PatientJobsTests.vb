@@ -104,14 +104,7 @@ Public Class PatientJobsTests
     Public Sub FirstPatientOfNewPracticeSaves()
         TestDatabase.GrantAllRights()
         Dim sShared As String = TestDatabase.OpenPractice()
-        Dim sName As String = "PHXFIRST_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
-        Using frmNew As New frmNewPractice
-            frmNew.Show()
-            frmNew.txtPracticeName.Text = sName.Replace("_", " ")
-            frmNew.cmdOK.PerformClick()
-            Assert.Equal(DialogResult.OK, frmNew.DialogResult)
-        End Using
-        cnLocal.ChangeDatabase(sName)
+        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXFIRST_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
         Try
             Using frm As frmPatient = OpenPatients()
                 frm.txtLastName.Text = "Firstly"

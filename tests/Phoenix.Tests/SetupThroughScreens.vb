@@ -139,8 +139,11 @@ Public Module SetupThroughScreens
         Return CInt(Scalar("SELECT UID FROM REPORT_HEADER WHERE NAME=@P0 AND REPORT_TYPE='FILE'", sName))
     End Function
 
-    ''' <summary>EDI Connections: Add, a connection sending sFileType by SFTP (method 0) to the address, Save.</summary>
-    Public Function MakeEdiConnection(sQCode As String, sName As String, sSubmitterID As String, sFileType As String, sAddress As String, sPort As String, sUser As String, sPassword As String) As Integer
+    ''' <summary>
+    ''' EDI Connections: Add, a connection sending sFileType by SFTP (method 0) to the address, with the
+    ''' server folder its downloads are taken from (pattern *.835, deleted once taken) when given, Save.
+    ''' </summary>
+    Public Function MakeEdiConnection(sQCode As String, sName As String, sSubmitterID As String, sFileType As String, sAddress As String, sPort As String, sUser As String, sPassword As String, Optional sDownloadPath As String = "") As Integer
         Answered("EDI Connections", Sub()
                      Dim frm As frmEDIConnection = MainWindow.ClickItem(Main.cmdEDIConnections)
                      ' the name is echoed into the window title: the window is made the active one
@@ -157,6 +160,7 @@ Public Module SetupThroughScreens
                      frm.txtCommunicationsPort.Text = sPort
                      frm.txtUserName.Text = sUser
                      frm.txtPassword.Text = sPassword
+                     If sDownloadPath <> "" Then frm.flxFTPDownloadPaths.Rows.Add("", sDownloadPath, "*.835", True)
                      frm.cmdSave.PerformClick()
                      Pump(300)
                      frm.Close()

@@ -51,18 +51,44 @@ Public Module TestDatabase
         frmMain.tmrGo.Enabled = False
         frmMain.lblCurrentUser.Text = "ADMIN"
         frmMain.lblCurrentUser.Tag = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", "ADMIN"))
-        Dim sName As String = "PHXTEST_" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper
+        Dim sName As String = MakePractice("PHXTEST_" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper)
+        cnLocal.ChangeDatabase(sName)
+        frmMain.SetPracticeState(True)
+        sPracticeDbName = sName
+        Return sPracticeDbName
+    End Function
+
+    ''' <summary>
+    ''' Phoenix &gt; New Practice: a practice named sName with its _ as spaces (the screen names its
+    ''' database sName), made by the screen's OK; returns the database name.
+    ''' </summary>
+    Public Function MakePractice(sName As String) As String
         Using frm As New frmNewPractice
             frm.Show()
             frm.txtPracticeName.Text = sName.Replace("_", " ")
             frm.cmdOK.PerformClick()
             Assert.Equal(DialogResult.OK, frm.DialogResult)
         End Using
-        cnLocal.ChangeDatabase(sName)
-        frmMain.SetPracticeState(True)
-        sPracticeDbName = sName
-        Return sPracticeDbName
+        Return sName
     End Function
+
+    ''' <summary>
+    ''' When the data folder has no phx.cfg: the database options saved with the test connection's
+    ''' server, sa and password, as the first start saves them (what the programs that read phx.cfg
+    ''' connect with).
+    ''' </summary>
+    Public Sub SaveDatabaseOptions()
+        If IO.File.Exists(IO.Path.Combine(gloLocalDataFolder, "phx.cfg")) Then Return
+        Using frmOptions As New frmDatabaseOptions
+            Dim csb As New SqlConnectionStringBuilder(gloConnectionString)
+            frmOptions.Show()
+            frmOptions.cboInstances.EditValue = csb.DataSource
+            frmOptions.txtSQLUser.EditValue = "sa"
+            frmOptions.txtSQLPassword.EditValue = csb.Password
+            frmOptions.cmdOK.PerformClick()
+            frmOptions.cmdSaveChanges.PerformClick()
+        End Using
+    End Sub
 
     ''' <summary>
     ''' Gives the seed administrator every right on the test practice as the administrator does:
