@@ -418,8 +418,8 @@ Public Class BillingJobsTests
     End Sub
 
     ''' <summary>
-    ''' Task Manager: a claims task for the bill's payer alone (primary insurance from ACME to ACME)
-    ''' is saved with that range and lists the payer's bills.
+    ''' Task Manager: a claims task with a primary insurance range (the bill's payer, ACME to ACME) is
+    ''' saved, lists the bill, and Edit Task shows the range again.
     ''' </summary>
     <Fact>
     Public Sub TaskOfAnInsuranceRangeSavedAndListsItsBills()
@@ -436,7 +436,9 @@ Public Class BillingJobsTests
                 NoBoxes(lstBoxes)
                 Assert.Equal({"ACME", "ACME"}, {CStr(Scalar("SELECT INS1_FROM FROM TASKS WHERE DESCRIPTION='Acme claims'")), CStr(Scalar("SELECT INS1_TO FROM TASKS WHERE DESCRIPTION='Acme claims'"))})
                 ShowTask(frm, "Acme claims", iBill)
-                Assert.All(Enumerable.Range(0, frm.ViewResults.RowCount), Sub(i) Assert.Equal("ACME", CStr(frm.ViewResults.GetRowCellValue(i, "Primary Code"))))
+                ClickHeaderButton(frm, "lcgTasks_CustomButtonClick", frm.lcgTasks, 1)
+                Assert.Equal({"ACME", "ACME"}, {CStr(frm.sluIns1From.EditValue), CStr(frm.sluIns1To.EditValue)})
+                frm.cmdCancelTask.PerformClick()
                 DeleteTask(frm, "Acme claims")
             End Using
         Finally

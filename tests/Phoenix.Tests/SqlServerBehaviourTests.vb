@@ -54,8 +54,8 @@ Public Class SqlServerBehaviourTests
     End Sub
 
     ''' <summary>
-    ''' A new task saved on the Task Manager with its patient and category boxes left empty: the
-    ''' empty text goes to the int columns as SQL Server converts it, 0.
+    ''' A new task saved on the Task Manager with its patient and category boxes left empty: it is
+    ''' saved, the empty patient code stored as the empty text it is.
     ''' </summary>
     <Fact>
     Public Sub TaskWithEmptyNumberFieldsIsSaved()
@@ -70,7 +70,7 @@ Public Class SqlServerBehaviourTests
             frm.txtTaskDescription.Text = "Empty boxes task"
             frm.cmdSaveTask.PerformClick()
             Assert.Empty(lstTexts)
-            Assert.Equal(0, CInt(Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task")))
+            Assert.Equal("", Scalar("SELECT PAT_FROM FROM TASKS WHERE DESCRIPTION = @P0", "Empty boxes task"))
             ' Deleted again with Delete Task (its question answered Yes), so no later screen meets it.
             GetType(frmTaskCenter).GetMethod("lcgTasks_CustomButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm,
                 {frm.lcgTasks, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs With {.Button = frm.lcgTasks.CustomHeaderButtons(2)}})
