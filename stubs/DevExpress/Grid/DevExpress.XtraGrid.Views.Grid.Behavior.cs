@@ -147,12 +147,13 @@ namespace DevExpress.XtraGrid.Views.Grid
         private void OnCellPainting(object sender, DataGridViewCellPaintingEventArgs e)
         {
             // The selector's tick is the row's selection (Mono's check-box cell draws its own Value, which this
-            // unbound column never holds).
-            if (e.RowIndex >= 0 && IsSelectorColumn(e.ColumnIndex))
+            // unbound column never holds); the header's is ticked when every row is.
+            if (IsSelectorColumn(e.ColumnIndex))
             {
                 e.PaintBackground(e.ClipBounds, (e.State & DataGridViewElementStates.Selected) != 0);
+                bool on = e.RowIndex >= 0 ? IsRowSelected(HandleOf(e.RowIndex)) : RowCount > 0 && SelectedRowsCount == RowCount;
                 var box = new Point(e.CellBounds.X + (e.CellBounds.Width - 13) / 2, e.CellBounds.Y + (e.CellBounds.Height - 13) / 2);
-                CheckBoxRenderer.DrawCheckBox(e.Graphics, box, IsRowSelected(HandleOf(e.RowIndex)) ? System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal : System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal);
+                CheckBoxRenderer.DrawCheckBox(e.Graphics, box, on ? System.Windows.Forms.VisualStyles.CheckBoxState.CheckedNormal : System.Windows.Forms.VisualStyles.CheckBoxState.UncheckedNormal);
                 e.Handled = true;
                 return;
             }

@@ -820,6 +820,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (key == null) return;
                 if (on) ticked.Add(key); else ticked.Remove(key);
             }
+            if (selectorCol?.DataGridView != null) Table.InvalidateColumn(selectorCol.Index);
             // the grid's own row selection shows it (until the grid's own click moves it)
             int r = GridRowOf(rowHandle);
             if (r >= 0)

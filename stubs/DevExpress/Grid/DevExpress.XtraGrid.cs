@@ -115,13 +115,21 @@ namespace DevExpress.XtraGrid
         protected override void OnCellMouseDown(DataGridViewCellMouseEventArgs e)
         {
             var v = View;
-            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex))
+            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex) && e.RowIndex >= 0)
             {
-                if (e.RowIndex >= 0) v.ToggleSelected(e.RowIndex); else v.ToggleAllSelected();
+                v.ToggleSelected(e.RowIndex);
                 return;
             }
             WasCurrent = CurrentCell != null && CurrentCell.RowIndex == e.RowIndex && CurrentCell.ColumnIndex == e.ColumnIndex;
             base.OnCellMouseDown(e);
+        }
+
+        // A click on the selector column's header ticks every row, or unticks them all when all are ticked.
+        protected override void OnColumnHeaderMouseClick(DataGridViewCellMouseEventArgs e)
+        {
+            var v = View;
+            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex)) { v.ToggleAllSelected(); return; }
+            base.OnColumnHeaderMouseClick(e);
         }
 
         // Space on the selector cell ticks or unticks its row, as a click there does.
