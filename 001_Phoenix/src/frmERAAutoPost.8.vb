@@ -218,6 +218,7 @@ Partial Public Class frmERAAutoPost
                     ' built, so oMatch is already available to ProcessCASEntry and ProcessLQEntry.
                     iClaimBlockEnd = FindClaimBlockEnd(aERA, i + 1)
                     oClaimKeys = PreScanClaimBlock(aERA, i + 1, iClaimBlockEnd)
+                    If aParse.Count > 1 Then oClaimKeys.CLP01 = aParse(1)
                     oMatch = FindMatchingBilling(oClaimKeys)
                     ' Rows for one claim collect in this buffer and are copied into
                     ' tblPaymentDetails only after the match data is stamped on them.

@@ -311,6 +311,7 @@ Public Class BillingJobsTests
     <Fact>
     Public Sub AutopostPostsTheEraToTheBill()
         Dim iBill As Integer = SaveBill()
+        SaveBill() ' a later bill of the same patient, day and insured ID: the claim's CLP01 names the bill
         Dim aCodes As String()() = {New String() {"INSPAY", "1"}, New String() {"INSPPAY", "8"}, New String() {"SECPAY", "5"}, New String() {"SECPPAY", "9"},
                                     New String() {"TERPAY", "7"}, New String() {"TERPPAY", "10"}, New String() {"WOFF", "6"}, New String() {"WOFF2", "4"},
                                     New String() {"ERANOTE", "16"}, New String() {"ERANOTE2", "16"}, New String() {"INSCB", "11"}, New String() {"ADJCB", "3"}}
