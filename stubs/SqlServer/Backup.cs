@@ -139,27 +139,38 @@ namespace PhxSqlServer
         }
 
         // Makes each seed backup ("file.bak=script.sql;...") in the backup folder from its script, run in a scratch database.
+        // A script may name the database of an earlier one (the template's views read PHX_SHARED.dbo.USERS), as on a
+        // server where the seeds are restored in that order: while it runs, such a database is there, restored from
+        // its seed under its own name when the server has none, and dropped again afterwards.
         public static void MakeSeedBackups(string sList)
         {
+            var lstEarlier = new List<KeyValuePair<string, string>>();
             foreach (string sPair in sList.Split(';', StringSplitOptions.RemoveEmptyEntries))
             {
                 string[] kv = sPair.Split('=', 2);
-                string sBak = Path.Combine(Program.oSettings.sBackupDir, kv[0].Trim()), sSql = kv[1].Trim();
-                if (!File.Exists(sSql) || File.Exists(sBak) && File.GetLastWriteTimeUtc(sBak) >= File.GetLastWriteTimeUtc(sSql)) continue;
-                string sScratch = "phx_seed_" + Path.GetFileNameWithoutExtension(sSql).ToLowerInvariant();
-                string sDrop = "DROP SCHEMA IF EXISTS " + Translator.Q(sScratch) + " CASCADE; DELETE FROM public.phx_procs WHERE db = " + Translator.Literal(sScratch)
-                    + "; DELETE FROM public.phx_extprops WHERE db = " + Translator.Literal(sScratch);
+                string sBak = Path.Combine(Program.oSettings.sBackupDir, kv[0].Trim()), sSql = kv[1].Trim(), sDb = Path.GetFileNameWithoutExtension(sSql);
+                if (!File.Exists(sSql) || File.Exists(sBak) && File.GetLastWriteTimeUtc(sBak) >= File.GetLastWriteTimeUtc(sSql)) { lstEarlier.Add(new KeyValuePair<string, string>(sDb, sBak)); continue; }
+                string sScratch = "phx_seed_" + sDb.ToLowerInvariant();
+                string Drop(string sSchema) => "DROP SCHEMA IF EXISTS " + Translator.Q(sSchema) + " CASCADE; DELETE FROM public.phx_procs WHERE db = " + Translator.Literal(sSchema)
+                    + "; DELETE FROM public.phx_extprops WHERE db = " + Translator.Literal(sSchema);
+                var lstLent = new List<string>();
                 Session s = new Session(null);
                 s.Connect("master");
                 try
                 {
-                    Catalog.Exec(s.pg, sDrop + "; CREATE SCHEMA " + Translator.Q(sScratch));
+                    Catalog.Exec(s.pg, Drop(sScratch) + "; CREATE SCHEMA " + Translator.Q(sScratch));
+                    foreach (var e in lstEarlier.Where(e => File.Exists(e.Value) && !Catalog.DatabaseExists(s.pg, e.Key)))
+                    {
+                        s.RunScript("RESTORE DATABASE [" + e.Key.Replace("]", "]]") + "] FROM DISK = N'" + e.Value.Replace("'", "''") + "'");
+                        lstLent.Add(e.Key);
+                    }
                     s.SetDatabase(sScratch);
                     s.RunScript(File.ReadAllText(sSql));
-                    s.BackupTo(sScratch, sBak, Path.GetFileNameWithoutExtension(sSql));
+                    s.BackupTo(sScratch, sBak, sDb);
                     Console.WriteLine("seed backup " + sBak + " made from " + sSql);
                 }
-                finally { Catalog.Exec(s.pg, sDrop); s.Close(); }
+                finally { Catalog.Exec(s.pg, Drop(sScratch) + string.Concat(lstLent.Select(d => "; " + Drop(Catalog.SchemaOf(d))))); s.Close(); }
+                lstEarlier.Add(new KeyValuePair<string, string>(sDb, sBak));
             }
         }
     }
