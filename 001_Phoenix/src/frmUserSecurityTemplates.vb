@@ -403,7 +403,11 @@ Public Class frmUserSecurityTemplates
 		' They are built once and reused by every da.Update.
 		da.UpdateCommand = cmdBuilder.GetUpdateCommand
 		da.DeleteCommand = cmdBuilder.GetDeleteCommand
-		da.InsertCommand = cmdBuilder.GetInsertCommand
+		' A copy of the builder's insert (the builder rewrites its own at each insert), read back with the
+		' new UID, so that a template saved here can be edited and saved again under the UID the server gave it.
+		da.InsertCommand = cmdBuilder.GetInsertCommand.Clone()
+		da.InsertCommand.CommandText &= "; SELECT UID FROM USER_SECURITY_TEMPLATES WHERE UID = SCOPE_IDENTITY()"
+		da.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
 
         With lupQCODE.Properties
             ' This needs the AddWithKey schema; without it, MaxLength is -1.
@@ -541,6 +545,10 @@ Public Class frmUserSecurityTemplates
         ' A quote in the quick code stops the save and leaves Save enabled.
         If InStr(1, lupQCODE.Text, "'") > 0 Then
             MsgBox("Quick-code cannot contain the character '", , "Invalid Character in Quick-Code")
+        ElseIf lupQCODE.Text = "" Then
+            ' A template is saved under a quick code: Add's "save first?" answered Yes on a new
+            ' template not yet named (Select All ticked) wrote a blank one with every right.
+            MsgBox("Please enter a Quick Code", , "Missing Quick Code")
         Else
             'Ensure that this is not a duplicate q-code
             If iUID > -1 Then
@@ -590,8 +598,6 @@ Public Class frmUserSecurityTemplates
                 dr.Item("TOKEN_SIGNATURE") = strSig
                 tblData.Rows.Add(dr)
                 iCurrentRow = tblData.Rows.Count - 1 'set the current row to the row just added
-                ' This reads UID from the new row before da.Update has run.
-                iUID = tblData.Rows(iCurrentRow).Item("UID")
             Else
                 tblData.Rows(iCurrentRow).Item("QCode") = lupQCODE.Text
                 tblData.Rows(iCurrentRow).Item(conDescField) = txtDescription.Text
@@ -670,6 +676,8 @@ Public Class frmUserSecurityTemplates
             ' The template row is written after any user batch above has run. An exception here
             ' leaves SaveFields with Save still enabled.
             da.Update(tblData)
+            ' Read after the insert has read back the UID the server gave a new template.
+            iUID = tblData.Rows(iCurrentRow).Item("UID")
 
             ' tblUsers is the snapshot loaded by LoadUserTable, filtered here by the template's
             ' numeric UID. Each matching user gets a token and signature built with their own

@@ -70,13 +70,16 @@ Public Class PatientJobsTests
         oHandler.DynamicInvoke(grp, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(grp.CustomHeaderButtons(iButton)))
     End Sub
 
-    ''' <summary>Adds an insurance company on the Insurance screen and returns its UID.</summary>
-    Private Shared Function AddInsurance(sQCode As String, sName As String) As Integer
+    ''' <summary>Adds an insurance company on the Insurance screen, with the plans named typed on its plan grid, and returns its UID.</summary>
+    Private Shared Function AddInsurance(sQCode As String, sName As String, ParamArray aPlans() As String) As Integer
         Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
             Pump(300)
             frm.cmdAdd.PerformClick()
             frm.txtQCode.Text = sQCode
             frm.txtInsName.Text = sName
+            For Each sPlan As String In aPlans
+                frm.flxPlans.Rows(frm.flxPlans.Rows.Add()).Cells(frm.colPlanName.Index).Value = sPlan
+            Next
             frm.cmdSave.PerformClick()
             Assert.False(frm.cmdSave.Enabled)
             frm.Close()
@@ -461,6 +464,79 @@ Public Class PatientJobsTests
             frm.Close()
             IO.Directory.Delete(sFolder, True)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Insurance: a new practice's first insurance, saved with two plans typed on its plan grid,
+    ''' keeps both under its UID with all providers participating; a case on it offers both as its
+    ''' Plan Name.
+    ''' </summary>
+    <Fact>
+    Public Sub InsurancePlansSavedAndOfferedOnCase()
+        TestDatabase.GrantAllRights()
+        Dim sShared As String = TestDatabase.OpenPractice()
+        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXPLANS_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
+        Try
+            Dim iIns As Integer
+            Assert.Empty(Errors(Sub() iIns = AddInsurance("PLANINS", "Plan Mutual", "PPO Gold", "HMO Silver")))
+            Assert.Empty(lstBoxes)
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM INSURANCE_PLANS WHERE INSURANCE_UID=@P0 AND PARTICIPATING='ALL'", iIns)))
+            Using frm As frmPatient = OpenPatients()
+                frm.lupCasePrimaryInsurance.EditValue = iIns
+                Assert.Equal({"HMO Silver", "PPO Gold"}, frm.cboCasePrimaryPlan.Properties.Items.Cast(Of Object).Select(Function(o) CStr(o)).OrderBy(Function(t) t))
+                frm.cmdSave.Enabled = False
+                frm.Close()
+            End Using
+        Finally
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Custom Fields: a Patient field added there (its Add header button, caption, field name, OK)
+    ''' gets its box on the patient screen below Patient Notes, where scrolling brings it into view;
+    ''' a value typed in it is saved with a new patient and shown when that patient is opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientCustomFieldTypedSavedAndReadBack()
+        TestDatabase.GrantAllRights()
+        Dim frmFields As frmCustomFields = MainWindow.ClickItem(MainForm.cmdCustomFields)
+        ClickHeaderButton(frmFields.lcgFlxFields, 0)
+        frmFields.txtCaption.Text = "Favorite Color"
+        frmFields.txtFieldName.Text = "FavColor"
+        Pump(200)
+        frmFields.cmdDetailsOK.PerformClick()
+        frmFields.Close()
+        Dim iPt As Integer
+        Using frm As frmPatient = OpenPatients()
+            Dim lc As DevExpress.XtraLayout.LayoutControl = frm.LayoutControlPatients
+            Dim txt As Control = lc.GetControlByName("txtFavColor")
+            Assert.True(lc.Items.FindByName("lciFavColor").Bounds.Top >= frm.lcgPatientNotes.Bounds.Bottom)
+            lc.ScrollControlIntoView(txt)
+            Pump()
+            Assert.True(lc.ClientRectangle.Contains(txt.Bounds), txt.Bounds.ToString & " outside " & lc.ClientRectangle.ToString)
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Hue"
+            frm.txtFirstName.Text = "Hana"
+            frm.dtpDOB.EditValue = New Date(1990, 7, 8)
+            txt.Text = "Teal"
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            iPt = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Hue'"))
+            Assert.Equal("Teal", Scalar("SELECT FavColor FROM PATIENT WHERE UID=@P0", iPt))
+            frm.Close()
+        End Using
+        ' opened for that patient, as Billing opens a bill's patient
+        Using frm As New frmPatient(iPt)
+            frm.MdiParent = MainForm()
+            Assert.Empty(Errors(Sub()
+                                    frm.Show()
+                                    WaitFor(Function() Not frm.tmrGo.Enabled)
+                                End Sub))
+            Assert.Equal("Teal", frm.LayoutControlPatients.GetControlByName("txtFavColor").Text)
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Using
     End Sub
 
 End Class

@@ -229,4 +229,98 @@ Public Class SecurityAndUsersTests
         End Try
     End Sub
 
+    ''' <summary>The node of the security tree with that caption.</summary>
+    Private Function TreeNodeNamed(tvw As TreeView, sText As String) As TreeNode
+        Return AllNodes(tvw).First(Function(n) n.Text = sText)
+    End Function
+
+    ''' <summary>
+    ''' User Security Templates: a template (Change Password) given to a new user on Users, then
+    ''' edited (Custom Fields ticked) and saved with Yes to updating its users: the user's rights in
+    ''' the practice, read as the login reads them (USER_SECURITY's token, signed for the user's
+    ''' quick code), include Custom Fields.
+    ''' </summary>
+    <Fact>
+    Public Sub TemplateEditedGivesItsUsersTheNewRights()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        ' a code that sorts first, so that the screen opens on this template
+        Dim sCode As String = "0" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim sUser As String = "T" & sCode
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
+            WaitForLoad(frm.tmrGo)
+            If frm.lupQCODE.Text <> "" Then frm.cmdAdd.PerformClick()
+            TreeNodeNamed(frm.tvwSecurityProfile, "Change Password").Checked = True
+            frm.lupQCODE.Text = sCode
+            frm.txtDescription.Text = "Front desk"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+
+            Dim frmU As frmUsers = MainWindow.ClickItem(Main.cmdUsers)
+            WaitForLoad(frmU.tmrGo)
+            frmU.cmdAdd.PerformClick()
+            RaiseEventOf(frmU.lupQCODE, GetType(DevExpress.XtraEditors.LookUpEditBase), "ProcessNewValue", New DevExpress.XtraEditors.Controls.ProcessNewValueEventArgs(sUser))
+            frmU.txtFirstName.Text = "Tia"
+            frmU.txtLastName.Text = "Desk"
+            frmU.txtPassword.Text = "Secret123"
+            frmU.txtConfirmPassword.Text = "Secret123"
+            frmU.lupSecurityTemplate.EditValue = CInt(Scalar("SELECT UID FROM USER_SECURITY_TEMPLATES WHERE QCODE=@P0", sCode))
+            frmU.cmdSave.PerformClick()
+            frmU.Close()
+
+            frm = MainWindow.ClickItem(Main.cmdSecurityTemplates)
+            WaitForLoad(frm.tmrGo)
+            Assert.Equal(sCode, frm.lupQCODE.Text)
+            Dim nodFields As TreeNode = TreeNodeNamed(frm.tvwSecurityProfile, "Custom Fields")
+            nodFields.Checked = True
+            frm.txtDescription.Text = "Front desk, fields"
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            frm.Close()
+            Assert.Contains(lstMsgs, Function(t) t.StartsWith("The following user was successfully updated"))
+            Assert.Equal("Front desk, fields", Scalar("SELECT DESCRIPTION FROM USER_SECURITY_TEMPLATES WHERE QCODE=@P0", sCode))
+            Dim sPlain As String = AES_Decrypt(CStr(Scalar("SELECT SECURITY_TOKEN FROM USER_SECURITY WHERE USER_QCODE=@P0", sUser)), gloAESPassword)
+            Assert.True(modSecurityToken.VerifySignature(sUser & ChrW(30) & sPlain, CStr(Scalar("SELECT TOKEN_SIGNATURE FROM USER_SECURITY WHERE USER_QCODE=@P0", sUser))))
+            Assert.NotEqual(0, modSecurityToken.DeserializeToken(sPlain)(CStr(nodFields.Tag)))
+        Finally
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' User Security Templates: Select All on a new template not yet named, then Add answered Yes
+    ''' to "save first?", writes no template without a quick code (the save asks for one); named,
+    ''' saved, and saved again after an edit on the same screen, it is one template.
+    ''' </summary>
+    <Fact>
+    Public Sub TemplateWithoutQuickCodeIsNotSaved()
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim sCode As String = "C" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
+        Try
+            WaitForLoad(frm.tmrGo)
+            If frm.lupQCODE.Text <> "" Then frm.cmdAdd.PerformClick()
+            RaiseEventOf(frm.lcgSecurityTemplate, GetType(DevExpress.XtraLayout.LayoutGroup), "CustomButtonClick", New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgSecurityTemplate.CustomHeaderButtons(0)))
+            frm.cmdAdd.PerformClick()
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM USER_SECURITY_TEMPLATES WHERE ISNULL(QCODE, '') = ''")))
+            Assert.Contains("Please enter a Quick Code", lstMsgs)
+            frm.lupQCODE.Text = sCode
+            frm.cmdSave.PerformClick()
+            frm.txtDescription.Text = "Every right"
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            Assert.Equal("Every right", Scalar("SELECT DESCRIPTION FROM USER_SECURITY_TEMPLATES WHERE QCODE=@P0", sCode))
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
 End Class
