@@ -100,14 +100,23 @@ Public Class PatientJobsTests
     End Sub
 
     ''' <summary>
+    ''' Rights granted on the test practice, then a new practice (named by the prefix) opened on the
+    ''' connection; returns the test practice's name, to go back to.
+    ''' </summary>
+    Private Shared Function OpenNewPractice(sPrefix As String) As String
+        TestDatabase.GrantAllRights()
+        Dim sShared As String = TestDatabase.OpenPractice()
+        cnLocal.ChangeDatabase(TestDatabase.MakePractice(sPrefix & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
+        Return sShared
+    End Function
+
+    ''' <summary>
     ''' A new practice has no patients: Patients opens on empty fields and the first patient,
     ''' typed without Add Patient, saves with its first case.
     ''' </summary>
     <Fact>
     Public Sub FirstPatientOfNewPracticeSaves()
-        TestDatabase.GrantAllRights()
-        Dim sShared As String = TestDatabase.OpenPractice()
-        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXFIRST_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
+        Dim sShared As String = OpenNewPractice("PHXFIRST_")
         Try
             Using frm As frmPatient = OpenPatients()
                 frm.txtLastName.Text = "Firstly"
@@ -473,9 +482,7 @@ Public Class PatientJobsTests
     ''' </summary>
     <Fact>
     Public Sub InsurancePlansSavedAndOfferedOnCase()
-        TestDatabase.GrantAllRights()
-        Dim sShared As String = TestDatabase.OpenPractice()
-        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXPLANS_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
+        Dim sShared As String = OpenNewPractice("PHXPLANS_")
         Try
             Dim iIns As Integer
             Assert.Empty(Errors(Sub() iIns = AddInsurance("PLANINS", "Plan Mutual", "PPO Gold", "HMO Silver")))

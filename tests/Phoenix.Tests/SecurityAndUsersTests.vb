@@ -229,6 +229,19 @@ Public Class SecurityAndUsersTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' User Security Templates opened from the Admin page, rights granted, on a new template (one
+    ''' that opens on a saved template gets Add).
+    ''' </summary>
+    Private Function OpenTemplatesOnNew() As frmUserSecurityTemplates
+        ShowMain()
+        TestDatabase.GrantAllRights()
+        Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
+        WaitForLoad(frm.tmrGo)
+        If frm.lupQCODE.Text <> "" Then frm.cmdAdd.PerformClick()
+        Return frm
+    End Function
+
     ''' <summary>The node of the security tree with that caption.</summary>
     Private Function TreeNodeNamed(tvw As TreeView, sText As String) As TreeNode
         Return AllNodes(tvw).First(Function(n) n.Text = sText)
@@ -242,17 +255,13 @@ Public Class SecurityAndUsersTests
     ''' </summary>
     <Fact>
     Public Sub TemplateEditedGivesItsUsersTheNewRights()
-        ShowMain()
-        TestDatabase.GrantAllRights()
         ' a code that sorts first, so that the screen opens on this template
         Dim sCode As String = "0" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
         Dim sUser As String = "T" & sCode
+        Dim frm As frmUserSecurityTemplates = OpenTemplatesOnNew()
         Dim tmrAnswer As Timer = Nothing
         Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
         Try
-            Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
-            WaitForLoad(frm.tmrGo)
-            If frm.lupQCODE.Text <> "" Then frm.cmdAdd.PerformClick()
             TreeNodeNamed(frm.tvwSecurityProfile, "Change Password").Checked = True
             frm.lupQCODE.Text = sCode
             frm.txtDescription.Text = "Front desk"
@@ -297,15 +306,11 @@ Public Class SecurityAndUsersTests
     ''' </summary>
     <Fact>
     Public Sub TemplateWithoutQuickCodeIsNotSaved()
-        ShowMain()
-        TestDatabase.GrantAllRights()
         Dim sCode As String = "C" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim frm As frmUserSecurityTemplates = OpenTemplatesOnNew()
         Dim tmrAnswer As Timer = Nothing
         Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
-        Dim frm As frmUserSecurityTemplates = MainWindow.ClickItem(Main.cmdSecurityTemplates)
         Try
-            WaitForLoad(frm.tmrGo)
-            If frm.lupQCODE.Text <> "" Then frm.cmdAdd.PerformClick()
             RaiseEventOf(frm.lcgSecurityTemplate, GetType(DevExpress.XtraLayout.LayoutGroup), "CustomButtonClick", New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgSecurityTemplate.CustomHeaderButtons(0)))
             frm.cmdAdd.PerformClick()
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM USER_SECURITY_TEMPLATES WHERE ISNULL(QCODE, '') = ''")))
