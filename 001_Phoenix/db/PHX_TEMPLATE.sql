@@ -1903,7 +1903,7 @@ CREATE TABLE [dbo].[REPORT_HEADER](
 	[LAYOUT_XML] [nvarchar](max) NULL,
 	[Modified_By] [nvarchar](255) NULL,
 	[MODIFIED_ON] [datetime] NULL,
-	[NAME] [nvarchar](255) NULL,
+	[Name] [nvarchar](255) NULL,
 	[REPORT_TYPE] [nvarchar](255) NULL,
 	[SQL] [nvarchar](max) NULL,
  CONSTRAINT [PK_REPORT_HEADER_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)

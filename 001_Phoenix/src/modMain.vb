@@ -126,7 +126,7 @@ Module modMain
         ' Remove incomplete BETWEEN clauses
         result = System.Text.RegularExpressions.Regex.Replace(
         result,
-        "\w[\w\.\[\]]*\s+BETWEEN\s+(\{[^}]+\}|[^\s]+)\s+AND\s+(\{[^}]+\}|[^\s]+)",
+        "[\w\.\[\]]+\s+BETWEEN\s+(\{[^}]+\}\s+AND\s+(\{[^}]+\}|[^\s]+)|[^\s]+\s+AND\s+\{[^}]+\})",
         "",
         System.Text.RegularExpressions.RegexOptions.IgnoreCase
         )

@@ -2,6 +2,8 @@
 // LayoutControl places each item's control where the designer stored it (Location/Size inside the parent group),
 // paints captions beside the controls, frames groups and draws the tabs of tabbed groups. Hidden items and
 // collapsed groups give up their height: what lies below them moves up.
+// A group in Table mode puts its items in its rows and columns (an AutoSize row as high as its items); a Table
+// root fills the control.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -95,6 +97,11 @@ namespace DevExpress.XtraLayout
 
         // A Custom size constraint caps the shown height at MaxSize.Height (0: no cap).
         internal virtual void Measure() { effHeight = HiddenSelf ? 0 : SizeConstraintsType == SizeConstraintsType.Custom && MaxSize.Height > 0 ? Math.Min(size.Height, MaxSize.Height) : size.Height; }
+
+        // The height an AutoSize table row gives the item: its own, as it was before a table first sized it.
+        internal int rowHeight = -1;
+        internal int RowHeight { get { return rowHeight >= 0 ? rowHeight : size.Height; } }
+        internal virtual void SizeToCell(Size cell) { rowHeight = RowHeight; Size = cell; }
 
         internal virtual void Place(Point origin, bool parentShown)
         {
@@ -435,6 +442,8 @@ namespace DevExpress.XtraLayout
         internal override void Measure()
         {
             insets = Insets();
+            // a table sizes its items to their cells before they measure their own items
+            if (LayoutMode == LayoutMode.Table) foreach (var i in Items) i.SizeToCell(TableCell(i).Size);
             foreach (var i in Items) i.Measure();
             if (HiddenSelf) { effHeight = 0; return; }
             if (!expanded) { effHeight = Math.Min(Height, insets.Top); return; }
@@ -476,7 +485,10 @@ namespace DevExpress.XtraLayout
             var o = OptionsTableLayoutGroup; var t = c.OptionsTableLayoutItem;
             int W = Width - insets.Horizontal, H = Height - insets.Vertical;
             int[] xs = Spans(o.ColumnDefinitions.Select(d => Tuple.Create(d.Width, d.SizeType)).ToList(), W);
-            int[] ys = Spans(o.RowDefinitions.Select(d => Tuple.Create(d.Height, d.SizeType)).ToList(), H);
+            // an AutoSize row is as high as the highest shown item that lies in it alone
+            int[] ys = Spans(o.RowDefinitions.Select((d, r) => Tuple.Create(d.SizeType != SizeType.AutoSize ? d.Height
+                : Items.Where(i => !i.HiddenSelf && i.OptionsTableLayoutItem.RowIndex == r && i.OptionsTableLayoutItem.RowSpan == 1)
+                       .Select(i => (double)i.RowHeight).DefaultIfEmpty(0).Max(), d.SizeType)).ToList(), H);
             int Pos(int[] a, int i) { return a.Take(Math.Min(i, a.Length)).Sum(); }
             return new Rectangle(Pos(xs, t.ColumnIndex), Pos(ys, t.RowIndex),
                 Pos(xs, t.ColumnIndex + t.ColumnSpan) - Pos(xs, t.ColumnIndex), Pos(ys, t.RowIndex + t.RowSpan) - Pos(ys, t.RowIndex));
@@ -500,9 +512,7 @@ namespace DevExpress.XtraLayout
                 var p = ChildOffset(c);
                 if (LayoutMode == LayoutMode.Table)
                 {
-                    var cell = TableCell(c);
-                    c.Size = cell.Size;
-                    c.effHeight = c.HiddenSelf ? 0 : cell.Height;
+                    c.effHeight = c.HiddenSelf ? 0 : c.Height;
                 }
                 c.Place(new Point(inner.X + p.X, inner.Y + p.Y), shown && expanded);
             }
@@ -626,6 +636,13 @@ namespace DevExpress.XtraLayout
         {
             base.Measure();
             if (!HiddenSelf) effHeight = Height;
+        }
+
+        // Its pages fill the cell below the tab strip (24 px), 2 px in from the sides and bottom.
+        internal override void SizeToCell(Size cell)
+        {
+            base.SizeToCell(cell);
+            foreach (var p in TabPages) p.Size = new Size(Math.Max(0, cell.Width - 4), Math.Max(0, cell.Height - 26));
         }
 
         internal override void Place(Point origin, bool parentShown)
@@ -789,6 +806,9 @@ namespace DevExpress.XtraLayout
             try
             {
                 dirty = false;
+                // a table root fills the control, as the real layout's root does (its cells are shares of it);
+                // a root whose items keep their stored places keeps its stored size
+                if (root.LayoutMode == LayoutMode.Table) root.Size = ClientSize;
                 root.Measure();
                 root.Place(root.Location, true);
                 foreach (var h in HiddenItems.Where(h => h.Parent == null)) { h.owner = this; h.Measure(); h.Place(Point.Empty, false); }
@@ -799,6 +819,7 @@ namespace DevExpress.XtraLayout
         }
 
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); EnsureArranged(); }
+        protected override void OnResize(EventArgs e) { base.OnResize(e); if (root?.LayoutMode == LayoutMode.Table) RequestArrange(); }
         protected override void OnLayout(LayoutEventArgs levent) { EnsureArranged(); base.OnLayout(levent); }
         protected override void OnScroll(ScrollEventArgs se) { base.OnScroll(se); Invalidate(); }
         protected override void OnMouseWheel(MouseEventArgs e) { base.OnMouseWheel(e); Invalidate(); }
