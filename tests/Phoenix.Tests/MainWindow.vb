@@ -22,4 +22,15 @@ Public Module MainWindow
         Return Application.OpenForms.Cast(Of Form)().Concat(frmMain.MdiChildren).FirstOrDefault(Function(f) Not lstBefore.Contains(f))
     End Function
 
+    ''' <summary>Clicks the control's middle with the mouse, selects what it holds and types the text over it (xdotool).</summary>
+    Public Sub TypeInto(ctl As Control, sText As String)
+        Dim pt As Drawing.Point = ctl.PointToScreen(New Drawing.Point(ctl.Width \ 2, ctl.Height \ 2))
+        For Each sArgs As String In {"mousemove " & pt.X & " " & pt.Y & " click 1", "key ctrl+a", "type --delay 80 " & sText}
+            Using p As Process = Process.Start("xdotool", sArgs)
+                p.WaitForExit()
+            End Using
+            TestDatabase.Pump(200)
+        Next
+    End Sub
+
 End Module

@@ -38,8 +38,8 @@ Public Class ReportsAndHelpTests
     End Sub
 
     ''' <summary>A report on the Reports page listing the RH work statuses, made in the Report Designer; returns its UID.</summary>
-    Private Function AddReport(sName As String, iCore As Integer, iFavorite As Integer) As Integer
-        Return SetupThroughScreens.MakeReport(sName, "Reports", "SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE 'RH%' ORDER BY QCODE", iCore = 1, iFavorite = 1)
+    Private Function AddReport(sName As String, iCore As Integer, iFavorite As Integer, Optional aRanges As String() = Nothing) As Integer
+        Return SetupThroughScreens.MakeReport(sName, "Reports", "SELECT QCODE, DESCRIPTION FROM WORK_STATUS WHERE QCODE LIKE 'RH%' ORDER BY QCODE", iCore = 1, iFavorite = 1, aRanges)
     End Function
 
     Private Function ReportRows(frm As frmPrintReports) As List(Of String)
@@ -93,31 +93,40 @@ Public Class ReportsAndHelpTests
     End Sub
 
     ''' <summary>
-    ''' A text range of the report narrows the rows to the value typed in it; with Exclude chosen it
-    ''' leaves that value out.
+    ''' A text range made in the Report Designer shows its Include, From and To boxes on the report's
+    ''' Filters tab. A value typed in From narrows the rows to it, a From-To pair to the rows between
+    ''' (the BETWEEN clause kept), and Exclude leaves that pair's rows out.
     ''' </summary>
     <Fact>
-    Public Sub TextRangeIncludesOrExcludesItsValue()
+    Public Sub TextRangeTypedFiltersRows()
         ShowMain()
         AddWorkStatuses()
-        Dim iUID As Integer = AddReport("RH Range", 0, 0)
-        ' Written by SQL still: the options form's range editor was not driven here in time (a try
-        ' left the designer waiting on close).
-        Scalar("INSERT INTO REPORT_RANGES (REPORT_UID, RANGE_ORDER, RANGE_TYPE, RANGE_LABEL, RANGE_FIELD, ALLOW_EXCLUDE, MULTI_SELECT, IS_REQUIRED) VALUES (@P0, 0, 0, 'Code', 'QCODE', 1, 3, 0)", iUID)
-
+        Dim iUID As Integer = AddReport("RH Range", 0, 0, {"Code|WORK_STATUS|QCODE"})
+        Dim tmr As Timer = Nothing
+        Dim lstAsked As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
         Using frm As frmPrintReports = MainWindow.ClickItem(Main.cmdPrintReports)
             frm.barlupReport.EditValue = iUID
             Pump()
             Dim lstText As List(Of DevExpress.XtraEditors.TextEdit) = frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.TextEdit).Where(Function(c) c.GetType() Is GetType(DevExpress.XtraEditors.TextEdit)).ToList()
             Assert.Equal(2, lstText.Count)
-            lstText(0).EditValue = "RHPT"
+            MainWindow.TypeInto(lstText(0), "RHPT")
             frm.cmdRunReport.PerformClick()
             Assert.Equal({"RHPT"}, ReportRows(frm))
 
-            frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.ComboBoxEdit).Single().SelectedIndex = 1
+            ' the run hides the ranges; Show Ranges brings them back
+            frm.barCkShowRanges.EditValue = True
+            Pump()
+            MainWindow.TypeInto(lstText(0), "RHA")
+            MainWindow.TypeInto(lstText(1), "RHG")
             frm.cmdRunReport.PerformClick()
             Assert.Equal({"RHFT"}, ReportRows(frm))
+
+            frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.ComboBoxEdit).Single().SelectedIndex = 1
+            frm.cmdRunReport.PerformClick()
+            Assert.Equal({"RHPT"}, ReportRows(frm))
         End Using
+        tmr.Dispose()
+        Assert.Empty(lstAsked)
     End Sub
 
     ''' <summary>About shows the program's name and version; Registration opens as an MDI child with Save off.</summary>

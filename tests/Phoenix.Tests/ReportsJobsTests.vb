@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports Phoenix
 
 ''' <summary>
-''' Reports-page jobs on a test practice (TestDatabase): the Spreadsheets window, and File Maker's
-''' Add followed by navigation.
+''' Reports-page jobs on a test practice (TestDatabase): the Spreadsheets window, File Maker's Add
+''' followed by navigation, and the Report Designer's Export Report and Import Report.
 ''' </summary>
 Public Class ReportsJobsTests
 
@@ -12,13 +12,13 @@ Public Class ReportsJobsTests
         Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
-    ''' <summary>Types sFile into the name box of the next file dialog (Mono's DialogForm) and presses its Save button.</summary>
-    Private Sub AnswerSaveDialog(sFile As String)
+    ''' <summary>Types sFile into the name box of the next file dialog (Mono's DialogForm) and presses its Save (or Open) button.</summary>
+    Private Sub AnswerFileDialog(sFile As String, Optional sButton As String = "Save")
         Dim tmr As New Timer With {.Interval = 100}
         AddHandler tmr.Tick, Sub()
                                  For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                                      If frm.GetType.Name <> "DialogForm" Then Continue For
-                                     Dim btnSave As Button = AllControls(frm).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
+                                     Dim btnSave As Button = AllControls(frm).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
                                      Dim cboName As ComboBox = AllControls(frm).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                                      If btnSave Is Nothing OrElse cboName Is Nothing Then Continue For
                                      tmr.Dispose()
@@ -52,7 +52,7 @@ Public Class ReportsJobsTests
             frm.flxCells.Rows(0).Cells(1).Value = "Balance"
             frm.flxCells.Rows(1).Cells(0).Value = "Smith"
             frm.flxCells.Rows(1).Cells(1).Value = 12.5
-            AnswerSaveDialog(sFile)
+            AnswerFileDialog(sFile)
             frm.cmdSaveAs.PerformClick()
         End Using
         Assert.True(IO.File.Exists(sFile))
@@ -102,6 +102,39 @@ Public Class ReportsJobsTests
             tmr.Dispose()
         End Using
         Assert.Null(TestDatabase.Scalar("SELECT UID FROM REPORT_HEADER WHERE NAME = @P0", sName))
+    End Sub
+
+    ''' <summary>
+    ''' Report Designer: a report opened from its list and exported with Export Report comes back
+    ''' through Import Report as a new report beside it (renamed), with its query, layout and
+    ''' ranges, and opens.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportedReportImportsAgain()
+        TestDatabase.OpenPractice()
+        TestDatabase.GrantAllRights()
+        Const sName As String = "ZZ Export Import"
+        Dim iUID As Integer = SetupThroughScreens.MakeReport(sName, "Reports", "SELECT QCODE FROM WORK_STATUS", aRanges:={"Code|WORK_STATUS|QCODE"})
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "report-" & Guid.NewGuid.ToString("N") & ".pxhrpt")
+        Dim tmr As Timer = Nothing
+        Dim lstAsked As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Dim iNew As Integer
+        Using frm As frmReportDesigner = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdReportDesigner)
+            ' as a double-click on its row in the report list does
+            frm.LoadReport(iUID)
+            AnswerFileDialog(sFile)
+            frm.cmdExportReport.PerformClick()
+            AnswerFileDialog(sFile, "Open")
+            frm.cmdImportReport.PerformClick()
+            Pump(300)
+            tmr.Dispose()
+            iNew = CInt(If(Scalar("SELECT UID FROM REPORT_HEADER WHERE NAME=@P0", sName & " (1)"), -1))
+            Assert.True(iNew > -1, String.Join(" | ", lstAsked))
+            Assert.Equal("SELECT QCODE FROM WORK_STATUS", frm.dicOpenReports(iNew).OptionsForm.txtSQL.Text)
+        End Using
+        IO.File.Delete(sFile)
+        Assert.Equal(Scalar("SELECT LAYOUT_XML FROM REPORT_HEADER WHERE UID=@P0", iUID), Scalar("SELECT LAYOUT_XML FROM REPORT_HEADER WHERE UID=@P0", iNew))
+        Assert.Equal("[WORK_STATUS].[QCODE]", Scalar("SELECT RANGE_FIELD FROM REPORT_RANGES WHERE REPORT_UID=@P0", iNew))
     End Sub
 
 End Class

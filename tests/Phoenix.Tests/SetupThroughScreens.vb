@@ -87,9 +87,11 @@ Public Module SetupThroughScreens
 
     ''' <summary>
     ''' Report Designer: New Report, its options (name, Available For, Core and Favorite as asked, SQL)
-    ''' and the options' Save; the layout stored is the new report's own.
+    ''' and the options' Save; the layout stored is the new report's own. Each range given as
+    ''' "label|table|field" is then added on the Ranges tab: Add, its label, table and field, Save Range Edit.
     ''' </summary>
-    Public Function MakeReport(sName As String, sAvailableFor As String, sSQL As String, Optional blnCore As Boolean = False, Optional blnFavorite As Boolean = False) As Integer
+    Public Function MakeReport(sName As String, sAvailableFor As String, sSQL As String, Optional blnCore As Boolean = False, Optional blnFavorite As Boolean = False,
+                               Optional aRanges As String() = Nothing) As Integer
         Answered("Report Designer", Sub()
                      Dim frm As frmReportDesigner = MainWindow.ClickItem(Main.cmdReportDesigner)
                      Pump(300)
@@ -103,6 +105,20 @@ Public Module SetupThroughScreens
                      frmOptions.txtSQL.Text = sSQL
                      frmOptions.cmdSave.PerformClick()
                      Pump(200)
+                     If aRanges IsNot Nothing Then
+                         ' its window's tab and its Ranges tab clicked, so Save Range Edit is shown
+                         frmOptions.Activate()
+                         frmOptions.tabsOptions.SelectedTabPage = frmOptions.lcgTabRanges
+                         Pump(200)
+                     End If
+                     For Each sRange As String In If(aRanges, {})
+                         Dim aParts As String() = sRange.Split("|"c)
+                         frmOptions.cmdAddRange.PerformClick()
+                         frmOptions.txtRangeLabel.Text = aParts(0)
+                         frmOptions.cboTableName.SelectedIndex = frmOptions.cboTableName.Properties.Items.IndexOf("[" & aParts(1) & "]")
+                         frmOptions.cboFieldName.SelectedIndex = frmOptions.cboFieldName.Properties.Items.IndexOf("[" & aParts(2) & "]")
+                         frmOptions.cmdSaveRange.PerformClick()
+                     Next
                      frm.Close()
                  End Sub)
         Return CInt(Scalar("SELECT UID FROM REPORT_HEADER WHERE NAME=@P0", sName))
