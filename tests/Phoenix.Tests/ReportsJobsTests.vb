@@ -30,6 +30,9 @@ Public Class ReportsJobsTests
                                      Catch ex As Xml.XmlException
                                          IO.File.Delete(sRecent)
                                      End Try
+                                     ' The dialog opens on Desktop when its last folder (kept in ~/.mono) is gone, and
+                                     ' refuses any file while ~/Desktop does not exist.
+                                     IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
                                      cboName.Text = sFile
                                      btnSave.PerformClick()
                                      Return
