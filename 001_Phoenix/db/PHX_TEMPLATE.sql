@@ -2023,10 +2023,10 @@ CREATE TABLE [dbo].[TASKS](
 	[ASSIGNED_TO] [int] NULL,
 	[BALANCE_FROM] [money] NULL,
 	[BALANCE_TO] [money] NULL,
-	[BCAT1_FROM] [int] NULL,
-	[BCAT1_TO] [int] NULL,
-	[BCAT2_FROM] [int] NULL,
-	[BCAT2_TO] [int] NULL,
+	[BCAT1_FROM] [nvarchar](255) NULL,
+	[BCAT1_TO] [nvarchar](255) NULL,
+	[BCAT2_FROM] [nvarchar](255) NULL,
+	[BCAT2_TO] [nvarchar](255) NULL,
 	[CHECK_AGE_BY] [int] NULL,
 	[CHECK_AGE_FROM] [nvarchar](255) NULL,
 	[CHECK_AGE_TO] [nvarchar](255) NULL,
@@ -2058,24 +2058,24 @@ CREATE TABLE [dbo].[TASKS](
 	[FIRST_BILLED_TO] [datetime] NULL,
 	[INCLUDE_AFTER_INS] [int] NULL,
 	[INCLUDE_PAID_BILLS] [int] NULL,
-	[INS1_FROM] [int] NULL,
-	[INS1_TO] [int] NULL,
+	[INS1_FROM] [nvarchar](255) NULL,
+	[INS1_TO] [nvarchar](255) NULL,
 	[INS1_TYPE] [nvarchar](255) NULL,
-	[INS2_FROM] [int] NULL,
-	[INS2_TO] [int] NULL,
+	[INS2_FROM] [nvarchar](255) NULL,
+	[INS2_TO] [nvarchar](255) NULL,
 	[INS2_TYPE] [nvarchar](255) NULL,
-	[INS3_FROM] [int] NULL,
-	[INS3_TO] [int] NULL,
+	[INS3_FROM] [nvarchar](255) NULL,
+	[INS3_TO] [nvarchar](255) NULL,
 	[INS3_TYPE] [nvarchar](255) NULL,
 	[INSCAT1_TYPE] [nvarchar](255) NULL,
 	[INSCAT2_TYPE] [nvarchar](255) NULL,
 	[INSCAT3_TYPE] [nvarchar](255) NULL,
-	[INS_CAT1_FROM] [int] NULL,
-	[INS_CAT1_TO] [int] NULL,
-	[INS_CAT2_FROM] [int] NULL,
-	[INS_CAT2_TO] [int] NULL,
-	[INS_CAT3_FROM] [int] NULL,
-	[INS_CAT3_TO] [int] NULL,
+	[INS_CAT1_FROM] [nvarchar](255) NULL,
+	[INS_CAT1_TO] [nvarchar](255) NULL,
+	[INS_CAT2_FROM] [nvarchar](255) NULL,
+	[INS_CAT2_TO] [nvarchar](255) NULL,
+	[INS_CAT3_FROM] [nvarchar](255) NULL,
+	[INS_CAT3_TO] [nvarchar](255) NULL,
 	[LAST_BILLED_FROM] [datetime] NULL,
 	[LAST_BILLED_TO] [datetime] NULL,
 	[LAST_OPENED] [datetime] NULL,
@@ -2087,8 +2087,8 @@ CREATE TABLE [dbo].[TASKS](
 	[PATCAT2_TO] [nvarchar](255) NULL,
 	[PATIENT_BALANCE_FROM] [money] NULL,
 	[PATIENT_BALANCE_TO] [money] NULL,
-	[PAT_FROM] [int] NULL,
-	[PAT_TO] [int] NULL,
+	[PAT_FROM] [nvarchar](255) NULL,
+	[PAT_TO] [nvarchar](255) NULL,
 	[PRIMARY_CLAIM_STATUS] [nvarchar](255) NULL,
 	[RESULTS_SQL] [nvarchar](max) NULL,
 	[SECONDARY_CLAIM_STATUS] [nvarchar](255) NULL,
@@ -2112,16 +2112,11 @@ CREATE TABLE [dbo].[TASK_FIELDS](
 ) ON [PRIMARY]
 GO
 
-/****** Object:  Table [dbo].[tblAppointments]    Script Date: 1/1/2025 12:00:00 AM ******/
-CREATE TABLE [dbo].[tblAppointments](
-	[UID] [int] IDENTITY(1,1) NOT NULL,
-	[Alarm_Time] [datetime] NULL,
-	[Appt_Start] [datetime] NULL,
-	[Reminder_Info] [nvarchar](255) NULL,
-	[Resources] [nvarchar](255) NULL,
-	[Resources_XML] [nvarchar](max) NULL,
- CONSTRAINT [PK_tblAppointments_20250101] PRIMARY KEY CLUSTERED ([UID] ASC)
-) ON [PRIMARY]
+/****** Object:  View [dbo].[tblAppointments]    Script Date: 1/1/2025 12:00:00 AM ******/
+CREATE VIEW [dbo].[tblAppointments]
+AS
+SELECT [UID], [Alarm_Time], [APPT_START], [Reminder_Info], [RESOURCES], [Resources_XML]
+FROM [dbo].[APPOINTMENTS]
 GO
 
 /****** Object:  Table [dbo].[TEXT_FILES]    Script Date: 1/1/2025 12:00:00 AM ******/
@@ -2385,8 +2380,9 @@ FROM BILLING_HEADER BH
 	LEFT OUTER JOIN INSURANCE I1 ON I1.UID = BH.PRI_INS
 	LEFT OUTER JOIN INSURANCE I2 ON I2.UID = BH.SEC_INS
 WHERE CAST(BH.BILLING AS nvarchar(20)) = @CLP01
-	OR EXISTS (SELECT 1 FROM BILLING_DETAIL BD WHERE BD.BILLING = BH.BILLING AND CAST(BD.UID AS nvarchar(20)) = @REF6R)
-	OR (BH.DATE_OF_SERVICE = @DOS AND PT.LNAME = @LNAME AND PT.FNAME = @FNAME AND @INSID IN (BH.PRIINSID, BH.SECINSID, BH.TERINSID))
+	OR (NOT EXISTS (SELECT 1 FROM BILLING_HEADER B2 WHERE CAST(B2.BILLING AS nvarchar(20)) = @CLP01)
+	AND (EXISTS (SELECT 1 FROM BILLING_DETAIL BD WHERE BD.BILLING = BH.BILLING AND CAST(BD.UID AS nvarchar(20)) = @REF6R)
+	OR (BH.DATE_OF_SERVICE = @DOS AND PT.LNAME = @LNAME AND PT.FNAME = @FNAME AND @INSID IN (BH.PRIINSID, BH.SECINSID, BH.TERINSID))))
 GO
 
 EXEC sys.sp_addextendedproperty @name = N'DBVersion', @value = N'25'

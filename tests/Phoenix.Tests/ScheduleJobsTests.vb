@@ -17,19 +17,25 @@ Public Class ScheduleJobsTests
         Assert.True(fDone())
     End Sub
 
-    ''' <summary>Adds one row on a code table's grid opened from the ribbon, saves it, and returns the grid's rows after the save.</summary>
-    Private Shared Function AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object) As Integer
+    ''' <summary>Types one row into the new row of a code table's grid opened from the ribbon, saves it, and returns the grid's rows after the save.</summary>
+    Friend Shared Function AddRowOnGrid(oItem As DevExpress.XtraBars.BarItem, ParamArray aColumnValues() As Object) As Integer
         Using frm As frmTableGrid = MainWindow.ClickItem(oItem)
-            Dim tbl As DataTable = frm.flxData.DataSource
-            Dim row As DataRow = tbl.NewRow()
-            tbl.Rows.Add(row)
+            Dim iRow As Integer = frm.flxData.NewRowIndex
             For i As Integer = 0 To aColumnValues.Length - 1 Step 2
-                frm.flxData.Rows(tbl.Rows.IndexOf(row)).Cells(aColumnValues(i)).Value = aColumnValues(i + 1)
+                TypeInCell(frm, iRow, aColumnValues(i), aColumnValues(i + 1), Keys.Tab)
             Next
             frm.cmdSave.PerformClick()
             Return frm.flxData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
         End Using
     End Function
+
+    ''' <summary>The cell made current, sText typed into it, then the key (Keys.None: none).</summary>
+    Private Shared Sub TypeInCell(frm As frmTableGrid, iRow As Integer, sColumn As String, sText As String, eKey As Keys)
+        frm.flxData.CurrentCell = frm.flxData.Rows(iRow).Cells(sColumn)
+        frm.flxData.BeginEdit(True)
+        frm.flxData.EditingControl.Text = sText
+        If eKey <> Keys.None Then GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {eKey})
+    End Sub
 
     ''' <summary>A patient of its own, added on Patients.</summary>
     Private Shared Function NewPatient(sLastName As String) As Integer
@@ -66,6 +72,11 @@ Public Class ScheduleJobsTests
         Return frmAppt
     End Function
 
+    ''' <summary>The schedule's one appointment of the patient.</summary>
+    Private Shared Function AppointmentOf(frm As frmSchedule, iPtUID As Integer) As DevExpress.XtraScheduler.Appointment
+        Return frm.SchedulerStorage1.Appointments.Items.Single(Function(a) Equals(a.GetValue(frm.SchedulerStorage1, "PTID"), iPtUID))
+    End Function
+
     Private Shared Function ResourceUID(sName As String) As Integer
         Return CInt(Scalar("SELECT MAX(UID) FROM RESOURCES WHERE RESOURCE_NAME=@P0", sName))
     End Function
@@ -87,7 +98,7 @@ Public Class ScheduleJobsTests
         MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoomB).cmdSave.PerformClick()
 
         Assert.Contains("Value=""" & iRoomB & """", CStr(Scalar("SELECT Resources_XML FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
-        Dim oAppt = frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID)
+        Dim oAppt = AppointmentOf(frm, iPtUID)
         Assert.Equal(iRoomB, CInt(oAppt.ResourceId))
         frm.Close()
     End Sub
@@ -136,7 +147,11 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
-    ''' <summary>Item 4: an appointment dragged to a later slot is stored at its new time and found there when the schedule is opened again.</summary>
+    ''' <summary>
+    ''' Item 4: an appointment dragged to a later slot is stored at its new time and found there
+    ''' when the schedule is opened again. Issue 36 item 3: the move shows no message, and the
+    ''' appointment read back through tblAppointments gets its reminder's Alarm_Time and Resources.
+    ''' </summary>
     <Fact>
     Public Sub DraggedAppointmentIsSavedAtItsNewTime()
         TestDatabase.GrantAllRights()
@@ -145,10 +160,12 @@ Public Class ScheduleJobsTests
         Dim iPtUID As Integer = NewPatient("Jobsdrag")
         Dim frm As frmSchedule = OpenSchedule()
         MakeAppointment(frm, iPtUID, Today.AddHours(13), iRoom).cmdSave.PerformClick()
+        ' No screen of the program sets the reminder: written here, then read by Refresh.
+        Scalar("UPDATE APPOINTMENTS SET Reminder_Info=@P0 WHERE PTID=@P1", "1 Hour", iPtUID)
+        frm.cmdRefresh.PerformClick()
 
-        ' After an update the schedule reads tblAppointments, which no screen fills: its message is answered.
         Dim tmr As Timer = Nothing
-        AnswerMessageBoxes(tmr)
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             MouseOnSlot(frm, "OnMouseDown", Today.AddHours(13), iRoom)
             MouseOnSlot(frm, "OnMouseUp", Today.AddHours(14.5), iRoom)
@@ -156,10 +173,13 @@ Public Class ScheduleJobsTests
             tmr.Dispose()
             frm.Close()
         End Try
+        Assert.Empty(lstBoxes)
         Assert.Equal(Today.AddHours(14.5), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(Today.AddHours(13.5), CDate(Scalar("SELECT Alarm_Time FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(" |" & iRoom & "| ", CStr(Scalar("SELECT RESOURCES FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
 
         frm = OpenSchedule()
-        Assert.Equal(Today.AddHours(14.5), frm.SchedulerStorage1.Appointments.Items.Single(Function(a) CInt(a.GetValue(frm.SchedulerStorage1, "PTID")) = iPtUID).Start)
+        Assert.Equal(Today.AddHours(14.5), AppointmentOf(frm, iPtUID).Start)
         frm.Close()
     End Sub
 
@@ -207,23 +227,6 @@ Public Class ScheduleJobsTests
         Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM RESOURCES")), iShown)
     End Sub
 
-    ''' <summary>Item 6: a cell of the grid's new row clicked, typed in and erased again, then Tab (Mono's grid ended the program here): the edit stays open.</summary>
-    <Fact>
-    Public Sub ErasedCellOfTheNewRowAndTabKeepTheEditOpen()
-        TestDatabase.GrantAllRights()
-        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E1")
-        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E2")
-        Using frm As frmTableGrid = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources)
-            Dim rct As Drawing.Rectangle = frm.flxData.GetCellDisplayRectangle(frm.flxData.Columns("RESOURCE_NAME").Index, frm.flxData.NewRowIndex, False)
-            GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {New MouseEventArgs(MouseButtons.Left, 1, rct.X + 5, rct.Y + 5, 0)})
-            frm.flxData.BeginEdit(True)
-            frm.flxData.EditingControl.Text = "Jobs Room E"
-            frm.flxData.EditingControl.Text = ""
-            GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {Keys.Tab})
-            Assert.True(frm.flxData.IsCurrentCellInEditMode)
-        End Using
-    End Sub
-
     ''' <summary>Item 7: the appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
     <Fact>
     Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
@@ -234,6 +237,70 @@ Public Class ScheduleJobsTests
         Using frmAppt As frmApptDetails = MakeAppointment(frm, iPtUID, Today.AddHours(12), ResourceUID("Jobs Room F"))
             Assert.Same(Global.Phoenix.My.MyProject.Forms.frmMain2, frmAppt.Owner)
         End Using
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Issue 36 item 1: on a code grid a row deleted with the Delete key turns Save on; an edit
+    ''' saved while the cursor is still in its cell, and an emptied cell of the new row left with
+    ''' Tab, are saved as typed: the reopened grid shows the stored rows, none of them blank.
+    ''' </summary>
+    <Fact>
+    Public Sub CodeGridSavesTheEditAndTheDeletionAndNoBlankRow()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Grid Arrived", "StatusColor", "Green")
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Grid Gone", "StatusColor", "Red")
+        Using frm As frmTableGrid = MainWindow.ClickItem(fm.cmdApptStatusCodes)
+            Dim fRow = Function(sName As String) frm.flxData.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DisplayName").Value) = sName)
+            fRow("Grid Gone").Selected = True
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxData, {New KeyEventArgs(Keys.Delete)})
+            Assert.True(frm.cmdSave.Enabled)
+            TypeInCell(frm, frm.flxData.NewRowIndex, "DisplayName", "", Keys.Tab)
+            TypeInCell(frm, fRow("Grid Arrived").Index, "StatusColor", "Blue", Keys.None)
+            frm.cmdSave.PerformClick()
+        End Using
+        Assert.Equal("Blue", CStr(Scalar("SELECT StatusColor FROM Appointment_Status WHERE DisplayName=@P0", "Grid Arrived")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Appointment_Status WHERE DisplayName=@P0 OR DisplayName IS NULL", "Grid Gone")))
+        Using frm As frmTableGrid = MainWindow.ClickItem(fm.cmdApptStatusCodes)
+            Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM Appointment_Status")), frm.flxData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Issue 36 item 2: a status chosen under Complete Appointment in an appointment's menu is
+    ''' stored and comes back when the schedule is reopened; a copy pasted with Ctrl+C, Ctrl+V keeps
+    ''' the type and the status.
+    ''' </summary>
+    <Fact>
+    Public Sub StatusChosenFromTheMenuIsKeptAndPastedWithTheType()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdApptStatusCodes, "DisplayName", "Jobs Arrived", "StatusColor", "Green")
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Visit", "MenuCaption", "Visit", "ApptColor", "Khaki")
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room C")
+        Dim iRoom As Integer = ResourceUID("Jobs Room C")
+        Dim iPtUID As Integer = NewPatient("Jobsstatus")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(16), iRoom, "Jobs Visit").cmdSave.PerformClick()
+
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoom, MouseButtons.Right)
+        frm.mnuCompleteAppt.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Jobs Arrived").PerformClick()
+        Dim iStatus As Integer = CInt(Scalar("SELECT STATUS FROM APPOINTMENTS WHERE PTID=@P0", iPtUID))
+        Assert.Equal("Jobs Arrived", frm.SchedulerStorage1.Appointments.Statuses(iStatus).DisplayName)
+
+        ' The copy is pasted on the selected day at its own time; it takes no patient (PTID is no mapped field).
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoom)
+        For Each eKey As Keys In {Keys.Control Or Keys.C, Keys.Control Or Keys.V}
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(eKey)})
+        Next
+        frm.Close()
+        Dim sFor As String = CStr(Scalar("SELECT APPT_FOR FROM APPOINTMENTS WHERE PTID=@P0", iPtUID))
+        Assert.Equal(CStr(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)), CStr(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
+        Assert.Equal(iStatus, CInt(Scalar("SELECT STATUS FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
+
+        frm = OpenSchedule()
+        Assert.Equal(iStatus, CInt(AppointmentOf(frm, iPtUID).StatusKey))
         frm.Close()
     End Sub
 

@@ -115,13 +115,34 @@ namespace DevExpress.XtraGrid
         protected override void OnCellMouseDown(DataGridViewCellMouseEventArgs e)
         {
             var v = View;
-            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex))
+            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex) && e.RowIndex >= 0)
             {
-                if (e.RowIndex >= 0) v.ToggleSelected(e.RowIndex); else v.ToggleAllSelected();
+                v.ToggleSelected(e.RowIndex);
                 return;
             }
             WasCurrent = CurrentCell != null && CurrentCell.RowIndex == e.RowIndex && CurrentCell.ColumnIndex == e.ColumnIndex;
             base.OnCellMouseDown(e);
+        }
+
+        // A click on the selector column's header ticks every row, or unticks them all when all are ticked.
+        protected override void OnColumnHeaderMouseClick(DataGridViewCellMouseEventArgs e)
+        {
+            var v = View;
+            if (v != null && e.Button == MouseButtons.Left && v.IsSelectorColumn(e.ColumnIndex)) { v.ToggleAllSelected(); return; }
+            base.OnColumnHeaderMouseClick(e);
+        }
+
+        // Space on the selector cell ticks or unticks its row, as a click there does.
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            var v = View;
+            if (v != null && e.KeyData == Keys.Space && CurrentCell != null && v.IsSelectorColumn(CurrentCell.ColumnIndex))
+            {
+                v.ToggleSelected(CurrentCell.RowIndex);
+                e.Handled = true;
+                return;
+            }
+            base.OnKeyDown(e);
         }
 
         // A move to another row asks the view first (BeforeLeaveRow may keep the row).
