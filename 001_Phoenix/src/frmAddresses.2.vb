@@ -297,10 +297,7 @@ Partial Public Class frmAddresses
         cmbAddress = New SqlClient.SqlCommandBuilder(daAddress)
         daAddress.UpdateCommand = cmbAddress.GetUpdateCommand()
         daAddress.DeleteCommand = cmbAddress.GetDeleteCommand()
-        daAddress.InsertCommand = cmbAddress.GetInsertCommand().Clone()
-        ' A copy of the builder's insert (which returns nothing and is rebuilt by the builder) reads the new UID back.
-        daAddress.InsertCommand.CommandText &= "; SELECT UID FROM ADDRESS WHERE UID = SCOPE_IDENTITY()"
-        daAddress.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daAddress.InsertCommand = InsertReadingBack(cmbAddress, "ADDRESS")
         ' The key is set by column position (the second column), so it depends on the column order
         ' that SELECT * returns from ADDRESS.
         tblAddress.PrimaryKey = {tblAddress.Columns.Item(1)}

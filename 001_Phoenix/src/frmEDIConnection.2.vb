@@ -88,11 +88,7 @@ Partial Public Class frmEDIConnection
         cmbEDICx = New SqlClient.SqlCommandBuilder(daEDICx)
         daEDICx.UpdateCommand = cmbEDICx.GetUpdateCommand
         daEDICx.DeleteCommand = cmbEDICx.GetDeleteCommand
-        ' A copy of the builder's insert, read back with the new connection's UID (its details are
-        ' saved under it); the builder rewrites its own command at each insert.
-        daEDICx.InsertCommand = cmbEDICx.GetInsertCommand.Clone()
-        daEDICx.InsertCommand.CommandText &= "; SELECT UID FROM EDI_HEADER WHERE UID = SCOPE_IDENTITY()"
-        daEDICx.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daEDICx.InsertCommand = InsertReadingBack(cmbEDICx, "EDI_HEADER")
 
         ' Rows.Find below looks up by QCode, so column 1 of EDI_HEADER must be QCODE.
         tblEDICx.PrimaryKey = New DataColumn() {tblEDICx.Columns(1)}

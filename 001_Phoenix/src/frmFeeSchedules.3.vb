@@ -144,10 +144,7 @@ Partial Public Class frmFeeSchedules
         cmbFeeSchedules = New SqlClient.SqlCommandBuilder(daFeeSchedules)
         daFeeSchedules.UpdateCommand = cmbFeeSchedules.GetUpdateCommand
         daFeeSchedules.DeleteCommand = cmbFeeSchedules.GetDeleteCommand
-        daFeeSchedules.InsertCommand = cmbFeeSchedules.GetInsertCommand.Clone
-        ' A copy of the builder's insert (which returns nothing and is rebuilt by the builder) reads the new UID back.
-        daFeeSchedules.InsertCommand.CommandText &= "; SELECT UID FROM FEE_HEADER WHERE UID = SCOPE_IDENTITY()"
-        daFeeSchedules.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daFeeSchedules.InsertCommand = InsertReadingBack(cmbFeeSchedules, "FEE_HEADER")
         ' This replaces any key the schema supplied with the second column of SELECT *, so
         ' reordering FEE_HEADER's columns changes the key.
         tblFeeSchedules.PrimaryKey = {tblFeeSchedules.Columns(1)}

@@ -49,11 +49,7 @@ Partial Public Class frmFileMaker
         cmdBuilder = New SqlCommandBuilder(da)
         da.UpdateCommand = cmdBuilder.GetUpdateCommand()
         da.DeleteCommand = cmdBuilder.GetDeleteCommand()
-        ' UID is an identity: a copy of the builder's insert (the builder rewrites its own) reads
-        ' the new row back, so tblData holds the UID the server gave.
-        da.InsertCommand = cmdBuilder.GetInsertCommand().Clone()
-        da.InsertCommand.CommandText &= "; SELECT * FROM REPORT_HEADER WHERE UID = SCOPE_IDENTITY()"
-        da.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        da.InsertCommand = InsertReadingBack(cmdBuilder, "REPORT_HEADER", "*")
 
         tblFileTypes = New DataTable("FILE_TYPES")
         tblEDIConnections = New DataTable("EDI_CONNECTIONS")

@@ -40,11 +40,7 @@ Partial Public Class frmGuarantor
         cmbIns = New SqlClient.SqlCommandBuilder(daGuarantor)
         daGuarantor.UpdateCommand = cmbIns.GetUpdateCommand
         daGuarantor.DeleteCommand = cmbIns.GetDeleteCommand
-        ' UID is an identity: a copy of the builder's insert reads the new row back, so the row
-        ' holds the UID the server gave.
-        daGuarantor.InsertCommand = cmbIns.GetInsertCommand.Clone()
-        daGuarantor.InsertCommand.CommandText &= "; SELECT * FROM GUARANTOR WHERE UID = SCOPE_IDENTITY()"
-        daGuarantor.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daGuarantor.InsertCommand = InsertReadingBack(cmbIns, "GUARANTOR", "*")
         ' Rows.Find in SaveFields is passed the quick code, so this key column must be the one
         ' holding QCODE. Which column sits at index 1 depends on the column order that SELECT *
         ' returns.

@@ -217,10 +217,7 @@ Partial Public Class frmInsurance
         cmbIns = New SqlCommandBuilder(daIns)
         daIns.UpdateCommand = cmbIns.GetUpdateCommand()
         daIns.DeleteCommand = cmbIns.GetDeleteCommand()
-        daIns.InsertCommand = cmbIns.GetInsertCommand().Clone()
-        ' A copy of the builder's insert (which returns nothing and is rebuilt by the builder) reads the new UID back.
-        daIns.InsertCommand.CommandText &= "; SELECT UID FROM INSURANCE WHERE UID = SCOPE_IDENTITY()"
-        daIns.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daIns.InsertCommand = InsertReadingBack(cmbIns, "INSURANCE")
         ' The key is whichever column comes second in INSURANCE's column order, so reordering that
         ' table's columns changes the key.
         tblIns.PrimaryKey = New DataColumn() {tblIns.Columns(1)}

@@ -459,11 +459,7 @@ Partial Public Class frmPatient
         End Using
 
 
-        ' UID is an identity: a copy of the builder's insert reads the new row back, so the row
-        ' (and iPtUID after a save) holds the UID the server gave, also for a practice's first patient.
-        daPatient.InsertCommand = cmbPatient.GetInsertCommand().Clone()
-        daPatient.InsertCommand.CommandText &= "; SELECT * FROM PATIENT WHERE UID = SCOPE_IDENTITY()"
-        daPatient.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daPatient.InsertCommand = InsertReadingBack(cmbPatient, "PATIENT", "*")
 
         ' The key is whatever column comes second in PATIENT as returned by SELECT *, so
         ' reordering that table's columns changes which field is the key.

@@ -290,10 +290,7 @@ Partial Public Class frmProvider
         cmbProvider = New SqlCommandBuilder(daProvider)
         daProvider.UpdateCommand = cmbProvider.GetUpdateCommand
         daProvider.DeleteCommand = cmbProvider.GetDeleteCommand
-        daProvider.InsertCommand = cmbProvider.GetInsertCommand().Clone()
-        ' A copy of the builder's insert (which returns nothing and is rebuilt by the builder) reads the new UID back.
-        daProvider.InsertCommand.CommandText &= "; SELECT UID FROM PROVIDER WHERE UID = SCOPE_IDENTITY()"
-        daProvider.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daProvider.InsertCommand = InsertReadingBack(cmbProvider, "PROVIDER")
         ' The first column of the SELECT * result is used as the key, so Rows.IndexOf and row
         ' lookups depend on the Provider table's column order.
         tblProvider.PrimaryKey = New DataColumn() {tblProvider.Columns(0)}

@@ -128,10 +128,7 @@ Partial Public Class frmTransactionCodes
         ' generating them at the first Update.
         daTransCode.UpdateCommand = cmbTransCode.GetUpdateCommand
         daTransCode.DeleteCommand = cmbTransCode.GetDeleteCommand
-        daTransCode.InsertCommand = cmbTransCode.GetInsertCommand.Clone
-        ' A copy of the builder's insert (which returns nothing and is rebuilt by the builder) reads the new UID back.
-        daTransCode.InsertCommand.CommandText &= "; SELECT UID FROM TRANSACTION_CODE WHERE UID = SCOPE_IDENTITY()"
-        daTransCode.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        daTransCode.InsertCommand = InsertReadingBack(cmbTransCode, "TRANSACTION_CODE")
         ' Set table PK
         tblTransCodes.PrimaryKey = New DataColumn() {tblTransCodes.Columns(0)}
 

@@ -403,11 +403,7 @@ Public Class frmUserSecurityTemplates
 		' They are built once and reused by every da.Update.
 		da.UpdateCommand = cmdBuilder.GetUpdateCommand
 		da.DeleteCommand = cmdBuilder.GetDeleteCommand
-		' A copy of the builder's insert (the builder rewrites its own at each insert), read back with the
-		' new UID, so that a template saved here can be edited and saved again under the UID the server gave it.
-		da.InsertCommand = cmdBuilder.GetInsertCommand.Clone()
-		da.InsertCommand.CommandText &= "; SELECT UID FROM USER_SECURITY_TEMPLATES WHERE UID = SCOPE_IDENTITY()"
-		da.InsertCommand.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+		da.InsertCommand = InsertReadingBack(cmdBuilder, "USER_SECURITY_TEMPLATES")
 
         With lupQCODE.Properties
             ' This needs the AddWithKey schema; without it, MaxLength is -1.

@@ -1541,4 +1541,16 @@ Module modMain
         Return calculatedCheck = checkDigit
     End Function
 
+
+    ''' <summary>
+    ''' A copy of the builder's insert (the builder rewrites its own at each insert, and returns nothing) that reads
+    ''' back the row the server made (sColumns of it, by its identity UID), so the DataRow holds the new UID.
+    ''' </summary>
+    Public Function InsertReadingBack(cmb As SqlCommandBuilder, sTable As String, Optional sColumns As String = "UID") As SqlCommand
+        Dim cmd As SqlCommand = cmb.GetInsertCommand().Clone()
+        cmd.CommandText &= "; SELECT " & sColumns & " FROM " & sTable & " WHERE UID = SCOPE_IDENTITY()"
+        cmd.UpdatedRowSource = UpdateRowSource.FirstReturnedRecord
+        Return cmd
+    End Function
+
 End Module
