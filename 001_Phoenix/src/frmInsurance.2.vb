@@ -266,8 +266,8 @@ Partial Public Class frmInsurance
                             Case Else
                                 ' A pipe-separated list of provider UIDs is shown as a count. For
                                 ' example, "12|15|20" splits into 3 parts and is shown as "3
-                                ' Providers".
-                                If readerPlans("PARTICIPATING").ToString.Contains("|") = True Then
+                                ' Providers", and a single provider's bare "12" as "1 Provider".
+                                If readerPlans("PARTICIPATING").ToString.Contains("|") = True Or IsNumeric(readerPlans("PARTICIPATING")) Then
                                     Dim arrUIDs() As String = readerPlans("PARTICIPATING").ToString.Split("|")
                                     iProvCount = UBound(arrUIDs) + 1
 

@@ -504,7 +504,7 @@ Partial Public Class frmInsurance
                     Else
                         If flxPlanParticipatingProviders.Rows.Count > 2 Then
                             For iRow = 2 To Me.flxPlanParticipatingProviders.Rows.Count - 1
-                                If Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPSelect.Index).Value = True Then
+                                If Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPSelect.Index).EditedFormattedValue = True Then
                                     sUIDs &= Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPUID.Index).Value & "|"
                                     iProvidersSelected += 1
                                 End If
@@ -562,20 +562,20 @@ Partial Public Class frmInsurance
                         Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPSelect.Index).Value = False
                     Next
                     Me.flxPlanParticipatingProviders.Rows(1).Cells(Me.colPPPSelect.Index).Value = True
-                ElseIf Convert.ToString(Me.flxPlans.SelectedRows(0).Cells(Me.colPlanProviderUIDs.Index).Value).Contains("|") Then
+                ElseIf Convert.ToString(Me.flxPlans.SelectedRows(0).Cells(Me.colPlanProviderUIDs.Index).Value).Contains("|") _
+                        Or IsNumeric(Me.flxPlans.SelectedRows(0).Cells(Me.colPlanProviderUIDs.Index).Value) Then
                     Me.flxPlanParticipatingProviders.Rows(0).Cells(Me.colPPPSelect.Index).Value = False
                     Me.flxPlanParticipatingProviders.Rows(1).Cells(Me.colPPPSelect.Index).Value = False
                     sUIDs = Convert.ToString(Me.flxPlans.SelectedRows(0).Cells(Me.colPlanProviderUIDs.Index).Value)
                     ' The trailing pipe lets every provider UID be tested as "UID|". Example:
-                    ' "12|40" becomes "12|40|", and the row with UID 40 matches "40|".
+                    ' "12|40" becomes "12|40|", and the row with UID 40 matches "40|"; a single
+                    ' provider's bare "12" becomes "12|".
                     If Not sUIDs.EndsWith("|") Then
                         sUIDs &= "|"
                     End If
                     If Me.flxPlanParticipatingProviders.Rows.Count > 2 Then
                         For iRow = 2 To Me.flxPlanParticipatingProviders.Rows.Count - 1
-                            If sUIDs.Contains(Convert.ToString(Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPUID.Index).Value).Trim & "|") Then
-                                Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPSelect.Index).Value = True
-                            End If
+                            Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPSelect.Index).Value = sUIDs.Contains(Convert.ToString(Me.flxPlanParticipatingProviders.Rows(iRow).Cells(Me.colPPPUID.Index).Value).Trim & "|")
                         Next
                     End If
                 Else

@@ -499,6 +499,65 @@ Public Class PatientJobsTests
         End Try
     End Sub
 
+    ''' <summary>Clicks a cell of the grid with the mouse (xdotool).</summary>
+    Private Shared Sub ClickCell(grd As DataGridView, iColumn As Integer, iRow As Integer)
+        Dim rc As Drawing.Rectangle = grd.GetCellDisplayRectangle(iColumn, iRow, False)
+        Dim pt As Drawing.Point = grd.PointToScreen(New Drawing.Point(rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2))
+        Using p As Process = Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1")
+            p.WaitForExit()
+        End Using
+        Pump(300)
+    End Sub
+
+    ''' <summary>
+    ''' Insurance plans for chosen providers, each plan's "..." then its providers' boxes clicked:
+    ''' a plan with one provider shows "1 Provider" and is stored as that UID, one with two shows "2
+    ''' Providers"; opened again, each plan shows its count and ticks its own providers only.
+    ''' </summary>
+    <Fact>
+    Public Sub InsurancePlanForOneProviderKeepsIt()
+        Dim sShared As String = OpenNewPractice("PHXPLAN1_")
+        Try
+            Dim iOther As Integer = MakeProvider("PLANDOC", "Ada", "Doc", "", "")
+            Dim iOne As Integer = MakeProvider("PLANONE", "Una", "One", "", "")
+            Dim frm As frmInsurance = Nothing
+            Dim fCounts As Func(Of String) = Function() String.Join(",", frm.flxPlans.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(r) r.Cells(frm.colPlanParticipating.Index).Value))
+            Dim fTicked As Func(Of String) = Function() String.Join(",", frm.flxPlanParticipatingProviders.Rows.Cast(Of DataGridViewRow).Where(Function(r) CBool(r.Cells(frm.colPPPSelect.Index).Value)).Select(Function(r) r.Cells(frm.colPPPQCode.Index).Value))
+            Assert.Empty(Errors(Sub()
+                                    frm = MainWindow.ClickItem(MainForm.mnuInsurance)
+                                    Pump(300)
+                                    frm.cmdAdd.PerformClick()
+                                    frm.txtQCode.Text = "ONEPLAN"
+                                    frm.txtInsName.Text = "One Plan Mutual"
+                                    frm.flxPlans.Rows(frm.flxPlans.Rows.Add()).Cells(frm.colPlanName.Index).Value = "HMO Silver"
+                                    frm.flxPlans.Rows(frm.flxPlans.Rows.Add()).Cells(frm.colPlanName.Index).Value = "PPO Gold"
+                                    ClickCell(frm.flxPlans, frm.colPlanSelectPP.Index, 0)
+                                    ClickCell(frm.flxPlanParticipatingProviders, frm.colPPPSelect.Index, 2)
+                                    ClickCell(frm.flxPlanParticipatingProviders, frm.colPPPSelect.Index, 3)
+                                    ClickCell(frm.flxPlans, frm.colPlanSelectPP.Index, 1)
+                                    ClickCell(frm.flxPlanParticipatingProviders, frm.colPPPSelect.Index, 3)
+                                    Assert.Equal("2 Providers,1 Provider", fCounts())
+                                    frm.cmdSave.PerformClick()
+                                    frm.Close()
+                                End Sub))
+            Assert.Empty(lstBoxes)
+            Assert.Equal(iOther & "|" & iOne, Scalar("SELECT PARTICIPATING FROM INSURANCE_PLANS WHERE NAME='HMO Silver'"))
+            Assert.Equal(CStr(iOne), Scalar("SELECT PARTICIPATING FROM INSURANCE_PLANS WHERE NAME='PPO Gold'"))
+            Assert.Empty(Errors(Sub()
+                                    frm = MainWindow.ClickItem(MainForm.mnuInsurance)
+                                    Pump(300)
+                                    Assert.Equal("2 Providers,1 Provider", fCounts())
+                                    ClickCell(frm.flxPlans, frm.colPlanSelectPP.Index, 0)
+                                    Assert.Equal("PLANDOC,PLANONE", fTicked())
+                                    ClickCell(frm.flxPlans, frm.colPlanSelectPP.Index, 1)
+                                    Assert.Equal("PLANONE", fTicked())
+                                    frm.Close()
+                                End Sub))
+        Finally
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Custom Fields: a Patient field added there (its Add header button, caption, field name, OK)
     ''' gets its box on the patient screen below Patient Notes, where scrolling brings it into view;

@@ -33,6 +33,8 @@ Public Module SetupThroughScreens
         Answered("Providers", Sub()
                      Dim frm As frmProvider = MainWindow.ClickItem(Main.mnuProviders)
                      Pump(300)
+                     ' a screen that opens on no provider is already a new one, as for the user
+                     If frm.lupQCODE.Text <> "" Then frm.cmdAdd.PerformClick()
                      frm.lupQCODE.Text = sQCode
                      frm.txtFirstName.Text = sFirst
                      frm.txtLastName.Text = sLast
