@@ -189,7 +189,7 @@ Partial Public Class frmQuotes
             CMB = New SqlCommandBuilder(DA)
 
             ' Set the Update, Delete and InsertCommand of the DataAdapter
-            DA.InsertCommand = CMB.GetInsertCommand
+            DA.InsertCommand = InsertReadingBack(CMB, "PHX_SHARED.dbo.Quotes")
             ' The Update and Delete commands need the SELECT to return a primary key or unique
             ' column, otherwise the builder throws and the message box below reports it.
             DA.UpdateCommand = CMB.GetUpdateCommand

@@ -2,7 +2,7 @@ Imports Phoenix
 
 ''' <summary>
 ''' A record just added on a setup screen is the one shown and edited next (Providers, Transaction
-''' Codes, the address books), and a screen opened on an empty list starts as a new record.
+''' Codes, the address books, Quotes), and a screen opened on an empty list starts as a new record.
 ''' </summary>
 Public Class NewRecordTests
 
@@ -77,6 +77,29 @@ Public Class NewRecordTests
             Assert.Empty(lstMsgs)
             Dim iUID As Integer = CInt(Scalar("SELECT UID FROM ADDRESS WHERE QCODE=@P0 AND FULL_NAME=@P1", sCode, "Rita Referrer MD " & sCode))
             Assert.Equal(iUID, CInt(Scalar("SELECT RECORD_ID FROM AUDIT_TRAIL WHERE TABLE_NAME='REFERRING PROVIDER' AND DESCRIPTION=@P0", "ADDED INSURANCE Rita Referrer " & sCode)))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Quotes: a quote added and edited straight after its save is one row, with the edit.</summary>
+    <Fact>
+    Public Sub QuoteAddedThenEditedIsOneRow()
+        Dim sQuote As String = "Well begun is half done " & New Random().Next(10000, 99999).ToString
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Dim frm As frmQuotes = MainWindow.ClickItem(Main.cmdQuotes)
+            frm.cmdAdd.PerformClick()
+            frm.txtQuote.Text = sQuote
+            frm.txtAuthor.Text = "Aristotle"
+            frm.cmdSave.PerformClick()
+            frm.txtAuthor.Text = "Aristotle, Politics"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.QUOTES WHERE QUOTE=@P0", sQuote)))
+            Assert.Equal("Aristotle, Politics", Scalar("SELECT AUTHOR FROM PHX_SHARED.dbo.QUOTES WHERE QUOTE=@P0", sQuote))
         Finally
             tmr.Dispose()
         End Try
