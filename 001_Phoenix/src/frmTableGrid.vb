@@ -56,29 +56,30 @@ Public Class frmTableGrid
         cmdSave.Enabled = False
     End Sub
 
-    ' RowsRemoved: Mono's grid raises no UserDeletedRow for the Delete key.
-    Private Sub flxData_Changed(sender As Object, e As EventArgs) Handles flxData.CellValueChanged, flxData.RowsRemoved
+    ' Save is on as soon as an edit begins. RowsRemoved: Mono's grid raises no UserDeletedRow for the Delete key.
+    Private Sub flxData_Changed(sender As Object, e As EventArgs) Handles flxData.CellBeginEdit, flxData.CellValueChanged, flxData.RowsRemoved
         cmdSave.Enabled = True
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         flxData.EndEdit()
         ' The grid's rows back into the table: a row gone from the grid is deleted, a row typed in
-        ' is added (one left empty is not), and each value the user changed is set.
-        For Each row As DataRow In tblData.Select()
-            If Not flxData.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Tag Is row) Then row.Delete()
-        Next
-        For Each gridRow As DataGridViewRow In flxData.Rows
-            If gridRow.IsNewRow OrElse (gridRow.Tag Is Nothing AndAlso gridRow.Cells.Cast(Of DataGridViewCell).All(Function(c) Convert.ToString(c.Value) = "")) Then Continue For
-            Dim row As DataRow = If(gridRow.Tag, tblData.NewRow())
-            For Each col As DataColumn In tblData.Columns
-                Dim oValue As Object = If(Convert.ToString(gridRow.Cells(col.ColumnName).Value) = "", DBNull.Value, gridRow.Cells(col.ColumnName).Value)
-                If Not (col.ReadOnly Or col.AutoIncrement) AndAlso Not row(col).Equals(oValue) Then row(col) = oValue
-            Next
-            If row.RowState = DataRowState.Detached Then tblData.Rows.Add(row)
-            gridRow.Tag = row
-        Next
+        ' is added (one left empty is not), and each value the user changed is set. A value its
+        ' column's type refuses (text in a number) is told, and nothing is written.
         Try
+            For Each row As DataRow In tblData.Select()
+                If Not flxData.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Tag Is row) Then row.Delete()
+            Next
+            For Each gridRow As DataGridViewRow In flxData.Rows
+                If gridRow.IsNewRow OrElse (gridRow.Tag Is Nothing AndAlso gridRow.Cells.Cast(Of DataGridViewCell).All(Function(c) Convert.ToString(c.Value) = "")) Then Continue For
+                Dim row As DataRow = If(gridRow.Tag, tblData.NewRow())
+                For Each col As DataColumn In tblData.Columns
+                    Dim oValue As Object = If(Convert.ToString(gridRow.Cells(col.ColumnName).Value) = "", DBNull.Value, gridRow.Cells(col.ColumnName).Value)
+                    If Not (col.ReadOnly Or col.AutoIncrement) AndAlso Not row(col).Equals(oValue) Then row(col) = oValue
+                Next
+                If row.RowState = DataRowState.Detached Then tblData.Rows.Add(row)
+                gridRow.Tag = row
+            Next
             DA.Update(tblData)
             ' Reloaded so new rows carry the keys the database gave them.
             tblData.Clear()

@@ -20,6 +20,8 @@ namespace PhxSqlServer
         public readonly Dictionary<string, string> aNames = new Dictionary<string, string>();
 
         public Translator(Session s, Dictionary<string, Variable> vars) { oSes = s; aVars = vars; }
+        // The query of the SELECT statement translated (not a subquery's or a view's).
+        QuerySpecification oStatementQuery;
 
         class Indexer : TSqlFragmentVisitor
         {
@@ -40,6 +42,7 @@ namespace PhxSqlServer
                 aStarts.Clear();
             }
             f.Accept(new Indexer { d = aStarts });
+            if (f is SelectStatement ss) oStatementQuery = ss.QueryExpression as QuerySpecification;
             return R(f).Trim();
         }
 
@@ -229,12 +232,39 @@ namespace PhxSqlServer
             sb.Append(Join(q.SelectElements));
             foreach (TSqlFragment f in new TSqlFragment[] { q.FromClause, q.WhereClause, q.GroupByClause, q.HavingClause, q.OrderByClause, q.OffsetClause })
                 if (f != null) sb.Append(' ').Append(R(f));
+            if (q == oStatementQuery && q.OrderByClause == null) sb.Append(KeyOrder(q));
             if (q.TopRowFilter != null && q.OffsetClause == null)
             {
                 if (q.TopRowFilter.Percent) throw new SqlError(156, "TOP PERCENT is not supported.");
                 sb.Append(" LIMIT (").Append(R(q.TopRowFilter.Expression)).Append(')');
             }
             return sb.ToString();
+        }
+
+        // SQL Server scans one table in its clustered key's order (the primary key: the program's scripts make every key
+        // clustered), and the code relies on it where it sets no ORDER BY: that order, unless the rows are grouped.
+        string KeyOrder(QuerySpecification q)
+        {
+            if (q.FromClause == null || q.FromClause.TableReferences.Count != 1 || !(q.FromClause.TableReferences[0] is NamedTableReference t)
+                || q.GroupByClause != null || q.UniqueRowFilter == UniqueRowFilter.Distinct) return "";
+            AggregateFinder oAgg = new AggregateFinder();
+            foreach (SelectElement e in q.SelectElements) e.Accept(oAgg);
+            if (oAgg.b) return "";
+            using (Npgsql.NpgsqlCommand cmd = new Npgsql.NpgsqlCommand("SELECT string_agg($2 || '.' || quote_ident(a.attname), ', ' ORDER BY k.i) FROM pg_index x, "
+                + "unnest(x.indkey::int2[]) WITH ORDINALITY k(n, i), pg_attribute a WHERE x.indrelid = to_regclass($1) AND x.indisprimary AND a.attrelid = x.indrelid AND a.attnum = k.n", oSes.pg))
+            {
+                cmd.Parameters.AddWithValue(Name(t.SchemaObject));
+                cmd.Parameters.AddWithValue(t.Alias != null ? Q(t.Alias.Value) : Name(t.SchemaObject));
+                return oSes.PgRun(() => cmd.ExecuteScalar()) is string s ? " ORDER BY " + s : "";
+            }
+        }
+
+        class AggregateFinder : TSqlFragmentVisitor
+        {
+            static readonly string[] aNames = { "count", "count_big", "sum", "avg", "min", "max", "stdev", "stdevp", "var", "varp", "string_agg", "checksum_agg" };
+            public bool b;
+            public override void ExplicitVisit(FunctionCall f) { b |= f.OverClause == null && aNames.Contains(f.FunctionName.Value.ToLowerInvariant()); base.ExplicitVisit(f); }
+            public override void ExplicitVisit(ScalarSubquery n) { }
         }
 
         // UNION/EXCEPT/INTERSECT: each side in parentheses, so a side's TOP (LIMIT) or ORDER BY stays its own.

@@ -304,4 +304,46 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' Issue 44 item 1: an appointment keeps its type after the type's colour is edited on its grid
+    ''' (the types are read in their key order, as SQL Server's scan returns them).
+    ''' </summary>
+    <Fact>
+    Public Sub AppointmentKeepsItsTypeAfterTheTypeIsEdited()
+        TestDatabase.GrantAllRights()
+        Dim fm As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Eval", "MenuCaption", "Eval", "ApptColor", "Orange")
+        AddRowOnGrid(fm.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Recheck", "MenuCaption", "Recheck", "ApptColor", "Plum")
+        AddRowOnGrid(fm.cmdResources, "RESOURCE_NAME", "Jobs Room K")
+        Dim iPtUID As Integer = NewPatient("Jobskeep")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(8), ResourceUID("Jobs Room K"), "Jobs Eval").cmdSave.PerformClick()
+        frm.Close()
+        Using frmGrid As frmTableGrid = MainWindow.ClickItem(fm.cmdAppointmentTypes)
+            TypeInCell(frmGrid, frmGrid.flxData.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DISPLAYNAME").Value) = "Jobs Eval").Index, "ApptColor", "Gold", Keys.None)
+            frmGrid.cmdSave.PerformClick()
+        End Using
+
+        frm = OpenSchedule()
+        Dim oLabel = frm.SchedulerStorage1.Appointments.Labels(CInt(AppointmentOf(frm, iPtUID).LabelKey))
+        Assert.Equal("Jobs Eval", oLabel.DisplayName)
+        Assert.Equal(Drawing.Color.Gold, oLabel.Color)
+        frm.Close()
+    End Sub
+
+    ''' <summary>Issue 44 item 2: text typed into a number column of a code grid is refused by Save, which says why; nothing is written.</summary>
+    <Fact>
+    Public Sub CodeGridRefusesTextInANumberColumn()
+        TestDatabase.GrantAllRights()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Wrong", "Duration", "abc")
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Contains("Duration", lstBoxes.Single())
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENT_TYPES WHERE DISPLAYNAME=@P0", "Jobs Wrong")))
+    End Sub
+
 End Class

@@ -230,8 +230,9 @@ namespace DevExpress.XtraScheduler
             a.Description = Convert.ToString(DataRows.Get(row, Mappings.Description));
             a.LabelKey = DataRows.Get(row, Mappings.Label);
             a.StatusKey = DataRows.Get(row, Mappings.Status);
-            foreach (Match m in Regex.Matches(Convert.ToString(DataRows.Get(row, Mappings.ResourceId)), "Value=\"([^\"]*)\""))
-                a.ResourceIds.Add(int.TryParse(m.Groups[1].Value, out var id) ? (object)id : m.Groups[1].Value);
+            // The empty resource (EmptyResourceId) is no resource: such an appointment is shown for every resource.
+            foreach (Match m in Regex.Matches(Convert.ToString(DataRows.Get(row, Mappings.ResourceId)), "Type=\"([^\"]*)\" Value=\"([^\"]*)\""))
+                if (m.Groups[1].Value != typeof(EmptyResourceId).FullName) a.ResourceIds.Add(int.TryParse(m.Groups[2].Value, out var id) ? (object)id : m.Groups[2].Value);
             foreach (var f in CustomFieldMappings) a.CustomFields[f.Name] = DataRows.Get(row, f.Member);
             a.Storage = this;
             return a;
@@ -246,7 +247,7 @@ namespace DevExpress.XtraScheduler
             DataRows.Set(row, Mappings.Description, a.Description);
             DataRows.Set(row, Mappings.Label, a.LabelKey);
             DataRows.Set(row, Mappings.Status, a.StatusKey);
-            var xml = "<ResourceIds>" + string.Concat(a.ResourceIds.Select(id => "<ResourceId Type=\"" + id.GetType().FullName + "\" Value=\"" + id + "\" />")) + "</ResourceIds>";
+            var xml = "<ResourceIds>" + string.Concat(a.ResourceIds.DefaultIfEmpty(EmptyResourceId.Id).Select(id => "<ResourceId Type=\"" + id.GetType().FullName + "\" Value=\"" + id + "\" />")) + "</ResourceIds>";
             DataRows.Set(row, Mappings.ResourceId, xml);
             foreach (var f in CustomFieldMappings)
                 if (a.CustomFields[f.Name] != null) DataRows.Set(row, f.Member, a.CustomFields[f.Name]);
@@ -550,7 +551,7 @@ namespace DevExpress.XtraScheduler
                 for (int c = 0; c < cols.Count; c++)
                 {
                     var day = cols[c].Item1;
-                    if (a.Start.Date != day || (cols[c].Item2 != Resource.Empty && !a.ResourceIds.Any(id => Equals(id, cols[c].Item2.Id) || Convert.ToString(id) == Convert.ToString(cols[c].Item2.Id)))) continue;
+                    if (a.Start.Date != day || (cols[c].Item2 != Resource.Empty && a.ResourceIds.Count > 0 && !a.ResourceIds.Any(id => Equals(id, cols[c].Item2.Id) || Convert.ToString(id) == Convert.ToString(cols[c].Item2.Id)))) continue;
                     float y1 = HeaderHeight + (float)((a.Start - day - FirstTime).Ticks / (double)Scale.Ticks) * RowHeight;
                     float y2 = HeaderHeight + (float)((a.End - day - FirstTime).Ticks / (double)Scale.Ticks) * RowHeight;
                     var rect = new RectangleF(RulerWidth + c * w + 6, y1, w - 10, Math.Max(RowHeight, y2 - y1));
