@@ -230,7 +230,7 @@ namespace DevExpress.XtraScheduler
             a.Description = Convert.ToString(DataRows.Get(row, Mappings.Description));
             a.LabelKey = DataRows.Get(row, Mappings.Label);
             a.StatusKey = DataRows.Get(row, Mappings.Status);
-            // The empty resource (EmptyResourceId) is no resource: such an appointment is shown for every resource.
+            // The empty resource (EmptyResourceId) is no resource: such an appointment is shown for every resource (and written back as the empty one).
             foreach (Match m in Regex.Matches(Convert.ToString(DataRows.Get(row, Mappings.ResourceId)), "Type=\"([^\"]*)\" Value=\"([^\"]*)\""))
                 if (m.Groups[1].Value != typeof(EmptyResourceId).FullName) a.ResourceIds.Add(int.TryParse(m.Groups[2].Value, out var id) ? (object)id : m.Groups[2].Value);
             foreach (var f in CustomFieldMappings) a.CustomFields[f.Name] = DataRows.Get(row, f.Member);
