@@ -491,6 +491,17 @@ Partial Public Class frmMain2
             WindowState = FormWindowState.Maximized
         End If
     End Sub
+    ' Mono 6.8 lays a ToolStripTextBox out at its TextBox's preferred width, 0, whatever its Size: the TextBox's
+    ' MinimumSize gives each toolbar text box of an opened form its designer width (Width once AutoSize is off).
+    Private Sub frmMain2_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        If ActiveMdiChild Is Nothing Then Exit Sub
+        For Each ts As ToolStrip In ActiveMdiChild.Controls.OfType(Of ToolStrip)()
+            For Each txt As ToolStripTextBox In ts.Items.OfType(Of ToolStripTextBox)()
+                txt.AutoSize = False
+                txt.TextBox.MinimumSize = New Size(txt.Width, 0)
+            Next
+        Next
+    End Sub
     Private Sub mnuFTPShowFileTransfer_Click(sender As System.Object, e As System.EventArgs) Handles mnuFTPShowFileTransfer.Click
 
     End Sub
