@@ -334,7 +334,8 @@ Partial Public Class frmFileMaker
 
     End Sub
     Private Sub flxSections_SelectionChanged(sender As Object, e As EventArgs) Handles flxSections.SelectionChanged
-        If flxSections.SelectedCells.Count > 0 Then
+        ' SelectedRows: Mono's grid raises this for a clicked row's cells before the row is in SelectedRows.
+        If flxSections.SelectedRows.Count > 0 Then
             ' blnLoading stays True while the editors are filled from the row, so handlers that
             ' test it do not treat these assignments as user edits.
             blnLoading = True

@@ -110,6 +110,38 @@ Public Class FileMakerTests
     End Sub
 
     ''' <summary>
+    ''' A section row of a saved form clicked with the mouse is given Group Section By, saved and
+    ''' read back.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedFormSectionClickedTakesGroupBy()
+        TestDatabase.GrantAllRights()
+        Dim iForm As Integer = SetupThroughScreens.MakeFileForm("FM Sections Group By", "837P", "SELECT QCODE FROM EDI_HEADER", {New String() {"Header", "", "0", "ISA~"}, New String() {"Trailer", "", "0", "IEA~"}})
+        Dim frm As frmFileMaker = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFileMaker), frmFileMaker)
+        Try
+            Do While frm.tmrGo.Enabled
+                Pump(20)
+            Loop
+            For i As Integer = 1 To 20
+                If frm.txtReportName.Text = "FM Sections Group By" Then Exit For
+                frm.cmdNext.PerformClick()
+            Next
+            frm.cmdSections.Checked = True
+            Pump(300)
+            Dim rect As Drawing.Rectangle = frm.flxSections.GetCellDisplayRectangle(frm.colSectionName.Index, 1, True)
+            Dim pt As Drawing.Point = frm.flxSections.PointToScreen(New Drawing.Point(rect.X + 5, rect.Y + rect.Height \ 2))
+            Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+            Pump(500)
+            Assert.Equal(1, frm.flxSections.SelectedRows(0).Index)
+            frm.cboGroupByField.EditValue = "{END OF FILE}"
+            frm.cmdSave.PerformClick()
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal("{END OF FILE}", Scalar("SELECT GROUP_BY FROM REPORT_DETAILS WHERE SECTION_NAME='Trailer' AND REPORT_UID=" & iForm, ""))
+    End Sub
+
+    ''' <summary>
     ''' A File Maker form makes its file from a bill, as Charges and Payments transmits it: the
     ''' form (its SQL, sections and EDI connection, made on File Maker) is the payer's electronic
     ''' claim form (Insurance); the bill is saved (Charges and Payments) and its Transmit, Primary
