@@ -253,7 +253,9 @@ Partial Public Class frmPatientNotes
         End Using
 
         ' The editor panel is hidden and the grid reloaded so the saved title and modified time
-        ' show.
+        ' show. The grid panel is shown first, as .NET's SplitContainer does when one panel is
+        ' collapsed while the other is (Mono's lets both collapse, leaving the window blank).
+        splitPatientNotes.Panel1Collapsed = False
         splitPatientNotes.Panel2Collapsed = True
         LoadPatientNotes()
 
