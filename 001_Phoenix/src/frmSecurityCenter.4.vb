@@ -472,6 +472,11 @@ Partial Public Class frmSecurityCenter
         cmdOKUser.Enabled = True
     End Sub
 
+    Private Sub optAccountStatus_EditValueChanged(sender As Object, e As EventArgs) Handles optAccountStatus.EditValueChanged
+        If blnLoading = True Then Exit Sub
+        cmdOKUser.Enabled = True
+    End Sub
+
     ' Practice user security code
 
     Private Sub ClearPracticeSecurityFields()

@@ -625,8 +625,9 @@ Public Class frmUserSecurityTemplates
                                         If rdrUsers.Item("QCODE") = frmMain2.lblCurrentUser.Text Then blnIs_Current_user = True
                                         ' iResponse numbers the parameters and also counts the
                                         ' users for the message below.
-                                        strSQLExec += "UPDATE USERS SET SECURITY_TOKEN=@tok" & iResponse & " WHERE QCODE=@qc" & iResponse & ";"
-                                        dicExecParams.Add("@tok" & iResponse, CreateSecurityToken(rdrUsers.Item("QCODE").ToString))
+                                        strSQLExec += "UPDATE USERS SET SECURITY_TOKEN=@tok" & iResponse & ", TOKEN_SIGNATURE=@sig" & iResponse & " WHERE QCODE=@qc" & iResponse & ";"
+                                        dicExecParams.Add("@tok" & iResponse, CreateSecurityToken(strSig, rdrUsers.Item("QCODE").ToString))
+                                        dicExecParams.Add("@sig" & iResponse, strSig)
                                         dicExecParams.Add("@qc" & iResponse, rdrUsers.Item("QCODE").ToString)
 
                                         If strResponseList <> "" Then strResponseList += vbNewLine
@@ -644,7 +645,7 @@ Public Class frmUserSecurityTemplates
                     End Try
                 End Using
                 ' All per-user updates go in one batch. Parameter names carry the row counter, so
-                ' two users give @tok0/@qc0 and @tok1/@qc1, and each statement binds its own
+                ' two users give @tok0/@sig0/@qc0 and @tok1/@sig1/@qc1, and each statement binds its own
                 ' values.
                 If strSQLExec <> "" Then
                     Using cmdexec = New SqlCommand(strSQLExec, cnLocal)

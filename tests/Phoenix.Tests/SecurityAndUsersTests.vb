@@ -247,6 +247,21 @@ Public Class SecurityAndUsersTests
         Return AllNodes(tvw).First(Function(n) n.Text = sText)
     End Function
 
+    ''' <summary>Users (Admin page): a new user sUser, password Secret123, given the template sTemplate, saved.</summary>
+    Private Sub MakeTemplateUser(sUser As String, sTemplate As String)
+        Dim frmU As frmUsers = MainWindow.ClickItem(Main.cmdUsers)
+        WaitForLoad(frmU.tmrGo)
+        frmU.cmdAdd.PerformClick()
+        RaiseEventOf(frmU.lupQCODE, GetType(DevExpress.XtraEditors.LookUpEditBase), "ProcessNewValue", New DevExpress.XtraEditors.Controls.ProcessNewValueEventArgs(sUser))
+        frmU.txtFirstName.Text = "Tia"
+        frmU.txtLastName.Text = "Desk"
+        frmU.txtPassword.Text = "Secret123"
+        frmU.txtConfirmPassword.Text = "Secret123"
+        frmU.lupSecurityTemplate.EditValue = CInt(Scalar("SELECT UID FROM USER_SECURITY_TEMPLATES WHERE QCODE=@P0", sTemplate))
+        frmU.cmdSave.PerformClick()
+        frmU.Close()
+    End Sub
+
     ''' <summary>
     ''' User Security Templates: a template (Change Password) given to a new user on Users, then
     ''' edited (Custom Fields ticked) and saved with Yes to updating its users: the user's rights in
@@ -268,17 +283,7 @@ Public Class SecurityAndUsersTests
             frm.cmdSave.PerformClick()
             frm.Close()
 
-            Dim frmU As frmUsers = MainWindow.ClickItem(Main.cmdUsers)
-            WaitForLoad(frmU.tmrGo)
-            frmU.cmdAdd.PerformClick()
-            RaiseEventOf(frmU.lupQCODE, GetType(DevExpress.XtraEditors.LookUpEditBase), "ProcessNewValue", New DevExpress.XtraEditors.Controls.ProcessNewValueEventArgs(sUser))
-            frmU.txtFirstName.Text = "Tia"
-            frmU.txtLastName.Text = "Desk"
-            frmU.txtPassword.Text = "Secret123"
-            frmU.txtConfirmPassword.Text = "Secret123"
-            frmU.lupSecurityTemplate.EditValue = CInt(Scalar("SELECT UID FROM USER_SECURITY_TEMPLATES WHERE QCODE=@P0", sCode))
-            frmU.cmdSave.PerformClick()
-            frmU.Close()
+            MakeTemplateUser(sUser, sCode)
 
             frm = MainWindow.ClickItem(Main.cmdSecurityTemplates)
             WaitForLoad(frm.tmrGo)
@@ -324,6 +329,90 @@ Public Class SecurityAndUsersTests
         Finally
             frm.cmdSave.Enabled = False
             frm.Close()
+            tmrAnswer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' User Security Templates kept open on a saved template (Change Password) while a user is made
+    ''' with it on Users, then Custom Fields ticked and saved with Yes to updating its users: the
+    ''' user logs in and the practice opens with the template's rights, Custom Fields among them.
+    ''' </summary>
+    <Fact>
+    Public Sub TemplateUserMadeWhileOpenLogsInWithItsRights()
+        Dim sCode As String = "N" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim sUser As String = "U" & sCode
+        Dim oUserKeep As modUserSession.clsUserSession = gloCurrentUser
+        Dim frm As frmUserSecurityTemplates = OpenTemplatesOnNew()
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            TreeNodeNamed(frm.tvwSecurityProfile, "Change Password").Checked = True
+            frm.lupQCODE.Text = sCode
+            frm.txtDescription.Text = "Front desk"
+            frm.cmdSave.PerformClick()
+            MakeTemplateUser(sUser, sCode)
+            Dim nodFields As TreeNode = TreeNodeNamed(frm.tvwSecurityProfile, "Custom Fields")
+            nodFields.Checked = True
+            frm.txtDescription.Text = "Front desk, fields"
+            frm.cmdSave.PerformClick()
+            frm.Close()
+            Assert.Contains(lstMsgs, Function(t) t.StartsWith("The following user was successfully updated"))
+            ' the administrator logs out first: the provisional licence has one seat
+            modUserSession.LogoutUser()
+            Assert.Equal(DialogResult.OK, TryLogin(sUser, "Secret123"))
+            ' as the main window's Log In goes on after the login screen's OK
+            modPracticeSession.OpenPracticeFlow()
+            Assert.NotEqual(0, dicUserSecurity(CStr(nodFields.Tag)))
+        Finally
+            modUserSession.LogoutUser()
+            gloCurrentUser = oUserKeep
+            cnLocal.ChangeDatabase(TestDatabase.OpenPractice())
+            tmrAnswer.Dispose()
+            TestDatabase.GrantAllRights()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A user added in the Security Center and locked by wrong passwords at the login screen (the
+    ''' policy's 10, then one more try), set Active there and saved, logs in with the right one.
+    ''' </summary>
+    <Fact>
+    Public Sub LockedUserSetActiveLogsIn()
+        ShowMain()
+        Dim sQCode As String = "LK" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim oUserKeep As modUserSession.clsUserSession = gloCurrentUser
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Try
+            Dim frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
+            frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+            Application.DoEvents()
+            frm.cmdAdd.PerformClick()
+            Application.DoEvents()
+            frm.txtQCode.Text = sQCode
+            frm.txtFirstName.Text = "Lou"
+            frm.txtLastName.Text = "Kent"
+            frm.txtPassword.Text = "Secret123"
+            frm.txtConfirmPassword.Text = "Secret123"
+            frm.cmdOKUser.PerformClick()
+            frm.Close()
+            ' the administrator logs out first: the provisional licence has one seat
+            modUserSession.LogoutUser()
+            For i As Integer = 0 To 10
+                TryLogin(sQCode, "wrong")
+            Next
+            Assert.StartsWith("This account is locked", lstMsgs.Last())
+            cnLocal.ChangeDatabase(TestDatabase.OpenPractice())
+            frm = TestDatabase.OpenPracticeSettings(sQCode)
+            frm.optAccountStatus.SelectedIndex = 0
+            frm.cmdOKUser.PerformClick()
+            frm.Close()
+            Assert.Equal(DialogResult.OK, TryLogin(sQCode, "Secret123"))
+        Finally
+            modUserSession.LogoutUser()
+            gloCurrentUser = oUserKeep
+            cnLocal.ChangeDatabase(TestDatabase.OpenPractice())
             tmrAnswer.Dispose()
         End Try
     End Sub

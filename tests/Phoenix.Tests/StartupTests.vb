@@ -87,16 +87,6 @@ Public Class StartupTests
         Return lstTexts
     End Function
 
-    Private Function TryLogin(sUser As String, sPassword As String) As DialogResult
-        Using frm As New frmLogin
-            frm.Show()
-            frm.txtUserName.Text = sUser
-            frm.txtPassword.Text = sPassword
-            frm.cmdOK.PerformClick()
-            Return frm.DialogResult
-        End Using
-    End Function
-
     Private Function Scalar(sSQL As String) As Object
         Using cmd As New SqlCommand(sSQL, cnLocal)
             Return cmd.ExecuteScalar()

@@ -144,6 +144,17 @@ Public Module TestDatabase
         Return frm
     End Function
 
+    ''' <summary>The login screen shown, the user code and password typed, OK; returns its result (OK: logged in).</summary>
+    Public Function TryLogin(sUser As String, sPassword As String) As DialogResult
+        Using frm As New frmLogin
+            frm.Show()
+            frm.txtUserName.Text = sUser
+            frm.txtPassword.Text = sPassword
+            frm.cmdOK.PerformClick()
+            Return frm.DialogResult
+        End Using
+    End Function
+
     ''' <summary>Makes the next OpenPractice start over, after a test that logged out or closed the practice.</summary>
     Public Sub Forget()
         sPracticeDbName = ""
