@@ -493,11 +493,14 @@ Partial Public Class frmMain2
     End Sub
     ' Mono 6.8 lays a ToolStripTextBox out at its TextBox's preferred width, 0, whatever its Size: the TextBox's
     ' MinimumSize gives each toolbar text box of an opened form its designer width (Width once AutoSize is off).
+    ' The TextBox is first put at its item's place at that width: grown where Mono centred it at 1 px, its window is
+    ' moved back there after the toolbar places it, over the next item (EDI Connections' >).
     Private Sub frmMain2_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
         If ActiveMdiChild Is Nothing Then Exit Sub
         For Each ts As ToolStrip In ActiveMdiChild.Controls.OfType(Of ToolStrip)()
             For Each txt As ToolStripTextBox In ts.Items.OfType(Of ToolStripTextBox)()
                 txt.AutoSize = False
+                txt.TextBox.Bounds = New Rectangle(txt.Bounds.X, txt.TextBox.Top, txt.Width, txt.TextBox.Height)
                 txt.TextBox.MinimumSize = New Size(txt.Width, 0)
             Next
         Next
