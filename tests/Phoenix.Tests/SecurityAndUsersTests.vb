@@ -103,16 +103,7 @@ Public Class SecurityAndUsersTests
         AnswerMessageBoxes(tmrAnswer)
         Dim frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
         Try
-            frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
-            Application.DoEvents()
-            frm.cmdAdd.PerformClick()
-            Application.DoEvents()
-            frm.txtQCode.Text = sQCode
-            frm.txtFirstName.Text = "Nina"
-            frm.txtLastName.Text = "Ward"
-            frm.txtPassword.Text = "Secret123"
-            frm.txtConfirmPassword.Text = "Secret123"
-            frm.cmdOKUser.PerformClick()
+            AddMasterUser(frm, sQCode, "Nina", "Ward")
             Assert.False(frm.cmdOKUser.Enabled)
             Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCode))
             Dim tbl As DataTable = CType(frm.gridMasterUsers.DataSource, DataTable)
@@ -246,6 +237,20 @@ Public Class SecurityAndUsersTests
     Private Function TreeNodeNamed(tvw As TreeView, sText As String) As TreeNode
         Return AllNodes(tvw).First(Function(n) n.Text = sText)
     End Function
+
+    ''' <summary>Security Center, Master User List: Add, a user sQCode with password Secret123, OK.</summary>
+    Private Sub AddMasterUser(frm As frmSecurityCenter, sQCode As String, sFirst As String, sLast As String)
+        frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
+        Application.DoEvents()
+        frm.cmdAdd.PerformClick()
+        Application.DoEvents()
+        frm.txtQCode.Text = sQCode
+        frm.txtFirstName.Text = sFirst
+        frm.txtLastName.Text = sLast
+        frm.txtPassword.Text = "Secret123"
+        frm.txtConfirmPassword.Text = "Secret123"
+        frm.cmdOKUser.PerformClick()
+    End Sub
 
     ''' <summary>Users (Admin page): a new user sUser, password Secret123, given the template sTemplate, saved.</summary>
     Private Sub MakeTemplateUser(sUser As String, sTemplate As String)
@@ -386,16 +391,7 @@ Public Class SecurityAndUsersTests
         Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
         Try
             Dim frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
-            frm.tabsTop.SelectedTabPage = frm.lcgMasterUserList
-            Application.DoEvents()
-            frm.cmdAdd.PerformClick()
-            Application.DoEvents()
-            frm.txtQCode.Text = sQCode
-            frm.txtFirstName.Text = "Lou"
-            frm.txtLastName.Text = "Kent"
-            frm.txtPassword.Text = "Secret123"
-            frm.txtConfirmPassword.Text = "Secret123"
-            frm.cmdOKUser.PerformClick()
+            AddMasterUser(frm, sQCode, "Lou", "Kent")
             frm.Close()
             ' the administrator logs out first: the provisional licence has one seat
             modUserSession.LogoutUser()
