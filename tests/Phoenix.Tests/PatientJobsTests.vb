@@ -472,6 +472,8 @@ Public Class PatientJobsTests
             frm.cmdSave.Enabled = False
             frm.Close()
             IO.Directory.Delete(sFolder, True)
+            ' the administrator logs out again: a login left behind holds the provisional licence's one seat
+            modUserSession.LogoutUser()
         End Try
     End Sub
 
