@@ -62,7 +62,11 @@ Public Class frmTableGrid
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
-        flxData.EndEdit()
+        ' A value still being typed that its column's type refuses keeps its editor open: it is told, and nothing is written.
+        If Not flxData.EndEdit() Then
+            MsgBox("<" & flxData.EditingControl.Text & "> is not a valid " & flxData.CurrentCell.OwningColumn.ValueType.Name & " for " & flxData.CurrentCell.OwningColumn.HeaderText & ".")
+            Exit Sub
+        End If
         ' The grid's rows back into the table: a row gone from the grid is deleted, a row typed in
         ' is added (one left empty is not), and each value the user changed is set. A value its
         ' column's type refuses (text in a number) is told, and nothing is written.

@@ -134,7 +134,7 @@ namespace DevExpress.Utils
             drop.Show(screenPoint);
         }
 
-        public void HideBeakForm() { drop?.Close(); }
+        public void HideBeakForm() { drop?.Close(); OwnerControl?.Focus(); }
         public void HideBeakForm(bool immediate) { HideBeakForm(); }
     }
 
