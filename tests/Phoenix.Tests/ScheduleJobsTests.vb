@@ -339,11 +339,24 @@ Public Class ScheduleJobsTests
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
         Try
             AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Wrong", "Duration", "abc")
+            ' A saved row: Save clicked while abc is still being typed is told too, the row's other edit unwritten; a number retyped saves.
+            AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAppointmentTypes, "DISPLAYNAME", "Jobs Typing", "Duration", "10")
+            Using frm As frmTableGrid = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAppointmentTypes)
+                Dim iRow As Integer = frm.flxData.Rows.Cast(Of DataGridViewRow).Single(Function(r) Equals(r.Cells("DISPLAYNAME").Value, "Jobs Typing")).Index
+                TypeInCell(frm, iRow, "DISPLAYNAME", "Jobs Typed", Keys.Tab)
+                TypeInCell(frm, iRow, "Duration", "abc", Keys.None)
+                frm.cmdSave.PerformClick()
+                Assert.Equal(10, CInt(Scalar("SELECT DURATION FROM APPOINTMENT_TYPES WHERE DISPLAYNAME=@P0", "Jobs Typing")))
+                frm.flxData.EditingControl.Text = "15"
+                frm.cmdSave.PerformClick()
+            End Using
         Finally
             tmr.Dispose()
         End Try
-        Assert.Contains("Duration", lstBoxes.Single())
+        Assert.Equal(2, lstBoxes.Count)
+        Assert.All(lstBoxes, Sub(s) Assert.Contains("Duration", s))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENT_TYPES WHERE DISPLAYNAME=@P0", "Jobs Wrong")))
+        Assert.Equal(15, CInt(Scalar("SELECT DURATION FROM APPOINTMENT_TYPES WHERE DISPLAYNAME=@P0", "Jobs Typed")))
     End Sub
 
 End Class
