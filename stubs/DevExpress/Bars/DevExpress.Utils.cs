@@ -134,13 +134,14 @@ namespace DevExpress.Utils
             drop.Show(screenPoint);
         }
 
-        /// <summary>Hidden, the focus back on its owner control (the text the picker wrote into).</summary>
+        /// <summary>Hidden; a focus it held goes back to its owner control (the text the picker wrote into).</summary>
         public void HideBeakForm()
         {
+            bool hadFocus = ContainsFocus;
             drop?.Close();
             // Mono's Close() leaves the keyboard with the closed drop-down (only a click or a menu key gives it back): what is typed next would be lost.
             typeof(ToolStripManager).GetMethod("SetActiveToolStrip", BindingFlags.NonPublic | BindingFlags.Static)?.Invoke(null, new object[] { null, false });
-            OwnerControl?.Focus();
+            if (hadFocus) OwnerControl?.Focus();
         }
         public void HideBeakForm(bool immediate) { HideBeakForm(); }
     }
