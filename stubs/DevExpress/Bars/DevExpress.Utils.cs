@@ -138,12 +138,22 @@ namespace DevExpress.Utils
         public void HideBeakForm()
         {
             bool hadFocus = ContainsFocus;
-            drop?.Close();
-            // Mono's Close() leaves the keyboard with the closed drop-down (only a click or a menu key gives it back): what is typed next would be lost.
-            typeof(ToolStripManager).GetMethod("SetActiveToolStrip", BindingFlags.NonPublic | BindingFlags.Static)?.Invoke(null, new object[] { null, false });
+            DropDowns.Close(drop);
             if (hadFocus) OwnerControl?.Focus();
         }
         public void HideBeakForm(bool immediate) { HideBeakForm(); }
+    }
+
+    internal static class DropDowns
+    {
+        /// <summary>Closes a drop-down that the code hides. Mono's Close() leaves the keyboard with the closed drop-down
+        /// (only a click or a menu key gives it back), so what is typed next would be lost: it is given back here.</summary>
+        internal static void Close(ToolStripDropDown drop)
+        {
+            if (drop == null) return;
+            drop.Close();
+            typeof(ToolStripManager).GetMethod("SetActiveToolStrip", BindingFlags.NonPublic | BindingFlags.Static)?.Invoke(null, new object[] { null, false });
+        }
     }
 
     public class FlyoutPanelControl : Panel, ISupportInitialize

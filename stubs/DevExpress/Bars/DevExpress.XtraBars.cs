@@ -486,7 +486,7 @@ namespace DevExpress.XtraBars
         }
 
         public void Show(Control owner, Point screenLocation) { ShowPopup(screenLocation); }
-        public void HidePopup() { drop?.Close(); }
+        public void HidePopup() { DevExpress.Utils.DropDowns.Close(drop); }
     }
 
     /// <summary>A toolbar of a BarManager: a ToolStrip placed in the manager's dock control for its DockStyle,
