@@ -204,8 +204,7 @@ Public Class clsPhxRegistrationAPI
 
         Try
 
-            Dim oContent As New FormUrlEncodedContent(oParams)
-            Dim oResponse As HttpResponseMessage = Await oHttpClient.PostAsync(sPHX_ENDPOINT, oContent)
+            Using oContent As New FormUrlEncodedContent(oParams), oResponse As HttpResponseMessage = Await oHttpClient.PostAsync(sPHX_ENDPOINT, oContent)
 
             If oResponse.IsSuccessStatusCode = False Then
 
@@ -231,6 +230,8 @@ Public Class clsPhxRegistrationAPI
                 oResult.sErrorCode = If(oJson("code") IsNot Nothing, oJson("code").ToString, "UNKNOWN_ERROR")
 
             End If
+
+            End Using
 
         Catch ex As HttpRequestException
 
