@@ -140,7 +140,7 @@ Partial Public Class frmAddresses
                                 ' nvarchar fields store the chosen text. Any other type stores the
                                 ' item's index, and SaveCustomFields writes it back the same way.
                                 If row("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    cbo.SelectedText = tblAddress.Rows.Item(iCurrentRow).Item(row("FIELD").ToString).ToString
+                                    cbo.Text = tblAddress.Rows.Item(iCurrentRow).Item(row("FIELD").ToString).ToString
                                 Else
                                     If IsNumeric(tblAddress.Rows.Item(iCurrentRow).Item(row("FIELD"))) Then
                                         ' A stored index at or beyond the item count leaves the
@@ -174,7 +174,7 @@ Partial Public Class frmAddresses
                         If Not cbo Is Nothing Then
                             If tblAddress.Columns.Contains(row("FIELD").ToString) Then
                                 If row("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    UpdateAddressField(row("FIELD").ToString, cbo.SelectedText)
+                                    UpdateAddressField(row("FIELD").ToString, cbo.Text)
                                 Else
                                     ' SelectedIndex is -1 when nothing is chosen, and that -1 is
                                     ' what gets saved.
