@@ -492,8 +492,8 @@ Partial Public Class frmAddresses
         End If
 
 
-        ' Uniqueness is checked against PROVIDERS only.
-        Using myCommand As New SqlCommand("SELECT QCODE FROM PROVIDERS ORDER BY QCODE", cnLocal)
+        ' Uniqueness is checked against ADDRESS only.
+        Using myCommand As New SqlCommand("SELECT QCODE FROM ADDRESS ORDER BY QCODE", cnLocal)
             myCommand.Parameters.AddWithValue("@ZIP", txtZip.Text)
             Try
                 Using MyReader As SqlDataReader = myCommand.ExecuteReader
