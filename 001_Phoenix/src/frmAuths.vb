@@ -45,11 +45,12 @@ Friend Class frmAuths
             Used = udUsed.Value
         End If
 
-        ' An empty ID means a new record, so it is inserted. Otherwise the row loaded in Load is
-        ' updated, which needs tblData and da from Load and at least one row.
+        ' An empty ID, or an ID whose record no longer exists, means a new record, so it is
+        ' inserted. Otherwise the loaded row is updated, which needs tblData and da and at least one row.
+        If lblID.Text <> "" AndAlso tblData.Rows.Count = 0 Then lblID.Text = ""
         If lblID.Text = "" Then
             'Insert code
-            Using cmdSQL As New SqlCommand("INSERT INTO [AUTHS] ([PATID],[CASEID],[INSTYPE],[AUTHNUM],[NOTE],[EXPIRES],[ALLOWED],[USED]) VALUES (@PATID, @CASEID, @INSTYPE, @AUTHNUM, @NOTE, @EXPIRES, @ALLOWED, @USED)", cnLocal)
+            Using cmdSQL As New SqlCommand("INSERT INTO [AUTHS] ([PATID],[CASEID],[INSTYPE],[AUTHNUM],[NOTE],[EXPIRES],[ALLOWED],[USED]) VALUES (@PATID, @CASEID, @INSTYPE, @AUTHNUM, @NOTE, @EXPIRES, @ALLOWED, @USED); SELECT SCOPE_IDENTITY()", cnLocal)
                 cmdSQL.Parameters.AddWithValue("@PATID", gloCurrentPatID)
                 cmdSQL.Parameters.AddWithValue("@CASEID", gloCurrentCaseID)
                 cmdSQL.Parameters.AddWithValue("@INSTYPE", lblInsType.Text)
@@ -64,8 +65,19 @@ Friend Class frmAuths
                 End If
                 cmdSQL.Parameters.AddWithValue("@Allowed", Allowed)
                 cmdSQL.Parameters.AddWithValue("@USED", Used)
-                cmdSQL.ExecuteNonQuery()
+                lblID.Text = CStr(cmdSQL.ExecuteScalar())
             End Using
+
+            ' The new row is loaded so that later saves update it.
+            tblData = New DataTable
+            da = New SqlDataAdapter("SELECT * FROM AUTHS WHERE UID=@UID", cnLocal)
+            da.SelectCommand.Parameters.AddWithValue("@UID", CDec(lblID.Text))
+            da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+            da.Fill(tblData)
+            cmb = New SqlCommandBuilder(da)
+            da.UpdateCommand = cmb.GetUpdateCommand
+            da.DeleteCommand = cmb.GetDeleteCommand
+            da.InsertCommand = cmb.GetInsertCommand
         Else
             'Update Code
             tblData.Rows(0).Item("INSTYPE") = lblInsType.Text
