@@ -21,9 +21,9 @@ Public Class frmAutocomplete
     Const conDescField As String = "EXPANDED_TEXT"
 
     'Permissions
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, 4)
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, 2)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, 8)
+    Dim blnCanSave As Boolean
+    Dim blnCanNew As Boolean
+    Dim blnCanDelete As Boolean
     Dim blnMessingWithSelection As Boolean = False
 
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
@@ -39,7 +39,15 @@ Public Class frmAutocomplete
                 ' down one index. Stepping back shows a neighbouring record.
                 tblData.Rows(iCurrentRow).Delete()
                 DA.Update(tblData)
-                cmdPrev_Click(eventSender, eventArgs)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrev_Click(eventSender, eventArgs)
+                ElseIf tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                    cmdSave.Enabled = False
+                End If
             End If
         End If
     End Sub
@@ -81,6 +89,16 @@ Public Class frmAutocomplete
     End Sub
 
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    If cmdSave.Enabled Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
+
         gloLookupSQL = "SELECT [SHORT_TEXT],[EXPANDED_TEXT] FROM [AUTOCOMPLETE] ORDER BY SHORT_TEXT"
         frmLookupBySQL.ShowDialog()
         If gloLookupResult <> "" Then
@@ -191,6 +209,9 @@ Public Class frmAutocomplete
         ' The buttons are set from the permissions first. SetupForm's ClearFields then re-enables
         ' Save through TextChanged, and FillFields disables it again only when there is a row to
         ' load.
+        blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
+        blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
+        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
         cmdSave.Enabled = blnCanSave
         cmdNew.Enabled = blnCanNew
         cmdDelete.Enabled = blnCanDelete
@@ -390,11 +411,13 @@ Public Class frmAutocomplete
                                 Exit For
                             End If
                         Next
-                        .Text = .Text.Remove(i, .SelectionStart - i)
-                        ' Suppressing the key stops the normal Backspace from deleting one more
-                        ' character after the link is gone.
-                        e.SuppressKeyPress = True
-                        .SelectionStart = i
+                        If i > -1 Then
+                            .Text = .Text.Remove(i, .SelectionStart - i)
+                            ' Suppressing the key stops the normal Backspace from deleting one more
+                            ' character after the link is gone.
+                            e.SuppressKeyPress = True
+                            .SelectionStart = i
+                        End If
                     End If
             End Select
 
@@ -430,9 +453,12 @@ Public Class frmAutocomplete
 
                     ElseIf .SelectionStart > 0 AndAlso (.Text.Substring(.SelectionStart - 1, 1) = ChrW(30) Or .Text.Substring(.SelectionStart - 1, 1) = ChrW(31)) Then
                         'We have selected the end of a field, go forward in our selection to the end of the whole field..
+                        For i = .SelectionStart To .TextLength - 1
+                            If .Text.Substring(i, 1) = ChrW(29) Then Exit For
+                        Next
                         'making sure the loop i is greater than the start of the selection
                         If i > .SelectionStart Then
-                            .Select(.SelectionStart - 1, ub - .SelectionStart + 2)
+                            .Select(.SelectionStart - 1, Math.Max(ub, i + 1) - .SelectionStart + 1)
                         End If
 
                     ElseIf ub < .TextLength AndAlso (.Text.Substring(ub, 1) = ChrW(30) Or .Text.Substring(ub, 1) = ChrW(31)) Then
@@ -524,7 +550,7 @@ Public Class frmAutocomplete
     Private Sub txtMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMessage.TextChanged
         ' Keeps the hidden copy identical to txtMessage, because the selection code reads
         ' formatting from it by position.
-        rtbCopy.Text = txtMessage.Text
+        rtbCopy.Rtf = txtMessage.Rtf
         cmdSave.Enabled = blnCanSave
     End Sub
 
@@ -609,6 +635,7 @@ Public Class frmAutocomplete
             Else
                 .SelectionStart = .TextLength - 1
             End If
+            .SelectionLength = 0
         End With
 
         'checking copy rtxt box for colour change
