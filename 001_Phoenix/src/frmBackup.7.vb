@@ -36,8 +36,8 @@ Partial Public Class frmBackup
             sFileName = sExistingFileName
             sExtension = ""
         Else
-            sFileName = sExistingFileName.Substring(0, iPointPosition)
-            sExtension = sExistingFileName.Substring(iPointPosition + 1)
+            sFileName = sExistingFileName.Substring(0, iPointPosition - 1)
+            sExtension = sExistingFileName.Substring(iPointPosition - 1)
         End If
 
         Dim iExtraCharacters As Integer = 0
@@ -45,18 +45,15 @@ Partial Public Class frmBackup
         Dim strNewFileName As String
 
         Do
-            ' The pass runs one index past the end of asFileNames. A name is returned only when
-            ' that extra index equals iCurrentIndex, and the entry at iCurrentIndex itself is
-            ' never compared.
+            ' The pass runs one index past the end of asFileNames. A name is returned when that
+            ' extra index is reached, and the entry at iCurrentIndex itself is never compared.
             For iLoops = 0 To UBound(asFileNames) + 1
-                If iLoops = iCurrentIndex Then
-                    If iLoops > UBound(asFileNames) Then
-                        '-- we made it all the way through and found no matching filenames, so accept the name that we 
-                        '-- were given and return
-                        strNewFileName = sFileName & "(" & iExtraCharacters & ")" & sExtension
-                        Return strNewFileName
-                    End If
-                Else
+                If iLoops > UBound(asFileNames) Then
+                    '-- we made it all the way through and found no matching filenames, so accept the name that we 
+                    '-- were given and return
+                    strNewFileName = sFileName & "(" & iExtraCharacters & ")" & sExtension
+                    Return strNewFileName
+                ElseIf iLoops <> iCurrentIndex Then
                     ' Names are compared in upper case, so names differing only in case count as
                     ' taken. A match bumps the counter and restarts the whole pass, so the result
                     ' carries the lowest counter, starting at 0, that no other entry uses.
