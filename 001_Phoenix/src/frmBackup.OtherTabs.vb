@@ -231,7 +231,7 @@ Partial Public Class frmBackup
             e.Handled = True
         Else
             ' KeyPress fires before the key is applied, so this preview shows the text as it was
-            ' before this keystroke.
+            ' before this keystroke; TextChanged then shows it with the key applied.
             lblExampleBackupFileName.Text = CalculateBackupFileName("")
 
         End If
@@ -247,9 +247,9 @@ Partial Public Class frmBackup
 
     Private Function CheckCharacters(ByVal sInput As String) As Boolean
 
-        ' An empty string always passes. For a single key, IndexOf finds it when it is one of the
-        ' characters in sInvalidFileNameCharacters.
-        If sInput <> "" AndAlso sInvalidFileNameCharacters.IndexOf(sInput) > -1 Then
+        ' An empty string always passes. IndexOfAny finds any character of the input, whether a
+        ' single key or pasted text, that is one of the characters in sInvalidFileNameCharacters.
+        If sInput <> "" AndAlso sInput.IndexOfAny(sInvalidFileNameCharacters.ToCharArray()) > -1 Then
             MsgBox("A filename cannot contain any of the following characters:" & vbCrLf & "\ / : * ?   < > |", , "Invalid Character Detected")
             Return False
         Else
@@ -260,6 +260,7 @@ Partial Public Class frmBackup
 
     Private Sub cboFileNameSep1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFileName2.TextChanged
         CheckCharacters(cboFileName2.Text)
+        lblExampleBackupFileName.Text = CalculateBackupFileName("")
 
     End Sub
 
@@ -290,21 +291,20 @@ Partial Public Class frmBackup
             ElseIf optOccursMonthly.Checked Then
                 Dim aTrigger As New Microsoft.Win32.TaskScheduler.MonthlyTrigger(1)
                 aTrigger.StartBoundary = Today
+                newTask.Triggers.Add(aTrigger)
 
             ElseIf optOccursOnce.Checked Then
                 Dim aTrigger As New Microsoft.Win32.TaskScheduler.TimeTrigger()
                 aTrigger.StartBoundary = Today
+                newTask.Triggers.Add(aTrigger)
 
             ElseIf optOccursWeekly.Checked Then
                 ' The Sunday passed to the constructor is overwritten on the next line. The task
-                ' runs on Monday and Saturday every second week, starting now, and repeats every
-                ' 10 minutes for 11 hours.
+                ' runs on the ticked weekdays every udWeeks weeks, starting now.
                 Dim aTrigger As New Microsoft.Win32.TaskScheduler.WeeklyTrigger(Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Sunday)
-                aTrigger.DaysOfWeek = Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Monday Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Saturday
-                aTrigger.WeeksInterval = 2
+                aTrigger.DaysOfWeek = SelectedWeekdays()
+                aTrigger.WeeksInterval = udWeeks.Value
                 aTrigger.StartBoundary = Now
-                aTrigger.Repetition.Duration = TimeSpan.FromHours(11)
-                aTrigger.Repetition.Interval = TimeSpan.FromMinutes(10)
                 newTask.Triggers.Add(aTrigger)
 
             End If
@@ -321,6 +321,18 @@ Partial Public Class frmBackup
 
     End Sub
 
+
+    Private Function SelectedWeekdays() As Microsoft.Win32.TaskScheduler.DaysOfTheWeek
+        Dim days As Microsoft.Win32.TaskScheduler.DaysOfTheWeek
+        If ckSunday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Sunday
+        If ckMonday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Monday
+        If ckTuesday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Tuesday
+        If ckWednesday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Wednesday
+        If ckThursday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Thursday
+        If ckFriday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Friday
+        If ckSaturday.Checked Then days = days Or Microsoft.Win32.TaskScheduler.DaysOfTheWeek.Saturday
+        Return days
+    End Function
 
     Private Sub cmdCheckAllWeekdays_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ckMonday.Checked = True
@@ -452,8 +464,8 @@ Partial Public Class frmBackup
         ' these replacements can run in any order.
         newBackupName = newBackupName.Replace("[Date]", Format(Today, "yyyyMMdd"))
         ' The pattern gives eight date digits, an underscore, then hour and minute with no
-        ' separator. "hh" is the hour on a 12-hour clock.
-        newBackupName = newBackupName.Replace("[DateAndTime]", Format(Now, "yyyyMMdd") & "_" & Format(Now, "hh") & Format(Now, "mm"))
+        ' separator. "HH" is the hour on a 24-hour clock.
+        newBackupName = newBackupName.Replace("[DateAndTime]", Format(Now, "yyyyMMdd") & "_" & Format(Now, "HH") & Format(Now, "mm"))
 
         ' DataSource is split at the backslash between server and instance. For
         ' "SRV01\SQLEXPRESS", [Instance] becomes "SQLEXPRESS", [Server_Instance] becomes
@@ -479,7 +491,7 @@ Partial Public Class frmBackup
         End If
 
 
-        newBackupName = newBackupName.Replace("[Time]", Format(Now, "hh") & Format(Now, "mm"))
+        newBackupName = newBackupName.Replace("[Time]", Format(Now, "HH") & Format(Now, "mm"))
         newBackupName = newBackupName.Replace("[User]", My.User.Name.ToString)
 
         Return newBackupName
@@ -564,6 +576,10 @@ Partial Public Class frmBackup
 
 #Region "All of the Zipped File Name Stuff"
 
+    Private Function CalculateZipFileName() As String
+        Return CalculateBackupFileName(Me.cboZipName1.Text & Me.cboZipName2.Text & Me.cboZipName3.Text & Me.cboZipName4.Text & Me.cboZipName5.Text & "." & Me.cboZipName6.Text.Replace(".", ""))
+    End Function
+
     Private Sub cboZipFilenameVariable1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboZipName1.KeyPress
         If Not CheckCharacters(e.KeyChar) Then
             e.Handled = True
@@ -573,12 +589,12 @@ Partial Public Class frmBackup
     End Sub
 
     Private Sub cboZipFilenameVariable1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName1.SelectedIndexChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
     Private Sub cboZipFilenameVariable1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName1.TextChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
@@ -591,12 +607,12 @@ Partial Public Class frmBackup
     End Sub
 
     Private Sub cboZipFileNameSep1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName2.SelectedIndexChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
     Private Sub cboZipFileNameSep1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName2.TextChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
@@ -609,12 +625,12 @@ Partial Public Class frmBackup
     End Sub
 
     Private Sub cboZipFileNameVariable2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName3.SelectedIndexChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
     Private Sub cboZipFileNameVariable2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName3.TextChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
@@ -627,12 +643,12 @@ Partial Public Class frmBackup
     End Sub
 
     Private Sub cboZipFileNameSep2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName4.SelectedIndexChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
     Private Sub cboZipFileNameSep2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName4.TextChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
@@ -645,12 +661,12 @@ Partial Public Class frmBackup
     End Sub
 
     Private Sub cboZipFileNameVariable3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName5.SelectedIndexChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
     Private Sub cboZipFileNameVariable3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName5.TextChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
@@ -663,12 +679,12 @@ Partial Public Class frmBackup
     End Sub
 
     Private Sub cboZipFileNameExtension_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName6.SelectedIndexChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
     Private Sub cboZipFileNameExtension_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboZipName6.TextChanged
-        lblExampleZipFileName.Text = CalculateBackupFileName("")
+        lblExampleZipFileName.Text = CalculateZipFileName()
 
     End Sub
 
