@@ -52,6 +52,13 @@ Public Class frmBackupHistory
 
     Private Sub cal_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cal.LostFocus
 
+        ' A mouse press on a picker button leaves the open/close decision to its Click handler.
+        If Control.MouseButtons = System.Windows.Forms.MouseButtons.Left AndAlso _
+           (cmdPickDate1.Owner.RectangleToScreen(cmdPickDate1.Bounds).Contains(Control.MousePosition) OrElse _
+            cmdPickDate2.Owner.RectangleToScreen(cmdPickDate2.Bounds).Contains(Control.MousePosition)) Then
+            Exit Sub
+        End If
+
         cmdPickDate1.BackColor = System.Drawing.SystemColors.Control
         cmdPickDate2.BackColor = System.Drawing.SystemColors.Control
         pnlCalendar.Left = -1333
@@ -250,7 +257,7 @@ Public Class frmBackupHistory
         Select Case e.KeyChar
             Case "0" To "9"
                 ' Input stops at 10 characters, the same as MaxLength.
-                If txtDate1.Text.Length > 9 Then e.Handled = True
+                If txtDate1.Text.Length - txtDate1.SelectionLength > 9 Then e.Handled = True
             Case "-", "/"
                 If txtDate1.Text.Length > 9 Then
                     e.Handled = True
