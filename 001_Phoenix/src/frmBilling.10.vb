@@ -74,6 +74,8 @@ Partial Public Class frmBilling
                                     ' On a query error the message is shown and the rest of the
                                     ' fill is abandoned.
                                     MsgBox(Ex.Message)
+                                    blnLoading = False
+                                    viewDetails.EndUpdate()
                                     Exit Sub
                                 End Try
                             End Using
@@ -102,6 +104,8 @@ Partial Public Class frmBilling
                                     End Using
                                 Catch ex As Exception
                                     MsgBox(ex.Message)
+                                    blnLoading = False
+                                    viewDetails.EndUpdate()
                                     Exit Sub
                                 End Try
                             End Using
@@ -223,27 +227,27 @@ Partial Public Class frmBilling
                         ' The cell values are Objects, so this multiplication is late-bound and
                         ' relies on Option Strict being off.
                         decTemp = viewDetails.GetRowCellValue(e.RowHandle, "Amount") * viewDetails.GetRowCellValue(e.RowHandle, "Units")
-                        If "PX".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        If Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "PX".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", decTemp)
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp * -1)
-                        ElseIf "123456".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "123456".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", decTemp)
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp * -1)
-                        ElseIf "AI".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "AI".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", decTemp)
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp * -1)
-                        ElseIf "B".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "B".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", decTemp * -1)
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp)
-                        ElseIf "R".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "R".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", decTemp * -1)
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
