@@ -124,8 +124,8 @@ Partial Public Class frmBilling
         ' Go through each payment line and apply it to the charge line above it.
         For PriRowHandle = 0 To viewDetails.RowCount - 1
             ' Contains is a substring test, so a line with an empty or missing CODE_TYPE also
-            ' counts as a charge line here. R lines take payments but are left out of the sign
-            ' pass below, so their payment columns stay positive.
+            ' counts as a charge line here. R lines take payments and are included in the sign
+            ' pass below, so their payment columns are negated like other charges.
             If "CHVTR".Contains(Convert.ToString(viewDetails.GetRowCellValue(PriRowHandle, "CODE_TYPE"))) Then
                 OrigBal = 0.0
                 If IsNumeric(viewDetails.GetRowCellValue(PriRowHandle, "Balance")) Then      ' Check that the balance is numeric
@@ -142,11 +142,11 @@ Partial Public Class frmBilling
                     If SecRowHandle > viewDetails.RowCount - 1 Then     'we are at the bottom of the grid
 
                         If PriRowHandle = 0 Then Exit Do  'If only one row left on bottom then exit
-                        SecRowHandle = 0   ' otherwise we go back to the top to finish applying payment
+                        SecRowHandle = -1   ' otherwise we go back to the top to finish applying payment (the increment below lands on row 0)
 
                     Else                     ' not at the bottom of the grid so get the next row
 
-                        If "123456PXAI".Contains(Convert.ToString(viewDetails.GetRowCellValue(SecRowHandle, "CODE_TYPE"))) Then  'Pay only lines with codes  
+                        If Convert.ToString(viewDetails.GetRowCellValue(SecRowHandle, "CODE_TYPE")) <> "" AndAlso "123456PXAI".Contains(Convert.ToString(viewDetails.GetRowCellValue(SecRowHandle, "CODE_TYPE"))) Then  'Pay only lines with codes  
                             If IsNumeric(viewDetails.GetRowCellValue(SecRowHandle, "Balance")) Then      ' if both rows are numeric
                                 GridCol = New DevExpress.XtraGrid.Columns.GridColumn
 
@@ -234,11 +234,11 @@ Partial Public Class frmBilling
         For i As Integer = 0 To viewDetails.RowCount - 1
             ' Payment lines now show their unapplied remainder as a negative amount. On charge
             ' lines only the payment columns are negated.
-            If "123456PXAI".Contains(Convert.ToString(viewDetails.GetRowCellValue(i, "CODE_TYPE"))) Then ' So the payments should be negative
+            If Convert.ToString(viewDetails.GetRowCellValue(i, "CODE_TYPE")) <> "" AndAlso "123456PXAI".Contains(Convert.ToString(viewDetails.GetRowCellValue(i, "CODE_TYPE"))) Then ' So the payments should be negative
                 If IsNumeric(viewDetails.GetRowCellValue(i, "BALANCE")) Then
                     viewDetails.SetRowCellValue(i, "BALANCE", viewDetails.GetRowCellValue(i, "BALANCE") * -1)
                 End If
-            ElseIf "CHVT".Contains(Convert.ToString(viewDetails.GetRowCellValue(i, "CODE_TYPE"))) Then ' Charges should be positive
+            ElseIf "CHVTR".Contains(Convert.ToString(viewDetails.GetRowCellValue(i, "CODE_TYPE"))) Then ' Charges should be positive
                 If IsNumeric(viewDetails.GetRowCellValue(i, "BALANCE")) Then
                     viewDetails.SetRowCellValue(i, "BALANCE", viewDetails.GetRowCellValue(i, "BALANCE"))
                 End If
