@@ -30,8 +30,8 @@ Partial Public Class frmBilling
         Dim cdblPrimaryBalance As Decimal = 0.00
         Dim cdblBillingBalance As Decimal = 0
         Dim cdblCopayTotal As Decimal = 0
-        Dim fontBold As Font
-        Dim fontRegular As Font
+        Static fontBold As Font
+        Static fontRegular As Font
 
         If viewDetails.RowCount > 0 Then
             For clngRow = viewDetails.RowCount - 1 To 0 Step -1
@@ -148,8 +148,8 @@ Partial Public Class frmBilling
         End If
 
         ' Modify billing balances based on various conditions ------------------------------
-        fontBold = New Font("Tahoma", 8.25F, System.Drawing.FontStyle.Bold)
-        fontRegular = New Font("Tahoma", 8.25F, System.Drawing.FontStyle.Regular)
+        If fontBold Is Nothing Then fontBold = New Font("Tahoma", 8.25F, System.Drawing.FontStyle.Bold)
+        If fontRegular Is Nothing Then fontRegular = New Font("Tahoma", 8.25F, System.Drawing.FontStyle.Regular)
         ' All three captions are reset first so only the payer chosen below ends up bold.
         lblPrimaryName.AppearanceItemCaption.Font = fontRegular
         lblSecondaryName.AppearanceItemCaption.Font = fontRegular
