@@ -6,9 +6,9 @@ Partial Public Class frmBilling
     ''' <summary>
     ''' Validates the charge grid and insurance statuses, then writes the header, detail lines,
     ''' claim dates, date links, payment allocations, patient balances and new-patient date, in that
-    ''' order. It returns False when validation stops the save before anything is written. Each
-    ''' database step has its own error handler and its own command, so a failed step does not undo
-    ''' earlier ones.
+    ''' order. It returns False when validation stops the save before anything is written, or when
+    ''' a new bill's header insert fails, and True otherwise. Each database step has its own error
+    ''' handler and its own command, so a failed step does not undo earlier ones.
     ''' </summary>
     Private Function SaveBill() As Boolean
         Dim blnValidChargeRows As Boolean = False
@@ -673,6 +673,10 @@ Partial Public Class frmBilling
 
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                If strSql.StartsWith("INSERT") Then
+                    blnLoading = False
+                    Return False
+                End If
             End Try
 
         End Using
@@ -1058,6 +1062,7 @@ Partial Public Class frmBilling
         tabsDetails.SelectedTabPage = lcgChargesAndPayments
         lupPatient.Focus()
         cmdSave.Enabled = False
+        Return True
     End Function
 
 End Class
