@@ -261,7 +261,7 @@ Partial Public Class frmBilling
             ' on the next line.
             .Properties.PopulateColumns()
             ' UID stays the value member even though it is hidden.
-            .Properties.Columns("UID").Visible = False
+            If .Properties.Columns("UID") IsNot Nothing Then .Properties.Columns("UID").Visible = False
             .SearchColumns = {"QCODE", "CASE_DESCRIPTION", "CASE_DATE", "EXPIRATION", "PRIINSID", "PRIINSCLAIM"}
         End With
 
@@ -426,6 +426,7 @@ Partial Public Class frmBilling
                             iChgDetailGridLayoutUID = cmdInsert.ExecuteScalar
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            Exit Sub
                         End Try
                     End Using
 
@@ -472,6 +473,7 @@ Partial Public Class frmBilling
                             iPayDetailGridLayoutUID = cmdInsert.ExecuteScalar
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            Exit Sub
                         End Try
                     End Using
 
