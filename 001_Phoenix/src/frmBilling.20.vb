@@ -61,7 +61,7 @@ Partial Public Class frmBilling
                         If IsDate(rdr("PRI_ISSUE_DATE")) Then dtpPrimaryIssueDate.Text = rdr("PRI_ISSUE_DATE")
                         If IsDate(rdr("PRI_EXP_DATE")) Then dtpPrimaryExpiration.Text = rdr("PRI_EXP_DATE")
                         txtPrimaryAuth.Text = Convert.ToString(rdr("PRIAUTH"))
-                        If Convert.ToString(rdr("PRI_AUTO_BILL")) = "1" Then ckPrimaryAutoReady.Checked = True
+                        ckPrimaryAutoReady.Checked = (Convert.ToString(rdr("PRI_AUTO_BILL")) = "1")
                         ' The stored number is used directly as the list position. The combo's
                         ' item order must therefore match the stored codes, and 0 selects the
                         ' first item.
@@ -91,12 +91,14 @@ Partial Public Class frmBilling
                         If IsDate(rdr("SEC_ISSUE_DATE")) Then dtpSecondaryIssueDate.Text = FormatDateTime(rdr("SEC_ISSUE_DATE"), DateFormat.ShortDate)
                         If IsDate(rdr("SEC_EXP_DATE")) Then dtpSecondaryExpiration.Text = Convert.ToString(rdr("SEC_EXP_DATE"))
                         txtSecondaryAuth.Text = Convert.ToString(rdr("SECAUTH"))
-                        If Convert.ToString(rdr("SEC_AUTO_BILL")) = "1" Then ckSecondaryAutoReady.Checked = True
+                        ckSecondaryAutoReady.Checked = (Convert.ToString(rdr("SEC_AUTO_BILL")) = "1")
                         If IsNumeric(rdr("SEC_ACCEPT_ASSIGNMENT")) Then cboSecondaryAcceptAssignment.SelectedIndex = rdr("SEC_ACCEPT_ASSIGNMENT")
                         If IsNumeric(rdr("SEC_SUBSCRIBER_RELATIONSHIP")) Then cboSecondarySubscriberRelationship.SelectedIndex = rdr("SEC_SUBSCRIBER_RELATIONSHIP")
                         If IsNumeric(rdr("SEC_SUBSCRIBER_IS")) Then cboSecondarySubscriberIs.SelectedIndex = rdr("SEC_SUBSCRIBER_IS")
                         If Not IsDBNull(rdr("SEC_SUBSCRIBER_PATIENT")) Then
                             lupSecondarySubscriberPatient.EditValue = rdr("SEC_SUBSCRIBER_PATIENT")
+                        Else
+                            lupSecondarySubscriberPatient.EditValue = -1
                         End If
                         If Not IsDBNull(rdr("SEC_SUBSCRIBER_GUARANTOR")) Then
                             lupSecondarySubscriberGuarantor.EditValue = rdr("SEC_SUBSCRIBER_GUARANTOR")
@@ -115,7 +117,7 @@ Partial Public Class frmBilling
                         If IsDate(rdr("TER_ISSUE_DATE")) Then dtpTertiaryIssueDate.Text = FormatDateTime(rdr("TER_ISSUE_DATE"), DateFormat.ShortDate)
                         If IsDate(rdr("TER_EXP_DATE")) Then dtpTertiaryExpiration.Text = Convert.ToString(rdr("TER_EXP_DATE"))
                         txtTertiaryAuth.Text = Convert.ToString(rdr("TERAUTH"))
-                        If Convert.ToString(rdr("TER_AUTO_BILL")) = "1" Then ckTertiaryAutoReady.Checked = True
+                        ckTertiaryAutoReady.Checked = (Convert.ToString(rdr("TER_AUTO_BILL")) = "1")
                         If IsNumeric(rdr("TER_ACCEPT_ASSIGNMENT")) Then cboTertiaryAcceptAssignment.SelectedIndex = rdr("TER_ACCEPT_ASSIGNMENT")
                         If IsNumeric(rdr("TER_SUBSCRIBER_RELATIONSHIP")) Then cboTertiarySubscriberRelationship.SelectedIndex = rdr("TER_SUBSCRIBER_RELATIONSHIP")
                         If IsNumeric(rdr("TER_SUBSCRIBER_IS")) Then cboTertiarySubscriberIs.SelectedIndex = rdr("TER_SUBSCRIBER_IS")
@@ -130,9 +132,9 @@ Partial Public Class frmBilling
                             lupTertiarySubscriberGuarantor.EditValue = -1 ' Placeholder value for the Guarantor lookup.
                         End If
                         If IsNumeric(rdr("REFERRING_PROVIDER")) Then
-                            lupReferringProvider.Text = rdr("REFERRING_PROVIDER")
+                            lupReferringProvider.EditValue = rdr("REFERRING_PROVIDER")
                         Else
-                            lupReferringProvider.Text = -1
+                            lupReferringProvider.EditValue = -1
                         End If
                         If IsNumeric(rdr("SUPERVISING_PROVIDER")) Then
                             lupSupervisingProvider.EditValue = rdr("SUPERVISING_PROVIDER")
@@ -140,9 +142,9 @@ Partial Public Class frmBilling
                             lupSupervisingProvider.EditValue = -1
                         End If
                         If IsNumeric(rdr("PRIMARY_CARE_PROVIDER")) Then
-                            lupPCP.Text = rdr("PRIMARY_CARE_PROVIDER")
+                            lupPCP.EditValue = rdr("PRIMARY_CARE_PROVIDER")
                         Else
-                            lupPCP.Text = -1
+                            lupPCP.EditValue = -1
                         End If
                         If IsNumeric(rdr("OPERATING_PROVIDER")) Then
                             lupOperatingProvider.EditValue = rdr("OPERATING_PROVIDER")
@@ -197,7 +199,7 @@ Partial Public Class frmBilling
                             End With
                         End If
 
-                        If Convert.ToString(rdr("FAMILY_PLANNING")) = "1" Then chkFamilyPlanning.Checked = True
+                        chkFamilyPlanning.Checked = (Convert.ToString(rdr("FAMILY_PLANNING")) = "1")
 
                         If IsNumeric(rdr("EMPLOYMENT_STATUS")) Then cboEmploymentStatus.SelectedIndex = rdr("EMPLOYMENT_STATUS")
 
