@@ -500,7 +500,7 @@ Partial Public Class frmBilling
             Dim dr As DialogResult
             dr = frmCalendar.ShowDialog
             If dr = Windows.Forms.DialogResult.OK Then
-                flxClaimDates.Rows(e.RowIndex).Cells(colDateFrom.Index).Value = String.Format(CStr(gloDate), "MM/dd/yyyy")
+                flxClaimDates.Rows(e.RowIndex).Cells(colDateFrom.Index).Value = String.Format(Globalization.CultureInfo.InvariantCulture, "{0:MM/dd/yyyy}", gloDate)
             End If
 
         ElseIf e.ColumnIndex = colDateToLookup.Index Then
@@ -516,7 +516,7 @@ Partial Public Class frmBilling
                 Dim dr As DialogResult
                 dr = frmCalendar.ShowDialog
                 If dr = Windows.Forms.DialogResult.OK Then
-                    flxClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).Value = String.Format(CStr(gloDate), "MM/dd/yyyy")
+                    flxClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).Value = String.Format(Globalization.CultureInfo.InvariantCulture, "{0:MM/dd/yyyy}", gloDate)
                 End If
             End If
         End If
