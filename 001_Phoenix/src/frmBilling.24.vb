@@ -173,7 +173,7 @@ Partial Public Class frmBilling
             ' when the copied value is empty or null.
             Dim intPreviousRow As Integer = -1
             intPreviousRow = viewDetails.GetRowHandle(viewDetails.DataRowCount - 1)
-            If intPreviousRow > 0 Then
+            If intPreviousRow >= 0 Then
                 With viewDetails
                     .SetRowCellValue(e.RowHandle, "Include_On_CMS", .GetRowCellValue(intPreviousRow, "Include_On_CMS"))
                     .SetRowCellValue(e.RowHandle, "Include_On_UB04", .GetRowCellValue(intPreviousRow, "Include_On_UB04"))
