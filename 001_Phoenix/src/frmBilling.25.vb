@@ -4,6 +4,7 @@ Partial Public Class frmBilling
     Private Sub InsertDetailRowAt(ByVal insertAtPosition As Integer)
         ' Shift all rows with ITEM_ORDER >= insertAtPosition down by one
         For Each existingRow As DataRow In tblDetails.Rows
+            If existingRow.RowState = DataRowState.Deleted Then Continue For
             Dim itemOrder As Integer = Convert.ToInt32(existingRow("ITEM_ORDER"))
             If itemOrder >= insertAtPosition Then
                 existingRow("ITEM_ORDER") = itemOrder + 1
@@ -62,17 +63,12 @@ Partial Public Class frmBilling
         newRow("Entered_On") = Now
 
         ' Copy defaults from the row before the insert position
-        If tblDetails.Rows.Count > 0 Then
-            ' The source row is picked by its index in tblDetails.Rows, not by ITEM_ORDER.
-            ' Inserting at 0 copies from the last row in the table.
-            Dim sourceRowIndex As Integer
-            If insertAtPosition > 0 Then
-                sourceRowIndex = insertAtPosition - 1
-            Else
-                sourceRowIndex = tblDetails.Rows.Count - 1
-            End If
+        ' The source row is the one with the highest ITEM_ORDER below the insert position.
+        ' When there is none, it is the row with the highest ITEM_ORDER.
+        Dim sourceRowIndex As Integer = FindSourceRowIndex(insertAtPosition)
+        If sourceRowIndex > -1 Then
             ' These copied values replace the defaults set above, so the defaults only survive
-            ' when the table is empty.
+            ' when the table has no row to copy from.
             newRow("Include_On_CMS") = tblDetails.Rows(sourceRowIndex)("Include_On_CMS")
             newRow("Include_On_UB04") = tblDetails.Rows(sourceRowIndex)("Include_On_UB04")
             newRow("DOS_From") = tblDetails.Rows(sourceRowIndex)("DOS_From")
@@ -89,6 +85,20 @@ Partial Public Class frmBilling
         viewDetails.ClearSorting()
         viewDetails.SortInfo.Add(New DevExpress.XtraGrid.Columns.GridColumnSortInfo(viewDetails.Columns("ITEM_ORDER"), DevExpress.Data.ColumnSortOrder.Ascending))
     End Sub
+
+    Private Function FindSourceRowIndex(ByVal insertAtPosition As Integer) As Integer
+        Dim bestBefore As DataRow = Nothing
+        Dim bestLast As DataRow = Nothing
+        For Each candidateRow As DataRow In tblDetails.Rows
+            If candidateRow.RowState = DataRowState.Deleted Then Continue For
+            Dim candidateOrder As Integer = Convert.ToInt32(candidateRow("ITEM_ORDER"))
+            If bestLast Is Nothing OrElse candidateOrder > Convert.ToInt32(bestLast("ITEM_ORDER")) Then bestLast = candidateRow
+            If candidateOrder < insertAtPosition AndAlso (bestBefore Is Nothing OrElse candidateOrder > Convert.ToInt32(bestBefore("ITEM_ORDER"))) Then bestBefore = candidateRow
+        Next
+        If bestBefore IsNot Nothing Then Return tblDetails.Rows.IndexOf(bestBefore)
+        If bestLast IsNot Nothing Then Return tblDetails.Rows.IndexOf(bestLast)
+        Return -1
+    End Function
 
     Private Sub gridDetails_Click(ByVal sender As Object, ByVal e As EventArgs) Handles gridDetails.Click
 
@@ -201,9 +211,10 @@ Partial Public Class frmBilling
                                 Try
                                     cmdDeleteDetail.ExecuteNonQuery()
                                 Catch ex As Exception
-                                    ' A failed delete only shows the error. The grid row below is
-                                    ' removed either way.
+                                    ' A failed delete shows the error and leaves the grid row
+                                    ' in place.
                                     MsgBox(ex.Message)
+                                    Exit Sub
                                 End Try
                             End Using
                         End If
@@ -248,9 +259,10 @@ Partial Public Class frmBilling
     Private Sub DisableReorderMode()
         blnReorderMode = False
 
-        ' The layout to restore is chosen from the focused row's CODE_TYPE.
+        ' The layout to restore is chosen from the focused row's CODE_TYPE: payment types take
+        ' the payment layout, as in ChangeDetailColumns; any other row the charge layout.
         Dim sCodeType As String = Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE"))
-        If "CHVTBR".Contains(sCodeType) Then
+        If sCodeType <> "" AndAlso "123456AIPXN".Contains(sCodeType) Then
             ' A layout UID above -1 means a custom layout is stored. Otherwise the default layout
             ' is used.
             If iPayDetailGridLayoutUID > -1 Then
