@@ -25,6 +25,9 @@ Partial Public Class frmBilling
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                gridDetails.EndUpdate()
+                blnLoadingGrid = False
+                Exit Sub
             End Try
         End Using
 
@@ -330,9 +333,9 @@ Partial Public Class frmBilling
 
         tblGuarantorLookup = New DataTable
         ' Unlike the patient query, DOB stays a date, the address column is ADDRESS1 and rows come
-        ' in no set order. FULL_NAME is the displayed text here, and it is NULL when any name part
-        ' is NULL under SQL Server's default null handling.
-        Using cmdTmp As New SqlClient.SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],[DOB],[ADDRESS1],[ADDRESS2],[CITY],[STATE],[ZIP], CASE GENDER WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + [Middle] as FULL_NAME, UID  FROM [GUARANTOR]", cnLocal)
+        ' in no set order. FULL_NAME is the displayed text here, and a NULL name part is taken
+        ' as empty text in it.
+        Using cmdTmp As New SqlClient.SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],[DOB],[ADDRESS1],[ADDRESS2],[CITY],[STATE],[ZIP], CASE GENDER WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, ISNULL([LName], '') + ', ' + ISNULL([Fname], '') + ' ' + ISNULL([Middle], '') as FULL_NAME, UID  FROM [GUARANTOR]", cnLocal)
             Try
                 Using rdrTmp As SqlClient.SqlDataReader = cmdTmp.ExecuteReader()
                     tblGuarantorLookup.Load(rdrTmp)
