@@ -25,12 +25,13 @@ Partial Public Class frmBilling
         Using cmdProv As New SqlClient.SqlCommand("SELECT [QCODE],[FULL_NAME],[LAST_NAME],[FIRST_NAME],[NPI],[UID] FROM [PROVIDER] ORDER BY QCODE", cnLocal)
             Try
                 Using rdr As SqlClient.SqlDataReader = cmdProv.ExecuteReader
-                    ' On a failed query the error is shown and loading continues, so every
-                    ' provider editor is bound to an empty table.
+                    ' On a failed query the error is shown and loading stops, so the
+                    ' provider editors keep the table they were bound to before.
                     tblProvider.Load(rdr)
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
@@ -43,7 +44,7 @@ Partial Public Class frmBilling
             .Properties.ValueMember = "UID"
             .Properties.PopulateColumns()
             .Properties.Columns("UID").Visible = False
-            .SearchColumns = {"QCODE", "FULL_NAME", "ADDRESS1"}
+            .SearchColumns = {"QCODE", "FULL_NAME"}
         End With
 
         With lupDetailProvider
@@ -53,7 +54,7 @@ Partial Public Class frmBilling
             .Properties.ValueMember = "UID"
             .Properties.PopulateColumns()
             .Properties.Columns("UID").Visible = False
-            .SearchColumns = {"QCODE", "FULL_NAME", "ADDRESS1"}
+            .SearchColumns = {"QCODE", "FULL_NAME"}
         End With
 
 
@@ -336,7 +337,7 @@ Partial Public Class frmBilling
                 cmd.Parameters.AddWithValue("@CHGUID", iChgDetailGridLayoutUID)
                 cmd.Parameters.AddWithValue("@PAYUID", iPayDetailGridLayoutUID)
                 Try
-                    cmd.ExecuteNonQuery()
+                    If sSql <> "" Then cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
