@@ -255,7 +255,7 @@ Partial Public Class frmBilling
         If viewDetails.GetFocusedRow IsNot Nothing Then
             ' CODE_TYPE values in this list take the payment layout; those in the next list take
             ' the charge layout.
-            If sCurrentGridType = "C" And "123456AIPXN".Contains(Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE"))) Then
+            If sCurrentGridType = "C" And Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE")) <> "" And "123456AIPXN".Contains(Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE"))) Then
                 sCurrentGridType = "P"
                 'Change to Payment Grid here
                 If iPayDetailGridLayoutUID > -1 Then
@@ -266,7 +266,7 @@ Partial Public Class frmBilling
 
                 Exit Sub
 
-            ElseIf sCurrentGridType = "P" And "CHVTBR".Contains(Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE"))) Then
+            ElseIf sCurrentGridType = "P" And Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE")) <> "" And "CHVTBR".Contains(Convert.ToString(viewDetails.GetFocusedRowCellValue("CODE_TYPE"))) Then
                 sCurrentGridType = "C"
                 If iChgDetailGridLayoutUID > -1 Then
                     SetGridToCustomChargeLayout()
