@@ -556,7 +556,7 @@ Partial Public Class frmBilling
                 cmdPrintSecondary.Tag = iClaimForm
                 cmdPrintSecondary.Text = "Secondary - " & sClaimForm
             Else
-                cmdPrintSecondary.Tag = iForm1
+                cmdPrintSecondary.Tag = iForm2
                 cmdPrintSecondary.Text = "Secondary - " & sForm2
             End If
 
@@ -564,7 +564,7 @@ Partial Public Class frmBilling
                 cmdXMitSecondary.Tag = iXmitForm
                 cmdXMitSecondary.Text = "Secondary - " & sXmitForm
             Else
-                cmdXMitSecondary.Tag = iXmit1
+                cmdXMitSecondary.Tag = iXmit2
                 cmdXMitSecondary.Text = "Secondary - " & sXmit2
             End If
 
