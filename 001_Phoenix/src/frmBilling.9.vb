@@ -9,7 +9,7 @@ Partial Public Class frmBilling
     Private Sub lupTertiaryInsurance_EditValueChanged(sender As Object, e As EventArgs) Handles lupTertiaryInsurance.EditValueChanged
         ' Finds the chosen tertiary insurer in the cached insurance table. If nothing matches,
         ' rows is empty and the group falls back to its plain caption.
-        Dim rows() As DataRow = tblInsurance.Select("UID=" & lupTertiaryInsurance.EditValue)
+        Dim rows() As DataRow = If(Convert.ToString(lupTertiaryInsurance.EditValue) = "", New DataRow() {}, tblInsurance.Select("UID=" & lupTertiaryInsurance.EditValue))
         Dim sQcode As String = ""
         Dim sFormName As String = ""
         ' -1 means this insurer sets no tertiary claim form of its own. A CLAIM_FORM3 value that
