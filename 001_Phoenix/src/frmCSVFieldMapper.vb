@@ -19,6 +19,7 @@ Public Class frmCSVFieldMapper
     Private Sub frmCSVFieldMapper_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim aNewRow As String()
+        Dim lLineBefore As Long
         Dim i As Integer
         Dim dgCol As DataGridViewTextBoxColumn
         Dim drwRow As DataGridViewRow
@@ -56,6 +57,7 @@ Public Class frmCSVFieldMapper
             csv.HasFieldsEnclosedInQuotes = True
             Do While csv.EndOfData = False
                 Try
+                    lLineBefore = csv.LineNumber
                     aNewRow = csv.ReadFields
 
                     ' The first line read fixes the column count for every later row.
@@ -73,12 +75,12 @@ Public Class frmCSVFieldMapper
 
                     ' LineNumber already points at the next line to read, so this skips the first
                     ' line of the file; it only sizes the grid.
-                    If csv.LineNumber > 2 Then
+                    If csv.LineNumber > 2 Or (csv.LineNumber = -1 And lLineBefore > 1) Then
                         ' Check to see a new row needs to be created.
                         drwRow = New DataGridViewRow()
                         drwRow.CreateCells(flxCSVFields)
 
-                        For i = 0 To UBound(aNewRow)
+                        For i = 0 To Math.Min(UBound(aNewRow), drwRow.Cells.Count - 1)
                             drwRow.Cells(i).Value = aNewRow(i)
                         Next
 
