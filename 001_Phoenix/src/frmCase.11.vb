@@ -40,18 +40,18 @@ Partial Public Class frmCase
                     ClearAuthDetails()
                     'select row from database
                     If IsNumeric(.SelectedRows(0).Cells(colAuthUID.Index).Value) Then
-                        Using cmdAsio As New SqlClient.SqlCommand("SELECT * FROM AUTH WHERE UID=@UID", cnLocal)
+                        Using cmdAsio As New SqlClient.SqlCommand("SELECT * FROM AUTHS WHERE UID=@UID", cnLocal)
                             cmdAsio.Parameters.AddWithValue("@UID", .SelectedRows(0).Cells(colAuthUID.Index).Value)
                             Try
                                 Using r As SqlClient.SqlDataReader = cmdAsio.ExecuteReader
                                     While r.Read
                                         If IsNumeric(r.Item("Allowed_Amount")) Then
-                                            ' The allowed amount is shown rounded to whole units,
-                                            ' while the remaining amount keeps two decimals. For
-                                            ' example, allowed 150.60 and used 40.25 show as 151,
+                                            ' The allowed amount is shown as stored, while the
+                                            ' remaining amount is rounded to two decimals. For
+                                            ' example, allowed 150.60 and used 40.25 show as 150.60,
                                             ' 40.25 and 110.35.
                                             Amount = CDec(r!Allowed_Amount)
-                                            txtAuthAllowedAmount.Text = Math.Round(Amount)
+                                            txtAuthAllowedAmount.Text = Amount.ToString
                                         Else
                                             txtAuthAllowedAmount.Text = 0
                                             Amount = 0
@@ -102,6 +102,9 @@ Partial Public Class frmCase
                                         txtAuthVisitsRemaining.Text = Math.Round(Allowed - Used, 0)
                                         txtAuthNote.Text = r.Item("NOTE").ToString
                                         txtAuthNumber.Text = r.Item("AUTHNUM").ToString
+                                        If IsDate(r.Item("EXPIRES")) Then
+                                            dtpAuthExpires.EditValue = r.Item("EXPIRES")
+                                        End If
                                         ' INSTYPE is used directly as the combo index: 0 primary,
                                         ' 1 secondary, 2 tertiary, matching the labels in
                                         ' LoadAuths. A non-numeric value leaves the index at 0, as
@@ -125,6 +128,7 @@ Partial Public Class frmCase
                 End With
             End If
         ElseIf e.Button Is lcgAuthorizations.CustomHeaderButtons.Item(2) Then 'Delete
+            If flxAuth.CurrentRow Is Nothing Then Exit Sub
             Dim sMessage As String = ""
             ' An authorization counts as used when its number appears in any of the three auth
             ' columns of a billing header for this patient. The match is on the number text, not
@@ -192,6 +196,7 @@ Partial Public Class frmCase
         txtAuthVisitsUsed.Text = ""
         cboAuthInsurance.SelectedIndex = 0
         udAuthVisitsAllowed.EditValue = 0
+        dtpAuthExpires.EditValue = Nothing
         iAuthUID = -1
     End Sub
     Private Sub cmdAuthOK_Click(sender As Object, e As EventArgs) Handles cmdAuthOK.Click
@@ -270,7 +275,7 @@ Partial Public Class frmCase
                 .Rows.Clear()
                 Try
                     Dim rw As DataGridViewRow
-                    Using cmdAuths As New SqlClient.SqlCommand("SELECT * FROM AUTHS WHERE PTID = @PTID AND CASEID=@CASEID", cnLocal)
+                    Using cmdAuths As New SqlClient.SqlCommand("SELECT * FROM AUTHS WHERE (PATID = @PTID OR PTID = @PTID) AND CASEID=@CASEID", cnLocal)
                         cmdAuths.Parameters.AddWithValue("@PTID", iPTID)
                         cmdAuths.Parameters.AddWithValue("@CASEID", iUID)
                         Try
@@ -376,18 +381,21 @@ Partial Public Class frmCase
     Private Sub lupCasePrimaryInsurance_QuickEdit(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lupCasePrimaryInsurance.QuickEdit
         ' EditValue holds the selected carrier's UID, because UID is the ValueMember set in
         ' LoadInsuranceLookups.
+        If lupCasePrimaryInsurance.EditValue Is Nothing OrElse IsDBNull(lupCasePrimaryInsurance.EditValue) Then Exit Sub
         Dim iIns As Integer = lupCasePrimaryInsurance.EditValue
         Dim frmIns As New frmInsurance(iIns, Me, Nothing)
         frmIns.MdiParent = frmMain2
         frmIns.Show()
     End Sub
     Private Sub lupCaseSecondaryIns_QuickEdit(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lupCaseSecondaryIns.QuickEdit
+        If lupCaseSecondaryIns.EditValue Is Nothing OrElse IsDBNull(lupCaseSecondaryIns.EditValue) Then Exit Sub
         Dim iIns As Integer = lupCaseSecondaryIns.EditValue
         Dim frmIns As New frmInsurance(iIns, Me, Nothing)
         frmIns.MdiParent = frmMain2
         frmIns.Show()
     End Sub
     Private Sub lupCaseTertiaryIns_QuickEdit(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lupCaseTertiaryIns.QuickEdit
+        If lupCaseTertiaryIns.EditValue Is Nothing OrElse IsDBNull(lupCaseTertiaryIns.EditValue) Then Exit Sub
         Dim iIns As Integer = lupCaseTertiaryIns.EditValue
         Dim frmIns As New frmInsurance(iIns, Me, Nothing)
         frmIns.MdiParent = frmMain2
