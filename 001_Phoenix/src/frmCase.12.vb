@@ -280,7 +280,7 @@ Partial Public Class frmCase
 
         'load the referent lookups
         Using cmd As New SqlClient.SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],[DOB],[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP], " _
-                                              & "CASE SEX WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + [Middle] as FULL_NAME, UID " _
+                                              & "CASE SEX WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + ISNULL([Middle], '') as FULL_NAME, UID " _
                                               & "FROM [PATIENT] ORDER BY QCODE", cnLocal)
             ' As with the address query, a failure is only reported, and all four lookups are
             ' still bound to this table.
