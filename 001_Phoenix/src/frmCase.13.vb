@@ -50,7 +50,7 @@ Partial Public Class frmCase
         ' 'Female', and any other value, including NULL, becomes 'Unknown'.
         strSQL = "SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],[DOB],[ADDRESS1],[ADDRESS2],[CITY],[STATE],[ZIP], " _
                & "CASE GENDER WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, " _
-               & "[LName] + ', ' + [Fname] + ' ' + [Middle] as FULL_NAME, UID " _
+               & "[LName] + ', ' + ISNULL([Fname], '') + ' ' + ISNULL([Middle], '') as FULL_NAME, UID " _
                & " FROM [GUARANTOR]"
 
         Using cmd As New SqlCommand(strSQL, cnLocal)
