@@ -290,7 +290,7 @@ Partial Class frmCase
         Me.flxMedicalHistory.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.flxMedicalHistory.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.flxMedicalHistory.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colHxCondition, Me.colLookupCondition, Me.colHxOnset, Me.colLookupOnset, Me.colHxNote})
-        Me.flxMedicalHistory.Cursor = System.Windows.Forms.Cursors.SizeWE
+        Me.flxMedicalHistory.Cursor = System.Windows.Forms.Cursors.Default
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
