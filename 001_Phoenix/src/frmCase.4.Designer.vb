@@ -91,7 +91,7 @@ Partial Class frmCase
         Me.flxDxCodes.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.flxDxCodes.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.flxDxCodes.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colDxUID, Me.colDxCode, Me.colDxLookup, Me.colDxDescription, Me.colDxOnsetDate, Me.colDxExpiration})
-        Me.flxDxCodes.Cursor = System.Windows.Forms.Cursors.PanNorth
+        Me.flxDxCodes.Cursor = System.Windows.Forms.Cursors.Default
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -253,7 +253,7 @@ Partial Class frmCase
         Me.flxAuth.AllowUserToDeleteRows = False
         Me.flxAuth.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.flxAuth.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colAuthUID, Me.colAuthNum, Me.colAuthIns, Me.colAuthNotes, Me.colAuthExpires, Me.colAuthVisitsAllowed, Me.colAuthAllowedAmount, Me.colAuthVisitsUsed, Me.colAuthApptsUsed, Me.colAuthBillingsUsed})
-        Me.flxAuth.Cursor = System.Windows.Forms.Cursors.SizeWE
+        Me.flxAuth.Cursor = System.Windows.Forms.Cursors.Default
         Me.flxAuth.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flxAuth.Location = New System.Drawing.Point(0, 0)
         Me.flxAuth.Name = "flxAuth"
