@@ -130,7 +130,7 @@ Partial Public Class frmCase
                 If IsNumeric(.Item("SEC_ACCEPT_ASSIGNMENT")) Then cboCaseSecondaryAcceptAssignment.SelectedIndex = .Item("SEC_ACCEPT_ASSIGNMENT")
                 If IsNumeric(.Item("SEC_SUBSCRIBER_RELATIONSHIP")) Then cboCaseSecondarySubscriberRelationship.SelectedIndex = .Item("SEC_SUBSCRIBER_RELATIONSHIP")
                 If IsNumeric(.Item("SEC_SUBSCRIBER_IS")) Then cboCaseSecondarySubscriberIs.SelectedIndex = .Item("SEC_SUBSCRIBER_IS")
-                If Not IsDBNull(.Item("SEC_SUBSCRIBER_PATIENT")) Then lupCaseSecondarySubscriberPatient.EditValue = .Item("SEC_SUBSCRIBER_PATIENT")
+                If Not IsDBNull(.Item("SEC_SUBSCRIBER_PATIENT")) Then lupCaseSecondarySubscriberPatient.EditValue = .Item("SEC_SUBSCRIBER_PATIENT") Else lupCaseSecondarySubscriberPatient.EditValue = -1
                 If Not IsDBNull(.Item("SEC_SUBSCRIBER_GUARANTOR")) Then lupCaseSecondarySubscriberGuarantor.EditValue = .Item("SEC_SUBSCRIBER_GUARANTOR") Else lupCaseSecondarySubscriberGuarantor.EditValue = -1
 
                 lupCaseMSPReason.EditValue = Convert.ToString(.Item("SEC_MEDICARE_REASON"))
