@@ -32,7 +32,11 @@ Partial Public Class frmCase
                 .CommandText = sSQL
                 .Connection = cnLocal
                 Try
-                    .ExecuteNonQuery()
+                    Using trnMeds As SqlClient.SqlTransaction = cnLocal.BeginTransaction
+                        .Transaction = trnMeds
+                        .ExecuteNonQuery()
+                        trnMeds.Commit()
+                    End Using
                 Catch expError As Exception
                     MsgBox(expError.Message)
                 End Try
@@ -66,7 +70,11 @@ Partial Public Class frmCase
                 .CommandText = sSQL
                 .Connection = cnLocal
                 Try
-                    .ExecuteNonQuery()
+                    Using trnPMHX As SqlClient.SqlTransaction = cnLocal.BeginTransaction
+                        .Transaction = trnPMHX
+                        .ExecuteNonQuery()
+                        trnPMHX.Commit()
+                    End Using
                 Catch expError As Exception
                     MsgBox(expError.Message)
                 End Try
@@ -342,6 +350,13 @@ Partial Public Class frmCase
                 ' Codes are typed in upper case, up to 10 characters, with suggestions taken from
                 ' acsDXCodes.
                 tbAutoComplete.MaxLength = 10
+            End If
+        Else
+            Dim tbOther As TextBox = TryCast(e.Control, TextBox)
+            If tbOther IsNot Nothing Then
+                tbOther.AutoCompleteMode = AutoCompleteMode.None
+                tbOther.CharacterCasing = CharacterCasing.Normal
+                tbOther.MaxLength = 32767
             End If
         End If
     End Sub
