@@ -27,8 +27,9 @@ Partial Public Class frmCase
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
-                ' A preferences error leaves the window without any lists, lookups or case fields
-                ' loaded.
+                ' A preferences error closes the window, since no lists, lookups or case fields
+                ' are loaded.
+                Me.Close()
                 Exit Sub
             End Try
         End Using
@@ -274,9 +275,9 @@ Partial Public Class frmCase
                             Try
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
-                                ' A failed write only shows a message. The loop continues and the
-                                ' function still returns True.
+                                ' A failed write shows a message and stops the save with False.
                                 MsgBox(ex.Message)
+                                Return False
                             End Try
                         End Using
                     Else
@@ -286,6 +287,7 @@ Partial Public Class frmCase
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
                                 MsgBox(ex.Message)
+                                Return False
                             End Try
                         End Using
                     End If
@@ -317,6 +319,7 @@ Partial Public Class frmCase
                                 blnLoadingValues = False
                             Catch ex As Exception
                                 MsgBox(ex.Message)
+                                Return False
                             End Try
                         End Using
                     End If
