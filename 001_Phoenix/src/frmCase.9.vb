@@ -110,7 +110,7 @@ Partial Public Class frmCase
 
                     ' A row with no UID was never saved, so it is only removed from the grid.
                     If Convert.ToString(flxCaseClaimDates.SelectedRows.Item(0).Cells(colDateUID.Index).Value) <> "" Then
-                        Using cmd As New SqlCommand("DELETE FROM CLAIM_DATES WHERE UID=@UID", cnLocal)
+                        Using cmd As New SqlCommand("DELETE FROM CLAIM_DATES WHERE UID=@UID;DELETE FROM CLAIM_DATES_XREF WHERE DATE_UID=@UID ", cnLocal)
                             cmd.Parameters.AddWithValue("@UID", flxCaseClaimDates.SelectedRows.Item(0).Cells(colDateUID.Index).Value)
                             Try
                                 cmd.ExecuteNonQuery()
@@ -122,8 +122,8 @@ Partial Public Class frmCase
                             End Try
                         End Using
                     End If
-                    ' This path deletes only the CLAIM_DATES row; the Delete column below also
-                    ' removes CLAIM_DATES_XREF rows.
+                    ' Like the Delete column below, this path removes the CLAIM_DATES row and its
+                    ' CLAIM_DATES_XREF rows.
                     flxCaseClaimDates.Rows.RemoveAt(flxCaseClaimDates.SelectedRows.Item(0).Index)
                     ' Guards the Item(1) access in case the group has only one header button.
                     If lcgCaseDates.CustomHeaderButtons.Count > 1 Then
@@ -233,6 +233,7 @@ Partial Public Class frmCase
 
     Private Sub flxCaseClaimDates_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles flxCaseClaimDates.CellClick
         Dim res As DialogResult
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = colDateFromLookup.Index Then
             'lok up the date here...
             If IsDate(flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateFrom.Index).Value) Then
@@ -278,9 +279,10 @@ Partial Public Class frmCase
                             Try
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
-                                ' The error is reported, but the row is still removed from the
-                                ' grid below.
+                                ' On a database error the row stays in the grid, so the grid keeps
+                                ' matching the table.
                                 MsgBox(ex.Message)
+                                Exit Sub
                             End Try
                         End Using
                     End If
