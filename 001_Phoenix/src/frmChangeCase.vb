@@ -98,9 +98,10 @@ Public Class frmChangeCase
                 da.UpdateCommand = b.GetUpdateCommand
 
                 For i = 0 To dt.Rows.Count - 1
+                    If dt.Rows(i).IsNull(cboFields.Text) Then Continue For
                     Dim sIn As String = dt.Rows(i).Item(cboFields.Text).ToString, sOut As String = ""
                     ' Only a space starts a new word: "mcDONALD o'neil-smith" becomes "Mcdonald
-                    ' O'neil-smith". A NULL reads as an empty string and is written back as one.
+                    ' O'neil-smith". A NULL is left as it is.
                     n = True
                     For ii = 0 To sIn.Length - 1
                         If sIn.Substring(ii, 1) = " " Then
@@ -113,7 +114,7 @@ Public Class frmChangeCase
                             sOut += sIn.Substring(ii, 1).ToLower
                         End If
                     Next
-                    dt.Rows(i).Item(cboFields.Text) = sOut
+                    If sOut <> sIn Then dt.Rows(i).Item(cboFields.Text) = sOut
                     ' Each Update sends only the rows changed since the previous call, so this is
                     ' one round trip per row.
                     da.Update(dt)
@@ -132,6 +133,7 @@ Public Class frmChangeCase
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
 
@@ -144,6 +146,7 @@ Public Class frmChangeCase
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
 
