@@ -114,6 +114,7 @@ Public Class frmCheckForUpdates
       Catch ex As Exception
          MsgBox(ex.Message)
          blnFTPBusy = False
+         cmdCheckNow.Enabled = True
          Exit Sub
       End Try
 
@@ -125,7 +126,9 @@ Public Class frmCheckForUpdates
       Catch ex As Exception
          lblCurrentStatus.Text = ex.Message
          Application.DoEvents()
+         DisconnectQuietly()
          blnFTPBusy = False
+         cmdCheckNow.Enabled = True
          Exit Sub
       End Try
       lblCurrentStatus.Text = "Login Successful"
@@ -279,11 +282,14 @@ Public Class frmCheckForUpdates
       Catch ex As Exception
          lblCurrentStatus.Text = ex.Message
          Application.DoEvents()
+         DisconnectQuietly()
+         blnFTPBusy = False
          Exit Sub
       End Try
       lblCurrentStatus.Text = "Login Successful"
       Application.DoEvents()
 
+      Try
       For i = 0 To lsvFilesToDownload.CheckedItems.Count - 1
          sFileToDownload = lsvFilesToDownload.Items(i).SubItems(1).Text
          ifileLength = ftpClient.GetFileLength(sFileToDownload)
@@ -301,6 +307,13 @@ Public Class frmCheckForUpdates
 
 
       Next
+      Catch ex As Exception
+         lblCurrentStatus.Text = ex.Message
+         Application.DoEvents()
+         DisconnectQuietly()
+         blnFTPBusy = False
+         Exit Sub
+      End Try
       'close that down.
       ftpClient.Disconnect()
       blnFTPBusy = False
@@ -317,7 +330,7 @@ Public Class frmCheckForUpdates
       Dim sCommand As String
       Dim item As ListViewItem
       For Each item In Me.lsvFilesToDownload.Items
-         If item.SubItems(2).Text = "EXE" Then
+         If item.SubItems(2).Text = "MSI" Then
             strProgFile = item.SubItems(1).Text
             Exit For
          End If
@@ -337,7 +350,7 @@ Public Class frmCheckForUpdates
                MsgBox(ex.Message)
             End Try
          End Using
-         Shell(EndingSlash(IO.Path.GetTempPath) & strProgFile, AppWinStyle.MinimizedFocus)
+         System.Diagnostics.Process.Start(EndingSlash(IO.Path.GetTempPath) & strProgFile)
          frmMain2.Close()
          Me.Close()
       End If
@@ -525,7 +538,7 @@ Public Class frmCheckForUpdates
       Dim i As Integer
       ' For each item in here, update the lsvFilesToDownload.checkeditems.add or .remove
       For i = 0 To lsvFilesToDownload.Items.Count - 1
-         If lsvFilesToDownload.Items(i).SubItems(2).Text = "EXE" Then
+         If lsvFilesToDownload.Items(i).SubItems(2).Text = "MSI" Then
             If ckUpdateProgram.Checked Then
                lsvFilesToDownload.Items(i).Checked = True
             Else
@@ -557,7 +570,7 @@ Public Class frmCheckForUpdates
       iSQLUpdateCount = dir.GetFiles("*.sql").Count
 
 
-      iFileCount = dir.GetFiles("TRXUP*.exe").Count
+      iFileCount = dir.GetFiles("TRXUP*.msi").Count
       If iFileCount > 0 Then
          gbProgUpdates.Text = "1 Program Update Found"
          cmdRunProgramUpdateNow.Enabled = True
@@ -577,6 +590,13 @@ Public Class frmCheckForUpdates
             gbDataUpdates.Text = iSQLUpdateCount & " Data Updates Were Found"
             cmdRunDataUpdates.Enabled = True
       End Select
+   End Sub
+
+   Private Sub DisconnectQuietly()
+      Try
+         ftpClient.Disconnect()
+      Catch ex As Exception
+      End Try
    End Sub
 
 End Class
