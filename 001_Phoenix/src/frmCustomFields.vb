@@ -167,7 +167,7 @@ Public Class frmCustomFields
                         Else
                             cboControlType.SelectedIndex = 0
                         End If
-                        cboTable.SelectedText = Reader("TABLENAME").ToString
+                        cboTable.SelectedItem = Reader("TABLENAME").ToString
                         txtFieldName.Text = Reader("FIELD").ToString
                         txtComboboxItems.Text = Reader("ITEMS").ToString
                         ' These strings and indexes must stay in step with the cboFieldType item
@@ -288,7 +288,7 @@ Public Class frmCustomFields
                     End If
             End Select
             ' The column is added before the definition row is inserted. If the insert fails, the
-            ' column stays in the table.
+            ' column is dropped again.
             Using CMD As New SqlCommand(strSQL, cnLocal)
                 Try
                     CMD.ExecuteNonQuery()
@@ -346,6 +346,13 @@ Public Class frmCustomFields
                         iCFUid = CMD.ExecuteScalar
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Using dropCmd As New SqlCommand("Alter TABLE [" & cboTable.Text & "] DROP COLUMN " & txtFieldName.Text, cnLocal)
+                            Try
+                                dropCmd.ExecuteNonQuery()
+                            Catch ex2 As Exception
+                                MsgBox(ex2.Message)
+                            End Try
+                        End Using
                         Exit Sub
                     End Try
                 End Using
