@@ -68,11 +68,11 @@ Public Class frmCustomizeResources
         Else
             'resources already exist within the current layout
             Using cmd As New SqlCommand("SELECT RESOURCE_LAYOUTS.Layout_Name, RESOURCE_LAYOUTS.Resource_Order, RESOURCE_LAYOUTS.View_Resource, RESOURCE_LAYOUTS.ResourceID, Resources.UID, Resources.Resource_Name, Resources.Inactive " & _
-                  "FROM RESOURCE_LAYOUTS RIGHT OUTER JOIN Resources ON RESOURCE_LAYOUTS.ResourceID = Resources.UID WHERE LAYOUT_NAME=@Layout OR LAYOUT_NAME IS NULL ORDER BY Resource_Order", cnLocal)
+                  "FROM RESOURCE_LAYOUTS RIGHT OUTER JOIN Resources ON RESOURCE_LAYOUTS.ResourceID = Resources.UID AND RESOURCE_LAYOUTS.LAYOUT_NAME=@Layout ORDER BY Resource_Order", cnLocal)
                 ' The right outer join keeps resources with no RESOURCE_LAYOUTS row at all, with
                 ' NULL layout columns. SQL Server sorts those NULL orders ahead of ordered rows. A
-                ' resource whose only rows belong to other layouts is filtered out by the WHERE
-                ' clause.
+                ' resource whose only rows belong to other layouts also comes back with NULL
+                ' layout columns.
                 cmd.Parameters.AddWithValue("@Layout", cboChooseLayout.Text)
                 Try
                     Using r As SqlClient.SqlDataReader = cmd.ExecuteReader
@@ -82,9 +82,9 @@ Public Class frmCustomizeResources
 
                             dgr.Cells(colResourceUID.Index).Value = r.Item("UID")
                             ' A NULL here means the resource has no row in this layout. It is
-                            ' shown checked.
+                            ' shown unchecked.
                             If IsDBNull(r.Item("View_Resource")) Then
-                                dgr.Cells(colShow.Index).Value = True
+                                dgr.Cells(colShow.Index).Value = False
                             ElseIf r.Item("View_Resource") = 1 Then
                                 dgr.Cells(colShow.Index).Value = True
                             Else
