@@ -56,7 +56,11 @@ Public Class frmDatabaseOptions
             For xx As Integer = 0 To dtInstancesCache.Rows.Count - 1
                 ' Columns 0 and 1 of the enumerator table are ServerName and InstanceName, giving
                 ' entries such as "SRV01\SQLEXPRESS".
-                cboInstances.Properties.Items.Add(dtInstancesCache.Rows(xx)(0) & "\" & dtInstancesCache.Rows(xx)(1))
+                If Convert.ToString(dtInstancesCache.Rows(xx)(1)) = "" Then
+                    cboInstances.Properties.Items.Add(Convert.ToString(dtInstancesCache.Rows(xx)(0)))
+                Else
+                    cboInstances.Properties.Items.Add(dtInstancesCache.Rows(xx)(0) & "\" & dtInstancesCache.Rows(xx)(1))
+                End If
             Next
 
             lblInstances.Text = "Select an instance..."
@@ -168,6 +172,8 @@ Public Class frmDatabaseOptions
         Catch ex As Exception
             MsgBox(ex.Message, , "Connection Failed")
             Return False
+        Finally
+            conn.Dispose()
         End Try
         Return True
     End Function
@@ -468,8 +474,8 @@ Public Class frmDatabaseOptions
             Case True
                 Select Case MsgBox("You have unsaved changes to the '" & txtConnectionNickname.EditValue & "' connection. Would you like to save these changes first?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton3, "Save Changes Before Moving Records?")
                     Case MsgBoxResult.Yes
-                        SaveFields()
-                        If cmdOK.Enabled = True Then Exit Sub
+                        cmdOK_Click(sender, e)
+                        If cmdOK.Enabled = True Then e.Allow = False
                     Case MsgBoxResult.Cancel
                         e.Allow = False
                 End Select
