@@ -27,17 +27,19 @@ Public Class frmDiagnosisCodes
         ' reload.
         tmrLoad.Enabled = False
 
-        tblDx = New DataTable("DIAGNOSIS")
+        Dim tblNew As New DataTable("DIAGNOSIS")
 
         Using cmSQL As New SqlCommand(strSql, cnLocal)
             Try
                 Using drSql As SqlDataReader = cmSQL.ExecuteReader
-                    tblDx.Load(drSql)
+                    tblNew.Load(drSql)
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Return
             End Try
         End Using
+        tblDx = tblNew
         ' BILL_COUNT is computed in the query, not stored in DIAGNOSIS. Allowing nulls lets rows
         ' added in the grid hold it before InitNewRow fills it.
         tblDx.Columns("BILL_COUNT").AllowDBNull = True
@@ -132,6 +134,7 @@ Public Class frmDiagnosisCodes
                             cmSQL.ExecuteNonQuery()
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            Return
                         End Try
                     End Using
 
@@ -178,7 +181,7 @@ Public Class frmDiagnosisCodes
         tblChanged = tblDx.GetChanges
 
         If tblChanged IsNot Nothing Then
-            For Each drChanged In tblChanged.Rows
+            For Each drChanged In tblDx.Select()
                 Using cmSQL As New SqlCommand
                     strSql = ""
 
@@ -275,8 +278,10 @@ Public Class frmDiagnosisCodes
                             cmSQL.Connection = cnLocal
                             cmSQL.CommandText = strSql
                             cmSQL.ExecuteNonQuery()
+                            drChanged.AcceptChanges()
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            Return False
                         End Try
                     End If
                 End Using
@@ -287,8 +292,8 @@ Public Class frmDiagnosisCodes
         Call LoadDxCodesAsync()
         ' The reload replaces tblDx with database contents, discarding any local edits.
         tmrLoad.Enabled = True
-        ' This always returns True, even when a row's statement failed. Failures only show in a
-        ' message box, so Save is disabled and closing goes ahead either way.
+        ' A failed statement returns False above, before the reload, so unsaved edits are kept
+        ' and Save stays enabled.
         Return True
     End Function
 
