@@ -20,11 +20,11 @@ Public Class frmDosages
    Const conSQLOrderBy As String = " ORDER BY QCODE"
    Const conDescField As String = "DESCRIPTION"
    ''' <summary>
-   ''' Permissions are read once when the form object is created, not on each click.
+   ''' Permissions are read once when the form loads, not on each click.
    ''' </summary>
-   Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, 4)
-   Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, 2)
-   Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, 8)
+   Dim blnCanSave As Boolean
+   Dim blnCanNew As Boolean
+   Dim blnCanDelete As Boolean
 
    Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
       Me.Close()
@@ -37,12 +37,14 @@ Public Class frmDosages
             ' empty.
             tblData.Rows(CInt(iCurrentRow)).Delete()
             DA.Update(tblData)
+            cmdSave.Enabled = False
             If iCurrentRow > 0 Then
                cmdPrev_Click(eventSender, eventArgs)
             ElseIf tblData.Rows.Count > 0 Then
                FillFields()
             Else
                ClearFields()
+               cmdSave.Enabled = False
             End If
          End If
       End If
@@ -92,6 +94,18 @@ Public Class frmDosages
       Dim dr As DataRow
       ' frmLookup returns the chosen QCODE in gloLookupResult, or an empty string if nothing was
       ' picked. Find works because the primary key is set to QCODE.
+      If cmdSave.Enabled = True Then
+         Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+            Case MsgBoxResult.Yes
+               SaveFields()
+               If cmdSave.Enabled = True Then
+                  Exit Sub
+               End If
+            Case MsgBoxResult.No
+            Case MsgBoxResult.Cancel
+               Exit Sub
+         End Select
+      End If
       gloLookupFile = "PKDOSAGE_EDIT"
       frmLookup.ShowDialog()
       If gloLookupResult <> "" Then
@@ -183,11 +197,17 @@ Public Class frmDosages
                cmdSave_Click(sender, e)
             End If
          Case Keys.PageDown
-            cmdNext_Click(sender, e)
+            If cmdNext.Enabled = True Then
+               cmdNext_Click(sender, e)
+            End If
          Case Keys.PageUp
-            cmdPrev_Click(sender, e)
+            If cmdPrev.Enabled = True Then
+               cmdPrev_Click(sender, e)
+            End If
          Case Keys.F3
-            cmdLookup_Click(sender, e)
+            If cmdLookup.Enabled = True Then
+               cmdLookup_Click(sender, e)
+            End If
          Case Keys.Insert
             If cmdNew.Enabled = True Then
                cmdNew_Click(sender, e)
@@ -196,6 +216,9 @@ Public Class frmDosages
    End Sub
    Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
       blnDontUpdateAgain = False
+      blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
+      blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
+      blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
       SetupForm()
    End Sub
    Private Sub SetupForm()
