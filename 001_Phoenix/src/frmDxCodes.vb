@@ -38,12 +38,17 @@ Friend Class frmDxCodes
         If lblID.Text <> "" Then
             ' Only Yes deletes. No and Cancel both leave the record.
             If MsgBox("Are you sure you wish to delete this item: " & txtQCode.Text & "?", MsgBoxStyle.YesNoCancel, "Confirm Delete") = MsgBoxResult.Yes Then
-                ' After Update the deleted row leaves Rows, so later rows shift down by one. Prev
-                ' then moves to the row before it.
+                ' After Update the deleted row leaves Rows, so later rows shift down by one. The
+                ' form then moves to the row before it, or shows row 0 when the first row was deleted.
                 tblData.Rows(CInt(iCurrentRow)).Delete()
                 DA.Update(tblData)
 
-                cmdPrev_Click(eventSender, eventArgs)
+                If iCurrentRow > 0 Then iCurrentRow = iCurrentRow - 1
+                If tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                End If
             End If
         End If
     End Sub
@@ -245,7 +250,7 @@ Friend Class frmDxCodes
 
         'SETUP Security
         cmdNew.Enabled = blnCanNew
-        cmdSave.Enabled = blnCanSave
+        cmdSave.Enabled = False
         cmdDelete.Enabled = blnCanDelete
 
 
@@ -268,6 +273,7 @@ Friend Class frmDxCodes
         ' does not matter, and 1900 is within the picker's allowed range.
         dtpExpired.Value = "1/1/1900"
         dtpExpired.Enabled = False
+        txtExpired.Text = ""
     End Sub
 
     Private Sub FillFields()
@@ -332,6 +338,7 @@ Friend Class frmDxCodes
             End If
             If Not IsDBNull(tblData.Rows(CInt(iCurrentRow))("EXPIRATION_DATE")) Then
                 dtpExpired.Value = tblData.Rows(CInt(iCurrentRow))("EXPIRATION_DATE")
+                txtExpired.Text = Format(dtpExpired.Value, "MM/dd/yyyy")
             End If
 
         Catch ex As Exception
@@ -420,6 +427,7 @@ Friend Class frmDxCodes
 
             Catch ex As System.Data.SqlClient.SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
@@ -446,7 +454,7 @@ Friend Class frmDxCodes
 
 
             If ckExpired.Checked = True Then
-                row("EXPIRED") = CObj(0)
+                row("EXPIRED") = CObj(1)
             Else
                 row("EXPIRED") = CObj(0)
             End If
@@ -463,6 +471,8 @@ Friend Class frmDxCodes
             tblData.Rows.Add(row)
 
             DA.Update(tblData)
+            tblData.Clear()
+            DA.Fill(tblData)
 
             ' The new row is found again by quick code so FillFields shows it and it becomes the
             ' current row. If it is not found, the entered values stay on screen.
@@ -493,7 +503,7 @@ Friend Class frmDxCodes
 
 
             If ckExpired.Checked = True Then
-                tblData.Rows(CInt(iCurrentRow))("EXPIRED") = CObj(0)
+                tblData.Rows(CInt(iCurrentRow))("EXPIRED") = CObj(1)
             Else
                 tblData.Rows(CInt(iCurrentRow))("EXPIRED") = CObj(0)
             End If
