@@ -48,6 +48,8 @@ Public Class frmDxLookup
     End Sub
 
     Private Sub gridViewDx_Click(sender As Object, e As EventArgs) Handles gridViewDx.Click
+        Dim hitInfo = gridViewDx.CalcHitInfo(gridControlDx.PointToClient(Control.MousePosition))
+        If Not hitInfo.InRow Then Exit Sub
         gloLookupResult = gridViewDx.GetFocusedRowCellValue("QCODE") & """"c & gridViewDx.GetFocusedRowCellValue("DESCRIPTION")
         Me.DialogResult = DialogResult.OK
     End Sub
