@@ -246,6 +246,7 @@ Partial Public Class frmEDIConnection
             cmdSave.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
 
@@ -259,10 +260,10 @@ Partial Public Class frmEDIConnection
         Dim sSQL As String = "SELECT FILE_TYPES.QCODE, FILE_TYPES.DESCRIPTION, CASE EDI_DETAIL.COMM_METHOD WHEN 0 then 'SFTP' WHEN 1 then 'FTPS' WHEN 2 then 'FTP' "
         sSQL += "WHEN 3 then 'Web Page' WHEN 4 THEN 'HTTPS' ELSE '' END AS Communication_Method, ISNULL(EDI_DETAIL.ADDRESS, '') AS ADDRESS, "
         sSQL += "ISNULL(EDI_DETAIL.USER_NAME, '') AS USER_NAME, ISNULL(EDI_DETAIL.RENAME, '') as FILE_NAME, ISNULL(EDI_DETAIL.UPLOAD_PATH, '') "
-        ' The RIGHT JOIN lists every file type, with empty details where none exist. A file type
-        ' whose detail rows all belong to other connections is filtered out. With @UID = -1, only
-        ' file types with no details at all appear.
-        sSQL += "as UPLOAD_PATH  FROM EDI_DETAIL RIGHT OUTER JOIN PHX_SHARED.dbo.FILE_TYPES ON EDI_DETAIL.FILE_TYPE = FILE_TYPES.QCODE WHERE EDI_UID IS NULL OR EDI_UID = @UID"
+        ' The RIGHT JOIN lists every file type, with empty details where none exist for this
+        ' connection. Detail rows of other connections are not joined. With @UID = -1, every
+        ' file type appears with empty details.
+        sSQL += "as UPLOAD_PATH  FROM EDI_DETAIL RIGHT OUTER JOIN PHX_SHARED.dbo.FILE_TYPES ON EDI_DETAIL.FILE_TYPE = FILE_TYPES.QCODE AND EDI_DETAIL.EDI_UID = @UID"
 
         ' The flag is not cleared here. FillFields clears it after this returns.
         blnLoading = True
