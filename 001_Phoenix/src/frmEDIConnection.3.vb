@@ -170,9 +170,9 @@ Partial Public Class frmEDIConnection
         End If
         'if an address is entered for an ftp connection it must be a well formedURL so we will test it here
         If cboCommMethod.SelectedIndex = 4 Then
-            ' RelativeOrAbsolute also accepts relative strings, so this check does not require a
-            ' scheme such as HTTP or HTTPS.
-            If Not System.Uri.IsWellFormedUriString(txtCommunicationsAddress.Text, System.UriKind.RelativeOrAbsolute) Then
+            ' Absolute rejects relative strings, so an entered address needs a scheme such as
+            ' HTTP or HTTPS. An empty address is left for later, as before.
+            If txtCommunicationsAddress.Text <> "" AndAlso Not System.Uri.IsWellFormedUriString(txtCommunicationsAddress.Text, System.UriKind.Absolute) Then
                 MsgBox("The address you have entered for Claim Communications does not appear correct", vbOKOnly, "Address Must start with HTTP or HTTPS")
                 Exit Sub
             End If
@@ -206,6 +206,7 @@ Partial Public Class frmEDIConnection
                         End Using
                     Catch ex As SqlClient.SqlException
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             Else
@@ -225,6 +226,7 @@ Partial Public Class frmEDIConnection
                         End Using
                     Catch ex As SqlClient.SqlException
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
