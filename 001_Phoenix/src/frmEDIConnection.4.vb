@@ -26,6 +26,7 @@ Partial Public Class frmEDIConnection
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
@@ -61,7 +62,7 @@ Partial Public Class frmEDIConnection
                 insComm.Parameters.AddWithValue("@CONTACT_NAME", txtContactName.Text)
                 ' CONTACT_PHONE is taken from EditValue rather than Text, and the update branch
                 ' reads EditValue too, so both paths store and compare the same property.
-                insComm.Parameters.AddWithValue("@CONTACT_PHONE", txtContactPhone.EditValue)
+                insComm.Parameters.AddWithValue("@CONTACT_PHONE", If(txtContactPhone.EditValue, DBNull.Value))
                 insComm.Parameters.AddWithValue("@CONTACT_EMAIL", txtContactEmail.Text)
                 insComm.Parameters.AddWithValue("@SUBMITTER_ID", txtSubmitterID.Text)
                 insComm.Parameters.AddWithValue("@RECEIVER_NAME", txtReceiverName.Text)
@@ -82,7 +83,7 @@ Partial Public Class frmEDIConnection
                 insComm.Parameters.AddWithValue("@TOKEN", txtToken.Text)
                 insComm.Parameters.AddWithValue("@SERVICE_ID", txtServiceID.Text)
                 insComm.Parameters.AddWithValue("@FILE_OPTIONS", cboFileOptions.SelectedIndex)
-                insComm.Parameters.AddWithValue("@FILE_PATH", txtFilePath.EditValue)
+                insComm.Parameters.AddWithValue("@FILE_PATH", If(txtFilePath.EditValue, DBNull.Value))
                 insComm.Parameters.AddWithValue("@RENAME", txtRename.Text)
                 insComm.Parameters.AddWithValue("@COMPRESS", txtCompress.Text)
                 insComm.Parameters.AddWithValue("@ENCRYPTION_PASSWORD", txtEncryptionPassword.Text)
@@ -480,6 +481,7 @@ Partial Public Class frmEDIConnection
                         sqlUpdate.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                     ' Runs only when at least one column changed. The record is keyed by the
                     ' connection UID, not the detail row UID. The description names the connection
