@@ -148,7 +148,7 @@ Partial Class frmEDIConnection
         If iEDICxUID < 0 Then Return
 
         'We need to see if this edi cx is referred in the insurance table
-        Using cmdGetRowsAffected As New SqlClient.SqlCommand("SELECT COUNT(1) FROM INSURANCE WHERE CLAIM_EDI=@UID1 OR RT_EDI=@UID2 OR TERINS=@QCODE", cnLocal)
+        Using cmdGetRowsAffected As New SqlClient.SqlCommand("SELECT COUNT(1) FROM INSURANCE WHERE CLAIM_EDI=@UID1 OR BE_EDI=@UID1 OR RT_EDI=@UID2 OR CAST(TERINS AS nvarchar(20))=@QCODE", cnLocal)
             cmdGetRowsAffected.Parameters.AddWithValue("@UID1", iEDICxUID)
             cmdGetRowsAffected.Parameters.AddWithValue("@UID2", iEDICxUID)
             cmdGetRowsAffected.Parameters.AddWithValue("@QCODE", txtQCode.Text)
@@ -178,9 +178,14 @@ Partial Class frmEDIConnection
             tblEDICx.Rows(iCurrentRow).Delete()
             ' Update sends the pending delete for this row to the database.
             daEDICx.Update(tblEDICx)
-            ' Reuses the Previous handler to move off the deleted row. From the first row it does
-            ' not move.
-            cmdPrevious_Click(sender, e)
+            ' Moves to the previous row. From the first row, the row that took its place is shown,
+            ' and an empty table clears the fields.
+            If iCurrentRow > 0 Then iCurrentRow -= 1
+            If tblEDICx.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields("A")
+            End If
         End If
     End Sub
 
@@ -489,12 +494,12 @@ Partial Class frmEDIConnection
                         lstParams.Add(Convert.ToString(.Cells(colInsClmQCode.Index).Value))
                     End If
                     If Convert.ToString(.Cells(colInsEligChanged.Index).Value) = "Y" Then
-                        sQuery &= "UPDATE INSURANCE SET ELIGIBILITY_PAYER_ID=@P" & lstParams.Count & ", CLAIM_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
+                        sQuery &= "UPDATE INSURANCE SET ELIGIBILITY_PAYER_ID=@P" & lstParams.Count & ", BE_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
                         lstParams.Add(Convert.ToString(.Cells(colInsEligPayerID.Index).Value))
                         lstParams.Add(Convert.ToString(.Cells(colInsEligQCode.Index).Value))
                     End If
                     If Convert.ToString(.Cells(colInsRTChanged.Index).Value) = "Y" Then
-                        sQuery &= "UPDATE INSURANCE SET REALTIME_PAYER_ID=@P" & lstParams.Count & ", CLAIM_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
+                        sQuery &= "UPDATE INSURANCE SET REALTIME_PAYER_ID=@P" & lstParams.Count & ", RT_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
                         lstParams.Add(Convert.ToString(.Cells(colInsRTPayerID.Index).Value))
                         lstParams.Add(Convert.ToString(.Cells(colInsRTQCode.Index).Value))
                     End If
