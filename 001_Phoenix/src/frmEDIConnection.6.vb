@@ -353,6 +353,8 @@ Partial Public Class frmEDIConnection
 
                             Catch ex As MalformedLineException
                                 MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
+                            Catch ex As IndexOutOfRangeException
+                                MsgBox("A record has fewer fields than the mapped columns and will be skipped.")
                             End Try
                         End While
 
