@@ -167,6 +167,7 @@ Partial Public Class frmEDIConnection
             cboPayerIDSource.SelectedIndex = -1
             ' New connections default to the 837P file type.
             lupFileType.EditValue = "837P"
+            slastFileTypeSelected = "837P"
 
         End If
         If "ASX".Contains(sArea) Then

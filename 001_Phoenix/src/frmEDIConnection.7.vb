@@ -55,8 +55,13 @@ Partial Public Class frmEDIConnection
                 cmdSave.CommandText = slSQLQuery
 
                 cmdSave.Connection = cnLocal
-                ' The delete and all the inserts go to the database in this one call.
-                cmdSave.ExecuteNonQuery()
+                ' The delete and all the inserts go to the database in this one call, in one
+                ' transaction: a failed insert rolls the delete back and the saved list stays.
+                Using trnPaths As SqlTransaction = cnLocal.BeginTransaction
+                    cmdSave.Transaction = trnPaths
+                    cmdSave.ExecuteNonQuery()
+                    trnPaths.Commit()
+                End Using
             Catch exc As SqlException
                 MsgBox(exc.Message)
             End Try
@@ -78,18 +83,24 @@ Partial Public Class frmEDIConnection
 
                 Select Case answer
                     Case MsgBoxResult.Yes
-                        SaveFields()
-                        If cmdSave.Enabled = False Then
-                            blnLoading = True
-                            lupFileType.EditValue = slastFileTypeSelected
-                            blnLoading = False
-                        End If
-                    Case MsgBoxResult.Cancel
-                        ' Cancel puts the previous type back. The reload below then shows that
-                        ' type's settings again.
+                        ' The edits belong to the previous type, so they are saved under it. A
+                        ' failed save stays on that type with the edits kept.
+                        Dim sNewFileType As String = lupFileType.EditValue
                         blnLoading = True
                         lupFileType.EditValue = slastFileTypeSelected
                         blnLoading = False
+                        SaveFields()
+                        If cmdSave.Enabled Then Exit Sub
+                        blnLoading = True
+                        lupFileType.EditValue = sNewFileType
+                        blnLoading = False
+                    Case MsgBoxResult.Cancel
+                        ' Cancel puts the previous type back and keeps the unsaved edits on
+                        ' screen.
+                        blnLoading = True
+                        lupFileType.EditValue = slastFileTypeSelected
+                        blnLoading = False
+                        Exit Sub
                 End Select
             End If
             ' Remembered so a later cancel can restore it.
