@@ -217,7 +217,7 @@ Partial Public Class frmERAAutoPost
       If sReason.Contains("##.##") Then
          ' The placeholder stays in the text when the amount is not numeric. With -1 digits,
          ' FormatCurrency uses the regional default, so 12.5 shows as $12.50 under en-US settings.
-         If IsNumeric(lstCAS(3)) Then
+         If lstCAS.Count > 3 AndAlso IsNumeric(lstCAS(3)) Then
             sReason = sReason.Replace("##.##", FormatCurrency(CDec(lstCAS(3)), -1))
          End If
       End If
@@ -368,7 +368,7 @@ Partial Public Class frmERAAutoPost
          ' Fixing it by adding if statements as follows.
          If iSubEl = 0 Then
             Dim tempString As String = strElements(iEl).ToString
-            If tempString.Contains(iSubEl) Then
+            If tempString.Contains(gloSubElement) Then
                strElementComponents = Split(tempString, gloSubElement)
                strReturn = strElementComponents(0)
             Else
@@ -533,7 +533,7 @@ Partial Public Class frmERAAutoPost
          e.HighPriority = True
       Else
          e.Appearance.ForeColor = Color.Red
-         e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Strikeout)
+         e.Appearance.FontStyleDelta = FontStyle.Strikeout
          e.HighPriority = True
       End If
    End Sub
