@@ -51,10 +51,9 @@ Partial Public Class frmERAAutoPost
             If fieldname = "PRI_PAID" OrElse fieldname = "SEC_PAID" OrElse fieldname = "TER_PAID" OrElse fieldname = "ADJ" Then
                 With viewPaymentDetails
                     If IsNumeric(.GetRowCellValue(rowHandle, col)) AndAlso IsNumeric(.GetRowCellValue(rowHandle, "AMOUNT")) Then
-                        ' Both values are cut to whole units by CInt before comparing. For
-                        ' example, 10.40 and 10.20 both become 10, so no hint is shown for that
-                        ' difference.
-                        If CInt(.GetRowCellValue(rowHandle, col)) <> CInt(.GetRowCellValue(rowHandle, "AMOUNT")) Then
+                        ' Both values are compared as Decimal. For example, 10.40 and 10.20
+                        ' differ, so a hint is shown for that difference.
+                        If CDec(.GetRowCellValue(rowHandle, col)) <> CDec(.GetRowCellValue(rowHandle, "AMOUNT")) Then
                             Dim value1 As Decimal = .GetRowCellValue(rowHandle, col)
                             Dim value2 As Decimal = .GetRowCellValue(rowHandle, "AMOUNT")
                             Return $"The amount of {value1.ToString("C")} has been changed from what was in the ERA ({value2.ToString("C")})"
