@@ -17,6 +17,7 @@ Partial Public Class frmERAAutoPost
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
