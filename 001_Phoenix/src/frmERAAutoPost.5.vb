@@ -278,9 +278,9 @@ Partial Public Class frmERAAutoPost
 
     Private Sub LoadPatientLookup()
         tblPatLookup = New DataTable
-        ' DOB is returned as mm/dd/yyyy text (style 101). FULL_NAME is NULL when any of its name
-        ' parts is NULL, so a patient with no MIDDLE gets no full name.
-        Using SQL As New SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],Convert(nvarchar, [DOB], 101) as DOB,[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP], CASE SEX WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + [Middle] as FULL_NAME, UID FROM [PATIENT] ORDER BY QCODE", cnLocal)
+        ' DOB is returned as mm/dd/yyyy text (style 101). FULL_NAME is NULL when LNAME or FNAME
+        ' is NULL; a missing MIDDLE is treated as empty.
+        Using SQL As New SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],Convert(nvarchar, [DOB], 101) as DOB,[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP], CASE SEX WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + ISNULL([Middle], '') as FULL_NAME, UID FROM [PATIENT] ORDER BY QCODE", cnLocal)
             Try
                 Using SQLReader As SqlDataReader = SQL.ExecuteReader
                     tblPatLookup.Load(SQLReader)
