@@ -165,10 +165,15 @@ Partial Public Class frmERAAutoPost
 
         End If
 
-        'strip all common carriage returns and CRLF out of the file
-        inFile = Replace(inFile, vbCrLf, "")
-        inFile = Replace(inFile, vbLf, "")
-        inFile = Replace(inFile, vbCr, "")
+        'strip all common carriage returns and CRLF out of the file, unless a line break is the segment terminator
+        If inFile.Length > 105 AndAlso (inFile.Substring(105, 1) = vbCr Or inFile.Substring(105, 1) = vbLf) Then
+            inFile = Replace(inFile, vbCrLf, vbLf)
+            inFile = Replace(inFile, vbCr, vbLf)
+        Else
+            inFile = Replace(inFile, vbCrLf, "")
+            inFile = Replace(inFile, vbLf, "")
+            inFile = Replace(inFile, vbCr, "")
+        End If
         ' Files under 200 characters are rejected. This also keeps the Substring calls at offsets
         ' 0 and 103-105 in range.
         If inFile.Length < 200 Then
@@ -190,7 +195,7 @@ Partial Public Class frmERAAutoPost
         Dim FieldDelim = inFile.Substring(103, 1)
         ' ISA is fixed width, so its separators sit at fixed offsets: 103 is the element
         ' separator, 104 the component separator and 105 the segment terminator. These offsets
-        ' only line up because line breaks were stripped first.
+        ' only line up because line breaks were stripped or normalized first.
         Dim SubfieldDelim = inFile.Substring(104, 1)
         Dim LineDelim = inFile.Substring(105, 1)
 
