@@ -160,12 +160,12 @@ Partial Public Class frmERAAutoPost
 
                 Case "GS"
 
-                    If aParse.Length > 1 Then sPayerID = aParse(2)
+                    If aParse.Length > 2 Then sPayerID = aParse(2)
 
                 Case "BPR"
 
                     ' BPR04 is the payment method.
-                    If aParse.Length > 3 Then sPayType = aParse(4)
+                    If aParse.Length > 4 Then sPayType = aParse(4)
 
                     '================================================================================
 
@@ -390,11 +390,11 @@ Partial Public Class frmERAAutoPost
 
                                         Case "TT" 'Crossover info
 
-                                            If aParse.Count > 2 Then
+                                            If aParse.Count > 3 Then
 
                                                 sXOver = aParse(3)
 
-                                                If aParse.Count > 8 Then
+                                                If aParse.Count > 9 Then
 
                                                     sXOver &= " (" & aParse(9) & ")"
 
@@ -651,11 +651,11 @@ Partial Public Class frmERAAutoPost
 
                             ' Tertiary is checked before secondary, so an ID matching both ends up
                             ' as "T". Any ID that matches neither counts as primary.
-                            If sSubscriberID = oMatch.TertiaryInsID Then
+                            If sSubscriberID <> "" AndAlso sSubscriberID = oMatch.TertiaryInsID Then
 
                                 drBuffer("PAYER_PRIORITY") = "T"
 
-                            ElseIf sSubscriberID = oMatch.SecondaryInsID Then
+                            ElseIf sSubscriberID <> "" AndAlso sSubscriberID = oMatch.SecondaryInsID Then
 
                                 drBuffer("PAYER_PRIORITY") = "S"
 
