@@ -473,7 +473,7 @@ Partial Public Class frmEligibility
             ' TIME_NAME "Visit" gives "$500.00 Per Visit" under en-US. Otherwise an empty cell
             ' keeps the column count.
             If dtB.Rows(i).Item("TIME_NAME").ToString <> "" Then
-                oRE &= "<td class=""p5 right nowrap"">" & FormatCurrency(dtB.Rows(i).Item("AMOUNT"), 2) & " Per " & HtmlText(dtB.Rows(i).Item("TIME_NAME")) & "</td>" & vbCrLf
+                oRE &= "<td class=""p5 right nowrap"">" & If(IsNumeric(dtB.Rows(i).Item("AMOUNT")), FormatCurrency(dtB.Rows(i).Item("AMOUNT"), 2), HtmlText(dtB.Rows(i).Item("AMOUNT"))) & " Per " & HtmlText(dtB.Rows(i).Item("TIME_NAME")) & "</td>" & vbCrLf
             Else
                 oRE &= "<td class=""p5 right nowrap""></td>" & vbCrLf
             End If
@@ -484,7 +484,7 @@ Partial Public Class frmEligibility
             If dtB.Rows(i).Item("INSURANCE_TYPE_NAME").ToString <> "" Then bBen &= "Ins Type: " & HtmlText(dtB.Rows(i).Item("INSURANCE_TYPE_NAME")) & "<br>" & vbCrLf
             If dtB.Rows(i).Item("PLAN_NAME").ToString <> "" Then bBen &= "Plan: " & HtmlText(dtB.Rows(i).Item("PLAN_NAME")) & "<br>" & vbCrLf
             If dtB.Rows(i).Item("NOTES").ToString <> "" Then bBen &= HtmlText(dtB.Rows(i).Item("NOTES")) & "<br>" & vbCrLf
-            If bBen.Length > 3 Then bBen = bBen.Substring(0, bBen.Length - 4)
+            If bBen.EndsWith("<br>" & vbCrLf) Then bBen = bBen.Substring(0, bBen.Length - 6)
             oRE &= "<td class=""p5""><ul class=""bNo""><li class=""bYes"">" & bBen & "</li></ul></td>" & vbCrLf
         Next
         ' After a For loop, i is one past the last index. It is positive only when at least one
