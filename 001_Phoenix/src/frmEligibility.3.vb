@@ -42,7 +42,6 @@ Partial Public Class frmEligibility
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
-                Exit Sub
             End Try
         End Using
 
@@ -100,13 +99,12 @@ Partial Public Class frmEligibility
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
-                Exit Sub
             End Try
         End Using
 
         tcgPatientEligibility.SelectedTabPageIndex = 0
 
-        If cboProvider.SelectedIndex = -1 Then cboProvider.Focus() Else lupInsurance.Focus()
+        If iPreferredProvider = -1 Then cboProvider.Focus() Else lupInsurance.Focus()
 
         blnLoading = False
 
@@ -562,7 +560,7 @@ Partial Public Class frmEligibility
                 sJsonInput = sJsonInput.Substring(findstring_start + findstring.Length + 1)
                 findstring_start = sJsonInput.IndexOf(ControlChars.Quote)
                 If findstring_start > -1 And findstring_start < sJsonInput.Length + 1 Then
-                    findstring_end = sJsonInput.Substring(findstring_start + 1).IndexOf(ControlChars.Quote)
+                    findstring_end = sJsonInput.IndexOf(ControlChars.Quote, findstring_start + 1)
                     sRet = sJsonInput.Substring(findstring_start, findstring_end - findstring_start)
                 End If
             End If
