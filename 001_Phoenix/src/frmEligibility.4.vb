@@ -224,12 +224,9 @@ Partial Public Class frmEligibility
                 'We found the plan name
                 sBenefitCode = GetFieldValue(3, 0, arr(i))
                 sArrTemp = sBenefitCode.Split(gsPTDelimiter)
-                If sBenefitCode.Contains("1") Or sBenefitCode.Contains("30") And sNewPlan = "" Then
+                If (sBenefitCode.Contains("1") Or sBenefitCode.Contains("30")) And sNewPlan = "" Then
                     sNewPlan = GetFieldValue(5, 0, arr(i))
                 End If
-                ' Parsing ends at the first EB segment, so segments after it are never read, and
-                ' sNewPlan is still empty at the check above.
-                Exit For
             End If
 
         Next
@@ -277,6 +274,7 @@ Partial Public Class frmEligibility
                     iID = cmd.ExecuteScalar()
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    Exit Sub 'something didn't work
                 End Try
             End Using
             'now create the new plan
@@ -322,7 +320,7 @@ Partial Public Class frmEligibility
         End If
 
         'create the patient
-        sQCode = AutoChart(sFirst, sLast, String.Format("yyyyMMdd"), sAddress1)
+        sQCode = AutoChart(sFirst, sLast, dDOB.ToString("yyyyMMdd"), sAddress1)
         Dim sSQL As String
         sSQL = "INSERT INTO [PATIENT] ([QCODE],[LNAME],[FNAME],[MIDDLE],[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP],[DOB],[SEX],[Inactive],[NEW_PATIENT_DATE])"
         sSQL = sSQL & " VALUES (@QCODE,@LNAME,@FNAME,@MIDDLE,@ADDRESS,@ADDRESS2,@CITY,@STATE,@ZIP,@DOB,@SEX,@Inactive,@NEW_PATIENT_DATE); SELECT @@IDENTITY"
@@ -364,9 +362,9 @@ Partial Public Class frmEligibility
         Using cmd As New SqlCommand(sSQL, cnLocal)
             cmd.Parameters.AddWithValue("@PTID", iPatientID)
             cmd.Parameters.AddWithValue("@ACTIVE", 1)
-            ' Uses the insurer code and UID from above when iID is set; otherwise it uses the
-            ' lookup's text and value.
-            If iID > -1 Then
+            ' Uses the insurer code and UID from above when a new insurer was added; otherwise it
+            ' uses the lookup's text and value.
+            If sSelectedMode = "NI" Then
                 cmd.Parameters.AddWithValue("@QCODE", sQCodeTrimmed)
                 cmd.Parameters.AddWithValue("@PRI_INS", iID)
                 cmd.Parameters.AddWithValue("@INSUID", iID)
