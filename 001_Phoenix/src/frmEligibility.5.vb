@@ -212,7 +212,7 @@ Partial Public Class frmEligibility
         s270File &= "EQ*" & sSpecialty & "~" & vbCrLf
 
         'Trailer Section for 270
-        s270File &= "SE**" & RJZF(sBatchID, 9) & "~" & vbCrLf & "GE*1*" & sBatchID & "~" & vbCrLf & "IEA*1*" & RJZF(sBatchID, 9) & "~"
+        s270File &= "SE*12*" & RJZF(sBatchID, 9) & "~" & vbCrLf & "GE*1*" & sBatchID & "~" & vbCrLf & "IEA*1*" & RJZF(sBatchID, 9) & "~"
         ' Uppercasing applies to the whole interchange, including patient and provider names and
         ' IDs.
         s270File = s270File.ToUpper
