@@ -122,12 +122,12 @@ Partial Public Class frmEligibility
             If sSegments(iCounter).ToString.StartsWith("GS" & TRdel) Then
                 sVerify = sSegments(iCounter).Split(TRdel)
                 If UBound(sVerify) > 3 Then
-                    ' GS04 is read as CCYYMMDD and rebuilt as month/day/year text before the
-                    ' implicit conversion to Date. Any other length leaves dFileDate as it was,
+                    ' GS04 is read as CCYYMMDD and parsed in that exact form, whatever the
+                    ' current culture. Any other length leaves dFileDate as it was,
                     ' and it is never reset between rows.
                     sValue = sVerify(4).ToString
                     '{t} typically, this date would be UTC as well, though the timezone is seldom given
-                    If sValue.Length = 8 Then dFileDate = sValue.Substring(4, 2) & "/" & sValue.Substring(6) & "/" & sValue.Substring(0, 4)
+                    If sValue.Length = 8 Then dFileDate = Date.ParseExact(sValue, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                     sValue = ""
                 End If
                 If UBound(sVerify) > 5 Then
@@ -363,9 +363,9 @@ Partial Public Class frmEligibility
                                 If IsNumeric(sVerify(8)) Then
                                     ' The first nonzero co-insurance percent is kept, and later
                                     ' ones go only into the notes. A zero lets a later EB replace
-                                    ' it, e.g. EB08 values 0 then 20 store 20.
+                                    ' it, e.g. EB08 values 0 then .20 store 20.
                                     If sCoInsurance = 0 Then
-                                        sCoInsurance = CInt(sVerify(8))
+                                        sCoInsurance = CInt(CDbl(sVerify(8)) * 100)
                                     End If
                                 End If
                             End If
@@ -505,9 +505,9 @@ Partial Public Class frmEligibility
                     Dim iTemp As Integer
                     sValue = sVerify(3).ToString
                     ' sVerify is reused here for the EB03 repetitions, split on the component
-                    ' separator. That is why the whole segment is split again below before EB05
-                    ' and EB06 are read.
-                    sVerify = sValue.Split(ELdel)
+                    ' separator or the caret repetition separator. That is why the whole segment
+                    ' is split again below before EB05 and EB06 are read.
+                    sVerify = sValue.Split(New Char() {CChar(ELdel), "^"c})
 
                     sValue = ""
                     For iTemp = 0 To UBound(sVerify)
@@ -810,11 +810,12 @@ Partial Public Class frmEligibility
 
                 dtImportGrid.Rows.Add(drImportRow)
 
-                ' The payer name is cleared here, but the payer ID, provider, provider ID, batch
+                ' The payer name is cleared here only at the end of a transaction (SE), but the
+                ' payer ID, provider, provider ID, batch
                 ' ID and file date are not. Those carry into every later row until a segment
                 ' replaces them. Because the payer is filled only while it is empty, the next
-                ' NM1*PR after a row sets it again.
-                sPayer = ""
+                ' NM1*PR after a transaction sets it again.
+                If sSegments(iCounter).StartsWith("SE" & TRdel) Then sPayer = ""
                 sTraceNumber = ""
                 sPatientLast = ""
                 sPatientFirst = ""
