@@ -107,6 +107,7 @@ Partial Public Class frmEligibility
                     End Using
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             End Using
 
@@ -117,15 +118,18 @@ Partial Public Class frmEligibility
                 request = WebRequest.Create("https://auth.etacticsinc.com/cgi-bin/api/getservices")
                 request.Method = "POST"
                 request.ContentType = "application/x-www-form-urlencoded"
-                byteData = System.Text.Encoding.UTF8.GetBytes("token=" & sToken & "&wsUserid=" & sUserName & "&wsPassword=" & sPassword)
+                byteData = System.Text.Encoding.UTF8.GetBytes("token=" & WebUtility.UrlEncode(sToken) & "&wsUserid=" & WebUtility.UrlEncode(sUserName) & "&wsPassword=" & WebUtility.UrlEncode(sPassword))
                 request.ContentLength = byteData.Length
                 dataStream = request.GetRequestStream()
                 dataStream.Write(byteData, 0, byteData.Length)
+                dataStream.Close()
                 Try
                     response = request.GetResponse()
                     responseStream = response.GetResponseStream()
                     reader = New StreamReader(responseStream)
                     sResponse = reader.ReadToEnd()
+                    reader.Close()
+                    response.Close()
                     sServiceID = GetJsonField(sResponse, "serviceid")
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.OkOnly)
@@ -155,7 +159,7 @@ Partial Public Class frmEligibility
                 ' Line breaks added by the memo are stripped so that only the X12 text is posted.
                 s270 = txt270.Text.Replace(vbLf, "")
                 s270 = s270.Replace(vbCr, "")
-                sPostData = "token=" & sToken & "&wsUserid=" & sUserName & "&wsPassword=" & sPassword & "&service_id=" & sServiceID & "&wsRequest=" & s270
+                sPostData = "token=" & WebUtility.UrlEncode(sToken) & "&wsUserid=" & WebUtility.UrlEncode(sUserName) & "&wsPassword=" & WebUtility.UrlEncode(sPassword) & "&service_id=" & WebUtility.UrlEncode(sServiceID) & "&wsRequest=" & WebUtility.UrlEncode(s270)
                 byteData = System.Text.Encoding.UTF8.GetBytes(sPostData)
                 request = WebRequest.Create(sAddress)
                 request.Method = "POST"
@@ -163,6 +167,7 @@ Partial Public Class frmEligibility
                 request.ContentLength = byteData.Length
                 dataStream = request.GetRequestStream()
                 dataStream.Write(byteData, 0, byteData.Length)
+                dataStream.Close()
                 Try
                     response = request.GetResponse()
                     responseStream = response.GetResponseStream()
@@ -188,7 +193,7 @@ Partial Public Class frmEligibility
             ElseIf sQCode = "TRIZETTO" Then
                 s270 = txt270.Text.Replace(vbLf, "")
                 s270 = s270.Replace(vbCr, "")
-                sPostData = "token=" & sToken & "&wsUserid=" & sUserName & "&wsPassword=" & sPassword & "&service_id=" & sServiceID & "&wsRequest=" & s270
+                sPostData = "token=" & WebUtility.UrlEncode(sToken) & "&wsUserid=" & WebUtility.UrlEncode(sUserName) & "&wsPassword=" & WebUtility.UrlEncode(sPassword) & "&service_id=" & WebUtility.UrlEncode(sServiceID) & "&wsRequest=" & WebUtility.UrlEncode(s270)
                 byteData = System.Text.Encoding.UTF8.GetBytes(sPostData)
                 request = WebRequest.Create(sAddress)
                 request.Method = "POST"
@@ -196,6 +201,7 @@ Partial Public Class frmEligibility
                 request.ContentLength = byteData.Length
                 dataStream = request.GetRequestStream()
                 dataStream.Write(byteData, 0, byteData.Length)
+                dataStream.Close()
                 Try
                     response = request.GetResponse()
                     responseStream = response.GetResponseStream()
@@ -217,22 +223,29 @@ Partial Public Class frmEligibility
                     Exit Sub
                 End If
             Else
-                ' This branch has no Try, so a network or HTTP error here leaves the method as an
-                ' exception. The wait cursor is then not reset.
+                ' A network or HTTP error in this branch is shown, the wait cursor is reset and the
+                ' check stops.
                 byteData = System.Text.Encoding.UTF8.GetBytes(txt270.Text)
                 request = WebRequest.Create(sAddress)
                 request.Method = "POST"
                 request.ContentType = "application/x-www-form-urlencoded"
                 request.Credentials = New NetworkCredential(sUserName, sPassword)
                 request.ContentLength = byteData.Length
-                dataStream = request.GetRequestStream()
-                dataStream.Write(byteData, 0, byteData.Length)
-                response = request.GetResponse()
-                responseStream = response.GetResponseStream()
-                reader = New StreamReader(responseStream)
-                sResponse = reader.ReadToEnd()
-                reader.Close()
-                response.Close()
+                Try
+                    dataStream = request.GetRequestStream()
+                    dataStream.Write(byteData, 0, byteData.Length)
+                    dataStream.Close()
+                    response = request.GetResponse()
+                    responseStream = response.GetResponseStream()
+                    reader = New StreamReader(responseStream)
+                    sResponse = reader.ReadToEnd()
+                    reader.Close()
+                    response.Close()
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.OkOnly)
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End Try
                 If File.Exists(sHTMLFile) Then File.Delete(sHTMLFile)
                 sResponseHTML = GetHTMLPart(sResponse)
                 txt271.Text = Get271Part(sResponse)
