@@ -83,9 +83,9 @@ Partial Public Class frmEligibility
         Dim sRejectReason As String = ""
         Dim sRejectFollowUp As String = ""
         Dim sHMO As String = ""
-        ' This is an Integer, so copays lose their cents.
+        ' These are Decimal, so copays keep their cents.
         Dim dCoinsurance As Decimal = 0
-        Dim dCopay As Integer = 0
+        Dim dCopay As Decimal = 0
         Dim dDeductible As Decimal = 0
         Dim dDeductibleNet As Decimal = 0
         Dim dDeductibleLeft As Decimal = 0
@@ -372,9 +372,8 @@ Partial Public Class frmEligibility
                 sEB03 = GetFieldValue(3, 0, s1(i))
                 sEB03s = sEB03.Split(sFieldDelimiter)
                 ' The plan name comes from the first EB whose EB03 qualifies and whose element 5
-                ' is not empty. This is a substring test on the raw element, so a list such as
-                ' "12" also matches. The status checks below compare whole codes.
-                If (sEB03.Contains("1") Or sEB03.Contains("30")) And sPlanName = "" Then
+                ' is not empty. Like the status checks below, it compares whole codes.
+                If (sEB03s.Contains("1") Or sEB03s.Contains("30")) And sPlanName = "" Then
                     sPlanName = GetFieldValue(5, 0, s1(i))
                 End If
                 ' The status and HMO flag follow the last EB with service type 1 or 30. EB01 1 to
@@ -417,8 +416,7 @@ Partial Public Class frmEligibility
 
                     Case "B"
                         If IsNumeric(GetFieldValue(7, 0, s1(i))) And dCopay = 0 Then
-                            ' CInt rounds to an even number, so "12.5" becomes 12.
-                            dCopay = CInt(GetFieldValue(7, 0, s1(i)))
+                            dCopay = CDec(GetFieldValue(7, 0, s1(i)))
                         End If
 
                     Case "C" 'Deductible
@@ -462,6 +460,7 @@ Partial Public Class frmEligibility
 
 
                     Case "U"
+                        sNotes = ""
                         For ii = i + 1 To UBound(s1) - 1
                             If s1(ii).StartsWith("LS*") Then
                                 Continue For
@@ -483,9 +482,13 @@ Partial Public Class frmEligibility
                         If sStatus = "" Then sStatus = "U"
                 End Select
 
-                ' The row's notes come only from a MSG segment directly after this EB. Without
-                ' one, the notes are blank.
-                If s1(i + 1).StartsWith("MSG*") Then sNotes = GetFieldValue(1, 0, s1(i + 1).ToString) Else sNotes = ""
+                ' The row's notes come from a MSG segment directly after this EB. Without one,
+                ' the notes are blank, except that a "U" line keeps the contact notes read above.
+                If s1(i + 1).StartsWith("MSG*") Then
+                    sNotes = GetFieldValue(1, 0, s1(i + 1).ToString)
+                ElseIf GetFieldValue(1, 0, s1(i)) <> "U" Then
+                    sNotes = ""
+                End If
 
                 ' Split always returns at least one element. An empty EB03 therefore still writes
                 ' one row with an empty service type.
@@ -566,6 +569,7 @@ Partial Public Class frmEligibility
 
                 Next
             ElseIf s1(i).StartsWith("NM1*P3") Then
+                sLoopID = "PCP"
                 sPCPLast = GetFieldValue(3, 0, s1(i))
                 sPCPFirst = GetFieldValue(4, 0, s1(i))
                 sPCPNPI = GetFieldValue(9, 0, s1(i))
@@ -692,9 +696,8 @@ Partial Public Class frmEligibility
                                                 ' A copay row that carries MSG text is skipped, so
                                                 ' only an unqualified per-visit amount is used.
                                                 If dr("TIME_QUALIFIER").ToString = "27" And dr("NOTES").ToString = "" Then
-                                                    ' dCopay is an Integer, so a stored 12.50 becomes 12
-                                                    ' and 13.50 becomes 14, because the rounding goes to
-                                                    ' the even number.
+                                                    ' dCopay is a Decimal, so a stored 12.50 keeps its
+                                                    ' cents.
                                                     dCopay = dr("Amount")
                                                     sCopayNet = dr("IN_NETWORK").ToString
                                                 End If
