@@ -237,13 +237,13 @@ Partial Public Class frmEligibility
             strHTML += "<br>" & vbCrLf
         Else
             ' This branch is used when there is no middle name. The name is printed without a
-            ' middle part, and mismatches are marked red, but bCI is left unchanged. So the
-            ' conflict note below then depends only on the member ID check.
+            ' middle part, and mismatches are marked red and set bCI, as in the branch above.
             If Convert.ToString(dtHeader.Rows(0)("DEPENDANT_LAST")).Trim = "" Then
                 If dtHeader.Rows(0)("SUBSCRIBER_FIRST").ToString.Trim <> dtHeader.Rows(0)("PATIENT_FIRST").ToString.Trim Then
                     strHTML += "<b class=""red"">"
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_FIRST")) & "* "
                     strHTML += "</b>"
+                    bCI = True
                 Else
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_FIRST")) & " "
                 End If
@@ -251,6 +251,7 @@ Partial Public Class frmEligibility
                     strHTML += "<b class=""red"">"
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_LAST")) & "* "
                     strHTML += "</b>"
+                    bCI = True
                 Else
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_LAST")) & " "
                 End If
@@ -260,6 +261,7 @@ Partial Public Class frmEligibility
                     strHTML += "<b class=""red"">"
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_FIRST")) & "* "
                     strHTML += "</b>"
+                    bCI = True
                 Else
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_FIRST")) & " "
                 End If
@@ -268,6 +270,7 @@ Partial Public Class frmEligibility
                     strHTML += "<b class=""red"">"
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_LAST")) & "*"
                     strHTML += "</b>"
+                    bCI = True
                 Else
                     strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_LAST"))
                 End If
@@ -292,7 +295,7 @@ Partial Public Class frmEligibility
         If dtHeader.Rows(0)("SUBSCRIBER_CITY").ToString <> "" Then strHTML += HtmlText(dtHeader.Rows(0)("SUBSCRIBER_CITY")) & ", " & HtmlText(dtHeader.Rows(0)("SUBSCRIBER_STATE")) & " " & HtmlText(dtHeader.Rows(0)("SUBSCRIBER_ZIP")) & " <br>" & vbCrLf
         If dtHeader.Rows(0)("SUBSCRIBER_DOB").ToString <> "" Then strHTML += "Birthdate: " & HtmlText(dtHeader.Rows(0)("SUBSCRIBER_DOB")) & vbCrLf
         If dtHeader.Rows(0)("SUBSCRIBER_GENDER").ToString <> "" Then strHTML += "  Gender: " & HtmlText(dtHeader.Rows(0)("SUBSCRIBER_GENDER")) & "<br>" & vbCrLf
-        ' bCI is set by the name checks in the middle-name branch and by the member ID check. It
+        ' bCI is set by the name checks in both name branches and by the member ID check. It
         ' adds the note that explains the red asterisks.
         If bCI Then strHTML += "<b class=""red"">* Conflicting SUBSCRIBER Info</b><br>" & vbCrLf
         strHTML += "</td>" & vbCrLf
@@ -503,9 +506,9 @@ Partial Public Class frmEligibility
             If dtDetails.Rows(i)("TIME_QUALIFIER").ToString <> "" Then
                 ' NOTES, when present, are added after the period.
                 If dtDetails.Rows(i)("NOTES").ToString <> "" Then
-                    strHTML += "<b> " & HtmlText(dtDetails.Rows(i)("BENEFIT_NAME")) & "</b>: " & FormatCurrency(dtDetails.Rows(i)("AMOUNT"), 2) & "/" & HtmlText(dtDetails.Rows(i)("TIME_NAME")) & " " & HtmlText(dtDetails.Rows(i)("NOTES")) & "<br>" & vbCrLf
+                    strHTML += "<b> " & HtmlText(dtDetails.Rows(i)("BENEFIT_NAME")) & "</b>: " & If(IsNumeric(dtDetails.Rows(i)("AMOUNT")), FormatCurrency(dtDetails.Rows(i)("AMOUNT"), 2), HtmlText(dtDetails.Rows(i)("AMOUNT"))) & "/" & HtmlText(dtDetails.Rows(i)("TIME_NAME")) & " " & HtmlText(dtDetails.Rows(i)("NOTES")) & "<br>" & vbCrLf
                 Else
-                    strHTML += "<b> " & HtmlText(dtDetails.Rows(i)("BENEFIT_NAME")) & "</b>: " & FormatCurrency(dtDetails.Rows(i)("AMOUNT"), 2) & "/" & HtmlText(dtDetails.Rows(i)("TIME_NAME")) & "<br>" & vbCrLf
+                    strHTML += "<b> " & HtmlText(dtDetails.Rows(i)("BENEFIT_NAME")) & "</b>: " & If(IsNumeric(dtDetails.Rows(i)("AMOUNT")), FormatCurrency(dtDetails.Rows(i)("AMOUNT"), 2), HtmlText(dtDetails.Rows(i)("AMOUNT"))) & "/" & HtmlText(dtDetails.Rows(i)("TIME_NAME")) & "<br>" & vbCrLf
                 End If
             End If
 
