@@ -82,7 +82,7 @@ Partial Public Class frmFeeSchedules
                                 ' Fields with an nvarchar type store the item text. Any other type
                                 ' stores the item's position.
                                 If tblRow("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    cboNew.SelectedText = tblFeeSchedules.Rows(iCurrentRow).Item(tblRow("FIELD").ToString).ToString
+                                    cboNew.EditValue = tblFeeSchedules.Rows(iCurrentRow).Item(tblRow("FIELD").ToString).ToString
                                 Else
                                     ' A null value is not numeric, so the combo is left with no
                                     ' selection.
@@ -115,7 +115,7 @@ Partial Public Class frmFeeSchedules
                         If cboNew IsNot Nothing Then
                             If tblFeeSchedules.Columns.Contains(tblRow("FIELD").ToString) Then
                                 If tblRow("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    UpdateFeeScheduleField(tblRow("FIELD").ToString, cboNew.SelectedText)
+                                    UpdateFeeScheduleField(tblRow("FIELD").ToString, cboNew.Text)
                                 Else
                                     ' The index is saved as -1 when nothing is selected.
                                     UpdateFeeScheduleField(tblRow("FIELD").ToString, cboNew.SelectedIndex)
@@ -364,6 +364,7 @@ Partial Public Class frmFeeSchedules
             End Try
 
         End Using
+        If flxDates.Columns.Count = 0 Then Exit Sub
         ' The button row is built after the query, so it must follow the columns added above.
         rowNewEffDate = New DataGridViewRow
         rowNewEffDate.CreateCells(flxDates)
@@ -396,8 +397,10 @@ Partial Public Class frmFeeSchedules
         flxFeeScheduleDetails.DataSource = tblFeeDetails
         ' Hides UID and TC_UID, the first two columns in the SELECT. Reordering the SELECT changes
         ' which columns are hidden.
-        flxFeeScheduleDetails.Columns(0).Visible = False
-        flxFeeScheduleDetails.Columns(1).Visible = False
+        If flxFeeScheduleDetails.Columns.Count > 1 Then
+            flxFeeScheduleDetails.Columns(0).Visible = False
+            flxFeeScheduleDetails.Columns(1).Visible = False
+        End If
 
         flxFeeScheduleDetails.AutoResizeColumns()
 
