@@ -102,6 +102,7 @@ Partial Public Class frmFeeSchedules
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else 'Editing a Fee Schedule
@@ -123,6 +124,7 @@ Partial Public Class frmFeeSchedules
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         End If
@@ -358,6 +360,7 @@ Partial Public Class frmFeeSchedules
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
@@ -377,7 +380,13 @@ Partial Public Class frmFeeSchedules
             daFeeSchedules.Update(tblFeeSchedules)
 
             'Move to the previous record 
-            cmdPrevious_Click(sender, e)
+            If iCurrentRow > 0 Then
+                cmdPrevious_Click(sender, e)
+            ElseIf tblFeeSchedules.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields()
+            End If
         End If
     End Sub
 
