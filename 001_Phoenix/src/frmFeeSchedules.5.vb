@@ -107,10 +107,10 @@ Partial Public Class frmFeeSchedules
         End If
         Dim dtCdStart As Date
         Dim dtCdEnd As Date
-        ' This reads every range of the schedule, and the row whose UID is in the Tag is not
-        ' excluded.
-        Using cmd As New SqlCommand("SELECT * FROM [FEE_DATES] WHERE FEE_UID = @FUID", cnLocal)
+        ' This reads every range of the schedule except the row whose UID is in the Tag.
+        Using cmd As New SqlCommand("SELECT * FROM [FEE_DATES] WHERE FEE_UID = @FUID AND UID <> @UID", cnLocal)
             cmd.Parameters.AddWithValue("@FUID", iCodeUID)
+            cmd.Parameters.AddWithValue("@UID", cmdDateEditOK.Tag)
             Try
                 Using IsRead As SqlDataReader = cmd.ExecuteReader
                     While IsRead.Read
@@ -124,10 +124,10 @@ Partial Public Class frmFeeSchedules
                         Else
                             dtCdEnd = CDate("12/31/2999")
                         End If
-                        ' All four tests use strict comparisons, so ranges that only share an
+                        ' The test uses strict comparisons, so ranges that only share an
                         ' endpoint pass. Existing 01/01–06/30 and new 06/30–12/31 is accepted.
-                        ' Existing 01/01–12/31 and new 03/01–06/30 is rejected by the third test.
-                        If (dtCdEnd > dtStart And dtCdEnd < dtEnd) Or (dtCdStart > dtStart And dtCdStart < dtEnd) Or (dtCdStart < dtStart And dtCdEnd > dtEnd) Or (dtCdStart > dtStart And dtCdEnd < dtEnd) Then
+                        ' Existing 01/01–12/31 and new 03/01–06/30 is rejected.
+                        If dtCdStart < dtEnd And dtCdEnd > dtStart Then
                             MsgBox("The End Date you have selected overlaps another fee schedule effective date range. Please edit that range FIRST before saving this change.")
                             ' Leaving here saves nothing and keeps the edit panel open so the
                             ' dates can be changed.
