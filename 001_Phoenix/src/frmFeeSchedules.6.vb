@@ -74,12 +74,12 @@ Partial Public Class frmFeeSchedules
                         sqlComm.Parameters.AddWithValue("@UID", flxFeeScheduleDetails.SelectedRows(0).Cells(0).Value)
                         Try
                             sqlComm.ExecuteNonQuery()
+                            ' This runs only once the delete has succeeded.
+                            flxFeeScheduleDetails.Rows.RemoveAt(flxFeeScheduleDetails.SelectedRows(0).Index)
                         Catch ex As Exception
                             MsgBox(ex.Message)
                         End Try
                     End Using
-                    ' This runs after the Try block whatever its outcome.
-                    flxFeeScheduleDetails.Rows.RemoveAt(flxFeeScheduleDetails.SelectedRows(0).Index)
                 End If
             End If
             'INSERT TRANSACTION CODES NOT USED IN THIS FEE SCHEDULE BUTTON:
@@ -329,11 +329,11 @@ Partial Public Class frmFeeSchedules
             ' Index 0 adds or subtracts a flat amount. Otherwise the value is treated as a
             ' percent.
             If cboAmountPercent.SelectedIndex = 0 Then
-                sSet = sSet & spinAmount.Value
+                sSet = sSet & spinAmount.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
             Else
                 ' A percent becomes a multiplier of the column's own value. 10 gives CHARGE =
                 ' CHARGE + (CHARGE * 0.1), so a charge of 100 becomes 110, or 90 when decreasing.
-                sSet = sSet & " ([AMOUNT] * " & (spinAmount.Value / 100) & ")"
+                sSet = sSet & " ([AMOUNT] * " & (spinAmount.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
             End If
             ' The trailing space keeps the next clause or the WHERE apart from the number.
             sSet = sSet & " "
