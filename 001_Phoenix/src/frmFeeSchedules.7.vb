@@ -48,6 +48,7 @@ Partial Public Class frmFeeSchedules
                         command.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
 
@@ -62,6 +63,7 @@ Partial Public Class frmFeeSchedules
                         command.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
 
