@@ -713,7 +713,7 @@ Partial Class frmFeeSchedules
         '
         Me.flxInsurances.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.flxInsurances.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colInsUID, Me.colInsSelect, Me.colInsQCode, Me.colInsName, Me.colInsAddress, Me.colInsCity, Me.colInsState, Me.colInsZip, Me.colInsFeeSchedule, Me.colInsOriginalFeeSchedule, Me.colInsOriginalFeeScheduleID, Me.colInsPayerID})
-        Me.flxInsurances.Cursor = System.Windows.Forms.Cursors.SizeWE
+        Me.flxInsurances.Cursor = System.Windows.Forms.Cursors.Default
         Me.flxInsurances.Location = New System.Drawing.Point(24, 112)
         Me.flxInsurances.Name = "flxInsurances"
         Me.flxInsurances.RowHeadersWidth = 24
