@@ -153,9 +153,6 @@ Partial Public Class frmFileMaker
                         objRow = New DataGridViewRow
                         objRow.CreateCells(flxSections)
                         objRow.Cells(colSectionName.Index).Value = reader("SECTION_NAME").ToString
-                        If reader("SECTION_NAME").ToString = "Patient Death Date (2000B)" Then
-                            MsgBox("Here")
-                        End If
                         objRow.Cells(colSectionKey.Index).Value = iKey
                         objRow.Cells(colSectionUID.Index).Value = reader("UID")
                         objRow.Cells(colSectionGroupBy.Index).Value = reader("GROUP_BY").ToString
@@ -269,7 +266,7 @@ Partial Public Class frmFileMaker
             End If
 
         End If
-        cmdSave.Enabled = True
+        cmdSave.Enabled = blnCanSave
     End Sub
     ''' <summary>
     ''' Only text drops are accepted, and they are copied, never moved.
@@ -287,8 +284,9 @@ Partial Public Class frmFileMaker
         If TargetMemoEdit IsNot Nothing Then
             ' Inserts the dropped text at the caret and then moves the caret past it. Example: a
             ' caret at 5 with a 7-character drop ends at 12.
-            TargetMemoEdit.Text = TargetMemoEdit.Text.Insert(TargetMemoEdit.SelectionStart, CStr(e.Data.GetData(DataFormats.Text)))
-            TargetMemoEdit.SelectionStart += e.Data.GetData(DataFormats.Text).ToString.Length
+            Dim iDropStart As Integer = TargetMemoEdit.SelectionStart
+            TargetMemoEdit.Text = TargetMemoEdit.Text.Insert(iDropStart, CStr(e.Data.GetData(DataFormats.Text)))
+            TargetMemoEdit.SelectionStart = iDropStart + e.Data.GetData(DataFormats.Text).ToString.Length
         End If
 
     End Sub
