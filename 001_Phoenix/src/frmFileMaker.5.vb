@@ -364,7 +364,7 @@ Partial Public Class frmFileMaker
                         ' finishes the section.
                         If iCount2 + 1 < s.Length Then
                             'that's good
-                            i = iCount2 + 1
+                            i = iCount2
                         Else
                             Exit For
                         End If
