@@ -36,7 +36,11 @@ Public Class frmFindSQLInstances
         lstInstancesFound.Items.Clear()
 
         For I = 0 To Rs2.Rows.Count - 1
-            lstInstancesFound.Items.Add(Rs2.Rows(I).Item(0) & "\" & Rs2.Rows(I).Item(1))
+            If IsDBNull(Rs2.Rows(I).Item(1)) OrElse Rs2.Rows(I).Item(1).ToString = "" Then
+                lstInstancesFound.Items.Add(Rs2.Rows(I).Item(0).ToString)
+            Else
+                lstInstancesFound.Items.Add(Rs2.Rows(I).Item(0) & "\" & Rs2.Rows(I).Item(1))
+            End If
         Next I
 
         pnlChoose.Left = 6
