@@ -16,7 +16,7 @@ Public Class frmGetSignaturePin
                 Using R As SqlDataReader = cmd.ExecuteReader()
                     While R.Read
                         sPIN = R(0).ToString
-                        bPinFound = True
+                        bPinFound = Not String.IsNullOrEmpty(sPIN)
                     End While
                 End Using
             Catch ex As Exception
