@@ -204,7 +204,7 @@ Partial Public Class frmGuarantor
                                 ' Text-typed combos store the item text; every other type stores
                                 ' the item's position in the list.
                                 If dr("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    cboCustomField.SelectedText = tblGuarantor.Rows(iCurrentRow).Item(dr("FIELD").ToString).ToString
+                                    cboCustomField.SelectedItem = tblGuarantor.Rows(iCurrentRow).Item(dr("FIELD").ToString).ToString
                                 Else
                                     ' A null or non-numeric stored value leaves the combo as it
                                     ' is.
@@ -242,7 +242,7 @@ Partial Public Class frmGuarantor
                                 ' Must mirror FillCustomFields: text for "nvar" types, otherwise
                                 ' the index, which is -1 when nothing is selected.
                                 If dr("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    UpdateField(dr("FIELD").ToString, cboCustomField.SelectedText)
+                                    UpdateField(dr("FIELD").ToString, cboCustomField.Text)
                                 Else
                                     UpdateField(dr("FIELD").ToString, cboCustomField.SelectedIndex)
                                 End If
