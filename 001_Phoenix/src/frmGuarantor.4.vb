@@ -133,7 +133,14 @@ Partial Public Class frmGuarantor
                 'commit it
                 daGuarantor.Update(tblGuarantor)
                 'go back a record
-                cmdPrevious_Click(sender, e)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrevious_Click(sender, e)
+                ElseIf tblGuarantor.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                End If
             End If
         End If
     End Sub
@@ -496,9 +503,9 @@ Partial Public Class frmGuarantor
 
         sQCodeBase = sQCodeBase & sFirst.Substring(0, 1)
 
-        ' Taken codes are read from PATIENT, not GUARANTOR. The trailing % pulls every code that
+        ' Taken codes are read from GUARANTOR. The trailing % pulls every code that
         ' starts with the base.
-        Using cmdQcode As New SqlCommand("SELECT QCODE FROM PATIENT WHERE QCODE LIKE @QCODE ORDER BY QCODE", cnLocal)
+        Using cmdQcode As New SqlCommand("SELECT QCODE FROM GUARANTOR WHERE QCODE LIKE @QCODE ORDER BY QCODE", cnLocal)
             cmdQcode.Parameters.AddWithValue("@QCODE", sQCodeBase & "%")
             Try
                 Using dReader As SqlDataReader = cmdQcode.ExecuteReader
