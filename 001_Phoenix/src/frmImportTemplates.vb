@@ -75,10 +75,8 @@ Public Class frmImportTemplates
 
                     strField = strReader.Substring(strReader.IndexOf(") VALUES ("))
                     strField = strField.Substring(strField.IndexOf("(") + 1)
-                    strField = strField.Substring(0, strField.IndexOf(","))
 
-                    strValue = strField
-                    strValue = strValue.Replace("'", "")
+                    strValue = ReadFirstValue(strField)
 
                     'a lookup field, we need to check if it exists already.
                     blnExists = False
@@ -181,5 +179,24 @@ Public Class frmImportTemplates
         Me.Close()
 
     End Sub
+
+    Private Function ReadFirstValue(strText As String) As String
+        If Not strText.StartsWith("'") Then Return strText.Substring(0, strText.IndexOf(",")).Replace("'", "")
+        Dim sb As New System.Text.StringBuilder
+        Dim i As Integer = 1
+        While i < strText.Length
+            If strText(i) = "'"c Then
+                If i + 1 < strText.Length AndAlso strText(i + 1) = "'"c Then
+                    sb.Append("'"c)
+                    i += 2
+                    Continue While
+                End If
+                Exit While
+            End If
+            sb.Append(strText(i))
+            i += 1
+        End While
+        Return sb.ToString
+    End Function
 
 End Class
