@@ -11,7 +11,7 @@ Public Class frmInstructionViewer
         If flxGridToSaveTo IsNot Nothing Then
             With flxGridToSaveTo
                 If iColWithInstructions > -1 And iColWithInstructions <= .ColumnCount - 1 Then
-                    If iRowWithInstructions > -1 And iRowWithInstructions < .RowCount - 1 Then
+                    If iRowWithInstructions > -1 And iRowWithInstructions <= .RowCount - 1 Then
                         .Rows(iRowWithInstructions).Cells(iColWithInstructions).Value = txtInstructions.Text
                     End If
                 End If
