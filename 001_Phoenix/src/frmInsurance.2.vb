@@ -109,7 +109,7 @@ Partial Public Class frmInsurance
         ' The table is created before the query, so a failed load still leaves an empty table.
         ' Fill and save then skip all custom fields instead of failing on a null table.
         tblCustomFields = New DataTable
-        Using cmdCustom As New SqlClient.SqlCommand("SELECT * FROM CUSTOM_FIELDS WHERE FORM='ADDRESS'", cnLocal)
+        Using cmdCustom As New SqlClient.SqlCommand("SELECT * FROM CUSTOM_FIELDS WHERE FORM='INSURANCE'", cnLocal)
             Try
 
                 Using readerCustom As SqlClient.SqlDataReader = cmdCustom.ExecuteReader
@@ -212,7 +212,7 @@ Partial Public Class frmInsurance
                                 ' nvarchar fields store the choice text. Other types store the
                                 ' index of the choice in the list.
                                 If rowCustom("DATATYPE").ToString.ToLower.StartsWith("nvar") = True Then
-                                    cbo.SelectedText = tblIns.Rows.Item(iCurrentRow).Item(rowCustom("FIELD").ToString).ToString
+                                    cbo.EditValue = tblIns.Rows.Item(iCurrentRow).Item(rowCustom("FIELD").ToString).ToString
                                 Else
                                     If IsNumeric(tblIns.Rows.Item(iCurrentRow).Item(rowCustom("FIELD"))) = True Then
                                         ' A stored index is applied only when it is numeric and
@@ -318,7 +318,7 @@ Partial Public Class frmInsurance
                         If cbo IsNot Nothing Then
                             If tblIns.Columns.Contains(rowCustom("FIELD").ToString) = True Then
                                 If rowCustom("DATATYPE").ToString.ToLower.StartsWith("nvar") = True Then
-                                    UpdateInsuranceField(rowCustom("FIELD").ToString, cbo.SelectedText)
+                                    UpdateInsuranceField(rowCustom("FIELD").ToString, cbo.Text)
                                 Else
                                     ' Non-nvarchar combos save SelectedIndex, which is -1 when
                                     ' nothing is selected.
