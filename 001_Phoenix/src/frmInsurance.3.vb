@@ -273,8 +273,8 @@ Partial Public Class frmInsurance
                 dr = tblIns.Select("UID=" & iPassedInUID)
                 If dr.Count > 0 Then
                     iCurrentRow = tblIns.Rows.IndexOf(dr(0))
+                    FillFields()
                 End If
-                FillFields()
             End If
         Else
             If tblIns.Rows.Count > 0 Then
@@ -404,7 +404,8 @@ Partial Public Class frmInsurance
             cmdSave.Enabled = False
 
         Catch ex As Exception
-            ' Exit Sub here skips the reset of blnLoading below.
+            ' Exit Sub here skips the reset of blnLoading below, so it is reset first.
+            blnLoading = False
             MsgBox(ex.Message)
             Exit Sub
         End Try
