@@ -300,6 +300,7 @@ Partial Public Class frmInsurance
                             tblIns.Rows(iCurrentRow).Item(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Text longer than the column is cut to fit. For example, 12 characters in
@@ -461,9 +462,16 @@ Partial Public Class frmInsurance
             AuditTrail("INSURANCE", "E", "INSURANCE", iInsUID, "DELETED INSURANCE " & Me.txtInsName.Text & " with QCODE " & Me.txtQCode.Text, "", "", "")
             tblIns.Rows(iCurrentRow).Delete()
             daIns.Update(tblIns)
-            ' This reuses the Previous handler, including its unsaved-changes prompt, to show the
-            ' record before the deleted one.
-            cmdPrevious_Click(sender, e)
+            ' This reuses the Previous handler, with Save turned off so that it offers no save of the
+            ' deleted record, to show the record before the deleted one.
+            cmdSave.Enabled = False
+            If iCurrentRow > 0 Then
+                cmdPrevious_Click(sender, e)
+            ElseIf tblIns.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields()
+            End If
         End If
     End Sub
 
