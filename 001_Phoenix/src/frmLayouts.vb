@@ -6,6 +6,7 @@ Public Class frmLayouts
     Private iLayoutUID As Integer = -1
     Public iSelectedUID As Integer = -1
     Private sXML As String = ""
+    Private blnSaveFailed As Boolean = False
 
     ''' <summary>
     ''' sWhy selects the mode: "Save", "Load", or any other value, which behaves like Save without
@@ -102,6 +103,7 @@ Public Class frmLayouts
 
             Catch ex As Exception
                 MsgBox(ex.Message)
+                blnLoading = False
                 Exit Sub
             End Try
         End Using
@@ -187,13 +189,18 @@ Public Class frmLayouts
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         ' A confirmation is asked only when the selected row has a UID, that is, an existing or
         ' imported layout.
-        If Convert.ToString(flxLayouts.SelectedRows(0).Cells(colUID.Index).Value) <> "" Then
+        If flxLayouts.SelectedRows.Count > 0 AndAlso Convert.ToString(flxLayouts.SelectedRows(0).Cells(colUID.Index).Value) <> "" Then
             If MsgBox("Are you sure you want to overwrite the layout '" & Convert.ToString(flxLayouts.SelectedRows(0).Cells(colName.Index).Value) & "'?", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.OkCancel Or MsgBoxStyle.DefaultButton3, "Confirm Layout Overwrite") <> MsgBoxResult.Yes Then
                 Exit Sub
             End If
         End If
 
         SaveLayoutChanges()
+        If blnSaveFailed Then
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.Close()
+            Exit Sub
+        End If
 
         ' The caller reads the result from its Tag. After a save this is the UID passed in, so it
         ' stays -1 when the saved layout is new.
@@ -277,6 +284,7 @@ Public Class frmLayouts
     ''' </summary>
     Public Sub SaveLayoutChanges()
         Dim sSQL As String
+        blnSaveFailed = False
         For Each row As DataGridViewRow In flxLayouts.Rows
             If row.Cells(colUsersAssigned.Index).Value <> "DEFAULT" Then
                 ' -2 marks a row added by Import. It is tested first so an imported row is
@@ -321,6 +329,7 @@ Public Class frmLayouts
 
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            blnSaveFailed = True
                         End Try
 
                     End Using
