@@ -28,7 +28,7 @@ Public Class frmLogin
 
         'Is something entered in user name field?
         If Len(txtUserName.Text) = 0 Then
-            txtPassword.Focus()
+            txtUserName.Focus()
             SendKeys.Send("{Home}+{End}")
             Exit Sub
         ElseIf Len(txtPassword.Text) = 0 AndAlso blnTrustWindowsLogin = False Then
@@ -181,8 +181,8 @@ Public Class frmLogin
                         Loop
                     End Using
                 Catch ex As Exception
+                    ' The user is already logged in; the policy only gives the expiry warnings below.
                     MsgBox(ex.Message)
-                    Exit Sub
                 End Try
             End Using
 
@@ -195,6 +195,7 @@ Public Class frmLogin
             If gloCurrentUser.MustChangePW Then
                 Me.DialogResult = Windows.Forms.DialogResult.Retry
                 Me.Close()
+                Exit Sub
             End If
 
             'recommend users change password because they will expire soon
@@ -427,9 +428,10 @@ Public Class frmLogin
     Private Sub Form1_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         Dim rect As New Rectangle(1, 1, Me.Width - 2, Me.Height - 2)
-        Dim GFP As Drawing2D.GraphicsPath = RoundedRectangle(rect, 48)
-        Using pen As New Pen(Color.Black, 2)
-            e.Graphics.DrawPath(pen, GFP)
+        Using GFP As Drawing2D.GraphicsPath = RoundedRectangle(rect, 48)
+            Using pen As New Pen(Color.Black, 2)
+                e.Graphics.DrawPath(pen, GFP)
+            End Using
         End Using
     End Sub
 #End Region
