@@ -60,6 +60,7 @@ Public Class frmLookup
                     MsgBox(ex.Message)
                 End Try
             End Using
+            cn.Close()
         Else
             ' The WHERE text must begin with a space and come before ORDER BY. For example, "
             ' WHERE (INACTIVE=0 OR INACTIVE IS NULL) " followed by " ORDER BY QCODE". Only
@@ -76,6 +77,7 @@ Public Class frmLookup
                         ' Clearing the columns before rebinding drops columns from the previous
                         ' query. This keeps the grid's cell indexes in the same order as the new
                         ' SELECT, which cmdOK_Click depends on.
+                        flxLookup.DataSource = Nothing
                         flxLookup.ColumnCount = 0
                         flxLookup.DataSource = bindSource
                         oSQLDR.Close()
@@ -525,7 +527,7 @@ Public Class frmLookup
                 cboSortBy.Items.Add("Address")
                 strSearchFields(3) = "Address"
 
-                cboSortBy.SelectedIndex = 1
+                intCounter = 1
 
             Case "PKDOSAGE", "PKDOSAGE_EDIT"
                 strSQL = "SELECT UID, QCODE, DESCRIPTION FROM PKDOSAGE"
@@ -559,7 +561,7 @@ Public Class frmLookup
                 cboSortBy.Items.Add("Quick Code")
                 strSearchFields(0) = "QCODE"
                 cboSortBy.Items.Add("Description")
-                strSearchFields(1) = "DESCRIPTION"
+                strSearchFields(1) = "MESSAGE"
 
             Case "REFERRING", "REFPRVS"
                 Me.Text = "Select a Provider"
@@ -621,11 +623,11 @@ Public Class frmLookup
                 cboSortBy.Items.Add("Address")
                 strSearchFields(5) = "ADDRESS"
                 cboSortBy.Items.Add("City")
-                strSearchFields(5) = "CITY"
+                strSearchFields(6) = "CITY"
                 cboSortBy.Items.Add("State")
-                strSearchFields(5) = "STATE"
+                strSearchFields(7) = "STATE"
                 cboSortBy.Items.Add("Zip Code")
-                strSearchFields(5) = "ZIP"
+                strSearchFields(8) = "ZIP"
 
             Case "USER_SECURITY_TEMPLATES"
                 Me.Text = "Select a Security Template"
@@ -1055,6 +1057,8 @@ Public Class frmLookup
                     ' Switching views rebuilds the sort list, so strSearchFields is rewritten to
                     ' match the new items.
                     strSQL = "SELECT QCODE, TITLE, LNAME, FNAME, ADDRESS, CITY, STATE, ZIP FROM REFPRVS"
+                    strSQLWhere = ""
+                    strSQLOrderBy = " ORDER BY QCODE"
                     cboSortBy.Items.Clear()
                     cboSortBy.Items.Add("Quick Code")
                     strSearchFields(0) = "QCODE"
@@ -1072,6 +1076,7 @@ Public Class frmLookup
                     strSearchFields(6) = "STATE"
                     cboSortBy.Items.Add("Zip Code")
                     strSearchFields(7) = "ZIP"
+                    cboSortBy.SelectedIndex = 0
                     txtSearchFor.Text = ""
                 Case "Medisoft Providers"
                     ' The column order here fixes the cell indexes used by the REFPRVS import in
@@ -1104,6 +1109,7 @@ Public Class frmLookup
                     ' example, a]b becomes [a]]b].
                     strSQL = "SELECT Address.Code, Address.[Last Name], Address.[First Name], Address.[Middle Initial], Address.Name, Address.[Address 1], Address.[Address 2], Address.City, Address.State, Address.[Zip Code], Address.Phone, Address.Fax, [EDI IDs].NPI FROM [" & sgloPMDBName.Replace("]", "]]") & "].dbo.[ADDRESS] LEFT JOIN [" & sgloPMDBName.Replace("]", "]]") & "].dbo.[EDI IDs] ON [" & sgloPMDBName.Replace("]", "]]") & "].dbo.Address.Code = [" & sgloPMDBName.Replace("]", "]]") & "].dbo.[EDI IDs].Code "
                     strSQLWhere = " WHERE TYPE = 3"
+                    strSQLOrderBy = ""
                     txtSearchFor.Text = ""
 
 
