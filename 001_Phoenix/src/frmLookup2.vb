@@ -50,12 +50,12 @@ Public Class frmLookup2
 
         End Using
 
-        gridControlLookup.FindForm.Text = sSearchTerm
         gridControlLookup.DataSource = Nothing
         gridControlLookup.DataSource = dtgo
         gridViewLookup.BestFitColumns()
         gridViewLookup.ShowFindPanel()
         gridViewLookup.ShowFindPanel()
+        gridViewLookup.FindFilterText = sSearchTerm
 
     End Sub
 
@@ -72,6 +72,8 @@ Public Class frmLookup2
     End Sub
 
     Private Sub gridViewLookup_Click(sender As Object, e As EventArgs) Handles gridViewLookup.Click
+        Dim hi As GridHitInfo = gridViewLookup.CalcHitInfo(gridControlLookup.PointToClient(Control.MousePosition))
+        If Not hi.InRowCell Then Exit Sub
         gloLookupResult = GetReturnValue()
         Me.DialogResult = DialogResult.OK
     End Sub
@@ -91,12 +93,14 @@ Public Class frmLookup2
             Dim sReturnArr() As String
 
             sReturnArr = sLookupReturn.Split(Chr(34))
+            Dim bFirst As Boolean = True
 
             For i = 0 To UBound(sReturnArr)
-                If sAns = "" Then
+                If bFirst Then
                     If sReturnArr(i) <> "" Then
                         If gridViewLookup.Columns.ColumnByFieldName(sReturnArr(i)) IsNot Nothing Then
-                            sAns = gridViewLookup.GetFocusedRowCellValue(sReturnArr(i))
+                            sAns = Convert.ToString(gridViewLookup.GetFocusedRowCellValue(sReturnArr(i)))
+                            bFirst = False
                         End If
                     End If
                 Else
@@ -110,7 +114,7 @@ Public Class frmLookup2
         Else
 
             If sLookupReturn <> "" And gridViewLookup.Columns.ColumnByFieldName(sLookupReturn) IsNot Nothing Then
-                sAns = gridViewLookup.GetFocusedRowCellValue(sLookupReturn)
+                sAns = Convert.ToString(gridViewLookup.GetFocusedRowCellValue(sLookupReturn))
             End If
         End If
         Return sAns
