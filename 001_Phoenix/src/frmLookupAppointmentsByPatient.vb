@@ -59,7 +59,7 @@ Public Class frmLookupAppointmentsByPatient
                                                  "ohapp.resource, ohapp.[procedure code], " & _
                                                  "ohapp.[case number], ohapp.status, ohapp.[reason code], ohapp.note " & _
                                              "FROM ohapp " & _
-                                             "WHERE ([Date]>='" & Today.AddYears(-1) & "' AND [chart number]=:CHART) " & _
+                                             "WHERE ([Date]>='" & Today.AddYears(-1).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "' AND [chart number]=:CHART) " & _
                                              "ORDER BY [Date] DESC"
                 'Create an ADS data command
                 Using cmd As New AdsCommand(strTSQL, cnMedisoft)
@@ -90,6 +90,7 @@ Public Class frmLookupAppointmentsByPatient
                         MsgBox(ex.Message)
                     End Try
                 End Using
+                If cnMedisoft IsNot Nothing Then cnMedisoft.Dispose()
                 'Get Patients appointments from past year (Lytec site)
                 '=====================================================
             ElseIf sgloPMDBName <> "" And sgloPMType = "LYTEC" Then
@@ -101,7 +102,7 @@ Public Class frmLookupAppointmentsByPatient
                                 "Resource.Name as Provider " &
                             "FROM [" & sgloPMDBName & "].[dbo].Appointment " & _
                                 "INNER JOIN [" & sgloPMDBName & "].[dbo].Resource ON [" & sgloPMDBName & "].[dbo].Appointment.Resource = [" & sgloPMDBName & "].[dbo].Resource.[Resource Key] " & _
-                            "WHERE ([Appt Date]>='" & Today.AddYears(-1) & "' AND Appointment.Chart = @CHART) " & _
+                            "WHERE ([Appt Date]>='" & Today.AddYears(-1).ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "' AND Appointment.Chart = @CHART) " & _
                             "ORDER BY [Appt Date] DESC"
                 Using cmd As New SqlCommand(strSQL, cnLocal)
                     cmd.Parameters.AddWithValue("@CHART", gloLookupFile)
@@ -128,7 +129,7 @@ Public Class frmLookupAppointmentsByPatient
                 '=========================================================================
                 strSQL = "SELECT * FROM [APPTS] " & _
                          "WHERE APPT_CHART = @CHART " & _
-                              "AND APPT_DATE >= '" & Today.AddYears(-1) & "' " & _
+                              "AND APPT_DATE >= '" & Today.AddYears(-1).ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "' " & _
                          "ORDER BY APPT_DATE DESC"
 
                 Using cmd As New SqlCommand(strSQL, cnLocal)
@@ -186,7 +187,7 @@ Public Class frmLookupAppointmentsByPatient
     ''' A single click on a cell picks that row and closes the dialog, so OK is not needed.
     ''' </summary>
     Private Sub flxAppts_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles flxAppts.CellClick
-        If flxAppts.SelectedRows.Count > 0 Then
+        If e.RowIndex >= 0 AndAlso flxAppts.SelectedRows.Count > 0 Then
             gloLookupResult = CStr(flxAppts.SelectedRows(0).Cells(colAppointmentDate.Index).Value)
             Close()
         End If
