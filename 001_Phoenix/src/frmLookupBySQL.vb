@@ -49,7 +49,7 @@ Public Class frmLookupBySQL
         End Using
 
         cboSortBy.Items.Clear()
-        If tblLookup.Columns.Count > 0 Then
+        If tblLookup IsNot Nothing AndAlso tblLookup.Columns.Count > 0 Then
             For i = 0 To tblLookup.Columns.Count - 1
                 cboSortBy.Items.Add(tblLookup.Columns(i).ColumnName)
             Next
@@ -139,8 +139,9 @@ Public Class frmLookupBySQL
         If txtSearchFor.Text <> "" Then
             If strSearchField <> "" Then
                 ' Single quotes are doubled so a typed apostrophe keeps the filter expression
-                ' valid. For example, O'B on Name gives [Name] Like 'O''B%', a prefix match.
-                bindSource.Filter = "[" & strSearchField & "] Like '" & txtSearchFor.Text.Replace("'", "''") & "%'"
+                ' valid. For example, O'B on Name gives Convert([Name], 'System.String') Like 'O''B%',
+                ' a prefix match.
+                bindSource.Filter = "Convert([" & strSearchField & "], 'System.String') Like '" & txtSearchFor.Text.Replace("'", "''") & "%'"
                 flxGrid.Refresh()
             End If
         Else
