@@ -110,6 +110,7 @@ Public Class frmLookupDialog
             Using objAdsCommand = New AdsCommand(Me.sLookupSQL2, objAdsConnection)
 
                 Try
+                    objAdsConnection.Open()
                     Using objAdsDataReader = objAdsCommand.ExecuteReader()
                         ' Each fill builds a new table and view and rebinds the grid, so any
                         ' earlier filter on the old view is dropped.
@@ -124,6 +125,8 @@ Public Class frmLookupDialog
                     End Using
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                Finally
+                    objAdsConnection.Close()
                 End Try
 
             End Using
@@ -154,7 +157,7 @@ Public Class frmLookupDialog
         ' Sort items are added in the table's column order. cboSortBy_SelectedIndexChanged relies
         ' on that order to find the matching grid column.
         cboSortBy.Items.Clear()
-        If tblLookup.Columns.Count > 0 Then
+        If tblLookup IsNot Nothing AndAlso tblLookup.Columns.Count > 0 Then
             For lngIndex = 0 To tblLookup.Columns.Count - 1
                 cboSortBy.Items.Add(tblLookup.Columns.Item(lngIndex).ColumnName)
             Next
@@ -260,7 +263,7 @@ Public Class frmLookupDialog
             If strSearchField <> "" Then
                 ' This is a prefix match; typing "Sm" keeps rows whose field starts with Sm.
                 ' Single quotes are doubled so a name like O'Neil still parses.
-                Me.bindSource.Filter = "[" & strSearchField & "] Like '" & txtSearchFor.Text.Replace("'", "''") & "%'"
+                Me.bindSource.Filter = "Convert([" & strSearchField & "], 'System.String') Like '" & txtSearchFor.Text.Replace("'", "''") & "%'"
                 flxGrid.Refresh()
             End If
         Else
