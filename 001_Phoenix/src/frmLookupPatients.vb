@@ -117,7 +117,7 @@ Public Class frmLookupPatients
                 dtaGrid_Click(flxPatients, New System.EventArgs())
             Case Keys.Down
                 With Me.flxPatients
-                    If .CurrentRow.Index < .RowCount - 1 Then
+                    If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index < .RowCount - 1 Then
                         .Rows(.CurrentRow.Index + 1).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index + 1).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -126,7 +126,7 @@ Public Class frmLookupPatients
 
             Case Keys.Up
                 With Me.flxPatients
-                    If .CurrentRow.Index > 0 Then
+                    If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index > 0 Then
                         .Rows(.CurrentRow.Index - 1).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index - 1).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -136,7 +136,7 @@ Public Class frmLookupPatients
             ' Page keys move 9 rows at a time and do nothing when the target row is out of range.
             Case Keys.PageDown
                 With Me.flxPatients
-                    If (.CurrentRow.Index + 9) < .RowCount Then
+                    If .CurrentRow IsNot Nothing AndAlso (.CurrentRow.Index + 9) < .RowCount Then
                         .Rows(.CurrentRow.Index + 9).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index + 9).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -145,7 +145,7 @@ Public Class frmLookupPatients
 
             Case Keys.PageUp
                 With Me.flxPatients
-                    If (.CurrentRow.Index - 9) > 0 Then
+                    If .CurrentRow IsNot Nothing AndAlso (.CurrentRow.Index - 9) >= 0 Then
                         .Rows(.CurrentRow.Index - 9).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index - 9).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -208,10 +208,6 @@ Public Class frmLookupPatients
         Me.cboSortBy.Items.Add("Address")
         strSearchFields(3) = "Address"
 
-        ' Setting the index raises cboSortBy_SelectedIndexChanged. That handler writes the index
-        ' to USER_SETTINGS, sets strSearchField and clears the search text.
-        Me.cboSortBy.SelectedIndex = 1
-
         Using command As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT INT_VALUE FROM USER_SETTINGS WHERE AREA='LOOKUP' AND SELECTION=@Selection AND USER_CODE = @UserCode;", cnLocal)
             command.Parameters.AddWithValue("@Selection", gloLookupFile.ToUpper)
             command.Parameters.AddWithValue("@UserCode", frmMain2.lblCurrentUser.Text.ToUpper)
@@ -226,6 +222,10 @@ Public Class frmLookupPatients
                 MsgBox(ex.Message)
             End Try
         End Using
+
+        ' Setting the index raises cboSortBy_SelectedIndexChanged. That handler writes the index
+        ' to USER_SETTINGS, sets strSearchField and clears the search text.
+        Me.cboSortBy.SelectedIndex = 1
 
         ' Only an index from 1 to Items.Count - 1 is applied. A stored 0 or an out-of-range value
         ' leaves Last Name selected.
