@@ -43,7 +43,7 @@ Partial Public Class frmMain2
         mdiTabManager.MdiParent = Me
         'Mod all of the named styles for the ribbon
         For i = 0 To CInt(mnuSkin.ItemLinks.Count - 1)
-            If mnuTheme.ItemLinks(i).Caption = "DevExpress Style" Then
+            If mnuSkin.ItemLinks(i).Caption = "DevExpress Style" Then
                 With DirectCast(mnuSkin.ItemLinks(i).Item, DevExpress.XtraBars.BarButtonItem)
                     .Caption = "Default Skin"
                     .ImageUri.Uri = "Apply"
@@ -263,8 +263,8 @@ Partial Public Class frmMain2
             cmdClosePractice.Enabled = True
 
             'Set the form title with the current executable time stamp
-            If Dir(EndingSlash(My.Application.Info.DirectoryPath) & "Trx.exe") <> "" Then
-                Me.Text = "Phoenix Office Management (" & Format(FileDateTime(EndingSlash(My.Application.Info.DirectoryPath) & "Trx.exe"), "MM/dd/yy") & ") - " & cnLocal.Database
+            If Dir(EndingSlash(My.Application.Info.DirectoryPath) & "Phx.exe") <> "" Then
+                Me.Text = "Phoenix Office Management (" & Format(FileDateTime(EndingSlash(My.Application.Info.DirectoryPath) & "Phx.exe"), "MM/dd/yy") & ") - " & cnLocal.Database
             Else
                 Me.Text = "Phoenix Office Management - " & cnLocal.Database
             End If
