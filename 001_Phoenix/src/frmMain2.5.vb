@@ -13,7 +13,7 @@ Partial Public Class frmMain2
     ''' checks here does not re-save the preferences through the CheckedChanged handler.
     ''' </summary>
     Private Sub LoadUserStylePreferences()
-        Using cmd As New SqlCommand("SELECT * FROM [USER_SETTINGS] WHERE AREA = 'UI' AND USER_CODE=@USER_CODE", cnLocal)
+        Using cmd As New SqlCommand("SELECT * FROM [USER_SETTINGS] WHERE AREA = 'UI' AND USER_CODE=@USER_CODE ORDER BY CASE WHEN SELECTION = 'SKIN' THEN 0 ELSE 1 END", cnLocal)
             cmd.Parameters.AddWithValue("@USER_CODE", lblCurrentUser.Text)
             Try
                 blnLoadingValues = True
@@ -32,12 +32,12 @@ Partial Public Class frmMain2
                                 End If
                             Case "MENU"
                                 If Convert.ToString(reader("STR_VALUE")) <> "" Then
-                                    ' Stored names are matched as text. "Default" restores the
-                                    ' Office2019 ribbon and "Office2019" restores Office365. A
+                                    ' Stored names are matched as text against the ribbon style
+                                    ' names written by SaveUserDesignPreferences. A
                                     ' value with no Case leaves the ribbon unchanged.
                                     Select Case reader("STR_VALUE").ToString
                                         Case "Default"
-                                            Me.ribbonMain.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office2019
+                                            Me.ribbonMain.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Default
                                             Me.mnuUIDefault.Checked = True
                                         Case "Office2007"
                                             Me.ribbonMain.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office2007
@@ -52,6 +52,9 @@ Partial Public Class frmMain2
                                             Me.ribbonMain.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.MacOffice
                                             Me.mnuUIMacOffice.Checked = True
                                         Case "Office2019"
+                                            Me.ribbonMain.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office2019
+                                            Me.mnuUIUniversal.Checked = True
+                                        Case "Office365"
                                             Me.ribbonMain.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office365
                                             Me.mnuUIOffice2019.Checked = True
                                     End Select
@@ -61,11 +64,12 @@ Partial Public Class frmMain2
                                 ' tab manager. Any other value leaves tabbed mode as it is.
                                 If IsNumeric(reader("INT_VALUE")) Then
                                     If reader("INT_VALUE") = 1 Then
+                                        Dim blnWasLoading As Boolean = blnLoadingValues
                                         blnLoadingValues = True
                                         ckWindows.Checked = True
                                         ckTabs.Checked = False
                                         Me.mdiTabManager.MdiParent = Nothing
-                                        blnLoadingValues = False
+                                        blnLoadingValues = blnWasLoading
                                     End If
                                 End If
                         End Select
@@ -74,6 +78,8 @@ Partial Public Class frmMain2
                 blnLoadingValues = False
             Catch ex As Exception
                 MsgBox(ex.Message)
+            Finally
+                blnLoadingValues = False
             End Try
         End Using
 
