@@ -22,6 +22,7 @@ Partial Public Class frmMain2
         Dim tblPaths As DataTable
         Dim dr1 As DataRow
         Dim strTransmissionType As String = ""
+        Dim strUploadStartDir As String = ""
 
 
         For i = 0 To tblFTPConnectionInfo.Rows.Count - 1
@@ -175,6 +176,10 @@ Partial Public Class frmMain2
                             lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                             lstStatus.Refresh()
                             blnFTPBusy = False
+                            Try
+                                sftpClient.Disconnect()
+                            Catch
+                            End Try
 
                             Return False
                         End If
@@ -209,6 +214,14 @@ Partial Public Class frmMain2
             lstStatus.SelectedIndex = lstStatus.Items.Count - 1
             lstStatus.Refresh()
             blnFTPBusy = False
+            Try
+                If bIsSFTP = False Then
+                    ftpClient.Disconnect()
+                Else
+                    sftpClient.Disconnect()
+                End If
+            Catch
+            End Try
 
             Return False
         End Try
@@ -252,8 +265,12 @@ Partial Public Class frmMain2
                         lstStatus.Refresh()
                         Try
                             If bIsSFTP = False Then
+                                If strUploadStartDir = "" Then strUploadStartDir = ftpClient.GetCurrentDirectory()
+                                ftpClient.ChangeDirectory(strUploadStartDir)
                                 ftpClient.ChangeDirectory(IDURIInfo)
                             Else
+                                If strUploadStartDir = "" Then strUploadStartDir = sftpClient.GetCurrentDirectory()
+                                sftpClient.ChangeDirectory(strUploadStartDir)
                                 sftpClient.ChangeDirectory(IDURIInfo)
                             End If
                         Catch ex As Exception
@@ -261,6 +278,7 @@ Partial Public Class frmMain2
                             lstStatus.Items.Add(ex.Message)
                             lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                             lstStatus.Refresh()
+                            Continue For
                         End Try
                     End If
                     lstStatus.Items.Add("Preparing to upload file: " & fileName)
@@ -296,16 +314,22 @@ Partial Public Class frmMain2
                     End Try
                 End If
             Next
-            ' Return to the parent directory
-            If IDURIInfo <> "" Then
+            ' Return to the starting directory
+            If IDURIInfo <> "" And strUploadStartDir <> "" Then
                 lstStatus.Items.Add("Attempting to Change Remote Directory Back ")
                 lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                 lstStatus.Refresh()
-                If bIsSFTP = False Then
-                    ftpClient.ChangeDirectory("..")
-                Else
-                    sftpClient.ChangeDirectory("..")
-                End If
+                Try
+                    If bIsSFTP = False Then
+                        ftpClient.ChangeDirectory(strUploadStartDir)
+                    Else
+                        sftpClient.ChangeDirectory(strUploadStartDir)
+                    End If
+                Catch ex As Exception
+                    lstStatus.Items.Add(ex.Message)
+                    lstStatus.SelectedIndex = lstStatus.Items.Count - 1
+                    lstStatus.Refresh()
+                End Try
             End If
         End If
 
@@ -340,6 +364,7 @@ Partial Public Class frmMain2
                         lstStatus.Items.Add(ex.Message)
                         lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                         lstStatus.Refresh()
+                        Continue For
                     End Try
                 End If
                 For modNotepad.i = 0 To lsvRemoteFiles.Items.Count - 1
@@ -372,7 +397,25 @@ Partial Public Class frmMain2
                                     Else
                                         sftpClient.GetFile(lsvRemoteFiles.Items(modNotepad.i).Text, ms)
                                     End If
-                                    If dr1.Item("DELETE_FILE").ToString = "1" Then
+                                    Dim bFileSaved As Boolean = False
+                                    strINSERT = "INSERT INTO [FILES_RECEIVED] ([EDI_UID],[Name],[Report_Date],[FILE_TEXT],[FILE_BYTES],[DATE_RECEIVED]) "
+                                    strINSERT += " VALUES (@EDI_UID,@Name,@Report_Date,@FILE_TEXT,@FILE_BYTES,@DATE_RECEIVED)"
+
+                                    Using cmdSql As New SqlClient.SqlCommand(strINSERT, cnLocal)
+                                        cmdSql.Parameters.AddWithValue("@EDI_UID", iEDIUID)
+                                        cmdSql.Parameters.AddWithValue("@Name", lsvRemoteFiles.Items(modNotepad.i).Text)
+                                        cmdSql.Parameters.AddWithValue("@Report_Date", ReportDate)
+                                        cmdSql.Parameters.AddWithValue("@FILE_TEXT", System.Text.Encoding.UTF8.GetString(ms.ToArray())) 'AAppAPI130
+                                        cmdSql.Parameters.AddWithValue("@FILE_BYTES", ms.ToArray())
+                                        cmdSql.Parameters.AddWithValue("@DATE_RECEIVED", Now())
+                                        Try
+                                            cmdSql.ExecuteNonQuery()
+                                            bFileSaved = True
+                                        Catch ex As SqlClient.SqlException
+                                            MsgBox(ex.Message)
+                                        End Try
+                                    End Using
+                                    If bFileSaved AndAlso dr1.Item("DELETE_FILE").ToString = "1" Then
                                         lstStatus.Items.Add("Deleting file from server" & lsvRemoteFiles.Items(modNotepad.i).Text)
                                         lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                                         lstStatus.Refresh()
@@ -390,22 +433,6 @@ Partial Public Class frmMain2
 
                                         End Try
                                     End If
-                                    strINSERT = "INSERT INTO [FILES_RECEIVED] ([EDI_UID],[Name],[Report_Date],[FILE_TEXT],[FILE_BYTES],[DATE_RECEIVED]) "
-                                    strINSERT += " VALUES (@EDI_UID,@Name,@Report_Date,@FILE_TEXT,@FILE_BYTES,@DATE_RECEIVED)"
-
-                                    Using cmdSql As New SqlClient.SqlCommand(strINSERT, cnLocal)
-                                        cmdSql.Parameters.AddWithValue("@EDI_UID", iEDIUID)
-                                        cmdSql.Parameters.AddWithValue("@Name", lsvRemoteFiles.Items(modNotepad.i).Text)
-                                        cmdSql.Parameters.AddWithValue("@Report_Date", ReportDate)
-                                        cmdSql.Parameters.AddWithValue("@FILE_TEXT", System.Text.Encoding.UTF8.GetString(ms.ToArray())) 'AAppAPI130
-                                        cmdSql.Parameters.AddWithValue("@FILE_BYTES", ms.ToArray())
-                                        cmdSql.Parameters.AddWithValue("@DATE_RECEIVED", Now())
-                                        Try
-                                            cmdSql.ExecuteNonQuery()
-                                        Catch ex As SqlClient.SqlException
-                                            MsgBox(ex.Message)
-                                        End Try
-                                    End Using
                                 End Using
                             Catch ex As Exception
                                 MsgBox(ex.Message & " while downloading " & lsvRemoteFiles.Items(modNotepad.i).Text)
