@@ -3,9 +3,9 @@ Public Class frmMedications
     ''' <summary>
     ''' Permission values for this form: 2 allows New, 4 allows Save, 8 allows Delete.
     ''' </summary>
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, 4)   'True if the user is allowed to write
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, 2)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, 8)
+    Dim blnCanSave As Boolean   'True if the user is allowed to write
+    Dim blnCanNew As Boolean
+    Dim blnCanDelete As Boolean
     ' Procedure for all non-group tables
     ' Unique Data transmitted
 
@@ -46,7 +46,13 @@ Public Class frmMedications
                 ' The delete is written to the database at once, then the form moves back one
                 ' record.
                 DA.Update(tblData)
-                cmdPrev_Click(eventSender, eventArgs)
+                If iCurrentRow > 0 Then iCurrentRow = iCurrentRow - 1
+                If tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                    cmdSave.Enabled = False
+                End If
 
             End If
 
@@ -195,11 +201,11 @@ Public Class frmMedications
                 ' follow the same permissions.
                 If cmdSave.Enabled = True Then cmdSave_Click(sender, e)
             Case Keys.PageDown
-                cmdNext_Click(sender, e)
+                If cmdNext.Enabled = True Then cmdNext_Click(sender, e)
             Case Keys.PageUp
-                cmdPrev_Click(sender, e)
+                If cmdPrev.Enabled = True Then cmdPrev_Click(sender, e)
             Case Keys.F3
-                cmdLookup_Click(sender, e)
+                If cmdLookup.Enabled = True Then cmdLookup_Click(sender, e)
             Case Keys.Insert
                 If cmdNew.Enabled = True Then cmdNew_Click(sender, e)
 
@@ -212,6 +218,9 @@ Public Class frmMedications
     ''' </summary>
     Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
+        blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
+        blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
+        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
         cmdNew.Enabled = blnCanNew
         cmdSave.Enabled = blnCanSave
         cmdDelete.Enabled = blnCanDelete
@@ -401,6 +410,7 @@ Public Class frmMedications
 
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                Exit Sub
 
             End Try
         End Using
