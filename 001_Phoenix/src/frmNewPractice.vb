@@ -72,13 +72,18 @@ Public Class frmNewPractice
         progBar.Visible = True
         ' Registering the user and listing the practice run only after the restore returns True. A
         ' False result leaves the dialog open.
-        If CreatePracticeDatabase(txtDBName.Text) = True Then
-            AddCurrentUserToDatabase(txtDBName.Text)
-            AddPracticeToPracticeList()
+        Try
+            If CreatePracticeDatabase(txtDBName.Text) = True Then
+                AddCurrentUserToDatabase(txtDBName.Text)
+                AddPracticeToPracticeList()
+                progBar.Visible = False
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Me.Close()
+            End If
+        Catch ex As Exception
             progBar.Visible = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-            Me.Close()
-        End If
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub txtPracticeName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPracticeName.KeyPress
@@ -321,11 +326,12 @@ Public Class frmNewPractice
         Dim rectf As New Rectangle(1, 1, Me.Width - 2, Me.Height - 2)
 
         ' Defines the outline of a rectangle
-        Dim path As Drawing2D.GraphicsPath
-        path = RoundedRectangle(rectf, 48)
+        Using path As Drawing2D.GraphicsPath = RoundedRectangle(rectf, 48)
 
-        Using pen As New Pen(Color.Black, 2)
-            e.Graphics.DrawPath(pen, path)
+            Using pen As New Pen(Color.Black, 2)
+                e.Graphics.DrawPath(pen, path)
+            End Using
+
         End Using
 
     End Sub
@@ -368,8 +374,7 @@ Public Class frmNewPractice
             Try
                 dtCommand.ExecuteNonQuery()
             Catch ex As Exception
-                MsgBox(ex.Message)
-                Return
+                Throw
             End Try
         End Using
 
@@ -390,8 +395,7 @@ Public Class frmNewPractice
             Try
                 dtCommand.ExecuteNonQuery()
             Catch ex As Exception
-                MsgBox(ex.Message)
-                Return
+                Throw
             End Try
         End Using
 
