@@ -105,6 +105,7 @@ Friend Class frmNumPick
 
         If i = Len(txtInsert.Text) Then
             iTemp = CInt(Mid(txtInsert.Text, i, 1))
+            iQLast = i + 1
         Else
             ' iQLast stops on the first non-digit, or at Len + 1 when the digits run to the end,
             ' so iQLast - i is always the digit count.
@@ -127,8 +128,8 @@ Friend Class frmNumPick
         End If
 
         ' Measured before the change, so it is the width of the old number as it stood in the
-        ' text, sign included. Trim drops the leading space Str gives positive values.
-        iLast = Len(Trim(Str(iTemp)))
+        ' text, sign included. It is taken from the text positions, so leading zeros count too.
+        iLast = iQLast - i
         iTemp = iTemp + iChange
 
         If i > 1 Then
