@@ -61,10 +61,11 @@ Public Class frmOpenPractice
         ' Inset by one pixel so the 2-pixel pen, centred on the path, stays inside the form; an
         ' 845-wide form spans x = 1 to 844.
         Dim rect As Rectangle = New Rectangle(1, 1, Me.Width - 2, Me.Height - 2)
-        Dim path As GraphicsPath = RoundedRectangle(rect, 48)
-        ' Draw the border.
-        Using pen As New Pen(Color.Black, 2)
-            e.Graphics.DrawPath(pen, path)
+        Using path As GraphicsPath = RoundedRectangle(rect, 48)
+            ' Draw the border.
+            Using pen As New Pen(Color.Black, 2)
+                e.Graphics.DrawPath(pen, path)
+            End Using
         End Using
     End Sub
 
