@@ -23,9 +23,9 @@ Public Class frmPastMedicalHx
 	''' Permissions are read once per form instance, using flags 4 for save, 2 for new and 8 for
 	''' delete.
 	''' </summary>
-	Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, 4)
-	Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, 2)
-	Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, 8)
+	Dim blnCanSave As Boolean
+	Dim blnCanNew As Boolean
+	Dim blnCanDelete As Boolean
 
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
 		Me.Close()
@@ -40,8 +40,17 @@ Public Class frmPastMedicalHx
 				DA.Update(tblData)
 
 				' Update accepts the deletion and removes the row, so the index now points at the
-				' following row. Stepping back shows the row before the deleted one.
-				Me.cmdPrev_Click(eventSender, eventArgs)
+				' following row. Stepping back shows the row before the deleted one; when the first
+				' row was deleted, the row now at its place is shown.
+				Me.cmdSave.Enabled = False
+				If iCurrentRow > 0 Then
+					Me.cmdPrev_Click(eventSender, eventArgs)
+				ElseIf tblData.Rows.Count > 0 Then
+					FillFields()
+				Else
+					ClearFields()
+					Me.cmdSave.Enabled = False
+				End If
 			End If
 		End If
 	End Sub
@@ -224,6 +233,10 @@ Public Class frmPastMedicalHx
 	End Sub
 
 	Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+
+		Me.blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
+		Me.blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
+		Me.blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
 
 		Me.cmdNew.Enabled = Me.blnCanNew
 		Me.cmdSave.Enabled = Me.blnCanSave
