@@ -36,11 +36,11 @@ Partial Public Class frmPatient
                 txtCaseDescription.EditValue = Convert.ToString(row(0)("CASE_DESCRIPTION"))
                 If IsNumeric(row(0)("COPAY")) Then txtCaseCoPay.EditValue = row(0)("COPAY")
                 txtCaseChiefComplaint.EditValue = Convert.ToString(row(0)("CASE_CHIEF"))
-                If IsDate(row(0)("CASE_DATE")) Then dtpCaseInitialDate.EditValue = row(0)("CASE_DATE")
-                If IsDate(row(0)("EXPIRATION")) Then dtpCaseExpirationDate.EditValue = row(0)("EXPIRATION")
+                If IsDate(row(0)("CASE_DATE")) Then dtpCaseInitialDate.EditValue = row(0)("CASE_DATE") Else dtpCaseInitialDate.EditValue = Nothing
+                If IsDate(row(0)("EXPIRATION")) Then dtpCaseExpirationDate.EditValue = row(0)("EXPIRATION") Else dtpCaseExpirationDate.EditValue = Nothing
                 txtCaseCause.EditValue = Convert.ToString(row(0)("CASE_CAUSE"))
                 txtCaseExternalID.EditValue = Convert.ToString(row(0)("CASE_EXT_ID"))
-                If Convert.ToString(row(0)("AUTO_BILL")) = "1" Then ckAutoBill.Checked = True
+                ckAutoBill.Checked = (Convert.ToString(row(0)("AUTO_BILL")) = "1")
                 If IsNumeric(row(0)("PRI_INS")) Then lupCasePrimaryInsurance.EditValue = row(0)("PRI_INS") Else lupCasePrimaryInsurance.EditValue = -1
                 ' Insurance type lookups fall back to an empty string rather than -1, so this
                 ' control works with text values.
@@ -50,10 +50,10 @@ Partial Public Class frmPatient
                 txtCasePrimaryClaimNumber.EditValue = Convert.ToString(row(0)("PRIINSCLAIM"))
                 txtCasePrimaryGroupName.EditValue = Convert.ToString(row(0)("PRIGROUPNAME"))
                 cboCasePrimaryPlan.EditValue = Convert.ToString(row(0)("PRIPLAN"))
-                If IsDate(row(0)("PRI_ISSUE_DATE")) Then dtpCasePrimaryIssueDate.EditValue = row(0)("PRI_ISSUE_DATE")
-                If IsDate(row(0)("PRI_EXP_DATE")) Then dtpCasePrimaryExpiration.EditValue = row(0)("PRI_EXP_DATE")
+                If IsDate(row(0)("PRI_ISSUE_DATE")) Then dtpCasePrimaryIssueDate.EditValue = row(0)("PRI_ISSUE_DATE") Else dtpCasePrimaryIssueDate.EditValue = Nothing
+                If IsDate(row(0)("PRI_EXP_DATE")) Then dtpCasePrimaryExpiration.EditValue = row(0)("PRI_EXP_DATE") Else dtpCasePrimaryExpiration.EditValue = Nothing
                 txtCasePrimaryAuth.EditValue = Convert.ToString(row(0)("PRIAUTH"))
-                If Convert.ToString(row(0)("PRI_AUTO_BILL")) = "1" Then chkCasePrimaryAutoBill.Checked = True
+                chkCasePrimaryAutoBill.Checked = (Convert.ToString(row(0)("PRI_AUTO_BILL")) = "1")
                 If IsNumeric(row(0)("PRI_ACCEPT_ASSIGNMENT")) Then cboCasePrimaryAcceptAssignment.SelectedIndex = row(0)("PRI_ACCEPT_ASSIGNMENT")
                 If IsNumeric(row(0)("PRI_SUBSCRIBER_RELATIONSHIP")) Then cboCasePrimarySubscriberRelationship.SelectedIndex = row(0)("PRI_SUBSCRIBER_RELATIONSHIP")
                 If IsNumeric(row(0)("PRI_SUBSCRIBER_IS")) Then cboCasePrimarySubscriberIs.SelectedIndex = row(0)("PRI_SUBSCRIBER_IS")
@@ -66,10 +66,10 @@ Partial Public Class frmPatient
                 txtCaseSecondaryClaimNumber.EditValue = Convert.ToString(row(0)("SECINSCLAIM"))
                 txtCaseSecondaryGroupName.EditValue = Convert.ToString(row(0)("SECGROUPNAME"))
                 cboCaseSecondaryPlan.EditValue = Convert.ToString(row(0)("SECPLAN"))
-                If IsDate(row(0)("SEC_ISSUE_DATE")) Then dtpCaseSecondaryIssueDate.EditValue = row(0)("SEC_ISSUE_DATE")
-                If IsDate(row(0)("SEC_EXP_DATE")) Then dtpCaseSecondaryExpiration.EditValue = row(0)("SEC_EXP_DATE")
+                If IsDate(row(0)("SEC_ISSUE_DATE")) Then dtpCaseSecondaryIssueDate.EditValue = row(0)("SEC_ISSUE_DATE") Else dtpCaseSecondaryIssueDate.EditValue = Nothing
+                If IsDate(row(0)("SEC_EXP_DATE")) Then dtpCaseSecondaryExpiration.EditValue = row(0)("SEC_EXP_DATE") Else dtpCaseSecondaryExpiration.EditValue = Nothing
                 txtCaseSecondaryAuth.EditValue = Convert.ToString(row(0)("SECAUTH"))
-                If Convert.ToString(row(0)("SEC_AUTO_BILL")) = "1" Then chkCaseSecondaryAutoBill.Checked = True
+                chkCaseSecondaryAutoBill.Checked = (Convert.ToString(row(0)("SEC_AUTO_BILL")) = "1")
                 If IsNumeric(row(0)("SEC_ACCEPT_ASSIGNMENT")) Then cboCaseSecondaryAcceptAssignment.SelectedIndex = row(0)("SEC_ACCEPT_ASSIGNMENT")
                 If IsNumeric(row(0)("SEC_SUBSCRIBER_RELATIONSHIP")) Then cboCaseSecondarySubscriberRelationship.SelectedIndex = row(0)("SEC_SUBSCRIBER_RELATIONSHIP")
                 If IsNumeric(row(0)("SEC_SUBSCRIBER_IS")) Then cboCaseSecondarySubscriberIs.SelectedIndex = row(0)("SEC_SUBSCRIBER_IS")
@@ -83,10 +83,10 @@ Partial Public Class frmPatient
                 txtCaseTertiaryClaimNumber.EditValue = Convert.ToString(row(0)("TERINSCLAIM"))
                 txtCaseTertiaryGroupName.EditValue = Convert.ToString(row(0)("TERGROUPNAME"))
                 cboCaseTertiaryPlan.EditValue = Convert.ToString(row(0)("TERPLAN"))
-                If IsDate(row(0)("TER_ISSUE_DATE")) Then dtpCaseTertiaryIssueDate.EditValue = row(0)("TER_ISSUE_DATE")
-                If IsDate(row(0)("TER_EXP_DATE")) Then dtpCaseTertiaryExpiration.EditValue = row(0)("TER_EXP_DATE")
+                If IsDate(row(0)("TER_ISSUE_DATE")) Then dtpCaseTertiaryIssueDate.EditValue = row(0)("TER_ISSUE_DATE") Else dtpCaseTertiaryIssueDate.EditValue = Nothing
+                If IsDate(row(0)("TER_EXP_DATE")) Then dtpCaseTertiaryExpiration.EditValue = row(0)("TER_EXP_DATE") Else dtpCaseTertiaryExpiration.EditValue = Nothing
                 txtCaseTertiaryAuth.EditValue = Convert.ToString(row(0)("TERAUTH"))
-                If Convert.ToString(row(0)("TER_AUTO_BILL")) = "1" Then chkCaseTertiaryAutoBill.Checked = True
+                chkCaseTertiaryAutoBill.Checked = (Convert.ToString(row(0)("TER_AUTO_BILL")) = "1")
                 If IsNumeric(row(0)("TER_ACCEPT_ASSIGNMENT")) Then cboCaseTertiaryAcceptAssignment.SelectedIndex = row(0)("TER_ACCEPT_ASSIGNMENT")
                 If IsNumeric(row(0)("TER_SUBSCRIBER_RELATIONSHIP")) Then cboCaseTertiarySubscriberRelationship.SelectedIndex = row(0)("TER_SUBSCRIBER_RELATIONSHIP")
                 If IsNumeric(row(0)("TER_SUBSCRIBER_IS")) Then cboCaseTertiarySubscriberIs.SelectedIndex = row(0)("TER_SUBSCRIBER_IS")
@@ -105,15 +105,15 @@ Partial Public Class frmPatient
                 If IsNumeric(row(0)("PRIMARY_CARE_PROVIDER")) Then lupCasePCP.EditValue = row(0)("PRIMARY_CARE_PROVIDER") Else lupCasePCP.EditValue = -1
                 ' PCP dates are cut to the short date string in the current culture, so any time
                 ' part is dropped.
-                If IsDate(row(0)("PCPDLS")) Then dtpCasePCPDLS.EditValue = FormatDateTime(CDate(row(0)("PCPDLS")), DateFormat.ShortDate)
-                If IsDate(row(0)("PCP_REFERRAL")) Then dtpCasePCPReferralDate.EditValue = FormatDateTime(CDate(row(0)("PCP_REFERRAL")), DateFormat.ShortDate)
-                If IsDate(row(0)("PCPDNV")) Then dtpCasePCPDNV.EditValue = FormatDateTime(CDate(row(0)("PCPDNV")), DateFormat.ShortDate)
+                If IsDate(row(0)("PCPDLS")) Then dtpCasePCPDLS.EditValue = FormatDateTime(CDate(row(0)("PCPDLS")), DateFormat.ShortDate) Else dtpCasePCPDLS.EditValue = Nothing
+                If IsDate(row(0)("PCP_REFERRAL")) Then dtpCasePCPReferralDate.EditValue = FormatDateTime(CDate(row(0)("PCP_REFERRAL")), DateFormat.ShortDate) Else dtpCasePCPReferralDate.EditValue = Nothing
+                If IsDate(row(0)("PCPDNV")) Then dtpCasePCPDNV.EditValue = FormatDateTime(CDate(row(0)("PCPDNV")), DateFormat.ShortDate) Else dtpCasePCPDNV.EditValue = Nothing
                 If IsNumeric(row(0)("REFERRING_PROVIDER")) Then lupCaseReferringProvider.EditValue = row(0)("REFERRING_PROVIDER") Else lupCaseReferringProvider.EditValue = -1
                 ' Referring dates are passed as their full string, which keeps any time part. This
                 ' is unlike the PCP dates above.
-                If IsDate(row(0)("REFDLS")) Then dtpCaseReferringDateLastSeen.EditValue = Convert.ToString(row(0)("REFDLS"))
-                If IsDate(row(0)("REF_REFERRAL")) Then dtpCaseReferringReferralDate.EditValue = Convert.ToString(row(0)("REF_REFERRAL"))
-                If IsDate(row(0)("REFDNV")) Then dtpCaseReferringDNV.EditValue = Convert.ToString(row(0)("REFDNV"))
+                If IsDate(row(0)("REFDLS")) Then dtpCaseReferringDateLastSeen.EditValue = Convert.ToString(row(0)("REFDLS")) Else dtpCaseReferringDateLastSeen.EditValue = Nothing
+                If IsDate(row(0)("REF_REFERRAL")) Then dtpCaseReferringReferralDate.EditValue = Convert.ToString(row(0)("REF_REFERRAL")) Else dtpCaseReferringReferralDate.EditValue = Nothing
+                If IsDate(row(0)("REFDNV")) Then dtpCaseReferringDNV.EditValue = Convert.ToString(row(0)("REFDNV")) Else dtpCaseReferringDNV.EditValue = Nothing
                 ' The stored code is matched against the start of each item's text, and the first
                 ' match wins. For example, a code "Y" selects the first item beginning with "Y",
                 ' so item order matters when codes share a prefix. If nothing matches, the current
@@ -143,8 +143,8 @@ Partial Public Class frmPatient
                         Next
                     End With
                 End If
-                ' This box, like the auto bill boxes above, is only ever set to checked here.
-                If Convert.ToString(row(0)("FAMILY_PLANNING")) = "1" Then chkCaseFamilyPlanning.Checked = True
+                ' This box, like the auto bill boxes above, is checked only when the stored value is "1".
+                chkCaseFamilyPlanning.Checked = (Convert.ToString(row(0)("FAMILY_PLANNING")) = "1")
                 If IsNumeric(row(0)("EMPLOYMENT_STATUS")) Then cboCaseEmploymentStatus.SelectedIndex = row(0)("EMPLOYMENT_STATUS")
                 If IsNumeric(row(0)("STUDENT_STATUS")) Then cboCaseStudentStatus.SelectedIndex = row(0)("STUDENT_STATUS")
                 If IsNumeric(row(0)("ACCIDENT_TYPE")) Then cboCaseAccidentType.SelectedIndex = row(0)("ACCIDENT_TYPE")
@@ -157,8 +157,8 @@ Partial Public Class frmPatient
                 txtCaseSurgicalProcedure.EditValue = Convert.ToString(row(0)("SURGPROC"))
                 txtCaseBirthWeight.EditValue = Convert.ToString(row(0)("BIRTH_WEIGHT"))
                 If IsNumeric(row(0)("BIRTH_WEIGHT_UNITS")) Then cboCaseBirthWeightUnits.SelectedIndex = row(0)("BIRTH_WEIGHT_UNITS")
-                If IsDate(row(0)("SURGDATE")) Then dtpCaseSurgeryDate.EditValue = FormatDateTime(CDate(row(0)("SURGDATE")), DateFormat.ShortDate)
-                If IsDate(row(0)("LAST_VISIT_DATE")) Then dtpCaseLastVisit.EditValue = FormatDateTime(CDate(row(0)("LAST_VISIT_DATE")), DateFormat.ShortDate)
+                If IsDate(row(0)("SURGDATE")) Then dtpCaseSurgeryDate.EditValue = FormatDateTime(CDate(row(0)("SURGDATE")), DateFormat.ShortDate) Else dtpCaseSurgeryDate.EditValue = Nothing
+                If IsDate(row(0)("LAST_VISIT_DATE")) Then dtpCaseLastVisit.EditValue = FormatDateTime(CDate(row(0)("LAST_VISIT_DATE")), DateFormat.ShortDate) Else dtpCaseLastVisit.EditValue = Nothing
                 tknCaseSpinalConditionCodes.EditValue = Convert.ToString(row(0)("SPINAL_CONDITION_CODES"))
                 ' These refreshes run only after a case row was found and its fields were filled,
                 ' and always in this order.
@@ -168,7 +168,7 @@ Partial Public Class frmPatient
                 FillMedications()
                 FillSupportingDocs()
                 LoadAuths()
-                If lcgCase.CustomHeaderButtons.Count > 2 Then
+                If lcgCase.CustomHeaderButtons.Count > 3 Then
                     lcgCase.CustomHeaderButtons(3).Properties.Enabled = False
                 End If
                 ' The auto QCode is rebuilt last, after all case fields have been loaded, and only
