@@ -298,11 +298,11 @@ Partial Public Class frmPatient
             ' Only the first character of the selected entry is stored. The column is assigned
             ' only when the value is longer than one character, so a one-character value leaves it
             ' at the row's default.
-            If cboCaseBenefitsAssignmentIndicator.EditValue.Length > 1 Then
+            If Convert.ToString(cboCaseBenefitsAssignmentIndicator.EditValue).Length > 1 Then
                 r("ASSIGN_BENEFITS") = cboCaseBenefitsAssignmentIndicator.EditValue.Substring(0, 1)
             End If
 
-            If cboCaseReleaseOfInformationAuthorized.EditValue.Length > 1 Then
+            If Convert.ToString(cboCaseReleaseOfInformationAuthorized.EditValue).Length > 1 Then
                 r("RELEASE_INFORMATION") = cboCaseReleaseOfInformationAuthorized.EditValue.Substring(0, 1)
             End If
 
