@@ -145,8 +145,15 @@ Partial Public Class frmPatient
         ' An edit enables Save only when the user is allowed to save (blnCanSave).
         cmdSave.Enabled = blnCanSave
     End Sub
+    Private Function GetSelectedCaseIndex() As Integer
+        For i As Integer = 0 To tblCase.Rows.Count - 1
+            If tblCase.Rows(i)("UID") = lupCaseQCode.EditValue Then Return i
+        Next
+        Return -1
+    End Function
     Private Sub FillCustomFields()
         If tblCustomFields.Rows.Count > 0 Then
+            Dim iCase As Integer = GetSelectedCaseIndex()
             For Each dr As DataRow In tblCustomFields.Rows
                 Select Case dr("CONTROL_TYPE").ToString.ToLower
                     Case "txt"
@@ -155,11 +162,12 @@ Partial Public Class frmPatient
                         Dim txt As DevExpress.XtraEditors.TextEdit = LayoutControlPatients.GetControlByName(dr("CONTROL_NAME").ToString)
                         If txt IsNot Nothing Then
                             ' Fields whose column is not in the loaded table are skipped instead
-                            ' of raising an error. Both tables are read at row iCurrentRow.
+                            ' of raising an error. The patient table is read at row iCurrentRow
+                            ' and the case table at the case selected in lupCaseQCode.
                             If dr("TABLENAME").ToString.ToUpper = "PATIENT" And tblPatient.Columns.Contains(dr("FIELD").ToString) Then
                                 txt.Text = tblPatient.Rows(iCurrentRow).Item(dr("FIELD").ToString).ToString
-                            ElseIf dr("TABLENAME").ToString.ToUpper = "PATIENT_CASE" And tblCase.Columns.Contains(dr("FIELD").ToString) Then
-                                txt.Text = tblCase.Rows(iCurrentRow).Item(dr("FIELD").ToString).ToString
+                            ElseIf dr("TABLENAME").ToString.ToUpper = "PATIENT_CASE" And tblCase.Columns.Contains(dr("FIELD").ToString) And iCase > -1 Then
+                                txt.Text = tblCase.Rows(iCase).Item(dr("FIELD").ToString).ToString
                             End If
                         End If
                     Case "cbo"
@@ -185,13 +193,13 @@ Partial Public Class frmPatient
                                         End If
                                     End If
                                 End If
-                            ElseIf dr("TABLENAME").ToString.ToUpper = "PATIENT_CASE" And tblCase.Columns.Contains(dr("FIELD").ToString) Then
+                            ElseIf dr("TABLENAME").ToString.ToUpper = "PATIENT_CASE" And tblCase.Columns.Contains(dr("FIELD").ToString) And iCase > -1 Then
                                 If dr("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    cbo.SelectedText = tblCase.Rows(iCurrentRow).Item(dr("FIELD").ToString).ToString
+                                    cbo.SelectedText = tblCase.Rows(iCase).Item(dr("FIELD").ToString).ToString
                                 Else
-                                    If IsNumeric(tblCase.Rows(iCurrentRow).Item(dr("FIELD"))) Then
-                                        If cbo.Properties.Items.Count > tblCase.Rows(iCurrentRow).Item(dr("FIELD")) Then
-                                            cbo.SelectedIndex = tblCase.Rows(iCurrentRow).Item(dr("FIELD"))
+                                    If IsNumeric(tblCase.Rows(iCase).Item(dr("FIELD"))) Then
+                                        If cbo.Properties.Items.Count > tblCase.Rows(iCase).Item(dr("FIELD")) Then
+                                            cbo.SelectedIndex = tblCase.Rows(iCase).Item(dr("FIELD"))
                                         End If
                                     End If
                                 End If
