@@ -37,10 +37,9 @@ Partial Public Class frmPatient
             drAuth = viewAuths.GetDataRow(viewAuths.FocusedRowHandle)
             iAuthUID = Convert.ToInt32(drAuth.Item("UID"))
             decVisitAllowed = Convert.ToDecimal(drAuth.Item("ALLOWED_AMOUNT"))
-            ' Math.Round on a Decimal with no digit count rounds to a whole number, halves to
-            ' even: 150.50 shows as 150 and 151.50 as 152. Saving writes this text back, so an
-            ' edit stores the rounded amount.
-            txtAuthAllowedAmount.Text = Math.Round(decVisitAllowed).ToString
+            ' The allowed amount is shown with its cents: 150.50 shows as 150.50. Saving writes
+            ' this text back, so an edit keeps the stored amount.
+            txtAuthAllowedAmount.Text = decVisitAllowed.ToString
             decVisitUsed = Convert.ToDecimal(drAuth.Item("USED_AMOUNT"))
             txtAuthAmountUsed.Text = decVisitUsed.ToString
             ' Remaining amount keeps two decimals and uses the unrounded allowed amount: 150.50
@@ -62,6 +61,13 @@ Partial Public Class frmPatient
             txtAuthVisitsRemaining.Text = Math.Round(decVisitAllowed - decVisitUsed, 0).ToString
             txtAuthNote.Text = drAuth.Item("NOTE").ToString
             txtAuthNumber.Text = drAuth.Item("AUTHNUM").ToString
+            ' LoadAuths reads a NULL expiry as 1900-01-01 (ISNULL with ''), which is left blank so
+            ' that saving keeps it NULL.
+            If IsDate(drAuth.Item("EXPIRES")) AndAlso CDate(drAuth.Item("EXPIRES")) > CDate("01/01/1900") Then
+                dtpAuthExpires.EditValue = drAuth.Item("EXPIRES")
+            Else
+                dtpAuthExpires.EditValue = Nothing
+            End If
             ' The display text from LoadAuths is put back into the combo, which only works while
             ' the item texts match the CASE labels there.
             cboAuthInsurance.EditValue = drAuth.Item("INS_TYPE").ToString
