@@ -122,7 +122,7 @@ Partial Public Class frmPatient
                         nrow.Cells(colDocumentStatus.Index).Value = ""
                         nrow.Cells(colDocumentType.Index).Value = sDocType
 
-                        Dim fs As New System.IO.FileStream(.FileName, System.IO.FileMode.Open)
+                        Dim fs As New System.IO.FileStream(.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
                         Dim br As New System.IO.BinaryReader(fs)
                         ' The whole file is loaded into memory. Length is cast to Integer, so a
                         ' file of 2 GB or more throws OverflowException here.
@@ -169,6 +169,7 @@ Partial Public Class frmPatient
             Dim DocUID As Integer = -1
             ' DefaultButton2 makes No the default answer. The prompt uses the current row, and the
             ' same row is deleted below.
+            If flxSupportingDocs.CurrentRow Is Nothing Then Exit Sub
             Select Case MsgBox("Are you sure you wish to remove " & vbNewLine & _
                                 flxSupportingDocs.CurrentRow.Cells(colDocumentName.Index).Value & vbNewLine & _
                                 " from this patient?", _
@@ -197,7 +198,7 @@ Partial Public Class frmPatient
         ElseIf e.Button Is lcgDocs.CustomHeaderButtons.Item(2) Then
             'VIEW Document
             With flxSupportingDocs
-                If (.CurrentCell.ColumnIndex > -1 And .CurrentCell.RowIndex > -1) Then
+                If .CurrentCell IsNot Nothing AndAlso (.CurrentCell.ColumnIndex > -1 And .CurrentCell.RowIndex > -1) Then
                     ' Rows without a UID are not in the database yet, so there is nothing to open.
                     If Convert.ToString(.Rows(.CurrentCell.RowIndex).Cells(colDocumentUID.Index).Value) = "" Then Exit Sub
 
@@ -309,6 +310,7 @@ Partial Public Class frmPatient
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                blnLoadingValues = False
                 Exit Sub
             End Try
         End Using
