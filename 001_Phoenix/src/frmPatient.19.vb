@@ -59,6 +59,7 @@ Private Sub lcgPatientNotes_CustomButtonClick(sender As Object, e As DevExpress.
                   cmd.ExecuteNonQuery()
                 Catch ex As Exception
                   MsgBox(ex.Message)
+                  Return
                 End Try
               End Using
               ' This reads the UID and title from the still-selected row, so it must stay ahead of
