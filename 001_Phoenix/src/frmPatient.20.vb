@@ -430,7 +430,7 @@ Partial Public Class frmPatient
                     chkEdit.Checked = False
                 ElseIf TypeOf ctrl Is DateTimePicker Then
                     Dim dtp As DateTimePicker = CType(ctrl, DateTimePicker)
-                    dtp.Value = Date.MinValue
+                    dtp.Value = dtp.MinDate
                 ElseIf TypeOf ctrl Is DateEdit Then
                     ctrl.Text = ""
                 Else
