@@ -327,6 +327,7 @@ Partial Public Class frmPatient
                             End While
                         End Using
                     Catch ex As Exception
+                        blnLoading = False
                         ' A failed lookup is only reported; the typed code stays in the cell and
                         ' the row is still marked changed.
                         MsgBox(ex.Message)
