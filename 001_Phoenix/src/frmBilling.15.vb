@@ -114,11 +114,8 @@ Partial Public Class frmBilling
         If IsDate(tblHeader.Rows(0).Item("PRI_ISSUE_DATE")) Then dtpPrimaryIssueDate.Text = tblHeader.Rows(0).Item("PRI_ISSUE_DATE")
         If IsDate(tblHeader.Rows(0).Item("PRI_EXP_DATE")) Then dtpPrimaryExpiration.Text = tblHeader.Rows(0).Item("PRI_EXP_DATE")
         txtPrimaryAuth.Text = Convert.ToString(tblHeader.Rows(0).Item("PRIAUTH"))
-        ' Comparing the text to "1" treats null, 0 and any other value as not set, and the box is
-        ' only ever checked here, never cleared.
-        If Convert.ToString(tblHeader.Rows(0).Item("PRI_AUTO_BILL")) = "1" Then
-            ckPrimaryAutoReady.Checked = True
-        End If
+        ' Comparing the text to "1" treats null, 0 and any other value as not set.
+        ckPrimaryAutoReady.Checked = (Convert.ToString(tblHeader.Rows(0).Item("PRI_AUTO_BILL")) = "1")
 
         ' These columns store zero-based positions in the combo's item list. Reordering or
         ' inserting items changes what stored values mean.
@@ -160,9 +157,7 @@ Partial Public Class frmBilling
         If IsDate(tblHeader.Rows(0).Item("SEC_ISSUE_DATE")) Then dtpSecondaryIssueDate.Text = FormatDateTime(tblHeader.Rows(0).Item("SEC_ISSUE_DATE"), DateFormat.ShortDate)
         If IsDate(tblHeader.Rows(0).Item("SEC_EXP_DATE")) Then dtpSecondaryExpiration.Text = Convert.ToString(tblHeader.Rows(0).Item("SEC_EXP_DATE"))
         txtSecondaryAuth.Text = Convert.ToString(tblHeader.Rows(0).Item("SECAUTH"))
-        If Convert.ToString(tblHeader.Rows(0).Item("SEC_AUTO_BILL")) = "1" Then
-            ckSecondaryAutoReady.Checked = True
-        End If
+        ckSecondaryAutoReady.Checked = (Convert.ToString(tblHeader.Rows(0).Item("SEC_AUTO_BILL")) = "1")
 
         If IsNumeric(tblHeader.Rows(0).Item("SEC_ACCEPT_ASSIGNMENT")) Then
             cboSecondaryAcceptAssignment.SelectedIndex = tblHeader.Rows(0).Item("SEC_ACCEPT_ASSIGNMENT")
@@ -176,6 +171,8 @@ Partial Public Class frmBilling
 
         If Not IsDBNull(tblHeader.Rows(0).Item("SEC_SUBSCRIBER_PATIENT")) Then
             lupSecondarySubscriberPatient.EditValue = tblHeader.Rows(0).Item("SEC_SUBSCRIBER_PATIENT")
+        Else
+            lupSecondarySubscriberPatient.EditValue = -1
         End If
 
         If Not IsDBNull(tblHeader.Rows(0).Item("SEC_SUBSCRIBER_GUARANTOR")) Then
@@ -201,9 +198,7 @@ Partial Public Class frmBilling
         If IsDate(tblHeader.Rows(0).Item("TER_ISSUE_DATE")) Then dtpTertiaryIssueDate.Text = FormatDateTime(tblHeader.Rows(0).Item("TER_ISSUE_DATE"), DateFormat.ShortDate)
         If IsDate(tblHeader.Rows(0).Item("TER_EXP_DATE")) Then dtpTertiaryExpiration.Text = Convert.ToString(tblHeader.Rows(0).Item("TER_EXP_DATE"))
         txtTertiaryAuth.Text = Convert.ToString(tblHeader.Rows(0).Item("TERAUTH"))
-        If Convert.ToString(tblHeader.Rows(0).Item("TER_AUTO_BILL")) = "1" Then
-            ckTertiaryAutoReady.Checked = True
-        End If
+        ckTertiaryAutoReady.Checked = (Convert.ToString(tblHeader.Rows(0).Item("TER_AUTO_BILL")) = "1")
 
         If IsNumeric(tblHeader.Rows(0).Item("TER_ACCEPT_ASSIGNMENT")) Then
             cboTertiaryAcceptAssignment.SelectedIndex = tblHeader.Rows(0).Item("TER_ACCEPT_ASSIGNMENT")
@@ -230,9 +225,9 @@ Partial Public Class frmBilling
         txtTertiaryCCN.EditValue = Convert.ToString(tblHeader.Rows(0).Item("TERTIARY_CCN"))
 
         If IsNumeric(tblHeader.Rows(0).Item("REFERRING_PROVIDER")) Then
-            lupReferringProvider.Text = tblHeader.Rows(0).Item("REFERRING_PROVIDER")
+            lupReferringProvider.EditValue = tblHeader.Rows(0).Item("REFERRING_PROVIDER")
         Else
-            lupReferringProvider.Text = -1
+            lupReferringProvider.EditValue = -1
         End If
 
         ' The bill's own supervising provider wins. Otherwise the default supervising provider
@@ -246,9 +241,9 @@ Partial Public Class frmBilling
         End If
 
         If IsNumeric(tblHeader.Rows(0).Item("PRIMARY_CARE_PROVIDER")) Then
-            lupPCP.Text = tblHeader.Rows(0).Item("PRIMARY_CARE_PROVIDER")
+            lupPCP.EditValue = tblHeader.Rows(0).Item("PRIMARY_CARE_PROVIDER")
         Else
-            lupPCP.Text = -1
+            lupPCP.EditValue = -1
         End If
 
         If IsNumeric(tblHeader.Rows(0).Item("OPERATING_PROVIDER")) Then
@@ -307,9 +302,7 @@ Partial Public Class frmBilling
                 Next
             End With
         End If
-        If Convert.ToString(tblHeader.Rows(0).Item("FAMILY_PLANNING")) = "1" Then
-            chkFamilyPlanning.Checked = True
-        End If
+        chkFamilyPlanning.Checked = (Convert.ToString(tblHeader.Rows(0).Item("FAMILY_PLANNING")) = "1")
 
         If IsNumeric(tblHeader.Rows(0).Item("EMPLOYMENT_STATUS")) Then
             cboEmploymentStatus.SelectedIndex = tblHeader.Rows(0).Item("EMPLOYMENT_STATUS")
