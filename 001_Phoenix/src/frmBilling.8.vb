@@ -434,7 +434,7 @@ Partial Public Class frmBilling
 
     Private Sub lupPrimaryInsurance_EditValueChanged(sender As Object, e As EventArgs) Handles lupPrimaryInsurance.EditValueChanged
 
-        Dim dr As DataRow() = tblInsurance.Select("UID=" & lupPrimaryInsurance.EditValue)
+        Dim dr As DataRow() = If(Convert.ToString(lupPrimaryInsurance.EditValue) = "", New DataRow() {}, tblInsurance.Select("UID=" & lupPrimaryInsurance.EditValue))
 
         Dim sQCode As String = ""
         Dim sClaimForm As String = ""
@@ -527,7 +527,7 @@ Partial Public Class frmBilling
         Dim sXmitForm = ""
         Dim iXmitForm = -1
 
-        Dim dr As DataRow() = tblInsurance.Select("UID=" & lupSecondaryInsurance.EditValue)
+        Dim dr As DataRow() = If(Convert.ToString(lupSecondaryInsurance.EditValue) = "", New DataRow() {}, tblInsurance.Select("UID=" & lupSecondaryInsurance.EditValue))
         If dr.Length > 0 Then
 
             sQCode = dr(0)("QCODE").ToString
