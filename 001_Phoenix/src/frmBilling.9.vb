@@ -46,14 +46,14 @@ Partial Public Class frmBilling
                 cmdPrintTertiary.Tag = iForm
                 cmdPrintTertiary.Text = "Tertiary - " & sFormName
             Else
-                cmdPrintTertiary.Tag = iForm1
+                cmdPrintTertiary.Tag = iForm3
                 cmdPrintTertiary.Text = "Tertiary - " & sForm3
             End If
             If iXmit > -1 Then
                 cmdXMitTertiary.Tag = iXmit
                 cmdXMitTertiary.Text = "Tertiary - " & sXmitName
             Else
-                cmdXMitTertiary.Tag = iXmit1
+                cmdXMitTertiary.Tag = iXmit3
                 cmdXMitTertiary.Text = "Tertiary - " & sXmit3
             End If
         End If
