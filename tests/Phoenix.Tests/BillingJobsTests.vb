@@ -104,7 +104,8 @@ Public Class BillingJobsTests
     ''' Charges and Payments (SaveBill): a line without a code is refused with the form's message;
     ''' then a charge line from the grid's code cell with its place of service, a second from More
     ''' Details (F4), a patient payment line; Save stores the bill, and the bill reopened shows its
-    ''' lines and balance.
+    ''' lines and balance; Close on a change saves after Yes and closes. A payment entered above
+    ''' its charge is applied to it.
     ''' </summary>
     <Fact>
     Public Sub ChargesAndPaymentsSavedAndReopened()
@@ -128,6 +129,41 @@ Public Class BillingJobsTests
             Assert.Equal({100D, 60D, 25D}, Enumerable.Range(0, 3).Select(Function(i) CDec(frm.viewDetails.GetRowCellValue(i, "Amount"))))
             Assert.Equal(135D, CDec(frm.txtBillingBalance.EditValue))
             NoBoxes(lstBoxes)
+            ' Close on a changed bill: Yes saves it and the form closes.
+            frm.txtPrimaryID.Text = "ACM654321"
+            frm.cmdClose.PerformClick()
+            Pump(300)
+            Assert.True(frm.IsDisposed)
+            Assert.Equal("ACM654321", Scalar("SELECT PRIINSID FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
+        Finally
+            frm.Close()
+            tmr.Dispose()
+        End Try
+
+        ' A payment entered above the charge is applied to it.
+        lstBoxes = TestDatabase.AnswerMessageBoxes(tmr)
+        frm = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdChargesAndPayments), frmBilling)
+        Try
+            Pump(500)
+            frm.lupPatient.EditValue = CInt(Scalar("SELECT PTID FROM BILLING_HEADER WHERE BILLING=@P0", iBill))
+            frm.lupProvider.EditValue = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE='DRB'"))
+            frm.lupPrimaryInsurance.EditValue = CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='ACME'"))
+            frm.tknDxCodes.EditValue = "J02.9"
+            frm.gridDetails.Controls.OfType(Of DataGridView)().First().AllowUserToAddRows = False
+            frm.viewDetails.AddNewRow()
+            frm.viewDetails.SetRowCellValue(0, "TRANSACTION_CODE", UIDOf("PPAY"))
+            frm.viewDetails.SetRowCellValue(0, "Amount", 25D)
+            frm.viewDetails.UpdateCurrentRow()
+            frm.viewDetails.AddNewRow()
+            frm.viewDetails.SetRowCellValue(1, "TRANSACTION_CODE", UIDOf("OV1"))
+            frm.viewDetails.UpdateCurrentRow()
+            Pump(100)
+            frm.cmdSave.PerformClick()
+            Pump(300)
+            NoBoxes(lstBoxes)
+            Dim iPaidFirst As Integer = CInt(frm.txtBilling.Text)
+            Assert.Equal(75D, CDec(Scalar("SELECT BALANCE FROM BILLING_DETAIL WHERE BILLING=@P0 AND CPT='99213'", iPaidFirst)))
+            Assert.Equal(25D, CDec(Scalar("SELECT SUM(AMOUNT) FROM PAYMENT_APPLICATION WHERE BILLING=@P0", iPaidFirst)))
         Finally
             frm.Close()
             tmr.Dispose()
