@@ -104,8 +104,8 @@ Public Class BillingJobsTests
     ''' Charges and Payments (SaveBill): a line without a code is refused with the form's message;
     ''' then a charge line from the grid's code cell with its place of service, a second from More
     ''' Details (F4), a patient payment line; Save stores the bill, and the bill reopened shows its
-    ''' lines and balance; Close on a change saves after Yes and closes. A payment entered above
-    ''' its charge is applied to it.
+    ''' lines and balance; Close on a change saves after Yes and closes, and the bill reopened keeps
+    ''' Auto Ready Claims unchecked. A payment entered above its charge is applied to it.
     ''' </summary>
     <Fact>
     Public Sub ChargesAndPaymentsSavedAndReopened()
@@ -131,6 +131,7 @@ Public Class BillingJobsTests
             NoBoxes(lstBoxes)
             ' Close on a changed bill: Yes saves it and the form closes.
             frm.txtPrimaryID.Text = "ACM654321"
+            frm.ckPrimaryAutoReady.Checked = False
             frm.cmdClose.PerformClick()
             Pump(300)
             Assert.True(frm.IsDisposed)
@@ -138,6 +139,16 @@ Public Class BillingJobsTests
         Finally
             frm.Close()
             tmr.Dispose()
+        End Try
+        ' Reopened, the bill shows Auto Ready Claims as it was saved, unchecked.
+        frm = New frmBilling(iBill) With {.MdiParent = Global.Phoenix.My.MyProject.Forms.frmMain2}
+        Try
+            frm.Show()
+            Pump(1000)
+            Assert.Equal(0, CInt(Scalar("SELECT PRI_AUTO_BILL FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+            Assert.False(frm.ckPrimaryAutoReady.Checked)
+        Finally
+            frm.Close()
         End Try
 
         ' A payment entered above the charge is applied to it.
