@@ -1502,7 +1502,7 @@ Module modBilling
         Else
             If iSubEl = 0 Then
                 sTempString = strTempArray(iEl).ToString
-                If sTempString.Contains(iSubEl) Then
+                If sTempString.Contains(gloSubElement) Then
                     strSeg = Split(sTempString, gloSubElement)
                     GetFieldValue = strSeg(0)
                 Else
