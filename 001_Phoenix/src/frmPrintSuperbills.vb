@@ -80,7 +80,7 @@ Public Class frmPrintSuperbills
         End If
 
         tblPatients = New DataTable
-        Using cmd As New SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],[DOB],[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP], CASE SEX WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + [Middle] as FULL_NAME, UID FROM [PATIENT] ORDER BY QCODE", cnLocal)
+        Using cmd As New SqlCommand("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[NICKNAME],[DOB],[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP], CASE SEX WHEN 1 then 'Male' When 0 then 'Female' ELSE 'Unknown' end as Gender, [LName] + ', ' + [Fname] + ' ' + ISNULL([Middle], '') as FULL_NAME, UID FROM [PATIENT] ORDER BY QCODE", cnLocal)
             Try
                 Using reader As SqlDataReader = cmd.ExecuteReader()
                     tblPatients.Load(reader)
