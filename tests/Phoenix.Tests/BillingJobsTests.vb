@@ -353,12 +353,13 @@ Public Class BillingJobsTests
     ''' (stubs/MasterDbProcess) makes its ERAS row from the file's segments; the screen lists it; with
     ''' the twelve payment codes chosen (made on Transaction Codes), Review Payments lays out the
     ''' bill's lines, and Post posts the payment and write-offs to the bill: its detail lines and
-    ''' balance, ERA_DETAILS and the ERA's POSTED_ON.
+    ''' balance, ERA_DETAILS and the ERA's POSTED_ON. The later bill's 835, naming no patient ID, is
+    ''' posted as the primary payer's too.
     ''' </summary>
     <Fact>
     Public Sub AutopostPostsTheEraToTheBill()
         Dim iBill As Integer = SaveBill()
-        SaveBill() ' a later bill of the same patient, day and insured ID: the claim's CLP01 names the bill
+        Dim iLaterBill As Integer = SaveBill() ' a later bill of the same patient, day and insured ID: the claim's CLP01 names the bill
         Dim aCodes As String()() = {New String() {"INSPAY", "1"}, New String() {"INSPPAY", "8"}, New String() {"SECPAY", "5"}, New String() {"SECPPAY", "9"},
                                     New String() {"TERPAY", "7"}, New String() {"TERPPAY", "10"}, New String() {"WOFF", "6"}, New String() {"WOFF2", "4"},
                                     New String() {"ERANOTE", "16"}, New String() {"ERANOTE2", "16"}, New String() {"INSCB", "11"}, New String() {"ADJCB", "3"}}
@@ -389,6 +390,29 @@ Public Class BillingJobsTests
                      {"PAYER", "PAYER_ID", "PAYEE", "PAYEE_NPI", "CHECK_NUMBER", "PAY_TYPE"}.Select(Function(c) CStr(Scalar("SELECT " & c & " FROM ERAS WHERE UID=@P0", iEra))))
         Assert.Equal(120D, CDec(Scalar("SELECT AMOUNT FROM ERAS WHERE UID=@P0", iEra)))
         Assert.Equal(Today, CDate(Scalar("SELECT CHECK_DATE FROM ERAS WHERE UID=@P0", iEra)))
+        PostEraOnScreen(iEra)
+        Assert.IsType(Of Date)(Scalar("SELECT POSTED_ON FROM ERAS WHERE UID=@P0", iEra))
+        Assert.True(CInt(Scalar("SELECT COUNT(*) FROM ERA_DETAILS WHERE BILLING=@P0", iBill)) > 0)
+        Assert.Equal(120D, CDec(Scalar("SELECT PRIMARY_PAYMENTS FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        ' the later bill's 835 names no patient ID (NM1*QC without NM109) and its patient has no
+        ' tertiary insurance: its lines are posted as the primary payer's (P), not the tertiary's
+        IO.File.WriteAllText(IO.Path.Combine(sFolder, "ERA_" & iLaterBill & ".835"),
+                             sERA.Replace("CLP*" & iBill & "*", "CLP*" & iLaterBill & "*").Replace("TRN*1*CHK" & iBill, "TRN*1*CHK" & iLaterBill).Replace("****MI*ACM123456~", "~"))
+        TransmitBill(iLaterBill)
+        Using p As Process = Process.Start("mono", """" & IO.Path.Combine(RepositoryFolder(), "stubs", "MasterDbProcess", "bin", "Debug", "net48", "MasterDbProcess.exe") & """")
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+        PostEraOnScreen(CInt(Scalar("SELECT UID FROM ERAS WHERE FILE_NAME=@P0", "ERA_" & iLaterBill & ".835")))
+        Assert.Equal("P", CStr(Scalar("SELECT MAX(PAYER_PRIORITY) FROM ERA_DETAILS WHERE BILLING=@P0", iLaterBill)))
+    End Sub
+
+    ''' <summary>
+    ''' Autopost ERAs with the ERA (UID) ticked: the twelve payment codes chosen, Review Payments,
+    ''' every line selected, Post.
+    ''' </summary>
+    Private Sub PostEraOnScreen(iEra As Integer)
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
         Dim frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
@@ -415,10 +439,6 @@ Public Class BillingJobsTests
             frm.Close()
             tmr.Dispose()
         End Try
-        Assert.IsType(Of Date)(Scalar("SELECT POSTED_ON FROM ERAS WHERE UID=@P0", iEra))
-        Assert.True(CInt(Scalar("SELECT COUNT(*) FROM ERA_DETAILS WHERE BILLING=@P0", iBill)) > 0)
-        Assert.Equal(120D, CDec(Scalar("SELECT PRIMARY_PAYMENTS FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
-        Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
     End Sub
 
     ''' <summary>Clicks the task in the list; of its results, the bill alone is left selected.</summary>
@@ -459,6 +479,24 @@ Public Class BillingJobsTests
             End Using
             NoBoxes(lstBoxes)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER")))
+            ' a second connection; the first deleted from the first row: the screen shows the second,
+            ' and a rename saved there renames the second alone
+            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
+                Pump(300)
+                frm.cmdAdd.PerformClick()
+                frm.txtQCode.Text = "SECONDCX"
+                frm.txtConnectionName.Text = "Second clearinghouse"
+                frm.cmdSave.PerformClick()
+                Pump(300)
+                frm.cmdFirst.PerformClick()
+                frm.cmdDelete.PerformClick()
+                Pump(300)
+                frm.txtConnectionName.Text = "Second, renamed"
+                frm.cmdSave.PerformClick()
+                Pump(300)
+            End Using
+            Assert.Equal({"Are you sure you wish to delete this patient: FIRSTCX?"}, lstBoxes)
+            Assert.Equal("SECONDCX|Second, renamed", CStr(Scalar("SELECT QCODE + '|' + CX_NAME FROM EDI_HEADER")))
         Finally
             tmr.Dispose()
             cnLocal.ChangeDatabase(sShared)
