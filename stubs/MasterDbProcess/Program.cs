@@ -87,7 +87,9 @@ namespace MasterDbProcess
         private static List<Dictionary<string, object>> Split835(string sText)
         {
             var lst = new List<Dictionary<string, object>>();
-            sText = sText.Replace("\r", "").Replace("\n", "");
+            // A line break that is the segment terminator (ISA position 105) stays, as LF.
+            if (sText.Length > 105 && (sText[105] == '\r' || sText[105] == '\n')) sText = sText.Replace("\r\n", "\n").Replace("\r", "\n");
+            else sText = sText.Replace("\r", "").Replace("\n", "");
             if (sText.Length < 106 || !sText.StartsWith("ISA")) return lst;
             char cElement = sText[3], cSegment = sText[105];
             string[] aSegments = sText.Split(cSegment).Where(s => s != "").ToArray();
