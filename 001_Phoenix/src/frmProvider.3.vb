@@ -109,7 +109,7 @@ Partial Public Class frmProvider
                                 ' hold the item text, and anything else holds a numeric item
                                 ' index.
                                 If drCF("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    cbo.SelectedText = tblProvider.Rows(iCurrentRow).Item(drCF("FIELD").ToString).ToString
+                                    cbo.Text = tblProvider.Rows(iCurrentRow).Item(drCF("FIELD").ToString).ToString
                                 Else
                                     If IsNumeric(tblProvider.Rows(iCurrentRow).Item(drCF("FIELD"))) Then
                                         ' The index is applied only when it is below the item
@@ -145,7 +145,7 @@ Partial Public Class frmProvider
                         If cbo IsNot Nothing Then
                             If tblProvider.Columns.Contains(drCF("FIELD").ToString) Then
                                 If drCF("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    UpdateField(drCF("FIELD").ToString, cbo.SelectedText)
+                                    UpdateField(drCF("FIELD").ToString, cbo.Text)
                                 Else
                                     ' Non-nvarchar combo fields store the item index rather than
                                     ' the text. With nothing selected this writes "-1".
