@@ -396,7 +396,7 @@ Partial Public Class frmTransactionCodes
                                 ' Text columns store the item text itself. Other types store the
                                 ' item's position in the list.
                                 If dr("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    cboCustom.SelectedText = tblTransCodes.Rows(iCurrentRow)(dr("FIELD").ToString).ToString
+                                    cboCustom.Text = tblTransCodes.Rows(iCurrentRow)(dr("FIELD").ToString).ToString
                                 Else
                                     ' A null stored value fails IsNumeric, so the combo keeps
                                     ' whatever was selected for the previous code.
