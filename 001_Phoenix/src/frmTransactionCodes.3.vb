@@ -28,7 +28,7 @@ Partial Public Class frmTransactionCodes
                                 ' Columns whose DATATYPE starts with "nvar" store the combo's
                                 ' text. All others store its position as a number.
                                 If CustomFieldRow("DATATYPE").ToString.ToLower.StartsWith("nvar") Then
-                                    UpdateTransactionCodeField(CustomFieldRow("FIELD").ToString, ComboControl.SelectedText)
+                                    UpdateTransactionCodeField(CustomFieldRow("FIELD").ToString, ComboControl.Text)
                                 Else
                                     UpdateTransactionCodeField(CustomFieldRow("FIELD").ToString, ComboControl.SelectedIndex)
                                 End If
