@@ -61,7 +61,15 @@ Partial Public Class frmBackup
                 ' Once Update succeeds, the row drops out of tblData.Rows, so iCurrentRow then
                 ' indexes the row that followed it, if any.
                 DA.Update(tblData)
-                cmdPrev_Click(eventSender, eventArgs)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrev_Click(eventSender, eventArgs)
+                ElseIf tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                    cmdSave.Enabled = False
+                End If
             End If
         End If
 
