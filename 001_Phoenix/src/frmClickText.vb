@@ -41,7 +41,15 @@ Public Class frmClickText
                 ' After Update, the deleted row leaves Rows and the later rows shift down one
                 ' index. Stepping back then shows a neighbouring record.
                 DA.Update(tblData)
-                Call cmdPrev_Click(eventSender, eventArgs)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    Call cmdPrev_Click(eventSender, eventArgs)
+                ElseIf tblData.Rows.Count > 0 Then
+                    Call Me.FillFields()
+                Else
+                    Call Me.ClearFields()
+                    Me.cmdSave.Enabled = False
+                End If
             End If
         End If
     End Sub
