@@ -42,7 +42,17 @@ Friend Class frmPatientCategories
                 ' one index.
                 daAcctTypes.Update(tblData)
                 'Move previous.
-                cmdPrev_Click(eventSender, eventArgs)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrev_Click(eventSender, eventArgs)
+                ElseIf tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    txtQCode.Text = ""
+                    txtDescription.Text = ""
+                    lblID.Text = ""
+                    cmdSave.Enabled = False
+                End If
             End If
         End If
     End Sub
