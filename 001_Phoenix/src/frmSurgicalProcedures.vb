@@ -28,7 +28,15 @@ Public Class frmSurgicalProcedures
                 tblData.Rows(CInt(iCurrentRow)).Delete()
                 DA.Update(tblData)
                 ' Steps back so that a neighbouring entry is shown.
-                cmdPrev_Click(eventSender, eventArgs)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrev_Click(eventSender, eventArgs)
+                ElseIf tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                    cmdSave.Enabled = False
+                End If
             End If
         End If
     End Sub
