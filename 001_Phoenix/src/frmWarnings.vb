@@ -51,7 +51,15 @@ Public Class frmWarnings
                 ' down one index. Previous then shows the row before the deleted one.
                 tblData.Rows(CInt(iCurrentRow)).Delete()
                 DA.Update(tblData)
-                cmdPrev_Click(eventSender, eventArgs)
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrev_Click(eventSender, eventArgs)
+                ElseIf tblData.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                    cmdSave.Enabled = False
+                End If
             End If
         End If
 
