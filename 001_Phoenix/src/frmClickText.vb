@@ -11,9 +11,9 @@ Public Class frmClickText
     ''' Permissions are read once when the form is created. A user without Change permission never
     ''' has Save enabled, so the save prompts never appear for them.
     ''' </summary>
-    Private blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
-    Private blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
-    Private blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
+    Private blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Private blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Private blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
     Private blnMessingWithSelection As Boolean = False
 
     Private Const conTableName As String = "CLICKTEXT"
