@@ -25,9 +25,9 @@ Friend Class frmPatientCategories
     ''' Permissions are read once, when the form is created, so a change to the user's rights only
     ''' takes effect the next time the form is opened.
     ''' </summary>
-    Private blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
-    Private blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
-    Private blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
+    Private blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Private blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Private blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
 
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
         Me.Close()
