@@ -415,11 +415,13 @@ Public Class frmClickText
                                 Exit For
                             End If
                         Next 'i
-                        .Text = .Text.Remove(i, .SelectionStart - i)
-                        ' This stops the default Backspace from deleting one more character after
-                        ' the link has been removed.
-                        e.SuppressKeyPress = True
-                        .SelectionStart = i
+                        If i > -1 Then
+                            .Text = .Text.Remove(i, .SelectionStart - i)
+                            ' This stops the default Backspace from deleting one more character after
+                            ' the link has been removed.
+                            e.SuppressKeyPress = True
+                            .SelectionStart = i
+                        End If
                     End If
             End Select
         End With
