@@ -455,8 +455,13 @@ Public Class frmClickText
                             If iStart > -1 Then .Select(iStart, iStop - iStart + 1)
 
                         ElseIf .SelectionStart > 0 AndAlso (.Text.Substring(.SelectionStart - 1, 1) = Chr(30) Or .Text.Substring(.SelectionStart - 1, 1) = Chr(31)) Then
+                            For i = .SelectionStart To .TextLength - 1
+                                If .Text.Substring(i, 1) = Chr(29) Then
+                                    Exit For
+                                End If
+                            Next
                             If i > .SelectionStart Then
-                                .Select(.SelectionStart - 1, iStop - .SelectionStart + 2)
+                                .Select(.SelectionStart - 1, Math.Max(iStop, i + 1) - .SelectionStart + 1)
                             End If
 
                         ElseIf iStop < .TextLength AndAlso (.Text.Substring(iStop, 1) = Chr(30) Or .Text.Substring(iStop, 1) = Chr(31)) Then
