@@ -564,9 +564,9 @@ Public Class frmClickText
         End If
     End Sub
     Private Sub txtMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMessage.TextChanged
-        ' Keeps rtbCopy's character positions identical to txtMessage, since the selection code
-        ' uses indices from one box in the other.
-        Me.rtbCopy.Text = Me.txtMessage.Text
+        ' Keeps rtbCopy's characters and formatting identical to txtMessage, since the selection
+        ' code uses indices from one box in the other and reads link formatting from rtbCopy.
+        Me.rtbCopy.Rtf = Me.txtMessage.Rtf
         Me.cmdSave.Enabled = blnCanSave
     End Sub
     Private Sub txtQCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQCode.TextChanged
