@@ -629,6 +629,7 @@ Public Class frmClickText
             Else
                 .SelectionStart = .TextLength - 1
             End If
+            .SelectionLength = 0
         End With
 
         With Me.rtbCopy
