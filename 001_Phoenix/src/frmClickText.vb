@@ -95,6 +95,19 @@ Public Class frmClickText
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
         Dim rowResult As DataRow
 
+        If Me.cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    Call Me.SaveFields()
+
+                    If Me.cmdSave.Enabled Then
+                        Exit Sub
+                    End If
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
+
         ' The lookup dialog is driven by these globals. An empty gloLookupResult is treated as no
         ' choice.
         gloLookupFile = "CLICKTEXT_EDIT"
