@@ -9,6 +9,15 @@ Partial Public Class frmAddresses
     Inherits System.Windows.Forms.Form
 
     Private Sub cmdLookup_Click(sender As Object, e As EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled = True Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    Call SaveFields()
+                    If cmdSave.Enabled = True Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
 
         ' sAddressType is concatenated into the SQL, so single quotes are doubled.
         frmLookup2.InitializeValues("SELECT QCODE, FULL_NAME, ADDRESS1, CITY, STATE, ZIP, PHONE, FAX, NPI FROM ADDRESS WHERE ADDRESS_TYPE='" & Replace(sAddressType, "'", "''") & "' ORDER BY QCODE", Me, "QCODE", "Please Select an Address", "")
