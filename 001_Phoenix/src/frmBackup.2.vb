@@ -125,6 +125,18 @@ Partial Public Class frmBackup
 
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
 
+        'If we are in edit mode ask user if they want to save
+        If cmdSave.Enabled Then
+            Dim result As Microsoft.VisualBasic.MsgBoxResult = MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+            Select Case result
+                Case Microsoft.VisualBasic.MsgBoxResult.Yes
+                    SaveFields()
+                    If cmdSave.Enabled Then Exit Sub
+                Case Microsoft.VisualBasic.MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
+
         ' This tells frmLookup which table to list; its pick comes back in gloLookupResult.
         gloLookupFile = conTableName
         frmLookup.ShowDialog()
