@@ -115,6 +115,19 @@ Public Class BillingSetupTests
         SetupThroughScreens.lstBoxes.Clear()
         MakePicklistItems(3, "0B|State License", "1G|UPIN")
         Assert.Empty(SetupThroughScreens.lstBoxes)
+        ' Custom Fields: a dropdown field of the Address form, stored as text
+        TestDatabase.GrantAllRights()
+        Dim frmFields As frmCustomFields = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdCustomFields)
+        frmFields.cboDataEntryForm.SelectedIndex = 1
+        Dim oHandler As [Delegate] = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmFields.lcgFlxFields), [Delegate])
+        oHandler.DynamicInvoke(frmFields.lcgFlxFields, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frmFields.lcgFlxFields.CustomHeaderButtons(0)))
+        frmFields.txtCaption.Text = "Referred Via"
+        frmFields.txtFieldName.Text = "ReferredVia"
+        frmFields.cboControlType.SelectedIndex = 1
+        frmFields.txtComboboxItems.Text = "Phone" & vbCrLf & "Web"
+        Pump(200)
+        frmFields.cmdDetailsOK.PerformClick()
+        frmFields.Close()
         Dim frm As frmAddresses = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuOutsideProviders)
         Pump(300)
         frm.cmdAdd.PerformClick()
@@ -123,11 +136,13 @@ Public Class BillingSetupTests
         frm.txtFullName.Text = "Dr Lookup"
         ChooseByKeyboard(frm.lupQualifier1, "UP")
         ChooseByMouse(frm.lupQualifier2, 0)
+        CType(frm.LayoutControlAddresses.GetControlByName("cboReferredVia"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 1
         frm.cmdSave.PerformClick()
         Assert.False(frm.cmdSave.Enabled)
         frm.Close()
         Assert.Equal("1G", Scalar("SELECT QUALIFIER1 FROM ADDRESS WHERE QCODE=@NAME AND ADDRESS_TYPE='R'", "REFLKP"))
         Assert.Equal("0B", Scalar("SELECT QUALIFIER2 FROM ADDRESS WHERE QCODE=@NAME", "REFLKP"))
+        Assert.Equal("Web", Scalar("SELECT ReferredVia FROM ADDRESS WHERE QCODE=@NAME", "REFLKP"))
 
         frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuOutsideProviders)
         Pump(300)
@@ -135,7 +150,24 @@ Public Class BillingSetupTests
         Assert.Equal("Dr Lookup", frm.txtFullName.Text)
         Assert.Equal("UPIN(1G)", frm.lupQualifier1.Text)
         Assert.Equal("State License(0B)", frm.lupQualifier2.Text)
+        Assert.Equal("Web", frm.LayoutControlAddresses.GetControlByName("cboReferredVia").Text)
         frm.Close()
+
+        ' the field is deleted on Custom Fields (answered Yes), so the other screens showing Address
+        ' fields show none
+        Dim tmrAnswer As Timer = Nothing
+        TestDatabase.AnswerMessageBoxes(tmrAnswer)
+        Try
+            frmFields = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdCustomFields)
+            frmFields.cboDataEntryForm.SelectedIndex = 1
+            frmFields.flxFields.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(frmFields.colCaption.Index).Value) = "Referred Via").Selected = True
+            oHandler = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmFields.lcgFlxFields), [Delegate])
+            oHandler.DynamicInvoke(frmFields.lcgFlxFields, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frmFields.lcgFlxFields.CustomHeaderButtons(2)))
+            frmFields.Close()
+        Finally
+            tmrAnswer.Dispose()
+        End Try
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM CUSTOM_FIELDS WHERE FIELD=@NAME", "ReferredVia")))
     End Sub
 
     ''' <summary>
