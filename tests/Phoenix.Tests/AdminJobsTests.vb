@@ -91,7 +91,8 @@ Public Class AdminJobsTests
     ''' Scheduled backup: a job saved on the practice's Backup screen with a schedule and an SFTP
     ''' upload (README's try server) registers its task; the program run as the task says
     ''' (PHX.exe -B&lt;id&gt; and the practice) backs the practice up, uploads the file, logs the run
-    ''' as automatic (A) and exits by itself.
+    ''' as automatic (A) and exits by itself. Run now on the screen, with a second database written
+    ''' to a file of the same name, gives that file a counter and succeeds.
     ''' </summary>
     <Fact>
     Public Sub ScheduledBackupRunsTheJobOfItsPracticeAndExits()
@@ -138,6 +139,28 @@ Public Class AdminJobsTests
         Assert.Equal("A", Scalar("SELECT Backup_Run_Method FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
         Assert.Equal("", Scalar("SELECT Error_Log FROM Backup_Logs WHERE Backup_UID=@P0", CInt(sId)))
         Assert.Single(IO.Directory.GetFiles("/home/phxtry", cnLocal.Database & "_SelectedDatabases_*.bak"))
+
+        ' Run now on its screen, the job backing up two databases to a file each under one name
+        ' (no [DatabaseName] in it): the second file takes a counter before its extension, and the
+        ' run succeeds.
+        lstMsgs = AnswerMessageBoxes(tmr)
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf("PHX_SHARED"), True)
+                frm.tabsBackup.SelectedIndex = 1
+                frm.ckBackuptoMultipleFiles.Checked = True
+                frm.cboFileName3.Text = "Both"
+                frm.ckFTP.Checked = False
+                frm.cmdSave.PerformClick()
+                frm.cmdRunNow.PerformClick()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Equal("Your backup completed successfully", lstMsgs.Last())
+        Assert.Single(IO.Directory.GetFiles("/tmp", cnLocal.Database & "_Both_*(0).bak"))
 
         ' The job is deleted on its screen (answered Yes), so the other tests' jobs stay first on the practice.
         Dim tmrYes As New Timer With {.Interval = 100}
