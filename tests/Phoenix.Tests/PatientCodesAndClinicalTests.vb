@@ -172,7 +172,8 @@ Public Class PatientCodesAndClinicalTests
 
     ''' <summary>
     ''' Warning Codes: a warning saved through the form keeps its message, flags, type and colour;
-    ''' a duplicate quick code is refused with a message; Delete removes the saved warning.
+    ''' a duplicate quick code is refused with a message; Delete removes the saved warning, and
+    ''' deleting the first of two shows the other.
     ''' </summary>
     <Fact>
     Public Sub WarningCodeSavesAndRefusesDuplicate()
@@ -199,6 +200,19 @@ Public Class PatientCodesAndClinicalTests
             Assert.Equal("COPAY", frm.txtQCode.Text)
             Assert.Equal({"Confirm Delete"}, AnswerMessageBoxes("Yes", AddressOf frm.cmdDelete.PerformClick))
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
+
+            ' Deleting the first of two warnings shows the other one, not the deleted one.
+            For Each sCode As String In {"ALPHA", "BETA"}
+                AnswerMessageBoxes("No", AddressOf frm.cmdNew.PerformClick)
+                frm.txtQCode.Text = sCode
+                frm.txtMessage.Text = sCode & " note"
+                frm.cmdSave.PerformClick()
+            Next
+            frm.cmdFirst.PerformClick()
+            Assert.Equal("ALPHA", frm.txtQCode.Text)
+            Assert.Equal({"Confirm Delete"}, AnswerMessageBoxes("Yes", AddressOf frm.cmdDelete.PerformClick))
+            Assert.Equal("BETA", frm.txtQCode.Text)
+            Assert.Equal("BETA note", frm.txtMessage.Text)
         Finally
             frm.Close()
         End Try
