@@ -26,11 +26,11 @@ Friend Class frmDxCodes
 
 
     ''' <summary>
-    ''' Rights are read once, when the form instance is created: 2 is new, 4 is save, 8 is delete.
+    ''' Rights are read once, when the form loads: 2 is new, 4 is save, 8 is delete.
     ''' </summary>
-    Dim blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.Name, 4)
-    Dim blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.Name, 2)
-    Dim blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.Name, 8)
+    Dim blnCanSave As Boolean
+    Dim blnCanNew As Boolean
+    Dim blnCanDelete As Boolean
 
 
     Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click
@@ -208,6 +208,9 @@ Friend Class frmDxCodes
     ''' </summary>
     Private Sub frmFunctionalGoals_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         blnDontUpdateAgain = False
+        blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
+        blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
+        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
         SetupForm()
     End Sub
 
