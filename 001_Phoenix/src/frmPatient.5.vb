@@ -425,7 +425,11 @@ Partial Public Class frmPatient
             cmd.Connection = cnLocal
 
             Try
-                cmd.ExecuteNonQuery()
+                Using trnMeds As SqlTransaction = cnLocal.BeginTransaction
+                    cmd.Transaction = trnMeds
+                    cmd.ExecuteNonQuery()
+                    trnMeds.Commit()
+                End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -469,7 +473,11 @@ Partial Public Class frmPatient
             cmd.Connection = cnLocal
 
             Try
-                cmd.ExecuteNonQuery()
+                Using trnPMHX As SqlTransaction = cnLocal.BeginTransaction
+                    cmd.Transaction = trnPMHX
+                    cmd.ExecuteNonQuery()
+                    trnPMHX.Commit()
+                End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
