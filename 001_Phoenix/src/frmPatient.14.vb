@@ -365,7 +365,7 @@ Partial Public Class frmPatient
                     ' grid.
                     If Not Convert.ToString(flxCaseClaimDates.SelectedRows(0).Cells(colDateUID.Index).Value) = "" Then
 
-                        Using SQLCOMMAND As New SqlCommand("DELETE FROM CLAIM_DATES WHERE UID=@UID", cnLocal)
+                        Using SQLCOMMAND As New SqlCommand("DELETE FROM CLAIM_DATES WHERE UID=@UID;DELETE FROM CLAIM_DATES_XREF WHERE DATE_UID=@UID ", cnLocal)
                             SQLCOMMAND.Parameters.AddWithValue("@UID", flxCaseClaimDates.SelectedRows(0).Cells(colDateUID.Index).Value)
 
                             Try
