@@ -191,13 +191,19 @@ Public Class frmWorkStatus
 				End If
 
             Case Keys.PageDown ' Page down
-                cmdNext_Click(sender, e)
+                If cmdNext.Enabled Then
+                    cmdNext_Click(sender, e)
+                End If
 
             Case Keys.PageUp ' page Up 
-                cmdPrev_Click(sender, e)
+                If cmdPrev.Enabled Then
+                    cmdPrev_Click(sender, e)
+                End If
 
             Case Keys.F3 'F3 key
-                cmdLookup_Click(sender, e)
+                If cmdLookup.Enabled Then
+                    cmdLookup_Click(sender, e)
+                End If
 
             Case Keys.Insert ' Insert
                 If cmdNew.Enabled Then
