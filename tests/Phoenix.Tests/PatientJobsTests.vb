@@ -137,7 +137,8 @@ Public Class PatientJobsTests
 
     ''' <summary>
     ''' Two patients, each with a case on an insurance, saved; F3 finds the first again, its case
-    ''' shows the insurance, an edit of its address is saved to the same row.
+    ''' shows the insurance, an edit of its address is saved to the same row; an authorization
+    ''' added on her case is listed on the case's own screen.
     ''' </summary>
     <Fact>
     Public Sub PatientsWithCasesFoundByLookupAndEdited()
@@ -180,6 +181,24 @@ Public Class PatientJobsTests
             Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
             Assert.Equal("99 Oak Ave", Scalar("SELECT ADDRESS FROM PATIENT WHERE UID=@P0", iCasey))
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT WHERE LNAME='Casey'")))
+
+            ' An authorization added on her case here is listed on her case's own screen, opened
+            ' as Charges and Payments opens it.
+            ClickHeaderButton(frm.lcgAuthorizations, 0)
+            frm.txtAuthNumber.Text = "AU-100"
+            frm.txtAuthAllowedAmount.Text = "150.60"
+            Assert.Empty(Errors(Sub() frm.cmdAuthOK.PerformClick()))
+            Dim iCase As Integer = CInt(Scalar("SELECT UID FROM PATIENT_CASE WHERE PTID=@P0", iCasey))
+            Dim frmC As New frmCase(iCasey, iCase) With {.MdiParent = MainForm()}
+            Try
+                Assert.Empty(Errors(Sub()
+                                        frmC.Show()
+                                        WaitFor(Function() Not frmC.tmrGo.Enabled)
+                                    End Sub))
+                Assert.Equal({"AU-100"}, frmC.flxAuth.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(frmC.colAuthNum.Index).Value)))
+            Finally
+                frmC.Close()
+            End Try
         Finally
             frm.cmdSave.Enabled = False
             frm.Close()
