@@ -138,7 +138,8 @@ Public Class PatientJobsTests
     ''' <summary>
     ''' Two patients, each with a case on an insurance, saved; F3 finds the first again, its case
     ''' shows the insurance, an edit of its address is saved to the same row; an authorization
-    ''' added on her case is listed on the case's own screen.
+    ''' added on her case is listed on the case's own screen, and a condition saved there stays
+    ''' when a later save of it is refused.
     ''' </summary>
     <Fact>
     Public Sub PatientsWithCasesFoundByLookupAndEdited()
@@ -199,6 +200,32 @@ Public Class PatientJobsTests
             Finally
                 frmC.Close()
             End Try
+
+            ' With the medical history shown (Preferences), a condition saved on her case stays
+            ' saved when a later save of it, with an onset that is not a date, is refused.
+            Assert.Empty(Errors(Sub()
+                                    Dim frmPref As frmPreferences = MainWindow.ClickItem(MainForm.cmdPreferences)
+                                    Pump(300)
+                                    frmPref.ckShowPMHx.Checked = True
+                                    frmPref.cmdSave.PerformClick()
+                                    frmPref.Close()
+                                End Sub))
+            For Each sOnset As String In {"01/05/2010", "childhood"}
+                frmC = New frmCase(iCasey, iCase) With {.MdiParent = MainForm()}
+                Errors(Sub()
+                           frmC.Show()
+                           WaitFor(Function() Not frmC.tmrGo.Enabled)
+                           With frmC.flxMedicalHistory
+                               If .Rows.Count = 0 OrElse .Rows(0).IsNewRow Then .Rows.Insert(0, 1)
+                               .Rows(0).Cells(frmC.colHxCondition.Index).Value = "Asthma"
+                               .Rows(0).Cells(frmC.colHxOnset.Index).Value = sOnset
+                           End With
+                           frmC.txtCaseChiefComplaint.EditValue = "Wheezing " & sOnset
+                           frmC.cmdSave.PerformClick()
+                           frmC.Close()
+                       End Sub)
+                Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_PMHX WHERE PTID=@P0 AND CONDITION='Asthma'", iCasey)))
+            Next
         Finally
             frm.cmdSave.Enabled = False
             frm.Close()
