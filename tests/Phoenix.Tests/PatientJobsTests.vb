@@ -212,18 +212,18 @@ Public Class PatientJobsTests
                                 End Sub))
             For Each sOnset As String In {"01/05/2010", "childhood"}
                 frmC = New frmCase(iCasey, iCase) With {.MdiParent = MainForm()}
-                Errors(Sub()
-                           frmC.Show()
-                           WaitFor(Function() Not frmC.tmrGo.Enabled)
-                           With frmC.flxMedicalHistory
-                               If .Rows.Count = 0 OrElse .Rows(0).IsNewRow Then .Rows.Insert(0, 1)
-                               .Rows(0).Cells(frmC.colHxCondition.Index).Value = "Asthma"
-                               .Rows(0).Cells(frmC.colHxOnset.Index).Value = sOnset
-                           End With
-                           frmC.txtCaseChiefComplaint.EditValue = "Wheezing " & sOnset
-                           frmC.cmdSave.PerformClick()
-                           frmC.Close()
-                       End Sub)
+                Assert.Empty(Errors(Sub()
+                                        frmC.Show()
+                                        WaitFor(Function() Not frmC.tmrGo.Enabled)
+                                        With frmC.flxMedicalHistory
+                                            If .Rows.Count = 0 OrElse .Rows(0).IsNewRow Then .Rows.Insert(0, 1)
+                                            .Rows(0).Cells(frmC.colHxCondition.Index).Value = "Asthma"
+                                            .Rows(0).Cells(frmC.colHxOnset.Index).Value = sOnset
+                                        End With
+                                        frmC.txtCaseChiefComplaint.EditValue = "Wheezing " & sOnset
+                                        frmC.cmdSave.PerformClick()
+                                        frmC.Close()
+                                    End Sub))
                 Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_PMHX WHERE PTID=@P0 AND CONDITION='Asthma'", iCasey)))
             Next
         Finally
