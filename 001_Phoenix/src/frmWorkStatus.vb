@@ -31,8 +31,16 @@ Public Class frmWorkStatus
             ' iCurrentRow now points at the following record, and stepping back shows the one
             ' before it.
             DA.Update(tblData)
-            'Now move to previous record
-            cmdPrev_Click(eventSender,eventArgs)
+            'Now move to previous record, or refill index 0, without offering to save the deleted one
+            cmdSave.Enabled = False
+            If iCurrentRow > 0 Then
+                cmdPrev_Click(eventSender, eventArgs)
+            ElseIf tblData.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields()
+                cmdSave.Enabled = False
+            End If
         End If
     End Sub
 
