@@ -102,6 +102,17 @@ Friend Class frmDxCodes
 
 
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
+        Dim intwhattodo As MsgBoxResult
+        If cmdSave.Enabled = True Then
+            intwhattodo = MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+            Select Case intwhattodo
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    If cmdSave.Enabled = True Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
         gloLookupFile = "DIAGNOSIS_EDIT"
         frmLookup.ShowDialog()
         If gloLookupResult <> "" Then
