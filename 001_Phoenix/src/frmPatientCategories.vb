@@ -96,6 +96,16 @@ Friend Class frmPatientCategories
         End If
     End Sub
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    'This will trap the fact that the changes did not validate.
+                    If cmdSave.Enabled = True Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
         Dim idxFinder As DataRow
 
         gloLookupFile = "ACCTTYPE"
