@@ -102,6 +102,15 @@ Public Class frmQuicklist
     ''' Each item is its own row in QUICKLIST, so DISTINCT yields one entry per list.
     ''' </summary>
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled = True Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    Call SaveFields()
+                    If cmdSave.Enabled = True Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
         'Set the lookup query
         gloLookupSQL = "SELECT DISTINCT DISPLAY_TEXT FROM QUICKLIST ORDER BY DISPLAY_TEXT"
 
