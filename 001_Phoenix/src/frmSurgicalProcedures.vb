@@ -86,6 +86,18 @@ Public Class frmSurgicalProcedures
     End Sub
 
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled = True Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    If cmdSave.Enabled = True Then
+                        Exit Sub
+                    End If
+                Case MsgBoxResult.No
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
         Dim dr As DataRow
         ' Tells frmLookup which list to show. An empty gloLookupResult afterwards means nothing
         ' was chosen.
