@@ -89,6 +89,19 @@ Public Class frmWorkStatus
     End Sub
 
     Private Sub cmdLookup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?",
+                               vbYesNoCancel,
+                               "Save changes?")
+                Case vbYes
+                    SaveFields
+                    If cmdSave.Enabled Then
+                        Exit Sub
+                    End If
+                Case vbCancel
+                    Exit Sub
+            End Select
+        End If
         gloLookupFile = "WORK_STATUS_EDIT"
 
         frmLookup.ShowDialog()
