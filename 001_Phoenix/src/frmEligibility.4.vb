@@ -224,7 +224,7 @@ Partial Public Class frmEligibility
                 'We found the plan name
                 sBenefitCode = GetFieldValue(3, 0, arr(i))
                 sArrTemp = sBenefitCode.Split(gsPTDelimiter)
-                If (sBenefitCode.Contains("1") Or sBenefitCode.Contains("30")) And sNewPlan = "" Then
+                If (sArrTemp.Contains("1") Or sArrTemp.Contains("30")) And sNewPlan = "" Then
                     sNewPlan = GetFieldValue(5, 0, arr(i))
                 End If
             End If
