@@ -211,14 +211,14 @@ Partial Public Class frmEligibility
                 sTemp = GetFieldValue(2, 0, arr(i))
                 sGender = GetFieldValue(3, 0, arr(i))
                 If sTemp.Length = 8 Then
-                    ' Turns CCYYMMDD into month/day/year, e.g. "19850314" becomes "03/14/1985".
-                    dDOB = sTemp.Substring(4, 2) & "/" & sTemp.Substring(6) & "/" & sTemp.Substring(0, 4)
+                    ' CCYYMMDD is parsed in that exact form, whatever the current culture.
+                    dDOB = Date.ParseExact(sTemp, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                 End If
             ElseIf arr(i).StartsWith("DTP*102") Or arr(i).StartsWith("DTP*346") Then
                 'We found the contract date
                 sTemp = GetFieldValue(3, 0, arr(i))
                 If sTemp.Length = 8 Then
-                    dIssueDate = sTemp.Substring(4, 2) & "/" & sTemp.Substring(6) & "/" & sTemp.Substring(0, 4)
+                    dIssueDate = Date.ParseExact(sTemp, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                 End If
             ElseIf arr(i).StartsWith("EB*") Then
                 'We found the plan name
