@@ -121,8 +121,8 @@ def answer(x12, members):
 def request_270(raw):
     text = raw.decode('utf-8', 'replace')
     if 'wsRequest=' in text:
-        # frmEligibility posts the fields unescaped: the 270 is everything after wsRequest=.
-        return text.split('wsRequest=', 1)[1]
+        # frmEligibility posts the fields URL-encoded: the 270 is the wsRequest field, decoded.
+        return urllib.parse.unquote_plus(text.split('wsRequest=', 1)[1].split('&', 1)[0])
     if text.lstrip().startswith('ISA'):
         return text
     return urllib.parse.unquote_plus(text)
