@@ -43,7 +43,7 @@ Partial Public Class frmPatient
         End If
 
         ' The check below catches AutoChart returning an empty string, which stops the save.
-        If txtQCode.Text = "" Then txtQCode.Text = AutoChart(txtFirstName.Text, txtLastName.Text, String.Format("yyyyMMdd"), txtAddress1.Text) 'only generate a QCode if one wasn't entered manually
+        If txtQCode.Text = "" Then txtQCode.Text = AutoChart(txtFirstName.Text, txtLastName.Text, CDate(dtpDOB.EditValue).ToString("yyyyMMdd"), txtAddress1.Text) 'only generate a QCode if one wasn't entered manually
 
         If txtQCode.Text = "" Then
             MsgBox("We cannot save this patient record without a Chart Number (aka Quick Code)!", MsgBoxStyle.OkOnly, "Save Failed")
