@@ -439,7 +439,7 @@ Partial Class frmPatient
         flxMedicalHistory.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle48
         flxMedicalHistory.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         flxMedicalHistory.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colHxCondition, Me.colLookupCondition, Me.colHxOnset, Me.colLookupOnset, Me.colHxNote})
-        flxMedicalHistory.Cursor = System.Windows.Forms.Cursors.SizeWE
+        flxMedicalHistory.Cursor = System.Windows.Forms.Cursors.Default
         Dim DataGridViewCellStyle49 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         DataGridViewCellStyle49.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle49.BackColor = System.Drawing.SystemColors.Window
@@ -517,7 +517,7 @@ Partial Class frmPatient
         flxSupportingDocs.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle53
         flxSupportingDocs.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         flxSupportingDocs.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colDocumentFile, Me.colDocumentName, Me.colDocumentDescription, Me.colDocumentType, Me.colDocumentStatus, Me.colDocumentUID, Me.colDocumentCBOCase})
-        flxSupportingDocs.Cursor = System.Windows.Forms.Cursors.SizeWE
+        flxSupportingDocs.Cursor = System.Windows.Forms.Cursors.Default
         Dim DataGridViewCellStyle54 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         DataGridViewCellStyle54.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle54.BackColor = System.Drawing.SystemColors.Window
