@@ -101,8 +101,21 @@ Public Class BillingSetupScreensTests
             Application.DoEvents()
             Assert.Equal("Hand fees", frm.txtFeeScheduleName.Text)
             Assert.Contains(frm.flxFeeScheduleDetails.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)), Function(c) Convert.ToString(c.Value) = sTC)
+
+            ' an effective date range added, then edited to end later: the range is not an overlap with itself
+            Dim oDatesClick As Reflection.MethodInfo = GetType(frmFeeSchedules).GetMethod("lcgEffectiveDates_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            oDatesClick.Invoke(frm, {frm.lcgEffectiveDates, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgEffectiveDates.CustomHeaderButtons(0))})
+            frm.dteStart.EditValue = #1/1/2026#
+            frm.dteEnd.EditValue = #6/30/2026#
+            frm.cmdDateEditOK.PerformClick()
+            Dim iRange As Integer = CInt(Scalar("SELECT UID FROM FEE_DATES WHERE FEE_UID=@P0", iFee))
+            frm.flxDates.CurrentCell = frm.flxDates.Rows(0).Cells(0)
+            oDatesClick.Invoke(frm, {frm.lcgEffectiveDates, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgEffectiveDates.CustomHeaderButtons(1))})
+            frm.dteEnd.EditValue = #12/31/2026#
+            frm.cmdDateEditOK.PerformClick()
             frm.Close()
             Assert.Empty(lstMsgs)
+            Assert.Equal(#12/31/2026#, CDate(Scalar("SELECT END_DATE FROM FEE_DATES WHERE UID=@P0", iRange)))
         Finally
             tmr.Dispose()
         End Try

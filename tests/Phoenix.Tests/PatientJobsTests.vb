@@ -346,7 +346,7 @@ Public Class PatientJobsTests
     Public Sub EligibilityCheckedAgainstClearingHouse()
         TestDatabase.GrantAllRights()
         Dim sCoverage As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sCoverage, "ELG111, COVERED, CARL, GOLD PPO, 25, 20260101" & vbLf)
+        IO.File.WriteAllText(sCoverage, "ELG111, COVERED, CARL, GOLD PPO, 25, 20260101" & vbLf & "ELG222, CENTS, CELIA, SILVER HMO, 12.50, 20260115" & vbLf)
         Dim iPort As Integer
         Dim oServer As Process = TestDatabase.StartStandIn(IO.Path.Combine("Eligibility", "eligibility_server.py"), "--coverage " & sCoverage, iPort)
         Try
@@ -387,6 +387,22 @@ Public Class PatientJobsTests
                 Assert.Contains("No active coverage", Scalar("SELECT RESPONSE_HTML FROM ELIGIBILITY WHERE UID=@P0", iNone).ToString)
                 Assert.Equal("6", Scalar("SELECT BENEFIT_CODE FROM ELIGIBILITY_DETAILS WHERE HEADER_UID=@P0 AND SERVICE_TYPE_CODE='30'", iNone).ToString)
                 frm.Close()
+            End Using
+
+            ' a co-pay with cents keeps them; the patient created from the result gets a case under the insurer's code
+            Using frm As frmEligibility = MainWindow.ClickItem(MainForm.cmdCheckEligibility)
+                Pump(300)
+                Dim iCents As Integer = CheckNewPatient(frm, iIns, "Cents", "Celia", "ELG222")
+                Assert.Equal(12.5D, CDec(Scalar("SELECT COPAY FROM ELIGIBILITY WHERE UID=@P0", iCents)))
+                Assert.True(frm.cmdCreatePatient.Enabled)
+                Assert.Empty(Errors(Sub() frm.cmdCreatePatient.PerformClick()))
+                Assert.Empty(lstBoxes)
+                Dim iPt As Integer = CInt(Scalar("SELECT PTID FROM ELIGIBILITY WHERE UID=@P0", iCents))
+                Assert.Equal("ELIGINS", Scalar("SELECT QCODE FROM PATIENT_CASE WHERE PTID=@P0", iPt))
+                Assert.Equal(iIns, CInt(Scalar("SELECT PRI_INS FROM PATIENT_CASE WHERE PTID=@P0", iPt)))
+                For Each frmPt As frmPatient In MainForm.MdiChildren.OfType(Of frmPatient).ToList()
+                    Errors(Sub() frmPt.Close())
+                Next
             End Using
         Finally
             ' the practice's real-time connection is taken off again on Preferences (the stand-in stops here)
