@@ -556,10 +556,9 @@ Public Class frmPrintEOB
                         strProcessDate = arClaimTypes(16)
 
                         If strProcessDate.Length > 7 Then
-                            ' A CCYYMMDD date is rearranged to MM/DD/CCYY and read by CDate under
-                            ' the current culture. Fewer than 8 characters leaves the date
-                            ' unchanged.
-                            dtmProcessDate = CDate(strProcessDate.Substring(4, 2) & "/" & strProcessDate.Substring(6, 2) & "/" & strProcessDate.Substring(0, 4))
+                            ' A CCYYMMDD date is parsed in that exact form, whatever the current
+                            ' culture. Fewer than 8 characters leaves the date unchanged.
+                            dtmProcessDate = Date.ParseExact(strProcessDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                         End If
 
                     End If
@@ -587,7 +586,7 @@ Public Class frmPrintEOB
                     End If
 
                     If strProcessDate.Length > 7 Then
-                        dtmCheckDate = CDate(strProcessDate.Substring(4, 2) & "/" & strProcessDate.Substring(6, 2) & "/" & strProcessDate.Substring(0, 4))
+                        dtmCheckDate = Date.ParseExact(strProcessDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                     Else
                         ' A missing or short date becomes 1/1/1700. Because this is not the
                         ' 1/1/1900 placeholder, it stops a service DTM from replacing it.
@@ -855,7 +854,7 @@ LoadClaim:
                         strProcessDate = arClaimTypes(2)
 
                         If strProcessDate.Length > 7 Then
-                            dteDOS = CDate(strProcessDate.Substring(4, 2) & "/" & strProcessDate.Substring(6, 2) & "/" & strProcessDate.Substring(0, 4))
+                            dteDOS = Date.ParseExact(strProcessDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                         Else
                             dteDOS = CDate("1/1/1700")
                         End If
@@ -966,7 +965,7 @@ LoadService:
                             strProcessDate = arClaimTypes(2)
 
                             If strProcessDate.Length > 7 And dteDOS = CDate("1/1/1900") Then
-                                dteDOS = CDate(strProcessDate.Substring(4, 2) & "/" & strProcessDate.Substring(6, 2) & "/" & strProcessDate.Substring(0, 4))
+                                dteDOS = Date.ParseExact(strProcessDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                             End If
                         End If
                     ElseIf arEndTags(i - 1).Substring(0, 3) = "DTM" Then
@@ -975,7 +974,7 @@ LoadService:
                         strProcessDate = arClaimTypes(2)
 
                         If strProcessDate.Length > 7 And dteDOS = CDate("1/1/1900") Then
-                            dteDOS = CDate(strProcessDate.Substring(4, 2) & "/" & strProcessDate.Substring(6, 2) & "/" & strProcessDate.Substring(0, 4))
+                            dteDOS = Date.ParseExact(strProcessDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                         End If
                     End If
                     strDetailAdj = ""
