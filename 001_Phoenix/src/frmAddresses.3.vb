@@ -547,8 +547,15 @@ Partial Public Class frmAddresses
                 AuditTrail("ADDRESS", "E", "ADDRESS", iAddressUID, "DELETED ADDRESS " & txtFullName.Text & " with QCODE " & txtQCode.Text, "", "", "")
                 tblAddress.Rows(iCurrentRow).Delete()
                 daAddress.Update(tblAddress)
-                ' After the delete the form moves to the previous row.
-                cmdPrevious_Click(sender, e)
+                ' After the delete the form moves to the previous row, or shows the new first row.
+                cmdSave.Enabled = False
+                If iCurrentRow > 0 Then
+                    cmdPrevious_Click(sender, e)
+                ElseIf tblAddress.Rows.Count > 0 Then
+                    FillFields()
+                Else
+                    ClearFields()
+                End If
             End If
         End If
     End Sub
