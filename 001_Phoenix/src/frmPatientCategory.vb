@@ -169,7 +169,15 @@ Public Class frmPatientCategory
             ' After Update the deleted row leaves Rows, so every later row shifts down one index.
             ' Stepping back then shows the row that came before it.
             daPicklist.Update(tblPicklist)
-            cmdPrevious_Click(sender, e) ' move back one record
+            cmdSave.Enabled = False
+            If iCurrentRow > 0 Then
+                cmdPrevious_Click(sender, e)
+            ElseIf tblPicklist.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields()
+                cmdSave.Enabled = False
+            End If
         End If
 
 
