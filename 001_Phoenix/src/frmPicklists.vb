@@ -510,7 +510,15 @@ Public Class frmPicklists
             ' Sends the DELETE built by cmbPicklist. Only the header row goes through the adapter
             ' here.
             daPicklist.Update(tblPicklist)
-            cmdPrevious_Click(sender, e)
+            cmdSave.Enabled = False
+            If iCurrentRow > 0 Then
+                cmdPrevious_Click(sender, e)
+            ElseIf tblPicklist.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields()
+                cmdSave.Enabled = False
+            End If
         End If
     End Sub
 
