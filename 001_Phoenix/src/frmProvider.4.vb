@@ -523,10 +523,18 @@ Partial Public Class frmProvider
             ' Audited before the delete, so the entry is written even if Update then fails.
             AuditTrail("PROVIDER", "D", "PROVIDER", iProviderUID, "DELETED PROVIDER " + txtFullName.Text + " with QCODE " + lupQCODE.Text, "", "", "")
             ' Update accepts the delete and removes the row, so later rows shift down by one.
-            ' Moving to the previous row then shows the row before the deleted one.
+            ' Moving to the previous row then shows the row before the deleted one; a deleted first
+            ' row shows the new first row.
             tblProvider.Rows(iCurrentRow).Delete()
             daProvider.Update(tblProvider)
-            cmdPrevious_Click(sender, e)
+            cmdSave.Enabled = False
+            If iCurrentRow > 0 Then
+                cmdPrevious_Click(sender, e)
+            ElseIf tblProvider.Rows.Count > 0 Then
+                FillFields()
+            Else
+                ClearFields()
+            End If
         End If
     End Sub
 
