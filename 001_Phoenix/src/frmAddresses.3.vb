@@ -167,8 +167,8 @@ Partial Public Class frmAddresses
                         readCheckQCodeDupes.Close()
                     End Using
                 Catch ex As SqlException
-                    ' An SQL error here is shown, and the save carries on.
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else    'existing record
@@ -191,6 +191,7 @@ Partial Public Class frmAddresses
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         End If
