@@ -338,6 +338,7 @@ Public Class frmClickText
                     End Using
                 Catch ex As SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
 
