@@ -722,9 +722,11 @@ Public Class frmLookup
 
                     ' The filter runs client-side on the DataView and matches by prefix. Single
                     ' quotes are doubled for the DataView expression syntax, so typing O'B on the
-                    ' last-name sort gives "LNAME Like 'O''B%'". Bracketed names are kept here so
-                    ' column names with spaces still parse, as in "[Last Name] Like 'Sm%'".
-                    bindSource.Filter = strSearchField & " Like '" & txtSearchFor.Text.Replace("'", "''") & "%'"
+                    ' last-name sort gives "Convert(LNAME, 'System.String') Like 'O''B%'"; the
+                    ' conversion lets a numeric column such as UID be searched too. Bracketed names
+                    ' are kept here so column names with spaces still parse, as in
+                    ' "Convert([Last Name], 'System.String') Like 'Sm%'".
+                    bindSource.Filter = "Convert(" & strSearchField & ", 'System.String') Like '" & txtSearchFor.Text.Replace("'", "''") & "%'"
                     flxLookup.Refresh()
 
                 End If
