@@ -306,9 +306,9 @@ Public Class frmLookup
 
             Case System.Windows.Forms.Keys.Down
                 With flxLookup
-                    ' These moves all read CurrentRow, so a current row must exist when the key
-                    ' arrives.
-                    If .CurrentRow.Index + 1 < .RowCount Then
+                    ' These moves all read CurrentRow, so they do nothing when the grid has no
+                    ' current row, as after a search that matches nothing.
+                    If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index + 1 < .RowCount Then
                         .Rows(.CurrentRow.Index + 1).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index + 1).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -317,7 +317,7 @@ Public Class frmLookup
             Case System.Windows.Forms.Keys.Up
 
                 With flxLookup
-                    If .CurrentRow.Index > 0 Then
+                    If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index > 0 Then
                         .Rows(.CurrentRow.Index - 1).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index - 1).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -328,7 +328,7 @@ Public Class frmLookup
                 With flxLookup
                     ' The selection moves only if the row nine below exists. Near the end it does
                     ' not move at all.
-                    If .CurrentRow.Index + 9 < .RowCount Then
+                    If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index + 9 < .RowCount Then
                         .Rows(.CurrentRow.Index + 9).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index + 9).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
@@ -336,9 +336,9 @@ Public Class frmLookup
                 End With
             Case System.Windows.Forms.Keys.PageUp
                 With flxLookup
-                    ' The selection moves only when the target row is above row 0. For example,
-                    ' from row 10 it moves to row 1, and from row 9 it stays.
-                    If .CurrentRow.Index - 9 > 0 Then
+                    ' The selection moves only when the row nine above exists. For example, from
+                    ' row 10 it moves to row 1, from row 9 to row 0, and from row 8 it stays.
+                    If .CurrentRow IsNot Nothing AndAlso .CurrentRow.Index - 9 >= 0 Then
                         .Rows(.CurrentRow.Index - 9).Selected = True
                         .CurrentCell = .Rows(.CurrentRow.Index - 9).Cells(0)
                         .FirstDisplayedScrollingRowIndex = .CurrentRow.Index
