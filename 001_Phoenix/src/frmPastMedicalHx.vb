@@ -396,6 +396,7 @@ Public Class frmPastMedicalHx
 
 				Catch ex As SqlException
 					MsgBox(ex.Message)
+					Exit Sub
 				End Try
 			End Using
 
