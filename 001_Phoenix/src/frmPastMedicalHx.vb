@@ -189,8 +189,8 @@ Public Class frmPastMedicalHx
 	End Sub
 
 	''' <summary>
-	''' This works because KeyPreview is set. Escape closes without asking to save. F2 and Insert
-	''' respect the current state of the Save and New buttons.
+	''' This works because KeyPreview is set. Escape closes without asking to save. The other keys
+	''' respect the current state of their buttons.
 	''' </summary>
 	Private Sub frmPlans_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
@@ -209,17 +209,23 @@ Public Class frmPastMedicalHx
 			'pagedown
 		ElseIf e.KeyCode = Keys.Next Then
 
-			Call cmdNext_Click(sender, e)
+			If Me.cmdNext.Enabled = True Then
+				Call cmdNext_Click(sender, e)
+			End If
 
 			'pageup
 		ElseIf e.KeyCode = Keys.Prior Then
 
-			Call cmdPrev_Click(sender, e)
+			If Me.cmdPrev.Enabled = True Then
+				Call cmdPrev_Click(sender, e)
+			End If
 
 			'f3
 		ElseIf e.KeyCode = Keys.F3 Then
 
-			Call cmdLookup_Click(sender, e)
+			If Me.cmdLookup.Enabled = True Then
+				Call cmdLookup_Click(sender, e)
+			End If
 
 			'insert
 		ElseIf e.KeyCode = Keys.Insert Then
