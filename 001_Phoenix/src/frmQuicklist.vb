@@ -1,10 +1,10 @@
 Public Class frmQuicklist
     ''' <summary>
-    ''' Permissions are read once, when the form is created. Save is gated by Edit and New by Add.
+    ''' Permissions are read once, when the form loads. Save is gated by Edit and New by Add.
     ''' </summary>
-    Private blnCanSave As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
-    Private blnCanNew As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
-    Private blnCanDelete As Boolean = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
+    Private blnCanSave As Boolean
+    Private blnCanNew As Boolean
+    Private blnCanDelete As Boolean
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
@@ -260,6 +260,9 @@ Public Class frmQuicklist
 
     Private Sub frmQuicklist_Load(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set User Permissions
+        blnCanSave = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
+        blnCanNew = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
+        blnCanDelete = modSecurityToken.HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
         cmdSave.Enabled = blnCanSave
         cmdNew.Enabled = blnCanNew
         cmdDelete.Enabled = blnCanDelete
