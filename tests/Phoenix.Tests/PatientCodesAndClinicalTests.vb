@@ -172,8 +172,8 @@ Public Class PatientCodesAndClinicalTests
 
     ''' <summary>
     ''' Warning Codes: a warning saved through the form keeps its message, flags, type and colour;
-    ''' a duplicate quick code is refused with a message; Delete removes the saved warning, and
-    ''' deleting the first of two shows the other.
+    ''' a duplicate quick code is refused with a message; Delete removes the saved warning, and an
+    ''' edited warning deleted leaves the next one as it was.
     ''' </summary>
     <Fact>
     Public Sub WarningCodeSavesAndRefusesDuplicate()
@@ -201,18 +201,23 @@ Public Class PatientCodesAndClinicalTests
             Assert.Equal({"Confirm Delete"}, AnswerMessageBoxes("Yes", AddressOf frm.cmdDelete.PerformClick))
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='COPAY'")))
 
-            ' Deleting the first of two warnings shows the other one, not the deleted one.
-            For Each sCode As String In {"ALPHA", "BETA"}
-                AnswerMessageBoxes("No", AddressOf frm.cmdNew.PerformClick)
-                frm.txtQCode.Text = sCode
-                frm.txtMessage.Text = sCode & " note"
-                frm.cmdSave.PerformClick()
-            Next
+            ' Two warnings; the first is edited and then deleted: the edit goes with it, and the
+            ' second is kept as it was and shown.
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "LATEX"
+            frm.txtMessage.Text = "Latex allergy"
+            frm.cmdSave.PerformClick()
+            frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = "ZINC"
+            frm.txtMessage.Text = "Zinc allergy"
+            frm.cmdSave.PerformClick()
             frm.cmdFirst.PerformClick()
-            Assert.Equal("ALPHA", frm.txtQCode.Text)
+            Assert.Equal("LATEX", frm.txtQCode.Text)
+            frm.txtMessage.Text = "Latex gloves"
             Assert.Equal({"Confirm Delete"}, AnswerMessageBoxes("Yes", AddressOf frm.cmdDelete.PerformClick))
-            Assert.Equal("BETA", frm.txtQCode.Text)
-            Assert.Equal("BETA note", frm.txtMessage.Text)
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='LATEX'")))
+            Assert.Equal("Zinc allergy", Scalar("SELECT MESSAGE FROM PKWARNINGS WHERE QCODE='ZINC'"))
+            Assert.Equal("ZINC", frm.txtQCode.Text)
         Finally
             frm.Close()
         End Try
