@@ -193,11 +193,11 @@ Public Class frmSurgicalProcedures
                     cmdSave_Click(sender, e)
                 End If
 			Case System.Windows.Forms.Keys.PageDown
-                cmdNext_Click(sender, e)
+                If cmdNext.Enabled = True Then cmdNext_Click(sender, e)
 			Case System.Windows.Forms.Keys.PageUp
-                cmdPrev_Click(sender, e)
+                If cmdPrev.Enabled = True Then cmdPrev_Click(sender, e)
 			Case System.Windows.Forms.Keys.F3
-                cmdLookup_Click(sender, e)
+                If cmdLookup.Enabled = True Then cmdLookup_Click(sender, e)
 			Case System.Windows.Forms.Keys.Insert
                 If cmdNew.Enabled = True Then
                     cmdNew_Click(sender, e)
