@@ -178,9 +178,10 @@ Partial Public Class frmProvider
                         End If
                     End Using
                 Catch ex As SqlClient.SqlException
-                    ' A failed check only shows the message. The save then carries on without a
-                    ' uniqueness result.
+                    ' A failed check shows the message and stops the save, which cannot go on
+                    ' without a uniqueness result.
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else
@@ -204,6 +205,7 @@ Partial Public Class frmProvider
                     End Using
                 Catch sqlex As SqlClient.SqlException
                     MsgBox(sqlex.Message)
+                    Exit Sub
                 End Try
             End Using
 
