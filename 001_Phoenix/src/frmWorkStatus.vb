@@ -443,6 +443,7 @@ Public Class frmWorkStatus
 
             Catch myerror As SqlClient.SqlException
                 MsgBox(myerror.Message)
+                Exit Sub
 	
             End Try
         End Using
