@@ -441,6 +441,7 @@ Public Class frmWarnings
                 End Using
             Catch sql_e As SqlException
                 MsgBox(sql_e.Message)
+                Exit Sub
             End Try
         End Using
 
