@@ -273,6 +273,7 @@ Partial Public Class frmGuarantor
                     End Using
                 Catch ex As SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else
@@ -292,6 +293,7 @@ Partial Public Class frmGuarantor
                     End Using
                 Catch ex As SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         End If
