@@ -332,6 +332,7 @@ Friend Class frmPatientCategories
                 End Using
             Catch sqlError As SqlException
                 MsgBox(sqlError.Message)
+                Exit Sub
             End Try
         End Using
 
