@@ -49,6 +49,7 @@ Partial Public Class frmTransactionCodes
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else
@@ -68,6 +69,7 @@ Partial Public Class frmTransactionCodes
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         End If
