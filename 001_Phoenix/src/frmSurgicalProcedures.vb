@@ -367,6 +367,7 @@ Public Class frmSurgicalProcedures
                     End Using
                 Catch ex As SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
 
