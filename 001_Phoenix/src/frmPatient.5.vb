@@ -81,6 +81,7 @@ Partial Public Class frmPatient
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
 
 
@@ -107,6 +108,7 @@ Partial Public Class frmPatient
                     End Using
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
 
