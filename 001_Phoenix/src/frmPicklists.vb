@@ -678,6 +678,7 @@ Public Class frmPicklists
                     End Using
                 Catch ex As Data.SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else
@@ -698,6 +699,7 @@ Public Class frmPicklists
                     End Using
                 Catch ex As Data.SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         End If
