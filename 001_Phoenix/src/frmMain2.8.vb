@@ -309,6 +309,13 @@ Partial Public Class frmMain2
         Using FL As New frmLogin()
             dlgResult = FL.ShowDialog()
         End Using
+        ' Retry: the account must change its password first. The login stands only once it is changed.
+        If dlgResult = DialogResult.Retry Then
+            RefreshLoginState()
+            Using frmPW As New frmChangePassword
+                If frmPW.ShowDialog() = DialogResult.OK Then dlgResult = DialogResult.OK Else LogUserOut()
+            End Using
+        End If
 
         If dlgResult <> DialogResult.OK Then
             'disable main control
