@@ -34,7 +34,7 @@ Partial Public Class frmProvider
 
     Private Sub LoadCustomFields()
         tblCustomFields = New DataTable
-        Using cmdCustomFields As New SqlCommand("SELECT * FROM CUSTOM_FIELDS WHERE FORM='ADDRESS'", cnLocal)
+        Using cmdCustomFields As New SqlCommand("SELECT * FROM CUSTOM_FIELDS WHERE FORM='PROVIDER'", cnLocal)
             Try
                 Using drCustomFields As SqlDataReader = cmdCustomFields.ExecuteReader
                     tblCustomFields.Load(drCustomFields)
