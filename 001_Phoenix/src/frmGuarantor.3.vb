@@ -114,10 +114,12 @@ Partial Public Class frmGuarantor
                 cmdDelete.Enabled = False
                 If tblGuarantor.Rows.Count > 0 Then
                     iCurrentRow = 0
-                    ' If no row has the given UID, the form stays on the first row.
+                    ' If no row has the given UID, nothing is filled rather than another guarantor.
                     Dim row = tblGuarantor.Select("UID=" & iPassedInUID)
-                    If row.Count > 0 Then iCurrentRow = tblGuarantor.Rows.IndexOf(row(0))
-                    FillFields()
+                    If row.Count > 0 Then
+                        iCurrentRow = tblGuarantor.Rows.IndexOf(row(0))
+                        FillFields()
+                    End If
                 End If
             Else
                 If tblGuarantor.Rows.Count > 0 Then

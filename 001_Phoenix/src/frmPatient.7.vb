@@ -503,7 +503,7 @@ Partial Public Class frmPatient
         Else
 
             ' Opened for a specific patient, navigation is locked to that record. If the UID is
-            ' not in the table, the first row is shown instead.
+            ' not in the table, nothing is filled rather than another patient.
             If iPassedInUID > -1 Then
                 cmdAdd.Enabled = False
                 cmdNext.Enabled = False
@@ -519,8 +519,8 @@ Partial Public Class frmPatient
                     drSelectedRow = tblPatient.Select("UID=" & iPassedInUID)
                     If drSelectedRow.Count > 0 Then
                         iCurrentRow = tblPatient.Rows.IndexOf(drSelectedRow(0))
+                        FillFields()
                     End If
-                    FillFields()
                 End If
             Else
                 If tblPatient.Rows.Count > 0 Then
