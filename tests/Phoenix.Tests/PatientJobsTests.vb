@@ -234,7 +234,8 @@ Public Class PatientJobsTests
 
     ''' <summary>
     ''' A guarantor added on Guarantors is offered on a patient's case as its responsible party,
-    ''' kept there, and shown again when Guarantors is reopened.
+    ''' kept there, and shown again when Guarantors is reopened; a second one of the same name,
+    ''' its code left blank, is saved with a code of its own.
     ''' </summary>
     <Fact>
     Public Sub GuarantorAddedLinkedToPatientAndReopened()
@@ -277,6 +278,18 @@ Public Class PatientJobsTests
             Assert.Equal("5 Bank St", frmG.txtAddress1.Text)
             frmG.Close()
         End Using
+
+        ' a second guarantor of the same name, its code left blank, gets a code of its own and is saved
+        Using frmG As frmGuarantor = MainWindow.ClickItem(MainForm.cmdGuarantors)
+            Pump(300)
+            frmG.cmdAdd.PerformClick()
+            frmG.txtLastName.Text = "Payne"
+            frmG.txtFirstName.Text = "Gary"
+            Assert.Empty(Errors(Sub() frmG.cmdSave.PerformClick()))
+            Assert.Empty(lstBoxes)
+            frmG.Close()
+        End Using
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(DISTINCT QCODE) FROM GUARANTOR WHERE LNAME='Payne'")))
     End Sub
 
     ''' <summary>
@@ -626,6 +639,7 @@ Public Class PatientJobsTests
     ''' Custom Fields: a Patient field added there (its Add header button, caption, field name, OK)
     ''' gets its box on the patient screen below Patient Notes, where scrolling brings it into view;
     ''' a value typed in it is saved with a new patient and shown when that patient is opened again.
+    ''' An Insurance dropdown field's chosen item is saved with a new insurance and shown again.
     ''' </summary>
     <Fact>
     Public Sub PatientCustomFieldTypedSavedAndReadBack()
@@ -665,6 +679,39 @@ Public Class PatientJobsTests
                                 End Sub))
             Assert.Equal("Teal", frm.LayoutControlPatients.GetControlByName("txtFavColor").Text)
             frm.cmdSave.Enabled = False
+            frm.Close()
+        End Using
+
+        ' an Insurance field, a dropdown of text items: the item picked is saved with a new insurance
+        ' and shown when Insurance is opened again
+        frmFields = MainWindow.ClickItem(MainForm.cmdCustomFields)
+        frmFields.cboDataEntryForm.SelectedIndex = 2
+        ClickHeaderButton(frmFields.lcgFlxFields, 0)
+        frmFields.txtCaption.Text = "Network"
+        frmFields.txtFieldName.Text = "NetworkTier"
+        frmFields.cboControlType.SelectedIndex = 1
+        frmFields.txtComboboxItems.Text = "In" & vbCrLf & "Out"
+        Pump(200)
+        frmFields.cmdDetailsOK.PerformClick()
+        frmFields.Close()
+        Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
+            Pump(300)
+            frm.cmdAdd.PerformClick()
+            frm.txtQCode.Text = "NETW"
+            frm.txtInsName.Text = "Network Mutual"
+            Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = frm.layoutControlInsurance.GetControlByName("cboNetworkTier")
+            Assert.NotNull(cbo)
+            cbo.SelectedIndex = 1
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            frm.Close()
+        End Using
+        Assert.Equal("Out", Convert.ToString(Scalar("SELECT NetworkTier FROM INSURANCE WHERE QCODE='NETW'")))
+        Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
+            Pump(300)
+            Do Until frm.txtQCode.Text = "NETW" OrElse Not frm.cmdNext.Enabled
+                frm.cmdNext.PerformClick()
+            Loop
+            Assert.Equal("Out", frm.layoutControlInsurance.GetControlByName("cboNetworkTier").Text)
             frm.Close()
         End Using
     End Sub
