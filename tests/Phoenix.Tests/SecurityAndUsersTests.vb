@@ -365,8 +365,9 @@ Public Class SecurityAndUsersTests
             Assert.Contains(lstMsgs, Function(t) t.StartsWith("The following user was successfully updated"))
             ' the administrator logs out first: the provisional licence has one seat
             modUserSession.LogoutUser()
-            Assert.Equal(DialogResult.OK, TryLogin(sUser, "Secret123"))
-            ' as the main window's Log In goes on after the login screen's OK
+            ' a new user of Users must change its password at the first login: the login screen answers Retry
+            Assert.Equal(DialogResult.Retry, TryLogin(sUser, "Secret123"))
+            ' as the main window's Log In goes on once the password is changed
             modPracticeSession.OpenPracticeFlow()
             Assert.NotEqual(0, dicUserSecurity(CStr(nodFields.Tag)))
         Finally
