@@ -104,6 +104,7 @@ Partial Public Class frmPatient
                 Exit Sub
             End If
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
         If Not IsQuickAddMode(iPassedInUID, ctrlCallingControlPassedIn) Then

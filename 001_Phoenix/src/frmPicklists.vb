@@ -573,6 +573,7 @@ Public Class frmPicklists
             Me.lupQCODE.EditValue = iPicklistUID
         Catch ex As Exception
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
 

@@ -99,6 +99,7 @@ Partial Public Class frmProvider
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
 

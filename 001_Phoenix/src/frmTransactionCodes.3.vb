@@ -300,6 +300,7 @@ Partial Public Class frmTransactionCodes
             cmdSave.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
         blnLoading = False

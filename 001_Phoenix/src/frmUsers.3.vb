@@ -87,6 +87,7 @@ Partial Public Class frmUsers
             blnLoading = False
         Catch ex As Exception
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
         ' A freshly loaded record starts with Save disabled. The Catch exits before this line.
