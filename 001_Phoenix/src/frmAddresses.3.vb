@@ -407,6 +407,7 @@ Partial Public Class frmAddresses
                             tblAddress.Rows(iCurrentRow).Item(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
 
                     Case "System.String"

@@ -458,6 +458,7 @@ Partial Public Class frmGuarantor
                             tblGuarantor.Rows(iCurrentRow).Item(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Text longer than the column is cut to fit. With MaxLength 10, a

@@ -131,6 +131,7 @@ Partial Public Class frmPatient
                                 tblPatient.Rows(iCurrentRow).Item(sFieldName) = sValue
                             Else
                                 MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                                Exit Sub
                             End If
                         End If
                     Case Is = "System.String"
@@ -198,6 +199,7 @@ Partial Public Class frmPatient
                                 tblCase.Rows(iRow).Item(sFieldName) = sValue
                             Else
                                 MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                                Exit Sub
                             End If
                         End If
                     Case Is = "System.String"

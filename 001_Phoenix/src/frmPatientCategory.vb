@@ -363,6 +363,7 @@ Public Class frmPatientCategory
                             tblPicklist.Rows.Item(iCurrentRow)(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Text longer than the column is cut to fit. With MaxLength 10,

@@ -821,6 +821,7 @@ Public Class frmPicklists
                             tblPicklist.Rows(iCurrentRow)(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Overlong text is cut to the column width. For example, with MaxLength

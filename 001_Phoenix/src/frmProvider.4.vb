@@ -421,7 +421,7 @@ Partial Public Class frmProvider
                             tblProvider.Rows(iCurrentRow).Item(sFieldName) = 0
                         ElseIf IsNumeric(sValue) Then
                             tblProvider.Rows(iCurrentRow).Item(sFieldName) = sValue
-                        Else : MsgBox("Unexpected Value of " + sValue + " for " + sFieldName)
+                        Else : MsgBox("Unexpected Value of " + sValue + " for " + sFieldName) : Exit Sub
                         End If
                     Case "System.String"
                         ' Text longer than the column is cut to MaxLength. For example, MaxLength

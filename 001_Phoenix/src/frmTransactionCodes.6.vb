@@ -56,6 +56,7 @@ Partial Public Class frmTransactionCodes
 
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Text longer than the column's MaxLength is cut to that length before it
