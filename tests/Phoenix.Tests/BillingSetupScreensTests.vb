@@ -214,7 +214,7 @@ Public Class BillingSetupScreensTests
         End Try
     End Sub
 
-    ''' <summary>Insurance: Inactive ticked is stored, shows ticked on reopening, and clearing it is stored.</summary>
+    ''' <summary>Insurance: Inactive ticked is stored, shows ticked on reopening, and clearing it is stored; deleted from the first row, it is shown no more.</summary>
     <Fact>
     Public Sub InsuranceInactiveSavedAndReopened()
         TestDatabase.OpenPractice()
@@ -240,6 +240,15 @@ Public Class BillingSetupScreensTests
             frm.Close()
             Assert.Empty(lstMsgs)
             Assert.Equal(0, CInt(Scalar("SELECT INACTIVE FROM INSURANCE WHERE QCODE=@P0", sCode)))
+
+            ' deleted from the first row (Yes), it is shown no more
+            frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuInsurance)
+            frm.cmdFirst.PerformClick()
+            Assert.Equal(sCode, frm.txtQCode.Text)
+            frm.cmdDelete.PerformClick()
+            Assert.Null(Scalar("SELECT UID FROM INSURANCE WHERE QCODE=@P0", sCode))
+            Assert.NotEqual(sCode, frm.txtQCode.Text)
+            frm.Close()
         Finally
             tmr.Dispose()
         End Try
