@@ -310,22 +310,22 @@ Partial Public Class frmPatient
     Private Sub txtCasePCP_EditValueChanged(sender As Object, e As EventArgs)
         ' Header button 3 is enabled according to blnCanSave, not according to whether the value
         ' actually changed.
-        If lcgCase.CustomHeaderButtons.Count > 2 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
+        If lcgCase.CustomHeaderButtons.Count > 3 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
     End Sub
 
     Private Sub txtCaseReferringProvider_EditValueChanged(sender As Object, e As EventArgs)
-        If lcgCase.CustomHeaderButtons.Count > 2 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
+        If lcgCase.CustomHeaderButtons.Count > 3 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
     End Sub
 
     Private Sub txtCaseReferringPatient_EditValueChanged(sender As Object, e As EventArgs)
-        If lcgCase.CustomHeaderButtons.Count > 2 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
+        If lcgCase.CustomHeaderButtons.Count > 3 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
     End Sub
 
     Private Sub txtCaseSupervisingProvider_EditValueChanged(sender As Object, e As EventArgs)
-        If lcgCase.CustomHeaderButtons.Count > 2 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
+        If lcgCase.CustomHeaderButtons.Count > 3 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
     End Sub
     Private Sub txtCaseProvider_EditValueChanged(sender As Object, e As EventArgs)
-        If lcgCase.CustomHeaderButtons.Count > 2 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
+        If lcgCase.CustomHeaderButtons.Count > 3 Then lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave
     End Sub
 
     Private Sub txtCaseBillingCategoryCode_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) _

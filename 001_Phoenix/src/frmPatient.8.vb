@@ -291,7 +291,7 @@ Partial Public Class frmPatient
             End If
 
             'save case if user wishes
-            If lcgCase.CustomHeaderButtons.Count > 2 Then
+            If lcgCase.CustomHeaderButtons.Count > 3 Then
                 If lcgCase.CustomHeaderButtons(3).Properties.Enabled Then
                     Dim strAnswerActivate As MsgBoxResult = MsgBox("You have some unsaved changes to the case information. Would you like to save these changes before changing case?", MsgBoxStyle.YesNoCancel, "Save Changes?")
                     If strAnswerActivate = MsgBoxResult.Yes Then
@@ -321,7 +321,7 @@ Partial Public Class frmPatient
             lupCaseMSPReason.Enabled = False
         End If
 
-        If lcgCase.CustomHeaderButtons.Count > 2 Then
+        If lcgCase.CustomHeaderButtons.Count > 3 Then
             lcgCase.CustomHeaderButtons(3).Properties.Enabled = blnCanSave 'enable case save button
         End If
         EnableCaseSaveButton()
