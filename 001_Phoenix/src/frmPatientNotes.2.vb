@@ -325,6 +325,7 @@ Partial Public Class frmPatientNotes
                                         cmd.ExecuteNonQuery()
                                     Catch ex As Exception
                                         MsgBox(ex.Message)
+                                        Exit Sub
                                     End Try
                                 End Using
 
