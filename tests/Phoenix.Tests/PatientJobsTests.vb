@@ -139,7 +139,8 @@ Public Class PatientJobsTests
     ''' Two patients, each with a case on an insurance, saved; F3 finds the first again, its case
     ''' shows the insurance, an edit of its address is saved to the same row; an authorization
     ''' added on her case is listed on the case's own screen, and a condition saved there stays
-    ''' when a later save of it is refused.
+    ''' when a later save of it is refused; authorizations added on its case and edited keep
+    ''' their allowed amount and expiry.
     ''' </summary>
     <Fact>
     Public Sub PatientsWithCasesFoundByLookupAndEdited()
@@ -226,6 +227,30 @@ Public Class PatientJobsTests
                                     End Sub))
                 Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_PMHX WHERE PTID=@P0 AND CONDITION='Asthma'", iCasey)))
             Next
+
+            ' Her case's authorizations: one with cents and an expiry, one without expiry; each
+            ' edited (its note) and OK'd keeps its allowed amount and its own expiry.
+            For Each a In {({"AUTH1", "150.50"}), ({"AUTH2", "80"})}
+                Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgAuthorizations, 0)))
+                frm.txtAuthNumber.Text = a(0)
+                frm.txtAuthAllowedAmount.Text = a(1)
+                frm.dtpAuthExpires.EditValue = If(a(0) = "AUTH1", CObj(New Date(2027, 3, 1)), Nothing)
+                frm.txtAuthNote.Text = "Approved"
+                Assert.Empty(Errors(Sub() frm.cmdAuthOK.PerformClick()))
+            Next
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM AUTHS WHERE PTID=@P0 AND AUTHNUM LIKE 'AUTH_'", iCasey)))
+            For Each sAuth As String In {"AUTH1", "AUTH2"}
+                For i As Integer = 0 To frm.viewAuths.RowCount - 1
+                    If CStr(frm.viewAuths.GetRowCellValue(i, "AUTHNUM")) = sAuth Then frm.viewAuths.FocusedRowHandle = i
+                Next
+                Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgAuthorizations, 1)))
+                frm.txtAuthNote.Text = "Approved again"
+                Assert.Empty(Errors(Sub() frm.cmdAuthOK.PerformClick()))
+            Next
+            Assert.Equal(150.5D, CDec(Scalar("SELECT ALLOWED_AMOUNT FROM AUTHS WHERE AUTHNUM='AUTH1'")))
+            Assert.Equal(New Date(2027, 3, 1), CDate(Scalar("SELECT EXPIRES FROM AUTHS WHERE AUTHNUM='AUTH1'")))
+            Assert.IsType(Of DBNull)(Scalar("SELECT EXPIRES FROM AUTHS WHERE AUTHNUM='AUTH2'"))
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM AUTHS WHERE NOTE='Approved again'")))
         Finally
             frm.cmdSave.Enabled = False
             frm.Close()
@@ -512,6 +537,9 @@ Public Class PatientJobsTests
             frm.dtpDOB.EditValue = New Date(1985, 2, 3)
             Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
             Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Papers'"))
+            ' no document yet: Remove and View have no row to act on
+            Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgDocs, 1)))
+            Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgDocs, 2)))
 
             For Each sName As String In {"xray.jpg", "referral.txt", "report.pdf"}
                 Dim tmr As Timer = Nothing
