@@ -351,10 +351,12 @@ Partial Public Class frmAddresses
             ' With no rows of this type, no fields are filled.
             If tblAddress.Rows.Count > 0 Then
                 iCurrentRow = 0
-                ' If the UID is not found, the form stays on the first row.
+                ' If the UID is not found, nothing is filled rather than another address.
                 Dim rowsAdd() As DataRow = tblAddress.Select("UID=" & iPassedInUID)
-                If rowsAdd.Count > 0 Then iCurrentRow = tblAddress.Rows.IndexOf(rowsAdd(0))
-                FillFields()
+                If rowsAdd.Count > 0 Then
+                    iCurrentRow = tblAddress.Rows.IndexOf(rowsAdd(0))
+                    FillFields()
+                End If
             End If
         Else
             ' Normal mode opens on the first row in QCODE order.
