@@ -306,6 +306,7 @@ Partial Public Class frmFeeSchedules
             cmdSave.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message)
+            blnLoading = False
             Exit Sub
         End Try
         blnLoading = False
