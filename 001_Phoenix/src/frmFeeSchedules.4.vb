@@ -233,6 +233,7 @@ Partial Public Class frmFeeSchedules
                             tblFeeSchedules.Rows(iCurrentRow).Item(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         'Try to avoid truncation errors
