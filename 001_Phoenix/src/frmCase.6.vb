@@ -132,6 +132,7 @@ Partial Public Class frmCase
                             tblCase.Rows(0)(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Strings longer than the column's MaxLength are cut to fit. With a
