@@ -44,6 +44,7 @@ Partial Class frmEDIConnection
                             tblEDICx.Rows(iCurrentRow)(sFieldName) = sValue
                         Else
                             MsgBox("Unexpected Value of " & sValue & " for " & sFieldName)
+                            Exit Sub
                         End If
                     Case "System.String"
                         ' Over-long text is cut to the column's MaxLength. With MaxLength 10, a
