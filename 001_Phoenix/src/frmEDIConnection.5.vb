@@ -206,6 +206,16 @@ Partial Class frmEDIConnection
 
     End Sub
     Private Sub cmdLookup_Click(sender As Object, e As EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case 6
+                    SaveFields()
+                    If cmdSave.Enabled Then Return
+                Case 2
+                    Return
+            End Select
+        End If
+
         frmLookup2.InitializeValues("SELECT QCODE, CX_NAME FROM EDI_HEADER ORDER BY QCODE", Me, "QCODE", "Please Select an EDI Connection", "")
         If frmLookup2.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Rows.Find searches the table's primary key with the QCODE the lookup returned. If
