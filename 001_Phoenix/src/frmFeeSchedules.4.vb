@@ -405,6 +405,15 @@ Partial Public Class frmFeeSchedules
     End Sub
 
     Private Sub cmdLookup_Click(sender As Object, e As EventArgs) Handles cmdLookup.Click
+        If cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    If cmdSave.Enabled Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
 
         frmLookup2.InitializeValues("SELECT * FROM FEE_HEADER ORDER BY QCODE", Me, "QCODE", "Please Select a Fee Schedule", "")
         If frmLookup2.ShowDialog = DialogResult.OK Then
