@@ -163,6 +163,15 @@ Partial Public Class frmGuarantor
 
     Private Sub cmdLookup_Click(sender As Object, e As EventArgs) Handles cmdLookup.Click
         Dim row As DataRow
+        If cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton1, "Save changes?")
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    If cmdSave.Enabled Then Exit Sub
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+            End Select
+        End If
         frmLookup2.InitializeValues("SELECT [QCODE],[LNAME],[FNAME],[MIDDLE],[ADDRESS1],[CITY],[STATE],[ZIP],[DOB],[GENDER] FROM [GUARANTOR]", Me, "QCODE", "Please Select a Guarantor", "")
         If frmLookup2.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Rows.Find searches the table's primary key with the QCODE the lookup returns, and
