@@ -499,6 +499,19 @@ Partial Public Class frmInsurance
     End Sub
 
     Private Sub cmdLookup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLookup.Click
+        If Me.cmdSave.Enabled Then
+            Select Case MsgBox("You have made changes to this record. Would you like to save first?", vbYesNoCancel, "Save changes?")
+                Case MsgBoxResult.Yes
+                    SaveFields()
+                    If Me.cmdSave.Enabled Then
+                        Exit Sub
+                    End If
+
+                Case MsgBoxResult.Cancel
+                    Exit Sub
+
+            End Select
+        End If
         frmLookup2.InitializeValues("SELECT QCODE, NAME, ADDRESS, CITY, STATE, ZIP, PHONE, FAX, GROUP_NAME FROM INSURANCE ORDER BY QCODE", Me, "QCODE", "Please Select an Insurance", "")
 
         If frmLookup2.ShowDialog = Windows.Forms.DialogResult.OK Then
