@@ -52,6 +52,7 @@ Partial Public Class frmInsurance
                     End Using
                 Catch Ex As SqlException
                     MsgBox(Ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else
@@ -72,6 +73,7 @@ Partial Public Class frmInsurance
                     End Using
                 Catch Ex As SqlException
                     MsgBox(Ex.Message)
+                    Exit Sub
                 End Try
             End Using
         End If
