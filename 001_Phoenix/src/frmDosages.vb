@@ -354,6 +354,7 @@ Public Class frmDosages
             End Using
          Catch Exception As SqlException
             MsgBox(Exception.Message)
+            Exit Sub
          End Try
       End Using
       If lblID.Text = "" Then
