@@ -327,6 +327,7 @@ Public Class frmAutocomplete
 
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
