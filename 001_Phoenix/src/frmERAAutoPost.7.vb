@@ -312,8 +312,8 @@ Partial Public Class frmERAAutoPost
                 'BPR16 has the check date YYYYMMDD
                 If UBound(BPR) > 15 Then
                     CheckDate = BPR(16)
-                    ' BPR16 is yyyyMMdd and is rearranged to MM/dd/yyyy before CDate.
-                    Check = CDate(CheckDate.Substring(4, 2) & "/" & CheckDate.Substring(6, 2) & "/" & CheckDate.Substring(0, 4))
+                    ' BPR16 is yyyyMMdd and is parsed in that exact form, whatever the current culture.
+                    Check = Date.ParseExact(CheckDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                 End If
 
                 If UBound(BPR) > 3 Then
@@ -356,7 +356,7 @@ Partial Public Class frmERAAutoPost
             If Lines(c).Substring(0, 7) = "DTM" & FieldDelim & "405" Then
                 DTM = Split(Lines(c), FieldDelim)
                 CheckDate = DTM(2).ToString
-                ActualCheck = CDate(CheckDate.Substring(4, 2) & "/" & CheckDate.Substring(6, 2) & "/" & CheckDate.Substring(0, 4))
+                ActualCheck = Date.ParseExact(CheckDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                 ' The BPR16 date takes priority. DTM*405 is used only when Check is still Nothing
                 ' (Date.MinValue).
                 If Check = Nothing Then
