@@ -193,9 +193,8 @@ Partial Public Class frmERAAutoPost
     End Function
 
     Private Function ParseERADate(sDate As String) As Date
-        ' CCYYMMDD is reordered to MM/DD/CCYY, e.g. "20210704" becomes "07/04/2021"; CDate reads
-        ' it with the current culture, so month-first order is assumed.
-        Return CDate(sDate.Substring(4, 2) & "/" & sDate.Substring(6, 2) & "/" & sDate.Substring(0, 4))
+        ' CCYYMMDD is parsed in that exact form, whatever the current culture.
+        Return Date.ParseExact(sDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Private Sub FillCommonFields(row As DataRow)
