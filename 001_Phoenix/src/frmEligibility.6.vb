@@ -21,8 +21,13 @@ Partial Public Class frmEligibility
         ''' Then replace any instances of CR or LF, so 
         ''' .Split in the next step works properly. If we do not replace with
         ''' proper CR-LF pair, split command fails. 
-        s271Data = s271Data.Replace(vbCrLf, "").Replace(vbLf, "").Replace(vbCr, "")
-        ' The length check runs after line breaks are removed, so only segment text counts. It
+        ' Where a line break is the segment terminator (ISA position 105), each one becomes LF instead.
+        If s271Data.Length > 105 AndAlso (s271Data.Substring(105, 1) = vbCr OrElse s271Data.Substring(105, 1) = vbLf) Then
+            s271Data = s271Data.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
+        Else
+            s271Data = s271Data.Replace(vbCrLf, "").Replace(vbLf, "").Replace(vbCr, "")
+        End If
+        ' The length check runs after that, so only segment text and terminators count. It
         ' also guarantees that the separator positions read from the ISA header exist. Returning
         ' Nothing means the caller must check the result before using the table.
         If s271Data.Length < 200 Then
@@ -87,7 +92,7 @@ Partial Public Class frmEligibility
         TRdel = s271Data.Substring(103, 1)
         ' The ISA header is fixed width, so the element separator, component separator and segment
         ' terminator sit at zero-based positions 103, 104 and 105. This holds only because line
-        ' breaks were removed above. The 200-character check keeps these Substring calls in range.
+        ' breaks were removed or made single LFs above. The 200-character check keeps these Substring calls in range.
         ELdel = s271Data.Substring(104, 1)
         SEdel = s271Data.Substring(105, 1)
         ' The separators must be read before this replace, because it also replaces the terminator
