@@ -278,6 +278,7 @@ Partial Public Class frmEDIConnection
                     gridPayerIDs.DataSource = Nothing
                     Dim sCmd As String = "INSERT INTO [PAYER_IDS] ([ID_SOURCE],[PAYER_ID],[PAYER_NAME],[STATE],[CLAIM_TYPE],[CLAIM_FORMAT],[PAYER_TYPE]) VALUES (@ID_SOURCE,@PAYER_ID,@PAYER_NAME,@STATE,@CLAIM_TYPE,@CLAIM_FORMAT,@PAYER_TYPE)"
                     Dim importedRow() As String
+                    Dim lLineBefore As Long
                     ' The file is read once just to count physical lines for the progress bar.
                     ' Quoted fields spanning lines make the record count lower than this.
                     Dim iLines As Integer = File.ReadAllLines(.FileName).Length()
@@ -292,11 +293,12 @@ Partial Public Class frmEDIConnection
 
                         While Not MyReader.EndOfData
                             Try
+                                lLineBefore = MyReader.LineNumber
                                 importedRow = MyReader.ReadFields()
                                 ' Records with fewer than three fields are not inserted but still
                                 ' advance the progress bar.
                                 If UBound(importedRow) > 1 Then
-                                    If Not MyReader.LineNumber <= 2 Then
+                                    If Not MyReader.LineNumber <= 2 Or (MyReader.LineNumber = -1 And lLineBefore > 1) Then
 
                                         ' Each record is a separate INSERT with no transaction. A
                                         ' failed insert shows its message, and the loop goes on
