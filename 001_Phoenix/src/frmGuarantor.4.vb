@@ -104,10 +104,10 @@ Partial Public Class frmGuarantor
         'check to see if we are an unsaved guarantor
         If iGuarantorUID < 0 Then Exit Sub
 
-        ' A guarantor counts as in use when its quick code fills any of the three insurance slots
-        ' of a patient case. The match is on the code in the box, not on the UID.
-        Using cmdDependant As New SqlCommand("SELECT COUNT(1) FROM PATIENT_CASE WHERE PRIINS=@QCODE OR SECINS=@QCODE OR TERINS=@QCODE", cnLocal)
-            cmdDependant.Parameters.AddWithValue("@QCODE", txtQCode.Text)
+        ' A guarantor counts as in use when its UID is the responsible party or a subscriber of a
+        ' patient case.
+        Using cmdDependant As New SqlCommand("SELECT COUNT(1) FROM PATIENT_CASE WHERE RESPONSIBLE_GUARANTOR=@UID OR PRI_SUBSCRIBER_GUARANTOR=@UID OR SEC_SUBSCRIBER_GUARANTOR=@UID OR TER_SUBSCRIBER_GUARANTOR=@UID", cnLocal)
+            cmdDependant.Parameters.AddWithValue("@UID", iGuarantorUID)
             Try
                 ' COUNT always returns exactly one row, so the loop reads a single value.
                 Using dReader As SqlDataReader = cmdDependant.ExecuteReader
