@@ -260,7 +260,7 @@ Public Class PatientJobsTests
     ''' <summary>
     ''' A guarantor added on Guarantors is offered on a patient's case as its responsible party,
     ''' kept there, and shown again when Guarantors is reopened; a second one of the same name,
-    ''' its code left blank, is saved with a code of its own.
+    ''' its code left blank, is saved with a code of its own; the first, named by the case, is not deleted.
     ''' </summary>
     <Fact>
     Public Sub GuarantorAddedLinkedToPatientAndReopened()
@@ -301,6 +301,10 @@ Public Class PatientJobsTests
             Loop
             Assert.Equal("Payne", frmG.txtLastName.Text)
             Assert.Equal("5 Bank St", frmG.txtAddress1.Text)
+            ' Delete of the guarantor that the case names is refused, and the guarantor stays
+            Assert.Empty(Errors(Sub() frmG.cmdDelete.PerformClick()))
+            Assert.StartsWith("This guarantor has been referenced in 1 patient cases", Assert.Single(lstBoxes))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM GUARANTOR WHERE UID=@P0", iGuar)))
             frmG.Close()
         End Using
 
