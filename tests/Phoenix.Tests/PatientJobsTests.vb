@@ -729,7 +729,7 @@ Public Class PatientJobsTests
         Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
             Pump(300)
             frm.cmdAdd.PerformClick()
-            frm.txtQCode.Text = "NETW"
+            frm.txtQCode.Text = "INETW"
             frm.txtInsName.Text = "Network Mutual"
             Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = frm.layoutControlInsurance.GetControlByName("cboNetworkTier")
             Assert.NotNull(cbo)
@@ -737,10 +737,10 @@ Public Class PatientJobsTests
             Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
             frm.Close()
         End Using
-        Assert.Equal("Out", Convert.ToString(Scalar("SELECT NetworkTier FROM INSURANCE WHERE QCODE='NETW'")))
+        Assert.Equal("Out", Convert.ToString(Scalar("SELECT NetworkTier FROM INSURANCE WHERE QCODE='INETW'")))
         Using frm As frmInsurance = MainWindow.ClickItem(MainForm.mnuInsurance)
             Pump(300)
-            Do Until frm.txtQCode.Text = "NETW" OrElse Not frm.cmdNext.Enabled
+            Do Until frm.txtQCode.Text = "INETW" OrElse Not frm.cmdNext.Enabled
                 frm.cmdNext.PerformClick()
             Loop
             Assert.Equal("Out", frm.layoutControlInsurance.GetControlByName("cboNetworkTier").Text)
