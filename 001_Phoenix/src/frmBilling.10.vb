@@ -227,27 +227,29 @@ Partial Public Class frmBilling
                         ' The cell values are Objects, so this multiplication is late-bound and
                         ' relies on Option Strict being off.
                         decTemp = viewDetails.GetRowCellValue(e.RowHandle, "Amount") * viewDetails.GetRowCellValue(e.RowHandle, "Units")
-                        If Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "PX".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ' An empty code type matches no list below, so such a line is handled as a charge.
+                        Dim sCodeType As String = Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))
+                        If sCodeType <> "" AndAlso "PX".Contains(sCodeType) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", decTemp)
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp * -1)
-                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "123456".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf sCodeType <> "" AndAlso "123456".Contains(sCodeType) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", decTemp)
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp * -1)
-                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "AI".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf sCodeType <> "" AndAlso "AI".Contains(sCodeType) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", decTemp)
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp * -1)
-                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "B".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf sCodeType <> "" AndAlso "B".Contains(sCodeType) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", decTemp * -1)
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Extended", decTemp)
-                        ElseIf Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE")) <> "" AndAlso "R".Contains(Convert.ToString(viewDetails.GetRowCellValue(e.RowHandle, "CODE_TYPE"))) Then
+                        ElseIf sCodeType <> "" AndAlso "R".Contains(sCodeType) Then
                             viewDetails.SetRowCellValue(e.RowHandle, "Patient_Payments", decTemp * -1)
                             viewDetails.SetRowCellValue(e.RowHandle, "Insurance_Payments", 0)
                             viewDetails.SetRowCellValue(e.RowHandle, "Adjustments", 0)
