@@ -166,14 +166,7 @@ Partial Public Class frmERAAutoPost
         End If
 
         'strip all common carriage returns and CRLF out of the file, unless a line break is the segment terminator
-        If inFile.Length > 105 AndAlso (inFile.Substring(105, 1) = vbCr Or inFile.Substring(105, 1) = vbLf) Then
-            inFile = Replace(inFile, vbCrLf, vbLf)
-            inFile = Replace(inFile, vbCr, vbLf)
-        Else
-            inFile = Replace(inFile, vbCrLf, "")
-            inFile = Replace(inFile, vbLf, "")
-            inFile = Replace(inFile, vbCr, "")
-        End If
+        inFile = RemoveX12LineBreaks(inFile)
         ' Files under 200 characters are rejected. This also keeps the Substring calls at offsets
         ' 0 and 103-105 in range.
         If inFile.Length < 200 Then

@@ -71,11 +71,7 @@ Partial Public Class frmERAAutoPost
 
         ' Line breaks are removed so the fixed ISA offsets below line up and no segment starts
         ' with CR or LF, unless a line break is the segment terminator: then each one becomes LF.
-        If sERA.Length > 105 AndAlso (sERA.Substring(105, 1) = vbCr OrElse sERA.Substring(105, 1) = vbLf) Then
-            sERA = sERA.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
-        Else
-            sERA = sERA.Replace(vbCr, "").Replace(vbLf, "")
-        End If
+        sERA = RemoveX12LineBreaks(sERA)
 
         ' The 200-character minimum keeps Substring(103..105) in range. The two strings are the
         ' 4010 and 5010 835 implementation identifiers.

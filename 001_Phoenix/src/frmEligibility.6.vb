@@ -22,11 +22,7 @@ Partial Public Class frmEligibility
         ''' .Split in the next step works properly. If we do not replace with
         ''' proper CR-LF pair, split command fails. 
         ' Where a line break is the segment terminator (ISA position 105), each one becomes LF instead.
-        If s271Data.Length > 105 AndAlso (s271Data.Substring(105, 1) = vbCr OrElse s271Data.Substring(105, 1) = vbLf) Then
-            s271Data = s271Data.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
-        Else
-            s271Data = s271Data.Replace(vbCrLf, "").Replace(vbLf, "").Replace(vbCr, "")
-        End If
+        s271Data = RemoveX12LineBreaks(s271Data)
         ' The length check runs after that, so only segment text and terminators count. It
         ' also guarantees that the separator positions read from the ISA header exist. Returning
         ' Nothing means the caller must check the result before using the table.

@@ -505,14 +505,7 @@ Public Class frmPrintEOB
         ' Existing line breaks are removed first. This keeps the ISA offsets counted from the
         ' start of the text and keeps stray breaks from turning into extra segments after the
         ' split below. Where a line break is the segment terminator, each one becomes LF instead.
-        If Mid(strERAText, 106, 1) = vbCr Or Mid(strERAText, 106, 1) = vbLf Then
-            strERAText = Replace(strERAText, vbCrLf, vbLf)
-            strERAText = Replace(strERAText, vbCr, vbLf)
-        Else
-            strERAText = Replace(strERAText, vbCrLf, "")
-            strERAText = Replace(strERAText, vbLf, "")
-            strERAText = Replace(strERAText, vbCr, "")
-        End If
+        strERAText = RemoveX12LineBreaks(strERAText)
 
         ' Mid is 1-based, and positions 104 to 106 are read from the fixed-width ISA header. The
         ' text must start with ISA for this to work. Position 106 ends each segment, and position

@@ -1476,6 +1476,18 @@ Module modBilling
     End Function
 
     ''' <summary>
+    ''' Removes the line breaks from X12 text, so that the fixed ISA offsets line up and no segment
+    ''' starts with CR or LF, unless a line break is the segment terminator (ISA position 105): then
+    ''' each one becomes LF.
+    ''' </summary>
+    Public Function RemoveX12LineBreaks(ByVal sText As String) As String
+        If sText.Length > 105 AndAlso (sText.Substring(105, 1) = vbCr OrElse sText.Substring(105, 1) = vbLf) Then
+            Return sText.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
+        End If
+        Return sText.Replace(vbCr, "").Replace(vbLf, "")
+    End Function
+
+    ''' <summary>
     ''' Returns element iEl of one segment, where element 0 is the segment ID; an index past the end
     ''' returns "". An iSubEl above 0 is 1-based, and a missing sub-element returns "". The segment
     ''' terminator is stripped from the result.
