@@ -282,11 +282,13 @@ Partial Public Class frmPatient
 
             'save fields if user wishes
             If cmdSave.Enabled Then
-                ' Only Yes saves. Any other answer goes on to change case without saving the
-                ' patient fields.
+                ' Only Yes saves. No goes on to change case without saving the patient fields,
+                ' and Cancel stops the case change.
                 Dim strAnswerActivate As MsgBoxResult = MsgBox("You have some unsaved changes. Would you like to save these changes before changing case?", MsgBoxStyle.YesNoCancel, "Save Changes?")
                 If strAnswerActivate = MsgBoxResult.Yes Then
                     SaveFields()
+                ElseIf strAnswerActivate = MsgBoxResult.Cancel Then
+                    Exit Sub
                 End If
             End If
 
