@@ -49,6 +49,7 @@ Partial Public Class frmPatient
             Catch ex As Exception
 
                 MsgBox(ex.Message)
+                blnLoadingValues = False
                 Exit Sub
 
             End Try
@@ -212,14 +213,15 @@ Partial Public Class frmPatient
 
         ' now, renumber SORT_ORDER in view order
         Dim iTopIndex As Integer = 0
-        ' DefaultView skips Deleted rows, so only surviving rows are numbered, from 0 with no
+        ' Select skips Deleted rows, so only surviving rows are numbered, from 0 with no
         ' gaps. For example, after deleting one of four rows, the other three get 0, 1 and 2.
-        For Each row As DataRowView In tblCaseDxCodes.DefaultView
+        For Each row As DataRow In tblCaseDxCodes.Select("", "SORT_ORDER")
             ' The new number reaches the database through the INSERT or UPDATE branch below.
             row.Item("SORT_ORDER") = iTopIndex
             iTopIndex = iTopIndex + 1
         Next
 
+        Dim blnSaveFailed As Boolean = False
         ' delete any deleted rows from the tables
         Dim rows As DataRow() = tblCaseDxCodes.Select(Nothing, Nothing, DataViewRowState.Deleted)
         For i As Integer = 0 To rows.Length - 1
@@ -236,6 +238,7 @@ Partial Public Class frmPatient
                         cmdDelete.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        blnSaveFailed = True
                     End Try
                 End Using
             End If
@@ -252,7 +255,7 @@ Partial Public Class frmPatient
                 Continue For
             End If
 
-            Select Case objRow.RowState
+            Select Case If(Convert.ToInt32(objRow("UID")) <= 0, DataRowState.Added, objRow.RowState)
                 Case DataRowState.Added
 
                     ' insert  case dx code
@@ -273,8 +276,10 @@ Partial Public Class frmPatient
                             ' by UID.
                             objRow("UID") = intScope
                             blnLoadingValues = False
+                            objRow.AcceptChanges()
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            blnSaveFailed = True
                         End Try
                     End Using
 
@@ -296,12 +301,15 @@ Partial Public Class frmPatient
                             cmdUpdate.ExecuteNonQuery()
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            blnSaveFailed = True
                         End Try
                     End Using
 
             End Select
 
         Next
+
+        If blnSaveFailed Then Return False
 
         ' Clears the Deleted rows and resets every row to Unchanged, so the next save sends only
         ' new edits.
