@@ -243,8 +243,8 @@ Partial Public Class frmPatientNotes
                     AuditTrail("PATIENT_NOTES", "A", "PATIENT_NOTES", iUID, "Created new note for " & sluPatient.Text & " with Title: " & txtTitle.Text, "", "", "")
                 Else
                     'audittrail revising note for patient ID [uid] under the title of [title]
-                    AuditTrail("PATIENT_NOTES", "A", "PATIENT_NOTES", iUID, "Edited note for " & sluPatient.Text & " with Title: " & txtTitle.Text, "", "", "")
                     cmd.ExecuteNonQuery()
+                    AuditTrail("PATIENT_NOTES", "A", "PATIENT_NOTES", iUID, "Edited note for " & sluPatient.Text & " with Title: " & txtTitle.Text, "", "", "")
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -284,11 +284,22 @@ Partial Public Class frmPatientNotes
         ' Header buttons are matched by position: 0 adds, 1 edits and 2 deletes.
         If e.Button Is lcgPatientNotes.CustomHeaderButtons(0) Then 'add new note
             If IsNumeric(sluPatient.EditValue) AndAlso sluPatient.EditValue > -1 Then
+                If cmdSaveNote.Enabled = True Then
+                    Select Case MsgBox("You have unsaved changes in the current existing note. Would you like to save these changes before continuing?", CType(MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton1, MsgBoxStyle), "Save existing note?")
+                        Case MsgBoxResult.Yes
+                            If SaveNote() = False Then
+                                Exit Sub
+                            End If
+                        Case MsgBoxResult.Cancel
+                            Exit Sub
+                    End Select
+                End If
                 ' Clearing iUID to -1 makes the next save an INSERT.
                 iUID = -1
                 txtTitle.Text = ""
                 rtfNote.RtfText = ""
                 cmdSaveNote.Enabled = False
+                splitPatientNotes.Panel2Collapsed = False
                 txtTitle.Focus()
             Else
                 MsgBox("You need to select a patient before creating a new note.", , "Please select a patient first")
@@ -323,13 +334,20 @@ Partial Public Class frmPatientNotes
 
                                     Try
                                         cmd.ExecuteNonQuery()
+                                        AuditTrail("PATIENT_NOTES", "D", "PATIENT_NOTES", .SelectedRows(0).Cells(colUID.Index).Value, "Deleted note for " & sluPatient.Text & " with Title: " & Convert.ToString(.SelectedRows(0).Cells(colTitle.Index).Value), "", "", "")
+                                        If iUID = .SelectedRows(0).Cells(colUID.Index).Value Then
+                                            iUID = -1
+                                            txtTitle.Text = ""
+                                            rtfNote.RtfText = ""
+                                            cmdSaveNote.Enabled = False
+                                            splitPatientNotes.Panel2Collapsed = True
+                                        End If
                                     Catch ex As Exception
                                         MsgBox(ex.Message)
                                         Exit Sub
                                     End Try
                                 End Using
 
-                                AuditTrail("PATIENT_NOTES", "D", "PATIENT_NOTES", .SelectedRows(0).Cells(colUID.Index).Value, "Deleted note for " & sluPatient.Text & " with Title: " & txtTitle.Text, "", "", "")
                                 LoadPatientNotes()
                             End If
                         End If
@@ -375,13 +393,12 @@ Partial Public Class frmPatientNotes
             End Select
         End If
 
-        ' The grid's UID cell decides which row is loaded. iUID is set before the query, so a
+        ' The grid's UID cell decides which row is loaded. iUID is set once the query succeeds, so a
         ' later save updates this UID.
-        iUID = flxPatientNotes.Rows(iRow).Cells(colUID.Index).Value
 
         sSQL = "SELECT NOTE, TITLE FROM PATIENT_NOTES WHERE UID=@UID"
         Using cmd As New SqlClient.SqlCommand(sSQL, cnLocal)
-            cmd.Parameters.AddWithValue("@UID", iUID)
+            cmd.Parameters.AddWithValue("@UID", flxPatientNotes.Rows(iRow).Cells(colUID.Index).Value)
 
             Try
                 Using reader As SqlClient.SqlDataReader = cmd.ExecuteReader()
@@ -390,18 +407,21 @@ Partial Public Class frmPatientNotes
                         txtTitle.Text = reader(1).ToString
                     Loop
                 End Using
+                iUID = flxPatientNotes.Rows(iRow).Cells(colUID.Index).Value
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
-        ' When NOTE is empty, or no row comes back, the editor keeps whatever document it already
-        ' showed.
+        ' When NOTE is empty, or no row comes back, the editor is cleared.
         If bytePhoto IsNot Nothing AndAlso bytePhoto.Length > 0 Then 'this was added to get around an error when loading a blank well where the well doesn't contains a note
             If bytePhoto.Length > 0 Then
                 oStream = New System.IO.MemoryStream(bytePhoto)
                 rtfNote.LoadDocument(oStream)
             End If
+        Else
+            rtfNote.RtfText = ""
         End If
 
         rtfNote.Focus()
