@@ -80,7 +80,7 @@ Public Class frmPicklists
         cmbPicklist = New SqlCommandBuilder(daPicklist)
         daPicklist.UpdateCommand = cmbPicklist.GetUpdateCommand
         daPicklist.DeleteCommand = cmbPicklist.GetDeleteCommand
-        daPicklist.InsertCommand = cmbPicklist.GetInsertCommand
+        daPicklist.InsertCommand = InsertReadingBack(cmbPicklist, "PICKLIST_HEADERS")
         ' The lookup's EditValue is a UID and is passed straight to Rows.Find. This relies on the
         ' first column of PICKLIST_HEADERS holding the UID.
         tblPicklist.PrimaryKey = New DataColumn() {tblPicklist.Columns(0)}
@@ -713,11 +713,12 @@ Public Class frmPicklists
             row("DESCRIPTION") = Me.txtDescription.Text
 
             tblPicklist.Rows.Add(row)
-            ' Sends the INSERT built by cmbPicklist for the new row.
+            ' Sends the INSERT built by cmbPicklist for the new row and reads its new UID back into
+            ' the row.
             daPicklist.Update(tblPicklist)
 
             Dim nrow As DataRow
-            nrow = tblPicklist.Rows.Find(Me.lupQCODE.Text)
+            nrow = tblPicklist.Rows.Find(row("UID"))
             If Not IsNothing(nrow) Then
                 iCurrentRow = tblPicklist.Rows.IndexOf(nrow)
                 iPicklistUID = tblPicklist.Rows(iCurrentRow)("UID").ToString
@@ -925,7 +926,9 @@ Public Class frmPicklists
                             cm.Parameters.AddWithValue("@DESCRIPTION", row.Cells(colDescription.Index).Value)
                             cm.Parameters.AddWithValue("@PICKLIST_UID", iPicklistUID)
                             Try
-                                cm.ExecuteNonQuery()
+                                row.Cells(colUID.Index).Value = cm.ExecuteScalar()
+                                row.Cells(colOriginalQCode.Index).Value = row.Cells(colQCode.Index).Value
+                                row.Cells(colOriginalDescription.Index).Value = row.Cells(colDescription.Index).Value
                             Catch ex As Exception
                                 MsgBox(ex.Message)
                                 Exit Sub
@@ -969,7 +972,7 @@ Public Class frmPicklists
     End Sub
 
     Private Sub txtDescription_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtDescription.TextChanged
-        Me.Text = "Picklists - " & Me.txtDescription.Text
+        If sPassedInQCode = "" Then Me.Text = "Picklists - " & Me.txtDescription.Text
         Me.cmdSave.Enabled = blnCanSave
     End Sub
 
