@@ -102,6 +102,7 @@ Partial Public Class frmPractice
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
+                        tblPractice.Rows.Remove(rspatient)
                         MsgBox(ex.Message)
                         Exit Sub
                     End Try
@@ -180,6 +181,7 @@ Partial Public Class frmPractice
                     End If
             End Select
             If sOldValue <> sValue Then
+                Dim oOldItem As Object = tblPractice.Rows(0).Item(sFieldName)
                 Select Case tblPractice.Columns(sFieldName).DataType.ToString
                     Case "System.DateTime"
                         If IsDate(sValue) Then
@@ -216,6 +218,7 @@ Partial Public Class frmPractice
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
+                        tblPractice.Rows(0).Item(sFieldName) = oOldItem
                         MsgBox(ex.Message, , "Error Updating Field " & sFieldName)
                         ' A failed write adds no audit line. SaveFields still goes on with the
                         ' remaining columns.
