@@ -25,10 +25,10 @@ Partial Public Class frmPractice
             'This is our duplicate button
             If flxIDExceptions.SelectedRows.Count > 0 Then
                 'Copy the exception with the selected UID
-                Dim strSQL As String = "INSERT INTO [ID_EXCEPTIONS] ([ID_TYPE], [ADDRESS_UID],[PROVIDER_UID],[PRACTICE_UID],[INSURANCE],[INSURANCE_CATEGORY],[NPI],[TAXONOMY],[QUALIFIER1],[ID1],[QUALIFIER2],[ID2])"
+                Dim strSQL As String = "INSERT INTO [ID_EXCEPTIONS] ([ID_TYPE], [ADDRESS_UID],[PROVIDER_UID],[PRACTICE_UID],[INSURANCE],[INSURANCE_CATEGORY],[NPI],[TAXONOMY],[QUALIFIER1],[ID1],[QUALIFIER2],[ID2],[USE_TAX_ID],[SSN],[TAXID])"
                 ' UID is left out of both column lists, so the new row does not reuse the source
                 ' row's key.
-                strSQL = strSQL & " SELECT [ID_TYPE], [ADDRESS_UID],[PROVIDER_UID],[PRACTICE_UID],[INSURANCE],[INSURANCE_CATEGORY],[NPI],[TAXONOMY],[QUALIFIER1],[ID1],[QUALIFIER2],[ID2] FROM ID_EXCEPTIONS WHERE UID=@UID"
+                strSQL = strSQL & " SELECT [ID_TYPE], [ADDRESS_UID],[PROVIDER_UID],[PRACTICE_UID],[INSURANCE],[INSURANCE_CATEGORY],[NPI],[TAXONOMY],[QUALIFIER1],[ID1],[QUALIFIER2],[ID2],[USE_TAX_ID],[SSN],[TAXID] FROM ID_EXCEPTIONS WHERE UID=@UID"
 
                 Using cmdExist As New SqlCommand(strSQL, cnLocal)
                     cmdExist.Parameters.AddWithValue("@UID", flxIDExceptions.SelectedRows(0).Cells(colUID.Index).Value)
@@ -86,6 +86,13 @@ Partial Public Class frmPractice
                         lupExQ2.EditValue = Convert.ToString(rdrExist("QUALIFIER2").ToString())
                         sluExInsurance.EditValue = rdrExist("INSURANCE")
                         sluExInsuranceCategory.EditValue = rdrExist("INSURANCE_CATEGORY")
+                        If IsNumeric(rdrExist("USE_TAX_ID")) AndAlso rdrExist("USE_TAX_ID") = 1 Then
+                            cboExUseTaxID.SelectedIndex = 1
+                        Else
+                            cboExUseTaxID.SelectedIndex = 0
+                        End If
+                        txtExSSN.Text = rdrExist("SSN").ToString()
+                        txtExTaxID.Text = rdrExist("TAXID").ToString()
 
                         ' This is set only when a row is read, so if the UID matches nothing the
                         ' fields and this value keep whatever they held before.
