@@ -235,10 +235,10 @@ Partial Public Class frmPreferences
                 comm.Parameters.AddWithValue("@DEFAULT_PROGRESS_FORMAT", cboProgessReport.Text)
                 comm.Parameters.AddWithValue("@DEFAULT_ANNUAL_FORMAT", cboAnnualReport.Text)
                 comm.Parameters.AddWithValue("@DEFAULT_DISCHARGE_FORMAT", cboDischargeReport.Text)
-                ' EditValue goes into the parameter as it is. A lookup left as Nothing gives a
-                ' parameter with no value, and SqlClient rejects that as not supplied.
-                comm.Parameters.AddWithValue("@DEFAULT_PROVIDER", sluDefaultProvider.EditValue)
-                comm.Parameters.AddWithValue("@DEFAULT_POS", lupPOS.EditValue)
+                ' EditValue goes into the parameter as it is. A lookup left as Nothing is saved as
+                ' a database null.
+                comm.Parameters.AddWithValue("@DEFAULT_PROVIDER", If(sluDefaultProvider.EditValue, DBNull.Value))
+                comm.Parameters.AddWithValue("@DEFAULT_POS", If(lupPOS.EditValue, DBNull.Value))
                 comm.Parameters.AddWithValue("@EXERCISE_DOCUMENT", cboExercisePrintout.Text)
                 If ckShowMedList.Checked = True Then
                     comm.Parameters.AddWithValue("@SHOW_MEDS", 1)
@@ -398,16 +398,20 @@ Partial Public Class frmPreferences
                 comm.Parameters.AddWithValue("@STATEMENT_BRACKET_3", udStatementBracket3.Value)
                 comm.Parameters.AddWithValue("@STATEMENT_BRACKET_4", udStatementBracket4.Value)
                 Try
+                    comm.Transaction = cnLocal.BeginTransaction()
                     comm.ExecuteNonQuery()
+                    comm.Transaction.Commit()
                 Catch ex As Exception
+                    If comm.Transaction IsNot Nothing AndAlso comm.Transaction.Connection IsNot Nothing Then
+                        comm.Transaction.Rollback()
+                    End If
                     MsgBox(ex.Message)
+                    Return
                 End Try
             End Using
-            ' This runs even when the preferences insert threw and only showed a message, so the
-            ' eligibility settings can be saved while the preferences row is not.
+            ' This runs only when the preferences insert succeeded.
             SaveEligibilitySpecialties()
-            ' Save is disabled again after every save attempt that got past the Auto Chart check,
-            ' whether or not the insert succeeded.
+            ' Save is disabled again after a save whose preferences insert succeeded.
             cmdSave.Enabled = False
         End If
 
