@@ -153,9 +153,9 @@ Partial Public Class frmPreferences
         ' Header buttons are identified by position: 0 inserts, 1 removes, 2 moves up, 3 moves
         ' down. Reordering CustomHeaderButtons changes what each one does.
         If e.Button Is lcgAutoChart.CustomHeaderButtons.Item(0) Then
-            If flxAutoChart.SelectedCells.Count > 0 Then flxAutoChart.Rows.Insert(flxAutoChart.SelectedRows(0).Index)
+            If flxAutoChart.SelectedCells.Count > 0 Then flxAutoChart.Rows.Insert(flxAutoChart.SelectedCells(0).RowIndex)
         ElseIf e.Button Is lcgAutoChart.CustomHeaderButtons.Item(1) Then
-            If flxAutoChart.SelectedCells.Count > 0 Then flxAutoChart.Rows.RemoveAt(flxAutoChart.SelectedRows(0).Index)
+            If flxAutoChart.SelectedCells.Count > 0 Then flxAutoChart.Rows.RemoveAt(flxAutoChart.SelectedCells(0).RowIndex)
             ' The example is recomputed after structural changes because the parts depend on row
             ' order.
             txtACBExampleChart.Text = AutoChartExample("John", "Smith", "08091956", "123 Main St Apt 789")
@@ -173,9 +173,9 @@ Partial Public Class frmPreferences
                 Dim currentRow As Integer = flxGrid.CurrentCell.RowIndex
                 Dim currentColumn As Integer = flxGrid.CurrentCell.ColumnIndex
                 Dim rowvals As DataGridViewRow = flxGrid.CurrentRow
-                ' The target index must be at least 0 and below Rows.Count - 1, so the last index
-                ' is never a target. A blocked move changes nothing.
-                If flxGrid.Rows.Count - 1 > currentRow + i And currentRow + i > -1 Then
+                ' The target index must be at least 0 and below the new row, if the grid has one.
+                ' A blocked move changes nothing.
+                If flxGrid.Rows.Count - If(flxGrid.AllowUserToAddRows, 1, 0) > currentRow + i And currentRow + i > -1 Then
                     ' The same row object is removed and reinserted, so its cell values go with
                     ' it. The current cell is then reset so the selection follows the moved row.
                     flxGrid.Rows.Remove(rowvals)
@@ -335,9 +335,10 @@ Partial Public Class frmPreferences
                         End If
                     Case "Highest Chart Number +"
                         If IsNumeric(sparm(1)) Then
-                            ' A numeric offset requires txtHighestChart to hold an integer. With
+                            ' A txtHighestChart value that is not an integer counts as 0. With
                             ' "250" and offset 1 this appends "251".
-                            Dim m As Integer = CInt(txtHighestChart.Text)
+                            Dim m As Integer = 0
+                            Integer.TryParse(txtHighestChart.Text, m)
                             sReturn += CStr(m + CInt(sparm(1)))
                         Else
                             sReturn += txtHighestChart.Text
@@ -433,7 +434,7 @@ Partial Public Class frmPreferences
                 ' An offset of minus the selected index makes the target index 0.
                 If flxEligibilitySpecialties.SelectedRows.Count > 0 Then MoveRow(flxEligibilitySpecialties.SelectedRows(0).Index * -1, flxEligibilitySpecialties)
             Case "Move Bottom"
-                If flxEligibilitySpecialties.SelectedRows.Count > 0 Then MoveRow(flxEligibilitySpecialties.RowCount - flxEligibilitySpecialties.SelectedRows(0).Index, flxEligibilitySpecialties)
+                If flxEligibilitySpecialties.SelectedRows.Count > 0 Then MoveRow(flxEligibilitySpecialties.RowCount - 1 - flxEligibilitySpecialties.SelectedRows(0).Index, flxEligibilitySpecialties)
         End Select
     End Sub
 
