@@ -219,6 +219,15 @@ Public Class frmPrintClaims
                     rptCurrent.LoadLayoutFromXml(sReportPath)
                 End Sub
             )
+            ' The loaded layout carries its own watermark setting, so the show-form option is
+            ' applied again here.
+            If rptCurrent.Watermarks.Count > 0 Then
+                If barCkWithForm.EditValue = True Then
+                    rptCurrent.Watermarks(0).ImageTransparency = 0
+                Else
+                    rptCurrent.Watermarks(0).ImageTransparency = 255
+                End If
+            End If
 
         End If
 
