@@ -110,8 +110,8 @@ Public Class frmPrintEOB
         Me.Text = "EOB For Checks " & sChecks
 
         'Cleanup old ERAs 
-        Using cmdClear As New SqlCommand("DELETE FROM EOB_DATA WHERE CHECKNUM=@CHECKNUM", cnLocal)
-            cmdClear.Parameters.AddWithValue("@CHECKNUM", tblERAs.Rows(0).Item("CHECK_NUMBER").ToString)
+        Using cmdClear As New SqlCommand("", cnLocal)
+            cmdClear.CommandText = "DELETE FROM EOB_DATA WHERE CHECKNUM IN (" & AddCheckNumberParameters(cmdClear, sChecks) & ")"
             Try
                 cmdClear.ExecuteNonQuery()
             Catch ex As Exception
@@ -1084,11 +1084,19 @@ LoadService:
                         strPLB = "PROVIDER ADJUSTMENT " & PLBDefined(arClaimTypes(3)) & " $" & arClaimTypes(4) & " FCN: " & arClaimTypes(1).ToString
                     End If
 
-' Every row collected so far in this ERA gets strPLB as it is. SaveOff adds the "*" prefix and the
-' 80-character cut only to rows it writes later.
-UpdatePLB:          'Stamp the PLB info on every row collected so far.
+' Every row collected so far for the current check gets strPLB with the same "*" prefix and
+' 80-character cut that SaveOff applies to rows it writes later.
+UpdatePLB:          'Stamp the PLB info on every row of the current check collected so far.
                     For lngRow = 0 To tblERAData.Rows.Count - 1
-                        tblERAData(lngRow).Item("PLB") = strPLB
+                        If tblERAData.Rows(lngRow).Item("CHECKNUM").ToString = If(strCheckNumber.Length > 30, strCheckNumber.Substring(0, 30), strCheckNumber) Then
+                            If strPLB.Length > 80 Then
+                                tblERAData.Rows(lngRow).Item("PLB") = strPLB.Substring(0, 80)
+                            ElseIf strPLB <> "" Then
+                                tblERAData.Rows(lngRow).Item("PLB") = "*" & strPLB
+                            Else
+                                tblERAData.Rows(lngRow).Item("PLB") = ""
+                            End If
+                        End If
                     Next
 
                 ElseIf arEndTags(i).Substring(0, 2) = "SE" Then
@@ -1109,9 +1117,10 @@ SegmentSaved:
                 'Load data into database.
                 bc.WriteToServer(tblERAData)
             Catch ex As Exception
-                ' A failed bulk insert is only written to the console. The user sees no message,
-                ' and none of this ERA's rows are stored.
+                ' A failed bulk insert is written to the console and shown to the user, and
+                ' none of this ERA's rows are stored.
                 Console.WriteLine(ex.Message)
+                MsgBox(ex.Message)
             End Try
         End Using
         ' Exit Sub keeps normal flow from falling into SaveOff once the loop has ended.
@@ -1494,6 +1503,8 @@ SaveOff:
                 newDataRow.Item("CHK_AMT") = dblClaimEOBCHKAMT
 
                 newDataRow.Item("DATE_EOB") = dtmProcessDate
+
+                newDataRow.Item("DATE_PROC") = dtmCheckDate
 
 
                 If strPatient.Length > 30 Then
