@@ -94,6 +94,10 @@ Public Class frmPrintPostReport
         Dim tblData As New DataTable("REPORT_DATA")
 
         Dim iIndex = cboReport.Items.IndexOf(lciReport.EditValue)
+        If iIndex < 0 Then
+            lblThereIsNothingToPrint.Visible = True
+            Return
+        End If
         Dim iSelectedUID = lstReportUIDs(iIndex)
         lblThereIsNothingToPrint.Visible = False
         docViewer.DocumentSource = Nothing
