@@ -996,7 +996,7 @@ Public Class frmPrintReports
             Dim bExclude As Boolean = (rcs.ExcludeCombo IsNot Nothing AndAlso rcs.ExcludeCombo.SelectedIndex = 1)
 
             ' Multi-select mode is active when the multi-select tokenEdit is visible
-            If rcs.MultiControl IsNot Nothing AndAlso rcs.MultiControl.Visible Then
+            If rcs.MultiControl IsNot Nothing AndAlso rcs.LciMulti.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always Then
                 Dim listValues As New List(Of String)
                 Dim bNumeric As Boolean = IsTokenValueNumeric(rcs.MultiControl)
                 For Each token As DevExpress.XtraEditors.TokenEditToken In rcs.MultiControl.SelectedItems
@@ -1337,7 +1337,7 @@ Public Class frmPrintReports
             Dim sExcludeText As String = If(rcs.ExcludeCombo IsNot Nothing AndAlso rcs.ExcludeCombo.SelectedIndex = 1, " (Exclude)", "")
 
             ' Check if multi-select is active by looking at visibility of token control
-            If rcs.MultiControl IsNot Nothing AndAlso rcs.MultiControl.Visible Then
+            If rcs.MultiControl IsNot Nothing AndAlso rcs.LciMulti.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always Then
                 ' Multi-select mode: build from selected tokens
                 Dim listSelected As New List(Of String)
                 For Each token As DevExpress.XtraEditors.TokenEditToken In rcs.MultiControl.SelectedItems
@@ -1380,7 +1380,7 @@ Public Class frmPrintReports
             Dim rcs As RangeControlSet = kvp.Value
 
             ' Multi-select mode: pass all selected values as comma-delimited string
-            If rcs.MultiControl IsNot Nothing AndAlso rcs.MultiControl.Visible Then
+            If rcs.MultiControl IsNot Nothing AndAlso rcs.LciMulti.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always Then
                 Dim listSelected As New List(Of String)
                 For Each token As DevExpress.XtraEditors.TokenEditToken In rcs.MultiControl.SelectedItems
                     listSelected.Add(Convert.ToString(token.Value))
