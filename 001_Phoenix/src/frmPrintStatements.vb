@@ -118,6 +118,7 @@ Public Class frmPrintStatements
         ' This index is valid only while the combo items and lstReportUIDs hold the same rows in
         ' the same order.
         Dim i As Integer = cboReport.Items.IndexOf(barcboReport.EditValue)
+        If i < 0 OrElse i >= lstReportUIDs.Count Then Exit Sub
         Dim iUID As Integer = lstReportUIDs(i)
 
         'pull the report XML
