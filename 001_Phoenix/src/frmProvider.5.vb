@@ -329,6 +329,18 @@ Partial Public Class frmProvider
                         lupExQ2.EditValue = Convert.ToString(drGetID("QUALIFIER2").ToString)
                         sluExInsurance.EditValue = drGetID("INSURANCE")
                         sluExInsuranceCategory.EditValue = drGetID("INSURANCE_CATEGORY")
+                        txtExSSN.Text = drGetID("SSN").ToString
+                        txtExTaxID.Text = drGetID("TAXID").ToString
+                        If IsNumeric(drGetID("ENTITY_TYPE")) = True AndAlso drGetID("ENTITY_TYPE") = 2 Then
+                            cboExGroupStatus.SelectedIndex = 1
+                        Else
+                            cboExGroupStatus.SelectedIndex = 0
+                        End If
+                        If IsNumeric(drGetID("USE_TAX_ID")) = True AndAlso drGetID("USE_TAX_ID") = 1 Then
+                            cboExUseTaxID.SelectedIndex = 1
+                        Else
+                            cboExUseTaxID.SelectedIndex = 0
+                        End If
 
                         ' Set inside the loop, so iExceptionUID changes only when the row is
                         ' found.
