@@ -67,19 +67,22 @@ Public Class frmQuickPickOther
     End Sub
 
     ''' <summary>
-    ''' The delete and the inserts share no transaction; if an insert fails, the table keeps only
-    ''' the rows written so far, and the form still closes.
+    ''' The delete and the inserts share one transaction; if any of them fails, it is rolled back
+    ''' and the form stays open.
     ''' </summary>
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 
         Dim x As Short
 
+        Dim tran As SqlClient.SqlTransaction = cnLocal.BeginTransaction()
         'first.... delete the old items
-        Using cmd As New SqlClient.SqlCommand("DELETE FROM PK_OTHER", cnLocal)
+        Using cmd As New SqlClient.SqlCommand("DELETE FROM PK_OTHER", cnLocal, tran)
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                tran.Rollback()
+                Exit Sub
             End Try
 
         End Using
@@ -87,6 +90,7 @@ Public Class frmQuickPickOther
             Try
                 cmd.CommandText = "INSERT INTO PK_OTHER (SORT, ITEM) VALUES (@Sort, @Item)"
                 cmd.Connection = cnLocal
+                cmd.Transaction = tran
                 For x = 0 To lstQP.Items.Count - 1
                     If lstQP.Items(x).ToString <> "" Then
                         cmd.Parameters.Clear()
@@ -99,8 +103,11 @@ Public Class frmQuickPickOther
                 Next
             Catch ex As Exception
                 MsgBox(ex.Message)
+                tran.Rollback()
+                Exit Sub
             End Try
         End Using
+        tran.Commit()
         Me.Close()
     End Sub
 
