@@ -890,7 +890,7 @@ Partial Class frmReportDesigner
         ' CommandBarItem74
         ' 
         Me.CommandBarItem74.Caption = "Zoom In"
-        Me.CommandBarItem74.Command = DevExpress.XtraReports.UserDesigner.ReportCommand.ZoomToPercent
+        Me.CommandBarItem74.Command = DevExpress.XtraReports.UserDesigner.ReportCommand.ZoomIn
         Me.CommandBarItem74.Enabled = False
         Me.CommandBarItem74.Id = 85
         Me.CommandBarItem74.ItemShortcut = New DevExpress.XtraBars.BarShortcut(CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Add), System.Windows.Forms.Keys))
