@@ -208,6 +208,7 @@ Partial Public Class frmReportDesigner
                     ' original report and its rows are left untouched.
                     CopyReportDependencies(iCurrentUID, iNewUID)
                     session.Report.Tag = iNewUID
+                    Me.ActiveMdiChild.Tag = iNewUID
                     ' The new key is added before the old one is removed, so the session is never
                     ' missing from the dictionary.
                     dicOpenReports(iNewUID) = session
@@ -285,9 +286,9 @@ Partial Public Class frmReportDesigner
             dicOpenReports.Remove(iUID)
         End If
 
-        ' Ranges are deleted before the header. If deleting the header then fails, the ranges are
-        ' already gone.
-        Using cmd As New SqlClient.SqlCommand("DELETE FROM REPORT_RANGES WHERE REPORT_UID=@UID", cnLocal)
+        ' Ranges, options and views are deleted before the header. If deleting the header then
+        ' fails, those rows are already gone.
+        Using cmd As New SqlClient.SqlCommand("DELETE FROM REPORT_RANGES WHERE REPORT_UID=@UID; DELETE FROM REPORT_OPTIONS WHERE REPORT_UID=@UID; DELETE FROM REPORT_VIEWS WHERE REPORT_UID=@UID", cnLocal)
             cmd.Parameters.AddWithValue("@UID", iUID)
             Try
                 cmd.ExecuteNonQuery()
