@@ -9,6 +9,8 @@ Public Class frmReportHome
         Dim UID As Integer
         Dim Name As String
 
+        If viewReports.GetFocusedRowCellValue("UID") Is Nothing Then Exit Sub
+
         UID = viewReports.GetFocusedRowCellValue("UID")
         Name = viewReports.GetFocusedRowCellValue("Name").ToString
 
@@ -95,8 +97,9 @@ Public Class frmReportHome
                 End Using
 
             Catch ex As Exception
-                ' On failure the grid is still bound, to whatever rows loaded.
+                ' On failure the grid keeps its previous binding.
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
