@@ -34,13 +34,13 @@ Partial Public Class frmReportOptions
 
                 If iFoundIndex >= 0 Then
                     ' Found it - select the text
-                    txtSQL.Select(iFoundIndex, txtFind.Text.Length)
+                    txtSQL.Select(iFoundIndex, txtFind.Text.Trim.Length)
                     txtSQL.ScrollToCaret()
                 Else
                     ' Not found from current position, try from beginning
                     iFoundIndex = txtSQL.Find(txtFind.Text.Trim, 0, RichTextBoxFinds.None)
                     If iFoundIndex >= 0 Then
-                        txtSQL.Select(iFoundIndex, txtFind.Text.Length)
+                        txtSQL.Select(iFoundIndex, txtFind.Text.Trim.Length)
                         txtSQL.ScrollToCaret()
                     Else
                         MsgBox("Not found.")
@@ -94,6 +94,8 @@ Partial Public Class frmReportOptions
                     Case "FROM", "JOIN"
                         blnTableNext = True
                         Continue For
+                    Case "("
+                        If sNextTable = "" Then blnTableNext = False
                 End Select
 
                 If blnTableNext = True Then
@@ -357,6 +359,7 @@ Partial Public Class frmReportOptions
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
@@ -569,6 +572,7 @@ Partial Public Class frmReportOptions
             Select Case MsgBox("This report has unsaved changes. Would you like to save before closing?", MsgBoxStyle.OkCancel Or MsgBoxStyle.DefaultButton3 Or MsgBoxStyle.AbortRetryIgnore, "Unsaved Changes")
                 Case vbYes
                     SaveReport()
+                    If cmdSave.Enabled Then e.Cancel = True
                 Case vbCancel
                     e.Cancel = True
             End Select
