@@ -64,7 +64,7 @@ Partial Public Class frmReportOptions
         ' Each variable that is filled in must be wrapped in braces, e.g. "{StartDate}". The start
         ' is checked before the end, and focus moves to the box that failed.
         If cboRangeCalculations.SelectedIndex = 2 Then
-            If txtLeftVariable.EditValue <> "" And Not txtLeftVariable.EditValue.ToString.StartsWith("{") Then
+            If txtLeftVariable.EditValue <> "" And Not Convert.ToString(txtLeftVariable.EditValue).StartsWith("{") Then
                 MsgBox("Variables must start with a curly brace '{' character")
                 txtLeftVariable.Focus()
                 Exit Sub
@@ -76,7 +76,7 @@ Partial Public Class frmReportOptions
                 Exit Sub
             End If
 
-            If txtLeftVariable.EditValue <> "" And Not txtLeftVariable.EditValue.ToString.EndsWith("}") Then
+            If txtLeftVariable.EditValue <> "" And Not Convert.ToString(txtLeftVariable.EditValue).EndsWith("}") Then
                 MsgBox("Variables must end with a curly brace '}' character")
                 txtLeftVariable.Focus()
                 Exit Sub
