@@ -26,9 +26,9 @@ Partial Public Class frmReportOptions
             If strResults.Length > 3 Then
                 ' TOP 1 is needed because the DISTINCT list can collapse several stored ranges
                 ' into one entry, and any one of them serves as the template. Each nullable column
-                ' also matches NULL, so a blank picked in the lookup finds rows where that column
-                ' is NULL.
-                Using cmd As New System.Data.SqlClient.SqlCommand("SELECT TOP 1 * FROM REPORT_RANGES WHERE [RANGE_LABEL]=@RANGE_LABEL AND (RANGE_FIELD=@RANGE_FIELD OR RANGE_FIELD IS NULL) AND (RANGE_FORMULA=@RANGE_FORMULA OR RANGE_FORMULA IS NULL) AND (LEFT_VARIABLE=@LEFT_VARIABLE OR LEFT_VARIABLE IS NULL)", cnLocal)
+                ' is compared through ISNULL, so a blank picked in the lookup finds rows where that
+                ' column is NULL.
+                Using cmd As New System.Data.SqlClient.SqlCommand("SELECT TOP 1 * FROM REPORT_RANGES WHERE [RANGE_LABEL]=@RANGE_LABEL AND ISNULL(RANGE_FIELD, '')=@RANGE_FIELD AND ISNULL(RANGE_FORMULA, '')=@RANGE_FORMULA AND ISNULL(LEFT_VARIABLE, '')=@LEFT_VARIABLE", cnLocal)
                     cmd.Parameters.AddWithValue("@RANGE_LABEL", strResults(0))
                     cmd.Parameters.AddWithValue("@RANGE_FIELD", strResults(1))
                     cmd.Parameters.AddWithValue("@RANGE_FORMULA", strResults(2))
