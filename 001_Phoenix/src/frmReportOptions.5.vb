@@ -57,6 +57,7 @@ Partial Public Class frmReportOptions
                         Exit Sub
                     End Try
                 End Using
+                returnTran.Commit()
             Catch er As Exception
                 returnTran.Rollback()
                 MsgBox("Error creating view: " & er.Message)
@@ -310,6 +311,7 @@ Partial Public Class frmReportOptions
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
         GridOptions.DataSource = tblOptions
