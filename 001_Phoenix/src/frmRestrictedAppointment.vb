@@ -80,8 +80,8 @@ Public Class frmRestrictedAppointment
         'they are a valid user
         'check their security array for permission to override appointments
         Dim iSecurityTokens() As Byte
-        ' A token list of 21 entries or fewer is treated as having no clearance at all.
-        If UBound(aryUserTokens) > 20 Then
+        ' A token list too short to hold the override entry is treated as having no clearance at all.
+        If UBound(aryUserTokens) >= conSecurityIndex Then
 
             ReDim iSecurityTokens(UBound(aryUserTokens))
             For i = 0 To UBound(aryUserTokens)
