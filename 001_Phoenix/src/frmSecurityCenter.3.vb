@@ -77,8 +77,9 @@ Partial Public Class frmSecurityCenter
                 End Using
             Catch ex As Exception
                 ' On a read failure the method returns here, which leaves the defaults on screen
-                ' and skips the Save reset below.
+                ' with Save disabled.
                 MsgBox(ex.Message)
+                cmdSave.Enabled = False
                 Exit Sub
             End Try
         End Using
@@ -374,7 +375,7 @@ Partial Public Class frmSecurityCenter
         ' Other wise we look up the user and login via phx password.
 
 
-        If Not IsDBNull(rwData.Item("USE_WINDOWS_LOGIN")) Then ckUseWindowsLogin.Checked = rwData.Item("USE_WINDOWS_LOGIN")
+        If Not IsDBNull(rwData.Item("USE_WINDOWS_LOGIN")) Then ckUseWindowsLogin.Checked = rwData.Item("USE_WINDOWS_LOGIN") Else ckUseWindowsLogin.Checked = False
 
         ' Only a value equal to 1 checks DB; null or any other value clears it.
         If Not IsDBNull(rwData.Item("DB")) AndAlso rwData.Item("DB") = 1 Then
@@ -396,8 +397,8 @@ Partial Public Class frmSecurityCenter
         Else
             dtpAccountExpires.EditValue = ""
         End If
-        ' A null CHANGE_PW leaves the checkbox as it was, since nothing above resets it.
-        If Not IsDBNull(rwData.Item("CHANGE_PW")) Then ckUserMustChangePassword.Checked = rwData.Item("CHANGE_PW")
+        ' A null CHANGE_PW clears the checkbox.
+        If Not IsDBNull(rwData.Item("CHANGE_PW")) Then ckUserMustChangePassword.Checked = rwData.Item("CHANGE_PW") Else ckUserMustChangePassword.Checked = False
 
         LoadUserPractices(iUserUID)
 
