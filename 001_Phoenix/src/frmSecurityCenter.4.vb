@@ -150,8 +150,9 @@ Partial Public Class frmSecurityCenter
         row("SA") = ckUserIsSA.Checked
         row("DB") = ckDB.Checked
         ' The signature covers the quick code, then Chr(30) (the ASCII record separator), then the
-        ' literal text "SA". Changing the quick code changes the stored value.
-        row("TAMPER_HASH") = modSecurityToken.ComputeSignature(strQCode & Chr(30) & "SA")
+        ' literal text "SA" for an administrator, or an empty string otherwise. Changing the quick
+        ' code changes the stored value.
+        row("TAMPER_HASH") = modSecurityToken.ComputeSignature(strQCode & Chr(30) & If(ckUserIsSA.Checked, "SA", ""))
         row("CHANGE_PW") = ckUserMustChangePassword.Checked
 
         ' The diff must be built before daUsers.Update, which accepts the changes and would leave
