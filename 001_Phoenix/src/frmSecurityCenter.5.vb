@@ -100,7 +100,7 @@ Partial Public Class frmSecurityCenter
         Dim blnValid As Boolean = False
         'Only letters and numbers (A-Z and 0-9)
         If e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z Then blnValid = True
-        If e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 Then blnValid = True
+        If e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 AndAlso Not e.Shift Then blnValid = True
         'Also handle numpad digits
         If e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then blnValid = True
         'Allow basic motion/editing keys
@@ -126,9 +126,9 @@ Partial Public Class frmSecurityCenter
                 Select Case tabsTop.SelectedTabPageName
                     Case "lcgMasterUserList"
                         SaveUserFields()
-                    Case "lcgPracticesForUser"
+                    Case "lcgTabPracticesForUser"
                         cmdSavePracticesForUser_Click(sender, e)
-                    Case "lcgUsersForPractice"
+                    Case "lcgTabUsersForPractice"
                         cmdSaveUsersForPractice_Click(sender, e)
                 End Select
             Case Keys.Escape
@@ -428,6 +428,7 @@ Partial Public Class frmSecurityCenter
         ' Nothing is returned when no row was modified.
         Dim changedRows As DataTable = tblPracticesForUser.GetChanges(DataRowState.Modified)
         If changedRows Is Nothing Then Exit Sub
+        Dim blnFailed As Boolean = False
 
         ' Handle each changed practice (granting or revoking)
         For Each row As DataRow In changedRows.Rows
@@ -443,14 +444,18 @@ Partial Public Class frmSecurityCenter
                     ' REVOKE ACCESS
                     RevokeAccess(iUserUID, sDBName)
                 End If
+                For Each rOrig As DataRow In tblPracticesForUser.Select("DATABASE_NAME='" & sDBName.Replace("'", "''") & "'")
+                    rOrig.AcceptChanges()
+                Next
             Catch ex As Exception
                 MsgBox("Error updating access for " & row("PRACTICE_NAME").ToString & ": " & ex.Message)
+                blnFailed = True
             End Try
         Next row
 
-        tblPracticesForUser.AcceptChanges()
+        If Not blnFailed Then tblPracticesForUser.AcceptChanges()
         LoadUserPractices(iUserUID)
-        cmdSavePracticesForUser.Enabled = False
+        cmdSavePracticesForUser.Enabled = blnFailed
 
     End Sub
 
@@ -467,6 +472,7 @@ Partial Public Class frmSecurityCenter
         If changedRows Is Nothing Then Exit Sub
 
         Dim reloadCurrentUser As Boolean = False
+        Dim blnFailed As Boolean = False
         ' Handle each changed user (granting or revoking)
         For Each row As DataRow In changedRows.Rows
             Dim iUID As Integer = CInt(row("UID"))
@@ -480,23 +486,27 @@ Partial Public Class frmSecurityCenter
                     ' REVOKE ACCESS
                     RevokeAccess(iUID, sPracticeDB)
                 End If
+                For Each rOrig As DataRow In tblUsersForPractice.Select("UID=" & iUID)
+                    rOrig.AcceptChanges()
+                Next
 
                 ' If current user, set flag to trigger a reload of their practice visibility
                 If iUID = iUserUID Then reloadCurrentUser = True
 
             Catch ex As Exception
                 MsgBox("Error updating access for " & row("FULL_NAME").ToString & ": " & ex.Message)
+                blnFailed = True
             End Try
         Next row
 
-        tblUsersForPractice.AcceptChanges()
+        If Not blnFailed Then tblUsersForPractice.AcceptChanges()
 
         'If current user was changed, reload top bar with their current practices
         If reloadCurrentUser Then
             LoadUserPractices(iUserUID)
         End If
 
-        cmdSaveUsersForPractice.Enabled = False
+        cmdSaveUsersForPractice.Enabled = blnFailed
 
     End Sub
 
