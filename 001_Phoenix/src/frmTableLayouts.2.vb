@@ -29,9 +29,9 @@ Partial Public Class frmTableLayouts
                     ' DoDragDrop blocks until the drag ends. The page itself is the drag data that
                     ' DragOver reads back as a TabPage.
                     tabsVisit.DoDragDrop(hoverPage, DragDropEffects.All)
+                    pntVisitDragStartPosition = Point.Empty
                 End If
             End If
-            pntVisitDragStartPosition = Point.Empty
         End If
 
     End Sub
@@ -128,9 +128,9 @@ Partial Public Class frmTableLayouts
                 'Start dragging once the mouse has left the drag rectangle
                 If Not dragRect.Contains(e.X, e.Y) Then
                     tabsTreatment.DoDragDrop(hoverPage, DragDropEffects.All)
+                    pntTreatmentDragStartPosition = Point.Empty
                 End If
             End If
-            pntTreatmentDragStartPosition = Point.Empty
         End If
 
     End Sub
