@@ -813,8 +813,8 @@ Partial Class frmTableLayouts
         'tabPlan
         '
         Me.tabPlan.BackColor = System.Drawing.Color.Transparent
-        Me.tabPlan.Controls.Add(Me.tbrPlan)
         Me.tabPlan.Controls.Add(Me.flxPlan)
+        Me.tabPlan.Controls.Add(Me.tbrPlan)
         Me.tabPlan.Location = New System.Drawing.Point(4, 22)
         Me.tabPlan.Name = "tabPlan"
         Me.tabPlan.Size = New System.Drawing.Size(952, 345)
