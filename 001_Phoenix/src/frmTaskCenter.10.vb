@@ -318,8 +318,22 @@ Partial Public Class frmTaskCenter
                 .Cells(colFieldName.Index).Value = cboFields.EditValue
                 If cboFields.SelectedIndex > -1 Then .Cells(colFieldDataType.Index).Value = lstDataTypes(cboFields.SelectedIndex)
                 .Cells(colFieldOperator.Index).Value = cboFieldOperator.EditValue
-                .Cells(colFieldMax.Index).Value = txtFieldMax.EditValue
-                .Cells(colFieldMin.Index).Value = txtFieldMin.EditValue
+                .Cells(colFieldMax.Index).Value = Nothing
+                .Cells(colFieldMin.Index).Value = Nothing
+                Select Case lstDataTypes.Item(cboFields.SelectedIndex)
+                    Case "date", "datetime", "smalldatetime", "timestamp"
+                        If IsDate(dtpMaxDate.EditValue) = True And dtpMaxDate.Enabled = True Then .Cells(colFieldMax.Index).Value = FormatDateTime(CDate(dtpMaxDate.EditValue), DateFormat.ShortDate)
+                        If IsDate(dtpMinDate.EditValue) = True And dtpMinDate.Enabled = True Then .Cells(colFieldMin.Index).Value = FormatDateTime(CDate(dtpMinDate.EditValue), DateFormat.ShortDate)
+                    Case "bit", "float", "int", "numeric", "real", "smallint", "tinyint"
+                        If IsNumeric(txtMinInt.EditValue) = True And txtMinInt.Enabled = True Then .Cells(colFieldMin.Index).Value = txtMinInt.EditValue
+                        If IsNumeric(txtMaxInt.EditValue) = True And txtMaxInt.Enabled = True Then .Cells(colFieldMax.Index).Value = txtMaxInt.EditValue
+                    Case "money", "decimal"
+                        If IsNumeric(txtMinAmount.EditValue) = True And txtMinAmount.Enabled = True Then .Cells(colFieldMin.Index).Value = txtMinAmount.EditValue
+                        If IsNumeric(txtMaxAmount.EditValue) = True And txtMaxAmount.Enabled = True Then .Cells(colFieldMax.Index).Value = txtMaxAmount.EditValue
+                    Case Else
+                        .Cells(colFieldMax.Index).Value = txtFieldMax.EditValue
+                        .Cells(colFieldMin.Index).Value = txtFieldMin.EditValue
+                End Select
             End With
         End If
 
