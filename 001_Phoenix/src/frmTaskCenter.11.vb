@@ -29,6 +29,12 @@ Partial Public Class frmTaskCenter
         cboFieldOperator.EditValue = ""
         txtFieldMax.EditValue = ""
         txtFieldMin.EditValue = ""
+        dtpMinDate.EditValue = Nothing
+        dtpMaxDate.EditValue = Nothing
+        txtMinInt.EditValue = Nothing
+        txtMaxInt.EditValue = Nothing
+        txtMinAmount.EditValue = Nothing
+        txtMaxAmount.EditValue = Nothing
 
         ' The OK button stays disabled until CheckToEnableFieldOKButton turns it back on.
         cmdFieldsOK.Enabled = False
