@@ -279,7 +279,7 @@ Partial Public Class frmTaskCenter
 
     Private Sub cmdCopySQL1_Click(sender As Object, e As EventArgs) Handles cmdCopyAutoSQL.Click
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(txtAutoSQL.Text)
+        If txtAutoSQL.Text <> "" Then My.Computer.Clipboard.SetText(txtAutoSQL.Text)
     End Sub
 
     Private Sub ckUseAutoSQL_CheckedChanged(sender As Object, e As EventArgs) Handles ckUseAutoSQL.CheckedChanged
