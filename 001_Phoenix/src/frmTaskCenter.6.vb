@@ -12,8 +12,8 @@ Partial Public Class frmTaskCenter
     ''' <summary>
     ''' Saves the task row, then its extra field rows, then rebuilds the task's view and reloads the
     ''' task group. Returns False when custom SQL validation fails or the task row cannot be
-    ''' written. A failure while writing field rows is shown, but the view and reload steps still
-    ''' run and the result is True.
+    ''' written. A failure while writing field rows is shown and rolled back, so the existing
+    ''' field rows stay, and the result is False.
     ''' </summary>
     Private Function SaveTaskDetailFields() As Boolean
         ' Custom SQL is only validated when it will be used. A failed check returns before
@@ -304,14 +304,20 @@ Partial Public Class frmTaskCenter
                     cmdInsertFields.Parameters.AddWithValue("@MINVALUE_" & dgrField.Index, Convert.ToString(dgrField.Cells(colFieldMin.Index).Value))
                     cmdInsertFields.Parameters.AddWithValue("@MAXVALUE_" & dgrField.Index, Convert.ToString(dgrField.Cells(colFieldMax.Index).Value))
                 Next
+                Dim tranFields As SqlTransaction = Nothing
                 Try
                     cmdInsertFields.Connection = cnLocal
                     cmdInsertFields.CommandText = sqlText
+                    tranFields = cnLocal.BeginTransaction()
+                    cmdInsertFields.Transaction = tranFields
                     cmdInsertFields.ExecuteNonQuery()
+                    tranFields.Commit()
                 Catch ex As Exception
-                    ' An error here is only shown. The task row is already saved and the method
-                    ' continues.
+                    ' An error here rolls back the field batch, so the previous field rows stay.
+                    ' The task row is already saved.
+                    If tranFields IsNot Nothing AndAlso tranFields.Connection IsNot Nothing Then tranFields.Rollback()
                     MsgBox(ex.Message)
+                    Return False
                 End Try
             End Using
         End If
