@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Text.RegularExpressions
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Columns
 
@@ -53,7 +54,8 @@ Partial Public Class frmTaskCenter
         End If
 
         ' Extract the SELECT list (everything between SELECT and FROM)
-        Dim iFromPos As Integer = sUpper.IndexOf(" FROM ")
+        Dim mFrom As Match = Regex.Match(sUpper, "\sFROM\s")
+        Dim iFromPos As Integer = If(mFrom.Success, mFrom.Index, -1)
         If iFromPos < 0 Then
             Return "Could not locate FROM clause in custom SQL."
         End If
@@ -78,7 +80,7 @@ Partial Public Class frmTaskCenter
             Try
                 cmd.ExecuteScalar()
             Catch ex As Exception
-                MsgBox(ex.Message)
+                Return "Custom SQL could not be executed: " & ex.Message
             End Try
         End Using
 
@@ -267,7 +269,7 @@ Partial Public Class frmTaskCenter
     Private Sub ViewTasks_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles viewTasks.RowCellStyle
         If e.Column.FieldName = "COUNT" OrElse e.Column.FieldName = "AMOUNT" Then
             If IsNumeric(e.CellValue) Then
-                If Convert.ToInt32(e.CellValue) = -1 Then
+                If Convert.ToDecimal(e.CellValue) = -1D Then
                     e.Appearance.BackColor = Color.MistyRose
                     e.Appearance.ForeColor = Color.DarkRed
                 End If
