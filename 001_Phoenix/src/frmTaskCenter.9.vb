@@ -262,6 +262,8 @@ Partial Public Class frmTaskCenter
         'Color the AUTO SQL: 
         idx = txtAutoSQL.SelectionStart
         lng = txtAutoSQL.SelectionLength
+        txtAutoSQL.SelectAll()
+        txtAutoSQL.SelectionColor = System.Drawing.Color.Black
 
         'Select all the words for which expression is found and color the text
         For Each mat As Match In exp.Matches(txtAutoSQL.Text)
@@ -278,6 +280,8 @@ Partial Public Class frmTaskCenter
         'Color the CUSTOM SQL: 
         idx = txtCustomSQL.SelectionStart
         lng = txtCustomSQL.SelectionLength
+        txtCustomSQL.SelectAll()
+        txtCustomSQL.SelectionColor = System.Drawing.Color.Black
         'Select all the words for which expression is found and color the text
         For Each mat As Match In exp.Matches(txtCustomSQL.Text)
             txtCustomSQL.Select(mat.Index, mat.Length)
