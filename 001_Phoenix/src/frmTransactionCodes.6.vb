@@ -101,6 +101,7 @@ Partial Public Class frmTransactionCodes
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Return
             End Try
         End Using
         If iReferences > 0 Then
@@ -453,7 +454,7 @@ Partial Public Class frmTransactionCodes
             txtFeeScheduleM4.EditValue = flxFeeSchedules.SelectedRows.Item(0).Cells(colM4.Index).Value
             txtFeeScheduleCharge.EditValue = flxFeeSchedules.SelectedRows.Item(0).Cells(colCharge.Index).Value
             txtFeeScheduleExpected.EditValue = flxFeeSchedules.SelectedRows.Item(0).Cells(colExpected.Index).Value
-            lupPOS.EditValue = flxFeeSchedules.SelectedRows.Item(0).Cells(colPOS.Index).Value
+            lupFeeSchedulePOS.EditValue = flxFeeSchedules.SelectedRows.Item(0).Cells(colPOS.Index).Value
             ' Filling the fields above fires their change handlers, which turn OK on. Disabling it
             ' afterwards means OK lights up only on a real user edit, so this line must stay after
             ' the fills.
@@ -478,7 +479,7 @@ Partial Public Class frmTransactionCodes
         txtFeeScheduleCharge.EditValue = ""
         txtFeeScheduleExpected.EditValue = ""
         txtFeeScheduleCoPay.EditValue = ""
-        lupPOS.EditValue = ""
+        lupFeeSchedulePOS.EditValue = ""
     End Sub
 
     Private Sub lupFeeScheduleName_EditValueChanged(sender As Object, e As EventArgs) Handles lupFeeScheduleName.EditValueChanged
