@@ -52,12 +52,15 @@ Partial Public Class frmTransactionCodes
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
         ' iFSUID is -1 only after Add. Edit sets it from the selected grid row.
         If iFSUID > -1 Then
-            Using cmFS As New SqlCommand("UPDATE [FEE_DETAIL] SET [CPT] = @CPT,[M1] = @M1,[M2] = @M2,[M3] = @M3,[M4] = @M4,[REVENUE_CODE] = @REVENUE_CODE,[CHARGE] = @CHARGE,[EXPECTED] = @EXPECTED,[COPAY] = @COPAY,[POS] = @POS WHERE UID=@UID", cnLocal)
+            Using cmFS As New SqlCommand("UPDATE [FEE_DETAIL] SET [FEE_UID] = @FEE_UID,[DATE_UID] = @DATE_UID,[CPT] = @CPT,[M1] = @M1,[M2] = @M2,[M3] = @M3,[M4] = @M4,[REVENUE_CODE] = @REVENUE_CODE,[CHARGE] = @CHARGE,[EXPECTED] = @EXPECTED,[COPAY] = @COPAY,[POS] = @POS WHERE UID=@UID", cnLocal)
+                cmFS.Parameters.AddWithValue("@FEE_UID", Me.lupFeeScheduleName.EditValue)
+                cmFS.Parameters.AddWithValue("@DATE_UID", Me.lupFeeScheduleEffectiveDate.EditValue)
                 cmFS.Parameters.AddWithValue("@CPT", Me.txtFeeScheduleCPT.EditValue)
                 cmFS.Parameters.AddWithValue("@M1", Me.txtFeeScheduleM1.EditValue)
                 cmFS.Parameters.AddWithValue("@M2", Me.txtFeeScheduleM2.EditValue)
@@ -128,6 +131,7 @@ Partial Public Class frmTransactionCodes
                     cmFS.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
 
             End Using
@@ -191,6 +195,7 @@ Partial Public Class frmTransactionCodes
                             cmDeleteRow.ExecuteNonQuery()
                         Catch ex As Exception
                             MsgBox(ex.Message)
+                            Exit Sub
                         End Try
                     End Using
 
