@@ -379,7 +379,7 @@ Partial Public Class frmTransmit
             If tblResults.Columns.Contains("EDI_ID") Then iEDI += 1
             If tblResults.Columns.Contains("EDI_NAME") Then iEDI += 1
 
-            If iEDI < 4 Then
+            If iEDI < 2 Then
 
                 'Stash the Original EDI Named Columns somewhere in case we have no EDI connection?
                 If iEDI = 1 Then
@@ -479,8 +479,8 @@ Partial Public Class frmTransmit
             txtFTPUser.Text = tblFTPConnectionInfo.Rows(cboEDIConnection.SelectedIndex).Item("USER_NAME").ToString
             txtFTPPassword.Text = tblFTPConnectionInfo.Rows(cboEDIConnection.SelectedIndex).Item("PASSWORD").ToString
 
-            ' COMM_METHOD 1 and 2 select the same cboFTPType index; any other value selects index
-            ' 0.
+            ' COMM_METHOD 1 (FTPS) and 2 (FTP) select the cboFTPType item of the same index; any
+            ' other value selects index 0 (SFTP).
             Select Case tblFTPConnectionInfo.Rows(cboEDIConnection.SelectedIndex).Item("COMM_METHOD")
                 Case 2
                     cboFTPType.SelectedIndex = 2
