@@ -54,7 +54,7 @@ Partial Public Class frmTransmit
                             sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroup14Sha1
                         Case 3 'diffie-hellman-group1-sha1
                             sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroup1Sha1
-                        Case 4 'diffie-hellman-group-exchange-sha-256
+                        Case 4 'None
                             sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.None
                         Case 5 'ecdh-sha2-nistp521
                             sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.EllipticCurveDiffieHellmanSha2Nistp521
@@ -76,9 +76,9 @@ Partial Public Class frmTransmit
                     sftpClient.Settings.SshParameters.Compression = False
                     sftpClient.Settings.SshParameters.UseLegacyGroupExchange = False
 
-                    ' The port text must convert to Int16. A non-numeric value or a port above
-                    ' 32767 throws here and is shown as a connection failure.
-                    sftpClient.Connect(txtFTPAddress.Text, Convert.ToInt16(txtFTPPort.Text))
+                    ' The port text must convert to Int32. A non-numeric value throws here and
+                    ' is shown as a connection failure.
+                    sftpClient.Connect(txtFTPAddress.Text, Convert.ToInt32(txtFTPPort.Text))
                     lstStatus.Items.Add("Connection Successful")
 
                 Catch ex As Exception
@@ -102,6 +102,7 @@ Partial Public Class frmTransmit
                     lstStatus.Refresh()
                 Catch ex2 As Exception
                     lstStatus.Items.Add(ex2.Message)
+                    sftpClient.Disconnect()
                     blnFTPBusy = False
                     Exit Sub
                 End Try
@@ -112,7 +113,7 @@ Partial Public Class frmTransmit
                 Try
                     ' Certificate checking for FTPS is handed to frmBackup.CustomVerifier.
                     ftpClient.Settings.SslServerCertificateVerifier = New frmBackup.CustomVerifier()
-                    ftpClient.Connect(cboEDIConnection.Text, Convert.ToInt16(txtFTPPort.Text), SslMode.Explicit)
+                    ftpClient.Connect(txtFTPAddress.Text, Convert.ToInt32(txtFTPPort.Text), SslMode.Explicit)
                     lstStatus.Items.Add("Connection Successful")
                 Catch ex As Exception 'SslException
                     lstStatus.Items.Add(ex.Message)
@@ -136,7 +137,7 @@ Partial Public Class frmTransmit
             Else
                 lstStatus.Items.Add("Attempting Connection To:" + cboEDIConnection.Text)
                 Try
-                    ftpClient.Connect(cboEDIConnection.Text, Convert.ToInt16(txtFTPPort.Text))
+                    ftpClient.Connect(txtFTPAddress.Text, Convert.ToInt32(txtFTPPort.Text))
                     lstStatus.Items.Add("Connection Successful")
 
                 Catch ex As Exception
@@ -191,6 +192,8 @@ Partial Public Class frmTransmit
                 remoteFileList = ftpClient.GetList()
                 remoteFileList.Sort()
             Catch ex As Exception
+                lStatus.Items.Add(ex.Message)
+                Exit Sub
 
             End Try
 
@@ -244,6 +247,8 @@ Partial Public Class frmTransmit
                 remoteFileList = sftpClient.GetList
                 remoteFileList.Sort()
             Catch ex As Exception
+                lStatus.Items.Add(ex.Message)
+                Exit Sub
 
             End Try
 
