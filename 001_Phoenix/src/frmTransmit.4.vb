@@ -46,7 +46,7 @@ Partial Public Class frmTransmit
         AddListBoxMessage("Formatting Claim File")
         strText = AnsiPostFormats(strText)
 
-        Dim strFileName As String = "CLAIMS_" & Now.ToString("yyMMdd") & "_" & Now.ToString("hhmmss") & "_Batch_" & BatchID & ".txt"
+        Dim strFileName As String = "CLAIMS_" & Now.ToString("yyMMdd") & "_" & Now.ToString("HHmmss") & "_Batch_" & BatchID & ".txt"
 
         Dim dt As New DataTable
 
@@ -254,7 +254,7 @@ Partial Public Class frmTransmit
                                 If Not sCompress.Contains("\") Then
                                     ' A bare zip name is joined to filePath, so the zip sits next
                                     ' to the claim file.
-                                    sCompress = filePath & sCompress
+                                    sCompress = EndingSlash(filePath) & sCompress
                                 End If
                                 If System.IO.File.Exists(sCompress) Then
                                     System.IO.File.Delete(sCompress)
