@@ -16,6 +16,7 @@ Partial Public Class frmTransmit
         Dim blnUseFTPS As Boolean
 
         Dim strRemoteDirectory As String = ""
+        Dim strStartDirectory As String = ""
         Dim strConnectionName As String = ""
         Dim UploadFileType As String = ""
         Dim strSQL As String
@@ -54,7 +55,7 @@ Partial Public Class frmTransmit
         ' And binds tighter than Or, so this fails when both password and key file are blank, or
         ' when the port or address is blank.
         If txtFTPPassword.Text.Length = 0 And txtFTPKeyFile.Text = "" Or txtFTPPort.Text.Length = 0 Or txtFTPAddress.Text.Length = 0 Then
-            MsgBox("In order to connect to " & cboEDIConnection.SelectedText & " via FTP you must set at least an FTP address, user name, password, and port. You can do this in Admin\EDI Connections.")
+            MsgBox("In order to connect to " & cboEDIConnection.Text & " via FTP you must set at least an FTP address, user name, password, and port. You can do this in Admin\EDI Connections.")
             Return False
         End If
 
@@ -165,6 +166,7 @@ Partial Public Class frmTransmit
                         If sx Is Nothing OrElse sx.Status <> CType(7, SshExceptionStatus) Then
                             MsgBox(ex.Message)
                             AddListBoxMessage(ex.Message)
+                            CloseConnection(blnUseSFTP)
                             blnFTPBusy = False
                             Return False
                         Else
@@ -198,15 +200,29 @@ Partial Public Class frmTransmit
         Catch ex As Exception
             MsgBox(ex.Message)
             AddListBoxMessage(ex.Message)
+            CloseConnection(blnUseSFTP)
             blnFTPBusy = False
             Return False
         End Try
 
 
         AddListBoxMessage("Login Successful")
+        Try
+            If blnUseSFTP = False Then
+                strStartDirectory = ftpClient.GetCurrentDirectory()
+            Else
+                strStartDirectory = sftpClient.GetCurrentDirectory()
+            End If
+        Catch ex As Exception
+            AddListBoxMessage(ex.Message)
+        End Try
         AddListBoxMessage("Getting Remote Files List")
 
-        GetRemoteFileList(lstStatus, lsvRemoteFiles, blnUseSFTP)
+        Try
+            GetRemoteFileList(lstStatus, lsvRemoteFiles, blnUseSFTP)
+        Catch ex As Exception
+            AddListBoxMessage(ex.Message)
+        End Try
 
 
         'EDI Upload-------------------------------------------------------------------------------------------------------
@@ -287,13 +303,17 @@ Partial Public Class frmTransmit
 
             'change folders back
             If Not strRemoteDirectory = "" Then
-                ' Goes up one level only.
+                ' Returns to the directory that was current after login, or up one level if it is unknown.
                 AddListBoxMessage("Attempting to Change Remote Directory Back ")
-                If blnUseSFTP = False Then
-                    ftpClient.ChangeDirectory("..") 'first one backup
-                Else
-                    sftpClient.ChangeDirectory("..")
-                End If
+                Try
+                    If blnUseSFTP = False Then
+                        ftpClient.ChangeDirectory(If(strStartDirectory = "", "..", strStartDirectory)) 'first one backup
+                    Else
+                        sftpClient.ChangeDirectory(If(strStartDirectory = "", "..", strStartDirectory))
+                    End If
+                Catch ex As Exception
+                    AddListBoxMessage(ex.Message)
+                End Try
             End If
         End If
 
@@ -322,6 +342,13 @@ Partial Public Class frmTransmit
                     AddListBoxMessage("Attempting to Change Remote Path To:" & row.Item("REMOTE_PATH").ToString)
                     'change working folder
                     Try
+                        If strStartDirectory <> "" Then
+                            If blnUseSFTP = False Then
+                                ftpClient.ChangeDirectory(strStartDirectory)
+                            Else
+                                sftpClient.ChangeDirectory(strStartDirectory)
+                            End If
+                        End If
                         If blnUseSFTP = False Then
                             ftpClient.ChangeDirectory(row.Item("REMOTE_PATH").ToString)
                         Else
@@ -372,23 +399,8 @@ Partial Public Class frmTransmit
                                         sftpClient.GetFile(lsvRemoteFiles.Items(i).Text, msStreamed)
                                     End If
 
-                                    'determine if we should delete the file from the FTP server
-                                    If row.Item("DELETE_FILE").ToString = "1" Then
-                                        AddListBoxMessage("Deleting file from server" & lsvRemoteFiles.Items(i).Text)
-                                        Try
-                                            If blnUseSFTP = False Then
-                                                ftpClient.DeleteFile(lsvRemoteFiles.Items(i).Text)
-                                            Else
-                                                sftpClient.DeleteFile(lsvRemoteFiles.Items(i).Text)
-                                            End If
-                                        Catch ex As Exception
-                                            AddListBoxMessage("Error Deleting File:" & lsvRemoteFiles.Items(i).Text)
-                                            AddListBoxMessage(ex.Message)
-                                        End Try
-                                    End If
-
-
                                     '-----BEGIN SEND TO MASTER DB PROCESS-------------------
+                                    Dim blnSaved As Boolean = False
 
                                     strSQL = "INSERT INTO [FILES_RECEIVED] ([EDI_UID],[Name],[Report_Date],[FILE_TEXT],[FILE_BYTES],[DATE_RECEIVED]) "
                                     strSQL &= " VALUES (@EDI_UID,@Name,@Report_Date,@FILE_TEXT,@FILE_BYTES,@DATE_RECEIVED)"
@@ -405,11 +417,27 @@ Partial Public Class frmTransmit
                                         cmdReceiveFiles.Parameters.AddWithValue("@DATE_RECEIVED", Now)
                                         Try
                                             cmdReceiveFiles.ExecuteNonQuery()
+                                            blnSaved = True
                                         Catch ex As SqlClient.SqlException
                                             MsgBox(ex.Message)
                                         End Try
                                     End Using
                                     '-----END SEND TO MASTER DB PROCESS-------------------
+
+                                    'determine if we should delete the file from the FTP server
+                                    If blnSaved AndAlso row.Item("DELETE_FILE").ToString = "1" Then
+                                        AddListBoxMessage("Deleting file from server" & lsvRemoteFiles.Items(i).Text)
+                                        Try
+                                            If blnUseSFTP = False Then
+                                                ftpClient.DeleteFile(lsvRemoteFiles.Items(i).Text)
+                                            Else
+                                                sftpClient.DeleteFile(lsvRemoteFiles.Items(i).Text)
+                                            End If
+                                        Catch ex As Exception
+                                            AddListBoxMessage("Error Deleting File:" & lsvRemoteFiles.Items(i).Text)
+                                            AddListBoxMessage(ex.Message)
+                                        End Try
+                                    End If
 
                                 End Using
 
@@ -429,7 +457,11 @@ Partial Public Class frmTransmit
 
         ' Refreshed after the downloads so deleted files disappear. It lists whichever directory
         ' was entered last.
-        GetRemoteFileList(lstStatus, lsvRemoteFiles, blnUseSFTP)
+        Try
+            GetRemoteFileList(lstStatus, lsvRemoteFiles, blnUseSFTP)
+        Catch ex As Exception
+            AddListBoxMessage(ex.Message)
+        End Try
 
         AddListBoxMessage("FTP has finished")
 
@@ -444,6 +476,18 @@ Partial Public Class frmTransmit
         blnFTPBusy = False
         Return True
     End Function 'RunFTPProfile
+
+    Private Sub CloseConnection(ByVal blnUseSFTP As Boolean)
+        Try
+            If blnUseSFTP = False Then
+                ftpClient.Disconnect()
+            Else
+                sftpClient.Disconnect()
+            End If
+        Catch ex As Exception
+            AddListBoxMessage(ex.Message)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' The stream wraps the array at position 0, so PutFile sends the whole text. GetBytes never
