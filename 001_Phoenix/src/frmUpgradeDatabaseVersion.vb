@@ -16,6 +16,9 @@ Public Class frmUpgradeDatabaseVersion
         Dim sSQL2 As String = ""
 
         Dim bRequireReindexing As Boolean
+        Using cmdChk As New SqlClient.SqlCommand("SELECT COUNT(*) FROM sys.extended_properties WHERE class = 0 AND name = N'LastUpdate'", cnLocal)
+            bRequireReindexing = CInt(cmdChk.ExecuteScalar()) > 0
+        End Using
 
         If bRequireReindexing = False Then
             sSQL = "EXECUTE sys.sp_addextendedproperty @name = N'LastUpdate', @value = @LastUpdate;"
@@ -34,6 +37,9 @@ Public Class frmUpgradeDatabaseVersion
                 cmdExt.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message)
+                DialogResult = Windows.Forms.DialogResult.Abort
+                Me.Close()
+                Exit Sub
             End Try
         End Using
 
