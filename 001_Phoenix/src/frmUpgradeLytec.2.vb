@@ -242,13 +242,13 @@ Partial Public Class frmUpgradeLytec
         strSql += ",REPLACE(REPLACE(REPLACE(REPLACE(REPLACE([Mobile Phone], '(', ''), ')', ''), '-', ''), '.', ''), ' ', '') AS [Mobile Phone],LEFT([Home Email],50) AS HOME_EMAIL,LEFT([Work Email], 50) AS WORK_EMAIL"
         ' These values come from the EDI IDs row whose provider, insurance, category and facility
         ' codes are all empty. When no row is found they are '' rather than NULL.
-        strSql += ",ISNULL((SELECT TOP 1 [NPI] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = [Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS NPI"
-        strSql += ",ISNULL((SELECT TOP 1 [Taxonomy Code] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = [Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS TAXONOMY"
-        strSql += ",ISNULL((SELECT TOP 1 [Legacy Qualifier 1] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = [Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [QUALIFIER1]"
-        strSql += ",ISNULL((SELECT TOP 1 [Legacy 1] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = [Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [ID1]"
-        strSql += ",ISNULL((SELECT TOP 1 [Legacy Qualifier 2] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = [Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [QUALIFIER2]"
-        strSql += ",ISNULL((SELECT TOP 1 [Legacy 2] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = [Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [ID2]"
-        strSql += ",[Inactive] FROM [LYTEC_PRACTICE].[dbo].[Address]"
+        strSql += ",ISNULL((SELECT TOP 1 [NPI] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = addr.[Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS NPI"
+        strSql += ",ISNULL((SELECT TOP 1 [Taxonomy Code] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = addr.[Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS TAXONOMY"
+        strSql += ",ISNULL((SELECT TOP 1 [Legacy Qualifier 1] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = addr.[Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [QUALIFIER1]"
+        strSql += ",ISNULL((SELECT TOP 1 [Legacy 1] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = addr.[Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [ID1]"
+        strSql += ",ISNULL((SELECT TOP 1 [Legacy Qualifier 2] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = addr.[Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [QUALIFIER2]"
+        strSql += ",ISNULL((SELECT TOP 1 [Legacy 2] FROM [LYTEC_PRACTICE].[dbo].[EDI IDs] WHERE CODE = addr.[Code] AND [Provider Code] = '' AND [Insurance Code] = '' AND [Ins Category]='' AND [Facility Code] = ''), '') AS [ID2]"
+        strSql += ",[Inactive] FROM [LYTEC_PRACTICE].[dbo].[Address] addr"
         strSql = strSql.Replace("[PHX_PRACTICE]", "[" & txtPhxDBName.Text & "]")
         ' Any "]" in the source name is doubled so the name stays a single bracketed identifier.
         strSql = strSql.Replace("[LYTEC_PRACTICE]", "[" & txtLytecDBName.Text.Replace("]", "]]") & "]")
