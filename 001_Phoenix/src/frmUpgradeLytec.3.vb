@@ -234,9 +234,9 @@ Partial Public Class frmUpgradeLytec
         SQL &= "SELECT " & vbCrLf
         SQL &= "    ISNULL((SELECT UID FROM [PHX_PRACTICE].[dbo].[PATIENT] WHERE QCODE = HH.[Patient Code]),-1), " & vbCrLf
         SQL &= "    HH.[Billing], " & vbCrLf
-        ' This subquery errors if the patient has more than one case or the patient code matches
-        ' more than one patient. The header step instead takes TOP 1.
-        SQL &= "    ISNULL((SELECT UID FROM [PHX_PRACTICE].[dbo].[PATIENT_CASE] WHERE PTID = " & vbCrLf
+        ' This subquery errors if the patient code matches more than one patient. Like the header
+        ' step, it takes TOP 1 when the patient has more than one case.
+        SQL &= "    ISNULL((SELECT TOP 1 UID FROM [PHX_PRACTICE].[dbo].[PATIENT_CASE] WHERE PTID = " & vbCrLf
         SQL &= "        (SELECT UID FROM [PHX_PRACTICE].[dbo].[PATIENT] WHERE QCODE = HH.[Patient Code])),-1), " & vbCrLf
         SQL &= "    HH.[Date Printed], " & vbCrLf
         SQL &= "    ISNULL((SELECT UID FROM [PHX_PRACTICE].[dbo].[INSURANCE] WHERE QCODE = HH.[Insurance Code]),-1), " & vbCrLf
