@@ -154,17 +154,17 @@ Partial Public Class frmUpgradeLytec
         SqlCmd += "WHERE FSH.[Inactive] = 0 " & vbCrLf
         SqlCmd += "AND NOT EXISTS ( " & vbCrLf
         SqlCmd += "    SELECT 1 FROM [PHX_PRACTICE].[dbo].[FEE_DETAIL] FDT " & vbCrLf
-        ' The key leaves out DATE_UID. Once a schedule has a row for a code and modifier set, that
-        ' set is skipped for every date range on later runs.
+        ' The key includes DATE_UID, so a code and modifier set is skipped only for a date range
+        ' that already has it.
         SqlCmd += "    WHERE FDT.[FEE_UID] = FH.[UID] " & vbCrLf
+        SqlCmd += "    AND FDT.[DATE_UID] IN (SELECT FD2.[UID] FROM [PHX_PRACTICE].[dbo].[FEE_DATES] FD2 WHERE FD2.[FEE_UID] = FH.[UID] AND FD2.[START_DATE] = FSH.[From Date] AND FD2.[END_DATE] = FSH.[To Date]) " & vbCrLf
         SqlCmd += "    AND FDT.[TRANSACTION_CODE] = LFSD.[Transaction Code] " & vbCrLf
         SqlCmd += "    AND FDT.[CPT] = LFSD.[CPT Code] " & vbCrLf
-        ' ISNULL applies only to the target side. A NULL source modifier never matches, so such
-        ' rows are reinserted each run.
-        SqlCmd += "    AND ISNULL(FDT.[M1],'') = LFSD.[Modifier 1] " & vbCrLf
-        SqlCmd += "    AND ISNULL(FDT.[M2],'') = LFSD.[Modifier 2] " & vbCrLf
-        SqlCmd += "    AND ISNULL(FDT.[M3],'') = LFSD.[Modifier 3] " & vbCrLf
-        SqlCmd += "    AND ISNULL(FDT.[M4],'') = LFSD.[Modifier 4] " & vbCrLf
+        ' ISNULL applies to both sides, so a NULL modifier matches an empty or NULL one.
+        SqlCmd += "    AND ISNULL(FDT.[M1],'') = ISNULL(LFSD.[Modifier 1],'') " & vbCrLf
+        SqlCmd += "    AND ISNULL(FDT.[M2],'') = ISNULL(LFSD.[Modifier 2],'') " & vbCrLf
+        SqlCmd += "    AND ISNULL(FDT.[M3],'') = ISNULL(LFSD.[Modifier 3],'') " & vbCrLf
+        SqlCmd += "    AND ISNULL(FDT.[M4],'') = ISNULL(LFSD.[Modifier 4],'') " & vbCrLf
         SqlCmd += ") " & vbCrLf
         SqlCmd = SqlCmd.Replace("[PHX_PRACTICE]", "[" & txtPhxDBName.Text.Replace("]", "]]") & "]")
         SqlCmd = SqlCmd.Replace("[LYTEC_PRACTICE]", "[" & txtLytecDBName.Text.Replace("]", "]]") & "]")
