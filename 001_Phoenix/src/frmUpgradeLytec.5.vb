@@ -218,7 +218,7 @@ Partial Public Class frmUpgradeLytec
         Command &= "SELECT [Code],[Description], " & vbNewLine
         ' Falls back to picklist UID 7 when no CATEGORY2 header exists.
         Command &= "ISNULL((SELECT UID FROM [PHX_PRACTICE].[dbo].[PICKLIST_HEADERS] WHERE QCODE='CATEGORY2'), 7) AS PICKLIST_UID " & vbNewLine
-        Command &= "FROM [LYTEC_PRACTICE].[dbo].[Patient Code] "
+        Command &= "FROM [LYTEC_PRACTICE].[dbo].[Patient Type] "
 
 
         Command = Command.Replace("[PHX_PRACTICE]", "[" & txtPhxDBName.Text.Replace("]", "]]") & "]")
