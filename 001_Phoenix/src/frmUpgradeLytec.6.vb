@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Security.Cryptography
 
 Partial Public Class frmUpgradeLytec
     Inherits System.Windows.Forms.Form
@@ -209,12 +210,14 @@ Partial Public Class frmUpgradeLytec
     Private Sub UpgradeUsers()
         Dim strSQL As String
         Dim strHash As String
+        Dim strTempPassword As String
 
         SetLinkStatus(llUsers, "Upgrading...", Color.Blue)
 
         strSQL = ""
         ' The hash is computed once, and every user inserted in this run gets the same value.
-        strHash = HashPassword("PhoenixPassword!", True)
+        strTempPassword = NewTemporaryPassword()
+        strHash = HashPassword(strTempPassword, True)
 
         strSQL = "INSERT INTO [PHX_SHARED].[dbo].[USERS] " & vbCrLf
         strSQL += "([QCODE],[FULL_NAME],[PASSWORD_HASH],[CHANGE_PW],[INACTIVE],[ACCOUNT_STATUS],[INVALID_LOGIN_COUNT]) " & vbCrLf
@@ -235,6 +238,7 @@ Partial Public Class frmUpgradeLytec
                 Exit Sub
             End Try
         End Using
+        MessageBox.Show("Temporary password for newly created users: " & strTempPassword, "Users", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         'SECURITY
         strSQL = "INSERT INTO [PHX_PRACTICE].[dbo].[USER_SECURITY] " & vbCrLf
@@ -263,6 +267,13 @@ Partial Public Class frmUpgradeLytec
 #End Region
 
 #Region " UPGRADE NON-BILL ALERT CODES AS ALERT/WARNING CODES "
+    Private Shared Function NewTemporaryPassword() As String
+        Dim bytes(11) As Byte
+        Using rng As New RNGCryptoServiceProvider()
+            rng.GetBytes(bytes)
+        End Using
+        Return Convert.ToBase64String(bytes)
+    End Function
     ''' <summary>
     ''' Copies Hold Code rows as warnings. DISPLAY_ON_NOTE and ACK always start at 0.
     ''' </summary>
