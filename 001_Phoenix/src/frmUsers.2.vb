@@ -96,6 +96,7 @@ Partial Public Class frmUsers
                         e.Cancel = True
                     End If
                 Case vbCancel
+                    e.Cancel = True
             End Select
         End If
 
@@ -241,8 +242,10 @@ Partial Public Class frmUsers
 
             ' PopulateColumns builds columns from the loaded table, so these column names must be
             ' present in the query result.
-            .Columns("SECURITY_TOKEN").Visible = False
-            .Columns("TOKEN_SIGNATURE").Visible = False
+            If tblSecurityTemplates.Columns.Count > 0 Then
+                .Columns("SECURITY_TOKEN").Visible = False
+                .Columns("TOKEN_SIGNATURE").Visible = False
+            End If
 
             .BestFitMode = BestFitMode.BestFitResizePopup
         End With
