@@ -88,6 +88,7 @@ Partial Public Class frmUsers
                         End Using
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        blnLoading = False
                         Exit Sub
                     End Try
                 End Using
