@@ -10,6 +10,7 @@ Public Class frmVisitLayoutEditor
 
     Private Sub grid_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles grid.DragDrop
         Dim objDropObject As Object = e.Data.GetData(DataFormats.Text)
+        Dim intColumnCount As Integer = grid.ColumnCount
 
         ' The strings compared here must match those passed to DoDragDrop in the MouseDown
         ' handlers. Each drop adds exactly one column, and any other string adds none.
@@ -39,6 +40,7 @@ Public Class frmVisitLayoutEditor
             oColumn.HeaderText = "Goal"
             grid.Columns.AddRange(oColumn)
         End If
+        If grid.ColumnCount > intColumnCount Then cmdSave.Enabled = True
 
     End Sub
 
