@@ -26,6 +26,7 @@ Module modExpensiveTables
     ''' it and learn of completion only by checking g_tblDxCodes.
     ''' </summary>
     Public Async Sub LoadDxCodesAsync()
+        Try
         Await Task.Run(Sub()
                            Dim dxCodeTable = New DataTable
                            ' A separate connection is used because this runs off the UI thread.
@@ -46,13 +47,17 @@ Module modExpensiveTables
                                End Using
                            End Using
                            ' Any time we update the table, we should rebind the table and indexes
-                           g_tblDxCodes = dxCodeTable
-                           If g_tblDxCodes.PrimaryKey Is Nothing OrElse g_tblDxCodes.PrimaryKey.Length = 0 Then
+                           If dxCodeTable.PrimaryKey Is Nothing OrElse dxCodeTable.PrimaryKey.Length = 0 Then
                                ' QCODE as primary key lets consumers look codes up with Rows.Find.
                                ' A duplicate or null QCODE makes setting the key throw.
-                               g_tblDxCodes.PrimaryKey = {g_tblDxCodes.Columns("QCODE")}
+                               dxCodeTable.PrimaryKey = {dxCodeTable.Columns("QCODE")}
                            End If
+                           g_tblDxCodes = dxCodeTable
                        End Sub)
+        Catch ex As Exception
+            ' The load failed; g_tblDxCodes keeps its previous value.
+            System.Diagnostics.Debug.WriteLine(ex.ToString())
+        End Try
     End Sub
 
 End Module
