@@ -452,7 +452,7 @@ Module modSecurityToken
             If col.DataType Is GetType(String) AndAlso col.MaxLength = -1 Then Continue For
 
             Dim oOldVal As Object = row.Item(col, DataRowVersion.Original)
-            Dim oNewVal As Object = row.Item(col, DataRowVersion.Current)
+            Dim oNewVal As Object = If(row.RowState = DataRowState.Deleted, DBNull.Value, row.Item(col, DataRowVersion.Current))
 
             ' NEW: Convert values to strings and truncate if they exceed 100 characters
             Dim sOldText As String = oOldVal.ToString()
