@@ -101,6 +101,7 @@ Partial Public Class frmPatient
                 End Select
                 ' Leaves before the cases, warnings and other panels load, so they keep whatever
                 ' they showed before.
+                blnLoading = False
                 Exit Sub
             End If
             MsgBox(ex.Message)
