@@ -44,7 +44,7 @@ Public Class frmPatientCategory
         cmbPicklist = New SqlClient.SqlCommandBuilder(daPicklist)
         daPicklist.UpdateCommand = cmbPicklist.GetUpdateCommand()
         daPicklist.DeleteCommand = cmbPicklist.GetDeleteCommand()
-        daPicklist.InsertCommand = cmbPicklist.GetInsertCommand()
+        daPicklist.InsertCommand = InsertReadingBack(cmbPicklist, "PICKLIST_ITEMS")
 
         ' The key is set by column position, so the column order of SELECT * decides which column
         ' Rows.Find searches. The callers pass quick codes to Find.
@@ -301,6 +301,7 @@ Public Class frmPatientCategory
 
         Else
             ' do the audit trail - we are not linked to patients yet
+            sAuditDetails = ""
             UpdatePicklistField("QCode", txtQCode.Text)
             UpdatePicklistField("DESCRIPTION", txtDescription.Text)
             UpdatePicklistField("PICKLIST_UID", optCategory.EditValue)
