@@ -241,6 +241,7 @@ Partial Public Class frmPatient
             End If
         Else
             'EDIT PATIENT
+            sAuditDetails = String.Empty
             UpdatePatientField("QCODE", txtQCode.Text)
             ' Edit path. Fields are set on the row at iCurrentRow, and nothing reaches the
             ' database until the single daPatient.Update below.
