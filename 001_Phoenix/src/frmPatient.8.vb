@@ -303,6 +303,8 @@ Partial Public Class frmPatient
                         If p_success = False Then
                             Exit Sub
                         End If
+                    ElseIf strAnswerActivate = MsgBoxResult.Cancel Then
+                        Exit Sub
                     End If
                 End If
             End If
