@@ -348,6 +348,9 @@ Public Class PatientJobsTests
             Assert.True(frm.cmdSaveNote.Enabled)
             Assert.Empty(Errors(Sub() frm.cmdSaveNote.PerformClick()))
             Assert.Equal(sTitle, Scalar("SELECT TITLE FROM PATIENT_NOTES WHERE PTID=@P0", iPt))
+            ' Add after a save opens the editor again.
+            ClickHeaderButton(frm.lcgPatientNotes, 0)
+            Assert.False(frm.splitPatientNotes.Panel2Collapsed)
 
             frm.txtTitle.Text = ""
             frm.rtfNote.Text = ""
@@ -357,6 +360,11 @@ Public Class PatientJobsTests
             Assert.Empty(Errors(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.flxPatientNotes, {New DataGridViewCellEventArgs(1, 0)})))
             Assert.Equal(sTitle, frm.txtTitle.Text)
             Assert.Contains("Employer agrees to light duty from Monday.", frm.rtfNote.Text)
+
+            ' Deleting the note open in the editor (Yes) leaves the editor no longer holding it.
+            Assert.Empty(Errors(Sub() ClickHeaderButton(frm.lcgPatientNotes, 2)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PATIENT_NOTES WHERE PTID=@P0", iPt)))
+            Assert.Equal("", frm.txtTitle.Text)
             frm.Close()
         End Using
     End Sub
