@@ -227,7 +227,7 @@ Friend Class frmPatientCategories
         cmbAcctTypes = New SqlClient.SqlCommandBuilder(daAcctTypes)
         daAcctTypes.UpdateCommand = cmbAcctTypes.GetUpdateCommand
         daAcctTypes.DeleteCommand = cmbAcctTypes.GetDeleteCommand
-        daAcctTypes.InsertCommand = cmbAcctTypes.GetInsertCommand
+        daAcctTypes.InsertCommand = InsertReadingBack(cmbAcctTypes, "ACCTTYPE")
 
         FillFields()
 
