@@ -81,14 +81,16 @@ Friend Class frmQuickPickUnits
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         Dim lngCounter As Short
 
-        ' The delete and the inserts run separately with no transaction. A failed delete is only
-        ' reported and the inserts still run, and an error partway through keeps only the rows
-        ' inserted so far.
-        Using cmdPurge As New SqlClient.SqlCommand("DELETE FROM PK_UNITS", cnLocal)
+        ' The delete and the inserts share one transaction; if any of them fails, it is rolled
+        ' back and the form stays open.
+        Dim tran As SqlClient.SqlTransaction = cnLocal.BeginTransaction()
+        Using cmdPurge As New SqlClient.SqlCommand("DELETE FROM PK_UNITS", cnLocal, tran)
             Try
                 cmdPurge.ExecuteNonQuery()
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                tran.Rollback()
+                Exit Sub
 
             End Try
 
@@ -101,6 +103,7 @@ Friend Class frmQuickPickUnits
             Try
                 cmdInsert.CommandText = "INSERT INTO PK_UNITS (SORT, ITEM) VALUES (@Sort, @Item)"
                 cmdInsert.Connection = cnLocal
+                cmdInsert.Transaction = tran
 
 
                 For lngCounter = 0 To lstQP.Items.Count - 1
@@ -117,13 +120,13 @@ Friend Class frmQuickPickUnits
                 Next lngCounter
             Catch ex As Exception
                 MsgBox(ex.Message)
-
+                tran.Rollback()
+                Exit Sub
             End Try
 
 
         End Using
-
-        ' The form closes even after an error.
+        tran.Commit()
         Me.Close()
     End Sub
 
