@@ -37,8 +37,8 @@ Public Class frmQuicklist
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
                 Case MsgBoxResult.Yes
                     Call SaveFields()
-                    ' SaveFields leaves Save enabled only when validation stopped it. In that case
-                    ' the user stays on the current list to fix it.
+                    ' SaveFields leaves Save enabled only when validation or the write stopped
+                    ' it. Then the user stays on the current list to fix it.
                     If cmdSave.Enabled = True Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
@@ -379,11 +379,12 @@ Public Class frmQuicklist
                 cmdSave.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
         ' Outside the Using block above, cmdSave means the form's button again; inside it, the
-        ' same name is the local SqlCommand. Only the validation exits above leave Save enabled,
-        ' and callers test that to tell a refused save from a finished one.
+        ' same name is the local SqlCommand. Only the validation exits and a failed write above
+        ' leave Save enabled, and callers test that to tell a refused save from a finished one.
         cmdSave.Enabled = False
     End Sub
 
