@@ -287,6 +287,7 @@ Partial Public Class frmProvider
         ' schema, so it must run after Fill.
         daProvider.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daProvider.Fill(tblProvider)
+        tblProvider.EndLoadData()
         cmbProvider = New SqlCommandBuilder(daProvider)
         daProvider.UpdateCommand = cmbProvider.GetUpdateCommand
         daProvider.DeleteCommand = cmbProvider.GetDeleteCommand
