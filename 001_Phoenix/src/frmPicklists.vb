@@ -75,6 +75,7 @@ Public Class frmPicklists
         ' Columns().MaxLength and gets nothing useful without it.
         daPicklist.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daPicklist.Fill(tblPicklist)
+        tblPicklist.EndLoadData()
         ' The builder makes UPDATE, DELETE and INSERT from the SELECT text. It needs a key column
         ' in the result, which AddWithKey supplies.
         cmbPicklist = New SqlCommandBuilder(daPicklist)
