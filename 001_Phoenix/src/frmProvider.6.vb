@@ -102,7 +102,6 @@ Partial Public Class frmProvider
 
 
     Private Sub txtFullName_EditValueChanged(sender As Object, e As EventArgs) Handles txtFullName.EditValueChanged
-        Me.Text = "Providers - " & txtFullName.Text
         SeeIfWeShouldEnableMagicFill()
         cmdSave.Enabled = blnCanSave
     End Sub
