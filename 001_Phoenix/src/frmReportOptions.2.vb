@@ -389,6 +389,7 @@ Partial Public Class frmReportOptions
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
 
