@@ -63,6 +63,27 @@ Public Class DesignerAndFtpTests
             Scalar("UPDATE REPORT_HEADER SET LAYOUT_XML = NULL WHERE UID = @P0", iUID)
             frm.cmdSaveReport.PerformClick()
             Assert.Contains("Text=""[QCODE]""", Scalar("SELECT LAYOUT_XML FROM REPORT_HEADER WHERE UID = @P0", iUID).ToString)
+
+            ' Views tab: Add, the view's instructions, Save View: the view is created and listed.
+            oSession.OptionsForm.Activate()
+            oSession.OptionsForm.tabsOptions.SelectedTabPage = oSession.OptionsForm.lcgViews
+            oSession.OptionsForm.cmdAddView.PerformClick()
+            Pump()
+            oSession.OptionsForm.txtViewSQL.Text = "CREATE VIEW vw_rdft AS SELECT QCODE FROM WORK_STATUS"
+            oSession.OptionsForm.cmdSaveView.PerformClick()
+            Assert.Equal("RDFT", Scalar("SELECT QCODE FROM vw_rdft WHERE QCODE = 'RDFT'"))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM REPORT_VIEWS WHERE REPORT_UID = @P0", iUID)))
+
+            ' Delete Report on its row in the list (confirmed): its view rows go with it.
+            Dim tmr As Timer = Nothing
+            Dim lstAsked As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+            tbl = frm.frmHomeTab.gridReports.DataSource
+            frm.frmHomeTab.viewReports.FocusedRowHandle = tbl.Rows.IndexOf(tbl.Select("UID = " & iUID)(0))
+            frm.cmdDeleteReport.PerformClick()
+            Pump()
+            tmr.Dispose()
+            Assert.Null(Scalar("SELECT UID FROM REPORT_HEADER WHERE UID = @P0", iUID))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM REPORT_VIEWS WHERE REPORT_UID = @P0", iUID)))
         Finally
             frm.Close()
         End Try
