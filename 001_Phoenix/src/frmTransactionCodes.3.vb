@@ -70,6 +70,8 @@ Partial Public Class frmTransactionCodes
         txtM4.EditValue = ""
         txtRevenueCode.EditValue = ""
         txtDefaultCharge.EditValue = ""
+        txtExpected.EditValue = ""
+        txtAverageReimbursement.EditValue = ""
         lupWarningCode.EditValue = ""
         lupCodeCat1.EditValue = ""
         lupCodeCat2.EditValue = ""
@@ -109,8 +111,8 @@ Partial Public Class frmTransactionCodes
 
     Private Sub FillFields()
         ' The loading flag is raised before ClearFields, so the reset and every assignment below
-        ' happen while it is set. It is cleared only after all fields, fee schedules and custom
-        ' fields have been filled.
+        ' happen while it is set. It is cleared after all fields, fee schedules and custom
+        ' fields have been filled, or when the load ends with an exception.
         blnLoading = True
         ' Every control is reset first, so any column that is null or not numeric keeps its
         ' cleared default. For example, a null Include_On_CMS leaves the box checked and a null
