@@ -91,6 +91,7 @@ Partial Public Class frmTransactionCodes
                     cmFS.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End Using
         Else
