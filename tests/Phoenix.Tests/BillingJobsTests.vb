@@ -532,6 +532,42 @@ Public Class BillingJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Task Manager: a claims task of custom SQL written with FROM at the start of its own line is
+    ''' saved with that SQL; one whose custom SQL names a table the practice has not is refused
+    ''' with the server's message and not saved.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskOfCustomSqlSavedOrRefused()
+        TestDatabase.GrantAllRights()
+        Dim sSQL As String = "SELECT BILLING, PTID, CHARGES" & vbLf & "FROM BILLING_HEADER"
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frm, "Custom claims", 0, Sub()
+                                                     frm.ckUseCustomSQL.Checked = True
+                                                     frm.txtCustomSQL.Text = sSQL
+                                                 End Sub)
+                NoBoxes(lstBoxes)
+                Assert.Equal(1, CInt(Scalar("SELECT USE_CUSTOM_SQL FROM TASKS WHERE DESCRIPTION='Custom claims'")))
+                Assert.Equal(sSQL, CStr(Scalar("SELECT CUSTOM_SQL FROM TASKS WHERE DESCRIPTION='Custom claims'")))
+                DeleteTask(frm, "Custom claims")
+                lstBoxes.Clear()
+                AddTask(frm, "Custom claims elsewhere", 0, Sub()
+                                                               frm.ckUseCustomSQL.Checked = True
+                                                               frm.txtCustomSQL.Text = "SELECT BILLING, CHARGES FROM NO_SUCH_BILLS"
+                                                           End Sub)
+                Assert.Single(lstBoxes)
+                Assert.StartsWith("Custom SQL could not be executed: ", lstBoxes(0))
+                Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS WHERE DESCRIPTION='Custom claims elsewhere'")))
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
     Private Function ReportOf(frm As Form) As DevExpress.XtraReports.UI.XtraReport
         Return CType(frm.GetType().GetField("rptCurrent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), DevExpress.XtraReports.UI.XtraReport)
     End Function

@@ -121,6 +121,81 @@ Public Class BillingSetupScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Transaction Codes: a fee schedule row added on a code (Office POS) for one effective date of
+    ''' a schedule, then edited to the schedule's other date, is stored under that date; opening the
+    ''' row by double-click shows its POS in the row's box and leaves the code's own POS and Save
+    ''' alone.
+    ''' </summary>
+    <Fact>
+    Public Sub TransactionCodeFeeScheduleRowEditedToOtherDate()
+        TestDatabase.OpenPractice()
+        Dim sCode As String = Code("ZTF"), sTC As String = Code("TFS")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = Answer(tmr)
+        Try
+            Dim frmFees As frmFeeSchedules = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
+            frmFees.cmdAdd.PerformClick()
+            frmFees.txtQCode.Text = sCode
+            frmFees.txtFeeScheduleName.EditValue = "Dated fees"
+            frmFees.cmdSave.PerformClick()
+            Dim iFee As Integer = CInt(Scalar("SELECT UID FROM FEE_HEADER WHERE QCODE=@P0", sCode))
+            Dim oDatesClick As Reflection.MethodInfo = GetType(frmFeeSchedules).GetMethod("lcgEffectiveDates_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            For Each aRange As Date() In {New Date() {#1/1/2025#, #12/31/2025#}, New Date() {#1/1/2026#, #12/31/2026#}}
+                oDatesClick.Invoke(frmFees, {frmFees.lcgEffectiveDates, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frmFees.lcgEffectiveDates.CustomHeaderButtons(0))})
+                frmFees.dteStart.EditValue = aRange(0)
+                frmFees.dteEnd.EditValue = aRange(1)
+                frmFees.cmdDateEditOK.PerformClick()
+            Next
+            frmFees.Close()
+            Dim iFirstRange As Integer = CInt(Scalar("SELECT UID FROM FEE_DATES WHERE FEE_UID=@P0 AND START_DATE=@P1", iFee, #1/1/2025#))
+            Dim iSecondRange As Integer = CInt(Scalar("SELECT UID FROM FEE_DATES WHERE FEE_UID=@P0 AND START_DATE=@P1", iFee, #1/1/2026#))
+
+            Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+            frm.cmdAdd.PerformClick()
+            frm.lupQCODE.Text = sTC
+            frm.txtDescription.Text = "Dated fee code"
+            frm.lupPOS.EditValue = "11"
+            frm.cmdSave.PerformClick()
+            Dim iTC As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sTC))
+            frm.lupQCODE.EditValue = iTC
+            Dim oFeeClick As Reflection.MethodInfo = GetType(frmTransactionCodes).GetMethod("lcgFeeSchedules_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            oFeeClick.Invoke(frm, {frm.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgFeeSchedules.CustomHeaderButtons(0))})
+            frm.lupFeeScheduleName.EditValue = iFee
+            frm.lupFeeScheduleEffectiveDate.EditValue = iFirstRange
+            frm.txtFeeScheduleCharge.EditValue = 40
+            frm.lupFeeSchedulePOS.EditValue = "12"
+            frm.cmdFSDOK.PerformClick()
+            Assert.Equal(iFirstRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iTC)))
+
+            ' Edit: the row moved to the schedule's other effective date
+            frm.flxFeeSchedules.Rows(0).Selected = True
+            oFeeClick.Invoke(frm, {frm.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgFeeSchedules.CustomHeaderButtons(1))})
+            frm.lupFeeScheduleEffectiveDate.EditValue = iSecondRange
+            frm.cmdFSDOK.PerformClick()
+            ' Add and Edit empty the schedule box, whose date list is then read for FEE_UID='': SQL
+            ' Server reads '' as 0, the stand-in refuses it; those boxes alone are left out
+            lstMsgs.RemoveAll(Function(m) m.StartsWith("Conversion failed: invalid input syntax for type integer"))
+            Assert.Empty(lstMsgs)
+            Assert.Equal(iSecondRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iTC)))
+
+            ' a double-click on the row fills the row's boxes only
+            frm.flxFeeSchedules.Rows(0).Selected = True
+            GetType(frmTransactionCodes).GetMethod("flxFeeSchedules_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.flxFeeSchedules, New DataGridViewCellEventArgs(0, 0)})
+            Assert.Equal("12", CStr(frm.lupFeeSchedulePOS.EditValue))
+            Assert.Equal("11", CStr(frm.lupPOS.EditValue))
+            Assert.False(frm.cmdSave.Enabled)
+            frm.Close()
+            ' Add and Edit empty the schedule box, whose date list is then read for FEE_UID='': SQL
+            ' Server reads '' as 0, the stand-in refuses it; those boxes alone are left out
+            lstMsgs.RemoveAll(Function(m) m.StartsWith("Conversion failed: invalid input syntax for type integer"))
+            Assert.Empty(lstMsgs)
+            Assert.Equal("11", CStr(Scalar("SELECT POS FROM TRANSACTION_CODE WHERE UID=@P0", iTC)))
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>Providers: a saved provider opened and edited keeps the edit when opened again.</summary>
     <Fact>
     Public Sub ProviderEditedAndReopened()
