@@ -568,6 +568,47 @@ Public Class BillingJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Task Manager: a claims task with a date filter (BILLING_HEADER.PRI_ISSUE_DATE between two
+    ''' dates) whose row is opened again and given a later maximum date keeps both dates, in the
+    ''' grid and in the saved TASK_FIELDS row.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskDateFilterEditedKeepsItsDates()
+        TestDatabase.GrantAllRights()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frm, "Dated claims", 0, Sub()
+                                                    ClickHeaderButton(frm, "lcgFields_CustomButtonClick", frm.lcgFields, 0)
+                                                    frm.cboTable.SelectedIndex = frm.cboTable.Properties.Items.IndexOf("BILLING_HEADER")
+                                                    frm.cboFields.SelectedIndex = frm.cboFields.Properties.Items.IndexOf("PRI_ISSUE_DATE")
+                                                    frm.cboFieldOperator.SelectedIndex = 2
+                                                    frm.dtpMinDate.EditValue = #1/1/2026#
+                                                    frm.dtpMaxDate.EditValue = #6/30/2026#
+                                                    frm.cmdFieldsOK.PerformClick()
+                                                    frm.flxFields.Rows(0).Selected = True
+                                                    ClickHeaderButton(frm, "lcgFields_CustomButtonClick", frm.lcgFields, 1)
+                                                    frm.dtpMaxDate.EditValue = #12/31/2026#
+                                                    frm.cmdFieldsOK.PerformClick()
+                                                    Assert.Equal(FormatDateTime(#12/31/2026#, DateFormat.ShortDate), CStr(frm.flxFields.Rows(0).Cells(frm.colFieldMax.Index).Value))
+                                                    ' a new filter starts with empty date boxes
+                                                    ClickHeaderButton(frm, "lcgFields_CustomButtonClick", frm.lcgFields, 0)
+                                                    Assert.False(IsDate(frm.dtpMinDate.EditValue) OrElse IsDate(frm.dtpMaxDate.EditValue))
+                                                End Sub)
+                NoBoxes(lstBoxes)
+                Dim iTask As Integer = CInt(Scalar("SELECT UID FROM TASKS WHERE DESCRIPTION='Dated claims'"))
+                Assert.Equal(FormatDateTime(#1/1/2026#, DateFormat.ShortDate) & "|" & FormatDateTime(#12/31/2026#, DateFormat.ShortDate),
+                             CStr(Scalar("SELECT MINVALUE + '|' + MAXVALUE FROM TASK_FIELDS WHERE TASKUID=@P0 AND FIELD_NAME='PRI_ISSUE_DATE'", iTask)))
+                DeleteTask(frm, "Dated claims")
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
     Private Function ReportOf(frm As Form) As DevExpress.XtraReports.UI.XtraReport
         Return CType(frm.GetType().GetField("rptCurrent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), DevExpress.XtraReports.UI.XtraReport)
     End Function
