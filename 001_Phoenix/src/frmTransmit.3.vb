@@ -130,6 +130,7 @@ Partial Public Class frmTransmit
 
                 Catch ex2 As Exception
                     lstStatus.Items.Add(ex2.Message)
+                    ftpClient.Disconnect()
                     blnFTPBusy = False
                     Exit Sub
                 End Try
@@ -155,6 +156,7 @@ Partial Public Class frmTransmit
                     lstStatus.Refresh()
                 Catch ex2 As Exception
                     lstStatus.Items.Add(ex2.Message)
+                    ftpClient.Disconnect()
                     blnFTPBusy = False
                     Exit Sub
                 End Try
