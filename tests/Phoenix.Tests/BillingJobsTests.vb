@@ -302,6 +302,36 @@ Public Class BillingJobsTests
         Assert.Contains("HI*ABK:J029~", sClaim)
         Assert.Contains("SE*19*0001~", sClaim)
         Assert.IsType(Of Date)(Scalar("SELECT SENT_DATE FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
+
+        ' a claims task of custom SQL that brings its own EDI_ID and EDI_NAME: Transmit Claims lists its bills under them
+        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frmTasks, "Claims by connection", 0, Sub()
+                                                                 frmTasks.ckUseCustomSQL.Checked = True
+                                                                 frmTasks.txtCustomSQL.Text = "SELECT vwTransmitBill.BILLING, BILLING_HEADER.CHARGES, vwTransmitBill.EDI_CONN AS EDI_ID, EDI_HEADER.CX_NAME AS EDI_NAME, vwTransmitBill.EDI_FORM FROM vwTransmitBill INNER JOIN BILLING_HEADER ON BILLING_HEADER.BILLING = vwTransmitBill.BILLING LEFT OUTER JOIN EDI_HEADER ON vwTransmitBill.EDI_CONN = EDI_HEADER.UID"
+                                                             End Sub)
+            End Using
+            Dim iTask As Integer = CInt(Scalar("SELECT UID FROM TASKS WHERE DESCRIPTION='Claims by connection'"))
+            Using frm As frmTransmit = CType(MainWindow.ClickItem(frmMain.cmdTransmit), frmTransmit)
+                Pump(500)
+                frm.cboTask.SelectedIndex = CType(frm.GetType().GetField("lstTaskUIDs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), List(Of Integer)).IndexOf(iTask)
+                Pump(300)
+                Dim iRow As Integer = Enumerable.Range(0, frm.viewResults.DataRowCount).Single(Function(i) Not frm.viewResults.IsGroupRow(i) AndAlso Convert.ToString(frm.viewResults.GetRowCellValue(i, "BILLING")) = CStr(iBill))
+                Assert.Equal(iEdi, CInt(frm.viewResults.GetRowCellValue(iRow, "EDI_ID")))
+                Assert.Equal("Try clearinghouse", CStr(frm.viewResults.GetRowCellValue(iRow, "EDI_NAME")))
+            End Using
+            NoBoxes(lstBoxes)
+            Using frmTasks As frmTaskCenter = CType(MainWindow.ClickItem(frmMain.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                DeleteTask(frmTasks, "Claims by connection")
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
