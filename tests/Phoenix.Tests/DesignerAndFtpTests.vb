@@ -164,6 +164,23 @@ Public Class DesignerAndFtpTests
         Finally
             Main.mnuFTPShowStatus.PerformClick()
         End Try
+
+        ' Transmit Claims' settings: the same connection chosen there, Test Connect reaches its
+        ' address and port over plain FTP and reports the refused login
+        Using frmXmit As frmTransmit = CType(MainWindow.ClickItem(Main.cmdTransmit), frmTransmit)
+            Pump()
+            frmXmit.tabsEDIConnectionInfo.SelectedTabPage = frmXmit.lcgSettings
+            Pump()
+            frmXmit.cboEDIConnection.SelectedIndex = frmXmit.cboEDIConnection.Properties.Items.IndexOf(sName & " - Professional Claims (837P)")
+            Assert.Equal("127.0.0.1", frmXmit.txtFTPAddress.Text)
+            Assert.Equal("FTP", frmXmit.cboFTPType.Text)
+            Assert.True(frmXmit.cmdConnect.Enabled)
+            frmXmit.cmdConnect.PerformClick()
+            Dim lstXmit As List(Of String) = frmXmit.lstStatus.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList()
+            Assert.Contains("Connection Successful", lstXmit)
+            Assert.DoesNotContain("Login Successful", lstXmit)
+            Assert.Equal("Test Connect", frmXmit.cmdConnect.Text)
+        End Using
     End Sub
 
 End Class
