@@ -425,11 +425,35 @@ Public Class BillingJobsTests
         Assert.True(CInt(Scalar("SELECT COUNT(*) FROM ERA_DETAILS WHERE BILLING=@P0", iBill)) > 0)
         Assert.Equal(120D, CDec(Scalar("SELECT PRIMARY_PAYMENTS FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
         Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
+        ' the connection's claims now go to the folder of an absolute path (phxtry's home) on EDI
+        ' Connections; the 835 is still taken from the download folder below the login folder
+        Dim tmrEdi As Timer = Nothing
+        Dim lstEdiBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrEdi)
+        Try
+            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
+                Pump(300)
+                frm.cmdFirst.PerformClick()
+                For iStep As Integer = 1 To CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER"))
+                    If frm.txtQCode.Text = "TRYSFTP" Then Exit For
+                    frm.cmdNext.PerformClick()
+                    Pump(100)
+                Next
+                Assert.Equal("TRYSFTP", frm.txtQCode.Text)
+                frm.txtUploadPath.Text = "/home/phxtry"
+                frm.cmdSave.PerformClick()
+                Pump(300)
+            End Using
+            NoBoxes(lstEdiBoxes)
+        Finally
+            tmrEdi.Dispose()
+        End Try
+        Assert.Equal("/home/phxtry", CStr(Scalar("SELECT UPLOAD_PATH FROM EDI_DETAIL WHERE FILE_TYPE='837P' AND EDI_UID=(SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP')")))
         ' the later bill's 835 names no patient ID (NM1*QC without NM109) and its patient has no
         ' tertiary insurance: its lines are posted as the primary payer's (P), not the tertiary's
         IO.File.WriteAllText(IO.Path.Combine(sFolder, "ERA_" & iLaterBill & ".835"),
                              sERA.Replace("CLP*" & iBill & "*", "CLP*" & iLaterBill & "*").Replace("TRN*1*CHK" & iBill, "TRN*1*CHK" & iLaterBill).Replace("****MI*ACM123456~", "~"))
         TransmitBill(iLaterBill)
+        Assert.False(IO.File.Exists(IO.Path.Combine(sFolder, "ERA_" & iLaterBill & ".835")))
         Using p As Process = Process.Start("mono", """" & IO.Path.Combine(RepositoryFolder(), "stubs", "MasterDbProcess", "bin", "Debug", "net48", "MasterDbProcess.exe") & """")
             p.WaitForExit()
             Assert.Equal(0, p.ExitCode)
