@@ -291,7 +291,35 @@ Public Class BillingJobsTests
         Dim iEdi As Integer = CInt(Scalar("SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP'"))
         Assert.Equal("127.0.0.1", Scalar("SELECT ADDRESS FROM EDI_DETAIL WHERE EDI_UID=@P0 AND FILE_TYPE='837P'", iEdi))
         Assert.Equal(iEdi, CInt(Scalar("SELECT CLAIM_EDI FROM INSURANCE WHERE QCODE='ACME'")))
+        ' EDI Connections: a copy of each claim file in a folder given without a closing slash,
+        ' zipped under a bare name
+        Dim sAnsiFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "ansi_" & cnLocal.Database.ToLower())
+        IO.Directory.CreateDirectory(sAnsiFolder)
+        Dim tmrEdi As Timer = Nothing
+        Dim lstEdiBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrEdi)
+        Try
+            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
+                Pump(300)
+                frm.cmdFirst.PerformClick()
+                For iStep As Integer = 1 To CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER"))
+                    If frm.txtQCode.Text = "TRYSFTP" Then Exit For
+                    frm.cmdNext.PerformClick()
+                    Pump(100)
+                Next
+                Assert.Equal("TRYSFTP", frm.txtQCode.Text)
+                frm.txtFilePath.Text = sAnsiFolder
+                frm.cboFileOptions.SelectedIndex = 1
+                frm.txtCompress.Text = "CLAIMS_####.zip"
+                frm.cmdSave.PerformClick()
+                Pump(300)
+            End Using
+            NoBoxes(lstEdiBoxes)
+        Finally
+            tmrEdi.Dispose()
+        End Try
         Dim sFile As String = TransmitBill(iBill)
+        Dim sBatch As String = CStr(Scalar("SELECT BATCHID FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
+        Assert.True(IO.File.Exists(IO.Path.Combine(sAnsiFolder, "CLAIMS_" & Right(sBatch, 4) & ".zip")))
         Dim sClaim As String = IO.File.ReadAllText(sFile)
         Assert.StartsWith("ISA*00*", sClaim)
         Assert.Contains("ST*837*0001*005010X222A1~", sClaim)
