@@ -369,7 +369,8 @@ Partial Public Class frmPreferences
                         End If
                         If IsNumeric(sparm(1)) Then
                             Dim i1 As Integer = CInt(sparm(1))
-                            Dim i2 As Integer = CInt(sChart)
+                            Dim i2 As Integer = 0
+                            Integer.TryParse(sChart, i2)
                             sReturn += CStr(i1 + i2).PadLeft(3, "0")
                         Else
                             sReturn += sChart.PadLeft(3, "0")
@@ -383,7 +384,8 @@ Partial Public Class frmPreferences
                         End If
                         If IsNumeric(sparm(1)) Then
                             Dim i1 As Integer = CInt(sparm(1))
-                            Dim i2 As Integer = CInt(sChart)
+                            Dim i2 As Integer = 0
+                            Integer.TryParse(sChart, i2)
                             sReturn += CStr(i1 + i2).PadLeft(4, "0")
                         Else
                             sReturn += sChart.PadLeft(4, "0")
@@ -397,7 +399,8 @@ Partial Public Class frmPreferences
                         End If
                         If IsNumeric(sparm(1)) Then
                             Dim i1 As Integer = CInt(sparm(1))
-                            Dim i2 As Integer = CInt(sChart)
+                            Dim i2 As Integer = 0
+                            Integer.TryParse(sChart, i2)
                             sReturn += CStr(i1 + i2).PadLeft(5, "0")
                         Else
                             sReturn += sChart.PadLeft(5, "0")
