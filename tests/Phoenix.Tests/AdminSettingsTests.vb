@@ -46,7 +46,7 @@ Public Class AdminSettingsTests
     ''' <summary>
     ''' Preferences: clicking a page in the accordion opens that group and folds the others, and a
     ''' statement message typed there is saved to PREFERENCES (the saved chart formula lets Save
-    ''' pass its Auto Chart check) and shown on reopening.
+    ''' pass its Auto Chart check) and shown on reopening. A save that fails keeps the saved row.
     ''' </summary>
     <Fact>
     Public Sub PreferencesAccordionAndSave()
@@ -79,6 +79,17 @@ Public Class AdminSettingsTests
             frm = MainWindow.ClickItem(Main.cmdPreferences)
             Assert.Equal("Thank you for your payment", frm.txtStatementTopMessage1.Text)
             Assert.Equal("SMITH0001", frm.txtACBExampleChart.Text)
+
+            ' A highest chart number typed with a letter fails the save: the saved preferences
+            ' stay as they were and Save stays lit.
+            frm.txtHighestChart.Text = "10O0"
+            frm.txtStatementTopMessage1.Text = "Please pay by the 1st"
+            frm.cmdSave.PerformClick()
+            Assert.Single(lstMsgs)
+            lstMsgs.Clear()
+            Assert.True(frm.cmdSave.Enabled)
+            Assert.Equal("Thank you for your payment", Scalar("SELECT STATEMENT_TOP_MESSAGE_1 FROM PREFERENCES"))
+
             frm.Close()
             Assert.Empty(lstMsgs)
         Finally
