@@ -291,6 +291,7 @@ Partial Public Class frmAddresses
         daAddress.MissingSchemaAction = MissingSchemaAction.AddWithKey ': Will create ALL constrains with schema
 
         daAddress.Fill(tblAddress) ': If using datareader then no constarins can be created
+        tblAddress.EndLoadData()
 
         ' The command builder needs the key columns brought in by AddWithKey to generate UPDATE
         ' and DELETE statements.
