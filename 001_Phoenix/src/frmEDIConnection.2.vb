@@ -82,6 +82,7 @@ Partial Public Class frmEDIConnection
 
         ' Fill the open table
         daEDICx.Fill(tblEDICx)
+        tblEDICx.EndLoadData()
 
         ' The SqlCommandBuilder derives the update, delete and insert commands from the SELECT on
         ' EDI_HEADER.
