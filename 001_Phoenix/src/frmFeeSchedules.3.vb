@@ -139,6 +139,7 @@ Partial Public Class frmFeeSchedules
         ' SetMaxLengths both depend on.
         daFeeSchedules.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daFeeSchedules.Fill(tblFeeSchedules)
+        tblFeeSchedules.EndLoadData()
         ' The builder needs the SELECT to return a key column; fetching the commands here fixes
         ' them to the schema just loaded.
         cmbFeeSchedules = New SqlClient.SqlCommandBuilder(daFeeSchedules)
