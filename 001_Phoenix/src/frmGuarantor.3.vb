@@ -35,6 +35,7 @@ Partial Public Class frmGuarantor
         ' MaxLength check and the command builder below both depend on that schema.
         daGuarantor.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daGuarantor.Fill(tblGuarantor)
+        tblGuarantor.EndLoadData()
         ' The builder derives the insert, update and delete commands from the SELECT. Both Update
         ' calls in SaveFields send changes through these commands.
         cmbIns = New SqlClient.SqlCommandBuilder(daGuarantor)
