@@ -214,6 +214,7 @@ Partial Public Class frmInsurance
         tblIns.BeginLoadData()
         daIns.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daIns.Fill(tblIns)
+        tblIns.EndLoadData()
         cmbIns = New SqlCommandBuilder(daIns)
         daIns.UpdateCommand = cmbIns.GetUpdateCommand()
         daIns.DeleteCommand = cmbIns.GetDeleteCommand()
