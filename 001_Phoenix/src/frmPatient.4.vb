@@ -153,6 +153,7 @@ Partial Public Class frmPatient
         ' update and delete commands.
         daCase.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daCase.Fill(tblCase)
+        tblCase.EndLoadData()
         cmbCase = New SqlClient.SqlCommandBuilder(daCase)
         daCase.UpdateCommand = cmbCase.GetUpdateCommand()
         daCase.DeleteCommand = cmbCase.GetDeleteCommand()
