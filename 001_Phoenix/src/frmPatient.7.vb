@@ -444,6 +444,7 @@ Partial Public Class frmPatient
         ' Create the commands.
         daPatient.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daPatient.Fill(tblPatient)
+        tblPatient.EndLoadData()
         cmbPatient = New SqlCommandBuilder(daPatient)
 
         daPatient.UpdateCommand = cmbPatient.GetUpdateCommand()
