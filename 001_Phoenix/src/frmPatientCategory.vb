@@ -41,6 +41,7 @@ Public Class frmPatientCategory
         ' build the update and delete commands.
         daPicklist.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daPicklist.Fill(tblPicklist)
+        tblPicklist.EndLoadData()
         cmbPicklist = New SqlClient.SqlCommandBuilder(daPicklist)
         daPicklist.UpdateCommand = cmbPicklist.GetUpdateCommand()
         daPicklist.DeleteCommand = cmbPicklist.GetDeleteCommand()
