@@ -122,6 +122,7 @@ Partial Public Class frmTransactionCodes
         ' generate update and delete commands, and SetMaxLengths reads the MaxLength values.
         daTransCode.MissingSchemaAction = MissingSchemaAction.AddWithKey
         daTransCode.Fill(tblTransCodes)
+        tblTransCodes.EndLoadData()
         ' Set up command builder
         cmbTransCode = New SqlCommandBuilder(daTransCode)
         ' Building the commands here, after Fill, fixes them to the schema just loaded rather than
