@@ -315,6 +315,7 @@ Public Class frmUserSecurityTemplates
                     ' If the save failed, closing is cancelled so the edits are not lost.
                     If cmdSave.Enabled = True Then e.Cancel = True
                 Case MsgBoxResult.Cancel
+                    e.Cancel = True
             End Select
         End If
 
