@@ -143,9 +143,7 @@ Module modBilling
                     End If
                     sEDIFileName = sRename
                 Else
-                    ' hh is the 12-hour clock with no AM/PM marker; the batch number keeps the
-                    ' names distinct.
-                    sEDIFileName = "CLAIMS_" & Now.ToString("yyMMdd") & "_" & Now.ToString("hhmmss") & "_Batch_" & sBatchID & ".txt"
+                    sEDIFileName = "CLAIMS_" & Now.ToString("yyMMdd") & "_" & Now.ToString("HHmmss") & "_Batch_" & sBatchID & ".txt"
                 End If
 
                 ' A file is written only when FILE_OPTIONS is numeric and above 0, and a value of
@@ -184,8 +182,7 @@ Module modBilling
                             If File.Exists(sFileName) = True Then
 
                                 ' The zip name takes at most four #: batch 1042 turns "CLM###.zip"
-                                ' into "CLM042.zip". A name without "\" is placed after sFilePath
-                                ' by plain concatenation.
+                                ' into "CLM042.zip". A name without "\" is placed in sFilePath.
                                 If sCompress.Contains("####") Then
                                     sCompress = sCompress.Replace("####", Right(sBatchID, 4))
                                 ElseIf sCompress.Contains("###") Then
@@ -197,7 +194,7 @@ Module modBilling
                                 End If
 
                                 If sCompress.Contains("\") = False Then
-                                    sCompress = sFilePath & sCompress
+                                    sCompress = EndingSlash(sFilePath) & sCompress
                                 End If
 
                                 If File.Exists(sCompress) = True Then
@@ -486,7 +483,7 @@ Module modBilling
                     End If
                     sEDIFileName = sRename
                 Else
-                    sEDIFileName = "STATEMENT_" & Now.ToString("yyMMdd") & "_" & Now.ToString("hhmmss") & "_Batch_" & sBatchID & ".txt"
+                    sEDIFileName = "STATEMENT_" & Now.ToString("yyMMdd") & "_" & Now.ToString("HHmmss") & "_Batch_" & sBatchID & ".txt"
                 End If
 
                 If Directory.Exists(sFilePath) = False Then
@@ -524,7 +521,7 @@ Module modBilling
                         End If
 
                         If sCompress.Contains("\") = False Then
-                            sCompress = sFilePath & sCompress
+                            sCompress = EndingSlash(sFilePath) & sCompress
                         End If
 
                         If File.Exists(sCompress) = True Then
