@@ -181,6 +181,7 @@ Partial Public Class frmMain2
                     lstStatus.Refresh()
                 Catch ex As Exception
                     lstStatus.Items.Add(ex.Message)
+                    sftpClient.Disconnect()
                     blnFTPBusy = False
                     Exit Sub
                 End Try
@@ -206,6 +207,7 @@ Partial Public Class frmMain2
                     lstStatus.Refresh()
                 Catch ex As Exception
                     lstStatus.Items.Add(ex.Message)
+                    ftpClient.Disconnect()
                     blnFTPBusy = False
                     Exit Sub
                 End Try
@@ -230,6 +232,7 @@ Partial Public Class frmMain2
                     lstStatus.Refresh()
                 Catch ex As Exception
                     lstStatus.Items.Add(ex.Message)
+                    ftpClient.Disconnect()
                     blnFTPBusy = False
                     Exit Sub
                 End Try
@@ -266,7 +269,8 @@ Partial Public Class frmMain2
                 items = ftpClient.EndGetList(ar)
                 items.Sort()
             Catch ex As Exception
-
+                lStatus.Items.Add(ex.Message)
+                Exit Sub
             End Try
             itm = New ListViewItem
             itm.Text = ".."
@@ -315,7 +319,8 @@ Partial Public Class frmMain2
                 itemsL = sftpClient.EndGetList(ar)
                 itemsL.Sort()
             Catch ex As Exception
-
+                lStatus.Items.Add(ex.Message)
+                Exit Sub
             End Try
             itm = New ListViewItem
             itm.Text = ".."
