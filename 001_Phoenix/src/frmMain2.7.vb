@@ -47,7 +47,7 @@ Partial Public Class frmMain2
         End Select
 
         If (txtFTPPassword.Text.Length = 0 And txtFTPKeyFile.Text = "") Or txtFTPPort.Text.Length = 0 Or txtFTPAddress.Text.Length = 0 Then
-            MsgBox("In order to connect to " & cboServer.SelectedText & " via FTP you must set at least an FTP address, user name, password, and port. You can do this in Admin\EDI Connections.")
+            MsgBox("In order to connect to " & cboServer.Text & " via FTP you must set at least an FTP address, user name, password, and port. You can do this in Admin\EDI Connections.")
             Return False
 
         End If
@@ -355,8 +355,12 @@ Partial Public Class frmMain2
 
                     Try
                         If bIsSFTP = False Then
+                            If strUploadStartDir = "" Then strUploadStartDir = ftpClient.GetCurrentDirectory()
+                            ftpClient.ChangeDirectory(strUploadStartDir)
                             ftpClient.ChangeDirectory(dr1.Item("REMOTE_PATH").ToString)
                         Else
+                            If strUploadStartDir = "" Then strUploadStartDir = sftpClient.GetCurrentDirectory()
+                            sftpClient.ChangeDirectory(strUploadStartDir)
                             sftpClient.ChangeDirectory(dr1.Item("REMOTE_PATH").ToString)
                         End If
                         GetRemoteFileList(lstStatus, lsvRemoteFiles, bIsSFTP)
