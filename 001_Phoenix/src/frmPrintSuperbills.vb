@@ -247,6 +247,7 @@ Public Class frmPrintSuperbills
         ' The report is found by its display text. Two reports with the same name both resolve to
         ' the first UID.
         Dim index As Integer = cboReport.Items.IndexOf(lciReport.EditValue)
+        If index < 0 Then Exit Sub
         Dim iRptUID As Integer = lstReportUIDs(index)
         lblThereIsNothingToPrint.Visible = False
         docViewer.DocumentSource = Nothing
@@ -298,7 +299,7 @@ Public Class frmPrintSuperbills
                     ' inside the RESOURCES column. The conditions are joined with OR. Substring(3)
                     ' drops the leading " OR", so " OR (a) OR (b)" becomes " (a) OR (b)".
                     sResources = sResources & " OR ([APPOINTMENTS].[RESOURCES] LIKE '%|' + @RES" & index & " + '|%')" 'determines if the resource is in the list
-                    lstParams.Add(New SqlParameter("@RES" & index, strResource(index)))
+                    lstParams.Add(New SqlParameter("@RES" & index, strResource(index).Trim))
                 Next
                 If sResources.Length > 3 Then
                     sWhereClause = sWhereClause & " AND (" & sResources.Substring(3) & ")"
@@ -352,9 +353,9 @@ Public Class frmPrintSuperbills
 
             End If
 
-            ' Both bounds are exclusive. For a chosen value of day D at 00:00, the filter is D
-            ' 00:00 < APPT_START < D+1 00:00.
-            sWhereClause = sWhereClause & " AND ([APPOINTMENTS].[APPT_START] > @APPTFROM AND [APPOINTMENTS].[APPT_START] < @APPTTO)"
+            ' The lower bound is inclusive and the upper bound exclusive. For a chosen value of day D
+            ' at 00:00, the filter is D 00:00 <= APPT_START < D+1 00:00.
+            sWhereClause = sWhereClause & " AND ([APPOINTMENTS].[APPT_START] >= @APPTFROM AND [APPOINTMENTS].[APPT_START] < @APPTTO)"
             lstParams.Add(New SqlParameter("@APPTFROM", dtpAppointmentDate))
             lstParams.Add(New SqlParameter("@APPTTO", dtpAppointmentDate.AddDays(1)))
             sSQLText = sSQLText.ToString.ToUpper
@@ -586,7 +587,8 @@ Public Class frmPrintSuperbills
                     End Try
                 End Using
 
-                ' The document is not rebuilt here. Only the viewer is redrawn.
+                ' A shown document is rebuilt with the new setting, then the viewer is redrawn.
+                If docViewer.DocumentSource IsNot Nothing Then rptCurrent.CreateDocument(True)
                 docViewer.Refresh()
             End If
         End If
