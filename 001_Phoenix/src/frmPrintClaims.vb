@@ -184,6 +184,7 @@ Public Class frmPrintClaims
         Dim sSQL As String = ""
         Dim dtDataTable As New DataTable("REPORT_DATA")
         Dim iIndex As Integer = cboReport.Items.IndexOf(barcboReport.EditValue)
+        If iIndex < 0 Then Exit Sub
 
         Dim iReportUID As Integer = lstReportUIDs(iIndex)
         Using cm As New SqlClient.SqlCommand("SELECT * FROM REPORT_HEADER WHERE UID=@UID", cnLocal)
