@@ -285,6 +285,7 @@ Public Class frmPrintClaims
             Else
                 rptCurrent.Watermarks(0).ImageTransparency = 255
             End If
+            If docViewer.DocumentSource IsNot Nothing Then rptCurrent.CreateDocument(True)
             docViewer.Refresh()
         End If
 
