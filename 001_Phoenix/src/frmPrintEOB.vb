@@ -356,6 +356,7 @@ Public Class frmPrintEOB
                 End If
             End If
 
+            If docViewer.DocumentSource IsNot Nothing Then rptCurrent.CreateDocument(True)
             docViewer.Refresh()
         End If
     End Sub
