@@ -286,7 +286,8 @@ Public Class frmPrintStatements
                     rptCurrent.Watermarks.Item(0).ImageTransparency = 255
                 End If
             End If
-            'refresh the report
+            'rebuild and refresh the report
+            If docViewer.DocumentSource IsNot Nothing Then rptCurrent.CreateDocument(True)
             Me.docViewer.Refresh()
         End If
     End Sub
