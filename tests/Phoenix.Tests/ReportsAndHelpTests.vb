@@ -162,6 +162,28 @@ Public Class ReportsAndHelpTests
             frm.cmdRunReport.PerformClick()
             Assert.Equal({"RHPT"}, ReportRows(frm))
         End Using
+
+        ' two ranges filled: both conditions narrow the rows
+        Dim iTwo As Integer = AddReport("RH Two Ranges", 0, 0, {"Code|WORK_STATUS|QCODE", "Description|WORK_STATUS|DESCRIPTION"})
+        Using frm As frmPrintReports = MainWindow.ClickItem(Main.cmdPrintReports)
+            frm.barlupReport.EditValue = iTwo
+            Pump()
+            Dim lstText As List(Of DevExpress.XtraEditors.TextEdit) = frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.TextEdit).Where(Function(c) c.GetType() Is GetType(DevExpress.XtraEditors.TextEdit)).ToList()
+            Assert.Equal(4, lstText.Count)
+            MainWindow.TypeInto(lstText(0), "RHPT")
+            lstText(2).EditValue = "RHPT"
+            frm.cmdRunReport.PerformClick()
+            Assert.Equal({"RHPT"}, ReportRows(frm))
+
+            ' the Code range switched to multi-select with RHFT chosen (its From still RHPT): the run, which hides the ranges, filters by the token
+            frm.barCkShowRanges.EditValue = True
+            Pump()
+            frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.CheckEdit).First().Checked = True
+            frm.lcRanges.Controls.OfType(Of DevExpress.XtraEditors.TokenEdit).First().EditValue = "RHFT"
+            lstText(2).EditValue = "RHFT"
+            frm.cmdRunReport.PerformClick()
+            Assert.Equal({"RHFT"}, ReportRows(frm))
+        End Using
         tmr.Dispose()
         Assert.Empty(lstAsked)
     End Sub
