@@ -102,7 +102,7 @@ Public Class frmPrintClaims
 
         ' Must be set before SelectReport, which reads the claim level from this item.
         barOptClaimType.EditValue = sClaimType
-        If iReportUID > -1 Then
+        If iReportUID > -1 AndAlso lstReportUIDs.Contains(iReportUID) Then
             barcboReport.EditValue = cboReport.Items(lstReportUIDs.IndexOf(iReportUID))
         Else
             SelectReport()
