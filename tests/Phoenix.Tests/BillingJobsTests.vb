@@ -295,28 +295,11 @@ Public Class BillingJobsTests
         ' zipped under a bare name
         Dim sAnsiFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "ansi_" & cnLocal.Database.ToLower())
         IO.Directory.CreateDirectory(sAnsiFolder)
-        Dim tmrEdi As Timer = Nothing
-        Dim lstEdiBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrEdi)
-        Try
-            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
-                Pump(300)
-                frm.cmdFirst.PerformClick()
-                For iStep As Integer = 1 To CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER"))
-                    If frm.txtQCode.Text = "TRYSFTP" Then Exit For
-                    frm.cmdNext.PerformClick()
-                    Pump(100)
-                Next
-                Assert.Equal("TRYSFTP", frm.txtQCode.Text)
-                frm.txtFilePath.Text = sAnsiFolder
-                frm.cboFileOptions.SelectedIndex = 1
-                frm.txtCompress.Text = "CLAIMS_####.zip"
-                frm.cmdSave.PerformClick()
-                Pump(300)
-            End Using
-            NoBoxes(lstEdiBoxes)
-        Finally
-            tmrEdi.Dispose()
-        End Try
+        EditTrySftp(Sub(frm)
+                        frm.txtFilePath.Text = sAnsiFolder
+                        frm.cboFileOptions.SelectedIndex = 1
+                        frm.txtCompress.Text = "CLAIMS_####.zip"
+                    End Sub)
         Dim sFile As String = TransmitBill(iBill)
         Dim sBatch As String = CStr(Scalar("SELECT BATCHID FROM ANSI_FILES WHERE FILE_NAME=@P0", IO.Path.GetFileName(sFile)))
         Assert.True(IO.File.Exists(IO.Path.Combine(sAnsiFolder, "CLAIMS_" & Right(sBatch, 4) & ".zip")))
@@ -455,26 +438,7 @@ Public Class BillingJobsTests
         Assert.Equal(-25D, CDec(Scalar("SELECT BALANCE FROM BILLING_HEADER WHERE BILLING=@P0", iBill)))
         ' the connection's claims now go to the folder of an absolute path (phxtry's home) on EDI
         ' Connections; the 835 is still taken from the download folder below the login folder
-        Dim tmrEdi As Timer = Nothing
-        Dim lstEdiBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrEdi)
-        Try
-            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
-                Pump(300)
-                frm.cmdFirst.PerformClick()
-                For iStep As Integer = 1 To CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER"))
-                    If frm.txtQCode.Text = "TRYSFTP" Then Exit For
-                    frm.cmdNext.PerformClick()
-                    Pump(100)
-                Next
-                Assert.Equal("TRYSFTP", frm.txtQCode.Text)
-                frm.txtUploadPath.Text = "/home/phxtry"
-                frm.cmdSave.PerformClick()
-                Pump(300)
-            End Using
-            NoBoxes(lstEdiBoxes)
-        Finally
-            tmrEdi.Dispose()
-        End Try
+        EditTrySftp(Sub(frm) frm.txtUploadPath.Text = "/home/phxtry")
         Assert.Equal("/home/phxtry", CStr(Scalar("SELECT UPLOAD_PATH FROM EDI_DETAIL WHERE FILE_TYPE='837P' AND EDI_UID=(SELECT UID FROM EDI_HEADER WHERE QCODE='TRYSFTP')")))
         ' the later bill's 835 names no patient ID (NM1*QC without NM109) and its patient has no
         ' tertiary insurance: its lines are posted as the primary payer's (P), not the tertiary's
@@ -488,6 +452,32 @@ Public Class BillingJobsTests
         End Using
         PostEraOnScreen(CInt(Scalar("SELECT UID FROM ERAS WHERE FILE_NAME=@P0", "ERA_" & iLaterBill & ".835")))
         Assert.Equal("P", CStr(Scalar("SELECT MAX(PAYER_PRIORITY) FROM ERA_DETAILS WHERE BILLING=@P0", iLaterBill)))
+    End Sub
+
+    ''' <summary>
+    ''' EDI Connections: finds the TRYSFTP connection, makes the edits and saves, with no box.
+    ''' </summary>
+    Private Sub EditTrySftp(ByVal editFields As Action(Of frmEDIConnection))
+        Dim tmrEdi As Timer = Nothing
+        Dim lstEdiBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrEdi)
+        Try
+            Using frm As frmEDIConnection = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdEDIConnections), frmEDIConnection)
+                Pump(300)
+                frm.cmdFirst.PerformClick()
+                For iStep As Integer = 1 To CInt(Scalar("SELECT COUNT(*) FROM EDI_HEADER"))
+                    If frm.txtQCode.Text = "TRYSFTP" Then Exit For
+                    frm.cmdNext.PerformClick()
+                    Pump(100)
+                Next
+                Assert.Equal("TRYSFTP", frm.txtQCode.Text)
+                editFields(frm)
+                frm.cmdSave.PerformClick()
+                Pump(300)
+            End Using
+            NoBoxes(lstEdiBoxes)
+        Finally
+            tmrEdi.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
