@@ -55,6 +55,13 @@ BEGIN
   ELSE r := ''; END IF;
   RETURN r;
 END $$;
+-- a column compared with '' or blanks s: s in the column's type, 0 for an integer as SQL Server converts it
+CREATE OR REPLACE FUNCTION public.phx_blank(x anyelement, s text) RETURNS anyelement LANGUAGE plpgsql IMMUTABLE AS $$
+DECLARE r ALIAS FOR $0;
+BEGIN
+  IF pg_typeof(x) IN ('integer'::regtype, 'smallint', 'bigint') THEN r := 0; ELSE r := s; END IF;
+  RETURN r;
+END $$;
 CREATE OR REPLACE FUNCTION public.sysdatetime() RETURNS timestamp LANGUAGE sql VOLATILE AS 'SELECT localtimestamp';
 CREATE OR REPLACE FUNCTION public.newid() RETURNS uuid LANGUAGE sql VOLATILE AS 'SELECT gen_random_uuid()';
 CREATE OR REPLACE FUNCTION public.scope_identity() RETURNS numeric LANGUAGE plpgsql VOLATILE AS

@@ -319,7 +319,7 @@ END $$;
             {
                 case SchemaObjectFunctionTableReference ft: sOut = InlineFunction(ft); break;
                 case VariableReference v when aParamSql != null && aParamSql.TryGetValue(v.Name, out string sArg): sOut = sArg; break;
-                case BooleanComparisonExpression bc: sOut = BitCompare(bc); break;
+                case BooleanComparisonExpression bc: sOut = BlankCompare(bc) ?? BitCompare(bc); break;
                 case VariableTableReference vt: sOut = Q("phx_tv_" + vt.Variable.Name.TrimStart('@')) + (vt.Alias != null ? " " + Q(vt.Alias.Value) : ""); break;
                 case DeclareTableVariableStatement dt:
                     {
@@ -354,6 +354,15 @@ END $$;
             string sBody = t.Sql(rt.SelectStatement);
             foreach (var kv in t.aNames) aNames[kv.Key] = kv.Value;
             return "(" + sBody + ") AS " + Q(ft.Alias?.Value ?? ft.SchemaObject.BaseIdentifier.Value);
+        }
+
+        // A column compared with '' or blanks, as a literal or a parameter: SQL Server converts them to the column's type (0 for an int).
+        string BlankCompare(BooleanComparisonExpression bc)
+        {
+            object o = bc.SecondExpression is StringLiteral sl ? sl.Value : bc.SecondExpression is VariableReference vr && aVars != null && aVars.TryGetValue(vr.Name, out Variable v) ? v.oValue : null;
+            if (!(bc.FirstExpression is ColumnReferenceExpression) || !(o is string s) || s.Trim() != "") return null;
+            string sOp = string.Concat(aTok.Skip(bc.FirstExpression.LastTokenIndex + 1).Take(bc.SecondExpression.FirstTokenIndex - bc.FirstExpression.LastTokenIndex - 1).Select(k => k.Text)).Trim();
+            return R(bc.FirstExpression) + " " + sOp + " public.phx_blank(" + R(bc.FirstExpression) + ", " + Literal(s) + ")";
         }
 
         // A bit column compared with 'True'/'False' (SQL Server converts the string to 1/0).

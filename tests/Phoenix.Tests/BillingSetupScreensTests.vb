@@ -173,9 +173,6 @@ Public Class BillingSetupScreensTests
             oFeeClick.Invoke(frm, {frm.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgFeeSchedules.CustomHeaderButtons(1))})
             frm.lupFeeScheduleEffectiveDate.EditValue = iSecondRange
             frm.cmdFSDOK.PerformClick()
-            ' Add and Edit empty the schedule box, whose date list is then read for FEE_UID='': SQL
-            ' Server reads '' as 0, the stand-in refuses it; those boxes alone are left out
-            lstMsgs.RemoveAll(Function(m) m.StartsWith("Conversion failed: invalid input syntax for type integer"))
             Assert.Empty(lstMsgs)
             Assert.Equal(iSecondRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iTC)))
 
@@ -186,9 +183,6 @@ Public Class BillingSetupScreensTests
             Assert.Equal("11", CStr(frm.lupPOS.EditValue))
             Assert.False(frm.cmdSave.Enabled)
             frm.Close()
-            ' Add and Edit empty the schedule box, whose date list is then read for FEE_UID='': SQL
-            ' Server reads '' as 0, the stand-in refuses it; those boxes alone are left out
-            lstMsgs.RemoveAll(Function(m) m.StartsWith("Conversion failed: invalid input syntax for type integer"))
             Assert.Empty(lstMsgs)
             Assert.Equal("11", CStr(Scalar("SELECT POS FROM TRANSACTION_CODE WHERE UID=@P0", iTC)))
         Finally
