@@ -178,7 +178,8 @@ Public Class frmPrintEOB
         ' Loading a layout restores its own report settings. The data source assignments below
         ' come after it, so they take effect.
         If sLayout <> "" Then 'Load the layout first then do the datasource work later
-            Dim sLayoutFile As String = "C:\ProgramData\SELRABEX\Phoenix\EOB_DATA.xml"
+            ' the program's data folder (C:\ProgramData\SELRABEX\Phoenix on Windows): Mono reads a "C:\" path as a folder below the working one
+            Dim sLayoutFile As String = gloLocalDataFolder & "EOB_DATA.xml"
             If System.IO.File.Exists(sLayoutFile) Then
                 System.IO.File.Delete(sLayoutFile)
             End If

@@ -272,7 +272,9 @@ namespace PhxSqlServer
         {
             string sOp = bq.BinaryQueryExpressionType == BinaryQueryExpressionType.Union ? "UNION" : bq.BinaryQueryExpressionType == BinaryQueryExpressionType.Except ? "EXCEPT" : "INTERSECT";
             string s = "(" + R(bq.FirstQueryExpression) + ") " + sOp + (bq.All ? " ALL" : "") + " (" + R(bq.SecondQueryExpression) + ")";
-            if (bq.OrderByClause != null) s += " " + R(bq.OrderByClause);
+            // SQL Server reads a qualified name there (ORDER BY q.QCODE) as the first query's output column; PostgreSQL knows the output names alone
+            if (bq.OrderByClause != null) s += " ORDER BY " + string.Join(", ", bq.OrderByClause.OrderByElements.Select(o => o.Expression is ColumnReferenceExpression c && c.MultiPartIdentifier?.Identifiers.Count > 1
+                ? Q(c.MultiPartIdentifier.Identifiers.Last().Value) + (o.SortOrder == SortOrder.Descending ? " DESC NULLS LAST" : " ASC NULLS FIRST") : R(o)));
             if (bq.OffsetClause != null) s += " " + R(bq.OffsetClause);
             return s;
         }

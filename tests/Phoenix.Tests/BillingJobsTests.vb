@@ -411,7 +411,7 @@ Public Class BillingJobsTests
         Dim sERA As String = "ISA*00*          *00*          *ZZ*ACME01         *ZZ*PHXTEST        *" & Today.ToString("yyMMdd") & "*1200*^*00501*000000001*0*T*:~" &
             "GS*HP*ACME01*PHXTEST*" & sDate & "*1200*1*X*005010X221A1~ST*835*0001~BPR*I*120.00*C*CHK************" & sDate & "~TRN*1*CHK" & iBill & "*1123456789~DTM*405*" & sDate & "~" &
             "N1*PR*ACME HEALTH~N3*9 PAYER WAY~N4*CHICAGO*IL*60601~REF*2U*ACME01~N1*PE*BILL DOCTOR*XX*1234567893~LX*1~" &
-            "CLP*" & iBill & "*1*160*120**12*ACMECLAIM1~NM1*QC*1*PAYER*PAT****MI*ACM123456~DTM*232*" & sDate & "~" &
+            "CLP*" & iBill & "*1*160*120**12*ACMECLAIM1~NM1*QC*1*PAYER*PAT****MI*ACM123456~MOA***MA01~DTM*232*" & sDate & "~" &
             "SVC*HC:99213*100*80**1~DTM*472*" & sDate & "~CAS*CO*253*20~SVC*HC:72040*60*40**1~DTM*472*" & sDate & "~CAS*CO*253*20~" &
             "SE*19*0001~GE*1*1~IEA*1*000000001~"
         ' the clearing house leaves the 835 for the connection to take (and delete)
@@ -431,6 +431,26 @@ Public Class BillingJobsTests
                      {"PAYER", "PAYER_ID", "PAYEE", "PAYEE_NPI", "CHECK_NUMBER", "PAY_TYPE"}.Select(Function(c) CStr(Scalar("SELECT " & c & " FROM ERAS WHERE UID=@P0", iEra))))
         Assert.Equal(120D, CDec(Scalar("SELECT AMOUNT FROM ERAS WHERE UID=@P0", iEra)))
         Assert.Equal(Today, CDate(Scalar("SELECT CHECK_DATE FROM ERAS WHERE UID=@P0", iEra)))
+        ' Print EOB for the ERA, before it is posted: the practice's EOB form (Report Designer) shows the check's two lines, each with the claim's remark code
+        MakeReport("EOB", "EOBs", "SELECT EOB_DATA.CHECKNUM, EOB_DATA.PAT_NAME, EOB_DATA.CPT, EOB_DATA.BILLED, EOB_DATA.CLM_REM FROM EOB_DATA ORDER BY EOB_DATA.CPT")
+        Dim tmrEob As Timer = Nothing
+        Dim lstEobBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmrEob)
+        Try
+            Using frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
+                Pump(300)
+                frm.viewERAFiles.FocusedRowHandle = Enumerable.Range(0, frm.viewERAFiles.RowCount).Single(Function(i) CInt(frm.viewERAFiles.GetRowCellValue(i, "UID")) = iEra)
+                frm.cmdPrintEOB.PerformClick()
+                Pump(500)
+                Using frmEob As frmPrintEOB = Application.OpenForms.OfType(Of frmPrintEOB).Single()
+                    Dim rpt As DevExpress.XtraReports.UI.XtraReport = frmEob.docViewer.DocumentSource
+                    Assert.Equal({"72040  MA01", "99213  MA01"}, CType(rpt.DataSource, DataSet).Tables("REPORT_DATA").Rows.Cast(Of DataRow).Select(Function(r) r("CPT") & " " & r("CLM_REM")))
+                    Assert.True(frmEob.docViewer.PageCount > 0)
+                End Using
+            End Using
+            NoBoxes(lstEobBoxes)
+        Finally
+            tmrEob.Dispose()
+        End Try
         PostEraOnScreen(iEra)
         Assert.IsType(Of Date)(Scalar("SELECT POSTED_ON FROM ERAS WHERE UID=@P0", iEra))
         Assert.True(CInt(Scalar("SELECT COUNT(*) FROM ERA_DETAILS WHERE BILLING=@P0", iBill)) > 0)
