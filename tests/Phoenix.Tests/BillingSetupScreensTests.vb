@@ -68,7 +68,9 @@ Public Class BillingSetupScreensTests
     ''' <summary>
     ''' Fee Schedules: Add clears the form for a new schedule, which is saved; a fee for a
     ''' transaction code added to it straight away is stored under that schedule and shows again
-    ''' when the schedule is reopened.
+    ''' when the schedule is reopened; on Transaction Codes a fee row added for one of the
+    ''' schedule's date ranges and edited to the other is stored under it, and a double-click on the
+    ''' row fills the row's POS box, not the code's.
     ''' </summary>
     <Fact>
     Public Sub FeeScheduleAddedWithFeeAndReopened()
@@ -113,84 +115,61 @@ Public Class BillingSetupScreensTests
             oDatesClick.Invoke(frm, {frm.lcgEffectiveDates, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgEffectiveDates.CustomHeaderButtons(1))})
             frm.dteEnd.EditValue = #12/31/2026#
             frm.cmdDateEditOK.PerformClick()
+            ' the year before as a second range, for the fee row on Transaction Codes below
+            oDatesClick.Invoke(frm, {frm.lcgEffectiveDates, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgEffectiveDates.CustomHeaderButtons(0))})
+            frm.dteStart.EditValue = #1/1/2025#
+            frm.dteEnd.EditValue = #12/31/2025#
+            frm.cmdDateEditOK.PerformClick()
             frm.Close()
             Assert.Empty(lstMsgs)
             Assert.Equal(#12/31/2026#, CDate(Scalar("SELECT END_DATE FROM FEE_DATES WHERE UID=@P0", iRange)))
+            Dim iFirstRange As Integer = CInt(Scalar("SELECT UID FROM FEE_DATES WHERE FEE_UID=@P0 AND START_DATE=@P1", iFee, #1/1/2025#))
+
+            ' Transaction Codes: a fee schedule row added on a code (Office POS) for the 2025 range
+            Dim sDatedTC As String = Code("TFS")
+            Dim frmCodes As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
+            frmCodes.cmdAdd.PerformClick()
+            frmCodes.lupQCODE.Text = sDatedTC
+            frmCodes.txtDescription.Text = "Dated fee code"
+            frmCodes.lupPOS.EditValue = "11"
+            frmCodes.cmdSave.PerformClick()
+            Dim iDatedTC As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sDatedTC))
+            frmCodes.lupQCODE.EditValue = iDatedTC
+            Dim oFeeClick As Reflection.MethodInfo = GetType(frmTransactionCodes).GetMethod("lcgFeeSchedules_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            oFeeClick.Invoke(frmCodes, {frmCodes.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frmCodes.lcgFeeSchedules.CustomHeaderButtons(0))})
+            frmCodes.lupFeeScheduleName.EditValue = iFee
+            frmCodes.lupFeeScheduleEffectiveDate.EditValue = iFirstRange
+            frmCodes.txtFeeScheduleCharge.EditValue = 40
+            frmCodes.lupFeeSchedulePOS.EditValue = "12"
+            frmCodes.cmdFSDOK.PerformClick()
+            Assert.Equal(iFirstRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iDatedTC)))
+
+            ' Edit: the row moved to the schedule's other effective date
+            frmCodes.flxFeeSchedules.Rows(0).Selected = True
+            oFeeClick.Invoke(frmCodes, {frmCodes.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frmCodes.lcgFeeSchedules.CustomHeaderButtons(1))})
+            frmCodes.lupFeeScheduleEffectiveDate.EditValue = iRange
+            frmCodes.cmdFSDOK.PerformClick()
+            Assert.Empty(lstMsgs)
+            Assert.Equal(iRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iDatedTC)))
+
+            ' a double-click on the row fills the row's boxes only
+            frmCodes.flxFeeSchedules.Rows(0).Selected = True
+            GetType(frmTransactionCodes).GetMethod("flxFeeSchedules_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmCodes, {frmCodes.flxFeeSchedules, New DataGridViewCellEventArgs(0, 0)})
+            Assert.Equal("12", CStr(frmCodes.lupFeeSchedulePOS.EditValue))
+            Assert.Equal("11", CStr(frmCodes.lupPOS.EditValue))
+            Assert.False(frmCodes.cmdSave.Enabled)
+            frmCodes.Close()
+            Assert.Empty(lstMsgs)
+            Assert.Equal("11", CStr(Scalar("SELECT POS FROM TRANSACTION_CODE WHERE UID=@P0", iDatedTC)))
         Finally
             tmr.Dispose()
         End Try
     End Sub
 
     ''' <summary>
-    ''' Transaction Codes: a fee schedule row added on a code (Office POS) for one effective date of
-    ''' a schedule, then edited to the schedule's other date, is stored under that date; opening the
-    ''' row by double-click shows its POS in the row's box and leaves the code's own POS and Save
-    ''' alone.
+    ''' Providers: a saved provider opened and edited keeps the edit when opened again; an ID
+    ''' exception on it keeps its SSN, Tax ID, group status and Tax ID choice when edited.
     ''' </summary>
-    <Fact>
-    Public Sub TransactionCodeFeeScheduleRowEditedToOtherDate()
-        TestDatabase.OpenPractice()
-        Dim sCode As String = Code("ZTF"), sTC As String = Code("TFS")
-        Dim tmr As Timer = Nothing
-        Dim lstMsgs As List(Of String) = Answer(tmr)
-        Try
-            Dim frmFees As frmFeeSchedules = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdFeeScedules)
-            frmFees.cmdAdd.PerformClick()
-            frmFees.txtQCode.Text = sCode
-            frmFees.txtFeeScheduleName.EditValue = "Dated fees"
-            frmFees.cmdSave.PerformClick()
-            Dim iFee As Integer = CInt(Scalar("SELECT UID FROM FEE_HEADER WHERE QCODE=@P0", sCode))
-            Dim oDatesClick As Reflection.MethodInfo = GetType(frmFeeSchedules).GetMethod("lcgEffectiveDates_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            For Each aRange As Date() In {New Date() {#1/1/2025#, #12/31/2025#}, New Date() {#1/1/2026#, #12/31/2026#}}
-                oDatesClick.Invoke(frmFees, {frmFees.lcgEffectiveDates, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frmFees.lcgEffectiveDates.CustomHeaderButtons(0))})
-                frmFees.dteStart.EditValue = aRange(0)
-                frmFees.dteEnd.EditValue = aRange(1)
-                frmFees.cmdDateEditOK.PerformClick()
-            Next
-            frmFees.Close()
-            Dim iFirstRange As Integer = CInt(Scalar("SELECT UID FROM FEE_DATES WHERE FEE_UID=@P0 AND START_DATE=@P1", iFee, #1/1/2025#))
-            Dim iSecondRange As Integer = CInt(Scalar("SELECT UID FROM FEE_DATES WHERE FEE_UID=@P0 AND START_DATE=@P1", iFee, #1/1/2026#))
-
-            Dim frm As frmTransactionCodes = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTransactionCodes)
-            frm.cmdAdd.PerformClick()
-            frm.lupQCODE.Text = sTC
-            frm.txtDescription.Text = "Dated fee code"
-            frm.lupPOS.EditValue = "11"
-            frm.cmdSave.PerformClick()
-            Dim iTC As Integer = CInt(Scalar("SELECT UID FROM TRANSACTION_CODE WHERE QCODE=@P0", sTC))
-            frm.lupQCODE.EditValue = iTC
-            Dim oFeeClick As Reflection.MethodInfo = GetType(frmTransactionCodes).GetMethod("lcgFeeSchedules_CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            oFeeClick.Invoke(frm, {frm.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgFeeSchedules.CustomHeaderButtons(0))})
-            frm.lupFeeScheduleName.EditValue = iFee
-            frm.lupFeeScheduleEffectiveDate.EditValue = iFirstRange
-            frm.txtFeeScheduleCharge.EditValue = 40
-            frm.lupFeeSchedulePOS.EditValue = "12"
-            frm.cmdFSDOK.PerformClick()
-            Assert.Equal(iFirstRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iTC)))
-
-            ' Edit: the row moved to the schedule's other effective date
-            frm.flxFeeSchedules.Rows(0).Selected = True
-            oFeeClick.Invoke(frm, {frm.lcgFeeSchedules, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgFeeSchedules.CustomHeaderButtons(1))})
-            frm.lupFeeScheduleEffectiveDate.EditValue = iSecondRange
-            frm.cmdFSDOK.PerformClick()
-            Assert.Empty(lstMsgs)
-            Assert.Equal(iSecondRange, CInt(Scalar("SELECT DATE_UID FROM FEE_DETAIL WHERE TC_UID=@P0", iTC)))
-
-            ' a double-click on the row fills the row's boxes only
-            frm.flxFeeSchedules.Rows(0).Selected = True
-            GetType(frmTransactionCodes).GetMethod("flxFeeSchedules_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.flxFeeSchedules, New DataGridViewCellEventArgs(0, 0)})
-            Assert.Equal("12", CStr(frm.lupFeeSchedulePOS.EditValue))
-            Assert.Equal("11", CStr(frm.lupPOS.EditValue))
-            Assert.False(frm.cmdSave.Enabled)
-            frm.Close()
-            Assert.Empty(lstMsgs)
-            Assert.Equal("11", CStr(Scalar("SELECT POS FROM TRANSACTION_CODE WHERE UID=@P0", iTC)))
-        Finally
-            tmr.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>Providers: a saved provider opened and edited keeps the edit when opened again.</summary>
     <Fact>
     Public Sub ProviderEditedAndReopened()
         TestDatabase.OpenPractice()
@@ -220,6 +199,41 @@ Public Class BillingSetupScreensTests
             Assert.Equal("Eve Edited MD", frm.txtFullName.Text)
             Assert.Equal("1234567893", frm.txtNPI.Text)
             frm.Close()
+
+            ' an ID exception added with its SSN, Tax ID, group status and Tax ID choice, then edited
+            ' on a freshly opened screen (only its ID 1 changed), keeps those four values
+            Dim iProvider As Integer = CInt(Scalar("SELECT UID FROM PROVIDER WHERE QCODE=@P0", sCode))
+            Dim sAdded As String = ""
+            Dim sSQL As String = "SELECT SSN + '|' + TAXID + '|' + CONVERT(VARCHAR(10), ENTITY_TYPE) + '|' + CONVERT(VARCHAR(10), USE_TAX_ID) FROM ID_EXCEPTIONS WHERE PROVIDER_UID=" & iProvider
+            For Each sStep As String In {"add", "edit"}
+                frm = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
+                Pump(300)
+                frm.lupQCODE.EditValue = iProvider
+                Dim oHandler As [Delegate] = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm.lcgIDExceptions), [Delegate])
+                If sStep = "add" Then
+                    oHandler.DynamicInvoke(frm.lcgIDExceptions, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgIDExceptions.CustomHeaderButtons(0)))
+                    Pump(300)
+                    frm.txtExID1.Text = "EXC1"
+                    frm.txtExSSN.Text = "123456789"
+                    frm.txtExTaxID.Text = "987654321"
+                    frm.cboExGroupStatus.SelectedIndex = 1
+                    frm.cboExUseTaxID.SelectedIndex = 1
+                Else
+                    frm.flxIDExceptions.Rows(0).Selected = True
+                    oHandler.DynamicInvoke(frm.lcgIDExceptions, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgIDExceptions.CustomHeaderButtons(2)))
+                    Pump(300)
+                    Assert.Equal("EXC1", frm.txtExID1.Text)
+                    frm.txtExID1.Text = "EXC2"
+                End If
+                frm.cmdExOK.PerformClick()
+                frm.cmdSave.PerformClick()
+                frm.Close()
+                If sStep = "add" Then sAdded = CStr(Scalar(sSQL))
+            Next
+            Assert.Empty(lstMsgs)
+            Assert.Matches("^123-?45-?6789\|98-?7654321\|2\|1$", sAdded)
+            Assert.Equal("EXC2", Scalar("SELECT ID1 FROM ID_EXCEPTIONS WHERE PROVIDER_UID=" & iProvider))
+            Assert.Equal(sAdded, Scalar(sSQL))
         Finally
             tmr.Dispose()
         End Try

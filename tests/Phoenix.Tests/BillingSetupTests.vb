@@ -314,46 +314,4 @@ Public Class BillingSetupTests
         Assert.Equal("Saved once, edited", Scalar("SELECT DESCRIPTION FROM PICKLIST_ITEMS WHERE QCODE=@NAME", "TWICE"))
     End Sub
 
-    ''' <summary>
-    ''' Providers: an ID exception added with its SSN, Tax ID, group status and Tax ID choice, then
-    ''' edited on a freshly opened screen (only its ID 1 changed), keeps those four values.
-    ''' </summary>
-    <Fact>
-    Public Sub ProviderIdExceptionKeepsItsValuesWhenEdited()
-        OpenMain()
-        SetupThroughScreens.lstBoxes.Clear()
-        Dim iProvider As Integer = MakeProvider("IDEXC", "Ida", "Except", "1234567893", "")
-        Assert.Empty(SetupThroughScreens.lstBoxes)
-        Dim sAdded As String = ""
-        Dim sSQL As String = "SELECT SSN + '|' + TAXID + '|' + CONVERT(VARCHAR(10), ENTITY_TYPE) + '|' + CONVERT(VARCHAR(10), USE_TAX_ID) FROM ID_EXCEPTIONS WHERE PROVIDER_UID=" & iProvider
-        For Each sStep As String In {"add", "edit"}
-            Dim frm As frmProvider = MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.mnuProviders)
-            Pump(300)
-            frm.lupQCODE.EditValue = iProvider
-            Dim oHandler As [Delegate] = CType(GetType(DevExpress.XtraLayout.LayoutGroup).GetField("CustomButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm.lcgIDExceptions), [Delegate])
-            If sStep = "add" Then
-                oHandler.DynamicInvoke(frm.lcgIDExceptions, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgIDExceptions.CustomHeaderButtons(0)))
-                Pump(300)
-                frm.txtExID1.Text = "EXC1"
-                frm.txtExSSN.Text = "123456789"
-                frm.txtExTaxID.Text = "987654321"
-                frm.cboExGroupStatus.SelectedIndex = 1
-                frm.cboExUseTaxID.SelectedIndex = 1
-            Else
-                frm.flxIDExceptions.Rows(0).Selected = True
-                oHandler.DynamicInvoke(frm.lcgIDExceptions, New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(frm.lcgIDExceptions.CustomHeaderButtons(2)))
-                Pump(300)
-                Assert.Equal("EXC1", frm.txtExID1.Text)
-                frm.txtExID1.Text = "EXC2"
-            End If
-            frm.cmdExOK.PerformClick()
-            frm.cmdSave.PerformClick()
-            frm.Close()
-            If sStep = "add" Then sAdded = CStr(Scalar(sSQL, ""))
-        Next
-        Assert.Matches("^123-?45-?6789\|98-?7654321\|2\|1$", sAdded)
-        Assert.Equal("EXC2", Scalar("SELECT ID1 FROM ID_EXCEPTIONS WHERE PROVIDER_UID=" & iProvider, ""))
-        Assert.Equal(sAdded, Scalar(sSQL, ""))
-    End Sub
-
 End Class
