@@ -93,7 +93,8 @@ Public Class SecurityAndUsersTests
     ''' <summary>
     ''' Security Center > Master User List > Add: a new user typed in and saved with OK is written
     ''' to USERS, the list shows it under the UID the database gave it, and its first password is in
-    ''' its password history.
+    ''' its password history; its access to the test practice, ticked on Practices For User and saved
+    ''' with F2, gives it a USER_SECURITY row there, and Save goes off.
     ''' </summary>
     <Fact>
     Public Sub UserAddedInMasterUserListIsSaved()
@@ -109,6 +110,19 @@ Public Class SecurityAndUsersTests
             Dim tbl As DataTable = CType(frm.gridMasterUsers.DataSource, DataTable)
             Assert.Equal(iUID, CInt(tbl.Select("QCODE='" & sQCode & "'").Single()("UID")))
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.USER_PW_HISTORY WHERE UID=@P0", iUID)))
+
+            Dim sDb As String = TestDatabase.OpenPractice()
+            frm.tabsTop.SelectedTabPage = frm.lcgTabPracticesForUser
+            Application.DoEvents()
+            frm.lupUser.EditValue = iUID
+            Application.DoEvents()
+            For i As Integer = 0 To frm.viewPractices.RowCount - 1
+                If CStr(frm.viewPractices.GetRowCellValue(i, "DATABASE_NAME")) = sDb Then frm.viewPractices.SetRowCellValue(i, "HAS_ACCESS", True)
+            Next
+            Assert.True(frm.cmdSavePracticesForUser.Enabled)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.F2)})
+            Assert.False(frm.cmdSavePracticesForUser.Enabled)
+            Assert.Equal(0, CInt(Scalar("SELECT STATUS FROM USER_SECURITY WHERE USER_UID=@P0", iUID)))
         Finally
             frm.Close()
             tmrAnswer.Dispose()
@@ -117,7 +131,9 @@ Public Class SecurityAndUsersTests
 
     ''' <summary>
     ''' Users (Admin page): a new user's quick code typed into the lookup, a password and Save; the
-    ''' first password-history row is under the user's UID from the database.
+    ''' first password-history row is under the user's UID from the database. Another new user typed
+    ''' in, then the window closed and "save first?" answered Cancel: the window stays open with the
+    ''' edits, and nothing is saved.
     ''' </summary>
     <Fact>
     Public Sub UsersNewUserPasswordHistoryUnderItsUID()
@@ -140,9 +156,34 @@ Public Class SecurityAndUsersTests
             Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCode))
             Assert.Equal(CStr(Scalar("SELECT PASSWORD_HASH FROM PHX_SHARED.dbo.USERS WHERE UID=@P0", iUID)),
                          CStr(Scalar("SELECT PASSWORD_HASH FROM PHX_SHARED.dbo.USER_PW_HISTORY WHERE UID=@P0", iUID)))
+
+            Dim sQCodeCancel As String = "UC" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+            frm.cmdAdd.PerformClick()
+            RaiseEventOf(frm.lupQCODE, GetType(DevExpress.XtraEditors.LookUpEditBase), "ProcessNewValue", New DevExpress.XtraEditors.Controls.ProcessNewValueEventArgs(sQCodeCancel))
+            frm.txtFirstName.Text = "Cal"
+            frm.txtLastName.Text = "Moss"
+            Assert.True(frm.cmdSave.Enabled)
+            ' the catcher would answer Yes (its first button): held while this box is answered Cancel
+            tmrAnswer.Stop()
+            Using tmrCancel As New Timer With {.Interval = 100}
+                AddHandler tmrCancel.Tick, Sub()
+                                               For Each frmBox As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                   If frmBox.GetType.Name <> "MessageBoxForm" Then Continue For
+                                                   frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
+                                               Next
+                                           End Sub
+                tmrCancel.Start()
+                frm.Close()
+            End Using
+            tmrAnswer.Start()
+            Assert.False(frm.IsDisposed)
+            Assert.Equal("Moss", frm.txtLastName.Text)
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCodeCancel)))
         Finally
-            frm.cmdSave.Enabled = False
-            frm.Close()
+            If Not frm.IsDisposed Then
+                frm.cmdSave.Enabled = False
+                frm.Close()
+            End If
             tmrAnswer.Dispose()
         End Try
     End Sub
@@ -411,76 +452,6 @@ Public Class SecurityAndUsersTests
             gloCurrentUser = oUserKeep
             cnLocal.ChangeDatabase(TestDatabase.OpenPractice())
             tmrAnswer.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Security Center > Practices For User: a new user's access to the test practice ticked and
-    ''' saved with F2 gives the user a USER_SECURITY row there, and Save goes off.
-    ''' </summary>
-    <Fact>
-    Public Sub PracticesForUserSavedWithF2()
-        ShowMain()
-        Dim sDb As String = TestDatabase.OpenPractice()
-        Dim sQCode As String = "PF" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
-        Dim tmrAnswer As Timer = Nothing
-        AnswerMessageBoxes(tmrAnswer)
-        Dim frm As frmSecurityCenter = MainWindow.ClickItem(Main.cmdSecurityCenter)
-        Try
-            AddMasterUser(frm, sQCode, "Pia", "Ford")
-            Dim iUID As Integer = CInt(Scalar("SELECT UID FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCode))
-            frm.tabsTop.SelectedTabPage = frm.lcgTabPracticesForUser
-            Application.DoEvents()
-            frm.lupUser.EditValue = iUID
-            Application.DoEvents()
-            For i As Integer = 0 To frm.viewPractices.RowCount - 1
-                If CStr(frm.viewPractices.GetRowCellValue(i, "DATABASE_NAME")) = sDb Then frm.viewPractices.SetRowCellValue(i, "HAS_ACCESS", True)
-            Next
-            Assert.True(frm.cmdSavePracticesForUser.Enabled)
-            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.F2)})
-            Assert.False(frm.cmdSavePracticesForUser.Enabled)
-            Assert.Equal(0, CInt(Scalar("SELECT STATUS FROM USER_SECURITY WHERE USER_UID=@P0", iUID)))
-        Finally
-            frm.Close()
-            tmrAnswer.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Users (Admin page): a new user typed in, then the window closed and "save first?" answered
-    ''' Cancel: the window stays open with the edits, and nothing is saved.
-    ''' </summary>
-    <Fact>
-    Public Sub UsersCloseCancelledKeepsTheEdits()
-        ShowMain()
-        TestDatabase.GrantAllRights()
-        Dim sQCode As String = "UC" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
-        Dim frm As frmUsers = MainWindow.ClickItem(Main.cmdUsers)
-        Try
-            WaitForLoad(frm.tmrGo)
-            frm.cmdAdd.PerformClick()
-            RaiseEventOf(frm.lupQCODE, GetType(DevExpress.XtraEditors.LookUpEditBase), "ProcessNewValue", New DevExpress.XtraEditors.Controls.ProcessNewValueEventArgs(sQCode))
-            frm.txtFirstName.Text = "Cal"
-            frm.txtLastName.Text = "Moss"
-            Assert.True(frm.cmdSave.Enabled)
-            Using tmrCancel As New Timer With {.Interval = 100}
-                AddHandler tmrCancel.Tick, Sub()
-                                               For Each frmBox As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                                   If frmBox.GetType.Name <> "MessageBoxForm" Then Continue For
-                                                   frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
-                                               Next
-                                           End Sub
-                tmrCancel.Start()
-                frm.Close()
-            End Using
-            Assert.False(frm.IsDisposed)
-            Assert.Equal("Moss", frm.txtLastName.Text)
-            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.USERS WHERE QCODE=@P0", sQCode)))
-        Finally
-            If Not frm.IsDisposed Then
-                frm.cmdSave.Enabled = False
-                frm.Close()
-            End If
         End Try
     End Sub
 
