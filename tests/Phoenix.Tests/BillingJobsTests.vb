@@ -597,7 +597,8 @@ Public Class BillingJobsTests
 
     ''' <summary>
     ''' Task Manager: a claims task with a primary insurance range (the bill's payer, ACME to ACME) is
-    ''' saved, lists the bill, and Edit Task shows the range again.
+    ''' saved, lists the bill, and Edit Task shows the range again; a date filter row edited keeps
+    ''' its dates, and custom SQL with FROM on its own line is saved, failing SQL refused.
     ''' </summary>
     <Fact>
     Public Sub TaskOfAnInsuranceRangeSavedAndListsItsBills()
@@ -618,61 +619,10 @@ Public Class BillingJobsTests
                 Assert.Equal({"ACME", "ACME"}, {CStr(frm.sluIns1From.EditValue), CStr(frm.sluIns1To.EditValue)})
                 frm.cmdCancelTask.PerformClick()
                 DeleteTask(frm, "Acme claims")
-            End Using
-        Finally
-            tmr.Dispose()
-        End Try
-    End Sub
 
-    ''' <summary>
-    ''' Task Manager: a claims task of custom SQL written with FROM at the start of its own line is
-    ''' saved with that SQL; one whose custom SQL names a table the practice has not is refused
-    ''' with the server's message and not saved.
-    ''' </summary>
-    <Fact>
-    Public Sub TaskOfCustomSqlSavedOrRefused()
-        TestDatabase.GrantAllRights()
-        Dim sSQL As String = "SELECT BILLING, PTID, CHARGES" & vbLf & "FROM BILLING_HEADER"
-        Dim tmr As Timer = Nothing
-        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
-        Try
-            Using frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
-                Pump(500)
-                AddTask(frm, "Custom claims", 0, Sub()
-                                                     frm.ckUseCustomSQL.Checked = True
-                                                     frm.txtCustomSQL.Text = sSQL
-                                                 End Sub)
-                NoBoxes(lstBoxes)
-                Assert.Equal(1, CInt(Scalar("SELECT USE_CUSTOM_SQL FROM TASKS WHERE DESCRIPTION='Custom claims'")))
-                Assert.Equal(sSQL, CStr(Scalar("SELECT CUSTOM_SQL FROM TASKS WHERE DESCRIPTION='Custom claims'")))
-                DeleteTask(frm, "Custom claims")
+                ' a date filter (BILLING_HEADER.PRI_ISSUE_DATE between two dates) whose row is opened
+                ' again and given a later maximum date keeps both dates, in the grid and in TASK_FIELDS
                 lstBoxes.Clear()
-                AddTask(frm, "Custom claims elsewhere", 0, Sub()
-                                                               frm.ckUseCustomSQL.Checked = True
-                                                               frm.txtCustomSQL.Text = "SELECT BILLING, CHARGES FROM NO_SUCH_BILLS"
-                                                           End Sub)
-                Assert.Single(lstBoxes)
-                Assert.StartsWith("Custom SQL could not be executed: ", lstBoxes(0))
-                Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS WHERE DESCRIPTION='Custom claims elsewhere'")))
-            End Using
-        Finally
-            tmr.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Task Manager: a claims task with a date filter (BILLING_HEADER.PRI_ISSUE_DATE between two
-    ''' dates) whose row is opened again and given a later maximum date keeps both dates, in the
-    ''' grid and in the saved TASK_FIELDS row.
-    ''' </summary>
-    <Fact>
-    Public Sub TaskDateFilterEditedKeepsItsDates()
-        TestDatabase.GrantAllRights()
-        Dim tmr As Timer = Nothing
-        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
-        Try
-            Using frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
-                Pump(500)
                 AddTask(frm, "Dated claims", 0, Sub()
                                                     ClickHeaderButton(frm, "lcgFields_CustomButtonClick", frm.lcgFields, 0)
                                                     frm.cboTable.SelectedIndex = frm.cboTable.Properties.Items.IndexOf("BILLING_HEADER")
@@ -695,6 +645,27 @@ Public Class BillingJobsTests
                 Assert.Equal(FormatDateTime(#1/1/2026#, DateFormat.ShortDate) & "|" & FormatDateTime(#12/31/2026#, DateFormat.ShortDate),
                              CStr(Scalar("SELECT MINVALUE + '|' + MAXVALUE FROM TASK_FIELDS WHERE TASKUID=@P0 AND FIELD_NAME='PRI_ISSUE_DATE'", iTask)))
                 DeleteTask(frm, "Dated claims")
+
+                ' custom SQL written with FROM at the start of its own line is saved with that SQL; custom
+                ' SQL naming a table the practice has not is refused with the server's message, not saved
+                Dim sSQL As String = "SELECT BILLING, PTID, CHARGES" & vbLf & "FROM BILLING_HEADER"
+                lstBoxes.Clear()
+                AddTask(frm, "Custom claims", 0, Sub()
+                                                     frm.ckUseCustomSQL.Checked = True
+                                                     frm.txtCustomSQL.Text = sSQL
+                                                 End Sub)
+                NoBoxes(lstBoxes)
+                Assert.Equal(1, CInt(Scalar("SELECT USE_CUSTOM_SQL FROM TASKS WHERE DESCRIPTION='Custom claims'")))
+                Assert.Equal(sSQL, CStr(Scalar("SELECT CUSTOM_SQL FROM TASKS WHERE DESCRIPTION='Custom claims'")))
+                DeleteTask(frm, "Custom claims")
+                lstBoxes.Clear()
+                AddTask(frm, "Custom claims elsewhere", 0, Sub()
+                                                               frm.ckUseCustomSQL.Checked = True
+                                                               frm.txtCustomSQL.Text = "SELECT BILLING, CHARGES FROM NO_SUCH_BILLS"
+                                                           End Sub)
+                Assert.Single(lstBoxes)
+                Assert.StartsWith("Custom SQL could not be executed: ", lstBoxes(0))
+                Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TASKS WHERE DESCRIPTION='Custom claims elsewhere'")))
             End Using
         Finally
             tmr.Dispose()
