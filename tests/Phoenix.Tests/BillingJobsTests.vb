@@ -40,7 +40,7 @@ Public Class BillingJobsTests
             Dim iIns As Integer = MakeInsurance("ACME", "Acme Health", "9 Payer Way", "Chicago", "IL", "60601", "ACME01", iForm, iEdi)
             MakePatient("Payer", "Pat", New Date(1980, 2, 3), 1, "1 Main St", "Springfield", "IL", "62701", iIns, "ACM123456")
             ' Patients saves a new patient's first case, then its claim dates with the case key
-            ' still unset: that message is left to the Patients screen's own issue
+            ' still unset: that message is the Patients screen's own
             NoBoxes(SetupThroughScreens.lstBoxes.Where(Function(s) s <> "Patients: Please save this patient case before attempting to add dates to it!").ToList())
             modExpensiveTables.LoadDxCodesAsync()
         End If

@@ -252,7 +252,7 @@ Public Class FileMakerTests
                 frmBill.Close()
             End Try
             ' Patients saves a new patient's first case, then its claim dates with the case key
-            ' still unset: that message is left to the Patients screen's own issue
+            ' still unset: that message is the Patients screen's own
             Assert.Empty(lstBoxes.Concat(SetupThroughScreens.lstBoxes).Where(Function(s) Not s.EndsWith("Please save this patient case before attempting to add dates to it!")))
         Finally
             tmr.Dispose()

@@ -82,7 +82,7 @@ Public Class ScheduleJobsTests
     End Function
 
     ''' <summary>
-    ''' Item 1: an appointment made on the second resource's column is stored with that resource
+    ''' An appointment made on the second resource's column is stored with that resource
     ''' in Resources_XML and drawn under it in the default Group By Resource view.
     ''' </summary>
     <Fact>
@@ -104,7 +104,7 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' Item 2: the type chosen in the appointment form is stored as its position in the schedule's
+    ''' The type chosen in the appointment form is stored as its position in the schedule's
     ''' label list (so the schedule draws its name and colour), and comes back on edit.
     ''' </summary>
     <Fact>
@@ -133,7 +133,7 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
-    ''' <summary>Item 3: the appointment form shows the slot's start and end, date and time.</summary>
+    ''' <summary>The appointment form shows the slot's start and end, date and time.</summary>
     <Fact>
     Public Sub AppointmentFormShowsStartAndEnd()
         TestDatabase.GrantAllRights()
@@ -148,8 +148,8 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' Item 4: an appointment dragged to a later slot is stored at its new time and found there
-    ''' when the schedule is opened again. Issue 36 item 3: the move shows no message, and the
+    ''' An appointment dragged to a later slot is stored at its new time and found there
+    ''' when the schedule is opened again. The move shows no message, and the
     ''' appointment read back through tblAppointments gets its reminder's Alarm_Time and Resources.
     ''' </summary>
     <Fact>
@@ -184,7 +184,7 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' Item 5: a right-click on an appointment opens the scheduler's appointment menu (none on an
+    ''' A right-click on an appointment opens the scheduler's appointment menu (none on an
     ''' empty slot); Open Patient opens that patient and Edit Appointment that appointment.
     ''' </summary>
     <Fact>
@@ -217,7 +217,7 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
-    ''' <summary>Item 6: after Save the code table's grid shows every stored row, the new one too, not only the first.</summary>
+    ''' <summary>After Save the code table's grid shows every stored row, the new one too, not only the first.</summary>
     <Fact>
     Public Sub CodeGridShowsAllRowsAfterSave()
         TestDatabase.GrantAllRights()
@@ -227,7 +227,7 @@ Public Class ScheduleJobsTests
         Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM RESOURCES")), iShown)
     End Sub
 
-    ''' <summary>Item 7: the appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
+    ''' <summary>The appointment form opened by a double click belongs to the main window, so it stays in front of it.</summary>
     <Fact>
     Public Sub AppointmentFormOpensInFrontOfTheMainWindow()
         TestDatabase.GrantAllRights()
@@ -241,7 +241,7 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' Issue 36 item 1: on a code grid a row deleted with the Delete key turns Save on; an edit
+    ''' On a code grid a row deleted with the Delete key turns Save on; an edit
     ''' saved while the cursor is still in its cell, and an emptied cell of the new row left with
     ''' Tab, are saved as typed: the reopened grid shows the stored rows, none of them blank.
     ''' </summary>
@@ -268,7 +268,7 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' Issue 36 item 2: a status chosen under Complete Appointment in an appointment's menu is
+    ''' A status chosen under Complete Appointment in an appointment's menu is
     ''' stored and comes back when the schedule is reopened; a copy pasted with Ctrl+C, Ctrl+V keeps
     ''' the type and the status.
     ''' </summary>
@@ -305,7 +305,7 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' Issue 44 item 1: an appointment keeps its type after the type's colour is edited on its grid
+    ''' An appointment keeps its type after the type's colour is edited on its grid
     ''' (the types are read in their key order, as SQL Server's scan returns them).
     ''' </summary>
     <Fact>
@@ -331,7 +331,7 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
-    ''' <summary>Issue 44 item 2: text typed into a number column of a code grid is refused by Save, which says why; nothing is written.</summary>
+    ''' <summary>Text typed into a number column of a code grid is refused by Save, which says why; nothing is written.</summary>
     <Fact>
     Public Sub CodeGridRefusesTextInANumberColumn()
         TestDatabase.GrantAllRights()
