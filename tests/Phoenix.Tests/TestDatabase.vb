@@ -2,8 +2,8 @@ Imports System.Data.SqlClient
 Imports Phoenix
 
 ''' <summary>
-''' A practice database for the tests that touch data, made once per run through 001's own start
-''' (shared GUIDE, "The licence check"): the seeded SQL Server stand-in on 127.0.0.1 (its start.sh is
+''' A practice database for the tests that touch data, made once per run through PHX's own start,
+''' behind its licence check: the seeded SQL Server stand-in on 127.0.0.1 (its start.sh is
 ''' run when nothing answers), modPhxStartup.RunStartupChecks (restores PHX_SHARED and PHX_TEMPLATE
 ''' from the seed backups), a provisional serial through modPhxStartup.WriteProvisionalSerial when
 ''' none is there, then a new practice through Phoenix > New Practice (frmNewPractice). cnLocal is
