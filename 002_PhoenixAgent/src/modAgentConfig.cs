@@ -34,8 +34,7 @@ namespace PhoenixAgent
                     arrStrFieldValues = arrStrLines[intLineIndex].Split('\u001E');
                     if (arrStrFieldValues.Length == 5 && string.CompareOrdinal(arrStrFieldValues[0], "True") == 0 | arrStrLines.Length == 1)
                     {
-                        objSqlInstanceInfo = new clsSqlInstanceInfo() { strSqlServer = arrStrFieldValues[2], strSqlUser = arrStrFieldValues[3], strSqlPassword = arrStrFieldValues[4] };
-                        return objSqlInstanceInfo;
+                        return new clsSqlInstanceInfo() { strSqlServer = arrStrFieldValues[2], strSqlUser = arrStrFieldValues[3], strSqlPassword = arrStrFieldValues[4] };
                     }
                 }
 

@@ -37,7 +37,6 @@ namespace PhoenixAgent
         private static bool TryLogToSql(string strSource, enmLogLevel enmLevel, string strMessage)
         {
             clsSqlInstanceInfo objSqlInstanceInfo = modAgentConfig.ReadSelectedSqlConnectionInfo();
-            bool result;
 
             if (objSqlInstanceInfo == null)
             {
@@ -64,8 +63,7 @@ namespace PhoenixAgent
                 }
             }
 
-            result = true;
-            return result;
+            return true;
         }
 
         private static void LogToEventLog(string strSource, enmLogLevel enmLevel, string strMessage)

@@ -67,21 +67,15 @@ namespace PhoenixAgent
 
         private static bool CheckIsRunningOnSqlServerHost(SqlConnection cn)
         {
-            bool result;
-
             using (SqlCommand objCheckCommand = new SqlCommand("SELECT CAST(SERVERPROPERTY('MachineName') AS NVARCHAR(128))", cn))
             {
-                result = string.Equals(Convert.ToString(objCheckCommand.ExecuteScalar()), Environment.MachineName, StringComparison.OrdinalIgnoreCase);
+                return string.Equals(Convert.ToString(objCheckCommand.ExecuteScalar()), Environment.MachineName, StringComparison.OrdinalIgnoreCase);
             }
-
-            return result;
         }
 
         // Removes LOGGED_IN_USERS rows whose underlying SQL session is gone.
         private static int DeleteStaleLoginSessions(SqlConnection cn)
         {
-            int result;
-
             using (SqlCommand objCommand = new SqlCommand("DELETE lu FROM dbo.LOGGED_IN_USERS lu WHERE NOT EXISTS ( " +
                 "    SELECT 1 FROM sys.dm_exec_sessions s " +
                 "    WHERE s.session_id = lu.SESSION_ID" +
@@ -89,10 +83,8 @@ namespace PhoenixAgent
                 "      AND s.program_name = lu.PROGRAM_NAME" +
                 ")", cn))
             {
-                result = objCommand.ExecuteNonQuery();
+                return objCommand.ExecuteNonQuery();
             }
-
-            return result;
         }
     }
 }
