@@ -39,11 +39,11 @@ Public Class frmBackupHistory
         If cmdPickDate1.BackColor = System.Drawing.SystemColors.Highlight Then
             ' The MM/dd/yyyy format is exactly 10 characters, which fits MaxLength 10. Setting
             ' Text raises TextChanged, which runs the query.
-            txtDate1.Text = Format(cal.SelectionStart, "MM/dd/yyyy").ToString
+            txtDate1.Text = Format(cal.SelectionStart, "MM/dd/yyyy")
             txtDate1.SelectAll()
             txtDate1.Focus()
         ElseIf cmdPickDate2.BackColor = System.Drawing.SystemColors.Highlight Then
-            txtDate2.Text = Format(cal.SelectionStart, "MM/dd/yyyy").ToString
+            txtDate2.Text = Format(cal.SelectionStart, "MM/dd/yyyy")
             txtDate2.SelectAll()
             txtDate2.Focus()
         End If

@@ -29,7 +29,7 @@ Partial Public Class frmBilling
             Try
                 Using dr = cmdUserSettings.ExecuteReader
                     Do While dr.Read
-                        Select Case CStr(dr.Item("SELECTION").ToString)
+                        Select Case dr.Item("SELECTION").ToString
                             Case "CHANGE_COLUMNS"
                                 ' An empty value keeps the default of "N" applied below.
                                 If Not dr.Item("STR_VALUE").ToString = "" Then sChangeColumns = dr.Item("STR_VALUE").ToString

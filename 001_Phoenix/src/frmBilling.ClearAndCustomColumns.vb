@@ -334,7 +334,7 @@ Partial Public Class frmBilling
             Dim sCaption As String
 
             ' Columns with no caption fall back to the field name for the menu text.
-            If Convert.ToString(e.HitInfo.Column.Caption) <> "" Then
+            If e.HitInfo.Column.Caption <> "" Then
                 'Static Caption column…determine the column name here
                 sCaption = e.HitInfo.Column.Caption
             Else
