@@ -130,8 +130,7 @@ Partial Public Class frmBilling
             Try
                 Using dr = cmdUserSettings.ExecuteReader
                     Do While dr.Read
-                        Dim sSelection As String = Convert.ToString(dr.Item("SELECTION"))
-                        Select Case sSelection
+                        Select Case Convert.ToString(dr.Item("SELECTION"))
                             Case "DEFAULT_ENTRY"
                                 If IsDate(dr.Item("DATE_VALUE")) Then
                                     dtpDefaultEntryDate = Convert.ToDateTime((dr.Item("DATE_VALUE")))

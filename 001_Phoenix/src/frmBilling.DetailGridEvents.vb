@@ -274,8 +274,7 @@ Partial Public Class frmBilling
         If ckHidePayments.Checked Then
             ' This keeps exactly the four charge types, so a line with an unlisted CODE_TYPE is
             ' hidden too, even though RowStyle colours it as a charge.
-            Dim strFilter As String = "[CODE_TYPE] IN ('C', 'H', 'V', 'T')"
-            viewDetails.Columns("CODE_TYPE").FilterInfo = New ColumnFilterInfo(strFilter)
+            viewDetails.Columns("CODE_TYPE").FilterInfo = New ColumnFilterInfo("[CODE_TYPE] IN ('C', 'H', 'V', 'T')")
         Else
             viewDetails.Columns("CODE_TYPE").ClearFilter()
         End If

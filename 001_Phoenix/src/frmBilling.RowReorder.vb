@@ -107,9 +107,7 @@ Partial Public Class frmBilling
     Private Sub gridDetails_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles gridDetails.KeyDown
         If e.KeyCode = Keys.Insert Then
             If viewDetails.GetFocusedRow Is Nothing = False Then
-                Dim currentPosition As Integer = CInt(viewDetails.GetFocusedRowCellValue("ITEM_ORDER"))
-
-                InsertDetailRowAt(currentPosition)
+                InsertDetailRowAt(CInt(viewDetails.GetFocusedRowCellValue("ITEM_ORDER")))
             End If
         End If
     End Sub
@@ -130,8 +128,7 @@ Partial Public Class frmBilling
                 ' Marking the key handled stops the open editor from also acting on Ctrl+Insert.
                 e.Handled = True
 
-                Dim currentPosition As Integer = CInt(viewDetails.GetFocusedRowCellValue("ITEM_ORDER"))
-                InsertDetailRowAt(currentPosition)
+                InsertDetailRowAt(CInt(viewDetails.GetFocusedRowCellValue("ITEM_ORDER")))
             End If
         ElseIf e.KeyCode = Keys.Enter And e.Control = True Then
             'Ctrl + Enter 
