@@ -101,17 +101,17 @@ Partial Public Class frmBilling
         End If
     End Sub
 
-    Private Sub frmBilling2_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmBilling_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control AndAlso e.KeyCode = Keys.Down Then
             clsLayoutGroupNavigator.Navigate(layoutcontrolMain, 1)
         ElseIf e.Control AndAlso e.KeyCode = Keys.Up Then
             clsLayoutGroupNavigator.Navigate(layoutcontrolMain, -1)
         ElseIf e.Control And e.KeyCode = Keys.D Then
             If viewDetails.GetFocusedRow IsNot Nothing Then
-                Dim sTCY As String = riTransactionCodeLookupEdit.GetDisplayText(viewDetails.GetFocusedRowCellValue("TRANSACTION_CODE"))
+                Dim sTransactionCode As String = riTransactionCodeLookupEdit.GetDisplayText(viewDetails.GetFocusedRowCellValue("TRANSACTION_CODE"))
                 ' DefaultButton3 makes Cancel the default, so Enter alone never deletes. Only Yes
                 ' goes on.
-                If MsgBox("Are you sure wish to delete the row with Transaction Code: " & sTCY & "?", MsgBoxStyle.DefaultButton3 + MsgBoxStyle.YesNoCancel, "Delete Row?") = MsgBoxResult.Yes Then
+                If MsgBox("Are you sure wish to delete the row with Transaction Code: " & sTransactionCode & "?", MsgBoxStyle.DefaultButton3 + MsgBoxStyle.YesNoCancel, "Delete Row?") = MsgBoxResult.Yes Then
                     ' Only a numeric UID above -1 is deleted from BILLING_DETAIL. Other rows are
                     ' removed from the grid only.
                     If IsNumeric(viewDetails.GetFocusedRowCellValue("UID")) Then
@@ -246,7 +246,7 @@ Partial Public Class frmBilling
         If e.KeyCode = Keys.Down Then e.IsInputKey = True
     End Sub
 
-    Private Sub frmBilling2_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles Me.PreviewKeyDown
+    Private Sub frmBilling_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles Me.PreviewKeyDown
 
     End Sub
 

@@ -111,7 +111,7 @@ Partial Public Class frmBilling
     ''' </summary>
     Private Sub SetGridToCustomPaymentLayout()
         ' Starts empty so that both a missing row and a failed read leave Length = 0.
-        Dim bteJunk() As Byte = {}
+        Dim bteLayout() As Byte = {}
         'The user has specified a custom grid UID and expects it to be shown. However, the grid's layout must be derived from the CUSTOM_GRIDS table.
         blnLoadingGrid = True
 
@@ -122,7 +122,7 @@ Partial Public Class frmBilling
                 Using sqlData As SqlClient.SqlDataReader = cmdSQL.ExecuteReader
                     ' If several rows match, the last one read wins.
                     While sqlData.Read
-                        bteJunk = sqlData(0)
+                        bteLayout = sqlData(0)
                     End While
                 End Using
             Catch ex As Exception
@@ -133,7 +133,7 @@ Partial Public Class frmBilling
         End Using
 
         'Sanity check.  Ensure that the UID selected actually references a grid layout in the CUSTOM_GRIDS table.
-        If bteJunk.Length = 0 Then
+        If bteLayout.Length = 0 Then
             'This grid layout doesn't exist in the CUSTOM_GRIDS table and therefore is an error.  This probably means that someone chose a custom layout in the CUSTOM_GRIDS
             'table but then deleted said custom grid layout from that table.  Therefore, deleting the appropriate row in the USER_SETTINGS table is now necessary.
             iPayDetailGridLayoutUID = -1
@@ -154,7 +154,7 @@ Partial Public Class frmBilling
             SetGridToDefaultPaymentLayout()
         Else
             'Loading an existing custom layout that exists in the database.
-            Using sm As New MemoryStream(bteJunk)
+            Using sm As New MemoryStream(bteLayout)
                 sm.Position = 0
                 blnLoadingGrid = True
                 ' Restoring inside BeginUpdate/EndUpdate makes the view apply the whole layout in
