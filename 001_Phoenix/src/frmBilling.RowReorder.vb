@@ -238,8 +238,8 @@ Partial Public Class frmBilling
     End Sub
 
     Private Sub barChkReorderRows_CheckedChanged(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles barChkReorderRows.CheckedChanged
-        Dim iBarCheckItem As DevExpress.XtraBars.BarCheckItem = sender
-        If iBarCheckItem.Checked Then
+        Dim barCheckItem As DevExpress.XtraBars.BarCheckItem = sender
+        If barCheckItem.Checked Then
             EnableReorderMode()
         Else
             DisableReorderMode()

@@ -32,11 +32,11 @@ Public Class frmBillingDetailUserOptions
 
         ' Reads every BILLING row for the user except the grid widths. Selections not matched
         ' below are ignored, and a colour with no row keeps the designer value.
-        Using cnRead As New SqlClient.SqlCommand("SELECT * FROM USER_SETTINGS WHERE USER_CODE=@USER AND AREA = 'BILLING' AND SELECTION <> 'DETAIL_GRID_WIDTHS'", cnLocal)
-            cnRead.Parameters.AddWithValue("@USER", frmMain2.lblCurrentUser.Text)
+        Using cmdRead As New SqlClient.SqlCommand("SELECT * FROM USER_SETTINGS WHERE USER_CODE=@USER AND AREA = 'BILLING' AND SELECTION <> 'DETAIL_GRID_WIDTHS'", cnLocal)
+            cmdRead.Parameters.AddWithValue("@USER", frmMain2.lblCurrentUser.Text)
 
             Try
-                Using drRead As SqlClient.SqlDataReader = cnRead.ExecuteReader()
+                Using drRead As SqlClient.SqlDataReader = cmdRead.ExecuteReader()
                     While drRead.Read()
                         Select Case drRead("SELECTION").ToString()
                             Case "CHANGE_COLUMNS"
@@ -182,27 +182,27 @@ Public Class frmBillingDetailUserOptions
 
 
         ' The user key comes from the same label as on load, so both read and write the same rows.
-        Using cnInsert As New SqlClient.SqlCommand(strInsert, cnLocal)
-            cnInsert.Parameters.AddWithValue("@USER", frmMain2.lblCurrentUser.Text)
+        Using cmdInsert As New SqlClient.SqlCommand(strInsert, cnLocal)
+            cmdInsert.Parameters.AddWithValue("@USER", frmMain2.lblCurrentUser.Text)
 
             ' Reverse of the load mapping. An index of -1, meaning nothing selected, is saved as
             ' "N".
             Select Case cboAutoColumns.SelectedIndex
                 Case 0 ' N 
-                    cnInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "N")
+                    cmdInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "N")
                 Case 1 ' A
-                    cnInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "A")
+                    cmdInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "A")
                 Case 2 ' P
-                    cnInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "P")
+                    cmdInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "P")
                 Case 3 ' C
-                    cnInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "C")
+                    cmdInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "C")
                 Case Else
-                    cnInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "N")
+                    cmdInsert.Parameters.AddWithValue("@CHANGECOLUMNS", "N")
             End Select
 
             ' A failed save only shows the message, and the dialog still closes with OK.
             Try
-                cnInsert.ExecuteNonQuery()
+                cmdInsert.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
