@@ -188,7 +188,7 @@ Public Class frmAutocomplete
     ''' KeyPreview is set, so the form sees these keys before the focused control. Next and Prior
     ''' are Page Down and Page Up.
     ''' </summary>
-    Private Sub frmPlans_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmAutocomplete_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 cmdClose_Click(sender, e)
@@ -205,7 +205,7 @@ Public Class frmAutocomplete
         End Select
     End Sub
 
-    Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAutocomplete_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' The buttons are set from the permissions first. SetupForm's ClearFields then re-enables
         ' Save through TextChanged, and FillFields disables it again only when there is a row to
         ' load.

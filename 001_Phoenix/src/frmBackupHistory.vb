@@ -121,7 +121,7 @@ Public Class frmBackupHistory
 
     End Sub
 
-    Private Sub cboTypesOfClaims_SelectedIndexChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTypesOfBackups.SelectedIndexChanged
+    Private Sub cboTypesOfBackups_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTypesOfBackups.SelectedIndexChanged
 
         If Not blnLoading Then QueryBackupLogs()
 
