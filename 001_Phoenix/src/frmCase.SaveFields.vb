@@ -234,7 +234,7 @@ Partial Public Class frmCase
                 ' The special program code is cut to two characters, so "ABC" is stored as "AB".
                 ' Shorter text is stored unchanged, and empty text stays an empty string, not
                 ' NULL.
-                cm.Parameters.AddWithValue("@SPECIAL_PROGRAM_CODE", If(cboCaseSpecialProgramCode.Text.ToString.Length > 2, cboCaseSpecialProgramCode.Text.ToString.Substring(0, 2), cboCaseSpecialProgramCode.Text))
+                cm.Parameters.AddWithValue("@SPECIAL_PROGRAM_CODE", If(cboCaseSpecialProgramCode.Text.Length > 2, cboCaseSpecialProgramCode.Text.Substring(0, 2), cboCaseSpecialProgramCode.Text))
                 cm.Parameters.AddWithValue("@MONTHS_TREATED", udCaseMonthsTreated.Value)
                 cm.Parameters.AddWithValue("@RETURN_TO_WORK_TYPE", cboCaseReturnToWorkType.SelectedIndex)
                 ' A birth weight that is not a number is stored as NULL, not 0.

@@ -152,7 +152,7 @@ Partial Public Class frmCase
                 flxCaseClaimDates.CurrentRow.Cells(colDateQualifiers.Index).Value = lstDateQualifers(iIndex).ToString
                 ' Only qualifiers that contain "(Range)" unlock the To date. Any other qualifier
                 ' locks it and greys it out.
-                If lstDateQualifers(iIndex).ToString.Contains("(Range)") Then
+                If lstDateQualifers(iIndex).Contains("(Range)") Then
                     flxCaseClaimDates.CurrentRow.Cells(colDateTo.Index).ReadOnly = False
                     flxCaseClaimDates.CurrentRow.Cells(colDateTo.Index).Style.BackColor = Color.White
                 Else

@@ -177,7 +177,7 @@ Partial Public Class frmGuarantor
             ' Rows.Find searches the table's primary key with the QCODE the lookup returns, and
             ' throws on a table without one. A code with no matching row leaves the current record
             ' shown.
-            row = tblGuarantor.Rows.Find(gloLookupResult.ToString.Trim)
+            row = tblGuarantor.Rows.Find(gloLookupResult.Trim)
             If IsNothing(row) = False Then
                 iCurrentRow = tblGuarantor.Rows.IndexOf(row)
                 FillFields()
