@@ -188,7 +188,7 @@ Public Class frmDosages
    ''' KeyPreview is set, so these shortcuts work from any control. Escape closes without the save
    ''' prompt.
    ''' </summary>
-   Private Sub frmPlans_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+   Private Sub frmDosages_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
       Select Case e.KeyCode
          Case Keys.Escape
             cmdClose_Click(sender, e)
@@ -214,7 +214,7 @@ Public Class frmDosages
             End If
       End Select
    End Sub
-   Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+   Private Sub frmDosages_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
       blnDontUpdateAgain = False
       blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
       blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)

@@ -217,7 +217,7 @@ Friend Class frmDxCodes
     ''' <summary>
     ''' Handles MyBase.Load binds this to the form's Load event despite the name.
     ''' </summary>
-    Private Sub frmFunctionalGoals_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDxCodes_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         blnDontUpdateAgain = False
         blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
         blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)

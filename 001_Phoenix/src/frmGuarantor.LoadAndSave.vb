@@ -5,7 +5,7 @@ Imports DevExpress.XtraEditors.Mask
 Partial Public Class frmGuarantor
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmInsurance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGuarantor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtZip.MaskBox.AutoCompleteSource = AutoCompleteSource.CustomSource
         txtZip.MaskBox.AutoCompleteCustomSource = acsZip
         txtZip.MaskBox.AutoCompleteMode = AutoCompleteMode.SuggestAppend
