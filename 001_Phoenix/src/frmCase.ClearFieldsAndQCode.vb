@@ -129,26 +129,26 @@ Partial Public Class frmCase
     ''' characters unless neither insurer is set.
     ''' </summary>
     Private Function BuildAutoQCode() As String
-        Dim a As String
-        Dim b As String
+        Dim sPrimary As String
+        Dim sSecondary As String
 
-        a = lupCasePrimaryInsurance.Text.Trim()
-        b = lupCaseSecondaryIns.Text.Trim()
+        sPrimary = lupCasePrimaryInsurance.Text.Trim()
+        sSecondary = lupCaseSecondaryIns.Text.Trim()
 
         ' Math.Min keeps Substring in range for names shorter than six characters.
-        a = a.Substring(0, Math.Min(a.Length, 6))
-        b = b.Substring(0, Math.Min(b.Length, 6))
+        sPrimary = sPrimary.Substring(0, Math.Min(sPrimary.Length, 6))
+        sSecondary = sSecondary.Substring(0, Math.Min(sSecondary.Length, 6))
 
         ' The secondary name alone decides the last branch. A case with no primary but a secondary
         ' insurer gets a code starting with "-", such as "-Blue C".
-        If a = "" AndAlso b = "" Then
+        If sPrimary = "" AndAlso sSecondary = "" Then
             ' Depends on the day it runs, e.g. "CASE-" plus six digits. Cases without insurers
             ' built on the same day share this base, so GetUniqueQCode has to add a suffix.
             Return "CASE-" & Format(Now, "yyMMdd")
-        ElseIf b = "" Then
-            Return a
+        ElseIf sSecondary = "" Then
+            Return sPrimary
         Else
-            Return a & "-" & b
+            Return sPrimary & "-" & sSecondary
         End If
 
     End Function

@@ -192,9 +192,9 @@ Partial Public Class frmUsers
                         ' This local iUID shadows the field of the same name, so the selected user
                         ' is not affected.
                         Dim iUID As Integer = Convert.ToInt32(dtrReportSecurity("UID"))
-                        Dim txtName As String = dtrReportSecurity("NAME").ToString
+                        Dim sName As String = dtrReportSecurity("NAME").ToString
                         ' new node for this child
-                        Dim ndTemp As New TreeNode(txtName)
+                        Dim ndTemp As New TreeNode(sName)
                         ' For example, report UID 17 gets the tag "RPT_17", which marks the node
                         ' as a report entry.
                         ndTemp.Tag = "RPT_" & iUID.ToString
