@@ -114,9 +114,9 @@ Public Class frmEditMatrix
 
         ' Template rows are those with no connection (EDI_UID null or -1), in segment, element and
         ' sub-element order.
-        Using drMatrix As New SqlCommand("SELECT * FROM " & sTableName & " WHERE (EDI_UID IS NULL OR EDI_UID=-1) ORDER BY SEGINDEX, ELEMENT, SUBELEMENT", cnLocal)
+        Using sqlMatrix As New SqlCommand("SELECT * FROM " & sTableName & " WHERE (EDI_UID IS NULL OR EDI_UID=-1) ORDER BY SEGINDEX, ELEMENT, SUBELEMENT", cnLocal)
             Try
-                Using reader As SqlDataReader = drMatrix.ExecuteReader
+                Using reader As SqlDataReader = sqlMatrix.ExecuteReader
                     row = New DataGridViewRow
                     While reader.Read
                         ' CreateCells gives the row one cell per grid column, so cells can be

@@ -25,21 +25,21 @@ Public Class frmFindSQLInstances
     End Sub
 
     Private Sub tmrLookForInstances_Tick(sender As Object, e As EventArgs) Handles tmrLookForInstances.Tick
-        Dim Rs2 As DataTable
+        Dim tblInstances As DataTable
         Dim I As Integer
 
         tmrLookForInstances.Enabled = False
-        Rs2 = Nothing
+        tblInstances = Nothing
 
-        Rs2 = System.Data.Sql.SqlDataSourceEnumerator.Instance.GetDataSources()
+        tblInstances = System.Data.Sql.SqlDataSourceEnumerator.Instance.GetDataSources()
 
         lstInstancesFound.Items.Clear()
 
-        For I = 0 To Rs2.Rows.Count - 1
-            If IsDBNull(Rs2.Rows(I).Item(1)) OrElse Rs2.Rows(I).Item(1).ToString = "" Then
-                lstInstancesFound.Items.Add(Rs2.Rows(I).Item(0).ToString)
+        For I = 0 To tblInstances.Rows.Count - 1
+            If IsDBNull(tblInstances.Rows(I).Item(1)) OrElse tblInstances.Rows(I).Item(1).ToString = "" Then
+                lstInstancesFound.Items.Add(tblInstances.Rows(I).Item(0).ToString)
             Else
-                lstInstancesFound.Items.Add(Rs2.Rows(I).Item(0) & "\" & Rs2.Rows(I).Item(1))
+                lstInstancesFound.Items.Add(tblInstances.Rows(I).Item(0) & "\" & tblInstances.Rows(I).Item(1))
             End If
         Next I
 
