@@ -49,22 +49,21 @@ Partial Public Class frmCase
 
         'load the address lookups from bsAddress
         With lupCaseAttorney
-            ' VB names are not case-sensitive, so bSaddressAttorney is the bsAddressAttorney
-            ' field. Both attorney lookups share this one source and its filter.
-            .Properties.DataSource = bSaddressAttorney
+            ' Both attorney lookups share this one source and its filter.
+            .Properties.DataSource = bsAddressAttorney
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .SearchColumns = New String() {"QCODE", "FULL_NAME", "LAST_NAME", "FIRST_NAME", "NPI"} 'customize order/fields to search
         End With
         With lupRPAttorney
-            .Properties.DataSource = bSaddressAttorney
+            .Properties.DataSource = bsAddressAttorney
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .SearchColumns = New String() {"QCODE", "FULL_NAME", "LAST_NAME", "FIRST_NAME", "NPI"} 'customize order/fields to search
         End With
 
         With lupCaseEmployer
-            .Properties.DataSource = bSaddressEmployer
+            .Properties.DataSource = bsAddressEmployer
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             ' PopulateColumns runs after DataSource is set because it takes its columns from that
@@ -79,7 +78,7 @@ Partial Public Class frmCase
             .SearchColumns = New String() {"QCODE", "FULL_NAME", "LAST_NAME", "FIRST_NAME", "NPI"} 'customize order/fields to search
         End With
         With lupCaseFacility
-            .Properties.DataSource = bSaddressFacility
+            .Properties.DataSource = bsAddressFacility
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .Properties.PopulateColumns()
@@ -89,14 +88,14 @@ Partial Public Class frmCase
         ' The referring, supervising, operating, ordering and purchased service provider lookups
         ' all draw on this same referring-type list ('R').
         With lupCaseReferringProvider
-            .Properties.DataSource = bSaddressReferring
+            .Properties.DataSource = bsAddressReferring
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .Properties.PopulateColumns()
             .SearchColumns = New String() {"QCODE", "FULL_NAME", "LAST_NAME", "FIRST_NAME", "NPI"} 'customize order/fields to search
         End With
         With lupCaseSupervisingProvider
-            .Properties.DataSource = bSaddressReferring
+            .Properties.DataSource = bsAddressReferring
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .Properties.PopulateColumns()
@@ -104,21 +103,21 @@ Partial Public Class frmCase
         End With
 
         With lupCaseoperatingProvider
-            .Properties.DataSource = bSaddressReferring
+            .Properties.DataSource = bsAddressReferring
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .Properties.PopulateColumns()
             .SearchColumns = New String() {"QCODE", "FULL_NAME", "LAST_NAME", "FIRST_NAME", "NPI"} 'customize order/fields to search
         End With
         With lupCaseOrderingProvider
-            .Properties.DataSource = bSaddressReferring
+            .Properties.DataSource = bsAddressReferring
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .Properties.PopulateColumns()
             .SearchColumns = New String() {"QCODE", "FULL_NAME", "LAST_NAME", "FIRST_NAME", "NPI"} 'customize order/fields to search
         End With
         With lupCasePurchasedServiceProvider
-            .Properties.DataSource = bSaddressReferring
+            .Properties.DataSource = bsAddressReferring
             .Properties.DisplayMember = "QCODE" 'what is displayed in the text box
             .Properties.ValueMember = "UID" 'UID number
             .Properties.PopulateColumns()
