@@ -60,15 +60,15 @@ Partial Public Class frmTableLayouts
             Exit Sub
         End If
 
-        Dim i As Rectangle = tabsVisit.GetTabRect(tabsVisit.TabPages.IndexOf(hoverPage))
+        Dim tabRect As Rectangle = tabsVisit.GetTabRect(tabsVisit.TabPages.IndexOf(hoverPage))
         ' Shrinks the header hit box by 3 pixels on every side. For example, a 60x20 tab leaves a
         ' 54x14 area that can trigger a swap.
-        i.Inflate(-3, -3)
+        tabRect.Inflate(-3, -3)
         ' e.X and e.Y are screen coordinates, so they are mapped to client space before the test.
         ' Because the box is inset, a swap fires only once the cursor is well inside the target
         ' header and not on the border it shares with its neighbour. This makes an immediate swap
         ' back on the next DragOver less likely.
-        If i.Contains(tabsVisit.PointToClient(New Point(e.X, e.Y))) Then
+        If tabRect.Contains(tabsVisit.PointToClient(New Point(e.X, e.Y))) Then
             'Swap the 2 tab pages
             SwapVisitTabPages(dragPage, hoverPage)
 
@@ -160,9 +160,9 @@ Partial Public Class frmTableLayouts
             Exit Sub
         End If
 
-        Dim i As Rectangle = tabsTreatment.GetTabRect(tabsTreatment.TabPages.IndexOf(hoverPage))
-        i.Inflate(-3, -3)
-        If i.Contains(tabsTreatment.PointToClient(New Point(e.X, e.Y))) Then
+        Dim tabRect As Rectangle = tabsTreatment.GetTabRect(tabsTreatment.TabPages.IndexOf(hoverPage))
+        tabRect.Inflate(-3, -3)
+        If tabRect.Contains(tabsTreatment.PointToClient(New Point(e.X, e.Y))) Then
             'Swap the 2 tab pages
             SwapTreatmentTabPages(dragPage, hoverPage)
 
