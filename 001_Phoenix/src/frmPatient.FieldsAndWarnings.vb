@@ -426,8 +426,7 @@ Partial Public Class frmPatient
     End Sub
 
     Private Sub txtCaseBillingCategoryCode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCaseBillingCategoryCode.KeyDown
-        ' 114 is the key code of F3.
-        If e.KeyValue = 114 Then
+        If e.KeyValue = Keys.F3 Then
             ' Only QCODE is returned, so gloLookupResult is the bare code. Cancelling leaves the
             ' current text as it was.
             frmLookup2.InitializeValues("SELECT [QCODE],[DESCRIPTION] FROM [PICKLIST_ITEMS] WHERE PICKLIST_UID IN (SELECT UID FROM PICKLIST_HEADERS WHERE QCODE= 'BILLCAT1') ORDER BY PICKLIST_ITEMS.QCODE", Me, "QCODE", "Please Select a Default Billing Category Code", "")
