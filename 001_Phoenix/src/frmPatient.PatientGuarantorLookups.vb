@@ -385,7 +385,7 @@ Partial Public Class frmPatient
     ''' </summary>
     Private Function GetFieldNameFromControlName(ByVal sControlName As String, ByVal sTableName As String) As String
         'Assumes that the control name is in the form NAME_TableName_FIELD
-        Dim arrSplitName As String() = sControlName.ToString().Split("_")
+        Dim arrSplitName As String() = sControlName.Split("_")
         Dim sFieldName As String = ""
 
         ' Names with fewer than three parts, a non-matching table part, or more than six parts

@@ -425,7 +425,7 @@ Partial Public Class frmPatient
         AddHandler lcgInsuranceHeader.CustomButtonClick, AddressOf lcgInsuranceHeader_CustomButtonClick
         ' Drops the first three characters of the parent group's name, so a parent named lcgCase
         ' gives "lcgCaseInsurance".
-        lcgInsuranceHeader.Name = "lcg" & CType(lcgInsurance.Parent, DevExpress.XtraLayout.LayoutGroup).Name.Substring(3) & "Insurance"
+        lcgInsuranceHeader.Name = "lcg" & lcgInsurance.Parent.Name.Substring(3) & "Insurance"
         Select Case iCount
             Case Is = 1
                 lcgInsuranceHeader.Text = CType(iCount, String) & ". Primary Insurance"
