@@ -55,7 +55,7 @@ Public Class frmCheckForUpdates
          ' For some reason when it spits out the list of files it calls this...
       End If
       Dim bytes As Long
-      bytes = CType(e.BytesTransferred, Long)
+      bytes = e.BytesTransferred
 
       val = CInt(bytes \ 1000)
       If val < pbProgress.Minimum Then         'Make sure it's within range.
