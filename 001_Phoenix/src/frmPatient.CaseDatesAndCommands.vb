@@ -129,8 +129,7 @@ Partial Public Class frmPatient
         ElseIf e.ColumnIndex = colDateDelete.Index Then
             If Not Convert.ToString(Me.flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateType.Index).Value) = "" Then
                 ' Cancel is the default button, so pressing Enter does not delete.
-                Dim iResult = MsgBox("Are you sure you wish to permanently delete the " & Convert.ToString(Me.flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateFrom.Index).Value) & " date? This will remove this date from ALL BILLINGS where it was used!", vbYesNoCancel + vbDefaultButton3, "Confirm delete")
-                If iResult = MsgBoxResult.Yes Then
+                If MsgBox("Are you sure you wish to permanently delete the " & Convert.ToString(Me.flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateFrom.Index).Value) & " date? This will remove this date from ALL BILLINGS where it was used!", vbYesNoCancel + vbDefaultButton3, "Confirm delete") = MsgBoxResult.Yes Then
                     ' Only rows with a numeric UID exist in the database. Unsaved rows are just
                     ' removed from the grid. The grid row is removed even if the database delete
                     ' fails.

@@ -299,8 +299,7 @@ Partial Public Class frmPatient
                     If strAnswerActivate = MsgBoxResult.Yes Then
                         ' A failed case save stops the switch here, so FillCaseFields does not
                         ' replace the unsaved case edits with the newly selected case.
-                        Dim p_success As Boolean = (SaveCase())
-                        If p_success = False Then
+                        If SaveCase() = False Then
                             Exit Sub
                         End If
                     ElseIf strAnswerActivate = MsgBoxResult.Cancel Then

@@ -218,8 +218,7 @@ Partial Public Class frmPatient
 
                          dgvRow.Cells(colWarningCodeUID.Index).Value = aWarnInfo(0)
 
-                        Dim sQCode As String = aWarnInfo(1)
-                        dgvRow.Cells(colWarningCode.Index).Value = sQCode
+                        dgvRow.Cells(colWarningCode.Index).Value = aWarnInfo(1)
 
                         Select Case aWarnInfo(2)
                             Case "NOTES"
@@ -272,8 +271,7 @@ Partial Public Class frmPatient
                 Else
                     gloDate = Nothing
                 End If
-                Dim dialog As DialogResult = frmCalendar.ShowDialog()
-                If dialog = Windows.Forms.DialogResult.OK Then
+                If frmCalendar.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     ' The result is written as MM/dd/yyyy, exactly the ten characters the expiry
                     ' editor allows.
                     flxWarnings.Rows(e.RowIndex).Cells(colWarningExpires.Index).Value = Format(gloDate, "MM/dd/yyyy")
