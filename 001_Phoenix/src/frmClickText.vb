@@ -34,9 +34,7 @@ Public Class frmClickText
         ' An empty lblID means the entry was never saved, so there is nothing to delete.
         If Me.lblID.Text <> "" Then
             ' Both No and Cancel leave the record untouched.
-            Dim iRespose As MsgBoxResult = MsgBox("Are you sure you wish to delete this Click Text List: " & Me.txtQCode.Text & "?", MsgBoxStyle.YesNoCancel, "Confirm Delete")
-
-            If iRespose = MsgBoxResult.Yes Then
+            If MsgBox("Are you sure you wish to delete this Click Text List: " & Me.txtQCode.Text & "?", MsgBoxStyle.YesNoCancel, "Confirm Delete") = MsgBoxResult.Yes Then
                 tblData.Rows(iCurrentRow).Delete()
                 ' After Update, the deleted row leaves Rows and the later rows shift down one
                 ' index. Stepping back then shows a neighbouring record.
