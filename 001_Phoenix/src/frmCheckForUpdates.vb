@@ -478,7 +478,6 @@ Public Class frmCheckForUpdates
 
    Private Function ExeVersionToStringForSorting(ByVal strVersion As String, ByVal strSeparator As String) As String
       Dim strVersions As String()
-      Dim strVersion1 As String
       Dim i As Integer
       strVersions = Split(strVersion, strSeparator)
 
@@ -494,9 +493,8 @@ Public Class frmCheckForUpdates
                strVersions(i) = "0" & strVersions(i)
          End Select
       Next
-      strVersion1 = Join(strVersions, ".")
 
-      Return strVersion1
+      Return Join(strVersions, ".")
    End Function
 
    Private Function GetNumericVersion(ByVal strFileName As String) As Integer
