@@ -88,16 +88,16 @@ Partial Public Class frmPatient
                 daPatient.Dispose()
                 ' 0 means the structure was updated, 250 that no definition for PATIENT was found,
                 ' and 550 that the update was already tried without success.
-                Dim TST As Integer = UpdateTable("PATIENT")
-                Select Case TST
+                Dim iUpdateResult As Integer = UpdateTable("PATIENT")
+                Select Case iUpdateResult
                     Case 0
                         tmrGo.Enabled = True
                     Case 250
-                        MsgBox("We attempted to update the table structure for the table called 'PATIENT' but the definition for the table could not be found in the data definitions file. This can be caused by not having the most current version of TRXDATADEF.dat. Please contact support for an update", MsgBoxStyle.OkOnly, "Error:" & TST)
+                        MsgBox("We attempted to update the table structure for the table called 'PATIENT' but the definition for the table could not be found in the data definitions file. This can be caused by not having the most current version of TRXDATADEF.dat. Please contact support for an update", MsgBoxStyle.OkOnly, "Error:" & iUpdateResult)
                     Case 550
-                        MsgBox("We attempted to update the table structure for the table called 'PATIENT' but the update has been attempted before, with no success. We cannot continue lest we risk losing data. Please contact support to resolve your data problem.", MsgBoxStyle.OkOnly, "Error:" & TST)
+                        MsgBox("We attempted to update the table structure for the table called 'PATIENT' but the update has been attempted before, with no success. We cannot continue lest we risk losing data. Please contact support to resolve your data problem.", MsgBoxStyle.OkOnly, "Error:" & iUpdateResult)
                     Case Else
-                        MsgBox("We attempted to update the table structure for the table called 'PATIENT' but the update was not successful. Please contact your support representative for a fix.", MsgBoxStyle.OkOnly, "Error:" & TST)
+                        MsgBox("We attempted to update the table structure for the table called 'PATIENT' but the update was not successful. Please contact your support representative for a fix.", MsgBoxStyle.OkOnly, "Error:" & iUpdateResult)
                 End Select
                 ' Leaves before the cases, warnings and other panels load, so they keep whatever
                 ' they showed before.
