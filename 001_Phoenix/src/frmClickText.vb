@@ -592,7 +592,7 @@ Public Class frmClickText
 
         Dim clrClickText As System.Drawing.Color = System.Drawing.Color.Blue
         Dim clrQuickList As System.Drawing.Color = System.Drawing.Color.Red
-        Dim clrCatapult As System.Drawing.Color = System.Drawing.Color.Black
+        Dim clrPlainText As System.Drawing.Color = System.Drawing.Color.Black
 
         Dim strChar As String
         Dim iStartQuick As Int32 = -1
@@ -606,7 +606,7 @@ Public Class frmClickText
             ' Everything is reset to black, regular 8pt first, so text that is no longer inside
             ' markers loses its link styling.
             .SelectAll()
-            .SelectionColor = clrCatapult
+            .SelectionColor = clrPlainText
             .SelectAll()
             .SelectionFont = New Font("Microsoft Sans Serif", 8)
 
@@ -646,7 +646,7 @@ Public Class frmClickText
 
         With Me.rtbCopy
             .SelectAll()
-            .SelectionColor = clrCatapult
+            .SelectionColor = clrPlainText
             .SelectAll()
             .SelectionFont = New Font("Microsoft Sans Serif", 8)
 
