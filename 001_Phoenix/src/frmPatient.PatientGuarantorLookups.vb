@@ -391,16 +391,16 @@ Partial Public Class frmPatient
         ' Names with fewer than three parts, a non-matching table part, or more than six parts
         ' (upper bound above 5) all return an empty string, so callers must treat "" as no field.
         If arrSplitName.GetUpperBound(0) > 1 Then
-            If arrSplitName(1).ToString().ToUpper() = sTableName.ToUpper() Then
+            If arrSplitName(1).ToUpper() = sTableName.ToUpper() Then
                 Select Case arrSplitName.GetUpperBound(0)
                     Case 5
-                        sFieldName = arrSplitName(2).ToString() + "_" + arrSplitName(3).ToString() + "_" + arrSplitName(4).ToString() + "_" + arrSplitName(5).ToString()
+                        sFieldName = arrSplitName(2) + "_" + arrSplitName(3) + "_" + arrSplitName(4) + "_" + arrSplitName(5)
                     Case 4
-                        sFieldName = arrSplitName(2).ToString() + "_" + arrSplitName(3).ToString() + "_" + arrSplitName(4).ToString()
+                        sFieldName = arrSplitName(2) + "_" + arrSplitName(3) + "_" + arrSplitName(4)
                     Case 3
-                        sFieldName = arrSplitName(2).ToString() + "_" + arrSplitName(3).ToString()
+                        sFieldName = arrSplitName(2) + "_" + arrSplitName(3)
                     Case 2
-                        sFieldName = arrSplitName(2).ToString()
+                        sFieldName = arrSplitName(2)
                 End Select
 
             End If
