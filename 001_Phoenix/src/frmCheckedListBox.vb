@@ -18,18 +18,18 @@ Public Class frmCheckedListBox
         ' item.
         lstBox.Items.Clear()
         For i = 0 To UBound(strarray)
-            lstBox.Items.Add(strarray(i).ToString.Trim)
+            lstBox.Items.Add(strarray(i).Trim)
         Next
 
         'CHECK SELECTED ITEMS
         If lstBox.Items.Count > 0 And gloListboxTextbox.Text.Trim <> "" Then
             strarray = gloListboxTextbox.Text.Split(",")
             For i = 0 To UBound(strarray)
-                If strarray(i).ToString.Trim <> "" Then
+                If strarray(i).Trim <> "" Then
                     For j = 0 To lstBox.Items.Count - 1
                         ' Matching ignores case and surrounding spaces. List items were trimmed
                         ' when added, so only the typed value needs trimming.
-                        If lstBox.Items.Item(j).ToString.ToUpper = strarray(i).ToString.Trim.ToUpper Then
+                        If lstBox.Items.Item(j).ToString.ToUpper = strarray(i).Trim.ToUpper Then
                             lstBox.SetItemChecked(j, True)
                         End If
                     Next
