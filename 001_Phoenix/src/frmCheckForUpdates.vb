@@ -136,12 +136,12 @@ Public Class frmCheckForUpdates
 
       fileNames = ftpClient.GetNameList
       For i = 0 To UBound(fileNames)
-         If fileNames(i).ToString <> "." And fileNames(i).ToString <> ".." Then
+         If fileNames(i) <> "." And fileNames(i) <> ".." Then
             If fileNames(i).StartsWith("TRXUP") And fileNames(i).EndsWith(".msi") Then
-               If GetStringVersion(fileNames(i).ToString) > sCurrentExeVersion Then
+               If GetStringVersion(fileNames(i)) > sCurrentExeVersion Then
                   'Greater, is this bigger than highest so far?
-                  If GetStringVersion(fileNames(i).ToString) > strHighestExeVersion Then
-                     strHighestExeVersion = GetStringVersion(fileNames(i).ToString)
+                  If GetStringVersion(fileNames(i)) > strHighestExeVersion Then
+                     strHighestExeVersion = GetStringVersion(fileNames(i))
                      sHighestExeFileName = fileNames(i).Substring(0, fileNames(i).Length - 4)
                   End If
                   lblProgStatus.Image = My.Resources.redx
