@@ -341,7 +341,7 @@ DELETE FROM PATIENT WHERE UID=@UID", cnLocal)
         If frmLookup2.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' gloLookupResult holds the chosen QCODE. Rows.Find searches tblPatient's primary key,
             ' so that key must be QCODE. A code that is not found leaves the current record shown.
-            drFound = tblPatient.Rows.Find(gloLookupResult.ToString.Trim)
+            drFound = tblPatient.Rows.Find(gloLookupResult.Trim)
             If Not IsNothing(drFound) Then
                 iCurrentRow = tblPatient.Rows.IndexOf(drFound)
                 FillFields()
