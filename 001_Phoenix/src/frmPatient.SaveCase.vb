@@ -344,10 +344,10 @@ Partial Public Class frmPatient
             ' so the statement cannot reach it, and the new case ends up as the patient's only
             ' active one. If the statement fails, the message is shown and the save continues. The
             ' rows already loaded in tblCase are not changed by this statement.
-            Using yActiveCommand As New SqlCommand("UPDATE PATIENT_CASE SET ACTIVE = 0 WHERE PTID=@PTID", cnLocal)
-                yActiveCommand.Parameters.AddWithValue("@PTID", iPtUID)
+            Using cmdClearActive As New SqlCommand("UPDATE PATIENT_CASE SET ACTIVE = 0 WHERE PTID=@PTID", cnLocal)
+                cmdClearActive.Parameters.AddWithValue("@PTID", iPtUID)
                 Try
-                    yActiveCommand.ExecuteNonQuery()
+                    cmdClearActive.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
