@@ -102,9 +102,7 @@ Partial Public Class frmPatient
             Else
                 gloDate = #12:00:00 AM#
             End If
-            Dim _dr As DialogResult
-            _dr = frmCalendar.ShowDialog()
-            If _dr = Windows.Forms.DialogResult.OK Then
+            If frmCalendar.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Stored as MM/dd/yyyy text. SaveCaseDateChanges later relies on IsDate parsing
                 ' this text.
                 Me.flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateFrom.Index).Value = Format(gloDate, "MM/dd/yyyy")
@@ -119,9 +117,7 @@ Partial Public Class frmPatient
                 Else
                     gloDate = #12:00:00 AM#
                 End If
-                Dim _dr As DialogResult
-                _dr = frmCalendar.ShowDialog()
-                If _dr = Windows.Forms.DialogResult.OK Then
+                If frmCalendar.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     Me.flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).Value = Format(gloDate, "MM/dd/yyyy")
                 End If
                 Exit Sub

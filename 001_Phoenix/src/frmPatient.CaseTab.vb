@@ -31,9 +31,7 @@ Partial Public Class frmPatient
             End If
 
 
-            Dim drOK As System.Windows.Forms.DialogResult
-            drOK = frmCalendar.ShowDialog()
-            If drOK = Windows.Forms.DialogResult.OK Then
+            If frmCalendar.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 ' The picked date is stored as MM/dd/yyyy text, while FillMedicalHx shows loaded
                 ' dates in the culture's short date format.
