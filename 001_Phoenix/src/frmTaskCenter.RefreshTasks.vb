@@ -25,9 +25,9 @@ Partial Class frmTaskCenter
         If viewTasks.SelectedRowsCount > 0 Then ShowTaskResults()
     End Sub
 
-    'IL-MU-336 - make task-load async so MDI frame stays responsive while counts/totals compute on server.
+    ' The task load is async so the MDI frame stays responsive while counts/totals compute on server.
     Private Async Sub RefreshTasks()
-        Dim strSQL As String = "" 'IL-MU-269 - build task-list SQL once per load
+        Dim strSQL As String = "" ' build task-list SQL once per load
         ' With no assignee selected, nothing is loaded.
         If cboShowTasksAssignedTo.SelectedIndex > -1 Then
             'sql to build task tbl
@@ -94,7 +94,7 @@ Partial Class frmTaskCenter
             ApplyDefaultTaskLayout()
             CheckForOrphanedViews()
 
-            'IL-MU-336 - queue a LoadTaskCountAsync per row. each counts and totals its
+            ' Queue a LoadTaskCountAsync per row. Each counts and totals its
             ' vw_TASK_{UID} view on the server; WhenAll awaits them all.
             Dim pending As New List(Of Task)
             For Each dr As DataRow In tblTasks.Rows
@@ -106,7 +106,7 @@ Partial Class frmTaskCenter
         End If
     End Sub
 
-    Private Async Function LoadTaskCountAsync(row As DataRow) As Task 'IL-MU-336
+    Private Async Function LoadTaskCountAsync(row As DataRow) As Task
         Dim intID As Integer = Convert.ToInt32(row("UID"))
         ' Each task has its own server view named from its UID. For example, UID 42 queries
         ' vw_TASK_42.
