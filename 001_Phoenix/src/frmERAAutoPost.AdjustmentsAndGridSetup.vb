@@ -175,7 +175,7 @@ Partial Public Class frmERAAutoPost
       Dim iReturn As Integer = 0
       Dim iClaimAction As Integer = 0
       ' The lookup key joins the second and third items with a dash. "A" and "1" give "A-1".
-      Dim sCmbFieldNumber As String = lstCAS(1).ToString & "-" & lstCAS(2).ToString
+      Dim sCmbFieldNumber As String = lstCAS(1) & "-" & lstCAS(2)
       Dim sCode As String = sCmbFieldNumber
       Dim sTranscode As String = ""
       Dim sReason As String = ""
@@ -253,7 +253,7 @@ Partial Public Class frmERAAutoPost
 
       Dim iReturn As Integer = 0
       Dim iClaimAction As Integer = 0
-      Dim sCmbFieldNumber As String = sElements(2).ToString
+      Dim sCmbFieldNumber As String = sElements(2)
       Dim sCode As String = sCmbFieldNumber
       Dim sTranscode As String = ""
       Dim sReason As String = ""
@@ -367,7 +367,7 @@ Partial Public Class frmERAAutoPost
          ' This caused an Index Out of Bounds to occur.
          ' Fixing it by adding if statements as follows.
          If iSubEl = 0 Then
-            Dim tempString As String = strElements(iEl).ToString
+            Dim tempString As String = strElements(iEl)
             If tempString.Contains(gloSubElement) Then
                strElementComponents = Split(tempString, gloSubElement)
                strReturn = strElementComponents(0)
@@ -376,10 +376,10 @@ Partial Public Class frmERAAutoPost
             End If
          Else
             ' iSubEl counts from 1. For "A:B:C", 2 gives "B" and 4 gives "".
-            If UBound(Split(strElements(iEl).ToString, gloSubElement)) < (iSubEl - 1) Then
+            If UBound(Split(strElements(iEl), gloSubElement)) < (iSubEl - 1) Then
                strReturn = ""
             Else
-               strElementComponents = Split(strElements(iEl).ToString, gloSubElement)
+               strElementComponents = Split(strElements(iEl), gloSubElement)
                strReturn = strElementComponents(iSubEl - 1)
             End If
          End If

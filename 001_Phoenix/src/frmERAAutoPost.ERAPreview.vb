@@ -312,7 +312,7 @@ Partial Public Class frmERAAutoPost
                 If UBound(BPR) > 3 Then
                     ' BPR04 is the payment method. CHK and NON clear the EFT box, and ACH, BOP and
                     ' FWT set it. Any other value leaves the box as the previous BPR left it.
-                    Select Case BPR(4).ToString
+                    Select Case BPR(4)
                         Case "CHK", "NON"
                             ckEFT.Checked = False
                         Case "ACH", "BOP", "FWT"
@@ -348,7 +348,7 @@ Partial Public Class frmERAAutoPost
 
             If Lines(c).Substring(0, 7) = "DTM" & FieldDelim & "405" Then
                 DTM = Split(Lines(c), FieldDelim)
-                CheckDate = DTM(2).ToString
+                CheckDate = DTM(2)
                 ActualCheck = Date.ParseExact(CheckDate.Substring(0, 8), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                 ' The BPR16 date takes priority. DTM*405 is used only when Check is still Nothing
                 ' (Date.MinValue).

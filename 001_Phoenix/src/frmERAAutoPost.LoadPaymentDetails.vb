@@ -100,7 +100,7 @@ Partial Public Class frmERAAutoPost
         ' segment must be IEA. Anything else means the file was cut short.
         For i As Integer = UBound(aERA) To 0 Step -1
 
-            Dim sIEA As String = aERA(i).ToString.Trim(vbNullChar).Trim
+            Dim sIEA As String = aERA(i).Trim(vbNullChar).Trim
 
             If sIEA = "" Then Continue For
 
