@@ -84,7 +84,7 @@ Partial Public Class frmTaskCenter
         If cboFields.SelectedIndex > -1 Then
 
             ' This lookup depends on lstDataTypes matching the combo item order.
-            Select Case lstDataTypes(cboFields.SelectedIndex).ToString
+            Select Case lstDataTypes(cboFields.SelectedIndex)
 
                 ' Each branch shows exactly one min/max pair and hides the other three.
                 Case "date", "datetime", "smalldatetime", "timestamp"
