@@ -5,7 +5,7 @@ Public Class frmImportMessagebox
         Dim strLookupArr() As String
         strLookupArr = gloLookupFile.Split("|"c)
         If UBound(strLookupArr) > 1 Then
-            lblAsk.Text = "The " & strLookupArr(0).ToString & " table already has a field " & strLookupArr(1).ToString & " containing the value " & strLookupArr(2).ToString & ". How would you like Therapy Reports Pro to handle this?"
+            lblAsk.Text = "The " & strLookupArr(0) & " table already has a field " & strLookupArr(1) & " containing the value " & strLookupArr(2) & ". How would you like Therapy Reports Pro to handle this?"
         Else
             lblAsk.Text = "There was a conflict found with " & gloLookupFile & ". How would you like Therapy Reports Pro to handle this?"
         End If
