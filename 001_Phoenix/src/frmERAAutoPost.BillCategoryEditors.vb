@@ -252,7 +252,6 @@ Partial Public Class frmERAAutoPost
     ''' </summary>
     Private Sub CheckToEnableNextButton()
 
-        Dim bln As Boolean = True
         If cboACB.SelectedIndex = -1 Then
             cmdNext.Enabled = False
             Exit Sub

@@ -153,7 +153,6 @@ Partial Public Class frmERAAutoPost
     End Sub
 
     Private Sub cmdUnpostERAs_Click(sender As System.Object, e As System.EventArgs) Handles cmdUnpostERAs.Click
-        Dim sweet_responsibility As Integer = -1
         Dim x As Integer
         Dim bNotPosted As String = ""
         Dim DR() As Int32 = viewERAFiles.GetSelectedRows

@@ -136,13 +136,10 @@ Partial Public Class frmERAAutoPost
         Dim iClaimBlockEnd As Integer = -1
         Dim oClaimKeys As ClaimMatchKeys = Nothing
         Dim oMatch As BillingMatchResult = Nothing
-        Dim iChgAdj As Decimal = 0.0, iPayAdj As Decimal = 0.0
         Dim blnIsAssign As Boolean = False
         Dim iPriorLoopType As Integer = 0
         Dim dtSvcDate As Date, blnIsSvcDateFound As Boolean = False
         Dim aAdjLines As List(Of String)
-        Dim iSVCPosIndex As Integer = -1, iSVCPosCount As Integer = -1
-        Dim sSVCPosCode As String = "", sSVCPosGrp As String = ""
 
         For i As Integer = 0 To aERA.Count - 1
 

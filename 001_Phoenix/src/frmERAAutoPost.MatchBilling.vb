@@ -98,7 +98,6 @@ Partial Public Class frmERAAutoPost
                     .ShowPopup()
                 End With
             Case Keys.E And e.Control
-                Dim lup As LookUpEdit = TryCast(sender, LookUpEdit)
                 Dim iClass As Integer = CInt(lupPatient.EditValue)
                 Dim sform As New frmPatient(iClass, Me, Nothing, Nothing)
                 sform.MdiParent = frmMain2
@@ -146,7 +145,6 @@ Partial Public Class frmERAAutoPost
                     .ShowPopup()
                 End With
             Case Keys.E And e.Control
-                Dim lup As LookUpEdit = TryCast(sender, LookUpEdit)
                 Dim iClass As Integer = CInt(lupBilling.EditValue)
                 Dim sform As New frmPatient(iClass, Me, Nothing, Nothing)
                 sform.MdiParent = frmMain2
