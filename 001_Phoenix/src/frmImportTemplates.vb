@@ -37,7 +37,6 @@ Public Class frmImportTemplates
         Dim strValue As String = ""
         Dim intIgnore As Integer = -1
         Dim blnExists As Boolean
-        Dim intProg As Integer = 0
 
         prgBar.Visible = True
         lblCurrentRecord.Visible = True

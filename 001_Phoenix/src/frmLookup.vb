@@ -129,7 +129,6 @@ Public Class frmLookup
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Dim intCounter As Integer, intCount As Integer
-        Dim strChartList As String = ""
 
         ' With no rows the dialog closes without DialogResult OK, and gloLookupResult keeps the
         ' empty value Load gave it.
