@@ -39,9 +39,8 @@ Partial Class frmTaskCenter
                 ' Rows with ASSIGNED_TO = -1 are listed along with the chosen user's tasks.
                 strSQL = strSQL & " WHERE (ASSIGNED_TO=@UID OR ASSIGNED_TO=-1)"
                 If cboShowTasksOfType.SelectedIndex > 0 Then
-                    Dim intType As Integer = cboShowTasksOfType.SelectedIndex
                     ' The type index maps to fixed TASK_TYPE names. Index 0 adds no type filter.
-                    Select Case intType
+                    Select Case cboShowTasksOfType.SelectedIndex
                         Case 1
                             strSQL = strSQL & " AND TASK_TYPE='Claims'"
                         Case 2
@@ -52,8 +51,7 @@ Partial Class frmTaskCenter
                 End If
             Else
                 If cboShowTasksOfType.SelectedIndex > 0 Then
-                    Dim intType As Integer = cboShowTasksOfType.SelectedIndex
-                    Select Case intType
+                    Select Case cboShowTasksOfType.SelectedIndex
                         Case 1
                             strSQL = strSQL & " WHERE TASK_TYPE='Claims'"
                         Case 2

@@ -43,8 +43,7 @@ Partial Public Class frmTaskCenter
         ' At least two words are needed to hold a keyword and a table name.
         If UBound(arSQL) > 0 Then
             For iWord = 0 To UBound(arSQL)
-                Dim word As String = arSQL(iWord)
-                Select Case word
+                Select Case arSQL(iWord)
                     Case "FROM", "JOIN"
                         bFromFound = True
                     Case Else
@@ -116,8 +115,7 @@ Partial Public Class frmTaskCenter
         sTableName = ""
         If UBound(arSQL) > 0 Then
             For iWord = 0 To UBound(arSQL)
-                Dim word As String = arSQL(iWord)
-                Select Case word
+                Select Case arSQL(iWord)
                     Case "FROM", "JOIN"
                         bFromFound = True
                     Case Else
