@@ -98,8 +98,7 @@ Partial Public Class frmERAAutoPost
                     .ShowPopup()
                 End With
             Case Keys.E And e.Control
-                Dim iClass As Integer = CInt(lupPatient.EditValue)
-                Dim sform As New frmPatient(iClass, Me, Nothing, Nothing)
+                Dim sform As New frmPatient(CInt(lupPatient.EditValue), Me, Nothing, Nothing)
                 sform.MdiParent = frmMain2
                 sform.Show()
 
@@ -145,8 +144,7 @@ Partial Public Class frmERAAutoPost
                     .ShowPopup()
                 End With
             Case Keys.E And e.Control
-                Dim iClass As Integer = CInt(lupBilling.EditValue)
-                Dim sform As New frmPatient(iClass, Me, Nothing, Nothing)
+                Dim sform As New frmPatient(CInt(lupBilling.EditValue), Me, Nothing, Nothing)
                 sform.MdiParent = frmMain2
                 sform.Show()
 
@@ -370,8 +368,7 @@ Partial Public Class frmERAAutoPost
     End Sub
 
     Private Sub viewPaymentDetails_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles viewPaymentDetails.CustomColumnDisplayText
-        Dim sFieldname As String = e.Column.FieldName.ToUpper
-        Select Case sFieldname
+        Select Case e.Column.FieldName.ToUpper
             Case "PT_PAID", "PRI_PAID", "SEC_PAID", "TER_PAID", "ADJ"
                 ' Zero amounts show blank only on "B" rows; other rows still show 0.
                 If IsNumeric(e.Value) AndAlso Convert.ToDecimal(e.Value) = 0 Then
