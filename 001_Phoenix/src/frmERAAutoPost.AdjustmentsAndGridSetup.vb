@@ -18,15 +18,15 @@ Partial Public Class frmERAAutoPost
    ''' <summary>
    ''' Writes one buffer row, or none, for an action code. -1, 0, 1 and 8 give an adjustment (A). 2
    ''' through 7 give a note (N), unless 4 to 7 merge into an earlier row. Any other code writes
-   ''' nothing. sHiddenBalanceSource is a Decimal despite its prefix.
+   ''' nothing.
    ''' </summary>
-   Private Sub WriteAdjustmentOrNoteRow(iAdjustmentAction As Integer, sReasonCode As String, dAmount As Decimal, sHiddenBalanceSource As Decimal, sNote As String, sTransactionCode As String, sBC1 As String, sBillingCategory As String)
+   Private Sub WriteAdjustmentOrNoteRow(iAdjustmentAction As Integer, sReasonCode As String, dAmount As Decimal, dHiddenBalanceSource As Decimal, sNote As String, sTransactionCode As String, sBC1 As String, sBillingCategory As String)
       Dim drNew As DataRow = tblClaimBuffer.NewRow
       FillCommonFields(drNew)
       drNew("REASON") = sReasonCode
       drNew("AMOUNT") = dAmount
       ' The balance is stored with its sign flipped. A source of 25.00 becomes -25.00.
-      drNew.Item("HIDDEN_BALANCE") = sHiddenBalanceSource * -1
+      drNew.Item("HIDDEN_BALANCE") = dHiddenBalanceSource * -1
       drNew.Item("DOS") = dtpPaymentDate.EditValue
       drNew("NOTE") = sNote
       drNew.Item("AR") = sBC1
@@ -158,7 +158,7 @@ Partial Public Class frmERAAutoPost
    ''' claim-wide action. lstCAS must hold at least three items.
    ''' </summary>
    Private Sub ProcessCASEntry(lstCAS As List(Of String), sCheckNumber As String, sCLP01 As String, sCLP02 As String, sClaimStatus As String,
-                               iClmCharges As Decimal, iClmPayments As Decimal, sClaimControlNumber As String,
+                               dClmCharges As Decimal, dClmPayments As Decimal, sClaimControlNumber As String,
                                sPtFirstName As String, sPtLastName As String, sPtMiddleName As String,
                                sSubscriberLastName As String, sSubscriberFirstName As String, sSubscriberMiddleName As String,
                                sSubscriberID As String,
@@ -185,23 +185,23 @@ Partial Public Class frmERAAutoPost
       ' The amount falls back to 0 when there is no fourth item or it is not numeric.
       Dim dPaymentAmount As Decimal = If(lstCAS.Count > 3 AndAlso IsNumeric(lstCAS(3)), CDec(lstCAS(3)), 0D)
 
-      Dim dFromClaimStatus As Integer
+      Dim iFromClaimStatus As Integer
 
       ' 1 and 19 map to 1, 2 and 20 to 2, and 3 and 21 to 3. Any other value, including empty,
       ' maps to 1.
       Select Case sCLP02
          Case "1", "19"
-            dFromClaimStatus = 1
+            iFromClaimStatus = 1
          Case "2", "20"
-            dFromClaimStatus = 2
+            iFromClaimStatus = 2
          Case "3", "21"
-            dFromClaimStatus = 3
+            iFromClaimStatus = 3
          Case Else
-            dFromClaimStatus = 1
+            iFromClaimStatus = 1
 
       End Select
 
-      Call LookupReasonCode(sCmbFieldNumber, billingMatch, iReturn, iClaimAction, sTranscode, sReason, sBC1, sBillingCategory, iDefaultNote, sCode, dFromClaimStatus)
+      Call LookupReasonCode(sCmbFieldNumber, billingMatch, iReturn, iClaimAction, sTranscode, sReason, sBC1, sBillingCategory, iDefaultNote, sCode, iFromClaimStatus)
 
       ' If there is currency required from the claim, we will apply current claim information to the code into the ## characters 
       ' to populate the currency
@@ -244,7 +244,7 @@ Partial Public Class frmERAAutoPost
    ''' prefix.
    ''' </summary>
    Private Sub ProcessLQEntry(sElements As String(), sCheckNumber As String, sCLP01 As String, sCLP02 As String, sClaimStatus As String,
-                               iClmCharges As Decimal, iClmPayments As Decimal, sClaimControlNumber As String,
+                               dClmCharges As Decimal, dClmPayments As Decimal, sClaimControlNumber As String,
                                sPtFirstName As String, sPtLastName As String, sPtMiddleName As String,
                                sSubscriberLastName As String, sSubscriberFirstName As String, sSubscriberMiddleName As String,
                                sSubscriberID As String,
@@ -260,20 +260,20 @@ Partial Public Class frmERAAutoPost
       Dim sBC1 As String = ""
       Dim sBillingCategory As String = ""
       Dim iDefaultNote As Integer = 1
-      Dim dFromClaimStatus As Integer
+      Dim iFromClaimStatus As Integer
 
       Select Case sCLP02
          Case "1", "19"
-            dFromClaimStatus = 1
+            iFromClaimStatus = 1
          Case "2", "20"
-            dFromClaimStatus = 2
+            iFromClaimStatus = 2
          Case "3", "21"
-            dFromClaimStatus = 3
+            iFromClaimStatus = 3
          Case Else
-            dFromClaimStatus = 1
+            iFromClaimStatus = 1
       End Select
 
-      Call LookupReasonCode(sCmbFieldNumber, billingMatch, iReturn, iClaimAction, sTranscode, sReason, sBC1, sBillingCategory, iDefaultNote, sCode, dFromClaimStatus)
+      Call LookupReasonCode(sCmbFieldNumber, billingMatch, iReturn, iClaimAction, sTranscode, sReason, sBC1, sBillingCategory, iDefaultNote, sCode, iFromClaimStatus)
 
       If iClaimAction > iClaimPaymentAction Then
          ' This CAS entry is more severe than the prior one.  Change the ERA level reason, and automatically change all the previous entries

@@ -154,62 +154,62 @@ Partial Public Class frmERAAutoPost
 
     Private Sub cmdUnpostERAs_Click(sender As System.Object, e As System.EventArgs) Handles cmdUnpostERAs.Click
         Dim x As Integer
-        Dim bNotPosted As String = ""
-        Dim DR() As Int32 = viewERAFiles.GetSelectedRows
-        Dim x_UID As String
+        Dim sNotPosted As String = ""
+        Dim iSelectedRows() As Int32 = viewERAFiles.GetSelectedRows
+        Dim sERAUIDs As String
 
 
-        If DR.Count > 0 Then
+        If iSelectedRows.Count > 0 Then
 
-            For x = 0 To DR.Count - 1
+            For x = 0 To iSelectedRows.Count - 1
                 ' Convert.ToString turns a null or DBNull POSTED_ON into "", so those checks count
                 ' as not posted. One such check stops the whole unpost before anything is deleted.
-                If Convert.ToString(viewERAFiles.GetRowCellValue(DR(x), "POSTED_ON")) = "" Then
-                    bNotPosted += "Check # " & viewERAFiles.GetRowCellValue(DR(x), "CHECK_NUMBER") & " for " & viewERAFiles.GetRowCellValue(DR(x), "Amount") & vbCrLf
+                If Convert.ToString(viewERAFiles.GetRowCellValue(iSelectedRows(x), "POSTED_ON")) = "" Then
+                    sNotPosted += "Check # " & viewERAFiles.GetRowCellValue(iSelectedRows(x), "CHECK_NUMBER") & " for " & viewERAFiles.GetRowCellValue(iSelectedRows(x), "Amount") & vbCrLf
                 End If
             Next
 
-            If bNotPosted <> "" Then
-                MsgBox("You cannot select a check which has not been posted to un-post. The following check(s) have not been posted!" & vbCrLf & vbCrLf & bNotPosted, MsgBoxStyle.OkOnly, "Checks Selected Have Not Been Posted")
+            If sNotPosted <> "" Then
+                MsgBox("You cannot select a check which has not been posted to un-post. The following check(s) have not been posted!" & vbCrLf & vbCrLf & sNotPosted, MsgBoxStyle.OkOnly, "Checks Selected Have Not Been Posted")
                 Exit Sub
             End If
 
-            Select Case DR.Count
+            Select Case iSelectedRows.Count
                 Case 0
                     Exit Sub
                 Case 1
                     If MsgBox("Are you sure you wish to permanently delete all entries in your billing tables related to this ERA? ", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton3, "Confirm Un-Post ERA") <> vbYes Then Exit Sub
                 Case Is > 1
-                    If MsgBox("Are you sure you wish to permanently delete all entries in your billing tables related to these " & DR.Count & " ERAs? ", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton3, "Confirm Un-Post ERA") <> vbYes Then Exit Sub
+                    If MsgBox("Are you sure you wish to permanently delete all entries in your billing tables related to these " & iSelectedRows.Count & " ERAs? ", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.DefaultButton3, "Confirm Un-Post ERA") <> vbYes Then Exit Sub
             End Select
 
-            x_UID = ""
-            If DR.Count > 0 Then
-                For x = 0 To DR.Count - 1
+            sERAUIDs = ""
+            If iSelectedRows.Count > 0 Then
+                For x = 0 To iSelectedRows.Count - 1
                     ' Rows whose UID is not numeric are silently left out. If no selected row has
                     ' a numeric UID, nothing is unposted or stamped.
-                    If IsNumeric(viewERAFiles.GetRowCellValue(DR(x), "UID")) Then
-                        x_UID = x_UID & viewERAFiles.GetRowCellValue(DR(x), "UID") & ","
+                    If IsNumeric(viewERAFiles.GetRowCellValue(iSelectedRows(x), "UID")) Then
+                        sERAUIDs = sERAUIDs & viewERAFiles.GetRowCellValue(iSelectedRows(x), "UID") & ","
                     End If
                 Next
             End If
 
-            If x_UID.Length > 0 Then
+            If sERAUIDs.Length > 0 Then
                 ' Drops the trailing comma, e.g. "12,40," becomes "12,40".
-                x_UID = x_UID.Substring(0, x_UID.Length - 1)
+                sERAUIDs = sERAUIDs.Substring(0, sERAUIDs.Length - 1)
 
                 ' cnLocal must already be open. The stored procedure gets every UID in one
                 ' comma-separated string. Nothing here catches its errors, so if it throws, the
                 ' history rows are never stamped and the grids are not reloaded.
                 Using cmd As New SqlClient.SqlCommand("usp_UnpostERAs", cnLocal)
                     cmd.CommandType = CommandType.StoredProcedure
-                    cmd.Parameters.AddWithValue("@ERA_UIDs", x_UID)
+                    cmd.Parameters.AddWithValue("@ERA_UIDs", sERAUIDs)
                     cmd.ExecuteNonQuery()
                 End Using
 
                 ' Each UID gets its own parameter so the IN list stays parameterized. For example,
                 ' "12,40" becomes IN (@ERA_UID0,@ERA_UID1) with the values 12 and 40.
-                Dim uidValues() As String = x_UID.Split(","c)
+                Dim uidValues() As String = sERAUIDs.Split(","c)
                 Dim uidParams As New List(Of String)
                 For x = 0 To uidValues.Length - 1
                     uidParams.Add("@ERA_UID" & x)

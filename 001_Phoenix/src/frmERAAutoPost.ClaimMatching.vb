@@ -205,8 +205,8 @@ Partial Public Class frmERAAutoPost
         row("CLP01") = sCLP01
         row("CLP02") = sCLP02
         row("CLAIM_STATUS") = sClaimStatus
-        row("CLAIM_CHARGES") = iClmCharges
-        row("CLAIM_PAYMENTS") = iClmPayments
+        row("CLAIM_CHARGES") = dClmCharges
+        row("CLAIM_PAYMENTS") = dClmPayments
         row("CLAIM_CONTROL_NUMBER") = sClaimControlNumber
         row("PATIENT_FIRST") = sPtFirstName
         row("PATIENT_LAST") = sPtLastName

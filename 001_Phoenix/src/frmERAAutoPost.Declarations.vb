@@ -41,8 +41,8 @@ Partial Public Class frmERAAutoPost
     ''' Charges and payments are Decimal, so cent amounts stay exact rather than being rounded as
     ''' binary fractions.
     ''' </summary>
-    Dim iClmCharges As Decimal = 0
-    Dim iClmPayments As Decimal = 0
+    Dim dClmCharges As Decimal = 0
+    Dim dClmPayments As Decimal = 0
     Dim sPtFirstName As String = ""
     Dim sPtLastName As String = ""
     Dim sPtMiddleName As String = ""

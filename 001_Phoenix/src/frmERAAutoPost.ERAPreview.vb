@@ -207,7 +207,7 @@ Partial Public Class frmERAAutoPost
         Dim payToTaxID As String = ""
         Dim payerTrnID As String = ""
         Dim payToNPI As String = ""
-        Dim credamt As String = ""
+        Dim checkNumbers As String = ""
         Dim CheckDate As String
         Dim BPR As String()
         Dim TRN As String()
@@ -334,10 +334,10 @@ Partial Public Class frmERAAutoPost
                 TRN = Split(Lines(c), FieldDelim)
                 ' Several TRN segments are joined with commas, for example "111, 222", and the
                 ' result is used as the check number.
-                If credamt <> "" Then
-                    credamt = credamt & ", " & TRN(2)
+                If checkNumbers <> "" Then
+                    checkNumbers = checkNumbers & ", " & TRN(2)
                 Else
-                    credamt = TRN(2)
+                    checkNumbers = TRN(2)
                 End If
 
                 Continue For
@@ -383,9 +383,9 @@ Partial Public Class frmERAAutoPost
 
         End If
         lblCheckAmountIs.Text = CheckAmount.ToString("c")
-        lblCheckNumberIs.Text = credamt
-        txtCheckNumber.EditValue = credamt
-        lcgCheckDetails.Text = "Check Details - " & payerName & " " & credamt & " Check Amount: " & lblCheckAmountIs.Text & " Post Amount: " & lblPostAmountIs.Text
+        lblCheckNumberIs.Text = checkNumbers
+        txtCheckNumber.EditValue = checkNumbers
+        lcgCheckDetails.Text = "Check Details - " & payerName & " " & checkNumbers & " Check Amount: " & lblCheckAmountIs.Text & " Post Amount: " & lblPostAmountIs.Text
         lcgCheckDetails.Expanded = True
 
         LoadERADefaults()

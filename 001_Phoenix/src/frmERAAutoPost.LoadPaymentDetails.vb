@@ -225,8 +225,8 @@ Partial Public Class frmERAAutoPost
                     sCLP01 = ""
                     sCLP02 = ""
                     sClaimStatus = ""
-                    iClmCharges = CDec(0.0)
-                    iClmPayments = CDec(0.0)
+                    dClmCharges = CDec(0.0)
+                    dClmPayments = CDec(0.0)
                     sClaimControlNumber = ""
                     sPtFirstName = ""
                     sPtLastName = ""
@@ -247,8 +247,8 @@ Partial Public Class frmERAAutoPost
                         sCLP01 = aParse(1)
                         sCLP02 = aParse(2)
                         sClaimStatus = MapClaimStatus(sCLP02)
-                        iClmCharges = CDec(aParse(3))
-                        iClmPayments = CDec(aParse(4))
+                        dClmCharges = CDec(aParse(3))
+                        dClmPayments = CDec(aParse(4))
 
                     End If
 
@@ -561,7 +561,7 @@ Partial Public Class frmERAAutoPost
 
                                     '1 CAS adjustment segment per each loop to process
 
-                                    ProcessCASEntry(aAdjLines, sCheckNumber, sCLP01, sCLP02, sClaimStatus, iClmCharges, iClmPayments, sClaimControlNumber, sPtFirstName, sPtLastName, sPtMiddleName, sSubscriberLastName, sSubscriberFirstName, sSubscriberMiddleName, sSubscriberID, oMatch, iPriorLoopType, aParse)
+                                    ProcessCASEntry(aAdjLines, sCheckNumber, sCLP01, sCLP02, sClaimStatus, dClmCharges, dClmPayments, sClaimControlNumber, sPtFirstName, sPtLastName, sPtMiddleName, sSubscriberLastName, sSubscriberFirstName, sSubscriberMiddleName, sSubscriberID, oMatch, iPriorLoopType, aParse)
 
                                     ' With exactly 4 entries the last triplet has no quantity, and
                                     ' RemoveRange(2, 3) would run past the end.
@@ -609,7 +609,7 @@ Partial Public Class frmERAAutoPost
 
                             Case "LQ"
 
-                                ProcessLQEntry(aParse, sCheckNumber, sCLP01, sCLP02, sClaimStatus, iClmCharges, iClmPayments, sClaimControlNumber, sPtFirstName, sPtLastName, sPtMiddleName, sSubscriberLastName, sSubscriberFirstName, sSubscriberMiddleName, sSubscriberID, oMatch, iPriorLoopType)
+                                ProcessLQEntry(aParse, sCheckNumber, sCLP01, sCLP02, sClaimStatus, dClmCharges, dClmPayments, sClaimControlNumber, sPtFirstName, sPtLastName, sPtMiddleName, sSubscriberLastName, sSubscriberFirstName, sSubscriberMiddleName, sSubscriberID, oMatch, iPriorLoopType)
 
                             Case "AMT" 'Allowed or Paid Amount
 

@@ -117,8 +117,8 @@ Partial Public Class frmERAAutoPost
         End If
         ' Single quotes are doubled so the text stays inside the criteria literal; a'b becomes
         ' a''b.
-        Dim x As String = _currentSearchText.Replace("'", "''")
-        e.Criteria = CriteriaOperator.Parse(String.Format("Contains([QCODE], '{0}') OR Contains([LNAME], '{0}') OR Contains([FNAME], '{0}') OR Contains([MIDDLE], '{0}')  OR Contains([NICKNAME], '{0}')   OR Contains([ADDRESS], '{0}')  OR Contains([DOB], '{0}') ", x))
+        Dim searchText As String = _currentSearchText.Replace("'", "''")
+        e.Criteria = CriteriaOperator.Parse(String.Format("Contains([QCODE], '{0}') OR Contains([LNAME], '{0}') OR Contains([FNAME], '{0}') OR Contains([MIDDLE], '{0}')  OR Contains([NICKNAME], '{0}')   OR Contains([ADDRESS], '{0}')  OR Contains([DOB], '{0}') ", searchText))
     End Sub
 
     Private Sub lupPatient_CloseUp(sender As Object, e As CloseUpEventArgs) Handles lupPatient.CloseUp
@@ -159,8 +159,8 @@ Partial Public Class frmERAAutoPost
         If String.IsNullOrEmpty(_currentSearchText) Then
             Return
         End If
-        Dim x As String = _currentSearchText.Replace("'", "''")
-        e.Criteria = CriteriaOperator.Parse(String.Format("Contains([BILLING], '{0}') OR Contains([PRIMARY_INS], '{0}') OR Contains([SECONDARY_INS], '{0}') OR Contains([TERTIARY_INS], '{0}')  OR Contains([PRIMARY_STATUS], '{0}')   OR Contains([DATE_OF_SERVICE], '{0}')  OR Contains([PRIINSID], '{0}') ", x))
+        Dim searchText As String = _currentSearchText.Replace("'", "''")
+        e.Criteria = CriteriaOperator.Parse(String.Format("Contains([BILLING], '{0}') OR Contains([PRIMARY_INS], '{0}') OR Contains([SECONDARY_INS], '{0}') OR Contains([TERTIARY_INS], '{0}')  OR Contains([PRIMARY_STATUS], '{0}')   OR Contains([DATE_OF_SERVICE], '{0}')  OR Contains([PRIINSID], '{0}') ", searchText))
     End Sub
 
     Private Sub lupBilling_CloseUp(sender As Object, e As CloseUpEventArgs) Handles lupBilling.CloseUp
