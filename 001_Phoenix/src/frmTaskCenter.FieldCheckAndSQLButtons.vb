@@ -484,8 +484,8 @@ Partial Public Class frmTaskCenter
                             ' Each selected row with a numeric BILLING opens its own bill form, so
                             ' selecting many rows opens many windows.
                             If IsNumeric(ViewResults.GetRowCellValue(intRow, "BILLING")) Then
-                                Dim strBilling As Integer = ViewResults.GetRowCellValue(intRow, "BILLING")
-                                Dim objBilling As New frmBilling(strBilling)
+                                Dim iBilling As Integer = ViewResults.GetRowCellValue(intRow, "BILLING")
+                                Dim objBilling As New frmBilling(iBilling)
                                 objBilling.MdiParent = frmMain2
                                 objBilling.Show()
                             End If

@@ -12,8 +12,8 @@ Partial Class frmTaskCenter
         If info.InRow OrElse info.InRowCell Then
             ' Guards against null or non-numeric BILLING values before the conversion to Integer.
             If IsNumeric(ViewResults.GetRowCellValue(info.RowHandle, "BILLING")) Then
-                Dim I As Integer = ViewResults.GetRowCellValue(info.RowHandle, "BILLING")
-                Dim frmB As New frmBilling(I)
+                Dim iBilling As Integer = ViewResults.GetRowCellValue(info.RowHandle, "BILLING")
+                Dim frmB As New frmBilling(iBilling)
                 frmB.MdiParent = frmMain2
                 frmB.Show()
                 Exit Sub
