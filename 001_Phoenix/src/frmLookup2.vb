@@ -30,7 +30,7 @@ Public Class frmLookup2
     Private Sub tmrGo_Tick(sender As Object, e As EventArgs) Handles tmrGo.Tick
         If sLookupTitle <> "" Then Me.Text = sLookupTitle
 
-        Dim dtgo As New DataTable
+        Dim tblLookup As New DataTable
 
         ' Stop the timer before querying. MsgBox pumps messages, so on an error the tick would
         ' otherwise fire again behind the message box.
@@ -41,7 +41,7 @@ Public Class frmLookup2
         Using cmd As New SqlCommand(sLookupSQL, cnLocal)
             Try
                 Using rdr = cmd.ExecuteReader()
-                    dtgo.Load(rdr)
+                    tblLookup.Load(rdr)
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -51,7 +51,7 @@ Public Class frmLookup2
         End Using
 
         gridControlLookup.DataSource = Nothing
-        gridControlLookup.DataSource = dtgo
+        gridControlLookup.DataSource = tblLookup
         gridViewLookup.BestFitColumns()
         gridViewLookup.ShowFindPanel()
         gridViewLookup.ShowFindPanel()
