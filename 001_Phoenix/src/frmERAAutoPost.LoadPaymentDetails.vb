@@ -454,7 +454,7 @@ Partial Public Class frmERAAutoPost
                                 ' Rows created while iPriorLoopType is 2 start unselected.
                                 dr("SELECTED") = If(iPriorLoopType = 2, 0, 1)
 
-                                If Convert.ToString(sCLP02) = "22" Then     ' reversal (negative)
+                                If sCLP02 = "22" Then     ' reversal (negative)
 
                                     dr("ROW_TYPE") = "CB"
                                     dr("TRANSACTION_CODE") = cboICB.Text
