@@ -213,7 +213,7 @@ Partial Public Class frmERAAutoPost
         Dim TRN As String()
         Dim NM1 As String()
         Dim DTM As String()
-        Dim REF As String()
+        Dim GS As String()
         Dim CheckAmount As Double = 0
 
 
@@ -234,10 +234,10 @@ Partial Public Class frmERAAutoPost
             If Lines(c).StartsWith("LX" & FieldDelim) Then Continue For
             'If the line doesn't exist, or if its the GS line, get the Payer ID
             If Lines(c).StartsWith("GS" & FieldDelim) Then
-                REF = Split(Lines(c), FieldDelim)
-                If UBound(REF) > 1 Then
+                GS = Split(Lines(c), FieldDelim)
+                If UBound(GS) > 1 Then
                     ' GS02, the application sender code, is used as the payer ID.
-                    payerTrnID = REF(2)
+                    payerTrnID = GS(2)
                 End If
                 Continue For
             End If
