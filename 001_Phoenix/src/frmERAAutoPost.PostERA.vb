@@ -27,7 +27,7 @@ Partial Public Class frmERAAutoPost
         Dim clpIndex As Integer
         Dim i As Integer
 
-        Dim intTrans As Integer = 0
+        Dim intFailedClaims As Integer = 0
 
         ' With nothing selected in the grid nothing is written, not even the ITEM_ORDER scaling.
         If viewPaymentDetails.GetSelectedRows.Count = 0 Then
@@ -750,9 +750,9 @@ Partial Public Class frmERAAutoPost
 
                                             billingLines(aRow)("ERROR") = szError
                                         Next
-                                        ' intTrans counts failed claims, not grid rows. It drives
+                                        ' intFailedClaims counts claims, not grid rows. It drives
                                         ' the warning text at the end.
-                                        intTrans += 1
+                                        intFailedClaims += 1
                                         If dictPostSummary.ContainsKey(CurrentEraUID) Then
                                             dictPostSummary(CurrentEraUID).ErrorCount += 1
                                         End If
@@ -890,15 +890,15 @@ Partial Public Class frmERAAutoPost
 
         lblWorkingOn.Text = "All Done!"
         ' The separate cases only choose between "item" and "items".
-        Select Case intTrans
+        Select Case intFailedClaims
             Case 0
                 lblItemsUnableToPost.Text = "All Items Posted Fine!"
                 lblItemsUnableToPost.AppearanceItemCaption.ForeColor = Color.Green
             Case 1
-                lblItemsUnableToPost.Text = "WARNING! We were unable to post " & intTrans & " item"
+                lblItemsUnableToPost.Text = "WARNING! We were unable to post " & intFailedClaims & " item"
                 lblItemsUnableToPost.AppearanceItemCaption.ForeColor = Color.Red
             Case Else
-                lblItemsUnableToPost.Text = "WARNING! We were unable to post " & intTrans & " items"
+                lblItemsUnableToPost.Text = "WARNING! We were unable to post " & intFailedClaims & " items"
                 lblItemsUnableToPost.AppearanceItemCaption.ForeColor = Color.Red
         End Select
 
