@@ -414,14 +414,14 @@ Partial Public Class frmTaskCenter
                 ' nothing.
                 If ViewResults.Columns.Item("BILLING") Is Nothing Then
                 Else
-                    Dim MyRows As String = ""
+                    Dim myBills As String = ""
                     For i = 0 To ViewResults.DataRowCount - 1
                         ' Only selected data rows with a numeric BILLING value are sent. Group
                         ' rows and blank or text values are skipped.
                         If ViewResults.IsGroupRow(i) = False Then
                             If ViewResults.IsRowSelected(i) = True Then
                                 If IsNumeric(ViewResults.GetRowCellValue(i, "BILLING")) Then
-                                    MyRows = MyRows & "," & Convert.ToString(ViewResults.GetRowCellValue(i, "BILLING"))
+                                    myBills = myBills & "," & Convert.ToString(ViewResults.GetRowCellValue(i, "BILLING"))
                                 End If
                             End If
                         End If
@@ -429,8 +429,8 @@ Partial Public Class frmTaskCenter
                     ' The list is built with a leading comma, for example ",5,9", which becomes
                     ' "5,9". When no rows qualify, the transmit form still opens, with an empty
                     ' list.
-                    If MyRows <> "" Then MyRows = MyRows.Substring(1)
-                    Dim objTrans As New frmTransmit(MyRows, viewTasks.GetFocusedRowCellValue("UID"), Me)
+                    If myBills <> "" Then myBills = myBills.Substring(1)
+                    Dim objTrans As New frmTransmit(myBills, viewTasks.GetFocusedRowCellValue("UID"), Me)
                     objTrans.MdiParent = frmMain2
                     objTrans.Show()
                 End If
@@ -453,9 +453,9 @@ Partial Public Class frmTaskCenter
                             ' empty value leaves just "," and opens no form.
                             If myBills.Length > 1 Then
                                 myBills = myBills.Substring(0, myBills.Length - 1)
-                                Dim objDD As New frmPrintClaims(-1, myBills, 1, True, -1, -1, -1, Me)
-                                objDD.MdiParent = frmMain2
-                                objDD.Show()
+                                Dim objPrintClaims As New frmPrintClaims(-1, myBills, 1, True, -1, -1, -1, Me)
+                                objPrintClaims.MdiParent = frmMain2
+                                objPrintClaims.Show()
                             End If
 
                         Case "Statements"
