@@ -42,7 +42,7 @@ Public Class SlipTests
 
     ''' <summary>
     ''' A double-click on a result row opens one billing window: ViewResults.DoubleClick has one
-    ''' handler, not the two of frmTaskCenter.9.vb and .13.vb.
+    ''' handler, not the two of frmTaskCenter.ControlEvents.vb and frmTaskCenter.RefreshTasks.vb.
     ''' </summary>
     <Fact>
     Public Sub TaskCenterResultsDoubleClickHasOneHandler()
