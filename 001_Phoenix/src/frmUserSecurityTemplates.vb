@@ -326,7 +326,7 @@ Public Class frmUserSecurityTemplates
     ''' </summary>
     Private Sub frmUserSecurityTemplates_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
-            Case 27
+            Case Keys.Escape
                 'Escape key pressed
                 If cmdSave.Enabled = True Then
                     ' DefaultButton3 makes Cancel the default, so Enter does not save or discard.
@@ -341,15 +341,15 @@ Public Class frmUserSecurityTemplates
                     End Select
                     Me.Close()
                 End If
-            Case 113
+            Case Keys.F2
                 'F2 (usually Save) pressed
                 If cmdSave.Enabled Then
                     cmdSave_Click(sender, e)
                 End If
-            Case 114
+            Case Keys.F3
                 'F3 (usually Lookup) pressed
                 cmdLookup_Click(sender, e)
-            Case 45
+            Case Keys.Insert
                 'Insert (usually Add) pressed
                 If cmdAdd.Enabled Then
                     cmdAdd_Click(sender, e)
