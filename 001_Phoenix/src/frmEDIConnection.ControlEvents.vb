@@ -74,12 +74,12 @@ Partial Class frmEDIConnection
             ' MsgBox returns 6 for Yes and 2 for Cancel. No falls through and moves on without
             ' saving.
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
-                Case 6
+                Case MsgBoxResult.Yes
                     SaveFields()
                     ' Save still enabled after SaveFields is taken to mean the save did not go
                     ' through, so the user stays on this record.
                     If cmdSave.Enabled Then Return
-                Case 2
+                Case MsgBoxResult.Cancel
                     Return
             End Select
         End If
@@ -93,10 +93,10 @@ Partial Class frmEDIConnection
     Private Sub cmdPrevious_Click(sender As Object, e As EventArgs) Handles cmdPrevious.Click
         If cmdSave.Enabled Then
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
-                Case 6
+                Case MsgBoxResult.Yes
                     SaveFields()
                     If cmdSave.Enabled Then Return
-                Case 2
+                Case MsgBoxResult.Cancel
                     Return
             End Select
         End If
@@ -110,10 +110,10 @@ Partial Class frmEDIConnection
     Private Sub cmdLast_Click(sender As Object, e As EventArgs) Handles cmdLast.Click
         If cmdSave.Enabled Then
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
-                Case 6
+                Case MsgBoxResult.Yes
                     SaveFields()
                     If cmdSave.Enabled Then Return
-                Case 2
+                Case MsgBoxResult.Cancel
                     Return
             End Select
         End If
@@ -127,10 +127,10 @@ Partial Class frmEDIConnection
     Private Sub cmdFirst_Click(sender As Object, e As EventArgs) Handles cmdFirst.Click
         If cmdSave.Enabled Then
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
-                Case 6
+                Case MsgBoxResult.Yes
                     SaveFields()
                     If cmdSave.Enabled Then Return
-                Case 2
+                Case MsgBoxResult.Cancel
                     Return
             End Select
         End If
@@ -172,7 +172,7 @@ Partial Class frmEDIConnection
         End If
 
         ' Only Yes (6) deletes. No and Cancel both leave the record.
-        If MsgBox("Are you sure you wish to delete this patient: " & txtQCode.Text & "?", MsgBoxStyle.YesNoCancel, "Confirm Delete") = 6 Then
+        If MsgBox("Are you sure you wish to delete this patient: " & txtQCode.Text & "?", MsgBoxStyle.YesNoCancel, "Confirm Delete") = MsgBoxResult.Yes Then
             ' The audit entry is written before the row goes, while the name and QCode boxes still
             ' show the deleted record.
             AuditTrail("EDI CONNECTION", "E", "EDI CONNECTION", iEDICxUID, "DELETED EDI CONNECTION " & txtConnectionName.Text & " with QCODE " & txtQCode.Text, "", "", "")
@@ -194,10 +194,10 @@ Partial Class frmEDIConnection
 
         If cmdSave.Enabled Then
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
-                Case 6
+                Case MsgBoxResult.Yes
                     SaveFields()
                     If cmdSave.Enabled Then Return
-                Case 2
+                Case MsgBoxResult.Cancel
                     Return
             End Select
         End If
@@ -208,10 +208,10 @@ Partial Class frmEDIConnection
     Private Sub cmdLookup_Click(sender As Object, e As EventArgs) Handles cmdLookup.Click
         If cmdSave.Enabled Then
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
-                Case 6
+                Case MsgBoxResult.Yes
                     SaveFields()
                     If cmdSave.Enabled Then Return
-                Case 2
+                Case MsgBoxResult.Cancel
                     Return
             End Select
         End If
