@@ -1468,7 +1468,7 @@ Partial Class frmPreferences
         Me.lciHighestChartNumber.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
         Me.lciHighestChartNumber.Text = "Highest Chart Number"
         Me.lciHighestChartNumber.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciHighestChartNumber.TextSize = New System.Drawing.Size(106, conSecurityIndex)
+        Me.lciHighestChartNumber.TextSize = New System.Drawing.Size(106, 13)
         Me.lciHighestChartNumber.TextToControlDistance = 5
         '
         'lciACBExample
@@ -1482,7 +1482,7 @@ Partial Class frmPreferences
         Me.lciACBExample.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
         Me.lciACBExample.Text = "Example Auto Chart"
         Me.lciACBExample.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciACBExample.TextSize = New System.Drawing.Size(96, conSecurityIndex)
+        Me.lciACBExample.TextSize = New System.Drawing.Size(96, 13)
         Me.lciACBExample.TextToControlDistance = 5
         '
         'lciAutoChartSpecs
@@ -1513,7 +1513,7 @@ Partial Class frmPreferences
         Me.lciClaimConnection.Name = "lciClaimConnection"
         Me.lciClaimConnection.Size = New System.Drawing.Size(870, 24)
         Me.lciClaimConnection.Text = "Claim Connection"
-        Me.lciClaimConnection.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciClaimConnection.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciEigConnection
         '
@@ -1524,7 +1524,7 @@ Partial Class frmPreferences
         Me.lciEigConnection.Name = "lciEigConnection"
         Me.lciEigConnection.Size = New System.Drawing.Size(870, 24)
         Me.lciEigConnection.Text = "Batch Eigibility Connection"
-        Me.lciEigConnection.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciEigConnection.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciRTEigConnection
         '
@@ -1535,7 +1535,7 @@ Partial Class frmPreferences
         Me.lciRTEigConnection.Name = "lciRTEigConnection"
         Me.lciRTEigConnection.Size = New System.Drawing.Size(870, 24)
         Me.lciRTEigConnection.Text = "Real Time Eigibility Connection"
-        Me.lciRTEigConnection.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciRTEigConnection.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciStatementConnection
         '
@@ -1544,7 +1544,7 @@ Partial Class frmPreferences
         Me.lciStatementConnection.Name = "lciStatementConnection"
         Me.lciStatementConnection.Size = New System.Drawing.Size(870, 24)
         Me.lciStatementConnection.Text = "Electronic Statement Connection"
-        Me.lciStatementConnection.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciStatementConnection.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgReportTemplateDocs
         '
@@ -1565,7 +1565,7 @@ Partial Class frmPreferences
         Me.lciDefaultInitialExam.Name = "lciDefaultInitialExam"
         Me.lciDefaultInitialExam.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultInitialExam.Text = "Default Initial Exam"
-        Me.lciDefaultInitialExam.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultInitialExam.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciDefaultDailyNote
         '
@@ -1576,7 +1576,7 @@ Partial Class frmPreferences
         Me.lciDefaultDailyNote.Name = "lciDefaultDailyNote"
         Me.lciDefaultDailyNote.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultDailyNote.Text = "Default Daily Note"
-        Me.lciDefaultDailyNote.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultDailyNote.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciDefaultProgressReport
         '
@@ -1587,7 +1587,7 @@ Partial Class frmPreferences
         Me.lciDefaultProgressReport.Name = "lciDefaultProgressReport"
         Me.lciDefaultProgressReport.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultProgressReport.Text = "Default Progress Report"
-        Me.lciDefaultProgressReport.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultProgressReport.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciDefaultAnnualReport
         '
@@ -1598,7 +1598,7 @@ Partial Class frmPreferences
         Me.lciDefaultAnnualReport.Name = "lciDefaultAnnualReport"
         Me.lciDefaultAnnualReport.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultAnnualReport.Text = "Default Annual Report"
-        Me.lciDefaultAnnualReport.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultAnnualReport.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciDefaultDischarge
         '
@@ -1609,7 +1609,7 @@ Partial Class frmPreferences
         Me.lciDefaultDischarge.Name = "lciDefaultDischarge"
         Me.lciDefaultDischarge.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultDischarge.Text = "Default Discharge Report"
-        Me.lciDefaultDischarge.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultDischarge.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciDefaultExercise
         '
@@ -1620,7 +1620,7 @@ Partial Class frmPreferences
         Me.lciDefaultExercise.Name = "lciDefaultExercise"
         Me.lciDefaultExercise.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultExercise.Text = "Exercise Printout"
-        Me.lciDefaultExercise.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultExercise.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgVisitNotes
         '
@@ -1639,7 +1639,7 @@ Partial Class frmPreferences
         Me.lciDataWithNoValue.Name = "lciDataWithNoValue"
         Me.lciDataWithNoValue.Size = New System.Drawing.Size(870, 24)
         Me.lciDataWithNoValue.Text = "When saving in visit grids with no current value"
-        Me.lciDataWithNoValue.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDataWithNoValue.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciDoNotHighlightHeaders
         '
@@ -1655,7 +1655,7 @@ Partial Class frmPreferences
         Me.lblGoals.Name = "lblGoals"
         Me.lblGoals.Size = New System.Drawing.Size(418, 24)
         Me.lblGoals.Text = "Items selected as a goal in the Visit Notes Screen should copy to "
-        Me.lblGoals.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lblGoals.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciShortTermGoals
         '
@@ -1714,7 +1714,7 @@ Partial Class frmPreferences
         Me.lciDefaultProvider.Name = "lciDefaultProvider"
         Me.lciDefaultProvider.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultProvider.Text = "Provider"
-        Me.lciDefaultProvider.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultProvider.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgClaimFormats
         '
@@ -1737,7 +1737,7 @@ Partial Class frmPreferences
         Me.lciDefaultReport1.Size = New System.Drawing.Size(428, 24)
         Me.lciDefaultReport1.Text = "Primary Claims"
         Me.lciDefaultReport1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciDefaultReport1.TextSize = New System.Drawing.Size(100, conSecurityIndex)
+        Me.lciDefaultReport1.TextSize = New System.Drawing.Size(100, 13)
         Me.lciDefaultReport1.TextToControlDistance = 5
         '
         'lciDefaultReport2
@@ -1750,7 +1750,7 @@ Partial Class frmPreferences
         Me.lciDefaultReport2.Size = New System.Drawing.Size(428, 24)
         Me.lciDefaultReport2.Text = "Secondary Claims"
         Me.lciDefaultReport2.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciDefaultReport2.TextSize = New System.Drawing.Size(100, conSecurityIndex)
+        Me.lciDefaultReport2.TextSize = New System.Drawing.Size(100, 13)
         Me.lciDefaultReport2.TextToControlDistance = 5
         '
         'lciDefaultReport3
@@ -1763,7 +1763,7 @@ Partial Class frmPreferences
         Me.lciDefaultReport3.Size = New System.Drawing.Size(428, 24)
         Me.lciDefaultReport3.Text = "Tertiary Claims"
         Me.lciDefaultReport3.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciDefaultReport3.TextSize = New System.Drawing.Size(100, conSecurityIndex)
+        Me.lciDefaultReport3.TextSize = New System.Drawing.Size(100, 13)
         Me.lciDefaultReport3.TextToControlDistance = 5
         '
         'lciXmit1
@@ -1798,7 +1798,7 @@ Partial Class frmPreferences
         Me.lblPaper.Name = "lblPaper"
         Me.lblPaper.Size = New System.Drawing.Size(418, 17)
         Me.lblPaper.Text = "Paper"
-        Me.lblPaper.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lblPaper.TextSize = New System.Drawing.Size(414, 13)
         '
         'lblElectronic
         '
@@ -1808,7 +1808,7 @@ Partial Class frmPreferences
         Me.lblElectronic.Name = "lblElectronic"
         Me.lblElectronic.Size = New System.Drawing.Size(418, 17)
         Me.lblElectronic.Text = "Electronic \ File Based"
-        Me.lblElectronic.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lblElectronic.TextSize = New System.Drawing.Size(414, 13)
         '
         'EmptySpaceItem1
         '
@@ -1842,7 +1842,7 @@ Partial Class frmPreferences
         Me.lciDefaultSuperbill.Name = "lciDefaultSuperbill"
         Me.lciDefaultSuperbill.Size = New System.Drawing.Size(870, 24)
         Me.lciDefaultSuperbill.Text = "Superbill"
-        Me.lciDefaultSuperbill.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciDefaultSuperbill.TextSize = New System.Drawing.Size(414, 13)
         '
         'licPOS
         '
@@ -1851,7 +1851,7 @@ Partial Class frmPreferences
         Me.licPOS.Name = "licPOS"
         Me.licPOS.Size = New System.Drawing.Size(870, 24)
         Me.licPOS.Text = "POS Code for New Transaction Codes"
-        Me.licPOS.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.licPOS.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgStatementOptions
         '
@@ -1871,7 +1871,7 @@ Partial Class frmPreferences
         Me.lciStatementColor.Name = "lciStatementColor"
         Me.lciStatementColor.Size = New System.Drawing.Size(870, 24)
         Me.lciStatementColor.Text = "Statement Color"
-        Me.lciStatementColor.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciStatementColor.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciVisa
         '
@@ -1911,7 +1911,7 @@ Partial Class frmPreferences
         Me.lblStatementCreditCards.Name = "lblStatementCreditCards"
         Me.lblStatementCreditCards.Size = New System.Drawing.Size(418, 24)
         Me.lblStatementCreditCards.Text = "Credit Cards Accepted"
-        Me.lblStatementCreditCards.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lblStatementCreditCards.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciStatementCCSecurityMessage
         '
@@ -1921,7 +1921,7 @@ Partial Class frmPreferences
         Me.lciStatementCCSecurityMessage.Size = New System.Drawing.Size(145, 24)
         Me.lciStatementCCSecurityMessage.Text = "Security Message"
         Me.lciStatementCCSecurityMessage.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciStatementCCSecurityMessage.TextSize = New System.Drawing.Size(84, conSecurityIndex)
+        Me.lciStatementCCSecurityMessage.TextSize = New System.Drawing.Size(84, 13)
         Me.lciStatementCCSecurityMessage.TextToControlDistance = 3
         '
         'lciStatementPrintSummary
@@ -1946,7 +1946,7 @@ Partial Class frmPreferences
         Me.lblStatementOptionalSections.Name = "lblStatementOptionalSections"
         Me.lblStatementOptionalSections.Size = New System.Drawing.Size(418, 24)
         Me.lblStatementOptionalSections.Text = "Optional Statement Sections"
-        Me.lblStatementOptionalSections.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lblStatementOptionalSections.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgStatementMessages
         '
@@ -1966,7 +1966,7 @@ Partial Class frmPreferences
         Me.lciTopMessage1.Name = "lciTopMessage1"
         Me.lciTopMessage1.Size = New System.Drawing.Size(846, 24)
         Me.lciTopMessage1.Text = "Top Message 1"
-        Me.lciTopMessage1.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciTopMessage1.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciTopMessage2
         '
@@ -1975,7 +1975,7 @@ Partial Class frmPreferences
         Me.lciTopMessage2.Name = "lciTopMessage2"
         Me.lciTopMessage2.Size = New System.Drawing.Size(846, 24)
         Me.lciTopMessage2.Text = "Top Message 2"
-        Me.lciTopMessage2.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciTopMessage2.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciTopMessage3
         '
@@ -1984,7 +1984,7 @@ Partial Class frmPreferences
         Me.lciTopMessage3.Name = "lciTopMessage3"
         Me.lciTopMessage3.Size = New System.Drawing.Size(846, 24)
         Me.lciTopMessage3.Text = "Top Message 3"
-        Me.lciTopMessage3.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciTopMessage3.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciBottomMessage1
         '
@@ -1993,7 +1993,7 @@ Partial Class frmPreferences
         Me.lciBottomMessage1.Name = "lciBottomMessage1"
         Me.lciBottomMessage1.Size = New System.Drawing.Size(846, 24)
         Me.lciBottomMessage1.Text = "Bottom Message 1"
-        Me.lciBottomMessage1.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciBottomMessage1.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciBottomMessage2
         '
@@ -2002,7 +2002,7 @@ Partial Class frmPreferences
         Me.lciBottomMessage2.Name = "lciBottomMessage2"
         Me.lciBottomMessage2.Size = New System.Drawing.Size(846, 24)
         Me.lciBottomMessage2.Text = "Bottom Message 2"
-        Me.lciBottomMessage2.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciBottomMessage2.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciBottomMessage3
         '
@@ -2011,7 +2011,7 @@ Partial Class frmPreferences
         Me.lciBottomMessage3.Name = "lciBottomMessage3"
         Me.lciBottomMessage3.Size = New System.Drawing.Size(846, 24)
         Me.lciBottomMessage3.Text = "Bottom Message 3"
-        Me.lciBottomMessage3.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciBottomMessage3.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciBottomMessage4
         '
@@ -2020,7 +2020,7 @@ Partial Class frmPreferences
         Me.lciBottomMessage4.Name = "lciBottomMessage4"
         Me.lciBottomMessage4.Size = New System.Drawing.Size(846, 24)
         Me.lciBottomMessage4.Text = "Bottom Message 4"
-        Me.lciBottomMessage4.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciBottomMessage4.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciBottomMessage5
         '
@@ -2029,7 +2029,7 @@ Partial Class frmPreferences
         Me.lciBottomMessage5.Name = "lciBottomMessage5"
         Me.lciBottomMessage5.Size = New System.Drawing.Size(846, 24)
         Me.lciBottomMessage5.Text = "Bottom Message 5"
-        Me.lciBottomMessage5.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciBottomMessage5.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgStatementAging
         '
@@ -2049,7 +2049,7 @@ Partial Class frmPreferences
         Me.lciStatementAging.Name = "lciStatementAging"
         Me.lciStatementAging.Size = New System.Drawing.Size(846, 24)
         Me.lciStatementAging.Text = "Age Statements By "
-        Me.lciStatementAging.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciStatementAging.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciStatementAgingMessageOptions
         '
@@ -2058,7 +2058,7 @@ Partial Class frmPreferences
         Me.lciStatementAgingMessageOptions.Name = "lciStatementAgingMessageOptions"
         Me.lciStatementAgingMessageOptions.Size = New System.Drawing.Size(846, 24)
         Me.lciStatementAgingMessageOptions.Text = "Aging Message Options"
-        Me.lciStatementAgingMessageOptions.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciStatementAgingMessageOptions.TextSize = New System.Drawing.Size(414, 13)
         '
         'lcgStatementAgingBrackets
         '
@@ -2080,7 +2080,7 @@ Partial Class frmPreferences
         Me.lciStatementBracket1.Size = New System.Drawing.Size(214, 24)
         Me.lciStatementBracket1.Text = "Current - "
         Me.lciStatementBracket1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciStatementBracket1.TextSize = New System.Drawing.Size(80, conSecurityIndex)
+        Me.lciStatementBracket1.TextSize = New System.Drawing.Size(80, 13)
         Me.lciStatementBracket1.TextToControlDistance = 5
         '
         'lciStatementAgingMessage1
@@ -2091,7 +2091,7 @@ Partial Class frmPreferences
         Me.lciStatementAgingMessage1.Size = New System.Drawing.Size(632, 24)
         Me.lciStatementAgingMessage1.Text = "Aging Message"
         Me.lciStatementAgingMessage1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciStatementAgingMessage1.TextSize = New System.Drawing.Size(72, conSecurityIndex)
+        Me.lciStatementAgingMessage1.TextSize = New System.Drawing.Size(72, 13)
         Me.lciStatementAgingMessage1.TextToControlDistance = 5
         '
         'lciStatementAgingMessage2
@@ -2102,7 +2102,7 @@ Partial Class frmPreferences
         Me.lciStatementAgingMessage2.Size = New System.Drawing.Size(632, 24)
         Me.lciStatementAgingMessage2.Text = "Aging Message"
         Me.lciStatementAgingMessage2.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciStatementAgingMessage2.TextSize = New System.Drawing.Size(72, conSecurityIndex)
+        Me.lciStatementAgingMessage2.TextSize = New System.Drawing.Size(72, 13)
         Me.lciStatementAgingMessage2.TextToControlDistance = 5
         '
         'lciStatementAgingMessage3
@@ -2113,7 +2113,7 @@ Partial Class frmPreferences
         Me.lciStatementAgingMessage3.Size = New System.Drawing.Size(632, 24)
         Me.lciStatementAgingMessage3.Text = "Aging Message"
         Me.lciStatementAgingMessage3.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciStatementAgingMessage3.TextSize = New System.Drawing.Size(72, conSecurityIndex)
+        Me.lciStatementAgingMessage3.TextSize = New System.Drawing.Size(72, 13)
         Me.lciStatementAgingMessage3.TextToControlDistance = 5
         '
         'lciStatementAgingMessage4
@@ -2124,7 +2124,7 @@ Partial Class frmPreferences
         Me.lciStatementAgingMessage4.Size = New System.Drawing.Size(632, 24)
         Me.lciStatementAgingMessage4.Text = "Aging Message"
         Me.lciStatementAgingMessage4.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciStatementAgingMessage4.TextSize = New System.Drawing.Size(72, conSecurityIndex)
+        Me.lciStatementAgingMessage4.TextSize = New System.Drawing.Size(72, 13)
         Me.lciStatementAgingMessage4.TextToControlDistance = 5
         '
         'lciStatementAgingMessage5
@@ -2135,7 +2135,7 @@ Partial Class frmPreferences
         Me.lciStatementAgingMessage5.Size = New System.Drawing.Size(632, 24)
         Me.lciStatementAgingMessage5.Text = "Aging Message"
         Me.lciStatementAgingMessage5.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciStatementAgingMessage5.TextSize = New System.Drawing.Size(72, conSecurityIndex)
+        Me.lciStatementAgingMessage5.TextSize = New System.Drawing.Size(72, 13)
         Me.lciStatementAgingMessage5.TextToControlDistance = 5
         '
         'lciStatementBracket2
@@ -2146,7 +2146,7 @@ Partial Class frmPreferences
         Me.lciStatementBracket2.Size = New System.Drawing.Size(214, 24)
         Me.lciStatementBracket2.Text = "Days 31 - "
         Me.lciStatementBracket2.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciStatementBracket2.TextSize = New System.Drawing.Size(80, conSecurityIndex)
+        Me.lciStatementBracket2.TextSize = New System.Drawing.Size(80, 13)
         Me.lciStatementBracket2.TextToControlDistance = 5
         '
         'lciStatementBracket3
@@ -2157,7 +2157,7 @@ Partial Class frmPreferences
         Me.lciStatementBracket3.Size = New System.Drawing.Size(214, 24)
         Me.lciStatementBracket3.Text = "Days 61 - "
         Me.lciStatementBracket3.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciStatementBracket3.TextSize = New System.Drawing.Size(80, conSecurityIndex)
+        Me.lciStatementBracket3.TextSize = New System.Drawing.Size(80, 13)
         Me.lciStatementBracket3.TextToControlDistance = 5
         '
         'lciStatementBracket4
@@ -2168,7 +2168,7 @@ Partial Class frmPreferences
         Me.lciStatementBracket4.Size = New System.Drawing.Size(214, 24)
         Me.lciStatementBracket4.Text = "Days 90 - "
         Me.lciStatementBracket4.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
-        Me.lciStatementBracket4.TextSize = New System.Drawing.Size(80, conSecurityIndex)
+        Me.lciStatementBracket4.TextSize = New System.Drawing.Size(80, 13)
         Me.lciStatementBracket4.TextToControlDistance = 5
         '
         'lblStatementBucket5
@@ -2178,7 +2178,7 @@ Partial Class frmPreferences
         Me.lblStatementBucket5.Size = New System.Drawing.Size(214, 24)
         Me.lblStatementBucket5.Text = "Over 120 Days"
         Me.lblStatementBucket5.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lblStatementBucket5.TextSize = New System.Drawing.Size(72, conSecurityIndex)
+        Me.lblStatementBucket5.TextSize = New System.Drawing.Size(72, 13)
         '
         'lcgERAOptions
         '
@@ -2195,7 +2195,7 @@ Partial Class frmPreferences
         Me.lciERADefaultEntryDate.Name = "lciERADefaultEntryDate"
         Me.lciERADefaultEntryDate.Size = New System.Drawing.Size(678, 24)
         Me.lciERADefaultEntryDate.Text = "Default Entry Date"
-        Me.lciERADefaultEntryDate.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.lciERADefaultEntryDate.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciERAEntryDate
         '
@@ -2205,7 +2205,7 @@ Partial Class frmPreferences
         Me.lciERAEntryDate.Size = New System.Drawing.Size(192, 24)
         Me.lciERAEntryDate.Text = "Entry Date"
         Me.lciERAEntryDate.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciERAEntryDate.TextSize = New System.Drawing.Size(52, conSecurityIndex)
+        Me.lciERAEntryDate.TextSize = New System.Drawing.Size(52, 13)
         Me.lciERAEntryDate.TextToControlDistance = 5
         '
         'lcgERASecondary
@@ -2255,7 +2255,7 @@ Partial Class frmPreferences
         Me.SimpleLabelItem1.Size = New System.Drawing.Size(846, 17)
         Me.SimpleLabelItem1.Text = "How should the ERA autoposter determine which claims require secondary submission" &
     "?"
-        Me.SimpleLabelItem1.TextSize = New System.Drawing.Size(414, conSecurityIndex)
+        Me.SimpleLabelItem1.TextSize = New System.Drawing.Size(414, 13)
         '
         'lciERASecondaryCategoryCode
         '
@@ -2265,7 +2265,7 @@ Partial Class frmPreferences
         Me.lciERASecondaryCategoryCode.Size = New System.Drawing.Size(551, 24)
         Me.lciERASecondaryCategoryCode.Text = "Assign Category Code"
         Me.lciERASecondaryCategoryCode.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciERASecondaryCategoryCode.TextSize = New System.Drawing.Size(107, conSecurityIndex)
+        Me.lciERASecondaryCategoryCode.TextSize = New System.Drawing.Size(107, 13)
         Me.lciERASecondaryCategoryCode.TextToControlDistance = 5
         '
         'lciERACategoryCode
@@ -2276,7 +2276,7 @@ Partial Class frmPreferences
         Me.lciERACategoryCode.Size = New System.Drawing.Size(295, 24)
         Me.lciERACategoryCode.Text = "Category Code"
         Me.lciERACategoryCode.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
-        Me.lciERACategoryCode.TextSize = New System.Drawing.Size(73, conSecurityIndex)
+        Me.lciERACategoryCode.TextSize = New System.Drawing.Size(73, 13)
         Me.lciERACategoryCode.TextToControlDistance = 5
         '
         'lcgAdvancedERAOptions
