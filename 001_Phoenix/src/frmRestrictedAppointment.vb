@@ -50,7 +50,7 @@ Public Class frmRestrictedAppointment
                         ' code, so a user code entered in another case still opens the same stored
                         ' value.
                         sPassword = AES_Decrypt(encryptedString, gloAESPassword & txtUserName.Text.ToUpper())
-                        aryUserTokens = sPassword.ToString.Split(Chr(30))
+                        aryUserTokens = sPassword.Split(Chr(30))
                     Loop
                 End Using
 
