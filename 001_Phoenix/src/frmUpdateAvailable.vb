@@ -42,7 +42,7 @@ Public Class frmUpdateAvailable
         lblHeading.Text = "Version " & objManifest.strVersion & " is available."
         lblHeading.Font = New Drawing.Font(lblHeading.Font, System.Drawing.FontStyle.Bold)
         lblHeading.Location = New System.Drawing.Point(16, 16)
-        lblHeading.AutoSizeMode = CType(1, LabelAutoSizeMode)
+        lblHeading.AutoSizeMode = LabelAutoSizeMode.Horizontal
         lblHeading.Size = New System.Drawing.Size(408, 20)
         Controls.Add(lblHeading)
 
