@@ -249,7 +249,7 @@ Partial Public Class frmPreferences
             For x As Integer = 0 To UBound(sParms) - 1
                 Dim sClean As String = sParms(x).Replace(vbLf, "")
                 Dim sparm() As String = sClean.Split("|")
-                Select Case sparm(0).ToString
+                Select Case sparm(0)
                     Case "First"
                         If IsNumeric(sparm(1)) Then
                             ' iCount keeps the text from the Number column. The length comparisons
@@ -347,13 +347,13 @@ Partial Public Class frmPreferences
                         If IsNumeric(sparm(1)) Then
                             ' Pads the typed number itself, not a counter. "7" becomes "007" and
                             ' "1234" stays "1234".
-                            sReturn += sparm(1).ToString.PadLeft(3, "0")
+                            sReturn += sparm(1).PadLeft(3, "0")
                         Else
                             sReturn += "000"
                         End If
                     Case "4 digits in this Combo +"
                         If IsNumeric(sparm(1)) Then
-                            sReturn += sparm(1).ToString.PadLeft(4, "0")
+                            sReturn += sparm(1).PadLeft(4, "0")
                         Else
                             sReturn += "0000"
                         End If
