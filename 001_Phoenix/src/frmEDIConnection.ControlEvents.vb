@@ -220,7 +220,7 @@ Partial Class frmEDIConnection
         If frmLookup2.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Rows.Find searches the table's primary key with the QCODE the lookup returned. If
             ' nothing matches, the current record stays on screen.
-            Dim dr As DataRow = tblEDICx.Rows.Find(gloLookupResult.ToString.Trim)
+            Dim dr As DataRow = tblEDICx.Rows.Find(gloLookupResult.Trim)
             If Not IsNothing(dr) Then
                 iCurrentRow = tblEDICx.Rows.IndexOf(dr)
                 FillFields()

@@ -395,7 +395,7 @@ Partial Public Class frmEDIConnection
         If frmLookup2.ShowDialog = DialogResult.OK Then
             ' Rows.Find searches tblEDICx by its primary key, so the lookup result must be a value
             ' of that key. If no row matches, nothing happens.
-            row = tblEDICx.Rows.Find(gloLookupResult.ToString.Trim)
+            row = tblEDICx.Rows.Find(gloLookupResult.Trim)
             If Not IsNothing(row) Then
                 iCurrentRow = tblEDICx.Rows.IndexOf(row)
                 FillFields()

@@ -518,7 +518,7 @@ Partial Public Class frmInsurance
 
         If frmLookup2.ShowDialog = Windows.Forms.DialogResult.OK Then
             'find the value and enter it
-            Dim foundrow As DataRow = tblIns.Rows.Find(gloLookupResult.ToString.Trim)
+            Dim foundrow As DataRow = tblIns.Rows.Find(gloLookupResult.Trim)
             If Not IsNothing(foundrow) Then
                 iCurrentRow = tblIns.Rows.IndexOf(foundrow)
                 FillFields()
