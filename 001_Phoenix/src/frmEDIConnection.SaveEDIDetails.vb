@@ -147,7 +147,7 @@ Partial Public Class frmEDIConnection
                 ' SUBMITTER_LAST
                 strFieldname = "SUBMITTER_LAST"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtSubmitterLast.Text)
+                strNew = txtSubmitterLast.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -161,7 +161,7 @@ Partial Public Class frmEDIConnection
                 ' SUBMITTER_FIRST
                 strFieldname = "SUBMITTER_FIRST"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtSubmitterFIrst.Text)
+                strNew = txtSubmitterFIrst.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -175,7 +175,7 @@ Partial Public Class frmEDIConnection
                 ' CONTACT_NAME
                 strFieldname = "CONTACT_NAME"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtContactName.Text)
+                strNew = txtContactName.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -205,7 +205,7 @@ Partial Public Class frmEDIConnection
                 ' CONTACT_EMAIL
                 strFieldname = "CONTACT_EMAIL"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtContactEmail.Text)
+                strNew = txtContactEmail.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -219,7 +219,7 @@ Partial Public Class frmEDIConnection
                 ' SUBMITTER_ID
                 strFieldname = "SUBMITTER_ID"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtSubmitterID.Text)
+                strNew = txtSubmitterID.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -263,7 +263,7 @@ Partial Public Class frmEDIConnection
                 ' ADDRESS
                 strFieldname = "ADDRESS"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtCommunicationsAddress.Text)
+                strNew = txtCommunicationsAddress.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -279,7 +279,7 @@ Partial Public Class frmEDIConnection
                 ' strNew is read before the numeric check but is used only when the text is
                 ' numeric.
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtCommunicationsPort.Text)
+                strNew = txtCommunicationsPort.Text
                 ' On update a non-numeric port is skipped entirely, so the stored port stays as it
                 ' was and no change is logged for it.
                 If IsNumeric(txtCommunicationsPort.Text) Then
@@ -297,7 +297,7 @@ Partial Public Class frmEDIConnection
                 ' USER_NAME
                 strFieldname = "USER_NAME"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtUserName.Text)
+                strNew = txtUserName.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -314,7 +314,7 @@ Partial Public Class frmEDIConnection
                 ' leaves out the old and new values. The column itself is still updated with the
                 ' new value.
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtPassword.Text)
+                strNew = txtPassword.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -328,7 +328,7 @@ Partial Public Class frmEDIConnection
                 ' UPLOAD_PATH
                 strFieldname = "UPLOAD_PATH"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtUploadPath.Text)
+                strNew = txtUploadPath.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -342,7 +342,7 @@ Partial Public Class frmEDIConnection
                 ' TOKEN
                 strFieldname = "TOKEN"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtToken.Text)
+                strNew = txtToken.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -356,7 +356,7 @@ Partial Public Class frmEDIConnection
                 ' SERVICE_ID
                 strFieldname = "SERVICE_ID"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtServiceID.Text)
+                strNew = txtServiceID.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -398,7 +398,7 @@ Partial Public Class frmEDIConnection
                 ' RENAME
                 strFieldname = "RENAME"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtRename.Text)
+                strNew = txtRename.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -412,7 +412,7 @@ Partial Public Class frmEDIConnection
                 ' COMPRESS
                 strFieldname = "COMPRESS"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtCompress.Text)
+                strNew = txtCompress.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -426,7 +426,7 @@ Partial Public Class frmEDIConnection
                 ' ENCRYPTION_PASSWORD
                 strFieldname = "ENCRYPTION_PASSWORD"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtEncryptionPassword.Text)
+                strNew = txtEncryptionPassword.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -440,7 +440,7 @@ Partial Public Class frmEDIConnection
                 ' RECEIVER_NAME
                 strFieldname = "RECEIVER_NAME"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtReceiverName.Text)
+                strNew = txtReceiverName.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
@@ -454,7 +454,7 @@ Partial Public Class frmEDIConnection
                 ' RECEIVER_ID
                 strFieldname = "RECEIVER_ID"
                 strValue = Convert.ToString(tblEDICxDetails.Rows(0).Item(strFieldname))
-                strNew = Convert.ToString(txtReceiverID.Text)
+                strNew = txtReceiverID.Text
                 If strValue <> strNew Then
                     strSQLstring += "[" & strFieldname & "]=@" & strFieldname & ", "
                     sqlUpdate.Parameters.AddWithValue("@" & strFieldname, strNew)
