@@ -256,7 +256,7 @@ Partial Public Class frmPreferences
                             ' and Substring convert it to a number at run time. For "First|3|Last
                             ' Name" with "Smith" the result is "Smi".
                             Dim iCount As Object = sparm(1)
-                            Select Case Convert.ToString(sparm(2))
+                            Select Case sparm(2)
                                 Case "Last Name"
                                     If sLastName.Length > iCount Then
                                         sReturn += sLastName.Substring(0, iCount)
@@ -292,7 +292,7 @@ Partial Public Class frmPreferences
                     Case "Last"
                         If IsNumeric(sparm(1)) Then
                             Dim iCount As Object = sparm(1)
-                            Select Case Convert.ToString(sparm(2))
+                            Select Case sparm(2)
                                 Case "Last Name"
                                     If sLastName.Length > iCount Then
                                         ' Last takes trailing characters. For "Last|4|Date of
@@ -326,7 +326,7 @@ Partial Public Class frmPreferences
                             Return ""
                         End If
                     Case "Specific Text"
-                        sReturn += Convert.ToString(sparm(1))
+                        sReturn += sparm(1)
                     Case "Next # in this Combination +"
                         If IsNumeric(sparm(1)) Then
                             sReturn += sparm(1)
