@@ -47,8 +47,7 @@ Partial Public Class frmUpgradeLytec
 
     Private Function CreateDBName(strInput As String) As String
         Dim strSanitized As String = SanitizeDatabaseName(strInput)
-        Dim strUnique As String = GetUniqueDatabaseName(strSanitized)
-        Return strUnique
+        Return GetUniqueDatabaseName(strSanitized)
     End Function
 
     ' Ensures that the database name is not reserved and uses valid characters
