@@ -284,7 +284,7 @@ Partial Class frmEDIConnection
     ''' <summary>
     ''' Besides marking the record dirty, the connection name is echoed into the window title.
     ''' </summary>
-    Private Sub txtInsName_TextChanged(sender As Object, e As EventArgs) Handles txtConnectionName.TextChanged
+    Private Sub txtConnectionName_TextChanged(sender As Object, e As EventArgs) Handles txtConnectionName.TextChanged
         Me.Text = "EDI Connections - " + Me.txtConnectionName.Text
         ' blnLoading keeps FillFields from enabling Save while it fills the controls. blnCanSave
         ' decides whether editing may enable Save at all.
@@ -303,7 +303,7 @@ Partial Class frmEDIConnection
     Private Sub txtSubmitterFirst_TextChanged(sender As Object, e As EventArgs) Handles txtSubmitterFIrst.TextChanged
         If Not blnLoading Then cmdSave.Enabled = blnCanSave
     End Sub
-    Private Sub txtInsTimelyFilingDays_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCommunicationsPort.KeyPress
+    Private Sub txtCommunicationsPort_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCommunicationsPort.KeyPress
         'Lets make sure we only get decimal values entered
         If (e.KeyChar <> ChrW(Keys.Back)) AndAlso (Not Char.IsNumber(e.KeyChar)) Then
             e.Handled = True
@@ -320,7 +320,7 @@ Partial Class frmEDIConnection
 
     End Sub
 
-    Private Sub txtContactTelephone_TextChanged(sender As Object, e As EventArgs) Handles txtContactPhone.TextChanged
+    Private Sub txtContactPhone_TextChanged(sender As Object, e As EventArgs) Handles txtContactPhone.TextChanged
         If Not blnLoading Then cmdSave.Enabled = blnCanSave
     End Sub
 

@@ -72,7 +72,7 @@ Partial Public Class frmEDIConnection
         End If
     End Sub
 
-    Private Sub frmInsurance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmEDIConnection_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         tblEDICx = New DataTable
         daEDICx = New SqlClient.SqlDataAdapter("SELECT * FROM EDI_HEADER ORDER BY QCODE", cnLocal)

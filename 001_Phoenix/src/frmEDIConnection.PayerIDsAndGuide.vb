@@ -378,12 +378,12 @@ Partial Public Class frmEDIConnection
             End If
         End With
     End Sub
-    Private Sub txtToken3_EditValueChanged(sender As Object, e As EventArgs) Handles txtToken.EditValueChanged
+    Private Sub txtToken_EditValueChanged(sender As Object, e As EventArgs) Handles txtToken.EditValueChanged
         If blnLoading = False Then
             cmdSave.Enabled = blnCanSave
         End If
     End Sub
-    Private Sub txtServiceID3_EditValueChanged(sender As Object, e As EventArgs) Handles txtServiceID.EditValueChanged
+    Private Sub txtServiceID_EditValueChanged(sender As Object, e As EventArgs) Handles txtServiceID.EditValueChanged
         If blnLoading = False Then
             cmdSave.Enabled = blnCanSave
         End If
@@ -464,12 +464,12 @@ Partial Public Class frmEDIConnection
             cmdSave.Enabled = blnCanSave
         End If
     End Sub
-    Private Sub txtFileFolder1_EditValueChanged(sender As Object, e As EventArgs) Handles txtFilePath.EditValueChanged
+    Private Sub txtFilePath_EditValueChanged(sender As Object, e As EventArgs) Handles txtFilePath.EditValueChanged
         If blnLoading = False Then
             cmdSave.Enabled = blnCanSave
         End If
     End Sub
-    Private Sub txtFileFolder1_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath.ButtonClick
+    Private Sub txtFilePath_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath.ButtonClick
         With FolderBrowser
             ' A folder is only preselected if the current text names an existing directory.
             If Directory.Exists(txtFilePath.EditValue) Then
