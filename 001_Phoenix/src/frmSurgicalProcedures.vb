@@ -205,7 +205,7 @@ Public Class frmSurgicalProcedures
         End Select
 	End Sub
 
-    Private Sub frmFunctionalGoals_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSurgicalProcedures_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         'Obtain user permission for this form
         cmdNew.Enabled = blnCanNew
         cmdSave.Enabled = blnCanSave
