@@ -306,7 +306,7 @@ Public Class frmUserSecurityTemplates
     End Sub
 
 
-    Private Sub frmUsers_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmUserSecurityTemplates_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         If cmdSave.Enabled = True Then
             Select Case MsgBox("You have made changes to this record. Would you like to save first?", MsgBoxStyle.YesNoCancel, "Save changes?")
