@@ -23,7 +23,7 @@ Partial Public Class frmPreferences
     ' ***********************************
     '
 
-    Private Sub frmPracticePreferences_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPreferences_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         'EDI CONNECTIONS
