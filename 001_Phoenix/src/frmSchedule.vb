@@ -712,7 +712,7 @@ Public Class frmSchedule
         frmApptDetails.Show()
     End Sub
 
-    Private Sub CheckEligibilityToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuCheckEligibility.Click
+    Private Sub mnuCheckEligibility_Click(sender As Object, e As EventArgs) Handles mnuCheckEligibility.Click
         Dim frmElig As New frmEligibility(CInt(scheduleMain.SelectedAppointments(0).GetValue(SchedulerStorage1, "PTID")), Me, -1)
         frmElig.MdiParent = frmMain2
         frmElig.Show()
