@@ -18,9 +18,9 @@ Partial Public Class frmPreferences
     ''' These flags are read once, when the form is constructed, so permission changes made later
     ''' are not seen by an open instance.
     ''' </summary>
-    Private blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, 4)
-    Private blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, 2)
-    Private blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, 8)
+    Private blnCanSave As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_EDIT)
+    Private blnCanNew As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_ADD)
+    Private blnCanDelete As Boolean = HasPermission(dicUserSecurity, Me.GetType().Name, PERM_DELETE)
 
     Public Sub New()
         InitializeComponent()
