@@ -776,13 +776,13 @@ Public Class frmUserSecurityTemplates
         If iToken_index <= UBound(aToken) Then
             Select Case strPermission
                 Case "V"
-                    If (aToken(iToken_index) And 1) <> 0 Then n.Checked = True
+                    If (aToken(iToken_index) And PERM_VIEW) <> 0 Then n.Checked = True
                 Case "A"
-                    If (aToken(iToken_index) And 2) <> 0 Then n.Checked = True
+                    If (aToken(iToken_index) And PERM_ADD) <> 0 Then n.Checked = True
                 Case "E"
-                    If (aToken(iToken_index) And 4) <> 0 Then n.Checked = True
+                    If (aToken(iToken_index) And PERM_EDIT) <> 0 Then n.Checked = True
                 Case "D"
-                    If (aToken(iToken_index) And 8) <> 0 Then n.Checked = True
+                    If (aToken(iToken_index) And PERM_DELETE) <> 0 Then n.Checked = True
                 Case "X"
                     If (aToken(iToken_index) And 16) <> 0 Then n.Checked = True
                 Case "Y"
