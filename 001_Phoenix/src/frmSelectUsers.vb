@@ -17,10 +17,10 @@ Public Class frmSelectUsers
 
                         newRow.Cells(Me.colSelect.Index).Value = False
 
-                        newRow.Cells(Me.colFirstName.Index).Value = CStr(rdr.Item("FIRST_NAME").ToString)
-                        newRow.Cells(Me.colLastName.Index).Value = CStr(rdr.Item("LAST_NAME").ToString)
-                        newRow.Cells(Me.colFullName.Index).Value = CStr(rdr.Item("FULL_NAME").ToString)
-                        newRow.Cells(Me.colQCode.Index).Value = CStr(rdr.Item("QCODE").ToString)
+                        newRow.Cells(Me.colFirstName.Index).Value = rdr.Item("FIRST_NAME").ToString
+                        newRow.Cells(Me.colLastName.Index).Value = rdr.Item("LAST_NAME").ToString
+                        newRow.Cells(Me.colFullName.Index).Value = rdr.Item("FULL_NAME").ToString
+                        newRow.Cells(Me.colQCode.Index).Value = rdr.Item("QCODE").ToString
                         Me.flxUsers.Rows.AddRange(New DataGridViewRow() {newRow})
 
                     Loop
