@@ -14,7 +14,7 @@ Partial Public Class frmPreferences
     Inherits System.Windows.Forms.Form
 
     Private Sub accSections_Click(sender As Object, e As DevExpress.XtraBars.Navigation.ElementClickEventArgs) Handles accSections.ElementClick
-        Dim e1 As AccordionControlElement = TryCast(e.Element, AccordionControlElement)
+        Dim e1 As AccordionControlElement = e.Element
 
         If e1 IsNot Nothing Then
             ' Element Tags hold layout names, set when the accordion is built. If the tag names an
