@@ -15,12 +15,12 @@ Public Class frmUpgradeDatabaseVersion
         Dim sSQL As String = ""
         Dim sSQL2 As String = ""
 
-        Dim bRequireReindexing As Boolean
+        Dim bLastUpdateExists As Boolean
         Using cmdChk As New SqlClient.SqlCommand("SELECT COUNT(*) FROM sys.extended_properties WHERE class = 0 AND name = N'LastUpdate'", cnLocal)
-            bRequireReindexing = CInt(cmdChk.ExecuteScalar()) > 0
+            bLastUpdateExists = CInt(cmdChk.ExecuteScalar()) > 0
         End Using
 
-        If bRequireReindexing = False Then
+        If bLastUpdateExists = False Then
             sSQL = "EXECUTE sys.sp_addextendedproperty @name = N'LastUpdate', @value = @LastUpdate;"
         Else
 
