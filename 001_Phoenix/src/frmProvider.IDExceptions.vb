@@ -23,7 +23,7 @@ Partial Public Class frmProvider
         ' Fields are cleared first so any column the practice row lacks stays blank.
         ClearFields(True)
 
-        'Phase 2 - Fill default clinic address
+        'Fill default clinic address
         Using daClinic As New SqlClient.SqlCommand("SELECT * FROM PRACTICE", cnLocal)
             Try
                 Using drClinic As SqlClient.SqlDataReader = daClinic.ExecuteReader
