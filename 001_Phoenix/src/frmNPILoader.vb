@@ -59,32 +59,32 @@ Public Class frmNPILoader
 
                         ' Rows whose field 24 (the value bound to @Provider_Zip) has four
                         ' characters or fewer, including empty, are skipped.
-                        If RowSplit(24).ToString.Length > 4 Then
+                        If RowSplit(24).Length > 4 Then
                             ' The first row read is the header, and is skipped.
                             If Not blnHeader Then
                                 'Now insert the value
                                 Using cmdIns As New SqlClient.SqlCommand(SqlInsert, cnLocal)
-                                    cmdIns.Parameters.AddWithValue("@NPI", RowSplit(0).ToString)
-                                    cmdIns.Parameters.AddWithValue("@ENTITY_TYPE", RowSplit(1).ToString)
+                                    cmdIns.Parameters.AddWithValue("@NPI", RowSplit(0))
+                                    cmdIns.Parameters.AddWithValue("@ENTITY_TYPE", RowSplit(1))
                                     ' The insert text has no @PROVIDER_TAX_ID placeholder, so this
                                     ' value is not written to any column.
-                                    cmdIns.Parameters.AddWithValue("@PROVIDER_TAX_ID", RowSplit(3).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Company", RowSplit(4).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Last", RowSplit(5).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_First", RowSplit(6).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Middle", RowSplit(7).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Prefix", RowSplit(8).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Suffix", RowSplit(9).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Credential", RowSplit(10).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Address1", RowSplit(20).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Address2", RowSplit(21).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_City", RowSplit(22).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_State", RowSplit(23).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Zip", RowSplit(24).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Country", RowSplit(25).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Telephone", RowSplit(26).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Fax", RowSplit(27).ToString)
-                                    cmdIns.Parameters.AddWithValue("@Provider_Taxonomy", RowSplit(47).ToString)
+                                    cmdIns.Parameters.AddWithValue("@PROVIDER_TAX_ID", RowSplit(3))
+                                    cmdIns.Parameters.AddWithValue("@Company", RowSplit(4))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Last", RowSplit(5))
+                                    cmdIns.Parameters.AddWithValue("@Provider_First", RowSplit(6))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Middle", RowSplit(7))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Prefix", RowSplit(8))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Suffix", RowSplit(9))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Credential", RowSplit(10))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Address1", RowSplit(20))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Address2", RowSplit(21))
+                                    cmdIns.Parameters.AddWithValue("@Provider_City", RowSplit(22))
+                                    cmdIns.Parameters.AddWithValue("@Provider_State", RowSplit(23))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Zip", RowSplit(24))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Country", RowSplit(25))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Telephone", RowSplit(26))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Fax", RowSplit(27))
+                                    cmdIns.Parameters.AddWithValue("@Provider_Taxonomy", RowSplit(47))
                                     Try
                                         cmdIns.ExecuteNonQuery()
                                         ' This shows the number of the line after the row just
@@ -153,32 +153,32 @@ Public Class frmNPILoader
                     arrLine = (oSRead.ReadLine).Replace("""", "").Split(",") 'Remove the quotes
 
                     'At this point we have an array of values which we can assign to parameters to save to the database
-                    If Not arrLine(24).ToString.Length <= 4 Then
+                    If Not arrLine(24).Length <= 4 Then
 
                         ' li counts physical lines from 1, so this skips only the header line.
                         If li > 1 Then
                             'Now insert the value
                             Using cmdIns As New SqlClient.SqlCommand(SqlInsert, cnLocal)
 
-                                cmdIns.Parameters.AddWithValue("@NPI", arrLine(0).ToString)
-                                cmdIns.Parameters.AddWithValue("@ENTITY_TYPE", arrLine(1).ToString)
-                                cmdIns.Parameters.AddWithValue("@PROVIDER_TAX_ID", arrLine(3).ToString)
-                                cmdIns.Parameters.AddWithValue("@Company", arrLine(4).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Last", arrLine(5).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_First", arrLine(6).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Middle", arrLine(7).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Prefix", arrLine(8).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Suffix", arrLine(9).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Credential", arrLine(10).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Address1", arrLine(20).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Address2", arrLine(21).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_City", arrLine(22).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_State", arrLine(23).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Zip", arrLine(24).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Country", arrLine(25).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Telephone", arrLine(26).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Fax", arrLine(27).ToString)
-                                cmdIns.Parameters.AddWithValue("@Provider_Taxonomy", arrLine(47).ToString)
+                                cmdIns.Parameters.AddWithValue("@NPI", arrLine(0))
+                                cmdIns.Parameters.AddWithValue("@ENTITY_TYPE", arrLine(1))
+                                cmdIns.Parameters.AddWithValue("@PROVIDER_TAX_ID", arrLine(3))
+                                cmdIns.Parameters.AddWithValue("@Company", arrLine(4))
+                                cmdIns.Parameters.AddWithValue("@Provider_Last", arrLine(5))
+                                cmdIns.Parameters.AddWithValue("@Provider_First", arrLine(6))
+                                cmdIns.Parameters.AddWithValue("@Provider_Middle", arrLine(7))
+                                cmdIns.Parameters.AddWithValue("@Provider_Prefix", arrLine(8))
+                                cmdIns.Parameters.AddWithValue("@Provider_Suffix", arrLine(9))
+                                cmdIns.Parameters.AddWithValue("@Provider_Credential", arrLine(10))
+                                cmdIns.Parameters.AddWithValue("@Provider_Address1", arrLine(20))
+                                cmdIns.Parameters.AddWithValue("@Provider_Address2", arrLine(21))
+                                cmdIns.Parameters.AddWithValue("@Provider_City", arrLine(22))
+                                cmdIns.Parameters.AddWithValue("@Provider_State", arrLine(23))
+                                cmdIns.Parameters.AddWithValue("@Provider_Zip", arrLine(24))
+                                cmdIns.Parameters.AddWithValue("@Provider_Country", arrLine(25))
+                                cmdIns.Parameters.AddWithValue("@Provider_Telephone", arrLine(26))
+                                cmdIns.Parameters.AddWithValue("@Provider_Fax", arrLine(27))
+                                cmdIns.Parameters.AddWithValue("@Provider_Taxonomy", arrLine(47))
                                 Try
                                     ' A failed insert is dropped without notice and leaves the
                                     ' label unchanged; the loop moves on to the next line.
