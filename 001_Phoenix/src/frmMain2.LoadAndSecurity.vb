@@ -42,7 +42,7 @@ Partial Public Class frmMain2
         gloLocalDataFolder = EndingSlash(gloLocalDataFolder) & "Phoenix\"
         mdiTabManager.MdiParent = Me
         'Mod all of the named styles for the ribbon
-        For i = 0 To CInt(mnuSkin.ItemLinks.Count - 1)
+        For i = 0 To mnuSkin.ItemLinks.Count - 1
             If mnuSkin.ItemLinks(i).Caption = "DevExpress Style" Then
                 With DirectCast(mnuSkin.ItemLinks(i).Item, DevExpress.XtraBars.BarButtonItem)
                     .Caption = "Default Skin"

@@ -461,8 +461,8 @@ Partial Public Class frmMain2
             Dim j As Int16 = UBound(args)
 
             For i = 1 To j
-                If args(i).ToString.StartsWith("-B") Then
-                    If args(i).ToString().Length > 2 Then
+                If args(i).StartsWith("-B") Then
+                    If args(i).Length > 2 Then
                         gloBackupID = CInt(args(i).Substring(2))
                         ' The job is in the practice database the Backup screen registered it from (the next argument).
                         If i < j Then cnLocal.ChangeDatabase(args(i + 1))

@@ -122,8 +122,8 @@ Partial Public Class frmMain2
         strSQL &= "INSERT INTO [USER_SETTINGS] ([USER_CODE],[AREA],[SELECTION],[INT_VALUE],[STR_VALUE]) VALUES (@USER_CODE,'UI','WINDOWS',@WINDOWS,'');" & vbCrLf
         Using cmd As New SqlCommand(strSQL, cnLocal)
             cmd.Parameters.AddWithValue("@USER_CODE", lblCurrentUser.Text)
-            cmd.Parameters.AddWithValue("@SKIN", Me.LookAndFeel.ActiveSkinName.ToString)
-            cmd.Parameters.AddWithValue("@PALETTE", Me.LookAndFeel.ActiveSvgPaletteName.ToString)
+            cmd.Parameters.AddWithValue("@SKIN", Me.LookAndFeel.ActiveSkinName)
+            cmd.Parameters.AddWithValue("@PALETTE", Me.LookAndFeel.ActiveSvgPaletteName)
             ' RibbonStyle.ToString writes the enum name, and LoadUserStylePreferences matches it
             ' against its own Case labels.
             cmd.Parameters.AddWithValue("@MENU", Me.ribbonMain.RibbonStyle.ToString)
