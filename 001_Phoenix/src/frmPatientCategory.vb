@@ -213,7 +213,7 @@ Public Class frmPatientCategory
         Dim dr As DataRow
 
         If frmLookup2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            dr = tblPicklist.Rows.Find(gloLookupResult.ToString.Trim())
+            dr = tblPicklist.Rows.Find(gloLookupResult.Trim())
             If Not IsNothing(dr) Then
                 iCurrentRow = tblPicklist.Rows.IndexOf(dr)
                 FillFields()

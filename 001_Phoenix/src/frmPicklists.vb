@@ -553,7 +553,7 @@ Public Class frmPicklists
             frmLookup2.InitializeValues("SELECT QCODE, DESCRIPTION FROM PICKLIST_HEADERS WHERE UID IN (" & sPassedInUIDs & ") ORDER BY QCODE", Me, "QCODE", "Please Select A Picklist", "")
         End If
         If frmLookup2.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim row As DataRow = tblPicklist.Rows.Find(gloLookupResult.ToString.Trim)
+            Dim row As DataRow = tblPicklist.Rows.Find(gloLookupResult.Trim)
             If Not IsNothing(row) Then
                 iCurrentRow = tblPicklist.Rows.IndexOf(row)
                 Call FillFields()

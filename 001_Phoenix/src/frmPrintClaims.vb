@@ -235,7 +235,7 @@ Public Class frmPrintClaims
         If sSQL <> "" Then
             ' The whole stored query is upper-cased so the CLAIM_TYPE token matches whatever its
             ' case. Any string literals in the query are upper-cased too.
-            sSQL = sSQL.ToString.ToUpper
+            sSQL = sSQL.ToUpper
             Select Case barOptClaimType.EditValue
                 Case "T"
                     sSQL = sSQL.Replace("CLAIM_TYPE", "'T'")

@@ -56,7 +56,7 @@ Partial Public Class frmProvider
         If frmLookup2.ShowDialog() = DialogResult.OK Then
             ' Rows.Find searches tblProvider's primary key with the trimmed lookup result; when
             ' nothing matches, the current record stays on screen.
-            Dim drResult As DataRow = tblProvider.Rows.Find(gloLookupResult.ToString.Trim)
+            Dim drResult As DataRow = tblProvider.Rows.Find(gloLookupResult.Trim)
             If Not IsNothing(drResult) Then
                 iCurrentRow = tblProvider.Rows.IndexOf(drResult)
                 FillFields()
