@@ -131,27 +131,27 @@ Partial Public Class frmMain2
                 Try
                     Select Case cboFTPKeyExchange.SelectedIndex
                         Case 1
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(1, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroup1Sha1
                         Case 2
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(2, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroup14Sha1
                         Case 3
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(4, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroupExchangeSha1
                         Case 4
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(0, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.None
                         Case 5
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(128, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.Curve25519
                         Case 6
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(8, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroupExchangeSha256
                         Case 7
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(256, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroup14Sha256
                         Case 8
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(512, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.DiffieHellmanGroup15Sha512
                         Case 9
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(16, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.EllipticCurveDiffieHellmanSha2Nistp256
                         Case 10
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(32, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.EllipticCurveDiffieHellmanSha2Nistp384
                         Case 11
-                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(64, SshKeyExchangeAlgorithm)
+                            sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.EllipticCurveDiffieHellmanSha2Nistp521
 
                         Case Else
                             sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(1023, SshKeyExchangeAlgorithm)
