@@ -342,7 +342,7 @@ Public Class frmMedications
         ClearFields()
 
         ' Fill with current data
-        Dim intMsgBoxresult As Integer
+        Dim intUpdateResult As Integer
         Try
 
             txtQCode.Text = tblData.Rows(iCurrentRow).Item("QCode").ToString
@@ -359,18 +359,18 @@ Public Class frmMedications
                 tblData.Dispose()
                 DA.Dispose()
                 ' Try to update table structure
-                intMsgBoxresult = UpdateTable(conTableName)
-                Select Case intMsgBoxresult
+                intUpdateResult = UpdateTable(conTableName)
+                Select Case intUpdateResult
                     ' UpdateTable returns 0 on success; the form is then rebuilt from fresh
                     ' objects, because tblData and DA were disposed above.
                     Case 0
                         SetupForm()
                     Case 250
-                        MsgBox("We attempted to update the table structure for the table called '" & conTableName & "' but the definition for the table could not be found in the data definitions file. This can be caused by not having the most current version of TRXDATADEF.dat. Please contact support for an update", MsgBoxStyle.OkOnly, "Error:" & intMsgBoxresult)
+                        MsgBox("We attempted to update the table structure for the table called '" & conTableName & "' but the definition for the table could not be found in the data definitions file. This can be caused by not having the most current version of TRXDATADEF.dat. Please contact support for an update", MsgBoxStyle.OkOnly, "Error:" & intUpdateResult)
                     Case 550
-                        MsgBox("We attempted to update the table structure for the table called '" & conTableName & "' but the update has been attempted before, with no success. We cannot continue lest we risk losing data. Please contact support to resolve your data problem.", MsgBoxStyle.OkOnly, "Error:" & intMsgBoxresult)
+                        MsgBox("We attempted to update the table structure for the table called '" & conTableName & "' but the update has been attempted before, with no success. We cannot continue lest we risk losing data. Please contact support to resolve your data problem.", MsgBoxStyle.OkOnly, "Error:" & intUpdateResult)
                     Case Else
-                        MsgBox("We attempted to update the table structure for the table called '" & conTableName & "' but the update was not successful. Please contact your support representative for a fix.", MsgBoxStyle.OkOnly, "Error:" & intMsgBoxresult)
+                        MsgBox("We attempted to update the table structure for the table called '" & conTableName & "' but the update was not successful. Please contact your support representative for a fix.", MsgBoxStyle.OkOnly, "Error:" & intUpdateResult)
                 End Select
             Else
                 MsgBox(exError.Message)
