@@ -206,7 +206,7 @@ Partial Public Class frmReportDesigner
                     }
 
                     For iCol As Integer = 0 To reader.FieldCount - 1
-                        Dim colName As String = CStr(reader.GetName(iCol))
+                        Dim colName As String = reader.GetName(iCol)
                         ' The key column is left out, so the file carries no database key for the
                         ' report.
                         If colName = "UID" Then Continue For
@@ -254,7 +254,7 @@ Partial Public Class frmReportDesigner
                     While reader.Read()
                         Dim childElem = xmlDoc.CreateElement(xmlChildElement)
                         For iCol As Integer = 0 To reader.FieldCount - 1
-                            Dim colName As String = CStr(reader.GetName(iCol))
+                            Dim colName As String = reader.GetName(iCol)
                             ' Both key columns are left out, so exported rows keep no link to
                             ' their report's key.
                             If colName = "UID" OrElse colName = "REPORT_UID" Then Continue For

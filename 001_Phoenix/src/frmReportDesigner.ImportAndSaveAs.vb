@@ -275,7 +275,7 @@ Partial Public Class frmReportDesigner
         If dicOpenReports.ContainsKey(iUID) Then
             Dim session As OpenReportSession = dicOpenReports(iUID)
             If session.OptionsForm IsNot Nothing AndAlso Not session.OptionsForm.IsDisposed Then
-                CType(session.OptionsForm, Form).Close()
+                session.OptionsForm.Close()
             End If
             For Each frm As Form In Me.MdiChildren
                 If frm.Tag IsNot Nothing AndAlso CInt(frm.Tag) = iUID Then

@@ -81,7 +81,7 @@ Partial Public Class frmReportDesigner
     End Sub
 
     Private Sub DesignPanel_Loaded(ByVal s As Object, ByVal dpe As DesignerLoadedEventArgs)
-        Dim dp = TryCast(TryCast(s, Object), XRDesignPanel)
+        Dim dp = TryCast(s, XRDesignPanel)
         If dp IsNot Nothing Then
             ' Any layout change in any open design panel re-enables Save.
             AddHandler dp.ReportStateChanged, AddressOf Report_State_Changed
