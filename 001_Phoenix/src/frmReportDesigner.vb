@@ -250,7 +250,7 @@ Partial Public Class frmReportDesigner
     ''' </summary>
     Private frmPassedIn As Form
 
-    'VS2019-245 - We now need a dictionary of 'New' reports so that on 'Load' - we look up the 'dicNewReports' - pulling out the report and assigning the report.. that 
+    'We now need a dictionary of 'New' reports so that on 'Load' - we look up the 'dicNewReports' - pulling out the report and assigning the report.. that 
     'NewReport' - for the tenant, will take place of it.
 
     'lists
