@@ -354,8 +354,7 @@ Partial Public Class frmMain2
     End Sub
 
     Private Sub cmdLocations_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdLocations.ItemClick
-        Dim at As String = "L"
-        Dim ad As New frmAddresses(at, -1, Nothing, Nothing)
+        Dim ad As New frmAddresses("L", -1, Nothing, Nothing)
         ad.MdiParent = Me
         ad.Show()
     End Sub
