@@ -394,17 +394,17 @@ Public Class frmMedications
         End If
 
         ' Check they are not trying to make two quick-codes the same (they have to be unique)
-        Dim Str As String
+        Dim sSQL As String
         ' Quick-codes must be unique; an existing record is excluded by its UID so it does not
         ' clash with itself.
         If lblID.Text = "" Then
-            Str = "SELECT * FROM " & conTableName & " WHERE QCODE=@QCODE"
+            sSQL = "SELECT * FROM " & conTableName & " WHERE QCODE=@QCODE"
         Else
             ' Dont check quick-code for its own record
-            Str = "SELECT * FROM " & conTableName & " WHERE QCODE=@QCODE AND UID <> @UID"
+            sSQL = "SELECT * FROM " & conTableName & " WHERE QCODE=@QCODE AND UID <> @UID"
 
         End If
-        Using cmd As New SqlClient.SqlCommand(Str, cnLocal)
+        Using cmd As New SqlClient.SqlCommand(sSQL, cnLocal)
             cmd.Parameters.AddWithValue("@QCODE", txtQCode.Text)
             If lblID.Text <> "" Then cmd.Parameters.AddWithValue("@UID", lblID.Text)
             Try
