@@ -94,12 +94,12 @@ Partial Public Class frmReportDesigner
 
     Private Sub cmdAddPHxDS_ItemClick(sender As Object, e As ItemClickEventArgs) Handles cmdAddPHxDS.ItemClick
         Dim dh As System.ComponentModel.Design.IDesignerHost
-        Dim liRD As Object
+        Dim oDesignPanel As Object
 
-        liRD = ribbonController.XRDesignPanel
+        oDesignPanel = ribbonController.XRDesignPanel
 
-        If liRD IsNot Nothing Then
-            dh = liRD.GetService(GetType(System.ComponentModel.Design.IDesignerHost))
+        If oDesignPanel IsNot Nothing Then
+            dh = oDesignPanel.GetService(GetType(System.ComponentModel.Design.IDesignerHost))
 
             Dim newSqlDS As SqlDataSource
             newSqlDS = New SqlDataSource
