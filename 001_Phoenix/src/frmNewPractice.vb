@@ -88,12 +88,12 @@ Public Class frmNewPractice
 
     Private Sub txtPracticeName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPracticeName.KeyPress
 
-        Dim lowcase As String
-        lowcase = "/\?%*:|<>"""
+        Dim strInvalidChars As String
+        strInvalidChars = "/\?%*:|<>"""
 
         ' This only filters typed keys; pasted text skips KeyPress, so the TextChanged filter is
         ' what shapes the database name.
-        If lowcase.IndexOf(e.KeyChar) <> -1 Then
+        If strInvalidChars.IndexOf(e.KeyChar) <> -1 Then
             e.Handled = True
         End If
 
@@ -141,10 +141,10 @@ Public Class frmNewPractice
 
     Private Sub txtUser_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
-        Dim lowcase As String
-        lowcase = " /\?%*:|<>"""
+        Dim strInvalidChars As String
+        strInvalidChars = " /\?%*:|<>"""
 
-        If lowcase.IndexOf(e.KeyChar) <> -1 Then
+        If strInvalidChars.IndexOf(e.KeyChar) <> -1 Then
             e.Handled = True
         End If
 
@@ -323,10 +323,10 @@ Public Class frmNewPractice
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         ' The form has no border, so the outline is drawn here. The 1-pixel inset and 2-pixel pen
         ' keep the line inside the client area; 48 is the corner diameter.
-        Dim rectf As New Rectangle(1, 1, Me.Width - 2, Me.Height - 2)
+        Dim rect As New Rectangle(1, 1, Me.Width - 2, Me.Height - 2)
 
         ' Defines the outline of a rectangle
-        Using path As Drawing2D.GraphicsPath = RoundedRectangle(rectf, 48)
+        Using path As Drawing2D.GraphicsPath = RoundedRectangle(rect, 48)
 
             Using pen As New Pen(Color.Black, 2)
                 e.Graphics.DrawPath(pen, path)
