@@ -425,7 +425,7 @@ Partial Public Class frmMain2
                 If rbi.Tag.ToString.Length > 0 Then
                     If Convert.ToString(rbi.Name).Length > 0 Then
                         Dim strMenuItem As String = rbi.Tag.ToString()
-                        rbi.Enabled = HasPermission(dicUserSecurity, strMenuItem, 1)
+                        rbi.Enabled = HasPermission(dicUserSecurity, strMenuItem, PERM_VIEW)
                     End If
                 End If
             End If
@@ -444,7 +444,7 @@ Partial Public Class frmMain2
                     If dicUserSecurity.ContainsKey(strPage) = False Then
                         Continue For
                     End If
-                    Dim blnEnable As Boolean = HasPermission(dicUserSecurity, strPage, 1)
+                    Dim blnEnable As Boolean = HasPermission(dicUserSecurity, strPage, PERM_VIEW)
                     For Each rpg As DevExpress.XtraBars.Ribbon.RibbonPageGroup In rbp.Groups
                         rpg.Enabled = blnEnable
                     Next
@@ -464,7 +464,7 @@ Partial Public Class frmMain2
             If rbi.Tag IsNot Nothing Then
                 If rbi.Tag.ToString.Length > 0 Then
                     Dim strMenuItem As String = rbi.Tag.ToString()
-                    rbi.Enabled = HasPermission(dicUserPerms, strMenuItem, 1)
+                    rbi.Enabled = HasPermission(dicUserPerms, strMenuItem, PERM_VIEW)
                 End If
             End If
         Next

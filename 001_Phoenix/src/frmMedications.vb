@@ -228,9 +228,9 @@ Public Class frmMedications
     ''' </summary>
     Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
-        blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
-        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
+        blnCanSave = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
+        blnCanNew = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
+        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
         cmdNew.Enabled = blnCanNew
         cmdSave.Enabled = blnCanSave
         cmdDelete.Enabled = blnCanDelete

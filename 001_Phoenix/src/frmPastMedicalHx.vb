@@ -240,9 +240,9 @@ Public Class frmPastMedicalHx
 
 	Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-		Me.blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
-		Me.blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
-		Me.blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
+		Me.blnCanSave = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
+		Me.blnCanNew = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
+		Me.blnCanDelete = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
 
 		Me.cmdNew.Enabled = Me.blnCanNew
 		Me.cmdSave.Enabled = Me.blnCanSave
