@@ -383,8 +383,7 @@ Partial Public Class frmMain2
 
     Public Function StringToStream(input As String, encoding As System.Text.Encoding) As Stream
         Dim theBytes As Byte() = encoding.GetBytes(input)
-        Dim theStream As IO.MemoryStream = New IO.MemoryStream(theBytes)
-        Return theStream
+        Return New IO.MemoryStream(theBytes)
 
     End Function
 End Class

@@ -439,8 +439,7 @@ Partial Public Class frmMain2
             cnLocal = New SqlClient.SqlConnection(gloConnectionString)
             cnLocal.Open()
         Catch ex As SqlException
-            Dim sqlex As SqlException = ex
-            MsgBox(sqlex.Message)
+            MsgBox(ex.Message)
             frmDatabaseOptions.ShowDialog()
             If gloLookupResult = "TRYAGAIN" Then
                 tmrGo.Enabled = True
