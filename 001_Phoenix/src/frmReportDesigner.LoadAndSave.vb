@@ -184,8 +184,7 @@ Partial Public Class frmReportDesigner
     ''' </summary>
     Public Sub UpdateReportTag(oldUID As Integer, newUID As Integer)
         If dicNewReports.ContainsKey(oldUID) Then
-            Dim rUnbound As XtraReport = dicNewReports(oldUID)
-            rUnbound.Tag = newUID
+            dicNewReports(oldUID).Tag = newUID
             dicNewReports.Remove(oldUID)
 
         End If
@@ -395,8 +394,7 @@ Partial Public Class frmReportDesigner
         Using memoryStream As New MemoryStream()
             rpt.SaveLayoutToXml(memoryStream)
             ' UTF-8 here must match the encoding LoadReport uses when reading the layout back.
-            Dim serializedReport As String = Encoding.UTF8.GetString(memoryStream.ToArray())
-            Return serializedReport
+            Return Encoding.UTF8.GetString(memoryStream.ToArray())
         End Using
     End Function
 
