@@ -423,7 +423,7 @@ Partial Public Class frmMain2
         For Each rbi In Ribbon.Items
             If rbi.Tag IsNot Nothing Then
                 If rbi.Tag.ToString.Length > 0 Then
-                    If Convert.ToString(rbi.Name).Length > 0 Then
+                    If rbi.Name.Length > 0 Then
                         Dim strMenuItem As String = rbi.Tag.ToString()
                         rbi.Enabled = HasPermission(dicUserSecurity, strMenuItem, PERM_VIEW)
                     End If

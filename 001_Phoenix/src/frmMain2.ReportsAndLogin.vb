@@ -394,7 +394,7 @@ Partial Public Class frmMain2
             For i1 = 0 To UBound(sTemp3)
                 Dim sTemp4() As String = Split(sTemp3(i1), CChar(ChrW(30)))
                 If sTemp4.Length = 5 Then
-                    If Convert.ToString(sTemp4(0)) = "True" Or UBound(sTemp3) = 0 Then
+                    If sTemp4(0) = "True" Or UBound(sTemp3) = 0 Then
                         sServer = sTemp4(2)
                         sLogin = sTemp4(3)
                         sPassword = sTemp4(4)

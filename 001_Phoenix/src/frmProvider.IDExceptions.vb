@@ -325,8 +325,8 @@ Partial Public Class frmProvider
                         txtExID2.Text = drGetID("ID2").ToString
 
                         txtExTaxonomy.Text = drGetID("TAXONOMY").ToString
-                        lupExQ1.EditValue = Convert.ToString(drGetID("QUALIFIER1").ToString)
-                        lupExQ2.EditValue = Convert.ToString(drGetID("QUALIFIER2").ToString)
+                        lupExQ1.EditValue = drGetID("QUALIFIER1").ToString
+                        lupExQ2.EditValue = drGetID("QUALIFIER2").ToString
                         sluExInsurance.EditValue = drGetID("INSURANCE")
                         sluExInsuranceCategory.EditValue = drGetID("INSURANCE_CATEGORY")
                         txtExSSN.Text = drGetID("SSN").ToString
