@@ -7,7 +7,7 @@ Partial Public Class frmMain2
         Dim intPort As Integer
         Dim bIsSFTP As Boolean
         Dim bIsFTPS As Boolean
-        Dim IDURIInfo As String = ""
+        Dim strUploadPath As String = ""
 
         Dim ConnectionName As String = ""
 
@@ -28,7 +28,7 @@ Partial Public Class frmMain2
         For i = 0 To tblFTPConnectionInfo.Rows.Count - 1
             If tblFTPConnectionInfo.Rows(i).Item("EDI_UID") = iEDIUID Then
                 cboServer.SelectedIndex = i
-                IDURIInfo = tblFTPConnectionInfo.Rows(i).Item("UPLOAD_PATH").ToString
+                strUploadPath = tblFTPConnectionInfo.Rows(i).Item("UPLOAD_PATH").ToString
                 strTransmissionType = tblFTPConnectionInfo.Rows(i).Item("FILE_TYPE").ToString
                 ConnectionName = tblFTPConnectionInfo.Rows(i).Item("CX_NAME").ToString
                 Exit For
@@ -259,19 +259,19 @@ Partial Public Class frmMain2
                     lstStatus.Items.Add("Profile is Preparing to Batch ID " & strFileBatchID)
                     lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                     lstStatus.Refresh()
-                    If IDURIInfo <> "" Then
-                        lstStatus.Items.Add("Attempting to Change Remote Directory to " & IDURIInfo)
+                    If strUploadPath <> "" Then
+                        lstStatus.Items.Add("Attempting to Change Remote Directory to " & strUploadPath)
                         lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                         lstStatus.Refresh()
                         Try
                             If bIsSFTP = False Then
                                 If strUploadStartDir = "" Then strUploadStartDir = ftpClient.GetCurrentDirectory()
                                 ftpClient.ChangeDirectory(strUploadStartDir)
-                                ftpClient.ChangeDirectory(IDURIInfo)
+                                ftpClient.ChangeDirectory(strUploadPath)
                             Else
                                 If strUploadStartDir = "" Then strUploadStartDir = sftpClient.GetCurrentDirectory()
                                 sftpClient.ChangeDirectory(strUploadStartDir)
-                                sftpClient.ChangeDirectory(IDURIInfo)
+                                sftpClient.ChangeDirectory(strUploadPath)
                             End If
                         Catch ex As Exception
                             MsgBox(ex.Message)
@@ -315,7 +315,7 @@ Partial Public Class frmMain2
                 End If
             Next
             ' Return to the starting directory
-            If IDURIInfo <> "" And strUploadStartDir <> "" Then
+            If strUploadPath <> "" And strUploadStartDir <> "" Then
                 lstStatus.Items.Add("Attempting to Change Remote Directory Back ")
                 lstStatus.SelectedIndex = lstStatus.Items.Count - 1
                 lstStatus.Refresh()
