@@ -342,9 +342,9 @@ Partial Public Class frmReportDesigner
 
 
     Private Sub rptDesigner_AnyDocumentActivated(sender As Object, e As DevExpress.XtraBars.Docking2010.Views.DocumentEventArgs) Handles rptDesigner.AnyDocumentActivated
-        Dim reportDesigner As DevExpress.XtraReports.UI.XtraReport = GetActiveReport()
+        Dim activeReport As DevExpress.XtraReports.UI.XtraReport = GetActiveReport()
 
-        If reportDesigner Is Nothing Then
+        If activeReport Is Nothing Then
             Exit Sub
         End If
     End Sub
