@@ -118,8 +118,8 @@ Partial Public Class frmBackup
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                     sDatabases = dr("Databases").ToString.Split(ChrW(30))
                     For x = 0 To UBound(sDatabases)
-                        If sDatabases(x).ToString.Trim <> "" Then
-                            Me.lstCurrentActivity.Items.Add("[" & sDatabases(x).ToString & "]")
+                        If sDatabases(x).Trim <> "" Then
+                            Me.lstCurrentActivity.Items.Add("[" & sDatabases(x) & "]")
                             Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                         End If
                     Next
@@ -129,7 +129,7 @@ Partial Public Class frmBackup
                     For x = 0 To Me.lstDatabases.Items.Count - 1
                         ReDim Preserve sDatabases(x)
                         sDatabases(x) = Me.lstDatabases.Items(x).ToString
-                        Me.lstCurrentActivity.Items.Add("[" & sDatabases(x).ToString & "]")
+                        Me.lstCurrentActivity.Items.Add("[" & sDatabases(x) & "]")
                         Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                     Next
                 Case Else
@@ -192,7 +192,7 @@ Partial Public Class frmBackup
             If UBound(sBackups) > 0 Then
                 For x = 1 To UBound(sBackups)
                     For y = x - 1 To 0 Step -1
-                        If sBackups(x).ToString.ToUpper = sBackups(y).ToString.ToUpper Then
+                        If sBackups(x).ToUpper = sBackups(y).ToUpper Then
                             sBackups(x) = ChangeBackupFileName(sBackups(x), sBackups, x)
                             Exit For
                         End If
@@ -212,10 +212,10 @@ Partial Public Class frmBackup
             Me.lstCurrentActivity.Items.Add("Append Not Selected. Checking for Prior Files with the same name")
             Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
             For x = 0 To UBound(sBackups)
-                If IO.File.Exists(sBackups(x).ToString) Then
-                    Me.lstCurrentActivity.Items.Add("Removing Prior SQL Backup file: " & sBackups(x).ToString)
+                If IO.File.Exists(sBackups(x)) Then
+                    Me.lstCurrentActivity.Items.Add("Removing Prior SQL Backup file: " & sBackups(x))
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
-                    IO.File.Delete(sBackups(x).ToString)
+                    IO.File.Delete(sBackups(x))
                 End If
             Next
         End If
@@ -232,14 +232,14 @@ Partial Public Class frmBackup
 
         For x = 0 To UBound(sDatabases)
             Using Cmd2 As New SqlCommand
-                sCode = "BACKUP DATABASE [" & sDatabases(x).ToString.Replace("]", "]]") & "] TO DISK = @BackupFilename;" & vbCrLf
+                sCode = "BACKUP DATABASE [" & sDatabases(x).Replace("]", "]]") & "] TO DISK = @BackupFilename;" & vbCrLf
                 If dr("MultipleBackupFiles") = 1 Then
-                    Cmd2.Parameters.AddWithValue("@BackupFilename", EndingSlash(dr("BackupFolder").ToString) & sBackups(x).ToString)
-                    Me.lstCurrentActivity.Items.Add("Backing up Database: [" & sDatabases(x).ToString & "] to file " & EndingSlash(dr("BackupFolder").ToString) & sBackups(x).ToString & " at " & Now.ToString)
+                    Cmd2.Parameters.AddWithValue("@BackupFilename", EndingSlash(dr("BackupFolder").ToString) & sBackups(x))
+                    Me.lstCurrentActivity.Items.Add("Backing up Database: [" & sDatabases(x) & "] to file " & EndingSlash(dr("BackupFolder").ToString) & sBackups(x) & " at " & Now.ToString)
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                 Else
-                    Cmd2.Parameters.AddWithValue("@BackupFilename", EndingSlash(dr("BackupFolder").ToString) & sBackups(0).ToString)
-                    Me.lstCurrentActivity.Items.Add("Backing up Database: [" & sDatabases(x).ToString & "] to file " & EndingSlash(dr("BackupFolder").ToString) & sBackups(0).ToString & " at " & Now.ToString)
+                    Cmd2.Parameters.AddWithValue("@BackupFilename", EndingSlash(dr("BackupFolder").ToString) & sBackups(0))
+                    Me.lstCurrentActivity.Items.Add("Backing up Database: [" & sDatabases(x) & "] to file " & EndingSlash(dr("BackupFolder").ToString) & sBackups(0) & " at " & Now.ToString)
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                 End If
                 Cmd2.CommandTimeout = 0
@@ -248,7 +248,7 @@ Partial Public Class frmBackup
 
                 Try
                     Cmd2.ExecuteNonQuery()
-                    Me.lstCurrentActivity.Items.Add("SQL Backup for " & sDatabases(x).ToString & " Completed" & Now.ToString)
+                    Me.lstCurrentActivity.Items.Add("SQL Backup for " & sDatabases(x) & " Completed" & Now.ToString)
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                 Catch ex As Exception
                     Me.lstCurrentActivity.Items.Add("Error Backing Up Databases: " & ex.Message)
@@ -274,47 +274,47 @@ Partial Public Class frmBackup
                 For x = 0 To UBound(sZipNames)
                     If dr("RenameZip") = 1 Then
                         sBackupFileQty = dr("ZipName1").ToString & dr("ZipName2").ToString & dr("ZipName3").ToString & dr("ZipName4").ToString & dr("ZipName5").ToString & "." & dr("ZipName6").ToString.Replace(".", "")
-                        sZipNames(x) = CalculateBackupFileName(sBackupFileQty.Replace("[DatabaseName]", sDatabases(x).ToString))
+                        sZipNames(x) = CalculateBackupFileName(sBackupFileQty.Replace("[DatabaseName]", sDatabases(x)))
                     Else
-                        sZipNames(x) = IO.Path.ChangeExtension(sBackups(x).ToString, ".zip")
+                        sZipNames(x) = IO.Path.ChangeExtension(sBackups(x), ".zip")
                     End If
                 Next
 
                 If dr("MultipleBackupFiles") = 1 Then
                     For x = 0 To UBound(sZipNames)
-                        Me.lstCurrentActivity.Items.Add("Compressing " & sBackups(x).ToString & " into " & sZipNames(x).ToString)
+                        Me.lstCurrentActivity.Items.Add("Compressing " & sBackups(x) & " into " & sZipNames(x))
                         Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                         Using zipper As New ZipFile
-                            zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x).ToString, "")
+                            zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), "")
                             If dr("ZipEncrypt") = 1 Then
                                 If dr("ZipPassword").ToString <> "" Then
                                     zipper.Password = dr("ZipPassword").ToString
                                 End If
                             End If
-                            zipper.Save(EndingSlash(dr("RemoteFolder").ToString) & sZipNames(x).ToString)
+                            zipper.Save(EndingSlash(dr("RemoteFolder").ToString) & sZipNames(x))
                         End Using
                         If dr("ZipRemove") = 1 Then
-                            Me.lstCurrentActivity.Items.Add("Removing Backup File " & sBackups(x).ToString)
+                            Me.lstCurrentActivity.Items.Add("Removing Backup File " & sBackups(x))
                             Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
-                            IO.File.Delete(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x).ToString)
+                            IO.File.Delete(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x))
                         End If
                     Next
                 Else
                     'Zip up the single backup file
-                    Me.lstCurrentActivity.Items.Add("Compressing " & sBackups(0).ToString & " into " & sZipNames(0).ToString)
+                    Me.lstCurrentActivity.Items.Add("Compressing " & sBackups(0) & " into " & sZipNames(0))
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                     Using zipper As New ZipFile
-                        zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0).ToString, "")
+                        zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0), "")
                         If dr("ZipEncrypt") = 1 Then
                             If dr("ZipPassword").ToString <> "" Then
                                 zipper.Password = dr("ZipPassword").ToString
                             End If
                         End If
-                        zipper.Save(EndingSlash(dr("RemoteFolder").ToString) & sZipNames(0).ToString)
+                        zipper.Save(EndingSlash(dr("RemoteFolder").ToString) & sZipNames(0))
                         If dr("ZipRemove") = 1 Then
-                            Me.lstCurrentActivity.Items.Add("Removing Backup File " & sBackups(0).ToString)
+                            Me.lstCurrentActivity.Items.Add("Removing Backup File " & sBackups(0))
                             Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
-                            IO.File.Delete(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0).ToString)
+                            IO.File.Delete(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0))
                         End If
                     End Using
                 End If
@@ -331,17 +331,17 @@ Partial Public Class frmBackup
             If dr("CopyToAlternate") = 1 Then
                 If dr("MultipleBackupFiles") = 1 Then
                     For x = 0 To UBound(sBackups)
-                        If System.IO.File.Exists(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x).ToString) Then
-                            Me.lstCurrentActivity.Items.Add("Copying " & sBackups(x).ToString & " from " & dr("RemoteFolder").ToString & " to " & dr("CopyLocalFolder").ToString)
+                        If System.IO.File.Exists(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x)) Then
+                            Me.lstCurrentActivity.Items.Add("Copying " & sBackups(x) & " from " & dr("RemoteFolder").ToString & " to " & dr("CopyLocalFolder").ToString)
                             Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
-                            System.IO.File.Copy(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x).ToString, EndingSlash(dr("CopyLocalFolder").ToString) & sBackups(x).ToString)
+                            System.IO.File.Copy(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), EndingSlash(dr("CopyLocalFolder").ToString) & sBackups(x))
                         End If
                     Next
                 Else
-                    Me.lstCurrentActivity.Items.Add("Copying " & sBackups(0).ToString & " from " & dr("RemoteFolder").ToString & " to " & dr("CopyLocalFolder").ToString)
+                    Me.lstCurrentActivity.Items.Add("Copying " & sBackups(0) & " from " & dr("RemoteFolder").ToString & " to " & dr("CopyLocalFolder").ToString)
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
-                    If System.IO.File.Exists(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0).ToString) Then
-                        System.IO.File.Copy(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0).ToString, EndingSlash(dr("CopyLocalFolder").ToString) & sBackups(0).ToString)
+                    If System.IO.File.Exists(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0)) Then
+                        System.IO.File.Copy(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0), EndingSlash(dr("CopyLocalFolder").ToString) & sBackups(0))
                     End If
                 End If
                 If dr("COMPRESS") = 1 Then
@@ -457,7 +457,7 @@ Partial Public Class frmBackup
                 Using cmd3 As New SqlCommand("INSERT INTO [Backup_Files] ([Backup_UID],[Backup_RunID],[Backup_File_Name]) VALUES (@Backup_UID,@Backup_RunID,@Backup_File_Name)", cnLocal)
                     cmd3.Parameters.AddWithValue("@Backup_UID", iBackupUID)
                     cmd3.Parameters.AddWithValue("@Backup_RunID", iRunID)
-                    cmd3.Parameters.AddWithValue("@Backup_File_Name", sBackups(0).ToString)
+                    cmd3.Parameters.AddWithValue("@Backup_File_Name", sBackups(0))
                     Try
                         cmd3.ExecuteNonQuery()
                     Catch ex As Exception
@@ -472,7 +472,7 @@ Partial Public Class frmBackup
                     Using cmd3 As New SqlCommand("INSERT INTO [Backup_Files] ([Backup_UID],[Backup_RunID],[Backup_File_Name]) VALUES (@Backup_UID,@Backup_RunID,@Backup_File_Name)", cnLocal)
                         cmd3.Parameters.AddWithValue("@Backup_UID", iBackupUID)
                         cmd3.Parameters.AddWithValue("@Backup_RunID", iRunID)
-                        cmd3.Parameters.AddWithValue("@Backup_File_Name", sBackups(x).ToString)
+                        cmd3.Parameters.AddWithValue("@Backup_File_Name", sBackups(x))
                         Try
                             cmd3.ExecuteNonQuery()
                         Catch ex As Exception
