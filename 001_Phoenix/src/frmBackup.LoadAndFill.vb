@@ -306,9 +306,9 @@ Partial Public Class frmBackup
                 ' this server are dropped without notice.
                 strBackupDB = tblData.Rows(CInt(iCurrentRow)).Item("Databases").ToString.Split(ChrW(30))
                 For iDB = 0 To UBound(strBackupDB)
-                    If strBackupDB(iDB).ToString = "" Then Continue For
+                    If strBackupDB(iDB) = "" Then Continue For
                     For i = 0 To lstDatabases.Items.Count - 1
-                        If lstDatabases.Items(CInt(i)).ToString.ToUpper = strBackupDB(iDB).ToString.ToUpper Then
+                        If lstDatabases.Items(i).ToString.ToUpper = strBackupDB(iDB).ToUpper Then
                             lstDatabases.SetItemChecked(i, True)
                             Exit For
                         End If
