@@ -42,7 +42,6 @@ Partial Public Class frmBackup
 
         Dim iExtraCharacters As Integer = 0
         Dim iLoops As Integer
-        Dim strNewFileName As String
 
         Do
             ' The pass runs one index past the end of asFileNames. A name is returned when that
@@ -51,8 +50,7 @@ Partial Public Class frmBackup
                 If iLoops > UBound(asFileNames) Then
                     '-- we made it all the way through and found no matching filenames, so accept the name that we 
                     '-- were given and return
-                    strNewFileName = sFileName & "(" & iExtraCharacters & ")" & sExtension
-                    Return strNewFileName
+                    Return sFileName & "(" & iExtraCharacters & ")" & sExtension
                 ElseIf iLoops <> iCurrentIndex Then
                     ' Names are compared in upper case, so names differing only in case count as
                     ' taken. A match bumps the counter and restarts the whole pass, so the result
