@@ -120,13 +120,13 @@ Partial Public Class frmEligibility
             sSegments(iCounter) = sSegments(iCounter).Trim
             ' Each prefix includes the element separator, so a segment ID is matched whole rather
             ' than as the start of a longer ID.
-            If sSegments(iCounter).ToString.StartsWith("GS" & TRdel) Then
+            If sSegments(iCounter).StartsWith("GS" & TRdel) Then
                 sVerify = sSegments(iCounter).Split(TRdel)
                 If UBound(sVerify) > 3 Then
                     ' GS04 is read as CCYYMMDD and parsed in that exact form, whatever the
                     ' current culture. Any other length leaves dFileDate as it was,
                     ' and it is never reset between rows.
-                    sValue = sVerify(4).ToString
+                    sValue = sVerify(4)
                     '{t} typically, this date would be UTC as well, though the timezone is seldom given
                     If sValue.Length = 8 Then dFileDate = Date.ParseExact(sValue, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
                     sValue = ""
@@ -136,48 +136,48 @@ Partial Public Class frmEligibility
                     ' the group. A non-numeric value keeps the previous one.
                     If IsNumeric(sVerify(6)) Then iBatchID = sVerify(6)
                 End If
-            ElseIf sSegments(iCounter).ToString.StartsWith("NM1" & TRdel & "PR") Then
+            ElseIf sSegments(iCounter).StartsWith("NM1" & TRdel & "PR") Then
                 If sPayer = "" Then
                     sVerify = sSegments(iCounter).Split(TRdel)
                     ' NM103 is the payer name and NM109 its ID. Only the first NM1*PR after a row
                     ' is taken.
-                    If UBound(sVerify) > 2 Then sPayer = sVerify(3).ToString
-                    If UBound(sVerify) > 8 Then sPayerID = sVerify(9).ToString
+                    If UBound(sVerify) > 2 Then sPayer = sVerify(3)
+                    If UBound(sVerify) > 8 Then sPayerID = sVerify(9)
                 End If
-            ElseIf sSegments(iCounter).ToString.StartsWith("NM1" & TRdel & "1P") Then
+            ElseIf sSegments(iCounter).StartsWith("NM1" & TRdel & "1P") Then
                 sVerify = sSegments(iCounter).Split(TRdel)
-                If UBound(sVerify) > 2 Then sProvider = sVerify(3).ToString
+                If UBound(sVerify) > 2 Then sProvider = sVerify(3)
                 ' NM104, when present, is appended after a comma, so an individual provider reads
                 ' as last name, first name.
-                If UBound(sVerify) > 3 Then If sVerify(4).ToString <> "" Then sProvider = sProvider & ", " & sVerify(4).ToString
-                If UBound(sVerify) > 8 Then sProviderID = sVerify(9).ToString
-            ElseIf sSegments(iCounter).ToString.StartsWith("TRN" & TRdel & "2") And sSegments(iCounter).ToString.Contains("-") Then
+                If UBound(sVerify) > 3 Then If sVerify(4) <> "" Then sProvider = sProvider & ", " & sVerify(4)
+                If UBound(sVerify) > 8 Then sProviderID = sVerify(9)
+            ElseIf sSegments(iCounter).StartsWith("TRN" & TRdel & "2") And sSegments(iCounter).Contains("-") Then
                 sVerify = sSegments(iCounter).Split(TRdel)
                 If UBound(sVerify) > 1 Then
-                    sTraceNumber = sVerify(2).ToString
+                    sTraceNumber = sVerify(2)
                     Dim saTRNTraceNumber As String() = sTraceNumber.Split("-")
                     If IsNumeric(saTRNTraceNumber(0)) Then sBatchID = CInt(saTRNTraceNumber(0))
                 End If
-            ElseIf sSegments(iCounter).ToString.StartsWith("NM1" & TRdel & "IL") Then
+            ElseIf sSegments(iCounter).StartsWith("NM1" & TRdel & "IL") Then
                 iActiveCtr = iActiveCtr + 1
                 sVerify = sSegments(iCounter).Split(TRdel)
                 ' NM103 is the last name, NM104 the first name and NM109 the member ID. A short
                 ' segment leaves the earlier values in place.
-                If UBound(sVerify) > 2 Then sPatientLast = sVerify(3).ToString
-                If UBound(sVerify) > 3 Then sPatientFirst = sVerify(4).ToString
-                If UBound(sVerify) > 8 Then sPatientId = sVerify(9).ToString
-            ElseIf sSegments(iCounter).ToString.StartsWith("AAA" & TRdel) Then
+                If UBound(sVerify) > 2 Then sPatientLast = sVerify(3)
+                If UBound(sVerify) > 3 Then sPatientFirst = sVerify(4)
+                If UBound(sVerify) > 8 Then sPatientId = sVerify(9)
+            ElseIf sSegments(iCounter).StartsWith("AAA" & TRdel) Then
                 sVerify = sSegments(iCounter).Split(TRdel)
                 ' AAA marks the patient "E". A later EB can still overwrite it, so the last
                 ' segment to set the value wins.
                 sEligible = "E"
                 iAARCtr = iAARCtr + 1
                 If UBound(sVerify) > 2 Then
-                    sRejectCode = sVerify(3).ToString
+                    sRejectCode = sVerify(3)
                     sRejectReason = "Unknown"
                     ' AAA03 is the reject reason code. An unlisted code keeps "Unknown", while the
                     ' raw code is still kept in sRejectCode.
-                    Select Case sVerify(3).ToString
+                    Select Case sVerify(3)
                         ' 004010X091A1 (pg. 287 in Version 5)
                         Case "04" : sRejectReason = "Authorized Quantity Exceeded"
                         Case "15" : sRejectReason = "Required application data missing"
@@ -245,7 +245,7 @@ Partial Public Class frmEligibility
                     sRejectFollowup = ""
                     ' AAA04 is the follow-up action code. An unlisted code leaves the follow-up
                     ' empty.
-                    Select Case sVerify(4).ToString
+                    Select Case sVerify(4)
                         ' C for 004010X091A1
                         ' C followed by ERRATA definitions for 005010X221
                         Case "C" : sRejectFollowup = "Please Correct and Resubmit"
@@ -266,22 +266,22 @@ Partial Public Class frmEligibility
                     End Select
                 End If
                 ' Grab deductible and other service type information
-            ElseIf sSegments(iCounter).ToString.StartsWith("EB" & TRdel) Then
+            ElseIf sSegments(iCounter).StartsWith("EB" & TRdel) Then
                 sVerify = sSegments(iCounter).Split(TRdel)
                 If UBound(sVerify) > 5 Then
                     'sebl of test data does not match either Errata or V5 standard (and bad version data (current active)), use non-standard elements when available
-                    If sVerify(5).ToString.Length > 0 Then
+                    If sVerify(5).Length > 0 Then
                         ' EB05 is the plan description. Each EB with a non-empty value replaces
                         ' the earlier one, so the last wins.
-                        sPlanName = sVerify(5).ToString
+                        sPlanName = sVerify(5)
                     End If
                 End If
                 '{t} based on sample data, it appears that TR3 595 (LTD) is being used as a doubler for TR3 755 (Payer Name)
                 If UBound(sVerify) > 11 Then
-                    If sVerify(12).ToString <> "" Then
+                    If sVerify(12) <> "" Then
                         ' EB12 is the in-plan network indicator. It adds a header line before the
                         ' benefit text, and unknown values add nothing.
-                        Select Case sVerify(12).ToString
+                        Select Case sVerify(12)
                             Case "Y" : sNotes = sNotes & "***** In Plan Network Benefits *****" & vbCrLf
                             Case "N" : sNotes = sNotes & "***** Out of Plan Network Benefits *****" & vbCrLf
                         End Select
@@ -290,14 +290,14 @@ Partial Public Class frmEligibility
                 If UBound(sVerify) > 0 Then
                     ' EB01 is the benefit information code. It drives both the notes text and
                     ' which amount fields are filled.
-                    Select Case sVerify(1).ToString
+                    Select Case sVerify(1)
 
                         Case "1"
                             If UBound(sVerify) > 2 Then
                                 ' For codes 1 to 5, eligibility becomes Y only when EB03 contains
                                 ' 30, contains 1 between carets, or is exactly 1. Otherwise the
                                 ' earlier value stands. The notes text is added either way.
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "Y"
                                 End If
                             End If
@@ -307,7 +307,7 @@ Partial Public Class frmEligibility
                             sHMO = "N"
                         Case "2"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "Y"
                                 End If
                             End If
@@ -315,28 +315,28 @@ Partial Public Class frmEligibility
                             sHMO = "Y"
                         Case "3"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "Y"
                                 End If
                             End If
                             sNotes = sNotes & "Active - Services Capitated "
                         Case "4"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "Y"
                                 End If
                             End If
                             sNotes = sNotes & "Active - Services Capitated to Primary Care Physician "
                         Case "5"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "Y"
                                 End If
                             End If
                             sNotes = sNotes & "Active - Pending Investigation "
                         Case "6"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     ' Codes 6 to 8 use the same EB03 test but set eligibility to
                                     ' N.
                                     sEligible = "N"
@@ -345,14 +345,14 @@ Partial Public Class frmEligibility
                             sNotes = sNotes & "Inactive" & vbCrLf
                         Case "7"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "N"
                                 End If
                             End If
                             sNotes = sNotes & "Inactive - Pending Eligibility Update "
                         Case "8"
                             If UBound(sVerify) > 2 Then
-                                If sVerify(3).ToString.Contains("30") Or sVerify(3).ToString.Contains("^1^") Or sVerify(3) = "1" Then
+                                If sVerify(3).Contains("30") Or sVerify(3).Contains("^1^") Or sVerify(3) = "1" Then
                                     sEligible = "N"
                                 End If
                             End If
@@ -360,7 +360,7 @@ Partial Public Class frmEligibility
 
                         Case "A"
                             If UBound(sVerify) > 7 Then
-                                sNotes = sNotes & " Co-Insurance: " & sVerify(8).ToString & "% "
+                                sNotes = sNotes & " Co-Insurance: " & sVerify(8) & "% "
                                 If IsNumeric(sVerify(8)) Then
                                     ' The first nonzero co-insurance percent is kept, and later
                                     ' ones go only into the notes. A zero lets a later EB replace
@@ -372,7 +372,7 @@ Partial Public Class frmEligibility
                             End If
                         Case "B"
                             If UBound(sVerify) > 6 Then
-                                sNotes = sNotes & "Co-Pay: $" & sVerify(7).ToString & " "
+                                sNotes = sNotes & "Co-Pay: $" & sVerify(7) & " "
                                 If IsNumeric(sVerify(7)) Then
                                     ' Co-pay from EB07 follows the same rule: the first nonzero
                                     ' amount is kept, e.g. 25 then 40 stores 25.
@@ -386,10 +386,10 @@ Partial Public Class frmEligibility
                             ' or none, sets sDeductible. There is no zero guard here, so the last
                             ' EB*C read wins.
                             If UBound(sVerify) > 11 AndAlso sVerify(12) = "N" AndAlso IsNumeric(sVerify(7)) Then
-                                sNotes &= "Out of Network Deductible: $" & sVerify(7).ToString
+                                sNotes &= "Out of Network Deductible: $" & sVerify(7)
                                 DeductibleInNetwork = CDbl(sVerify(7))
                             ElseIf UBound(sVerify) > 6 AndAlso IsNumeric(sVerify(7)) Then
-                                sNotes &= "Deductible: $" & sVerify(7).ToString
+                                sNotes &= "Deductible: $" & sVerify(7)
                                 sDeductible = CDbl(sVerify(7))
                             End If
 
@@ -489,7 +489,7 @@ Partial Public Class frmEligibility
                 If UBound(sVerify) > 1 Then
                     ' EB02 is the coverage level. It is appended after the benefit text and before
                     ' the service types.
-                    Select Case sVerify(2).ToString
+                    Select Case sVerify(2)
                         Case "CHD" : sNotes = sNotes & "Children "
                         Case "DEP" : sNotes = sNotes & "Dependant "
                         Case "ECH" : sNotes = sNotes & "Employee and Children "
@@ -504,7 +504,7 @@ Partial Public Class frmEligibility
 
                 If UBound(sVerify) > 2 Then
                     Dim iTemp As Integer
-                    sValue = sVerify(3).ToString
+                    sValue = sVerify(3)
                     ' sVerify is reused here for the EB03 repetitions, split on the component
                     ' separator or the caret repetition separator. That is why the whole segment
                     ' is split again below before EB05 and EB06 are read.
@@ -719,15 +719,15 @@ Partial Public Class frmEligibility
                 If UBound(sVerify) > 4 Then
                     ' EB05 also goes into the notes for this benefit, besides setting the plan
                     ' name.
-                    If sVerify(5).ToString <> "" Then
-                        sNotes = sNotes & " " & sVerify(5).ToString
+                    If sVerify(5) <> "" Then
+                        sNotes = sNotes & " " & sVerify(5)
                     End If
                 End If
 
                 If UBound(sVerify) > 5 Then
                     ' EB06 is the time period qualifier. It is appended after the benefit, and
                     ' unlisted codes add nothing.
-                    Select Case sVerify(6).ToString
+                    Select Case sVerify(6)
                         Case "6" : sNotes = sNotes & " Hour"
                         Case "7" : sNotes = sNotes & " Day"
                         Case "13" : sNotes = sNotes & " 24 Hours"
@@ -752,24 +752,24 @@ Partial Public Class frmEligibility
                 ' Each EB ends its notes on a new line, so benefits read one per line.
                 sNotes = sNotes & vbCrLf
 
-            ElseIf sSegments(iCounter).ToString.StartsWith("HL" & TRdel) Then
+            ElseIf sSegments(iCounter).StartsWith("HL" & TRdel) Then
                 ' HL03 of 22 opens a subscriber level, which ends the previous patient. The trace
                 ' number check stops a subscriber level from writing a row before any trace has
                 ' been read since the last row, because the trace is cleared after every row.
                 If sTraceNumber <> "" Then
                     sVerify = sSegments(iCounter).Split(TRdel)
                     If UBound(sVerify) > 2 Then
-                        If sVerify(3).ToString = "22" Then bAnyNegative = True
+                        If sVerify(3) = "22" Then bAnyNegative = True
                     End If
                 End If
 
-            ElseIf sSegments(iCounter).ToString.StartsWith("MSG" & TRdel) Then
+            ElseIf sSegments(iCounter).StartsWith("MSG" & TRdel) Then
                 sVerify = sSegments(iCounter).Split(TRdel)
                 ' MSG01 free text starts a new line in the notes of the current patient.
-                If UBound(sVerify) > 0 Then sNotes = sNotes & vbCrLf & sVerify(1).ToString
+                If UBound(sVerify) > 0 Then sNotes = sNotes & vbCrLf & sVerify(1)
 
                 ' Trailing thing or beginning of another
-            ElseIf sSegments(iCounter).ToString.StartsWith("SE" & TRdel) Then
+            ElseIf sSegments(iCounter).StartsWith("SE" & TRdel) Then
                 ' SE always ends the last patient of a transaction and writes a row, even when no
                 ' patient or trace was read.
                 bAnyNegative = True
