@@ -114,7 +114,7 @@ Partial Public Class frmEligibility
             ' A service ID is fetched only when the connection has none and a token is present. It
             ' is saved on the '270' row so later checks skip this call. If the details came from
             ' the '837P' row, the update matches no row and the fetch happens again next time.
-            If sQCode.ToString() = "ETACTICS" And sServiceID = "" And sToken <> "" Then
+            If sQCode = "ETACTICS" And sServiceID = "" And sToken <> "" Then
                 request = WebRequest.Create("https://auth.etacticsinc.com/cgi-bin/api/getservices")
                 request.Method = "POST"
                 request.ContentType = "application/x-www-form-urlencoded"
@@ -155,7 +155,7 @@ Partial Public Class frmEligibility
 
             Me.Cursor = Cursors.WaitCursor
 
-            If sQCode.ToString() = "ETACTICS" Then
+            If sQCode = "ETACTICS" Then
                 ' Line breaks added by the memo are stripped so that only the X12 text is posted.
                 s270 = txt270.Text.Replace(vbLf, "")
                 s270 = s270.Replace(vbCr, "")

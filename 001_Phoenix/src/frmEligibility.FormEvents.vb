@@ -520,7 +520,7 @@ Partial Public Class frmEligibility
         ' iSubEl 0 returns the first component, the same as iSubEl 1. Otherwise components count
         ' from 1. For example, "HC:99213" with iSubEl 2 gives "99213".
         If iSubEl = 0 Then
-            stum = CType(strElms(iEl), String)
+            stum = strElms(iEl)
             If stum.Contains(gloSubElement) Then
                 Dim strSubElms() As String
                 strSubElms = Split(stum, gloSubElement)
@@ -529,7 +529,7 @@ Partial Public Class frmEligibility
                 strRet = stum
             End If
         Else
-            stum = CType(strElms(iEl), String)
+            stum = strElms(iEl)
             Dim strSubElms() As String
             strSubElms = Split(stum, gloSubElement)
             If UBound(strSubElms) < (iSubEl - 1) Then
