@@ -33,8 +33,8 @@ Partial Public Class frmReportOptions
             MsgBox("The instructions for creating a view need to be a valid SQL statement. This statement is not long enough. Not enough words")
             Exit Sub
         End If
-        If sWords(2).ToString <> txtViewName.Text And sWords(2).ToString <> "[" & txtViewName.Text & "]" Then
-            MsgBox("The view name you selected does not match the one in the instruction set. We detect the instruction name to be " & sWords(2).ToString & " and the name you selected to be " & txtViewName.Text)
+        If sWords(2) <> txtViewName.Text And sWords(2) <> "[" & txtViewName.Text & "]" Then
+            MsgBox("The view name you selected does not match the one in the instruction set. We detect the instruction name to be " & sWords(2) & " and the name you selected to be " & txtViewName.Text)
             Exit Sub
         End If
 
