@@ -1083,7 +1083,7 @@ LoadService:
                         ' Element 3 is a composite, and only its first two characters choose the
                         ' label. Example: L6:123 becomes "L6 Interest Owed". Element 4 is the
                         ' amount and element 1 is printed after FCN.
-                        strPLB = "PROVIDER ADJUSTMENT " & PLBDefined(arClaimTypes(3)) & " $" & arClaimTypes(4) & " FCN: " & arClaimTypes(1).ToString
+                        strPLB = "PROVIDER ADJUSTMENT " & PLBDefined(arClaimTypes(3)) & " $" & arClaimTypes(4) & " FCN: " & arClaimTypes(1)
                     End If
 
 ' Every row collected so far for the current check gets strPLB with the same "*" prefix and
@@ -1384,9 +1384,9 @@ SaveOff:
         ' entries become extra rows below, so a single adjustment adds no extra row.
         If lstCas.Count > 0 Then
             sRemarkLine = lstCas(0).Split(Chr(30))
-            newDataRow.Item("CAS_CODE") = sRemarkLine(0).ToString
+            newDataRow.Item("CAS_CODE") = sRemarkLine(0)
             If UBound(sRemarkLine) > 0 Then
-                newDataRow.Item("CAS_DEF") = sRemarkLine(1).ToString
+                newDataRow.Item("CAS_DEF") = sRemarkLine(1)
             End If
 
             If UBound(sRemarkLine) > 1 Then
@@ -1612,9 +1612,9 @@ SaveOff:
                     newDataRow.Item("XOVER") = strXOver
                 End If
 
-                newDataRow.Item("CAS_CODE") = sRemarkLine(0).ToString
+                newDataRow.Item("CAS_CODE") = sRemarkLine(0)
                 If UBound(sRemarkLine) > 0 Then
-                    newDataRow.Item("CAS_DEF") = sRemarkLine(1).ToString
+                    newDataRow.Item("CAS_DEF") = sRemarkLine(1)
                 End If
 
                 If UBound(sRemarkLine) > 1 Then
