@@ -358,7 +358,7 @@ Public Class frmPrintSuperbills
             sWhereClause = sWhereClause & " AND ([APPOINTMENTS].[APPT_START] >= @APPTFROM AND [APPOINTMENTS].[APPT_START] < @APPTTO)"
             lstParams.Add(New SqlParameter("@APPTFROM", dtpAppointmentDate))
             lstParams.Add(New SqlParameter("@APPTTO", dtpAppointmentDate.AddDays(1)))
-            sSQLText = sSQLText.ToString.ToUpper
+            sSQLText = sSQLText.ToUpper
             sSQLText = InsertWhereClause(sSQLText, sWhereClause)
 
             Using cmd As New SqlCommand(sSQLText, cnLocal)
