@@ -600,7 +600,7 @@ Partial Public Class frmBackup
                 td.Triggers.Add(tOnce)
             End If
             '-- add the execution steps
-            td.Actions.Add(New ExecAction(Application.ExecutablePath.ToString(), "-B" & Me.lblID.Text & " """ & cnLocal.Database & """", My.Application.Info.DirectoryPath))
+            td.Actions.Add(New ExecAction(Application.ExecutablePath, "-B" & Me.lblID.Text & " """ & cnLocal.Database & """", My.Application.Info.DirectoryPath))
 
             ' This replaces any user id set from the credentials option above, so the task is
             ' always registered under the current user's name in upper case.
