@@ -14,32 +14,27 @@ Partial Public Class frmBackup
     Private Sub cmdFTPTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFTPTest.Click
         'this will test the credentials given in the FTP Upload Tab'
         If Me.cboFTPType.SelectedIndex < 0 Then
-            Dim msg As String = "FTP Type is required to test"
-            MsgBox(msg)
+            MsgBox("FTP Type is required to test")
             Exit Sub
         End If
 
         If Me.txtFTPAddress.Text = "" Then
-            Dim msg As String = "FTP Address is required to test"
-            MsgBox(msg)
+            MsgBox("FTP Address is required to test")
             Exit Sub
         End If
 
         If Me.txtFTPPort.Text = "" Then
-            Dim msg As String = "FTP Port is required to test"
-            MsgBox(msg)
+            MsgBox("FTP Port is required to test")
             Exit Sub
         End If
 
         If Me.txtFTPUser.Text = "" Then
-            Dim msg As String = "FTP User Name is required to test"
-            MsgBox(msg)
+            MsgBox("FTP User Name is required to test")
             Exit Sub
         End If
 
         If Me.txtFTPPassword.Text = "" Then
-            Dim msg As String = "FTP Password is required to test"
-            MsgBox(msg)
+            MsgBox("FTP Password is required to test")
             Exit Sub
         End If
 
@@ -76,8 +71,7 @@ Partial Public Class frmBackup
             ' logged.
             intPort = Integer.Parse(Me.txtFTPPort.Text)
         Catch ex As Exception
-            Dim sCaption As String = "Invalid Port"
-            MessageBox.Show(ex.Message, sCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Invalid Port", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
 
@@ -145,8 +139,7 @@ Partial Public Class frmBackup
         Try
             intPort = Integer.Parse(Me.txtFTPPort.Text)
         Catch ex As Exception
-            Dim sCaption As String = "Invalid Port"
-            MessageBox.Show(ex.Message, sCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Invalid Port", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
 
@@ -208,8 +201,7 @@ Partial Public Class frmBackup
         Try
             intPort = Integer.Parse(Me.txtFTPPort.Text)
         Catch ex As Exception
-            Dim sCaption As String = "Invalid Port"
-            MessageBox.Show(ex.Message, sCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Invalid Port", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
 
