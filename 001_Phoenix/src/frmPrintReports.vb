@@ -321,8 +321,7 @@ Public Class frmPrintReports
 
     Private Sub GenerateFormTitle()
         ' The title is the selected report's display name, or empty when nothing is selected.
-        Dim sTitle As String = lupReport.GetDisplayText(barlupReport.EditValue)
-        Me.Text = sTitle
+        Me.Text = lupReport.GetDisplayText(barlupReport.EditValue)
     End Sub
 
 

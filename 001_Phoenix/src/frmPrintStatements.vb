@@ -264,9 +264,7 @@ Public Class frmPrintStatements
 
     Private Sub GenerateFormTitle()
         'update form title
-        Dim sTitle As String = barcboReport.EditValue.ToString
-
-        Me.Text = sTitle
+        Me.Text = barcboReport.EditValue.ToString
     End Sub
 
     Private Sub barCkWithForm_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles barCkWithForm.ItemClick
