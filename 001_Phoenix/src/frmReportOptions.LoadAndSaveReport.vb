@@ -249,8 +249,7 @@ Partial Public Class frmReportOptions
 
         ' The data source is only reassigned when there is query text.
         If txtSQL.Text <> "" Then
-            Dim SQLClean As String = CleanSQLQuery(txtSQL.Text)
-            frmDesigner.AssignDataSource(SQLClean, iReportUID)
+            frmDesigner.AssignDataSource(CleanSQLQuery(txtSQL.Text), iReportUID)
         End If
 
         ' The home tab list and the main form's report buttons are reloaded so a new or renamed
