@@ -185,8 +185,7 @@ Partial Public Class frmQuotes
 
         ' Ordering by UID gives the row indexes used for First, Previous, Next and Last a stable
         ' order.
-        Dim sSQL As String = conSQL & conSQLOrderBy
-        DA = New SqlDataAdapter(sSQL, cnLocal)
+        DA = New SqlDataAdapter(conSQL & conSQLOrderBy, cnLocal)
 
         Try
             tblData.BeginLoadData()
