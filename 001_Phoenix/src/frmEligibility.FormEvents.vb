@@ -509,7 +509,7 @@ Partial Public Class frmEligibility
         If gloSubElement Is Nothing Then gloSubElement = ":"
         If gloSegment Is Nothing Then gloSegment = "~"
 
-        Dim strRet As String, strElms() As String, stum As String
+        Dim strRet As String, strElms() As String, strElement As String
 
         ' Element 0 is the segment ID. For "NM1*IL*1*DOE*JOHN~", iEl 3 gives "DOE".
         strElms = Split(strSegmentData, gloElement)
@@ -520,18 +520,18 @@ Partial Public Class frmEligibility
         ' iSubEl 0 returns the first component, the same as iSubEl 1. Otherwise components count
         ' from 1. For example, "HC:99213" with iSubEl 2 gives "99213".
         If iSubEl = 0 Then
-            stum = strElms(iEl)
-            If stum.Contains(gloSubElement) Then
+            strElement = strElms(iEl)
+            If strElement.Contains(gloSubElement) Then
                 Dim strSubElms() As String
-                strSubElms = Split(stum, gloSubElement)
+                strSubElms = Split(strElement, gloSubElement)
                 strRet = strSubElms(0)
             Else
-                strRet = stum
+                strRet = strElement
             End If
         Else
-            stum = strElms(iEl)
+            strElement = strElms(iEl)
             Dim strSubElms() As String
-            strSubElms = Split(stum, gloSubElement)
+            strSubElms = Split(strElement, gloSubElement)
             If UBound(strSubElms) < (iSubEl - 1) Then
                 Return ""
             Else
