@@ -195,7 +195,7 @@ Partial Public Class frmBackup
 
     End Sub
 
-    Private Sub optOccursAnnually_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optOccursComputerStarts.CheckedChanged
+    Private Sub optOccursComputerStarts_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optOccursComputerStarts.CheckedChanged
         ShowCorrectRecurrancePanel()
     End Sub
 

@@ -19,7 +19,7 @@ Partial Public Class frmEligibility
 
     End Sub
 
-    Private Sub frmNewPatientEligibility_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEligibility_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Suppresses cboProvider_SelectedIndexChanged while the lists are filled, so loading does
         ' not write a preferred-provider setting or query provider details.
@@ -186,7 +186,7 @@ Partial Public Class frmEligibility
 
     End Sub
 
-    Private Sub sluInsurance_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lupInsurance.EditValueChanged
+    Private Sub lupInsurance_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lupInsurance.EditValueChanged
 
         If IsNumeric(lupInsurance.EditValue) Then
 
