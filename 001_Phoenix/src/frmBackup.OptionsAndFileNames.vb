@@ -471,23 +471,23 @@ Partial Public Class frmBackup
         ' "SRV01\SQLEXPRESS", [Instance] becomes "SQLEXPRESS", [Server_Instance] becomes
         ' "SRV01_SQLEXPRESS" and [ServerName] becomes "SRV01". With no backslash, as in "SRV01",
         ' all three tokens become "SRV01".
-        If cnLocal.DataSource.ToString.Contains("\") Then
-            newBackupName = newBackupName.Replace("[Instance]", cnLocal.DataSource.ToString.Substring(cnLocal.DataSource.ToString.IndexOf("\") + 1))
+        If cnLocal.DataSource.Contains("\") Then
+            newBackupName = newBackupName.Replace("[Instance]", cnLocal.DataSource.Substring(cnLocal.DataSource.IndexOf("\") + 1))
         Else
-            newBackupName = newBackupName.Replace("[Instance]", cnLocal.DataSource.ToString)
+            newBackupName = newBackupName.Replace("[Instance]", cnLocal.DataSource)
         End If
         ' [PCName] is the machine running this form, which can differ from [ServerName] when the
         ' database lives on another computer.
-        newBackupName = newBackupName.Replace("[PCName]", My.Computer.Name.ToString)
-        If cnLocal.DataSource.ToString.Contains("\") Then
-            newBackupName = newBackupName.Replace("[Server_Instance]", cnLocal.DataSource.ToString.Replace("\", "_"))
+        newBackupName = newBackupName.Replace("[PCName]", My.Computer.Name)
+        If cnLocal.DataSource.Contains("\") Then
+            newBackupName = newBackupName.Replace("[Server_Instance]", cnLocal.DataSource.Replace("\", "_"))
         Else
-            newBackupName = newBackupName.Replace("[Server_Instance]", cnLocal.DataSource.ToString)
+            newBackupName = newBackupName.Replace("[Server_Instance]", cnLocal.DataSource)
         End If
-        If cnLocal.DataSource.ToString.Contains("\") Then
-            newBackupName = newBackupName.Replace("[ServerName]", cnLocal.DataSource.ToString.Substring(0, cnLocal.DataSource.ToString.IndexOf("\")))
+        If cnLocal.DataSource.Contains("\") Then
+            newBackupName = newBackupName.Replace("[ServerName]", cnLocal.DataSource.Substring(0, cnLocal.DataSource.IndexOf("\")))
         Else
-            newBackupName = newBackupName.Replace("[ServerName]", cnLocal.DataSource.ToString)
+            newBackupName = newBackupName.Replace("[ServerName]", cnLocal.DataSource)
         End If
 
 
@@ -748,13 +748,13 @@ Partial Public Class frmBackup
         Dim sCompName As String
         ' The server part of DataSource is upper-cased and compared with this computer's name. On
         ' a match the backup folder is local, so the remote path is the same text.
-        If cnLocal.DataSource.ToString.Contains("\") Then
-            sCompName = cnLocal.DataSource.ToString.Substring(0, cnLocal.DataSource.ToString.IndexOf("\")).ToUpper
+        If cnLocal.DataSource.Contains("\") Then
+            sCompName = cnLocal.DataSource.Substring(0, cnLocal.DataSource.IndexOf("\")).ToUpper
         Else
-            sCompName = cnLocal.DataSource.ToString.ToUpper
+            sCompName = cnLocal.DataSource.ToUpper
         End If
 
-        If sCompName = My.Computer.Name.ToString.ToUpper Then
+        If sCompName = My.Computer.Name.ToUpper Then
             txtRemoteDir.Text = txtFullPath.Text
         Else
             ' Otherwise a UNC prefix is offered only when the box is empty, so a path already

@@ -135,7 +135,7 @@ Partial Public Class frmBackup
                 Case Else
                     Me.lstCurrentActivity.Items.Add("Backing up V6 Database")
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
-                    sDatabases(0) = cnLocal.Database.ToString
+                    sDatabases(0) = cnLocal.Database
             End Select
         Catch ex As Exception
             Me.lstCurrentActivity.Items.Add("Error Getting Database Names: " & ex.Message)
@@ -158,7 +158,7 @@ Partial Public Class frmBackup
             sBackupFileQty = dr("BackupFile1").ToString & dr("BackupFile2").ToString & dr("BackupFile3").ToString & dr("BackupFile4").ToString & dr("BackupFile5").ToString & "." & dr("BackupFile6").ToString.Replace(".", "")
             For x = 0 To UBound(sDatabases)
                 If dr("BackupType") = 0 Then  '---Shadow Backup - Netwrk Path to Database name
-                    sBackups(x) = CalculateBackupFileName(sBackupFileQty.Replace("[DatabaseName]", cnLocal.Database.ToString))
+                    sBackups(x) = CalculateBackupFileName(sBackupFileQty.Replace("[DatabaseName]", cnLocal.Database))
                 Else
                     If dr("MultipleBackupFiles") = 0 Then
                         If dr("BackupType") = 1 Then
