@@ -438,7 +438,7 @@ Partial Public Class frmTransmit
                     End Try
                 End Using
                 If dt.Rows.Count > 0 Then
-                    Dim dataloadall As DataRow = CType(dt.Rows(0), DataRow)
+                    Dim dataloadall As DataRow = dt.Rows(0)
                     Select Case dataloadall("COMM_METHOD")
                         Case 0, 1, 2 'SFTP, FTP and FTPS
                             ' A file is sent only when the partner has an address, a user name,
