@@ -958,7 +958,7 @@ Module modBilling
                                             ' An empty value writes nothing rather than a run of
                                             ' zeros.
                                             If sConValue <> "" And iColWidth > -1 Then
-                                                sOutputFile &= sConValue.ToString.ToUpper.PadLeft(iColWidth, "0")
+                                                sOutputFile &= sConValue.ToUpper.PadLeft(iColWidth, "0")
                                             End If
 
                                         ElseIf sTempOutput.StartsWith("{DxAlphaToNumeric(") Then
