@@ -296,7 +296,7 @@ Partial Public Class frmFileMaker
     ''' picker flyout beside the caret.
     ''' </summary>
     Private Sub MemoEdit_KeyDown(sender As Object, e As KeyEventArgs)
-        If e.KeyValue = 219 Or e.KeyValue = 220 Then
+        If e.KeyValue = Keys.OemOpenBrackets Or e.KeyValue = Keys.OemPipe Then
             Dim startingPoint As Integer = 0
             Dim TargetMemoEdit As MemoEdit = TryCast(sender, MemoEdit)
             ' Records which memo the flyout was opened for, since the flyout is shared by all
@@ -314,7 +314,7 @@ Partial Public Class frmFileMaker
             ' The key picks both the completion list and the opening bracket: "\|" gives formulas
             ' with "{", Shift plus "[" gives functions with "{", and plain "[" gives fields with
             ' "[".
-            If e.KeyValue = 220 Then ' "\|" 
+            If e.KeyValue = Keys.OemPipe Then ' "\|" 
                 txtFlyoutSelection.Properties.AdvancedModeOptions.AutoCompleteCustomSource = acsFormulas
                 txtFlyoutSelection.Text = "{"
             ElseIf e.Shift = True Then
