@@ -9,9 +9,9 @@ Public Class phxBaseForm : Inherits XtraForm
     ''' </summary>
     Protected Overrides Sub OnLoad(e As EventArgs)
         'get unpacked permission values
-        blnCanSave = HasPermission(dicUserSecurity, Me.Name, 4)
-        blnCanNew = HasPermission(dicUserSecurity, Me.Name, 2)
-        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, 8)
+        blnCanSave = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
+        blnCanNew = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)
+        blnCanDelete = HasPermission(dicUserSecurity, Me.Name, PERM_DELETE)
 
         MyBase.OnLoad(e)
     End Sub
