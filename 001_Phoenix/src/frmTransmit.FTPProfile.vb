@@ -103,7 +103,7 @@ Partial Public Class frmTransmit
                     Case 3  '"DHKeyExchangeWithSha1"
                         sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(4, SshKeyExchangeAlgorithm)
                     Case 4  '"None (not recommended)"
-                        sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(0, SshKeyExchangeAlgorithm)
+                        sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = SshKeyExchangeAlgorithm.None
                     Case 5  '"RsaTransportSha1"
                         sftpClient.Settings.SshParameters.KeyExchangeAlgorithms = CType(128, SshKeyExchangeAlgorithm)
                     Case 6  '"ECDHSha256"
@@ -163,7 +163,7 @@ Partial Public Class frmTransmit
                         Dim sx = TryCast(ex.InnerException, SshException)
                         ' Only an SftpException wrapping an SshException with this status goes to
                         ' the password-change path. Anything else is reported and ends the run.
-                        If sx Is Nothing OrElse sx.Status <> CType(7, SshExceptionStatus) Then
+                        If sx Is Nothing OrElse sx.Status <> SshExceptionStatus.PasswordChangeRequired Then
                             MsgBox(ex.Message)
                             AddListBoxMessage(ex.Message)
                             CloseConnection(blnUseSFTP)
@@ -175,11 +175,11 @@ Partial Public Class frmTransmit
 
                             Select Case (result)
 
-                                Case CType(1, SshPasswordChangeResult)
+                                Case SshPasswordChangeResult.Changed
                                     ' password changed successfully - you must authenticate again using the new password
                                     sftpClient.Session.Authenticate(txtFTPUser.Text, sNewPassword)
                                     txtFTPPassword.Text = sNewPassword
-                                Case CType(0, SshPasswordChangeResult)
+                                Case SshPasswordChangeResult.NotChanged
                                     ' password not changed - something went wrong (e.g. the new password was not accepted)
                                     txtFTPPassword.Text = sNewPassword
                                 ' This exception is caught by the outer Catch, which clears
