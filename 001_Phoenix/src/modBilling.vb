@@ -1167,17 +1167,17 @@ Module modBilling
     ''' </summary>
     Public Function GetNumericPortion(ByVal sInput As String) As Integer
         Dim sNums As String = "1234567890"
-        Dim iBuildNum As String = ""
+        Dim sBuildNum As String = ""
         If sInput.Contains(",") Then sInput = sInput.Substring(sInput.IndexOf(",") + 1)
         If sInput.Length = 0 Then Return -1
         For i As Integer = 0 To sInput.Length - 1
             If sNums.Contains(sInput.Substring(i, 1).ToUpper) Then
-                iBuildNum &= sInput.Substring(i, 1)
+                sBuildNum &= sInput.Substring(i, 1)
             End If
         Next
-        If iBuildNum = "" Then Return -1
+        If sBuildNum = "" Then Return -1
 
-        Return CInt(iBuildNum)
+        Return CInt(sBuildNum)
     End Function
 
     ''' <summary>
