@@ -333,38 +333,38 @@ Partial Public Class frmFileMaker
     ''' </summary>
     Private Function CheckFieldNames() As Boolean
         Dim s, sBadField As String
-        Dim iCount, iCount2, iCount3 As Integer
-        Dim sCount2 As String = ""
+        Dim iOpenPos, iClosePos, iMissingCount As Integer
+        Dim sMissingFields As String = ""
         For Each row As DataGridViewRow In flxSections.Rows
             s = Convert.ToString(row.Cells(colSectionText.Index).Value)
             If s.Length > 0 Then
                 For i = 0 To s.Length - 1
-                    iCount = s.IndexOf("[", i)
-                    If iCount = -1 Then
+                    iOpenPos = s.IndexOf("[", i)
+                    If iOpenPos = -1 Then
                         'that's all
                         Exit For
                     End If
 
-                    If s.Length > iCount + 1 Then
-                        iCount2 = s.IndexOf("]", iCount + 1)
+                    If s.Length > iOpenPos + 1 Then
+                        iClosePos = s.IndexOf("]", iOpenPos + 1)
                         ' A "[" with no "]" after it ends the scan of this section, and the rest
                         ' of its text is not checked.
-                        If iCount2 = -1 Then Exit For
+                        If iClosePos = -1 Then Exit For
                         ' The token keeps its brackets and is upper-cased before the lookup, so
                         ' "Total [Qty]" yields "[Qty]" and matches only an item equal to "[QTY]".
-                        sBadField = s.Substring(iCount, iCount2 - iCount + 1)
+                        sBadField = s.Substring(iOpenPos, iClosePos - iOpenPos + 1)
                         If Not lstFields.Items.Contains(sBadField.ToUpper) Then
-                            iCount3 += 1
+                            iMissingCount += 1
                             ' Each unmatched token adds one line with its original case and its
-                            ' section, and iCount3 picks the singular or plural message below.
-                            sCount2 &= sBadField & " from the " & row.Cells(colSectionName.Index).Value & " section." & vbCrLf
+                            ' section, and iMissingCount picks the singular or plural message below.
+                            sMissingFields &= sBadField & " from the " & row.Cells(colSectionName.Index).Value & " section." & vbCrLf
                         End If
 
                         ' Moves the search past the closing bracket. A token that ends the text
                         ' finishes the section.
-                        If iCount2 + 1 < s.Length Then
+                        If iClosePos + 1 < s.Length Then
                             'that's good
-                            i = iCount2
+                            i = iClosePos
                         Else
                             Exit For
                         End If
@@ -375,17 +375,17 @@ Partial Public Class frmFileMaker
             End If
         Next
 
-        Select Case iCount3
+        Select Case iMissingCount
             Case 0
                 Return True
             Case 1
-                If MsgBox("We found a missing field in your report that was not found in the data. Would you like to save anyway?" & vbCrLf & sCount2, MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3, "Missing Fields Detected") = MsgBoxResult.Yes Then
+                If MsgBox("We found a missing field in your report that was not found in the data. Would you like to save anyway?" & vbCrLf & sMissingFields, MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3, "Missing Fields Detected") = MsgBoxResult.Yes Then
                     Return True
                 Else
                     Return False
                 End If
             Case Else
-                If MsgBox("We found " & iCount3 & " fields in your report that were not found in the data. Would you like to save anyway?" & vbCrLf & sCount2, MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3, "Missing Fields Detected") = MsgBoxResult.Yes Then
+                If MsgBox("We found " & iMissingCount & " fields in your report that were not found in the data. Would you like to save anyway?" & vbCrLf & sMissingFields, MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3, "Missing Fields Detected") = MsgBoxResult.Yes Then
                     Return True
                 Else
                     Return False
