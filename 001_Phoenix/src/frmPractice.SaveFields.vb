@@ -21,44 +21,44 @@ Partial Public Class frmPractice
         Else
             'Determine Adding vs. Update
             If tblPractice.Rows.Count = 0 Then
-                Dim rspatient As DataRow
+                Dim rowPractice As DataRow
                 'Build INSERT Statement
-                rspatient = tblPractice.NewRow
-                rspatient.Item("NAME") = txtFullName.Text
-                rspatient.Item("ADDRESS") = txtAddress1.Text
-                rspatient.Item("ADDRESS2") = txtAddress2.Text
-                rspatient.Item("CITY") = txtCity.Text
-                rspatient.Item("STATE") = txtState.Text
-                rspatient.Item("ZIP") = txtZip.Text
-                rspatient.Item("PHONE") = txtPhone.EditValue
-                rspatient.Item("EXT") = txtExtension.Text
-                rspatient.Item("HOME_EMAIL") = txtHomeEmail.Text
-                rspatient.Item("FAX") = txtFax.EditValue
-                rspatient.Item("MOBILE") = txtMobile.Text
-                rspatient.Item("WORK_EMAIL") = txtWorkEmail.Text
-                rspatient.Item("USE_TAX_ID") = cboUseTaxID.SelectedIndex
-                rspatient.Item("SSN") = txtSSN.Text
-                rspatient.Item("TAXID") = txtTaxID.Text
-                rspatient.Item("NPI") = txtNPI.Text
-                rspatient.Item("TAXONOMY") = txtTaxonomy.Text
-                rspatient.Item("QUALIFIER1") = lupQualifier1.EditValue
-                rspatient.Item("ID1") = txtID1.Text
-                rspatient.Item("QUALIFIER2") = lupQualifier2.EditValue
-                rspatient.Item("ID2") = txtID2.Text
-                rspatient.Item("PAY_TO_NAME") = txtPayToName.EditValue
-                rspatient.Item("PAY_TO_ADDRESS1") = txtPayToAddress1.Text
-                rspatient.Item("PAY_TO_ADDRESS2") = txtPayToAddress2.Text
-                rspatient.Item("PAY_TO_CITY") = txtPayToCity.Text
-                rspatient.Item("PAY_TO_STATE") = txtPayToState.Text
-                rspatient.Item("PAY_TO_ZIP") = txtPayToZip.Text
-                rspatient.Item("PAY_TO_PHONE") = txtPayToPhone.EditValue
-                rspatient.Item("PAY_TO_FAX") = txtPayToFax.EditValue
-                rspatient.Item("EXTRA1") = txtExtra1.Text
-                rspatient.Item("EXTRA2") = txtExtra2.Text
-                rspatient.Item("EXTRA3") = txtExtra3.Text
+                rowPractice = tblPractice.NewRow
+                rowPractice.Item("NAME") = txtFullName.Text
+                rowPractice.Item("ADDRESS") = txtAddress1.Text
+                rowPractice.Item("ADDRESS2") = txtAddress2.Text
+                rowPractice.Item("CITY") = txtCity.Text
+                rowPractice.Item("STATE") = txtState.Text
+                rowPractice.Item("ZIP") = txtZip.Text
+                rowPractice.Item("PHONE") = txtPhone.EditValue
+                rowPractice.Item("EXT") = txtExtension.Text
+                rowPractice.Item("HOME_EMAIL") = txtHomeEmail.Text
+                rowPractice.Item("FAX") = txtFax.EditValue
+                rowPractice.Item("MOBILE") = txtMobile.Text
+                rowPractice.Item("WORK_EMAIL") = txtWorkEmail.Text
+                rowPractice.Item("USE_TAX_ID") = cboUseTaxID.SelectedIndex
+                rowPractice.Item("SSN") = txtSSN.Text
+                rowPractice.Item("TAXID") = txtTaxID.Text
+                rowPractice.Item("NPI") = txtNPI.Text
+                rowPractice.Item("TAXONOMY") = txtTaxonomy.Text
+                rowPractice.Item("QUALIFIER1") = lupQualifier1.EditValue
+                rowPractice.Item("ID1") = txtID1.Text
+                rowPractice.Item("QUALIFIER2") = lupQualifier2.EditValue
+                rowPractice.Item("ID2") = txtID2.Text
+                rowPractice.Item("PAY_TO_NAME") = txtPayToName.EditValue
+                rowPractice.Item("PAY_TO_ADDRESS1") = txtPayToAddress1.Text
+                rowPractice.Item("PAY_TO_ADDRESS2") = txtPayToAddress2.Text
+                rowPractice.Item("PAY_TO_CITY") = txtPayToCity.Text
+                rowPractice.Item("PAY_TO_STATE") = txtPayToState.Text
+                rowPractice.Item("PAY_TO_ZIP") = txtPayToZip.Text
+                rowPractice.Item("PAY_TO_PHONE") = txtPayToPhone.EditValue
+                rowPractice.Item("PAY_TO_FAX") = txtPayToFax.EditValue
+                rowPractice.Item("EXTRA1") = txtExtra1.Text
+                rowPractice.Item("EXTRA2") = txtExtra2.Text
+                rowPractice.Item("EXTRA3") = txtExtra3.Text
                 ' The new row is cached, so the next save takes the update path and compares
                 ' against these values.
-                tblPractice.Rows.Add(rspatient)
+                tblPractice.Rows.Add(rowPractice)
                 Dim sSQL As String
                 sSQL = "INSERT INTO [PRACTICE] ([NAME],[ADDRESS],[ADDRESS2],[CITY],[STATE],[ZIP],[PHONE],[EXT],[HOME_EMAIL],[FAX],[MOBILE],[WORK_EMAIL],[USE_TAX_ID],[SSN],[TAXID],[NPI],[TAXONOMY],"
     sSQL += "[QUALIFIER1],[ID1],[QUALIFIER2],[ID2],[PAY_TO_NAME], [PAY_TO_ADDRESS1],[PAY_TO_ADDRESS2],[PAY_TO_CITY],[PAY_TO_STATE],[PAY_TO_ZIP],[PAY_TO_PHONE],[PAY_TO_FAX],[EXTRA1],[EXTRA2],[EXTRA3])"
@@ -102,7 +102,7 @@ Partial Public Class frmPractice
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
-                        tblPractice.Rows.Remove(rspatient)
+                        tblPractice.Rows.Remove(rowPractice)
                         MsgBox(ex.Message)
                         Exit Sub
                     End Try
