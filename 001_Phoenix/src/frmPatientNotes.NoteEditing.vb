@@ -270,8 +270,8 @@ Partial Public Class frmPatientNotes
             ' calling form nothing is refreshed, but this form still closes.
             Select Case frmCallingForm.Name
                 Case "frmPatient"
-                    Dim frmPgress As frmPatient = frmCallingForm
-                    frmPgress.LoadPatientNotes()
+                    Dim frmCallingPatient As frmPatient = frmCallingForm
+                    frmCallingPatient.LoadPatientNotes()
             End Select
             Me.Close()
         End If
