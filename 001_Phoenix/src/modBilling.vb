@@ -1072,7 +1072,7 @@ Module modBilling
         Dim resString As String = ""
         Try
 
-            Dim serviceUrl As String = Convert.ToString(sAddress) 'API URL
+            Dim serviceUrl As String = sAddress 'API URL
             Dim myUri As System.Uri = New Uri(serviceUrl)
             Dim PostClient As System.Net.WebClient = New WebClient
             Dim ResponseArray As Byte() = PostClient.UploadFile(myUri, uploadfile)
