@@ -1076,8 +1076,7 @@ Module modBilling
             Dim myUri As System.Uri = New Uri(serviceUrl)
             Dim PostClient As System.Net.WebClient = New WebClient
             Dim ResponseArray As Byte() = PostClient.UploadFile(myUri, uploadfile)
-            Dim ResultString As String = System.Text.Encoding.ASCII.GetString(ResponseArray)
-            resString = ResultString
+            resString = System.Text.Encoding.ASCII.GetString(ResponseArray)
 
         Catch
             System.Windows.Forms.MessageBox.Show("Error in sending the Statements", "Error in Sending")
