@@ -34,8 +34,7 @@ Module modExpensiveTables
                            ' database as the rest of the application.
                            Using sqlcon As New SqlConnection(gloConnectionString)
                                sqlcon.Open()
-                               Dim dbName = cnLocal.Database
-                               sqlcon.ChangeDatabase(dbName)
+                               sqlcon.ChangeDatabase(cnLocal.Database)
                                ' No longer filtered to active only as queries 
                                ' vary from current expected values with respect
                                ' to notes that display "all related codes" so
