@@ -152,8 +152,7 @@ Partial Public Class frmTransmit
                         ' A key file is used only if it exists on disk. The password box then
                         ' serves as the key's passphrase.
                         If txtFTPKeyFile.Text <> "" And System.IO.File.Exists(txtFTPKeyFile.Text) Then
-                            Dim KeyPassword = txtFTPPassword.Text
-                            Dim pkey As New SshPrivateKey(txtFTPKeyFile.Text, KeyPassword)
+                            Dim pkey As New SshPrivateKey(txtFTPKeyFile.Text, txtFTPPassword.Text)
                             sftpClient.Login(txtFTPUser.Text, pkey)
                         Else
                             sftpClient.Login(txtFTPUser.Text, txtFTPPassword.Text)
