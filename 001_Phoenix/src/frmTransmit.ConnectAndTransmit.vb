@@ -206,7 +206,7 @@ Partial Public Class frmTransmit
             lstItem.SubItems.Add("-")
 
             lstItem.Tag = "dir"
-            lstItem.ImageIndex = 1
+            lstItem.ImageIndex = conFolderIcon
             lvRemoteFiles.Items.Add(lstItem)
             lStatus.Items.Add("Listing " & remoteFileList.Count & " Files for View")
 
@@ -222,15 +222,15 @@ Partial Public Class frmTransmit
                     ' The Tag value tells directory, symlink and file rows apart. Directories and
                     ' symlinks share image index 1.
                     If remoteFileList.Item(i).IsDirectory = True Then
-                        lstItem.ImageIndex = 1
+                        lstItem.ImageIndex = conFolderIcon
                         lStatus.Items.Add("Directory: " & remoteFileList.Item(i).Name)
                         lstItem.Tag = "dir"
                     ElseIf remoteFileList.Item(i).IsLink = True Then
-                        lstItem.ImageIndex = 1
+                        lstItem.ImageIndex = conSymlinkIcon
                         lStatus.Items.Add("Symlink: " & remoteFileList.Item(i).Name)
                         lstItem.Tag = "symlink"
                     Else
-                        lstItem.ImageIndex = 0
+                        lstItem.ImageIndex = conFileIcon
                         lStatus.Items.Add("File: " & remoteFileList.Item(i).Name)
                         lstItem.Tag = "file"
 
@@ -261,7 +261,7 @@ Partial Public Class frmTransmit
             lstItem.SubItems.Add("-")
 
             lstItem.Tag = "dir"
-            lstItem.ImageIndex = 1
+            lstItem.ImageIndex = conFolderIcon
             lvRemoteFiles.Items.Add(lstItem)
 
             For i = 0 To remoteFileList.Count - 1
@@ -272,15 +272,15 @@ Partial Public Class frmTransmit
                     lstItem.SubItems.Add(remoteFileList.Item(i).Modified.ToString())
                     lstItem.SubItems.Add("-")
                     If remoteFileList.Item(i).IsDirectory = True Then
-                        lstItem.ImageIndex = 1
+                        lstItem.ImageIndex = conFolderIcon
                         lStatus.Items.Add("Directory: " & remoteFileList.Item(i).Name)
                         lstItem.Tag = "dir"
                     ElseIf remoteFileList.Item(i).IsLink = True Then
-                        lstItem.ImageIndex = 1
+                        lstItem.ImageIndex = conSymlinkIcon
                         lStatus.Items.Add("Symlink: " & remoteFileList.Item(i).Name)
                         lstItem.Tag = "symlink"
                     Else
-                        lstItem.ImageIndex = 0
+                        lstItem.ImageIndex = conFileIcon
                         lStatus.Items.Add("File: " & remoteFileList.Item(i).Name)
                         lstItem.Tag = "file"
 
