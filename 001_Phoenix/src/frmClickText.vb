@@ -193,7 +193,7 @@ Public Class frmClickText
     ''' KeyPreview lets the form see these keys first. Handled is not set, so the focused control
     ''' still receives them. Only F2 and Insert check the button state.
     ''' </summary>
-    Private Sub frmPlans_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmClickText_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         Select Case e.KeyCode
             Case Keys.Escape
@@ -210,7 +210,7 @@ Public Class frmClickText
                 If cmdNew.Enabled Then Call Me.cmdNew_Click(sender, e)
         End Select
     End Sub
-    Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmClickText_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Me.cmdSave.Enabled = blnCanSave
         Me.cmdNew.Enabled = blnCanNew
         Me.cmdDelete.Enabled = blnCanDelete

@@ -352,7 +352,7 @@ Public Class frmLookup
     ''' The form instance may be shown again, so every piece of per-lookup state is reset here
     ''' before the lookup name in gloLookupFile selects the query.
     ''' </summary>
-    Private Sub frmLookup1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyClass.Load
+    Private Sub frmLookup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyClass.Load
 
         Dim intCounter As Int16 = 0
 

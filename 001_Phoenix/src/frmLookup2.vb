@@ -13,7 +13,7 @@ Public Class frmLookup2
     ''' <summary>
     ''' The query runs from tmrGo so the form is on screen before a slow load starts.
     ''' </summary>
-    Private Sub frmDxLookup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLookup2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         tmrGo.Enabled = True
     End Sub
 

@@ -113,7 +113,7 @@ Public Class frmLookupBySQL
         Me.Close()
 
     End Sub
-    Private Sub frmLookup1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmLookupBySQL_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
     End Sub
     Private Sub frmLookup_KeyDown(ByVal sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets the form see Escape and Enter before the grid does.

@@ -218,7 +218,7 @@ Public Class frmLookupDialog
 
     End Sub
 
-    Private Sub frmLookup1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmLookupDialog_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 

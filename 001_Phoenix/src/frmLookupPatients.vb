@@ -102,13 +102,13 @@ Public Class frmLookupPatients
         Me.Close()
     End Sub
 
-    Private Sub frmLookup1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmLookupPatients_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
     End Sub
 
     ''' <summary>
     ''' KeyPreview is on, so these keys arrive here before the focused control gets them.
     ''' </summary>
-    Private Sub frmLookup1_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLookupPatients_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 cmdCancel_Click(Me.cmdCancel, New System.EventArgs())
@@ -155,7 +155,7 @@ Public Class frmLookupPatients
         End Select
     End Sub
 
-    Private Sub frmLookup1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLookupPatients_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim nLookupIndex As Short = 0
         Me.CenterToScreen()
 

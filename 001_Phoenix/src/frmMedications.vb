@@ -202,7 +202,7 @@ Public Class frmMedications
 
     End Sub
 
-    Private Sub frmPlans_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmMedications_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 cmdClose_Click(sender, e)

@@ -192,7 +192,7 @@ Public Class frmPastMedicalHx
 	''' This works because KeyPreview is set. Escape closes without asking to save. The other keys
 	''' respect the current state of their buttons.
 	''' </summary>
-	Private Sub frmPlans_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub frmPastMedicalHx_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
 		'esc
 		If e.KeyCode = Keys.Escape Then
@@ -238,7 +238,7 @@ Public Class frmPastMedicalHx
 
 	End Sub
 
-	Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmPastMedicalHx_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 		Me.blnCanSave = HasPermission(dicUserSecurity, Me.Name, PERM_EDIT)
 		Me.blnCanNew = HasPermission(dicUserSecurity, Me.Name, PERM_ADD)

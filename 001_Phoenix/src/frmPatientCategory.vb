@@ -30,7 +30,7 @@ Public Class frmPatientCategory
         sPassedInQCode = sQuickCode
         frmPassedIn = frmCalling
     End Sub
-    Private Sub frmPicklists_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPatientCategory_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         tblPicklist = New DataTable
         ' PICKLIST_UID values 1 and 7 match the two optCategory radio items and the lookup query,
         ' so a new category group must be added in all three places.

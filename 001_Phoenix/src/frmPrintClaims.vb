@@ -78,7 +78,7 @@ Public Class frmPrintClaims
         Return lstValues
     End Function
 
-    Private Sub frmReportViewer_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmPrintClaims_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Keeps the EditValueChanged handlers from calling SelectReport or starting the timer
         ' while the ribbon values are set below.
         blnLoading = True

@@ -33,7 +33,7 @@ Public Class frmPrintEOB
         frmPassedIn = frmCalling
         sCheckNumbersPassedIn = sCheckNumbers
     End Sub
-    Private Sub frmReportViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPrintEOB_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim sSQL As String
 

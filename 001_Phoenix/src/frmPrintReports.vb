@@ -45,7 +45,7 @@ Public Class frmPrintReports
     End Sub
 
 
-    Private Sub frmReportViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPrintReports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         blnLoading = True
         tblReports = New DataTable("REPORTS")

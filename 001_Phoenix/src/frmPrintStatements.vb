@@ -48,7 +48,7 @@ Public Class frmPrintStatements
         Return String.Join(",", lstNames)
     End Function
 
-    Private Sub frmReportViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPrintStatements_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         blnLoading = True
         lstReportUIDs = New List(Of Integer)
         Dim iUID As Integer = -1

@@ -239,7 +239,7 @@ Public Class frmQuicklist
     ''' <summary>
     ''' KeyPreview is on, so these keys reach the form before the focused control.
     ''' </summary>
-    Private Sub frmPlans_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmQuicklist_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 ' Close raises FormClosing, which asks about unsaved changes.

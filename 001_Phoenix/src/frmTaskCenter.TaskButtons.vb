@@ -122,7 +122,7 @@ Partial Public Class frmTaskCenter
 
     End Sub
 
-    Private Sub frmClaimsCenter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTaskCenter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Stays True until the timer tick has finished setup, so handlers can tell setup changes
         ' from user edits.

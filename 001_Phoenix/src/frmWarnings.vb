@@ -22,7 +22,7 @@ Public Class frmWarnings
     Dim DA As SqlDataAdapter
     Dim cmdBuilder As SqlCommandBuilder
     ''' <summary>
-    ''' Allows a single table-structure update per load. It is reset in frmMedications_Load.
+    ''' Allows a single table-structure update per load. It is reset in frmWarnings_Load.
     ''' </summary>
     Dim blnDontUpdateAgain As Boolean
 
@@ -212,7 +212,7 @@ Public Class frmWarnings
     ''' F2 and Insert respect the buttons' enabled state, and paging still prompts for unsaved
     ''' edits.
     ''' </summary>
-    Private Sub frmPlans_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmWarnings_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         Select Case e.KeyCode
             Case Keys.Escape
@@ -233,7 +233,7 @@ Public Class frmWarnings
 
     End Sub
 
-    Private Sub frmMedications_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmWarnings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         cmdSave.Enabled = blnCanSave
         cmdNew.Enabled = blnCanNew

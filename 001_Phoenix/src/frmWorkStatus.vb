@@ -238,7 +238,7 @@ Public Class frmWorkStatus
 	End Sub
 
 
-	Private Sub frmFunctionalGoals_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmWorkStatus_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		cmdNew.Enabled = blnCanNew
 		cmdDelete.Enabled = blnCanDelete
 		blnDontUpdateAgain = False
