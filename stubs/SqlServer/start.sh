@@ -2,15 +2,15 @@
 # Starts the SQL Server stand-in: a PostgreSQL 15 cluster of its own (as the postgres user) and the
 # TDS server (SqlServer.dll) in the background; waits until its port answers. Run as root.
 # Settings: PHX_PG_DIR (cluster folder), PHX_SQL_PORT (1433), PHX_SA_PASSWORD, PHX_BACKUP_DIR (/var/tmp/phx-backup); more in README.
-# The first start makes the seed backups PHX_SHARED_SEED.bak and PHX_TEMPLATE.bak in the backup folder from 001_Phoenix/db;
-# each start makes the NPI_DATA database from 001_Phoenix/db/NPI_DATA.sql when it is absent.
+# The first start makes the seed backups PHX_SHARED_SEED.bak and PHX_TEMPLATE.bak in the backup folder from src/Phoenix/db;
+# each start makes the NPI_DATA database from src/Phoenix/db/NPI_DATA.sql when it is absent.
 set -e
 cd "$(dirname "$0")"
 PGBIN=/usr/lib/postgresql/15/bin
 PGDIR=${PHX_PG_DIR:-/var/tmp/phx-pg}
 PORT=${PHX_SQL_PORT:-1433}
 BACKUP=${PHX_BACKUP_DIR:-/var/tmp/phx-backup}
-DB=$(cd ../../001_Phoenix/db && pwd)   # the seed backups are made from the program's own schema scripts
+DB=$(cd ../../src/Phoenix/db && pwd)   # the seed backups are made from the program's own schema scripts
 if [ ! -f "$PGDIR/PG_VERSION" ]; then
   mkdir -p "$PGDIR" && chown postgres "$PGDIR"
   su postgres -s /bin/bash -c "$PGBIN/initdb -D $PGDIR -A trust -U postgres -E UTF8 >/dev/null"

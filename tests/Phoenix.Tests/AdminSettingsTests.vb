@@ -193,7 +193,7 @@ Public Class AdminSettingsTests
     ''' <summary>
     ''' NPI Database: a small registry file is loaded into NPI_DATA, its last row included; a row
     ''' whose ZIP is too short is skipped, and an empty path is refused. NPI_DATA is the database the
-    ''' loader writes to, made with the others (001_Phoenix/db/NPI_DATA.sql, run by the stand-in's start).
+    ''' loader writes to, made with the others (src/Phoenix/db/NPI_DATA.sql, run by the stand-in's start).
     ''' </summary>
     <Fact>
     Public Sub NpiImportLoadsSmallFile()

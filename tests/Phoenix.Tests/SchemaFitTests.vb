@@ -1,7 +1,7 @@
 Imports Phoenix
 
 ''' <summary>
-''' The practice schema (001_Phoenix/db/PHX_TEMPLATE.sql) fits what the screens write: each job
+''' The practice schema (src/Phoenix/db/PHX_TEMPLATE.sql) fits what the screens write: each job
 ''' is opened from the main window, filled through its own controls and saved with its own Save
 ''' button; the stored row is read back (and removed, so other tests meet the practice as it
 ''' was). A column type that stops fitting (a letter into an int, a Boolean read back as text) or

@@ -6,7 +6,7 @@ Imports Phoenix
 ''' The first start on an empty server: modPhxStartup.RunStartupChecks restores PHX_SHARED and PHX_TEMPLATE
 ''' from the seed backups in the server's backup folder, and frmNewPractice.CreatePracticeDatabase clones
 ''' PHX_TEMPLATE by BACKUP and RESTORE. Each test runs a SQL Server stand-in of its own on a free port (its own
-''' PostgreSQL database and backup folder, the seed backups made from 001_Phoenix/db), on the cluster that
+''' PostgreSQL database and backup folder, the seed backups made from src/Phoenix/db), on the cluster that
 ''' stubs/SqlServer/start.sh runs.
 ''' </summary>
 Public Class SeedRestoreTests
@@ -24,7 +24,7 @@ Public Class SeedRestoreTests
         oFree.Stop()
         Dim sName As String = "phx_seedtest_" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim sBackupDir As String = Path.Combine(Path.GetTempPath(), sName)
-        Dim sScripts As String = Path.Combine(sRepo, "001_Phoenix", "db")
+        Dim sScripts As String = Path.Combine(sRepo, "src", "Phoenix", "db")
         Directory.CreateDirectory(sBackupDir)
         Dim oInfo As New ProcessStartInfo("dotnet", String.Format("""{0}"" --port {1} --pg ""Host=127.0.0.1;Port=5432;Username=postgres;Database={2};Pooling=false"" --backup-dir ""{3}"" --seed-backups ""PHX_SHARED_SEED.bak={4}/PHX_SHARED.sql;PHX_TEMPLATE.bak={4}/PHX_TEMPLATE.sql""",
             Path.Combine(sRepo, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll"), iPort, sName, sBackupDir, sScripts))

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraEditors.Controls
 
 ''' <summary>
-''' The slips mended so that 001 compiles and runs: each test fails on the first commit's code.
+''' The slips mended so that PHX.exe compiles and runs: each test fails on the first commit's code.
 ''' </summary>
 Public Class SlipTests
 

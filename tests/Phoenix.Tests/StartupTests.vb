@@ -4,9 +4,9 @@ Imports System.Windows.Forms
 Imports Phoenix
 
 ''' <summary>
-''' The first start of 001 as a new user meets it, each test on an empty server of its own (a SQL Server
+''' The first start of PHX.exe as a new user meets it, each test on an empty server of its own (a SQL Server
 ''' stand-in on a free port with its own PostgreSQL database and backup folder, the seed backups made from
-''' 001_Phoenix/db): the database options, the licence check (a provisional serial written through
+''' src/Phoenix/db): the database options, the licence check (a provisional serial written through
 ''' modPhxStartup.WriteProvisionalSerial, as the wizard does on success), the seed administrator's login,
 ''' a new practice made and opened from the main window's own items.
 ''' </summary>
@@ -33,7 +33,7 @@ Public Class StartupTests
         sDbName = "phx_starttest_" & Guid.NewGuid().ToString("N").Substring(0, 8)
         sBackupDir = Path.Combine(Path.GetTempPath(), sDbName)
         Directory.CreateDirectory(sBackupDir)
-        Dim sScripts As String = Path.Combine(sRepo, "001_Phoenix", "db")
+        Dim sScripts As String = Path.Combine(sRepo, "src", "Phoenix", "db")
         Dim oInfo As New ProcessStartInfo("dotnet", String.Format("""{0}"" --port {1} --pg ""Host=127.0.0.1;Port=5432;Username=postgres;Database={2};Pooling=false"" --backup-dir ""{3}"" --seed-backups ""PHX_SHARED_SEED.bak={4}/PHX_SHARED.sql;PHX_TEMPLATE.bak={4}/PHX_TEMPLATE.sql""",
             Path.Combine(sRepo, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll"), iPort, sDbName, sBackupDir, sScripts))
         oInfo.UseShellExecute = False

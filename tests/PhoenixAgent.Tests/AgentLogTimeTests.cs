@@ -5,7 +5,7 @@ using Xunit;
 
 namespace PhoenixAgent.Tests
 {
-    // PHX_SHARED.dbo.AGENT_LOG as 001_Phoenix/db/PHX_SHARED.sql makes it: the agent's log line (which names no time)
+    // PHX_SHARED.dbo.AGENT_LOG as src/Phoenix/db/PHX_SHARED.sql makes it: the agent's log line (which names no time)
     // is stored with the time it was written.
     public class AgentLogTimeTests
     {
@@ -23,7 +23,7 @@ namespace PhoenixAgent.Tests
                     new SqlCommand("CREATE DATABASE PHX_SHARED", cnMaster).ExecuteNonQuery();
                     blnCreated = true;
                     cnMaster.ChangeDatabase("PHX_SHARED");
-                    string sScript = File.ReadAllText(Path.Combine(Path.GetDirectoryName(typeof(AgentLogTimeTests).Assembly.Location), "../../../../../001_Phoenix/db/PHX_SHARED.sql"));
+                    string sScript = File.ReadAllText(Path.Combine(Path.GetDirectoryName(typeof(AgentLogTimeTests).Assembly.Location), "../../../../../src/Phoenix/db/PHX_SHARED.sql"));
                     foreach (string sBatch in System.Text.RegularExpressions.Regex.Split(sScript, @"^GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline))
                     {
                         if (sBatch.Trim() != "") new SqlCommand(sBatch, cnMaster).ExecuteNonQuery();

@@ -54,7 +54,7 @@ namespace PhoenixAgent.Tests
                     new SqlCommand("CREATE DATABASE PHX_SHARED", cnMaster).ExecuteNonQuery();
                     blnCreated = true;
                     cnMaster.ChangeDatabase("PHX_SHARED");
-                    string sScript = File.ReadAllText(Path.Combine(Path.GetDirectoryName(typeof(UpdateJobTests).Assembly.Location), "../../../../../001_Phoenix/db/PHX_SHARED.sql"));
+                    string sScript = File.ReadAllText(Path.Combine(Path.GetDirectoryName(typeof(UpdateJobTests).Assembly.Location), "../../../../../src/Phoenix/db/PHX_SHARED.sql"));
                     foreach (string sBatch in System.Text.RegularExpressions.Regex.Split(sScript, @"^GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline))
                     {
                         if (sBatch.Trim() != "") new SqlCommand(sBatch, cnMaster).ExecuteNonQuery();
