@@ -47,8 +47,10 @@ Private Sub lcgPatientNotes_CustomButtonClick(sender As Object, e As DevExpress.
       If .Rows.Count > 0 Then
         If .SelectedRows.Count > 0 Then
           If IsNumeric(.SelectedRows(0).Cells(colNoteUID.Index).Value) Then
-            ' vbDefaultButton3 makes Cancel the default, so pressing Enter does not delete.
-            Dim response As MsgBoxResult = MsgBox("Are you sure you wish to PERMANENTLY delete this patient note? This cannot be undone!", vbYesNoCancel + vbDefaultButton3, "Confirm Delete")
+            ' vbAbortRetryIgnore (2) plus vbOKCancel (1) adds up to 3, the Yes/No/Cancel button
+            ' set, so a vbYes answer is possible. vbDefaultButton3 makes Cancel the default, so
+            ' pressing Enter does not delete.
+            Dim response As MsgBoxResult = MsgBox("Are you sure you wish to PERMANENTLY delete this patient note? This cannot be undone!", vbAbortRetryIgnore + vbOKCancel + vbDefaultButton3, "Confirm Delete")
             If response = vbYes Then
               ' The UID goes in as a parameter and is never pasted into the SQL text.
               Using cmd As New SqlClient.SqlCommand("DELETE FROM PATIENT_NOTES WHERE UID=@UID", cnLocal)
