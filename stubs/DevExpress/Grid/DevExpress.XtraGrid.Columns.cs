@@ -106,7 +106,7 @@ namespace DevExpress.XtraGrid.Columns
             set { sortOrder = value; if (View != null) View.ApplySort(this); }
         }
 
-        internal void SortOrderSilently()
+        internal void ClearSortOrderSilently()
         {
             sortOrder = DevExpress.Data.ColumnSortOrder.None;
             if (GridCol != null && GridCol.SortMode != System.Windows.Forms.DataGridViewColumnSortMode.NotSortable) GridCol.HeaderCell.SortGlyphDirection = System.Windows.Forms.SortOrder.None;

@@ -464,7 +464,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         internal void ApplySort(GridColumn c)
         {
             var t = Table;
-            foreach (var o in Columns) if (o != c && o.SortOrder != DevExpress.Data.ColumnSortOrder.None && c.SortOrder != DevExpress.Data.ColumnSortOrder.None) o.SortOrderSilently();
+            foreach (var o in Columns) if (o != c && o.SortOrder != DevExpress.Data.ColumnSortOrder.None && c.SortOrder != DevExpress.Data.ColumnSortOrder.None) o.ClearSortOrderSilently();
             string dir = c.SortOrder == DevExpress.Data.ColumnSortOrder.Descending ? " DESC" : " ASC";
             if (dataView != null && dataView.Table.Columns.Contains(c.FieldName))
             {
@@ -481,7 +481,7 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public void ClearSorting()
         {
-            foreach (var c in Columns) c.SortOrderSilently();
+            foreach (var c in Columns) c.ClearSortOrderSilently();
             if (dataView != null) dataView.Sort = "";
             else if (list is IBindingList bl && bl.SupportsSorting) bl.RemoveSort();
         }
