@@ -180,14 +180,14 @@ namespace DevExpress.XtraReports.UserDesigner
 
         public void OpenReport(DevExpress.XtraReports.UI.XtraReport report)
         {
-            var form = new Native.XRDesignPanelForm();
-            form.DesignPanel.Report = report;
-            form.Text = report.DisplayName;
-            if (Form is System.Windows.Forms.Form parent && parent.IsMdiContainer) form.MdiParent = parent;
-            form.Activated += (s, e) => ActiveDesignPanel = form.DesignPanel;
-            ActiveDesignPanel = form.DesignPanel;
-            DesignPanelLoaded?.Invoke(form.DesignPanel, new DesignerLoadedEventArgs());
-            form.Show();
+            var child = new Native.XRDesignPanelForm();
+            child.DesignPanel.Report = report;
+            child.Text = report.DisplayName;
+            if (Form is System.Windows.Forms.Form parent && parent.IsMdiContainer) child.MdiParent = parent;
+            child.Activated += (s, e) => ActiveDesignPanel = child.DesignPanel;
+            ActiveDesignPanel = child.DesignPanel;
+            DesignPanelLoaded?.Invoke(child.DesignPanel, new DesignerLoadedEventArgs());
+            child.Show();
         }
     }
 
