@@ -672,8 +672,7 @@ namespace DevExpress.XtraScheduler
             var from = HitCell(dragFrom, out var fromSlot);
             var to = HitCell(e.Location, out var toSlot);
             if (from == null || to == null) return;
-            var shift = toSlot.Start - fromSlot.Start;
-            a.Start += shift;
+            a.Start += toSlot.Start - fromSlot.Start;
             if (to.Item2 != Resource.Empty && !Equals(from.Item2.Id, to.Item2.Id)) a.ResourceId = to.Item2.Id;
             storage.Appointments.Change(a);
         }
