@@ -55,8 +55,7 @@ namespace DevExpress.Data.Mask
             if (e.Kind == MaskKind.Date && e.Mask.Length == 0) e.Mask = "d";
             if (e.Kind == MaskKind.Numeric && e.Mask.Length == 0) e.Mask = "G";
             e.ValueType = s.Get("valueType") as Type;
-            var sl = s.Get("saveLiterals");
-            if (sl is bool b) e.SaveLiterals = b;
+            if (s.Get("saveLiterals") is bool b) e.SaveLiterals = b;
             return e;
         }
 

@@ -292,8 +292,7 @@ namespace DevExpress.XtraEditors.Repository
             if (row == null || string.IsNullOrEmpty(field)) return null;
             if (row is System.Data.DataRowView drv)
                 return drv.Row.Table.Columns.Contains(field) ? drv[field] : null;
-            var p = TypeDescriptor.GetProperties(row).Find(field, true);
-            return p?.GetValue(row);
+            return TypeDescriptor.GetProperties(row).Find(field, true)?.GetValue(row);
         }
         /// <summary>Whether a key from the data equals an edit value (numbers compare by value, text without case).</summary>
         public static bool KeysEqual(object a, object b)
@@ -390,8 +389,7 @@ namespace DevExpress.XtraEditors.Repository
                     foreach (var c in cols)
                     {
                         var t = c.GetType();
-                        var vis = t.GetProperty("Visible")?.GetValue(c);
-                        if (vis is bool b && !b) continue;
+                        if (t.GetProperty("Visible")?.GetValue(c) is bool b && !b) continue;
                         string f = t.GetProperty("FieldName")?.GetValue(c) as string;
                         if (!string.IsNullOrEmpty(f)) l.Add(new KeyValuePair<string, string>(f, t.GetProperty("Caption")?.GetValue(c) as string ?? f));
                     }

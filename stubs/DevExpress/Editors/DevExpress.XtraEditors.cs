@@ -510,8 +510,7 @@ namespace DevExpress.XtraEditors
         }
         protected override void OnBoxLeave()
         {
-            var v = base.EditValue;
-            if (v is decimal d && Properties.Clamp(d) != d) SetEditValue(Properties.Clamp(d), true, true);
+            if (base.EditValue is decimal d && Properties.Clamp(d) != d) SetEditValue(Properties.Clamp(d), true, true);
             base.OnBoxLeave();
         }
     }
