@@ -586,7 +586,6 @@ namespace DevExpress.XtraEditors
         readonly TableLayoutPanel panel = new TableLayoutPanel { Dock = DockStyle.Fill };
         readonly FlowLayoutPanel flow = new FlowLayoutPanel { Dock = DockStyle.Fill };
         readonly System.Collections.Generic.List<RadioButton> radios = new System.Collections.Generic.List<RadioButton>();
-        bool updating;
         public RadioGroup()
         {
             Controls.Add(panel);
@@ -642,10 +641,8 @@ namespace DevExpress.XtraEditors
         protected override void UpdateDisplay()
         {
             if (panel == null) return;
-            updating = true;
             int sel = SelectedIndex;
             for (int i = 0; i < radios.Count; i++) radios[i].Checked = i == sel;
-            updating = false;
         }
         protected override void OnEditValueChanged(EventArgs e)
         {
