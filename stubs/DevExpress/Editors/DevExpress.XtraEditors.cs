@@ -518,14 +518,12 @@ namespace DevExpress.XtraEditors
     public class CheckEdit : BaseEdit
     {
         readonly CheckBox check;
-        bool updating;
         public CheckEdit()
         {
             check = new CheckBox { Dock = DockStyle.Fill, AutoCheck = false, UseVisualStyleBackColor = true };
             Controls.Add(check);
             Forward(check);
             check.Click += (s, e) => Toggle();
-            check.CheckStateChanged += (s, e) => { if (!updating) { } };
             check.KeyPress += (s, e) => { if (e.KeyChar == ' ') e.Handled = true; };
             Size = new Size(75, 19);
             base.EditValue = false;
@@ -557,9 +555,7 @@ namespace DevExpress.XtraEditors
         protected override void UpdateDisplay()
         {
             if (check == null) return;
-            updating = true;
             check.CheckState = Properties.ToCheckState(EditValue);
-            updating = false;
         }
         protected override void OnEditValueChanged(EventArgs e)
         {
@@ -719,7 +715,6 @@ namespace DevExpress.XtraEditors
         public ProgressBarControl()
         {
             Controls.Add(bar);
-            bar.Paint += (s, e) => { };
             Size = new Size(100, 18);
             base.EditValue = 0;
             OnPropertiesChanged();
