@@ -1,4 +1,4 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton.
+// Stand-in for the DevExpress WinForms suite (not to be had here).
 namespace DevExpress.XtraEditors.DXErrorProvider
 {
     public class DXValidationProvider : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize

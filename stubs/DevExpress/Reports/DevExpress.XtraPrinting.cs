@@ -1,4 +1,4 @@
-// Stand-in for the DevExpress WinForms suite (not to be had here); laid from the compile-only skeleton. PrintPages is
+// Stand-in for the DevExpress WinForms suite (not to be had here). PrintPages is
 // this stand-in's own: how its printed pages (reports, grids, rich text, the scheduler) reach the printer and the
 // print preview window that the grid, rich text and scheduler show.
 using System.Drawing;
