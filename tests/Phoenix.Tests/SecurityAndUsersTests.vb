@@ -220,13 +220,13 @@ Public Class SecurityAndUsersTests
             frm.cmdSave.PerformClick()
             Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM USER_SECURITY_TEMPLATES WHERE QCODE IN (@P0, @P1)", "A" & sCode, "B" & sCode)))
 
-            Dim mnuClick As MethodInfo = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("OnEditorButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim oButtonClick As MethodInfo = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("OnEditorButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim btnFirst = frm.lupQCODE.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) Equals(b.Tag, "First"))
             Dim btnLast = frm.lupQCODE.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) Equals(b.Tag, "Last"))
-            mnuClick.Invoke(frm.lupQCODE, {btnFirst})
+            oButtonClick.Invoke(frm.lupQCODE, {btnFirst})
             Assert.Equal("A" & sCode, frm.lupQCODE.Text)
             Assert.All(AllNodes(frm.tvwSecurityProfile), Sub(n) Assert.True(n.Checked, n.FullPath))
-            mnuClick.Invoke(frm.lupQCODE, {btnLast})
+            oButtonClick.Invoke(frm.lupQCODE, {btnLast})
             Assert.Equal("B" & sCode, frm.lupQCODE.Text)
             Assert.All(AllNodes(frm.tvwSecurityProfile), Sub(n) Assert.False(n.Checked, n.FullPath))
         Finally
