@@ -98,8 +98,7 @@ Public Class ScheduleJobsTests
         MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoomB).cmdSave.PerformClick()
 
         Assert.Contains("Value=""" & iRoomB & """", CStr(Scalar("SELECT Resources_XML FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
-        Dim oAppt = AppointmentOf(frm, iPtUID)
-        Assert.Equal(iRoomB, CInt(oAppt.ResourceId))
+        Assert.Equal(iRoomB, CInt(AppointmentOf(frm, iPtUID).ResourceId))
         frm.Close()
     End Sub
 
