@@ -88,8 +88,7 @@ Public Class FileMakerTests
             Assert.Contains("[NAME]", frm.lstFields.Items.Cast(Of Object).Select(Function(o) o.ToString))
             frm.cmdAddSection.PerformClick()
             Application.DoEvents()
-            Dim memo As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0)
-            memo.Text = "[NAME]"
+            frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0).Text = "[NAME]"
             frm.cmdSave.PerformClick()
             Assert.False(frm.cmdSave.Enabled)
         End Using
