@@ -497,8 +497,7 @@ Public Class EditorsGridLayoutTests
             frm.txtSQL.Text = "SELECT UID, NAME FROM REPORT_HEADER"
             frm.cmdAddSection.PerformClick()
             Pump(200)
-            Dim memo1 As Control = frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0)
-            memo1.Text = "[UID]"
+            frm.LayoutControlSections.Controls.Find("txtSectionText_" & frm.flxSections.Rows(0).Cells(frm.colSectionKey.Index).Value, True)(0).Text = "[UID]"
             frm.cmdSave.PerformClick()
 
             frm.cmdAdd.PerformClick()
