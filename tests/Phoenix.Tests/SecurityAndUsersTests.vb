@@ -44,8 +44,7 @@ Public Class SecurityAndUsersTests
 
     ''' <summary>Raises an event of a control as the control itself does (e.g. a click on a part it draws).</summary>
     Private Sub RaiseEventOf(oControl As Object, tDeclaring As Type, sEvent As String, e As EventArgs)
-        Dim d As [Delegate] = CType(tDeclaring.GetField(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oControl), [Delegate])
-        d.DynamicInvoke(oControl, e)
+        CType(tDeclaring.GetField(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oControl), [Delegate]).DynamicInvoke(oControl, e)
     End Sub
 
     ''' <summary>
