@@ -76,7 +76,7 @@ Public Class DesignerAndFtpTests
 
             ' Delete Report on its row in the list (confirmed): its view rows go with it.
             Dim tmr As Timer = Nothing
-            Dim lstAsked As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+            TestDatabase.AnswerMessageBoxes(tmr)
             tbl = frm.frmHomeTab.gridReports.DataSource
             frm.frmHomeTab.viewReports.FocusedRowHandle = tbl.Rows.IndexOf(tbl.Select("UID = " & iUID)(0))
             frm.cmdDeleteReport.PerformClick()
