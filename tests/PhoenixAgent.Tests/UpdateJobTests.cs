@@ -20,8 +20,7 @@ namespace PhoenixAgent.Tests
             try
             {
                 modAgentUpdateJob.CheckAndRunPendingUpdate();
-                string[] arrLines = File.ReadAllLines(sStatusFile);
-                Assert.Equal(new[] { "STATE=PENDING", "VERSION=9.9.9", "STATE=AGENT_STARTED", "STATE=INSTALL_FINISHED", "EXITCODE=-1" }, arrLines);
+                Assert.Equal(new[] { "STATE=PENDING", "VERSION=9.9.9", "STATE=AGENT_STARTED", "STATE=INSTALL_FINISHED", "EXITCODE=-1" }, File.ReadAllLines(sStatusFile));
             }
             finally
             {
