@@ -91,9 +91,9 @@ namespace PhoenixUpdateWatcher.Tests
                 for (int i = 0; i < 100 && !p.HasExited && !sWindows.Contains("\"Phoenix Update Watcher\""); i++)
                 {
                     Thread.Sleep(100);
-                    Process x = Process.Start(new ProcessStartInfo("xwininfo", "-root -tree") { UseShellExecute = false, RedirectStandardOutput = true });
-                    sWindows = x.StandardOutput.ReadToEnd();
-                    x.WaitForExit();
+                    Process pXwininfo = Process.Start(new ProcessStartInfo("xwininfo", "-root -tree") { UseShellExecute = false, RedirectStandardOutput = true });
+                    sWindows = pXwininfo.StandardOutput.ReadToEnd();
+                    pXwininfo.WaitForExit();
                 }
                 if (!p.HasExited) p.Kill();
             }
