@@ -208,7 +208,7 @@ Public Class EditorsGridLayoutTests
         End Try
     End Sub
 
-    ''' <summary>The grid row of a row handle of the charges grid, on screen.</summary>
+    ''' <summary>The on-screen centre of the charges grid's cell in the given grid row and field.</summary>
     Private Function CellCenter(frm As frmBilling, iGridRow As Integer, sField As String) As Drawing.Point
         Dim dgv As DataGridView = frm.gridDetails.Controls.OfType(Of DataGridView).First()
         Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName.ToUpper = sField.ToUpper).Index

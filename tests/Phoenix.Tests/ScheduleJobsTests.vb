@@ -62,7 +62,7 @@ Public Class ScheduleJobsTests
         GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
     End Sub
 
-    ''' <summary>Two resources from the Resources grid, and an appointment saved in frmApptDetails for the patient at 9:00 under the second.</summary>
+    ''' <summary>The appointment window opened by a double click on the slot at dteStart under the resource, with the patient (and the type, if given) chosen; not saved.</summary>
     Private Shared Function MakeAppointment(frm As frmSchedule, iPtUID As Integer, dteStart As Date, iResourceUID As Integer, Optional sType As String = "") As frmApptDetails
         MouseOnSlot(frm, "OnMouseDown", dteStart, iResourceUID)
         MouseOnSlot(frm, "OnMouseDoubleClick", dteStart, iResourceUID)
