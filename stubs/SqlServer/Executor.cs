@@ -91,7 +91,7 @@ namespace PhxSqlServer
             }
             else if (!(ex is NpgsqlException)) Console.Error.WriteLine(ex);
             sLastError = iNum + ": " + sMsg;
-            if (Environment.GetEnvironmentVariable("PHX_SQL_LOG") != null && ex is PostgresException pex) Console.Error.WriteLine("error " + iSpid + ": " + sMsg + "\n  in: " + sLastPg);
+            if (Environment.GetEnvironmentVariable("PHX_SQL_LOG") != null && ex is PostgresException) Console.Error.WriteLine("error " + iSpid + ": " + sMsg + "\n  in: " + sLastPg);
             w.Message(true, iNum, iClass, sMsg);
         }
 
