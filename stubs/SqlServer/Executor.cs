@@ -34,8 +34,7 @@ namespace PhxSqlServer
 
         public static TSqlScript Parse(string sSql)
         {
-            TSql160Parser p = new TSql160Parser(true);
-            TSqlFragment f = p.Parse(new StringReader(sSql), out IList<ParseError> aErrors);
+            TSqlFragment f = new TSql160Parser(true).Parse(new StringReader(sSql), out IList<ParseError> aErrors);
             if (aErrors.Count > 0)
             {
                 ParseError e = aErrors[0];
@@ -383,8 +382,7 @@ namespace PhxSqlServer
             if (e is ExecutableStringList sl)
             {
                 string sSql = string.Concat(sl.Strings.Select(v => System.Convert.ToString(Eval(v, c))));
-                Exec c2 = new Exec { bInProc = true };
-                RunStatements(Parse(sSql).Batches.SelectMany(b => b.Statements), c2);
+                RunStatements(Parse(sSql).Batches.SelectMany(b => b.Statements), new Exec { bInProc = true });
                 return;
             }
             ExecutableProcedureReference pr = (ExecutableProcedureReference)e;
