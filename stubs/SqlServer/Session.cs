@@ -206,7 +206,7 @@ namespace PhxSqlServer
                     r.BVarChar();
                     if (!r.Eof && r.U8() == 1) BeginTran();
                 }
-                else if (iReq == 9) { string s = r.BVarChar(); Catalog.Exec(pg, "SAVEPOINT \"" + s + "\""); }
+                else if (iReq == 9) { Catalog.Exec(pg, "SAVEPOINT \"" + r.BVarChar() + "\""); }
                 w.Done(0xFD, 0, 0, 0);
             }
             catch (Exception ex) { w.Message(true, 50000, 16, ex.Message); w.Done(0xFD, 2, 0, 0); }
