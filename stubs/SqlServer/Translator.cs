@@ -70,8 +70,7 @@ namespace PhxSqlServer
         string R(TSqlFragment f)
         {
             if (f == null) return "";
-            string s = Rewrite(f);
-            return s ?? Range(f.FirstTokenIndex, f.LastTokenIndex, f);
+            return Rewrite(f) ?? Range(f.FirstTokenIndex, f.LastTokenIndex, f);
         }
 
         string Range(int a, int b, TSqlFragment self)
