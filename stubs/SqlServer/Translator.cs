@@ -533,7 +533,7 @@ namespace PhxSqlServer
             return "DELETE FROM " + sTable + " AS \"phx_t\" USING " + sFrom + Where(d.WhereClause, "\"phx_t\".ctid = " + sRef + ".ctid");
         }
 
-        // Column definition; sComments collects COMMENT statements (T-SQL spelling and type).
+        // Column definition; aComments collects COMMENT statements (T-SQL spelling and type).
         string Column(ColumnDefinition c, string sTable, List<string> aComments)
         {
             if (c.ComputedColumnExpression != null)
