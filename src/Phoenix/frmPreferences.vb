@@ -64,10 +64,6 @@ Partial Public Class frmPreferences
     Dim tblStatementForms As DataTable
 
     ''' <summary>
-    ''' This is a fixed Private constant, so its value cannot change at run time.
-    ''' </summary>
-    Const conSecurityIndex As Integer = 13
-    ''' <summary>
     ''' A String field starts as Nothing, not as an empty string. Comparisons and calls made before
     ''' the first assignment have to allow for Nothing.
     ''' </summary>
