@@ -285,12 +285,13 @@ Partial Public Class frmBackup
                         Me.lstCurrentActivity.Items.Add("Compressing " & sBackups(x) & " into " & sZipNames(x))
                         Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                         Using zipper As New ZipFile
-                            zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), "")
                             If dr("ZipEncrypt") = 1 Then
                                 If dr("ZipPassword").ToString <> "" Then
                                     zipper.Password = dr("ZipPassword").ToString
+                                    zipper.Encryption = EncryptionAlgorithm.WinZipAes256
                                 End If
                             End If
+                            zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(x), "")
                             zipper.Save(EndingSlash(dr("RemoteFolder").ToString) & sZipNames(x))
                         End Using
                         If dr("ZipRemove") = 1 Then
@@ -304,12 +305,13 @@ Partial Public Class frmBackup
                     Me.lstCurrentActivity.Items.Add("Compressing " & sBackups(0) & " into " & sZipNames(0))
                     Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
                     Using zipper As New ZipFile
-                        zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0), "")
                         If dr("ZipEncrypt") = 1 Then
                             If dr("ZipPassword").ToString <> "" Then
                                 zipper.Password = dr("ZipPassword").ToString
+                                zipper.Encryption = EncryptionAlgorithm.WinZipAes256
                             End If
                         End If
+                        zipper.AddFile(EndingSlash(dr("RemoteFolder").ToString) & sBackups(0), "")
                         zipper.Save(EndingSlash(dr("RemoteFolder").ToString) & sZipNames(0))
                         If dr("ZipRemove") = 1 Then
                             Me.lstCurrentActivity.Items.Add("Removing Backup File " & sBackups(0))

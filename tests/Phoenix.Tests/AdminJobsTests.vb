@@ -183,4 +183,68 @@ Public Class AdminJobsTests
         Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
     End Sub
 
+    ''' <summary>
+    ''' Backup with its zip encrypted (Compress: Encrypt the Zip file, the password typed twice):
+    ''' Run now writes the zip under WinZip AES-256, and the password reads the backup back out.
+    ''' </summary>
+    <Fact>
+    Public Sub EncryptedBackupZipIsAesAndOpensWithItsPassword()
+        ShowMain()
+        Dim sName As String = cnLocal.Database & "_Sealed"
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sId As String = ""
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdNew.PerformClick()
+                frm.txtDescription.Text = "Sealed"
+                frm.optBackupSelected.Checked = True
+                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+                frm.tabsBackup.SelectedIndex = 1
+                frm.txtFullPath.Text = "C:\tmp"
+                frm.cboFileName1.Text = sName
+                frm.txtRemoteDir.Text = "/tmp"
+                frm.tabsBackup.SelectedIndex = 3
+                frm.ckCompress.Checked = True
+                frm.ckCompressEncryptZipFile.Checked = True
+                frm.txtCompressPassword.Text = "zip-pw"
+                frm.txtCompressPassword2.Text = "zip-pw"
+                frm.cmdSave.PerformClick()
+                sId = frm.lblID.Text
+                frm.cmdRunNow.PerformClick()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Equal("Your backup completed successfully", lstMsgs.Last())
+        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(IO.Directory.GetFiles("/tmp", sName & "_*.zip").Single())
+            Assert.Equal(Ionic.Zip.EncryptionAlgorithm.WinZipAes256, zip(0).Encryption)
+            Using ms As New IO.MemoryStream
+                zip(0).ExtractWithPassword(ms, "zip-pw")
+                Assert.Equal(IO.File.ReadAllBytes(IO.Directory.GetFiles("/tmp", sName & "_*.bak").Single()), ms.ToArray())
+            End Using
+        End Using
+
+        ' The job is deleted on its screen (answered Yes), so the other tests' jobs stay first on the practice.
+        Dim tmrYes As New Timer With {.Interval = 100}
+        AddHandler tmrYes.Tick, Sub()
+                                    For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
+                                        frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                    Next
+                                End Sub
+        tmrYes.Start()
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                Assert.Equal(sId, frm.lblID.Text)
+                frm.cmdDelete.PerformClick()
+            End Using
+        Finally
+            tmrYes.Dispose()
+        End Try
+        Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
+    End Sub
+
 End Class
