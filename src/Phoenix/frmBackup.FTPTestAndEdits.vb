@@ -102,6 +102,7 @@ Partial Public Class frmBackup
         End Select
 
         sshparams.Compression = False
+        SSL_Client.Settings.SshParameters = sshparams
 
         Try
             SSL_Client.Connect(Me.txtFTPAddress.Text, intPort)

@@ -247,4 +247,38 @@ Public Class AdminJobsTests
         Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
     End Sub
 
+    ''' <summary>
+    ''' Backup, Copy tab, Test with SFTP on README's try server: with the default key exchange it
+    ''' connects; with DH Group 14 SHA, which that server does not offer (so the job's upload
+    ''' fails), the test says so rather than "Connection Successfull".
+    ''' </summary>
+    <Fact>
+    Public Sub BackupSftpTestUsesTheChosenKeyExchange()
+        ShowMain()
+        SftpServer()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdNew.PerformClick()
+                frm.tabsBackup.SelectedIndex = 4
+                frm.ckFTP.Checked = True
+                frm.cboFTPType.SelectedIndex = 1
+                frm.txtFTPAddress.Text = "127.0.0.1"
+                frm.txtFTPPort.Text = "2222"
+                frm.txtFTPUser.Text = "phxtry"
+                frm.txtFTPPassword.Text = "phxtry-pw"
+                frm.cmdFTPTest.PerformClick()
+                Assert.Equal({"Connection Successfull"}, lstMsgs)
+                frm.cboKeyAlgorithm.SelectedIndex = 2
+                frm.cmdFTPTest.PerformClick()
+                Assert.Equal(2, lstMsgs.Count)
+                Assert.NotEqual("Connection Successfull", lstMsgs(1))
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
 End Class
