@@ -559,10 +559,11 @@ Partial Public Class frmMain2
         Await modUpdateKickoff.RunStartupUpdateCheckAsync()
         If Me.IsDisposed Then Return
 
-        ' OpenPracticeFlow below runs whether or not login succeeded. After a successful login it
-        ' has already run once inside PerformLogin. The ribbon pages are hidden before it runs,
-        ' and only mnuSettings is forced visible.
+        ' A successful login has run OpenPracticeFlow once inside PerformLogin, so the start ends
+        ' there. After a cancelled login the ribbon pages are hidden below, only mnuSettings is
+        ' forced visible, and OpenPracticeFlow finds no authenticated user.
         PerformLogin()
+        If gloCurrentUser.IsAuthenticated Then Return
         Me.ribPatients.Visible = False
         Me.ribClinical.Visible = False
         Me.ribReports.Visible = False
