@@ -168,8 +168,10 @@ Partial Public Class frmReportDesigner
         ' The indexer replaces any session already under this key, while dicNewReports.Add
         ' above throws on a duplicate key.
         dicOpenReports(iNewReportUID) = theseReportDetails
-        thisTab.Activate()
-        thisTab.Tag = iNewReportUID
+        If thisTab IsNot Nothing Then
+            thisTab.Activate()
+            thisTab.Tag = iNewReportUID
+        End If
         ' Moved on only after the key is used, so the next new report gets a fresh one.
         iNewReportUID -= 1
 
