@@ -47,11 +47,11 @@ Partial Public Class frmMain2
             txtFTPPassword.Text = tblFTPConnectionInfo.Rows(cboServer.SelectedIndex).Item("PASSWORD").ToString
             Select Case tblFTPConnectionInfo.Rows(cboServer.SelectedIndex).Item("COMM_METHOD")
                 Case 2
-                    cboFTPType.SelectedIndex = 2 'SFTP
+                    cboFTPType.SelectedIndex = 2 'FTP
                 Case 1
                     cboFTPType.SelectedIndex = 1 'FTPS
                 Case Else
-                    cboFTPType.SelectedIndex = 0 'FTP
+                    cboFTPType.SelectedIndex = 0 'SFTP
             End Select
             txtLocalDir.Text = "C:\ProgramData\SELRABEX\PHX\Downloads"
             txtRemoteDir.Text = tblFTPConnectionInfo.Rows(cboServer.SelectedIndex).Item("UPLOAD_PATH").ToString
