@@ -492,27 +492,30 @@ Partial Class frmEDIConnection
         Dim lstParams As New List(Of Object)
 
         ' Each changed row queues one UPDATE per flagged column group, all sent as one batch.
-        ' Parameter names are taken from lstParams.Count before the pair is added, so each
-        ' statement uses two consecutive slots. Example: a row with claim and eligibility changes
-        ' gets @P0/@P1, then @P2/@P3, and the next flagged row starts at @P4.
+        ' Parameter names are taken from lstParams.Count before the values are added, so each
+        ' statement uses three consecutive slots. Example: a row with claim and eligibility changes
+        ' gets @P0-@P2, then @P3-@P5, and the next flagged row starts at @P6.
         If e.Button Is lcgInsuranceCompanies.CustomHeaderButtons(0) Then
             'Save Insurance Changes
             For Each drRow As DataGridViewRow In flxInsuranceCompanies.Rows
                 With drRow
                     If Convert.ToString(.Cells(colInsClaimChanged.Index).Value) = "Y" Then
-                        sQuery &= "UPDATE INSURANCE SET CLAIM_PAYER_ID=@P" & lstParams.Count & ", CLAIM_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
+                        sQuery &= "UPDATE INSURANCE SET CLAIM_PAYER_ID=@P" & lstParams.Count & ", CLAIM_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '') WHERE UID=@P" & (lstParams.Count + 2) & ";" & vbCrLf
                         lstParams.Add(Convert.ToString(.Cells(colInsClaimPayerID.Index).Value))
                         lstParams.Add(Convert.ToString(.Cells(colInsClmQCode.Index).Value))
+                        lstParams.Add(.Cells(colInsUID.Index).Value)
                     End If
                     If Convert.ToString(.Cells(colInsEligChanged.Index).Value) = "Y" Then
-                        sQuery &= "UPDATE INSURANCE SET ELIGIBILITY_PAYER_ID=@P" & lstParams.Count & ", BE_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
+                        sQuery &= "UPDATE INSURANCE SET ELIGIBILITY_PAYER_ID=@P" & lstParams.Count & ", BE_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '') WHERE UID=@P" & (lstParams.Count + 2) & ";" & vbCrLf
                         lstParams.Add(Convert.ToString(.Cells(colInsEligPayerID.Index).Value))
                         lstParams.Add(Convert.ToString(.Cells(colInsEligQCode.Index).Value))
+                        lstParams.Add(.Cells(colInsUID.Index).Value)
                     End If
                     If Convert.ToString(.Cells(colInsRTChanged.Index).Value) = "Y" Then
-                        sQuery &= "UPDATE INSURANCE SET REALTIME_PAYER_ID=@P" & lstParams.Count & ", RT_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '');" & vbCrLf
+                        sQuery &= "UPDATE INSURANCE SET REALTIME_PAYER_ID=@P" & lstParams.Count & ", RT_EDI=ISNULL((SELECT UID FROM [EDI_HEADER] WHERE QCODE=@P" & (lstParams.Count + 1) & "), '') WHERE UID=@P" & (lstParams.Count + 2) & ";" & vbCrLf
                         lstParams.Add(Convert.ToString(.Cells(colInsRTPayerID.Index).Value))
                         lstParams.Add(Convert.ToString(.Cells(colInsRTQCode.Index).Value))
+                        lstParams.Add(.Cells(colInsUID.Index).Value)
                     End If
 
                 End With
