@@ -428,8 +428,10 @@ Partial Public Class frmERAAutoPost
     Private Sub BarManagerForPostReports_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarManagerForPostReports.ItemClick
         ' Delete-then-insert keeps one POST_REPORT row per user.
         Dim sSQL As String = "DELETE FROM USER_SETTINGS WHERE AREA = 'AUTOPOSTING' and SELECTION = 'POST_REPORT' and USER_CODE=@USER;" & vbCrLf
-        sSQL &= "INSERT INTO [USER_SETTINGS] ([USER_CODE],[AREA],[SELECTION],[INT_VALUE],[STR_VALUE]) VALUES (@USER, 'AUTOPOSTING', 'POST_REPORT', e.Item.Tag, '')"
+        sSQL &= "INSERT INTO [USER_SETTINGS] ([USER_CODE],[AREA],[SELECTION],[INT_VALUE],[STR_VALUE]) VALUES (@USER, 'AUTOPOSTING', 'POST_REPORT', @INT_VALUE, '')"
         Using da As New SqlClient.SqlCommand(sSQL, cnLocal)
+            da.Parameters.AddWithValue("@USER", frmMain2.lblCurrentUser.Text)
+            da.Parameters.AddWithValue("@INT_VALUE", CInt(e.Item.Tag))
 
             Try
                 da.ExecuteNonQuery()

@@ -475,6 +475,39 @@ Public Class BillingJobsTests
     End Sub
 
     ''' <summary>
+    ''' Autopost ERAs: the post report chosen from the Print Report(s) menu (the older of two ERA
+    ''' reports, not the newest the screen offers first) is kept for the user, and the screen opened
+    ''' again offers it.
+    ''' </summary>
+    <Fact>
+    Public Sub AutopostPostReportChosenIsKept()
+        TestDatabase.GrantAllRights()
+        Dim sName As String = "ERA Post " & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim iChosen As Integer = MakeReport(sName, "ERAs", "SELECT * FROM ERAS")
+        MakeReport(sName & " Newer", "ERAs", "SELECT * FROM ERAS")
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Try
+            Using frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
+                Pump(300)
+                frm.viewPostHistory.ClearSelection()
+                Dim oItem As DevExpress.XtraBars.BarItem = frm.PopupMenuForPostReports.ItemLinks.Single(Function(l) CStr(l.Item.Tag) = CStr(iChosen)).Item
+                ' the menu item's click, as the form's bar manager raises it
+                frm.GetType().GetMethod("BarManagerForPostReports_ItemClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.BarManagerForPostReports, New DevExpress.XtraBars.ItemClickEventArgs(oItem, Nothing)})
+                Pump(300)
+            End Using
+            Assert.Equal({"Please select one or more ERAs for the report!"}, lstBoxes)
+            Assert.Equal(iChosen, CInt(Scalar("SELECT INT_VALUE FROM USER_SETTINGS WHERE AREA='AUTOPOSTING' AND SELECTION='POST_REPORT' AND USER_CODE=@P0", "ADMIN")))
+            Using frm As frmERAAutoPost = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdAutoPost), frmERAAutoPost)
+                Pump(300)
+                Assert.Equal("Print Reports - " & sName, frm.cmdPrintReports.Text)
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' EDI Connections: finds the TRYSFTP connection, makes the edits and saves, with no box.
     ''' </summary>
     Private Sub EditTrySftp(ByVal editFields As Action(Of frmEDIConnection))
