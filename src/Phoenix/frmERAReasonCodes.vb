@@ -896,6 +896,8 @@ Public Class frmERAReasonCodes
                     End Try
                 End Using
             Next
+            ' Reloading gives the inserted rows their UIDs, so a later save updates them.
+            LoadExceptions()
         End If
     End Sub
 

@@ -98,6 +98,40 @@ Public Class BillingTests
     End Sub
 
     ''' <summary>
+    ''' ERA Reason Codes: a new exception row saved by Save Exceptions, then edited and saved again,
+    ''' is one stored exception of the code, with the edit (on a practice of its own).
+    ''' </summary>
+    <Fact>
+    Public Sub ReasonCodeExceptionSavedTwiceIsOneRow()
+        Dim sShared As String = TestDatabase.OpenPractice()
+        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXRC_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
+        Dim frm As frmERAReasonCodes = Nothing
+        Try
+            SetupThroughScreens.lstBoxes.Clear()
+            MakeReasonCode("OA-23", "Prior payer adjudication", "Prior payer", 0, 0, True)
+            Assert.Empty(SetupThroughScreens.lstBoxes)
+            Assert.Empty(MessageBoxesDuring(Sub() frm = CType(Open(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdERAReasonCodes), frmERAReasonCodes)))
+            frm.viewReasonCodes.FocusedRowHandle = Enumerable.Range(0, frm.viewReasonCodes.RowCount).Single(Function(i) CStr(frm.viewReasonCodes.GetRowCellValue(i, "QCODE")) = "OA-23")
+            Application.DoEvents()
+            Assert.Empty(MessageBoxesDuring(Sub()
+                                                frm.cmdEditReasonCode.PerformClick()
+                                                frm.cmdAddException.PerformClick()
+                                                Dim dgv As DataGridView = frm.gridExceptions.Controls.OfType(Of DataGridView)().First()
+                                                Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "PAYMENT_TYPE").Index
+                                                For Each iType As Integer In {2, 3}
+                                                    dgv.CurrentCell = dgv.Rows(0).Cells(iCol)
+                                                    dgv.CurrentCell.Value = iType
+                                                    frm.cmdSaveExceptions.PerformClick()
+                                                Next
+                                            End Sub))
+            Assert.Equal("1 3", CStr(Scalar("SELECT CAST(COUNT(*) AS VARCHAR(10)) + ' ' + CAST(MAX(PAYMENT_TYPE) AS VARCHAR(10)) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = (SELECT UID FROM ERA_REASON_CODES WHERE QCODE = 'OA-23')")))
+        Finally
+            frm?.Close()
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Charges and Payments opens a new bill (its load deletes an expired default entry date with
     ''' IF EXISTS ... BEGIN ... END) with each field of the layout in its own place: no two shown
     ''' fields overlap.
