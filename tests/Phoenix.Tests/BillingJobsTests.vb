@@ -492,8 +492,7 @@ Public Class BillingJobsTests
                 Pump(300)
                 frm.viewPostHistory.ClearSelection()
                 Dim oItem As DevExpress.XtraBars.BarItem = frm.PopupMenuForPostReports.ItemLinks.Single(Function(l) CStr(l.Item.Tag) = CStr(iChosen)).Item
-                ' the menu item's click, as the form's bar manager raises it
-                frm.GetType().GetMethod("BarManagerForPostReports_ItemClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.BarManagerForPostReports, New DevExpress.XtraBars.ItemClickEventArgs(oItem, Nothing)})
+                oItem.PerformClick()
                 Pump(300)
             End Using
             Assert.Equal({"Please select one or more ERAs for the report!"}, lstBoxes)

@@ -431,7 +431,8 @@ namespace DevExpress.XtraBars
         public Ribbon.RibbonControl Ribbon { get; set; }
         public string Name { get; set; }
         public object Tag { get; set; }
-        public BarItemLink AddItem(BarItem item) { return ItemLinks.Add(item); }
+        /// <summary>An item added at run time joins the menu's manager, whose ItemClick it then raises.</summary>
+        public BarItemLink AddItem(BarItem item) { if (item.Owner == null) Manager?.Items.Add(item); return ItemLinks.Add(item); }
 
         /// <summary>A ContextMenuStrip built from the current links each time it opens.</summary>
         public ContextMenuStrip ContextMenuStrip
