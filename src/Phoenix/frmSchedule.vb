@@ -200,13 +200,9 @@ Public Class frmSchedule
             End Using
             e.Row("UID") = newApptUID
         Else
-            ' After an update, Alarm_Time and Resources are recomputed for the row whose UID
-            ' equals the table's current identity value.
+            ' After an update, Alarm_Time and Resources are recomputed for the updated row.
             If e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Update Then
-                Dim newApptUID As Integer = 0
-                Using cmdNewApptID As New SqlClient.SqlCommand("SELECT IDENT_CURRENT('tblAppointments')", cnLocal)
-                    newApptUID = Convert.ToInt32(cmdNewApptID.ExecuteScalar)
-                End Using
+                Dim newApptUID As Integer = Convert.ToInt32(e.Row("UID"))
                 If newApptUID > 0 Then
                     Dim sAlarmInfo As String = ""
                     Dim dStartTime As Date = Nothing

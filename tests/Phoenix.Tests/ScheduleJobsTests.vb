@@ -183,6 +183,32 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
+    ''' An appointment dragged after another one was made gets its own reminder's Alarm_Time and
+    ''' Resources, not those of the appointment made last.
+    ''' </summary>
+    <Fact>
+    Public Sub DraggedEarlierAppointmentGetsItsOwnAlarmTime()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room E")
+        Dim iRoom As Integer = ResourceUID("Jobs Room E")
+        Dim iPtUID As Integer = NewPatient("Jobsearly")
+        Dim iPtLast As Integer = NewPatient("Jobslast")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoom).cmdSave.PerformClick()
+        MakeAppointment(frm, iPtLast, Today.AddHours(12), iRoom).cmdSave.PerformClick()
+        ' No screen of the program sets the reminder: written here, then read by Refresh.
+        Scalar("UPDATE APPOINTMENTS SET Reminder_Info=@P0 WHERE PTID=@P1", "1 Hour", iPtUID)
+        frm.cmdRefresh.PerformClick()
+
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9), iRoom)
+        MouseOnSlot(frm, "OnMouseUp", Today.AddHours(10.5), iRoom)
+        frm.Close()
+        Assert.Equal(Today.AddHours(10.5), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(Today.AddHours(9.5), CDate(Scalar("SELECT Alarm_Time FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(" |" & iRoom & "| ", CStr(Scalar("SELECT RESOURCES FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+    End Sub
+
+    ''' <summary>
     ''' A right-click on an appointment opens the scheduler's appointment menu (none on an
     ''' empty slot); Open Patient opens that patient and Edit Appointment that appointment.
     ''' </summary>
