@@ -561,8 +561,8 @@ Partial Public Class frmSecurityCenter
 
         ' With status 1 selected, saving is refused while 'Disable Access On' holds a date at or
         ' before now.
-        If optStatus.SelectedIndex = 1 Then ' Disabled
-            ' Don't let us do re-set 'Disabled' if the date value is set in the past
+        If optStatus.SelectedIndex = 1 Then ' Active
+            ' Don't let us do re-set 'Active' if the date value is set in the past
 
             If IsDate(dtpDisableOn.EditValue) AndAlso CDate(dtpDisableOn.EditValue) <= Now Then
                 MsgBox("This practice access expired on the date shown. Clear or update 'Disable Access On' before reactivating.", MsgBoxStyle.OkOnly, "Cannot Reactivate")
