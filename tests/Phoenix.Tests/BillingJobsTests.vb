@@ -493,6 +493,7 @@ Public Class BillingJobsTests
                 frm.viewPostHistory.ClearSelection()
                 Dim oItem As DevExpress.XtraBars.BarItem = frm.PopupMenuForPostReports.ItemLinks.Single(Function(l) CStr(l.Item.Tag) = CStr(iChosen)).Item
                 oItem.PerformClick()
+                Assert.Equal("Print Report(s) - " & sName, frm.cmdPrintReports.Text)
                 Pump(300)
             End Using
             Assert.Equal({"Please select one or more ERAs for the report!"}, lstBoxes)

@@ -124,6 +124,8 @@ namespace DevExpress.XtraBars
 
         public BarItem() { ImageOptions.Changed += (s, e) => Refresh(); }
         public string Caption { get { return caption; } set { caption = value ?? ""; Refresh(); } }
+        /// <summary>The item reads as its caption (the post report button's text is built from it).</summary>
+        public override string ToString() { return Caption; }
         public bool Enabled { get { return enabled; } set { enabled = value; Refresh(); } }
         public BarItemVisibility Visibility { get { return visibility; } set { visibility = value; Refresh(); } }
         public BarItemLinkAlignment Alignment { get { return alignment; } set { alignment = value; Refresh(); } }
