@@ -34,9 +34,10 @@ Partial Public Class frmPatient
     Dim sAuditDetails As String = ""
     Dim iAuthUID As Integer = -1
     Dim iPassedInUID As Integer = -1
+    Dim actRefreshCallingSourcePassedIn As Action = Nothing
     Dim sAutoQCode As String = ""
     ''' <summary>
-    ''' All three optional arguments are stored as given, and -1 or Nothing means the form was not
+    ''' All four optional arguments are stored as given, and -1 or Nothing means the form was not
     ''' opened from another record. ctrlCallingControl is typed as BaseEdit but is stored in a
     ''' phxLookupEdit field, so the argument must actually be a phxLookupEdit.
     ''' </summary>
@@ -46,6 +47,7 @@ Partial Public Class frmPatient
         iPassedInUID = iCallingUID
         frmPassedIn = frmCalling
         ctrlCallingControlPassedIn = ctrlCallingControl
+        actRefreshCallingSourcePassedIn = actRefreshCallingSource
     End Sub
 
 

@@ -365,7 +365,7 @@ Partial Public Class frmPatient
         If iPassedInUID > -1 Then
             Me.Close()
         ElseIf IsQuickAddMode(iPassedInUID, ctrlCallingControlPassedIn) = True Then
-            CompleteQuickAdd(iPtUID, ctrlCallingControlPassedIn, Nothing)
+            CompleteQuickAdd(iPtUID, ctrlCallingControlPassedIn, actRefreshCallingSourcePassedIn)
 
             For Each frm As Form In Application.OpenForms
                 ' Every open form except the one that asked is checked, and only a billing screen

@@ -322,6 +322,42 @@ Public Class PatientJobsTests
     End Sub
 
     ''' <summary>
+    ''' On a patient's case, Insert on the responsible party's patient box opens a quick add; the
+    ''' patient typed and saved there is shown by its code in that box.
+    ''' </summary>
+    <Fact>
+    Public Sub ResponsiblePatientQuickAddedShownInItsBox()
+        TestDatabase.GrantAllRights()
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Young"
+            frm.txtFirstName.Text = "Yara"
+            frm.dtpDOB.EditValue = New Date(2012, 4, 5)
+            Dim frmAdd As frmPatient = Nothing
+            Assert.Empty(Errors(Sub()
+                                    Dim oHandler As [Delegate] = CType(GetType(phxLookupEdit).GetField("QuickAddEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.lupRPPatient), [Delegate])
+                                    oHandler.DynamicInvoke(frm.lupRPPatient, New DevExpress.XtraEditors.Controls.AddNewValueEventArgs())
+                                    frmAdd = Application.OpenForms.OfType(Of frmPatient).Last()
+                                    WaitFor(Function() Not frmAdd.tmrGo.Enabled)
+                                    frmAdd.txtLastName.Text = "Olds"
+                                    frmAdd.txtFirstName.Text = "Oscar"
+                                    frmAdd.dtpDOB.EditValue = New Date(1960, 2, 3)
+                                    frmAdd.cmdSave.PerformClick()
+                                End Sub))
+            Assert.NotSame(frm, frmAdd)
+            Assert.True(frmAdd.IsDisposed)
+            Dim iOlds As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Olds'"))
+            Assert.Equal(iOlds, CInt(frm.lupRPPatient.EditValue))
+            Assert.Equal(CStr(Scalar("SELECT QCODE FROM PATIENT WHERE UID=@P0", iOlds)), frm.lupRPPatient.Text)
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Patient Notes: a patient chosen, Add, a title and a body typed, Save; a double click on
     ''' the note's row shows its title and body again.
     ''' </summary>
