@@ -652,6 +652,34 @@ Public Class PatientJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' On a patient's case, Insert on the primary insurance box opens a quick add; the insurance
+    ''' typed and saved there is shown by its name in that box.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimaryInsuranceQuickAddedShownInItsBox()
+        TestDatabase.GrantAllRights()
+        Dim frm As frmPatient = OpenPatients()
+        Try
+            Dim frmIns As frmInsurance = Nothing
+            Assert.Empty(Errors(Sub()
+                                    Dim oHandler As [Delegate] = CType(GetType(phxLookupEdit).GetField("QuickAddEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.lupCasePrimaryInsurance), [Delegate])
+                                    oHandler.DynamicInvoke(frm.lupCasePrimaryInsurance, New DevExpress.XtraEditors.Controls.AddNewValueEventArgs())
+                                    frmIns = Application.OpenForms.OfType(Of frmInsurance).Last()
+                                    Pump(300)
+                                    frmIns.txtQCode.Text = "QUICKINS"
+                                    frmIns.txtInsName.Text = "Quick Mutual"
+                                    frmIns.cmdSave.PerformClick()
+                                End Sub))
+            Assert.True(frmIns.IsDisposed)
+            Assert.Equal(CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='QUICKINS'")), CInt(frm.lupCasePrimaryInsurance.EditValue))
+            Assert.Equal("Quick Mutual", frm.lupCasePrimaryInsurance.Text)
+        Finally
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Try
+    End Sub
+
     ''' <summary>Clicks a cell of the grid with the mouse (xdotool).</summary>
     Private Shared Sub ClickCell(grd As DataGridView, iColumn As Integer, iRow As Integer)
         Dim rc As Drawing.Rectangle = grd.GetCellDisplayRectangle(iColumn, iRow, False)
