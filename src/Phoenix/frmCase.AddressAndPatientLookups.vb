@@ -326,15 +326,15 @@ Partial Public Class frmCase
     End Sub
 
     Private Sub lupCaseReferringPatient_QuickEdit(sender As Object, e As ButtonPressedEventArgs) Handles lupCaseReferringPatient.QuickEdit
-        ' The lookup itself, and fourth the refresh of the patient lookups, are passed only when
-        ' adding.
+        ' The fourth argument is Nothing in every patient handler. The lookup itself is passed
+        ' only when adding.
         Dim frmNew As New frmPatient(lupCaseReferringPatient.EditValue, Me, Nothing, Nothing)
         frmNew.MdiParent = frmMain2
         frmNew.Show()
     End Sub
 
     Private Sub lupCaseReferringPatient_QuickAdd(sender As Object, e As AddNewValueEventArgs) Handles lupCaseReferringPatient.QuickAdd
-        Dim frmNew As New frmPatient(-1, Me, lupCaseReferringPatient, AddressOf LoadPatientLookups)
+        Dim frmNew As New frmPatient(-1, Me, lupCaseReferringPatient, Nothing)
         frmNew.MdiParent = frmMain2
         frmNew.Show()
     End Sub
@@ -345,7 +345,7 @@ Partial Public Class frmCase
     End Sub
 
     Private Sub lupRPPatient_QuickAdd(sender As Object, e As AddNewValueEventArgs) Handles lupRPPatient.QuickAdd
-        Dim frmNew As New frmPatient(-1, Me, lupRPPatient, AddressOf LoadPatientLookups)
+        Dim frmNew As New frmPatient(-1, Me, lupRPPatient, Nothing)
         frmNew.MdiParent = frmMain2
         frmNew.Show()
     End Sub
@@ -356,7 +356,7 @@ Partial Public Class frmCase
     End Sub
 
     Private Sub lupCasePriSubscriberPatient_QuickAdd(sender As Object, e As AddNewValueEventArgs) Handles lupCasePrimarySubscriberPatient.QuickAdd
-        Dim frmNew As New frmPatient(-1, Me, lupCasePrimarySubscriberPatient, AddressOf LoadPatientLookups)
+        Dim frmNew As New frmPatient(-1, Me, lupCasePrimarySubscriberPatient, Nothing)
         frmNew.MdiParent = frmMain2
         frmNew.Show()
     End Sub
@@ -367,7 +367,7 @@ Partial Public Class frmCase
     End Sub
 
     Private Sub lupCaseSecSubscriberPatient_QuickAdd(sender As Object, e As AddNewValueEventArgs) Handles lupCaseSecondarySubscriberPatient.QuickAdd
-        Dim frmNew As New frmPatient(-1, Me, lupCaseSecondarySubscriberPatient, AddressOf LoadPatientLookups)
+        Dim frmNew As New frmPatient(-1, Me, lupCaseSecondarySubscriberPatient, Nothing)
         frmNew.MdiParent = frmMain2
         frmNew.Show()
     End Sub
@@ -378,7 +378,7 @@ Partial Public Class frmCase
     End Sub
 
     Private Sub lupCaseTerSubscriberPatient_QuickAdd(sender As Object, e As AddNewValueEventArgs) Handles lupCaseTertiarySubscriberPatient.QuickAdd
-        Dim frmNew As New frmPatient(-1, Me, lupCaseTertiarySubscriberPatient, AddressOf LoadPatientLookups)
+        Dim frmNew As New frmPatient(-1, Me, lupCaseTertiarySubscriberPatient, Nothing)
         frmNew.MdiParent = frmMain2
         frmNew.Show()
     End Sub

@@ -229,7 +229,7 @@ Partial Public Class frmInsurance
         If iPassedInUID > -1 Then
             Me.Close()
         ElseIf modQuickAdd.IsQuickAddMode(Me.iPassedInUID, Me.ctrlCallingControlPassedIn) Then
-            modQuickAdd.CompleteQuickAdd(Me.iInsUID, Me.ctrlCallingControlPassedIn, Me.ctrlCallingControlPassedIn.RefreshDataSourceAction)
+            modQuickAdd.CompleteQuickAdd(Me.iInsUID, Me.ctrlCallingControlPassedIn, Nothing)
             For Each f As Form In Application.OpenForms
                 If Not f Is frmPassedIn Then
                     Select Case f.Name

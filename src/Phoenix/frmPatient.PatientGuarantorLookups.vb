@@ -126,9 +126,9 @@ Partial Public Class frmPatient
 
     Private Sub lupCaseReferringPatient_QuickAdd(sender As Object, e As DevExpress.XtraEditors.Controls.AddNewValueEventArgs) Handles lupCaseReferringPatient.QuickAdd
         Dim frm As frmPatient
-        ' Add passes -1 along with the lookup that asked for it and the refresh of its list. Edit
-        ' passes the lookup's current EditValue and no lookup.
-        frm = New frmPatient(-1, Me, lupCaseReferringPatient, AddressOf LoadPatientLookups)
+        ' Add passes -1 along with the lookup that asked for it. Edit passes the lookup's current
+        ' EditValue and no lookup.
+        frm = New frmPatient(-1, Me, lupCaseReferringPatient, Nothing)
 
         frm.MdiParent = frmMain2
         frm.Show()
@@ -147,7 +147,7 @@ Partial Public Class frmPatient
 
     Private Sub lupRPPatient_QuickAdd(sender As Object, e As DevExpress.XtraEditors.Controls.AddNewValueEventArgs) Handles lupRPPatient.QuickAdd
         Dim frm As frmPatient
-        frm = New frmPatient(-1, Me, lupRPPatient, AddressOf LoadPatientLookups)
+        frm = New frmPatient(-1, Me, lupRPPatient, Nothing)
 
         frm.MdiParent = frmMain2
         frm.Show()
@@ -166,7 +166,7 @@ Partial Public Class frmPatient
 
     Private Sub lupCasePriSubscriberPatient_QuickAdd(sender As Object, e As DevExpress.XtraEditors.Controls.AddNewValueEventArgs) Handles lupCasePrimarySubscriberPatient.QuickAdd
         Dim frm As frmPatient
-        frm = New frmPatient(-1, Me, lupCasePrimarySubscriberPatient, AddressOf LoadPatientLookups)
+        frm = New frmPatient(-1, Me, lupCasePrimarySubscriberPatient, Nothing)
 
         frm.MdiParent = frmMain2
         frm.Show()
@@ -186,7 +186,7 @@ Partial Public Class frmPatient
 
     Private Sub lupCaseSecSubscriberPatient_QuickAdd(sender As Object, e As DevExpress.XtraEditors.Controls.AddNewValueEventArgs) Handles lupCaseSecondarySubscriberPatient.QuickAdd
         Dim frm As frmPatient
-        frm = New frmPatient(-1, Me, lupCaseSecondarySubscriberPatient, AddressOf LoadPatientLookups)
+        frm = New frmPatient(-1, Me, lupCaseSecondarySubscriberPatient, Nothing)
 
         frm.MdiParent = frmMain2
         frm.Show()
@@ -206,7 +206,7 @@ Partial Public Class frmPatient
 
     Private Sub lupCaseTerSubscriberPatient_QuickAdd(sender As Object, e As DevExpress.XtraEditors.Controls.AddNewValueEventArgs) Handles lupCaseTertiarySubscriberPatient.QuickAdd
         Dim frm As frmPatient
-        frm = New frmPatient(-1, Me, lupCaseTertiarySubscriberPatient, AddressOf LoadPatientLookups)
+        frm = New frmPatient(-1, Me, lupCaseTertiarySubscriberPatient, Nothing)
 
         frm.MdiParent = frmMain2
         frm.Show()

@@ -12,7 +12,8 @@ Module modQuickAdd
                                 Optional actRefreshCallingSource As System.Action = Nothing)
 
         ' The refresh runs before EditValue is set, so the new UID is already in the editor's
-        ' source when it is assigned.
+        ' source when it is assigned. With none passed, the calling lookup's own refresh runs.
+        If actRefreshCallingSource Is Nothing Then actRefreshCallingSource = TryCast(ctrlCallingControl, phxLookupEdit)?.RefreshDataSourceAction
         If Not actRefreshCallingSource Is Nothing Then
             actRefreshCallingSource()
         End If
