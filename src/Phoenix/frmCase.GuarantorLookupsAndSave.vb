@@ -292,7 +292,7 @@ Partial Public Class frmCase
         ' The state of cmdSave serves as the unsaved-changes flag. Yes saves, No falls through and
         ' closes without saving, and Cancel (the default button) keeps the form open.
         If cmdSave.Enabled = True Then 'unsaved changes exist
-            Select Case MsgBox("You have unsaved changes. If you leave now they will be discarded. Are you sure you want to exit now?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton3, "Save Changes Before Exiting?")
+            Select Case MsgBox("You have unsaved changes. Would you like to save them before you leave?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton3, "Save Changes Before Exiting?")
                 Case MsgBoxResult.Yes ' User chose Yes.
                     SaveFields()
                     ' If cmdSave is still enabled after SaveFields, the save is treated as not

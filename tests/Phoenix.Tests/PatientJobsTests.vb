@@ -258,6 +258,37 @@ Public Class PatientJobsTests
     End Sub
 
     ''' <summary>
+    ''' A patient's case opened on its own screen, its chief complaint edited, then Cancel: the
+    ''' prompt asks whether to save the edit before leaving, and Yes saves it and leaves.
+    ''' </summary>
+    <Fact>
+    Public Sub CaseCancelAnsweredYesSavesAndLeaves()
+        TestDatabase.GrantAllRights()
+        Using frm As frmPatient = OpenPatients()
+            frm.cmdSave.Enabled = False
+            frm.cmdAdd.PerformClick()
+            frm.txtLastName.Text = "Quill"
+            frm.txtFirstName.Text = "Quinn"
+            frm.dtpDOB.EditValue = New Date(1975, 7, 8)
+            Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            frm.cmdSave.Enabled = False
+            frm.Close()
+        End Using
+        Dim iPt As Integer = CInt(Scalar("SELECT UID FROM PATIENT WHERE LNAME='Quill'"))
+        Dim iCase As Integer = CInt(Scalar("SELECT UID FROM PATIENT_CASE WHERE PTID=@P0", iPt))
+        Dim frmC As New frmCase(iPt, iCase) With {.MdiParent = MainForm()}
+        Assert.Empty(Errors(Sub()
+                                frmC.Show()
+                                WaitFor(Function() Not frmC.tmrGo.Enabled)
+                                frmC.txtCaseChiefComplaint.EditValue = "Sore knee"
+                                frmC.cmdCancel.PerformClick()
+                            End Sub))
+        Assert.Contains("Would you like to save them before you leave?", Assert.Single(lstBoxes))
+        Assert.True(frmC.IsDisposed)
+        Assert.Equal("Sore knee", Convert.ToString(Scalar("SELECT CASE_CHIEF FROM PATIENT_CASE WHERE UID=@P0", iCase)))
+    End Sub
+
+    ''' <summary>
     ''' A guarantor added on Guarantors is offered on a patient's case as its responsible party,
     ''' kept there, and shown again when Guarantors is reopened; a second one of the same name,
     ''' its code left blank, is saved with a code of its own; the first, named by the case, is not deleted.
