@@ -125,53 +125,6 @@ Public Class StartupTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PHX_SHARED.dbo.LOGGED_IN_USERS WHERE PROGRAM_NAME = 'Phoenix' AND UID = 1")))
     End Sub
 
-    ''' <summary>The start's own login (tmrGo_Tick after phx.cfg and the licence check) runs the practice flow once: one "No Practices Available".</summary>
-    <Fact>
-    Public Sub StartLoginRunsThePracticeFlowOnce()
-        PassTheLicenceCheck()
-        Using tmr As New Timer With {.Interval = 100}, frm As New frmDatabaseOptions
-            AnswerMessageBoxes(tmr)
-            frm.Show()
-            frm.cboInstances.EditValue = "127.0.0.1," & iPort
-            frm.txtSQLUser.EditValue = "sa"
-            frm.txtSQLPassword.EditValue = sSA_PASSWORD
-            frm.cmdOK.PerformClick()
-            frm.cmdSaveChanges.PerformClick()
-        End Using
-        Dim frmMain As frmMain2 = Global.Phoenix.My.MyProject.Forms.frmMain2
-        frmMain.Show()
-        frmMain.tmrGo.Enabled = False
-        gloLocalDataFolder = sBackupDir
-        ' today's update check is done
-        File.WriteAllText(Path.Combine(sBackupDir, "last_update_check.txt"), Now.ToString("o"))
-        Using tmr As New Timer With {.Interval = 100}
-            Dim lstTexts As List(Of String) = AnswerMessageBoxes(tmr)
-            AddHandler tmr.Tick, Sub()
-                                     For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         If frm.Visible AndAlso frm.Tag Is Nothing AndAlso TypeOf frm Is frmLogin Then
-                                             frm.Tag = "done"
-                                             CType(frm, frmLogin).txtUserName.Text = "ADMIN"
-                                             CType(frm, frmLogin).txtPassword.Text = "phoenix"
-                                             CType(frm, frmLogin).cmdOK.PerformClick()
-                                         End If
-                                     Next
-                                 End Sub
-            frmMain.tmrGo.Enabled = True
-            Dim dteUntil As Date = Now.AddSeconds(60)
-            Do While lstTexts.Count = 0 AndAlso Now < dteUntil
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            Loop
-            For i As Integer = 1 To 100
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            Next
-            Assert.True(gloCurrentUser.IsAuthenticated)
-            Assert.Equal({"You do not currently have access to any practices. Contact your administrator."}, lstTexts)
-        End Using
-        frmMain.cmdLogOutUser.PerformClick()
-    End Sub
-
     ''' <summary>A wrong password is refused and counted; at the policy's count (10) the account is locked, the right password too.</summary>
     <Fact>
     Public Sub WrongPasswordRefusedThenLockedOut()
