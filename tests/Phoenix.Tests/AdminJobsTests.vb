@@ -27,6 +27,28 @@ Public Class AdminJobsTests
         Loop
     End Sub
 
+    ''' <summary>Deletes the job on its screen (answered Yes), so the other tests' jobs stay first on the practice.</summary>
+    Private Sub DeleteLastBackupJob(sId As String)
+        Dim tmrYes As New Timer With {.Interval = 100}
+        AddHandler tmrYes.Tick, Sub()
+                                    For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
+                                        frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                    Next
+                                End Sub
+        tmrYes.Start()
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                Assert.Equal(sId, frm.lblID.Text)
+                frm.cmdDelete.PerformClick()
+            End Using
+        Finally
+            tmrYes.Dispose()
+        End Try
+        Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
+    End Sub
+
     ''' <summary>
     ''' EDI Connections: a new connection's details are saved under the UID its insert was given
     ''' (and audited under it); a second new connection with the same Quick-Code is refused with
@@ -162,25 +184,7 @@ Public Class AdminJobsTests
         Assert.Equal("Your backup completed successfully", lstMsgs.Last())
         Assert.Single(IO.Directory.GetFiles("/tmp", cnLocal.Database & "_Both_*(0).bak"))
 
-        ' The job is deleted on its screen (answered Yes), so the other tests' jobs stay first on the practice.
-        Dim tmrYes As New Timer With {.Interval = 100}
-        AddHandler tmrYes.Tick, Sub()
-                                    For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
-                                        frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
-                                    Next
-                                End Sub
-        tmrYes.Start()
-        Try
-            Using frm As New frmBackup
-                frm.Show()
-                frm.cmdLast.PerformClick()
-                Assert.Equal(sId, frm.lblID.Text)
-                frm.cmdDelete.PerformClick()
-            End Using
-        Finally
-            tmrYes.Dispose()
-        End Try
-        Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
+        DeleteLastBackupJob(sId)
     End Sub
 
     ''' <summary>
@@ -226,25 +230,7 @@ Public Class AdminJobsTests
             End Using
         End Using
 
-        ' The job is deleted on its screen (answered Yes), so the other tests' jobs stay first on the practice.
-        Dim tmrYes As New Timer With {.Interval = 100}
-        AddHandler tmrYes.Tick, Sub()
-                                    For Each frmBox As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
-                                        frmBox.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
-                                    Next
-                                End Sub
-        tmrYes.Start()
-        Try
-            Using frm As New frmBackup
-                frm.Show()
-                frm.cmdLast.PerformClick()
-                Assert.Equal(sId, frm.lblID.Text)
-                frm.cmdDelete.PerformClick()
-            End Using
-        Finally
-            tmrYes.Dispose()
-        End Try
-        Assert.Null(Scalar("SELECT UID FROM BACKUP_JOBS WHERE UID=@P0", CInt(sId)))
+        DeleteLastBackupJob(sId)
     End Sub
 
     ''' <summary>
