@@ -1221,7 +1221,7 @@ Module modMain
 
         intLen = strNumber.Length
         For intTry As Integer = 0 To 99999
-            If Not lstCharts.Contains(strPrefix & strNumber & strSuffix) Then Exit For
+            If Not lstCharts.Contains(strPrefix & strNumber & strSuffix, StringComparer.OrdinalIgnoreCase) Then Exit For
             strNumber = CStr(intTry).PadLeft(intLen, "0"c)
         Next
 

@@ -258,6 +258,27 @@ Public Class PatientJobsTests
     End Sub
 
     ''' <summary>
+    ''' Two patients of one last name added on Patients with no chart code typed: each is saved,
+    ''' under a chart code of its own (the stored codes are upper case, the name as typed is not).
+    ''' </summary>
+    <Fact>
+    Public Sub PatientsOfOneLastNameGetTheirOwnChartCodes()
+        TestDatabase.GrantAllRights()
+        Using frm As frmPatient = OpenPatients()
+            For Each sFirst As String In {"Tom", "Tia"}
+                frm.cmdSave.Enabled = False
+                frm.cmdAdd.PerformClick()
+                frm.txtLastName.Text = "Twain"
+                frm.txtFirstName.Text = sFirst
+                frm.dtpDOB.EditValue = New Date(1980, 1, 2)
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+            Next
+            frm.cmdSave.Enabled = False
+        End Using
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(DISTINCT QCODE) FROM PATIENT WHERE LNAME='Twain'")))
+    End Sub
+
+    ''' <summary>
     ''' A patient's case opened on its own screen, its chief complaint edited, then Cancel: the
     ''' prompt asks whether to save the edit before leaving, and Yes saves it and leaves.
     ''' </summary>
