@@ -263,19 +263,23 @@ Public Class PatientJobsTests
     ''' </summary>
     <Fact>
     Public Sub PatientsOfOneLastNameGetTheirOwnChartCodes()
-        TestDatabase.GrantAllRights()
-        Using frm As frmPatient = OpenPatients()
-            For Each sFirst As String In {"Tom", "Tia"}
+        Dim sShared As String = OpenNewPractice("PHXTWAIN_")
+        Try
+            Using frm As frmPatient = OpenPatients()
+                For Each sFirst As String In {"Tom", "Tia"}
+                    frm.cmdSave.Enabled = False
+                    frm.cmdAdd.PerformClick()
+                    frm.txtLastName.Text = "Twain"
+                    frm.txtFirstName.Text = sFirst
+                    frm.dtpDOB.EditValue = New Date(1980, 1, 2)
+                    Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                Next
                 frm.cmdSave.Enabled = False
-                frm.cmdAdd.PerformClick()
-                frm.txtLastName.Text = "Twain"
-                frm.txtFirstName.Text = sFirst
-                frm.dtpDOB.EditValue = New Date(1980, 1, 2)
-                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
-            Next
-            frm.cmdSave.Enabled = False
-        End Using
-        Assert.Equal(2, CInt(Scalar("SELECT COUNT(DISTINCT QCODE) FROM PATIENT WHERE LNAME='Twain'")))
+            End Using
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(DISTINCT QCODE) FROM PATIENT WHERE LNAME='Twain'")))
+        Finally
+            cnLocal.ChangeDatabase(sShared)
+        End Try
     End Sub
 
     ''' <summary>
@@ -710,25 +714,29 @@ Public Class PatientJobsTests
     ''' </summary>
     <Fact>
     Public Sub PrimaryInsuranceQuickAddedShownInItsBox()
-        TestDatabase.GrantAllRights()
-        Dim frm As frmPatient = OpenPatients()
+        Dim sShared As String = OpenNewPractice("PHXQUICK_")
         Try
-            Dim frmIns As frmInsurance = Nothing
-            Assert.Empty(Errors(Sub()
-                                    Dim oHandler As [Delegate] = CType(GetType(phxLookupEdit).GetField("QuickAddEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.lupCasePrimaryInsurance), [Delegate])
-                                    oHandler.DynamicInvoke(frm.lupCasePrimaryInsurance, New DevExpress.XtraEditors.Controls.AddNewValueEventArgs())
-                                    frmIns = Application.OpenForms.OfType(Of frmInsurance).Last()
-                                    Pump(300)
-                                    frmIns.txtQCode.Text = "QUICKINS"
-                                    frmIns.txtInsName.Text = "Quick Mutual"
-                                    frmIns.cmdSave.PerformClick()
-                                End Sub))
-            Assert.True(frmIns.IsDisposed)
-            Assert.Equal(CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='QUICKINS'")), CInt(frm.lupCasePrimaryInsurance.EditValue))
-            Assert.Equal("Quick Mutual", frm.lupCasePrimaryInsurance.Text)
+            Dim frm As frmPatient = OpenPatients()
+            Try
+                Dim frmIns As frmInsurance = Nothing
+                Assert.Empty(Errors(Sub()
+                                        Dim oHandler As [Delegate] = CType(GetType(phxLookupEdit).GetField("QuickAddEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.lupCasePrimaryInsurance), [Delegate])
+                                        oHandler.DynamicInvoke(frm.lupCasePrimaryInsurance, New DevExpress.XtraEditors.Controls.AddNewValueEventArgs())
+                                        frmIns = Application.OpenForms.OfType(Of frmInsurance).Last()
+                                        Pump(300)
+                                        frmIns.txtQCode.Text = "QUICKINS"
+                                        frmIns.txtInsName.Text = "Quick Mutual"
+                                        frmIns.cmdSave.PerformClick()
+                                    End Sub))
+                Assert.True(frmIns.IsDisposed)
+                Assert.Equal(CInt(Scalar("SELECT UID FROM INSURANCE WHERE QCODE='QUICKINS'")), CInt(frm.lupCasePrimaryInsurance.EditValue))
+                Assert.Equal("Quick Mutual", frm.lupCasePrimaryInsurance.Text)
+            Finally
+                frm.cmdSave.Enabled = False
+                frm.Close()
+            End Try
         Finally
-            frm.cmdSave.Enabled = False
-            frm.Close()
+            cnLocal.ChangeDatabase(sShared)
         End Try
     End Sub
 
