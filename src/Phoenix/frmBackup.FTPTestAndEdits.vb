@@ -640,8 +640,9 @@ Partial Public Class frmBackup
 
         Dim mail As New Rebex.Mail.MailMessage
         Try
-            ' A connection failure exits here, before any message is built or sent.
+            ' A connection or login failure exits here, before any message is built or sent.
             smtp.Connect(Me.txtNotifyOutboundServer.Text, CInt(Me.txtNotifyOutboundPort.Text))
+            smtp.Login(Me.txtNotifyUserName.Text, Me.txtNotifyPassword.Text)
         Catch ex As Exception
             MsgBox(ex.Message, , "Error Logging into smtp mail server")
             Exit Sub

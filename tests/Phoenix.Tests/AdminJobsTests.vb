@@ -234,6 +234,76 @@ Public Class AdminJobsTests
     End Sub
 
     ''' <summary>
+    ''' Backup, Notify tab, Test against a mail server that takes mail only after a login: the
+    ''' test logs in with the account's user name and password, and the message is sent.
+    ''' </summary>
+    <Fact>
+    Public Sub BackupNotifyTestLogsInToTheMailServer()
+        ShowMain()
+        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListen.Start()
+        Dim lstLines As New List(Of String)
+        Dim thdServer As New Threading.Thread(Sub()
+                                                  Using oClient As Net.Sockets.TcpClient = oListen.AcceptTcpClient(), oStream As Net.Sockets.NetworkStream = oClient.GetStream()
+                                                      Dim oReader As New IO.StreamReader(oStream)
+                                                      Dim oWriter As New IO.StreamWriter(oStream) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                      Dim blnAuth As Boolean = False
+                                                      oWriter.WriteLine("220 localhost ESMTP")
+                                                      Do
+                                                          Dim sLine As String = oReader.ReadLine()
+                                                          If sLine Is Nothing Then Exit Do
+                                                          lstLines.Add(sLine)
+                                                          Dim sVerb As String = sLine.Split(" "c)(0).ToUpper()
+                                                          If sVerb = "EHLO" Then
+                                                              oWriter.WriteLine("250-localhost" & vbCrLf & "250 AUTH PLAIN")
+                                                          ElseIf sVerb = "AUTH" Then
+                                                              Dim sPlain As String = If(sLine.Split(" "c).Length > 2, sLine.Split(" "c)(2), "")
+                                                              If sPlain = "" Then oWriter.WriteLine("334 ") : sPlain = oReader.ReadLine()
+                                                              blnAuth = Text.Encoding.UTF8.GetString(Convert.FromBase64String(sPlain)) = vbNullChar & "mailer" & vbNullChar & "mail-pw"
+                                                              oWriter.WriteLine(If(blnAuth, "235 2.7.0 Authenticated", "535 5.7.8 Bad credentials"))
+                                                          ElseIf sVerb = "MAIL" Then
+                                                              oWriter.WriteLine(If(blnAuth, "250 OK", "530 5.7.0 Authentication required"))
+                                                          ElseIf sVerb = "DATA" Then
+                                                              oWriter.WriteLine("354 Go on")
+                                                              Do Until oReader.ReadLine() = "."
+                                                              Loop
+                                                              lstLines.Add("(message)")
+                                                              oWriter.WriteLine("250 Queued")
+                                                          ElseIf sVerb = "QUIT" Then
+                                                              oWriter.WriteLine("221 Bye")
+                                                              Exit Do
+                                                          Else
+                                                              oWriter.WriteLine("250 OK")
+                                                          End If
+                                                      Loop
+                                                  End Using
+                                              End Sub) With {.IsBackground = True}
+        thdServer.Start()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdNew.PerformClick()
+                frm.tabsBackup.SelectedIndex = 5
+                frm.ckNotify.Checked = True
+                frm.txtNotifyOutboundServer.Text = "127.0.0.1"
+                frm.txtNotifyOutboundPort.Text = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port.ToString
+                frm.txtNotifyUserName.Text = "mailer"
+                frm.txtNotifyPassword.Text = "mail-pw"
+                frm.txtNotifyEmailTo.Text = "office@example.com"
+                frm.txtNotifySender.Text = "backup@example.com"
+                frm.cmdNotifyTestOutbound.PerformClick()
+                Assert.Equal({"Message was sent successfully!"}, lstMsgs)
+            End Using
+        Finally
+            tmr.Dispose()
+            oListen.Stop()
+        End Try
+        Assert.Contains("(message)", lstLines)
+    End Sub
+
+    ''' <summary>
     ''' Backup, Copy tab, Test with SFTP on README's try server: with the default key exchange it
     ''' connects; with DH Group 14 SHA, which that server does not offer (so the job's upload
     ''' fails), the test says so rather than "Connection Successfull".
