@@ -135,9 +135,11 @@ Partial Public Class frmUpgradeLytec
             ' Runs whatever boxes are ticked, after every selected step.
             Await Task.Run(Sub() Me.UpgradeRecalculateBalances())
 
+        Catch ex As Exception
+            MsgBox("The upgrade stopped: " + ex.Message)
         Finally
             ' Also reached when a step throws; the remaining steps are skipped and the exception
-            ' continues after this block.
+            ' has been shown above.
             If Not Me.ErrorsExistInLinkLabels Then
                 Dim sql = "INSERT INTO [PHX_SHARED].[dbo].[PRACTICES] ([PRACTICE_NAME],[DATABASE_NAME],[INACTIVE]) VALUES (@PRACTICE_NAME,@DATABASE_NAME,0)"
                 Using cmd As New SqlCommand(sql, modMain.cnLocal)
