@@ -298,7 +298,6 @@ Public Class AdminJobsTests
             End Using
         Finally
             tmr.Dispose()
-            oListen.Stop()
         End Try
         Assert.Contains("(message)", lstLines)
     End Sub
