@@ -506,7 +506,7 @@ Public Class frmSchedule
             dsAppts.AcceptChanges()
             RefreshSchedule()
         Catch ex As Exception
-
+            MsgBox("We couldn't save your change. Please refresh the schedule and try again!" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Couldn't save appointment")
         End Try
     End Sub
 

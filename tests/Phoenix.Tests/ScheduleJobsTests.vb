@@ -209,6 +209,39 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
+    ''' An appointment moved on a second schedule window (another workstation) and then dragged on
+    ''' the first one, which still shows its old time, cannot be saved there: the schedule says so
+    ''' instead of dropping the move silently.
+    ''' </summary>
+    <Fact>
+    Public Sub DragThatCannotBeSavedIsTold()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room W")
+        Dim iRoom As Integer = ResourceUID("Jobs Room W")
+        Dim iPtUID As Integer = NewPatient("Jobstwice")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoom).cmdSave.PerformClick()
+        Using frmOther As New frmSchedule
+            frmOther.Show()
+            WaitFor(Function() frmOther.tmrRefresh.Enabled)
+            MouseOnSlot(frmOther, "OnMouseDown", Today.AddHours(9), iRoom)
+            MouseOnSlot(frmOther, "OnMouseUp", Today.AddHours(10), iRoom)
+        End Using
+
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9), iRoom)
+            MouseOnSlot(frm, "OnMouseUp", Today.AddHours(11), iRoom)
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+        Assert.Equal(Today.AddHours(10), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Contains(lstBoxes, Function(s) s.Contains("We couldn't save your change"))
+    End Sub
+
+    ''' <summary>
     ''' A right-click on an appointment opens the scheduler's appointment menu (none on an
     ''' empty slot); Open Patient opens that patient and Edit Appointment that appointment.
     ''' </summary>
