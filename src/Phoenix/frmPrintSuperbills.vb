@@ -378,7 +378,7 @@ Public Class frmPrintSuperbills
         If dtRpt.Rows.Count > 0 Then
             ' The patient grid is refilled with one row per report row. A patient with several
             ' appointments is listed more than once. From then on, the next load is limited to
-            ' these patients.
+            ' these patients, until a date, provider, resource or type change clears the grid.
             If dtRpt.Columns.Contains("PTID") And dtRpt.Columns.Contains("PATIENT_NAME") Then
                 ' The flag is set while rows are added, so handlers that check it do not queue
                 ' another reload.
@@ -472,11 +472,11 @@ Public Class frmPrintSuperbills
     End Sub
 
     Private Sub lciResources_EditValueChanged(sender As Object, e As EventArgs) Handles barResources.EditValueChanged
-        If blnLoading = False Then tmrLoadReport.Enabled = True
+        If blnLoading = False Then flxPatients.Rows.Clear() : tmrLoadReport.Enabled = True
     End Sub
 
     Private Sub barApptDate_EditValueChanged(sender As Object, e As EventArgs) Handles barApptDate.EditValueChanged
-        If blnLoading = False Then tmrLoadReport.Enabled = True
+        If blnLoading = False Then flxPatients.Rows.Clear() : tmrLoadReport.Enabled = True
     End Sub
 
     Private Sub lstReasonCodes_ItemCheck(sender As Object, e As DevExpress.XtraEditors.Controls.ItemCheckEventArgs)
@@ -547,7 +547,7 @@ Public Class frmPrintSuperbills
     End Sub
 
     Private Sub barProviders_EditValueChanged(sender As Object, e As EventArgs) Handles barProviders.EditValueChanged
-        If blnLoading = False Then tmrLoadReport.Enabled = True
+        If blnLoading = False Then flxPatients.Rows.Clear() : tmrLoadReport.Enabled = True
     End Sub
 
     Private Sub flxPatients_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles flxPatients.CellClick
@@ -634,6 +634,7 @@ Public Class frmPrintSuperbills
 
                 blnLoading = False
 
+                flxPatients.Rows.Clear()
                 tmrLoadReport.Enabled = True
             End If
         End If

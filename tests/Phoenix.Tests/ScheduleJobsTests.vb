@@ -275,6 +275,39 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' Superbills opened from the schedule's Print menu list the day's patients; after their date
+    ''' is changed to the next day they list that day's patients, not only those of the first day.
+    ''' </summary>
+    <Fact>
+    Public Sub SuperbillsOfAnotherDateListThatDaysPatients()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room B1")
+        Dim iRoom As Integer = ResourceUID("Jobs Room B1")
+        Dim iPtToday As Integer = NewPatient("Jobsbilltoday")
+        Dim iPtNextDay As Integer = NewPatient("Jobsbillnext")
+        SetupThroughScreens.MakeReport("Jobs Superbill", "Superbills", "SELECT APPOINTMENTS.PTID, PATIENT.LNAME AS PATIENT_NAME FROM APPOINTMENTS INNER JOIN PATIENT ON PATIENT.UID = APPOINTMENTS.PTID WHERE PATIENT.LNAME <> ''")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtToday, Today.AddHours(9), iRoom).cmdSave.PerformClick()
+        Using frmAppt As frmApptDetails = MakeAppointment(frm, iPtNextDay, Today.AddHours(10), iRoom)
+            frmAppt.dtpStart.Value = Today.AddDays(1).AddHours(10)
+            frmAppt.dtpEnd.Value = Today.AddDays(1).AddHours(10.25)
+            frmAppt.cmdSave.PerformClick()
+        End Using
+
+        frm.mnuPrintSuperbills.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Jobs Superbill").PerformClick()
+        Using frmBills As frmPrintSuperbills = Global.Phoenix.My.MyProject.Forms.frmMain2.MdiChildren.OfType(Of frmPrintSuperbills).Single()
+            Dim fPatients = Function() frmBills.flxPatients.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(frmBills.colPTID.Index).Value)).ToList()
+            WaitFor(Function() Not frmBills.tmrLoadReport.Enabled)
+            Assert.Contains(iPtToday, fPatients())
+            frmBills.barApptDate.EditValue = Today.AddDays(1)
+            WaitFor(Function() Not frmBills.tmrLoadReport.Enabled)
+            Assert.Contains(iPtNextDay, fPatients())
+            Assert.DoesNotContain(iPtToday, fPatients())
+        End Using
+        frm.Close()
+    End Sub
+
     ''' <summary>After Save the code table's grid shows every stored row, the new one too, not only the first.</summary>
     <Fact>
     Public Sub CodeGridShowsAllRowsAfterSave()
