@@ -307,8 +307,10 @@ Partial Public Class frmReportDesigner
         Application.DoEvents()
 
         Dim thisTab As Form = Me.ActiveMdiChild()
-        thisTab.Text = sReportName & " - Design"
-        thisTab.Tag = iReportUID
+        If thisTab IsNot Nothing Then
+            thisTab.Text = sReportName & " - Design"
+            thisTab.Tag = iReportUID
+        End If
 
         Dim theseReportDetails As New OpenReportSession
         theseReportDetails.ReportUID = iReportUID
@@ -321,7 +323,7 @@ Partial Public Class frmReportDesigner
         ' The options form is shown before the design tab is activated, so the design tab ends
         ' up in front.
         frmReportOptions.Show()
-        thisTab.Activate()
+        If thisTab IsNot Nothing Then thisTab.Activate()
 
         If sSQL <> "" Then
             AssignDataSource(sSQL, iReportUID)
@@ -334,7 +336,7 @@ Partial Public Class frmReportDesigner
         ' Checked first so the suffix is never appended twice.
         If Not rpt.DisplayName.EndsWith(" - Design") Then
             rpt.DisplayName = sReportName & " - Design"
-            thisTab.Text = sReportName & " - Design"
+            If thisTab IsNot Nothing Then thisTab.Text = sReportName & " - Design"
         End If
 
         ' A freshly loaded report starts unmodified, like a new one.
