@@ -373,9 +373,9 @@ Partial Public Class frmReportDesigner
     End Sub
 
     Public Sub SaveCurrentReport()
-        ' Both the design tab and its options form carry the report UID in Tag, so this works
-        ' whichever of the pair is active. With no active child, the value converts to 0.
-        Dim reportUID As Integer = Me.ActiveMdiChild?.Tag
+        ' The UID is read from the Tag of the report whose layout is saved (the last active
+        ' design panel's), whichever tab or options form is active.
+        Dim reportUID As Integer = rptDesigner.ActiveDesignPanel.Report.Tag
 
         Dim sXMLData As String = SerializeReportToXML(rptDesigner.ActiveDesignPanel.Report)
 

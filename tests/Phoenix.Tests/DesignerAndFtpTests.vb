@@ -90,6 +90,54 @@ Public Class DesignerAndFtpTests
     End Sub
 
     ''' <summary>
+    ''' Two reports open: the designer's Save, clicked while one report's options form is in front
+    ''' but the other report's design tab was the last one worked on, stores that design tab's
+    ''' layout under its own report and leaves the other report's layout as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportDesignerSavesLayoutUnderItsOwnReport()
+        TestDatabase.GrantAllRights()
+        ' Written by SQL, as above: the stand-in's design surface lets no one draw the labels.
+        Dim sName As String = "RD Pair " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim iA As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL, LAYOUT_XML) VALUES (@P0, 'XML', 'Reports', 'SELECT QCODE FROM WORK_STATUS', @P1); SELECT SCOPE_IDENTITY()",
+                                       sName & " A", "<Report DisplayName=""A"" Name=""rpt""><Band Kind=""Detail"" HeightF=""25""><Label Name=""lblCode"" Text=""[QCODE]"" X=""0"" Y=""0"" W=""100"" H=""25"" Font="""" /></Band></Report>"))
+        Dim iB As Integer = CInt(Scalar("INSERT INTO REPORT_HEADER (NAME, REPORT_TYPE, AVAILABILITY, SQL, LAYOUT_XML) VALUES (@P0, 'XML', 'Reports', 'SELECT QCODE FROM WORK_STATUS', @P1); SELECT SCOPE_IDENTITY()",
+                                       sName & " B", "<Report DisplayName=""B"" Name=""rpt""><Band Kind=""Detail"" HeightF=""25""><Label Name=""lblTitle"" Text=""Report B"" X=""0"" Y=""0"" W=""100"" H=""25"" Font="""" /></Band></Report>"))
+        Dim sLayoutB As String = Scalar("SELECT LAYOUT_XML FROM REPORT_HEADER WHERE UID = @P0", iB)
+
+        Dim frm As frmReportDesigner = MainWindow.ClickItem(Main.cmdReportDesigner)
+        Try
+            Pump()
+            Dim tbl As DataTable = frm.frmHomeTab.gridReports.DataSource
+            For Each iUID As Integer In {iA, iB}
+                frm.frmHomeTab.viewReports.FocusedRowHandle = tbl.Rows.IndexOf(tbl.Select("UID = " & iUID)(0))
+                frm.cmdLoadReport.PerformClick()
+                Pump()
+            Next
+            Dim oA As OpenReportSession = frm.dicOpenReports(iA)
+            Dim oB As OpenReportSession = frm.dicOpenReports(iB)
+
+            ' A's design tab worked on (its options saved reassign its data source: changed),
+            ' then B's options form brought to the front.
+            oA.DesignTab.Activate()
+            Pump()
+            oA.OptionsForm.cmdSave.PerformClick()
+            oB.OptionsForm.Activate()
+            Pump()
+            Assert.Same(oB.OptionsForm, frm.ActiveMdiChild)
+            Assert.Same(oA.Report, frm.rptDesigner.ActiveDesignPanel.Report)
+            Assert.True(frm.cmdSaveReport.Enabled)
+
+            frm.cmdSaveReport.PerformClick()
+            Assert.Equal(sLayoutB, Scalar("SELECT LAYOUT_XML FROM REPORT_HEADER WHERE UID = @P0", iB))
+            Assert.Equal(sName & " B", Scalar("SELECT NAME FROM REPORT_HEADER WHERE UID = @P0", iB))
+            Assert.Contains("Text=""[QCODE]""", Scalar("SELECT LAYOUT_XML FROM REPORT_HEADER WHERE UID = @P0", iA).ToString)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A server that greets every connection as an FTP server and refuses every login; returns its port.
     ''' </summary>
     Private Function StartRefusingFtpServer() As Integer
