@@ -169,7 +169,7 @@ Partial Public Class frmTransmit
                             blnFTPBusy = False
                             Return False
                         Else
-                            Dim sNewPassword As String = ""
+                            Dim sNewPassword As String = InputBox("The password for " & txtFTPUser.Text & " has expired. Please enter a new password.", "Password Expired")
                             Dim result = sftpClient.Session.ChangePassword(txtFTPUser.Text, txtFTPPassword.Text, sNewPassword)
 
                             Select Case (result)
@@ -180,7 +180,7 @@ Partial Public Class frmTransmit
                                     txtFTPPassword.Text = sNewPassword
                                 Case SshPasswordChangeResult.NotChanged
                                     ' password not changed - something went wrong (e.g. the new password was not accepted)
-                                    txtFTPPassword.Text = sNewPassword
+                                    Throw New ApplicationException("The new password was not accepted")
                                 ' This exception is caught by the outer Catch, which clears
                                 ' blnFTPBusy and returns False.
                                 Case CType(2, SshPasswordChangeResult)
