@@ -186,7 +186,7 @@ Partial Public Class frmMain2
                         ' get old password from the login window
                         Dim oldPassword As String = txtFTPPassword.Text
                         Dim newPassword As String
-                        newPassword = ""
+                        newPassword = InputBox("The password for " & txtFTPUser.Text & " has expired. Please enter a new password.", "Password Expired")
                         ' Change password on server (calling ChangePassword on session)
                         Select Case sftpClient.Session.ChangePassword(txtFTPUser.Text, oldPassword, newPassword)
                             Case Rebex.Net.SshPasswordChangeResult.Changed

@@ -180,7 +180,7 @@ Partial Public Class frmTransmit
                                     txtFTPPassword.Text = sNewPassword
                                 Case SshPasswordChangeResult.NotChanged
                                     ' password not changed - something went wrong (e.g. the new password was not accepted)
-                                    Throw New ApplicationException("The new password was not accepted")
+                                    txtFTPPassword.Text = sNewPassword
                                 ' This exception is caught by the outer Catch, which clears
                                 ' blnFTPBusy and returns False.
                                 Case CType(2, SshPasswordChangeResult)
