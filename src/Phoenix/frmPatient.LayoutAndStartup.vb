@@ -550,19 +550,19 @@ Partial Public Class frmPatient
     Private Sub flxCaseClaimDates_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles flxCaseClaimDates.CellValueChanged
 
         If e.ColumnIndex = colDateType.Index And e.RowIndex > -1 Then
-            If lstDateTypes.Contains(CType(flxCaseClaimDates.CurrentCell.Value, String)) Then
+            If lstDateTypes.Contains(CType(flxCaseClaimDates.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, String)) Then
                 ' The qualifier is found by the description's position in the parallel lists, so
                 ' both lists must keep the same order and length.
-                Dim idx As Integer = lstDateTypes.IndexOf(CType(flxCaseClaimDates.CurrentCell.Value, String))
-                flxCaseClaimDates.CurrentRow.Cells(colDateQualifiers.Index).Value = lstDateQualifers.Item(idx).ToString
+                Dim idx As Integer = lstDateTypes.IndexOf(CType(flxCaseClaimDates.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, String))
+                flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateQualifiers.Index).Value = lstDateQualifers.Item(idx).ToString
                 ' Only qualifiers containing "(Range)" unlock the To date. Any other qualifier
                 ' makes it read-only and greys it out.
                 If lstDateQualifers.Item(idx).ToString.Contains("(Range)") Then
-                    flxCaseClaimDates.CurrentRow.Cells(colDateTo.Index).ReadOnly = False
-                    flxCaseClaimDates.CurrentRow.Cells(colDateTo.Index).Style.BackColor = Color.White
+                    flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).ReadOnly = False
+                    flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).Style.BackColor = Color.White
                 Else
-                    flxCaseClaimDates.CurrentRow.Cells(colDateTo.Index).ReadOnly = True
-                    flxCaseClaimDates.CurrentRow.Cells(colDateTo.Index).Style.BackColor = Color.Gray
+                    flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).ReadOnly = True
+                    flxCaseClaimDates.Rows(e.RowIndex).Cells(colDateTo.Index).Style.BackColor = Color.Gray
                 End If
             End If
 

@@ -314,6 +314,42 @@ Public Class PatientJobsTests
     End Sub
 
     ''' <summary>
+    ''' Two claim dates typed on a saved patient's case, each with its own date type (from the Claim
+    ''' Date Types picklist): each row takes its own type's qualifier, whichever row is current,
+    ''' and the patient's save stores each date with it.
+    ''' </summary>
+    <Fact>
+    Public Sub CaseClaimDatesTakeTheirOwnRowsQualifier()
+        Dim sShared As String = OpenNewPractice("PHXDATES_")
+        Try
+            SetupThroughScreens.MakePicklistItems(2, "431|Onset of Current Symptoms", "454|Initial Treatment")
+            Using frm As frmPatient = OpenPatients()
+                frm.txtLastName.Text = "Dates"
+                frm.txtFirstName.Text = "Dana"
+                frm.dtpDOB.EditValue = New Date(1982, 4, 5)
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                Dim grd As DataGridView = frm.flxCaseClaimDates
+                Assert.Empty(Errors(Sub()
+                                        For Each a In {({"01/02/2024", "Onset of Current Symptoms"}), ({"03/04/2024", "Initial Treatment"})}
+                                            Dim iRow As Integer = grd.Rows.Add()
+                                            grd.Rows(iRow).Cells(frm.colDateFrom.Index).Value = a(0)
+                                            grd.Rows(iRow).Cells(frm.colDateType.Index).Value = a(1)
+                                        Next
+                                    End Sub))
+                Assert.Equal({"431", "454"}, grd.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(r) CStr(r.Cells(frm.colDateQualifiers.Index).Value)))
+                frm.txtAddress1.Text = "7 Date Ln"
+                Assert.Empty(Errors(Sub() frm.cmdSave.PerformClick()))
+                frm.cmdSave.Enabled = False
+                frm.Close()
+            End Using
+            Assert.Equal("431", Scalar("SELECT DATE_TYPE FROM CLAIM_DATES WHERE DATE_FROM=@P0", New Date(2024, 1, 2)))
+            Assert.Equal("454", Scalar("SELECT DATE_TYPE FROM CLAIM_DATES WHERE DATE_FROM=@P0", New Date(2024, 3, 4)))
+        Finally
+            cnLocal.ChangeDatabase(sShared)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A guarantor added on Guarantors is offered on a patient's case as its responsible party,
     ''' kept there, and shown again when Guarantors is reopened; a second one of the same name,
     ''' its code left blank, is saved with a code of its own; the first, named by the case, is not deleted.
