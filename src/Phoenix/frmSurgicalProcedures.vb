@@ -171,8 +171,9 @@ Public Class frmSurgicalProcedures
 
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
         SaveFields()
-        ' In AddNew or Edit mode the form was opened by another screen. It closes after saving and
-        ' returns the quick code through gloLookupResult.
+        ' In AddNew or Edit mode the form was opened by another screen. It closes after a save that
+        ' went through (Save off again) and returns the quick code through gloLookupResult.
+        If cmdSave.Enabled = True Then Exit Sub
         Select Case gloFormLoadModifier
             Case "AddNew", "Edit"
                 gloLookupResult = txtQCode.Text
