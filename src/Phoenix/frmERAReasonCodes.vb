@@ -204,6 +204,7 @@ Public Class frmERAReasonCodes
         lupCategoryCode1.EditValue = ""
         lupCategoryCode2.EditValue = ""
         tblReasonCodeExceptions = New DataTable
+        LoadExceptions()
     End Sub
     ''' <summary>
     ''' Loads the focused grid row into the editor. blnExpand is False when called from selection
