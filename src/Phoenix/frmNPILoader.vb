@@ -94,6 +94,9 @@ Public Class frmNPILoader
                                         ' so the label only repaints when it is forced to.
                                         lblLineNumber.Refresh()
                                     Catch ex As Exception
+                                        ' A failed insert is reported and ends the import.
+                                        MsgBox(ex.Message)
+                                        Exit Sub
                                     End Try
                                 End Using
                             End If

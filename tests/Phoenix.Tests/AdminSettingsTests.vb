@@ -231,6 +231,40 @@ Public Class AdminSettingsTests
     End Sub
 
     ''' <summary>
+    ''' NPI Database: an insert that fails (here the connection is not open) is reported by a message,
+    ''' not dropped without notice while the import carries on.
+    ''' </summary>
+    <Fact>
+    Public Sub NpiImportReportsFailedInsert()
+        ShowMain()
+        Dim sRun As String = CStr(New Random().Next(100000, 999999))
+        Dim lstLines As New List(Of String) From {String.Join(",", Enumerable.Range(0, 48).Select(Function(i) """Column " & i & """"))}
+        Dim arrFields(47) As String
+        arrFields(0) = "1" & sRun & "001" : arrFields(1) = "1" : arrFields(5) = "SMITH" : arrFields(6) = "JOHN"
+        arrFields(20) = "1 MAIN ST" : arrFields(22) = "SPRINGFIELD" : arrFields(23) = "IL"
+        arrFields(24) = "627011234" : arrFields(47) = "225100000X"
+        lstLines.Add(String.Join(",", arrFields.Select(Function(s) """" & s & """")))
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "npi-" & sRun & ".csv")
+        IO.File.WriteAllLines(sFile, lstLines)
+        Dim tmrAnswer As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmrAnswer)
+        Dim cnKeep As SqlConnection = cnLocal
+        Try
+            Dim frm As frmNPILoader = MainWindow.ClickItem(Main.cmdImportNPIDB)
+            frm.txtCSVFile.Text = sFile
+            cnLocal = New SqlConnection(gloConnectionString)
+            frm.cmdImport.PerformClick()
+            cnLocal = cnKeep
+            frm.Close()
+            Assert.Single(lstMsgs)
+        Finally
+            cnLocal = cnKeep
+            tmrAnswer.Dispose()
+            IO.File.Delete(sFile)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Quotes: a quote added on screen is stored in PHX_SHARED.QUOTES, the table the login reads
     ''' its quote of the day from, with the user who added it.
     ''' </summary>
