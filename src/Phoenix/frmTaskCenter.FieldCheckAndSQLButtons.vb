@@ -75,9 +75,9 @@ Partial Public Class frmTaskCenter
 
                                 End If
                         End Select
-                    ' Whole-number, float and bit fields use the Int boxes, and decimal and money
-                    ' use the Amount boxes. Any type not listed falls to the plain text boxes.
-                    Case "bit", "float", "int", "numeric", "real", "smallint", "tinyint"
+                    ' Whole-number and bit fields use the Int boxes; decimal, money, float, numeric
+                    ' and real use the Amount boxes. Any type not listed falls to the plain text boxes.
+                    Case "bit", "int", "smallint", "tinyint"
                         Select Case cboFieldOperator.SelectedIndex
                             Case 0
                                 If txtMinInt.EditValue <> "" Then
@@ -128,7 +128,7 @@ Partial Public Class frmTaskCenter
 
                                 End If
                         End Select
-                    Case "decimal", "money"
+                    Case "decimal", "money", "float", "numeric", "real"
                         Select Case cboFieldOperator.SelectedIndex
                             Case 0
                                 If txtMinAmount.EditValue <> "" Then

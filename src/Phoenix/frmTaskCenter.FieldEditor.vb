@@ -98,8 +98,8 @@ Partial Public Class frmTaskCenter
                     lciMinInt.HideToCustomization()
                     lciMaxInt.HideToCustomization()
 
-                ' bit, float, real and numeric also use the whole-number boxes.
-                Case "bit", "float", "int", "numeric", "real", "smallint", "tinyint"
+                ' bit also uses the whole-number boxes; float, numeric and real use the amount boxes below.
+                Case "bit", "int", "smallint", "tinyint"
                     lciMinValue.HideToCustomization()
                     lciMaxValue.HideToCustomization()
                     lciMinDate.HideToCustomization()
@@ -109,7 +109,7 @@ Partial Public Class frmTaskCenter
                     lciMinInt.RestoreFromCustomization(lciFieldsIs, InsertType.Bottom)
                     lciMaxInt.RestoreFromCustomization(lciMinInt, InsertType.Bottom)
 
-                Case "money", "decimal"
+                Case "money", "decimal", "float", "numeric", "real"
 
                     lciMinValue.HideToCustomization()
                     lciMaxValue.HideToCustomization()
@@ -198,7 +198,7 @@ Partial Public Class frmTaskCenter
                         dtpMinDate.EditValue = .Cells(colFieldMin.Index).Value
                     End If
 
-                Case "bit", "float", "int", "numeric", "real", "smallint", "tinyint"
+                Case "bit", "int", "smallint", "tinyint"
 
                     ' Values that aren't numeric are skipped, so the editors keep their previous
                     ' contents.
@@ -209,7 +209,7 @@ Partial Public Class frmTaskCenter
                         txtMinInt.EditValue = .Cells(colFieldMin.Index).Value
                     End If
 
-                Case "money", "decimal"
+                Case "money", "decimal", "float", "numeric", "real"
 
                     If IsNumeric(.Cells(colFieldMax.Index).Value) Then
                         txtMaxAmount.EditValue = .Cells(colFieldMax.Index).Value

@@ -293,11 +293,11 @@ Partial Public Class frmTaskCenter
                         If IsDate(dtpMaxDate.EditValue) = True And dtpMaxDate.Enabled = True Then .Cells(colFieldMax.Index).Value = FormatDateTime(CDate(dtpMaxDate.EditValue), DateFormat.ShortDate)
                         If IsDate(dtpMinDate.EditValue) = True And dtpMinDate.Enabled = True Then .Cells(colFieldMin.Index).Value = FormatDateTime(CDate(dtpMinDate.EditValue), DateFormat.ShortDate)
 
-                    ' bit and float share the whole-number editors.
-                    Case "bit", "float", "int", "numeric", "real", "smallint", "tinyint"
+                    ' bit shares the whole-number editors.
+                    Case "bit", "int", "smallint", "tinyint"
                         If IsNumeric(txtMinInt.EditValue) = True And txtMinInt.Enabled = True Then .Cells(colFieldMin.Index).Value = txtMinInt.EditValue
                         If IsNumeric(txtMaxInt.EditValue) = True And txtMaxInt.Enabled = True Then .Cells(colFieldMax.Index).Value = txtMaxInt.EditValue
-                    Case "money", "decimal"
+                    Case "money", "decimal", "float", "numeric", "real"
                         If IsNumeric(txtMinAmount.EditValue) = True And txtMinAmount.Enabled = True Then .Cells(colFieldMin.Index).Value = txtMinAmount.EditValue
                         If IsNumeric(txtMaxAmount.EditValue) = True And txtMaxAmount.Enabled = True Then .Cells(colFieldMax.Index).Value = txtMaxAmount.EditValue
                     ' Any other type, such as text, takes the plain value boxes as entered.
@@ -322,10 +322,10 @@ Partial Public Class frmTaskCenter
                     Case "date", "datetime", "smalldatetime", "timestamp"
                         If IsDate(dtpMaxDate.EditValue) = True And dtpMaxDate.Enabled = True Then .Cells(colFieldMax.Index).Value = FormatDateTime(CDate(dtpMaxDate.EditValue), DateFormat.ShortDate)
                         If IsDate(dtpMinDate.EditValue) = True And dtpMinDate.Enabled = True Then .Cells(colFieldMin.Index).Value = FormatDateTime(CDate(dtpMinDate.EditValue), DateFormat.ShortDate)
-                    Case "bit", "float", "int", "numeric", "real", "smallint", "tinyint"
+                    Case "bit", "int", "smallint", "tinyint"
                         If IsNumeric(txtMinInt.EditValue) = True And txtMinInt.Enabled = True Then .Cells(colFieldMin.Index).Value = txtMinInt.EditValue
                         If IsNumeric(txtMaxInt.EditValue) = True And txtMaxInt.Enabled = True Then .Cells(colFieldMax.Index).Value = txtMaxInt.EditValue
-                    Case "money", "decimal"
+                    Case "money", "decimal", "float", "numeric", "real"
                         If IsNumeric(txtMinAmount.EditValue) = True And txtMinAmount.Enabled = True Then .Cells(colFieldMin.Index).Value = txtMinAmount.EditValue
                         If IsNumeric(txtMaxAmount.EditValue) = True And txtMaxAmount.Enabled = True Then .Cells(colFieldMax.Index).Value = txtMaxAmount.EditValue
                     Case Else

@@ -705,6 +705,40 @@ Public Class BillingJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Task Manager: a filter on a float column, which holds fractions (a FEE_RATIO column given to
+    ''' the practice's BILLING_HEADER for this case), offers the amount boxes for its bounds, as a
+    ''' decimal column does, not the whole-number boxes; a bound of 1.25 stays 1.25 there.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskFilterOnAFloatColumnTakesAmounts()
+        MakeCodes()
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = TestDatabase.AnswerMessageBoxes(tmr)
+        Scalar("ALTER TABLE BILLING_HEADER ADD FEE_RATIO FLOAT NULL")
+        Try
+            Using frm As frmTaskCenter = CType(MainWindow.ClickItem(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdTaskManager), frmTaskCenter)
+                Pump(500)
+                AddTask(frm, "Ratio claims", 0, Sub()
+                                                    ClickHeaderButton(frm, "lcgFields_CustomButtonClick", frm.lcgFields, 0)
+                                                    frm.cboTable.SelectedIndex = frm.cboTable.Properties.Items.IndexOf("BILLING_HEADER")
+                                                    frm.cboFields.SelectedIndex = frm.cboFields.Properties.Items.IndexOf("FEE_RATIO")
+                                                    frm.cboFieldOperator.SelectedIndex = 2
+                                                    Assert.True(frm.lciMinAmount.Visible AndAlso frm.lciMaxAmount.Visible)
+                                                    Assert.False(frm.lciMinInt.Visible OrElse frm.lciMaxInt.Visible)
+                                                    frm.txtMinAmount.EditValue = 1.25D
+                                                    Assert.Equal(1.25D, frm.txtMinAmount.EditValue)
+                                                    frm.cmdFieldsCancel.PerformClick()
+                                                End Sub)
+                NoBoxes(lstBoxes)
+                DeleteTask(frm, "Ratio claims")
+            End Using
+        Finally
+            tmr.Dispose()
+            Scalar("ALTER TABLE BILLING_HEADER DROP COLUMN FEE_RATIO")
+        End Try
+    End Sub
+
     Private Function ReportOf(frm As Form) As DevExpress.XtraReports.UI.XtraReport
         Return CType(frm.GetType().GetField("rptCurrent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), DevExpress.XtraReports.UI.XtraReport)
     End Function
