@@ -80,49 +80,49 @@ Partial Public Class frmTaskCenter
                     Case "bit", "int", "smallint", "tinyint"
                         Select Case cboFieldOperator.SelectedIndex
                             Case 0
-                                If txtMinInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 1
-                                If txtMinInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 2
-                                If txtMinInt.EditValue <> "" And txtMaxInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) And IsNumeric(txtMaxInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 3
-                                If txtMinInt.EditValue <> "" And txtMaxInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) And IsNumeric(txtMaxInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 4
-                                If txtMinInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 5
-                                If txtMaxInt.EditValue <> "" Then
+                                If IsNumeric(txtMaxInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 6
-                                If txtMinInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 7
-                                If txtMinInt.EditValue <> "" Then
+                                If IsNumeric(txtMinInt.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
@@ -131,49 +131,49 @@ Partial Public Class frmTaskCenter
                     Case "decimal", "money", "float", "numeric", "real"
                         Select Case cboFieldOperator.SelectedIndex
                             Case 0
-                                If txtMinAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 1
-                                If txtMinAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 2
-                                If txtMinAmount.EditValue <> "" And txtMaxAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) And IsNumeric(txtMaxAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 3
-                                If txtMinAmount.EditValue <> "" And txtMaxAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) And IsNumeric(txtMaxAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 4
-                                If txtMinAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 5
-                                If txtMaxAmount.EditValue <> "" Then
+                                If IsNumeric(txtMaxAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 6
-                                If txtMinAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 
                                 End If
                             Case 7
-                                If txtMinAmount.EditValue <> "" Then
+                                If IsNumeric(txtMinAmount.EditValue) Then
                                     cmdFieldsOK.Enabled = True
                                 Else
 

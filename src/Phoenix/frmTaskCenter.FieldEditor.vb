@@ -151,11 +151,11 @@ Partial Public Class frmTaskCenter
 
     End Sub
 
-    Private Sub txtFieldMin_EditValueChanged(sender As Object, e As EventArgs) Handles txtFieldMin.EditValueChanged
+    Private Sub txtFieldMin_EditValueChanged(sender As Object, e As EventArgs) Handles txtFieldMin.EditValueChanged, txtMinInt.EditValueChanged, txtMinAmount.EditValueChanged
         CheckToEnableFieldOKButton()
     End Sub
 
-    Private Sub txtFieldMax_EditValueChanged(sender As Object, e As EventArgs) Handles txtFieldMax.EditValueChanged
+    Private Sub txtFieldMax_EditValueChanged(sender As Object, e As EventArgs) Handles txtFieldMax.EditValueChanged, txtMaxInt.EditValueChanged, txtMaxAmount.EditValueChanged
         CheckToEnableFieldOKButton()
     End Sub
 

@@ -708,7 +708,8 @@ Public Class BillingJobsTests
     ''' <summary>
     ''' Task Manager: a filter on a float column, which holds fractions (a FEE_RATIO column given to
     ''' the practice's BILLING_HEADER for this case), offers the amount boxes for its bounds, as a
-    ''' decimal column does, not the whole-number boxes; a bound of 1.25 stays 1.25 there.
+    ''' decimal column does, not the whole-number boxes; a bound of 1.25 stays 1.25 there. With both
+    ''' bounds entered OK turns on, and the row is added to the task's fields and saved with them.
     ''' </summary>
     <Fact>
     Public Sub TaskFilterOnAFloatColumnTakesAmounts()
@@ -728,9 +729,16 @@ Public Class BillingJobsTests
                                                     Assert.False(frm.lciMinInt.Visible OrElse frm.lciMaxInt.Visible)
                                                     frm.txtMinAmount.EditValue = 1.25D
                                                     Assert.Equal(1.25D, frm.txtMinAmount.EditValue)
-                                                    frm.cmdFieldsCancel.PerformClick()
+                                                    ' with both bounds entered OK turns on and adds the row with them
+                                                    frm.txtMaxAmount.EditValue = 2.5D
+                                                    Assert.True(frm.cmdFieldsOK.Enabled)
+                                                    frm.cmdFieldsOK.PerformClick()
+                                                    Assert.Equal(1, frm.flxFields.RowCount)
+                                                    Assert.Equal({"FEE_RATIO", "1.25", "2.5"}, {CStr(frm.flxFields.Rows(0).Cells(frm.colFieldName.Index).Value), CStr(frm.flxFields.Rows(0).Cells(frm.colFieldMin.Index).Value), CStr(frm.flxFields.Rows(0).Cells(frm.colFieldMax.Index).Value)})
                                                 End Sub)
                 NoBoxes(lstBoxes)
+                Dim iTask As Integer = CInt(Scalar("SELECT UID FROM TASKS WHERE DESCRIPTION='Ratio claims'"))
+                Assert.Equal("1.25|2.5", CStr(Scalar("SELECT MINVALUE + '|' + MAXVALUE FROM TASK_FIELDS WHERE TASKUID=@P0 AND FIELD_NAME='FEE_RATIO'", iTask)))
                 DeleteTask(frm, "Ratio claims")
             End Using
         Finally
