@@ -99,7 +99,8 @@ Public Class BillingTests
 
     ''' <summary>
     ''' ERA Reason Codes: a new exception row saved by Save Exceptions, then edited and saved again,
-    ''' is one stored exception of the code, with the edit (on a practice of its own).
+    ''' is one stored exception of the code, with the edit; Add then gives an empty exceptions grid,
+    ''' so a row edited there and saved leaves that code's exception as it was (on a practice of its own).
     ''' </summary>
     <Fact>
     Public Sub ReasonCodeExceptionSavedTwiceIsOneRow()
@@ -125,46 +126,15 @@ Public Class BillingTests
                                                 Next
                                             End Sub))
             Assert.Equal("1 3", CStr(Scalar("SELECT CAST(COUNT(*) AS VARCHAR(10)) + ' ' + CAST(MAX(PAYMENT_TYPE) AS VARCHAR(10)) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = (SELECT UID FROM ERA_REASON_CODES WHERE QCODE = 'OA-23')")))
-        Finally
-            frm?.Close()
-            cnLocal.ChangeDatabase(sShared)
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' ERA Reason Codes: Add after a code with an exception was shown gives an empty exceptions grid,
-    ''' so a row edited there and saved by Save Exceptions leaves the shown code's exception as it
-    ''' was (on a practice of its own).
-    ''' </summary>
-    <Fact>
-    Public Sub ReasonCodeAddLeavesShownCodesExceptions()
-        Dim sShared As String = TestDatabase.OpenPractice()
-        cnLocal.ChangeDatabase(TestDatabase.MakePractice("PHXRC_" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper))
-        Dim frm As frmERAReasonCodes = Nothing
-        Try
-            SetupThroughScreens.lstBoxes.Clear()
-            MakeReasonCode("OA-18", "Exact duplicate claim", "Duplicate", 0, 0, True)
-            Assert.Empty(SetupThroughScreens.lstBoxes)
-            Assert.Empty(MessageBoxesDuring(Sub() frm = CType(Open(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdERAReasonCodes), frmERAReasonCodes)))
-            frm.viewReasonCodes.FocusedRowHandle = Enumerable.Range(0, frm.viewReasonCodes.RowCount).Single(Function(i) CStr(frm.viewReasonCodes.GetRowCellValue(i, "QCODE")) = "OA-18")
-            Application.DoEvents()
             Assert.Empty(MessageBoxesDuring(Sub()
-                                                frm.cmdEditReasonCode.PerformClick()
-                                                frm.cmdAddException.PerformClick()
-                                                Dim dgv As DataGridView = frm.gridExceptions.Controls.OfType(Of DataGridView)().First()
-                                                Dim iCol As Integer = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "PAYMENT_TYPE").Index
-                                                dgv.CurrentCell = dgv.Rows(0).Cells(iCol)
-                                                dgv.CurrentCell.Value = 2
-                                                frm.cmdSaveExceptions.PerformClick()
                                                 frm.cmdAddReasonCode.PerformClick()
                                                 frm.cmdAddException.PerformClick()
-                                                dgv = frm.gridExceptions.Controls.OfType(Of DataGridView)().First()
-                                                iCol = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "PAYMENT_TYPE").Index
-                                                dgv.CurrentCell = dgv.Rows(0).Cells(iCol)
-                                                dgv.CurrentCell.Value = 3
+                                                Dim dgv As DataGridView = frm.gridExceptions.Controls.OfType(Of DataGridView)().First()
+                                                dgv.CurrentCell = dgv.Rows(0).Cells(dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "PAYMENT_TYPE").Index)
+                                                dgv.CurrentCell.Value = 2
                                                 frm.cmdSaveExceptions.PerformClick()
                                             End Sub))
-            Assert.Equal("1 2", CStr(Scalar("SELECT CAST(COUNT(*) AS VARCHAR(10)) + ' ' + CAST(MAX(PAYMENT_TYPE) AS VARCHAR(10)) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = (SELECT UID FROM ERA_REASON_CODES WHERE QCODE = 'OA-18')")))
+            Assert.Equal("1 3", CStr(Scalar("SELECT CAST(COUNT(*) AS VARCHAR(10)) + ' ' + CAST(MAX(PAYMENT_TYPE) AS VARCHAR(10)) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = (SELECT UID FROM ERA_REASON_CODES WHERE QCODE = 'OA-23')")))
         Finally
             frm?.Close()
             cnLocal.ChangeDatabase(sShared)
