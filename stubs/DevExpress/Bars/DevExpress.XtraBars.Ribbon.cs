@@ -161,6 +161,8 @@ namespace DevExpress.XtraBars.Ribbon
             {
                 box = new GroupBox { Text = text, Enabled = enabled, Padding = new Padding(3, 0, 3, 3), Margin = new Padding(2), Height = 84 };
                 strip = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.Fill, CanOverflow = false, BackColor = Color.Transparent };
+                // An item that grows after the fill (an edit item's caption measured again in the strip's font) widens the box, so no item is cut off.
+                strip.LayoutCompleted += (s, e) => { if (box.Width != BoxWidth()) { box.Width = BoxWidth(); Page?.FitGroups(); } };
                 box.Controls.Add(strip);
                 FillStrip();
             }
@@ -190,9 +192,11 @@ namespace DevExpress.XtraBars.Ribbon
             if (strip == null) return;
             ItemLinks.FillStrip(strip.Items, false);
             strip.PerformLayout();
-            box.Width = Math.Max(strip.PreferredSize.Width, TextRenderer.MeasureText(text, box.Font).Width + 10) + 10;
+            box.Width = BoxWidth();
             Page?.FitGroups();
         }
+
+        int BoxWidth() { return Math.Max(strip.PreferredSize.Width, TextRenderer.MeasureText(text, box.Font).Width + 10) + 10; }
     }
 
     /// <summary>The ribbon: application button, quick-access and page-header links, and one tab per visible page.</summary>
