@@ -295,11 +295,12 @@ Public Class frmPrintSuperbills
                 Dim sResources As String = ""
                 Dim strResource As String() = barResources.EditValue.ToString.Split(",")
                 For index = 0 To UBound(strResource)
-                    ' The pattern looks for the resource between pipes, as in '%|' + value + '|%',
-                    ' inside the RESOURCES column. The conditions are joined with OR. Substring(3)
+                    ' The pattern looks for the resource between pipes, as in '%|value|%', inside
+                    ' the RESOURCES column; the pipes are in the parameter's value, since InsertWhereClause
+                    ' splits the where clause at "|". The conditions are joined with OR. Substring(3)
                     ' drops the leading " OR", so " OR (a) OR (b)" becomes " (a) OR (b)".
-                    sResources = sResources & " OR ([APPOINTMENTS].[RESOURCES] LIKE '%|' + @RES" & index & " + '|%')" 'determines if the resource is in the list
-                    lstParams.Add(New SqlParameter("@RES" & index, strResource(index).Trim))
+                    sResources = sResources & " OR ([APPOINTMENTS].[RESOURCES] LIKE @RES" & index & ")" 'determines if the resource is in the list
+                    lstParams.Add(New SqlParameter("@RES" & index, "%|" & strResource(index).Trim & "|%"))
                 Next
                 If sResources.Length > 3 Then
                     sWhereClause = sWhereClause & " AND (" & sResources.Substring(3) & ")"

@@ -308,6 +308,45 @@ Public Class ScheduleJobsTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' Superbills with one resource ticked in Quick Filters list the patients booked under that
+    ''' resource (Resources " |uid| ", set when the appointment is moved on the schedule), not none.
+    ''' </summary>
+    <Fact>
+    Public Sub SuperbillsOfOneResourceListItsPatients()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room R1")
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room R2")
+        Dim iRoomOne As Integer = ResourceUID("Jobs Room R1")
+        Dim iRoomTwo As Integer = ResourceUID("Jobs Room R2")
+        Dim iPtOne As Integer = NewPatient("Jobsroomone")
+        Dim iPtTwo As Integer = NewPatient("Jobsroomtwo")
+        SetupThroughScreens.MakeReport("Jobs Room Superbill", "Superbills", "SELECT APPOINTMENTS.PTID, PATIENT.LNAME AS PATIENT_NAME FROM APPOINTMENTS INNER JOIN PATIENT ON PATIENT.UID = APPOINTMENTS.PTID WHERE PATIENT.LNAME <> ''")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtOne, Today.AddHours(16), iRoomOne).cmdSave.PerformClick()
+        MakeAppointment(frm, iPtTwo, Today.AddHours(16), iRoomTwo).cmdSave.PerformClick()
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoomOne)
+        MouseOnSlot(frm, "OnMouseUp", Today.AddHours(17), iRoomOne)
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoomTwo)
+        MouseOnSlot(frm, "OnMouseUp", Today.AddHours(17), iRoomTwo)
+
+        frm.mnuPrintSuperbills.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Jobs Room Superbill").PerformClick()
+        Using frmBills As frmPrintSuperbills = Global.Phoenix.My.MyProject.Forms.frmMain2.MdiChildren.OfType(Of frmPrintSuperbills).Single()
+            Dim fPatients = Function() frmBills.flxPatients.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(frmBills.colPTID.Index).Value)).ToList()
+            WaitFor(Function() Not frmBills.tmrLoadReport.Enabled)
+            Assert.Contains(iPtOne, fPatients())
+            ' As the resources' checked list does: the items' ticks, then its checked values as the edit value.
+            For Each it As DevExpress.XtraEditors.Controls.CheckedListBoxItem In frmBills.cboResources.Items
+                it.CheckState = If(CInt(it.Value) = iRoomOne, CheckState.Checked, CheckState.Unchecked)
+            Next
+            frmBills.barResources.EditValue = frmBills.cboResources.GetCheckedItems
+            WaitFor(Function() Not frmBills.tmrLoadReport.Enabled)
+            Assert.Contains(iPtOne, fPatients())
+            Assert.DoesNotContain(iPtTwo, fPatients())
+        End Using
+        frm.Close()
+    End Sub
+
     ''' <summary>After Save the code table's grid shows every stored row, the new one too, not only the first.</summary>
     <Fact>
     Public Sub CodeGridShowsAllRowsAfterSave()
