@@ -656,6 +656,9 @@ Public Class frmWarnings
 
     End Sub
     Private Sub cpeText_CustomDisplayText(ByVal sender As Object, ByVal e As CustomDisplayTextEventArgs) Handles cpeText.CustomDisplayText
+        ' A DBNull edit value means no colour is chosen (as RefreshExample and SaveFields read it),
+        ' so the picker keeps its own text.
+        If IsDBNull(e.Value) Then Exit Sub
         Dim selColor As Color = CType(e.Value, Color)
         Dim displayName As String = selColor.ToString()
         ' The last non-system KnownColor with a matching ARGB wins. Where two names share a value,
@@ -673,6 +676,8 @@ Public Class frmWarnings
     End Sub
 
     Private Sub cpeBack_CustomDisplayText(ByVal sender As Object, ByVal e As CustomDisplayTextEventArgs) Handles cpeBack.CustomDisplayText
+        ' As for cpeText, DBNull (no colour chosen) keeps the picker's own text.
+        If IsDBNull(e.Value) Then Exit Sub
         Dim selColor As Color = CType(e.Value, Color)
         Dim displayName As String = selColor.ToString()
         ' Same naming rule as cpeText_CustomDisplayText.

@@ -182,7 +182,9 @@ Public Class frmWorkStatus
         SaveFields
 
         ' In AddNew and Edit modes the form was opened to produce one value. The caller reads the
-        ' saved quick code from gloLookupResult after the form closes.
+        ' saved quick code from gloLookupResult after the form closes, once the save went through
+        ' (Save off again).
+        If cmdSave.Enabled = True Then Exit Sub
         Select Case gloFormLoadModifier
             Case "AddNew", "Edit"
                 'User invoked form in order to add/edit one value

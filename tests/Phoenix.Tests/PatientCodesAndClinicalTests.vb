@@ -142,6 +142,31 @@ Public Class PatientCodesAndClinicalTests
     End Sub
 
     ''' <summary>
+    ''' Work Status opened to add one code, as Lookup's Add opens it: a duplicate quick code is
+    ''' refused with its message, and the form stays open on the entry and hands back no code.
+    ''' </summary>
+    <Fact>
+    Public Sub WorkStatusAddNewStaysOpenOnRefusedCode()
+        SetRights("frmWorkStatus:Add:Edit:Delete")
+        SetupThroughScreens.AddWorkStatus("WSKEEP", "Kept code")
+        gloFormLoadModifier = "AddNew"
+        gloLookupResult = ""
+        Dim frm As New frmWorkStatus
+        Try
+            frm.Show()
+            frm.txtQCode.Text = "WSKEEP"
+            frm.txtDescription.Text = "Typed again"
+            Assert.Equal({"Quick-Code must be Unique"}, AnswerMessageBoxes("OK", AddressOf frm.cmdSave.PerformClick))
+            Assert.True(frm.Visible)
+            Assert.Equal("Typed again", frm.txtDescription.Text)
+            Assert.Equal("", gloLookupResult)
+        Finally
+            gloFormLoadModifier = ""
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Save, New and Delete follow the user's rights from the security tree: Work Status with Edit
     ''' only lets an edit be saved but offers no New or Delete; Warning Codes with View only keeps
     ''' all three off, even after an edit.
@@ -218,6 +243,29 @@ Public Class PatientCodesAndClinicalTests
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM PKWARNINGS WHERE QCODE='LATEX'")))
             Assert.Equal("Zinc allergy", Scalar("SELECT MESSAGE FROM PKWARNINGS WHERE QCODE='ZINC'"))
             Assert.Equal("ZINC", frm.txtQCode.Text)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Warning Codes: a text colour picker holding no colour (DBNull, as SaveFields reads it) shows
+    ''' its text, and the warning is saved with TEXT_COLOR -1.
+    ''' </summary>
+    <Fact>
+    Public Sub WarningWithoutTextColourSaves()
+        SetRights("frmWarnings:Add:Edit:Delete")
+        Dim sCode As String = "NC" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper
+        Dim frm As frmWarnings = Click(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdPatientWarningCodes)
+        Try
+            If frm.txtQCode.Text <> "" Then frm.cmdNew.PerformClick()
+            frm.txtQCode.Text = sCode
+            frm.txtMessage.Text = "No colour"
+            frm.cpeText.EditValue = DBNull.Value
+            Assert.NotNull(frm.cpeText.DisplayText)
+            frm.cmdSave.PerformClick()
+            Assert.False(frm.cmdSave.Enabled)
+            Assert.Equal(-1, CInt(TestDatabase.Scalar("SELECT TEXT_COLOR FROM PKWARNINGS WHERE QCODE=@P0", sCode)))
         Finally
             frm.Close()
         End Try
