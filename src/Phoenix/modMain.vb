@@ -379,8 +379,7 @@ Module modMain
                         cmdFill.Parameters.AddWithValue("@QCODE", If(gloCurrentPatChart, ""))
                         Try
                             Using rdrFill As SqlDataReader = cmdFill.ExecuteReader
-                                rdrFill.Read()
-                                If CDbl(rdrFill("LAST_SALUTATION").ToString) = 0 Then
+                                If Not rdrFill.Read() OrElse Val(rdrFill("LAST_SALUTATION").ToString) = 0 Then
                                     iLastSal = -1
                                 Else
                                     iLastSal = CShort(rdrFill("LAST_SALUTATION").ToString)
@@ -407,14 +406,15 @@ Module modMain
                         End Try
                     End Using
                     For lngRow = 0 To tblFills.Rows.Count - 1
-                        If tblFills.Rows(CInt(lngRow))("IDX") = iLastSal Then Exit For
+                        If tblFills.Rows(CInt(lngRow))("IDX") = iLastSal Then lngRow = lngRow + 1 : Exit For
                         If iLastSal = -1 Then Exit For
                     Next
                     If lngRow > tblFills.Rows.Count - 1 Then lngRow = 0
+                    If tblFills.Rows.Count = 0 Then strFillItem = "" : Return strResult
                     strFillItem = tblFills.Rows(CInt(lngRow))("SmartFill").ToString
                     Using cmdUpdate As New SqlCommand("UPDATE PATIENT SET LAST_SALUTATION=@LastSal WHERE QCODE=@QCODE", cnLocal)
                         Try
-                            cmdUpdate.Parameters.AddWithValue("@LastSal", iLastSal)
+                            cmdUpdate.Parameters.AddWithValue("@LastSal", tblFills.Rows(CInt(lngRow))("IDX"))
                             cmdUpdate.Parameters.AddWithValue("@QCODE", If(gloCurrentPatChart, ""))
                             cmdUpdate.ExecuteNonQuery()
                         Catch ex As SqlException
@@ -428,8 +428,7 @@ Module modMain
                         cmdFill.Parameters.AddWithValue("@QCODE", If(gloCurrentPatChart, ""))
                         Try
                             Using rdrFill As SqlDataReader = cmdFill.ExecuteReader
-                                rdrFill.Read()
-                                If rdrFill("LAST_SALUTATION") = 0 Then
+                                If Not rdrFill.Read() OrElse Val(rdrFill("LAST_SALUTATION").ToString) = 0 Then
                                     iLastSal = -1
                                 Else
                                     iLastSal = CShort(rdrFill("LAST_SALUTATION"))
@@ -456,12 +455,12 @@ Module modMain
                         End Try
                     End Using
                     strNewFill = ""
-                    Do While strNewFill = ""
+                    Do While strNewFill = "" And tblFills.Rows.Count > 0
                         iRandom = CShort(Int(tblFills.Rows.Count * Rnd()))
                         For iRow = 0 To tblFills.Rows.Count - 1
                             If iRow = iRandom Then Exit For
                         Next
-                        If tblFills.Rows(iRow)("IDX") <> iLastSal Then strNewFill = tblFills.Rows(iRow)("SmartFill").ToString
+                        If tblFills.Rows(iRow)("IDX") <> iLastSal Or tblFills.Rows.Count = 1 Then strNewFill = tblFills.Rows(iRow)("SmartFill").ToString
                     Loop
                     strFillItem = strNewFill
 
@@ -625,7 +624,7 @@ Module modMain
                 Using rdrTemp As SqlDataReader = cmdTemp.ExecuteReader
                     rdrTemp.Read()
                     For iField = 0 To rdrTemp.FieldCount - 1
-                        If InStr(strFieldList, rdrTemp.GetName(iField).ToString & "|") > 0 Then strColumns = strColumns & QuoteSqlName(rdrTemp.GetName(iField).ToString) & ", "
+                        If InStr(strFieldList, "|" & rdrTemp.GetName(iField).ToString & "|") > 0 Or rdrTemp.GetName(iField).ToString = "UID" Then strColumns = strColumns & QuoteSqlName(rdrTemp.GetName(iField).ToString) & ", "
                     Next
                     rdrTemp.Close()
                 End Using
@@ -638,7 +637,7 @@ Module modMain
 
         intResult = 1000
         strColumns = strColumns.Substring(0, strColumns.Length - 2)
-        Using cmdCopy As New SqlCommand("INSERT INTO " & QuoteSqlName(strTableName) & " SELECT " & strColumns & " FROM " & QuoteSqlName(strTempTable) & ";", cnLocal)
+        Using cmdCopy As New SqlCommand(If(InStr(strColumns, "[UID]") > 0, "SET IDENTITY_INSERT " & QuoteSqlName(strTableName) & " ON; ", "") & "INSERT INTO " & QuoteSqlName(strTableName) & " (" & strColumns & ") SELECT " & strColumns & " FROM " & QuoteSqlName(strTempTable) & ";" & If(InStr(strColumns, "[UID]") > 0, " SET IDENTITY_INSERT " & QuoteSqlName(strTableName) & " OFF;", ""), cnLocal)
             Try
                 cmdCopy.ExecuteNonQuery()
             Catch ex As Exception
@@ -714,11 +713,19 @@ Module modMain
                         strValues = ""
                         For n = 0 To tblSchema.Rows.Count - 1
                             If Not blnRemoveUniqueID Or Not CBool(tblSchema.Rows(n)("IsIdentity").ToString) Then
-                                Select Case tblSchema.Rows(n)("DataType").ToString
+                                Select Case If(IsDBNull(rdrSelect(n)), "NULL", tblSchema.Rows(n)("DataType").ToString)
+                                    Case "NULL"
+                                        strValues = strValues & "NULL, "
                                     Case "System.Int16", "System.Single", "System.Int32", "System.Decimal"
                                         strValues = strValues & rdrSelect(n).ToString & ", "
                                     Case "System.String"
                                         strValues = strValues & "'" & rdrSelect(n).ToString.Replace("'", "''") & "', "
+                                    Case "System.DateTime"
+                                        strValues = strValues & "'" & CDate(rdrSelect(n)).ToString("yyyy-MM-ddTHH:mm:ss.fff") & "', "
+                                    Case "System.Boolean"
+                                        strValues = strValues & If(CBool(rdrSelect(n)), "1", "0") & ", "
+                                    Case "System.Byte[]"
+                                        strValues = strValues & "0x" & BitConverter.ToString(rdrSelect(n)).Replace("-", "") & ", "
                                     Case Else
                                         strValues = strValues & rdrSelect(n).ToString & ", "
                                 End Select

@@ -249,6 +249,26 @@ Public Class BillingSetupTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' The insert script of the practice's diagnosis codes (dates, empty fields) runs back as SQL
+    ''' and adds each code again with its dates; it is run in a transaction rolled back after.
+    ''' </summary>
+    <Fact>
+    Public Sub DiagnosisInsertScriptRunsBack()
+        OpenMain()
+        SetupThroughScreens.lstBoxes.Clear()
+        If CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE QCODE=@NAME", "R51.9")) = 0 Then MakeDiagnosis("R51.9", "Headache")
+        Assert.Empty(SetupThroughScreens.lstBoxes)
+        Dim iCount As Integer = CInt(Scalar("SELECT COUNT(*) FROM DIAGNOSIS WHERE CREATED_ON IS NOT NULL AND EXPIRATION_DATE IS NULL AND QCODE=@NAME", "R51.9"))
+        Dim sScript As String = CreateSQLInsertScript("DIAGNOSIS", True)
+        Using trn As SqlTransaction = cnLocal.BeginTransaction()
+            Using cmd As New SqlCommand(sScript & "SELECT COUNT(*) FROM DIAGNOSIS WHERE CREATED_ON IS NOT NULL AND EXPIRATION_DATE IS NULL AND QCODE='R51.9'", cnLocal, trn)
+                Assert.Equal(2 * iCount, CInt(cmd.ExecuteScalar()))
+            End Using
+            trn.Rollback()
+        End Using
+    End Sub
+
     Private iQuickAdd, iQuickEdit As Integer
 
     ''' <summary>

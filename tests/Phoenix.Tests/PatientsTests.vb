@@ -64,4 +64,45 @@ Public Class PatientsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The salutation smartfills for a patient saved through Patients (no last salutation yet):
+    ''' the rotating one takes the practice's salutations in turn and starts again after the last;
+    ''' the random one never repeats the last, gives the only one there is, and with none (or no
+    ''' such patient) both give an empty fill. The Smartfills rows have no screen of their own.
+    ''' </summary>
+    <Fact>
+    Public Sub SalutationSmartfillsRotateAndSkipTheLast()
+        TestDatabase.OpenPractice()
+        Dim iUID As Integer = SetupThroughScreens.MakePatient("Greeting", "Gail", New Date(1966, 7, 8), 1, "", "", "", "")
+        Dim sChartBefore As String = gloCurrentPatChart
+        gloCurrentPatChart = CStr(TestDatabase.Scalar("SELECT QCODE FROM PATIENT WHERE UID=@P0", iUID))
+        TestDatabase.Scalar("DELETE FROM Smartfills WHERE AUTO IS NULL")
+        TestDatabase.Scalar("INSERT INTO Smartfills (IDX, SmartFill) VALUES ('1', 'Hi'), ('2', 'Hello'), ('3', 'Dear')")
+        Dim fFill As Func(Of String, String) = Function(sItem)
+                                                   Dim tsk As Task(Of String) = Task.Run(Function()
+                                                                                             getSmartfill(sItem)
+                                                                                             Return sItem
+                                                                                         End Function)
+                                                   Assert.True(tsk.Wait(10000), sItem & " did not come back")
+                                                   Return tsk.Result
+                                               End Function
+        Try
+            Assert.Equal({"Hi", "Hello", "Dear", "Hi"}, Enumerable.Range(1, 4).Select(Function(i) fFill("[ROTATING SALUTATION]")).ToArray())
+            Assert.Equal("1", TestDatabase.Scalar("SELECT LAST_SALUTATION FROM PATIENT WHERE UID=@P0", iUID))
+            Assert.DoesNotContain("Hi", Enumerable.Range(1, 10).Select(Function(i) fFill("[RANDOM SALUTATION]")))
+            TestDatabase.Scalar("DELETE FROM Smartfills WHERE AUTO IS NULL AND IDX<>'1'")
+            Assert.Equal("Hi", fFill("[RANDOM SALUTATION]"))
+            TestDatabase.Scalar("DELETE FROM Smartfills WHERE AUTO IS NULL")
+            Assert.Equal("", fFill("[RANDOM SALUTATION]"))
+            Assert.Equal("", fFill("[ROTATING SALUTATION]"))
+            TestDatabase.Scalar("INSERT INTO Smartfills (IDX, SmartFill) VALUES ('1', 'Hi')")
+            gloCurrentPatChart = "NO SUCH CHART"
+            Assert.Equal("Hi", fFill("[ROTATING SALUTATION]"))
+            Assert.Equal("Hi", fFill("[RANDOM SALUTATION]"))
+        Finally
+            TestDatabase.Scalar("DELETE FROM Smartfills WHERE AUTO IS NULL")
+            gloCurrentPatChart = sChartBefore
+        End Try
+    End Sub
+
 End Class
