@@ -659,7 +659,7 @@ Public Class frmERAReasonCodes
         ' update. Any other Tag saves nothing.
         If lblUID.Tag = -1 Then
             sql = "INSERT INTO [ERA_REASON_CODES] ([QCODE],[Long_Description],[Short_Description],[Payment_Action],[Adjustment_Action],[Transaction_Code],[Print_On_Statement],[BC1],[BC2]) "
-            sql &= " VALUES (@Remark_Code,@Long_Description,@Short_Description,@Payment_Action,@Adjustment_Action,@Transaction_Code,@Print_On_Statement,@BC1,@BC2) "
+            sql &= " VALUES (@Remark_Code,@Long_Description,@Short_Description,@Payment_Action,@Adjustment_Action,@Transaction_Code,@Print_On_Statement,@BC1,@BC2); SELECT SCOPE_IDENTITY() "
         ElseIf IsNumeric(lblUID.Tag) Then
             sql = "UPDATE [ERA_REASON_CODES] SET [QCODE] = @Remark_Code,[Long_Description] = @Long_Description,[Short_Description] = @Short_Description"
             sql &= ",[Payment_Action] = @Payment_Action,[Adjustment_Action] = @Adjustment_Action,[Transaction_Code] = @Transaction_Code,[Print_On_Statement] = @Print_On_Statement"
@@ -695,7 +695,15 @@ Public Class frmERAReasonCodes
 
             Try
                 ' A failure is reported, and the method carries on to close the panel and reload.
-                cmdData.ExecuteNonQuery()
+                If lblUID.Tag = -1 Then
+                    ' The new code's UID is read back into the tag, and the exceptions added
+                    ' before this first save are stored under it.
+                    lblUID.Tag = CInt(cmdData.ExecuteScalar())
+                    lblUID.Text = "{EDIT}"
+                    cmdSaveExceptions_Click(cmdSaveExceptions, EventArgs.Empty)
+                Else
+                    cmdData.ExecuteNonQuery()
+                End If
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -855,6 +863,9 @@ Public Class frmERAReasonCodes
     Private Sub cmdSaveExceptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveExceptions.Click
         ' Commits the focused row's pending edit so its values are read below.
         viewExceptions.UpdateCurrentRow()
+        ' A new code has no UID yet: its rows stay in the grid until the code's first save
+        ' stores them under the UID it reads back.
+        If lblUID.Tag = -1 Then Exit Sub
         If viewExceptions.RowCount > 0 Then
             Dim sql As String
             For x As Integer = 0 To (viewExceptions.RowCount - 1)

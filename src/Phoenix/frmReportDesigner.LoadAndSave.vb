@@ -121,7 +121,10 @@ Partial Public Class frmReportDesigner
                 Dim reportDesigner As DevExpress.XtraReports.UserDesigner.XRDesignPanel = thisDV.DesignPanel
                 Dim report As DevExpress.XtraReports.UI.XtraReport = reportDesigner.Report
 
-                report.Tag = 1
+                ' Each report keeps the UID of its own session, which Save and the tab lookups read.
+                For Each kvp In dicOpenReports
+                    If kvp.Value.Report Is report Then report.Tag = kvp.Key
+                Next
             End If
         Next
     End Sub

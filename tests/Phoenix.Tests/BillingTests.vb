@@ -100,7 +100,8 @@ Public Class BillingTests
     ''' <summary>
     ''' ERA Reason Codes: a new exception row saved by Save Exceptions, then edited and saved again,
     ''' is one stored exception of the code, with the edit; Add then gives an empty exceptions grid,
-    ''' so a row edited there and saved leaves that code's exception as it was (on a practice of its own).
+    ''' so a row edited there and saved leaves that code's exception as it was, and is stored under
+    ''' the new code when the code is saved, never under no code (on a practice of its own).
     ''' </summary>
     <Fact>
     Public Sub ReasonCodeExceptionSavedTwiceIsOneRow()
@@ -135,6 +136,17 @@ Public Class BillingTests
                                                 frm.cmdSaveExceptions.PerformClick()
                                             End Sub))
             Assert.Equal("1 3", CStr(Scalar("SELECT CAST(COUNT(*) AS VARCHAR(10)) + ' ' + CAST(MAX(PAYMENT_TYPE) AS VARCHAR(10)) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = (SELECT UID FROM ERA_REASON_CODES WHERE QCODE = 'OA-23')")))
+            ' that new code's exception is stored with no code (-1) by none of this; the code's Save
+            ' stores the code and then its exception under the code's UID
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = -1")))
+            Assert.Empty(MessageBoxesDuring(Sub()
+                                                frm.txtReasonCode.EditValue = "OA-94"
+                                                frm.txtOfficialDescription.EditValue = "Processed in excess of charges"
+                                                frm.txtShortDescription.EditValue = "Excess"
+                                                frm.cmdSave.PerformClick()
+                                            End Sub))
+            Assert.Equal("1 2", CStr(Scalar("SELECT CAST(COUNT(*) AS VARCHAR(10)) + ' ' + CAST(MAX(PAYMENT_TYPE) AS VARCHAR(10)) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = (SELECT UID FROM ERA_REASON_CODES WHERE QCODE = 'OA-94')")))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ERA_REASON_EXCEPTIONS WHERE REASON_CODE_UID = -1")))
         Finally
             frm?.Close()
             cnLocal.ChangeDatabase(sShared)

@@ -90,9 +90,10 @@ Public Class DesignerAndFtpTests
     End Sub
 
     ''' <summary>
-    ''' Two reports open: the designer's Save, clicked while one report's options form is in front
-    ''' but the other report's design tab was the last one worked on, stores that design tab's
-    ''' layout under its own report and leaves the other report's layout as it was.
+    ''' Two reports open: Edit SQL leaves each tagged with its own UID; the designer's Save, clicked
+    ''' while one report's options form is in front but the other report's design tab was the last
+    ''' one worked on, stores that design tab's layout under its own report and leaves the other
+    ''' report's layout as it was.
     ''' </summary>
     <Fact>
     Public Sub ReportDesignerSavesLayoutUnderItsOwnReport()
@@ -116,6 +117,10 @@ Public Class DesignerAndFtpTests
             Next
             Dim oA As OpenReportSession = frm.dicOpenReports(iA)
             Dim oB As OpenReportSession = frm.dicOpenReports(iB)
+            ' Edit SQL, clicked with both open, leaves each report tagged with its own UID
+            frm.cmdEditSQL.PerformClick()
+            Assert.Equal(iA, CInt(oA.Report.Tag))
+            Assert.Equal(iB, CInt(oB.Report.Tag))
 
             ' A's design tab worked on (its options saved reassign its data source: changed),
             ' then B's options form brought to the front.
