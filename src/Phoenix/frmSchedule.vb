@@ -367,6 +367,8 @@ Public Class frmSchedule
                 End If
 
             Case Keys.V
+                ' Like Ctrl+C and Ctrl+X, only Ctrl+V pastes: a plain V typed on the form does not.
+                If e.Control = False Then Exit Select
                 If Not apptCopied Is Nothing Then
                     ' The pasted item keeps its time of day and takes the selected date. For
                     ' example, a 10:30 item pasted onto 5 May starts 5 May 10:30. Both the
@@ -444,7 +446,7 @@ Public Class frmSchedule
 
     End Sub
 
-    Private Sub OnApptDeleted(sender As Object, e As PersistentObjectsEventArgs) Handles SchedulerStorage1.AppointmentsDeleted, SchedulerStorage1.AppointmentsDeleted
+    Private Sub OnApptDeleted(sender As Object, e As PersistentObjectsEventArgs) Handles SchedulerStorage1.AppointmentsDeleted
         Dim sSQL As String = ""
         Dim oRepeatingID As Object = Nothing
         Dim dRepeatStart As Date = Nothing
@@ -454,6 +456,9 @@ Public Class frmSchedule
                 ' A positive Repeating_ID marks the appointment as part of a series.
                 If scheduleMain.SelectedAppointments(0).CustomFields.Item("Repeating_ID") > 0 Then
                     If frmEditRepeatingAppt.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+                        ' The storage has already dropped the row: reloading brings it back, so a
+                        ' later save does not send the cancelled delete.
+                        RefreshSchedule()
                         Exit Sub
                     Else
                         Select Case gloLookupResult
@@ -498,7 +503,7 @@ Public Class frmSchedule
 
         End If
     End Sub
-    Private Sub OnApptChangedInsertedDeleted(sender As Object, e As PersistentObjectsEventArgs) Handles SchedulerStorage1.AppointmentsChanged, SchedulerStorage1.AppointmentsInserted, SchedulerStorage1.AppointmentsChanged, SchedulerStorage1.AppointmentsInserted
+    Private Sub OnApptChangedInsertedDeleted(sender As Object, e As PersistentObjectsEventArgs) Handles SchedulerStorage1.AppointmentsChanged, SchedulerStorage1.AppointmentsInserted
         Try
             ' Every change or insert is written at once, and the whole table reloaded, so the
             ' storage matches the database after a successful edit.
@@ -516,7 +521,7 @@ Public Class frmSchedule
 
     Private Sub scheduleMain_AppointmentViewInfoCustomizing(sender As Object, e As AppointmentViewInfoCustomizingEventArgs) Handles scheduleMain.AppointmentViewInfoCustomizing
         ' A color name in APPT_COLOR overrides the label color.
-        If e.ViewInfo.Appointment.CustomFields.Item("APPT_COLOR") <> "" Then
+        If Convert.ToString(e.ViewInfo.Appointment.CustomFields.Item("APPT_COLOR")) <> "" Then
             Dim sColor As String = CStr(e.ViewInfo.Appointment.CustomFields.Item("APPT_COLOR"))
             e.ViewInfo.Appearance.BackColor = Color.FromName(sColor)
         End If
@@ -746,9 +751,9 @@ Public Class frmSchedule
         Else
             ' A null, non-numeric or non-positive MAX_APPTS means no limit is checked.
             If iMaxCount > 0 Then
-                ' With MAX_APPTS 3, the prompt appears only once four appointments already lie in
-                ' the window.
-                If iMaxCount < iOverCount Then
+                ' With MAX_APPTS 3, the prompt appears once three appointments already lie in the
+                ' selected slot.
+                If iMaxCount <= iOverCount Then
                     Dim outOfBounds As New frmRestrictedAppointment
                     outOfBounds.InitializeValues("This resource allows up to " & iMaxCount & " appointments per time slot. This would be appointment number " & (iOverCount + 1))
                     If outOfBounds.ShowDialog <> DialogResult.OK Then
@@ -815,10 +820,9 @@ Public Class frmSchedule
         If Not isWorkTime Then
             Return -1
         Else
-            ' The count covers every appointment of the selected resource lying wholly inside the
-            ' selected day's work-time window, not just the selected slot. Only appointments in
-            ' the active view are considered.
-            Dim selectedApps As List(Of Appointment) = apps.Where(Function(appt) appt.ResourceIds.Contains(resourceId) AndAlso workTimeInterval.Contains(New TimeInterval(appt.Start, appt.[End]))).ToList()
+            ' The count covers every appointment of the selected resource that overlaps the
+            ' selected slot. Only appointments in the active view are considered.
+            Dim selectedApps As List(Of Appointment) = apps.Where(Function(appt) appt.ResourceIds.Contains(resourceId) AndAlso appt.Start < currentInterval.[End] AndAlso appt.[End] > currentInterval.Start).ToList()
             Return selectedApps.Count
         End If
     End Function

@@ -51,13 +51,13 @@ Public Class ScheduleJobsTests
         Return frm
     End Function
 
-    ''' <summary>A mouse event on the scheduler in the slot of dteTime, in the column of the resource (Group By Resource).</summary>
-    Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date, iResourceUID As Integer, Optional eButton As MouseButtons = MouseButtons.Left)
+    ''' <summary>A mouse event on the scheduler in the slot of dteTime, in the column of the resource (Group By Resource); bBeside: at the column's left edge, beside the slot's appointments.</summary>
+    Private Shared Sub MouseOnSlot(frm As frmSchedule, sEvent As String, dteTime As Date, iResourceUID As Integer, Optional eButton As MouseButtons = MouseButtons.Left, Optional bBeside As Boolean = False)
         Dim lstIds As List(Of Object) = frm.SchedulerStorage1.Resources.Items.Select(Function(r) r.Id).ToList()
         Dim iColumn As Integer = lstIds.FindIndex(Function(o) CInt(o) = iResourceUID)
         Dim sngWidth As Single = (frm.scheduleMain.ClientSize.Width - 56) / CSng(lstIds.Count)
         Dim iRow As Integer = CInt((dteTime.TimeOfDay - frm.scheduleMain.DayView.VisibleTime.Start).Ticks \ frm.scheduleMain.DayView.TimeScale.Ticks)
-        Dim e As New MouseEventArgs(eButton, If(sEvent = "OnMouseDoubleClick", 2, 1), CInt(56 + sngWidth * iColumn + sngWidth / 2), 36 + iRow * 22 + 11, 0)
+        Dim e As New MouseEventArgs(eButton, If(sEvent = "OnMouseDoubleClick", 2, 1), CInt(56 + sngWidth * iColumn + If(bBeside, 3, sngWidth / 2)), 36 + iRow * 22 + 11, 0)
         frm.scheduleMain.Refresh()
         GetType(Control).GetMethod(sEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.scheduleMain, {e})
     End Sub
@@ -239,6 +239,115 @@ Public Class ScheduleJobsTests
         End Try
         Assert.Equal(Today.AddHours(10), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
         Assert.Contains(lstBoxes, Function(s) s.Contains("We couldn't save your change"))
+        Assert.Equal(1, lstBoxes.Count)
+    End Sub
+
+    ''' <summary>
+    ''' An appointment moved on a second schedule window and then cut (Ctrl+X) on the first one
+    ''' cannot be deleted there: the schedule says so once, and the appointment stays stored.
+    ''' </summary>
+    <Fact>
+    Public Sub CutThatCannotBeSavedIsToldOnce()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room V")
+        Dim iRoom As Integer = ResourceUID("Jobs Room V")
+        Dim iPtUID As Integer = NewPatient("Jobscut")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoom).cmdSave.PerformClick()
+        Using frmOther As New frmSchedule
+            frmOther.Show()
+            WaitFor(Function() frmOther.tmrRefresh.Enabled)
+            MouseOnSlot(frmOther, "OnMouseDown", Today.AddHours(9), iRoom)
+            MouseOnSlot(frmOther, "OnMouseUp", Today.AddHours(10), iRoom)
+        End Using
+
+        Dim tmr As Timer = Nothing
+        Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
+        Try
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9), iRoom)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.Control Or Keys.X)})
+        Finally
+            tmr.Dispose()
+            frm.Close()
+        End Try
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
+        Assert.Equal(1, lstBoxes.Count)
+        Assert.Contains("We couldn't save your change", lstBoxes(0))
+    End Sub
+
+    ''' <summary>
+    ''' An appointment of a repeating series cut with Ctrl+X asks once which of the series to
+    ''' delete; Cancel keeps it: shown again, and still stored after another appointment is moved.
+    ''' </summary>
+    <Fact>
+    Public Sub SeriesDeleteCancelledKeepsTheAppointment()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room Q")
+        Dim iRoom As Integer = ResourceUID("Jobs Room Q")
+        Dim iPtSeries As Integer = NewPatient("Jobsseries")
+        Dim iPtOther As Integer = NewPatient("Jobsother")
+        Dim frm As frmSchedule = OpenSchedule()
+        MakeAppointment(frm, iPtSeries, Today.AddHours(9), iRoom).cmdSave.PerformClick()
+        MakeAppointment(frm, iPtOther, Today.AddHours(11), iRoom).cmdSave.PerformClick()
+        ' No screen of the program makes a series: its Repeating_ID is written here, then read by Refresh.
+        Scalar("UPDATE APPOINTMENTS SET Repeating_ID=@P0 WHERE PTID=@P1", 7, iPtSeries)
+        frm.cmdRefresh.PerformClick()
+
+        Dim iAsked As Integer = 0
+        Using tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     For Each frmSeries As frmEditRepeatingAppt In Application.OpenForms.OfType(Of frmEditRepeatingAppt).Where(Function(f) f.Visible).ToList()
+                                         iAsked += 1
+                                         frmSeries.cmdCancel.PerformClick()
+                                     Next
+                                 End Sub
+            tmr.Start()
+            MouseOnSlot(frm, "OnMouseDown", Today.AddHours(9), iRoom)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.Control Or Keys.X)})
+        End Using
+        Assert.Equal(1, iAsked)
+        Assert.Equal(Today.AddHours(9), AppointmentOf(frm, iPtSeries).Start)
+        MouseOnSlot(frm, "OnMouseDown", Today.AddHours(11), iRoom)
+        MouseOnSlot(frm, "OnMouseUp", Today.AddHours(12), iRoom)
+        frm.Close()
+        Assert.Equal(Today.AddHours(12), CDate(Scalar("SELECT APPT_START FROM APPOINTMENTS WHERE PTID=@P0", iPtOther)))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENTS WHERE PTID=@P0", iPtSeries)))
+    End Sub
+
+    ''' <summary>
+    ''' A resource allowing two appointments per slot (Max_Appts on its grid) asks for an override
+    ''' only when a third is made in a slot that holds two already, not for one made in a slot
+    ''' holding fewer while another slot of the day holds one too.
+    ''' </summary>
+    <Fact>
+    Public Sub MaxAppointmentsAreCountedInTheSlot()
+        TestDatabase.GrantAllRights()
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room X", "Max_Appts", "2")
+        Dim iRoom As Integer = ResourceUID("Jobs Room X")
+        Dim iPtUID As Integer = NewPatient("Jobsmax")
+        Dim frm As frmSchedule = OpenSchedule()
+        Dim lstPrompts As New List(Of String)
+        Using tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     For Each frmAsk As frmRestrictedAppointment In Application.OpenForms.OfType(Of frmRestrictedAppointment).Where(Function(f) f.Visible).ToList()
+                                         lstPrompts.Add(frmAsk.lblRestrictionReason.Text)
+                                         frmAsk.cmdCancel.PerformClick()
+                                     Next
+                                 End Sub
+            tmr.Start()
+            ' Beside the slot's appointments, as in an empty slot; a booking the prompt refuses opens no form.
+            For Each dHour As Double In {8, 10, 10, 10}
+                MouseOnSlot(frm, "OnMouseDown", Today.AddHours(dHour), iRoom, bBeside:=True)
+                MouseOnSlot(frm, "OnMouseDoubleClick", Today.AddHours(dHour), iRoom, bBeside:=True)
+                For Each frmAppt As frmApptDetails In Application.OpenForms.OfType(Of frmApptDetails).ToList()
+                    frmAppt.cboPatient.SelectedValue = iPtUID
+                    frmAppt.cmdSave.PerformClick()
+                Next
+            Next
+        End Using
+        frm.Close()
+        Assert.Equal({"This resource allows up to 2 appointments per time slot. This would be appointment number 3"}, lstPrompts)
+        Assert.Equal(3, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)))
     End Sub
 
     ''' <summary>
@@ -421,13 +530,15 @@ Public Class ScheduleJobsTests
 
         ' The copy is pasted on the selected day at its own time; it takes no patient (PTID is no mapped field).
         MouseOnSlot(frm, "OnMouseDown", Today.AddHours(16), iRoom)
-        For Each eKey As Keys In {Keys.Control Or Keys.C, Keys.Control Or Keys.V}
+        For Each eKey As Keys In {Keys.Control Or Keys.C, Keys.Control Or Keys.V, Keys.V}
             GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(eKey)})
         Next
         frm.Close()
         Dim sFor As String = CStr(Scalar("SELECT APPT_FOR FROM APPOINTMENTS WHERE PTID=@P0", iPtUID))
         Assert.Equal(CStr(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE PTID=@P0", iPtUID)), CStr(Scalar("SELECT APPT_TYPE FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
         Assert.Equal(iStatus, CInt(Scalar("SELECT STATUS FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
+        ' V without Control pastes nothing.
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM APPOINTMENTS WHERE APPT_FOR=@P0 AND PTID IS NULL", sFor)))
 
         frm = OpenSchedule()
         Assert.Equal(iStatus, CInt(AppointmentOf(frm, iPtUID).StatusKey))
