@@ -525,8 +525,9 @@ Partial Public Class frmBackup
         If dr("RemoveBackup") = 1 Then
             If dr("RemoveBackupOpt") = 1 Then '--Remove by Day Count
                 If IsNumeric(dr("RemoveBackupDayCount")) Then
-                    Dim sSQL As String = "Select * from Backup_Files WHERE Backup_Run <=@CompareDate"
+                    Dim sSQL As String = "Select * from Backup_Files WHERE Backup_UID=@JobID AND Backup_RunID IN (SELECT UID FROM Backup_Logs WHERE Backup_Run_Date <=@CompareDate)"
                     Using cmd3 As New SqlCommand(sSQL, cnLocal)
+                        cmd3.Parameters.AddWithValue("@JobID", iBackupUID)
                         cmd3.Parameters.AddWithValue("@CompareDate", Today.AddDays(dr("RemoveBackupDayCount") * -1))
                         Try
                             Using readr As SqlDataReader = cmd3.ExecuteReader()
@@ -550,8 +551,9 @@ Partial Public Class frmBackup
                             asBackupErrors(UBound(asBackupErrors)) = Me.lstCurrentActivity.Items(Me.lstCurrentActivity.Items.Count - 1)
                         End Try
                     End Using
-                    sSQL = "DELETE from Backup_Files WHERE Backup_Run <=@CompareDate"
+                    sSQL = "DELETE from Backup_Files WHERE Backup_UID=@JobID AND Backup_RunID IN (SELECT UID FROM Backup_Logs WHERE Backup_Run_Date <=@CompareDate)"
                     Using cmd3 As New SqlCommand(sSQL, cnLocal)
+                        cmd3.Parameters.AddWithValue("@JobID", iBackupUID)
                         cmd3.Parameters.AddWithValue("@CompareDate", Today.AddDays(dr("RemoveBackupDayCount") * -1))
                         Try
                             cmd3.ExecuteNonQuery()
@@ -579,8 +581,10 @@ Partial Public Class frmBackup
                                 Loop
                             End Using
                         Catch ex As Exception
-                            MsgBox(ex.Message)
-                            Exit Function
+                            Me.lstCurrentActivity.Items.Add("Error reading prior runs by number: " & ex.Message)
+                            Me.lstCurrentActivity.TopIndex = Me.lstCurrentActivity.Items.Count - 1
+                            ReDim Preserve asBackupErrors(UBound(asBackupErrors) + 1)
+                            asBackupErrors(UBound(asBackupErrors)) = Me.lstCurrentActivity.Items(Me.lstCurrentActivity.Items.Count - 1)
                         End Try
                     End Using
                     If UBound(iRunIDS) > 0 Then

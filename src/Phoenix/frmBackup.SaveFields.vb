@@ -441,7 +441,7 @@ Redo:
                 tvwFiles.SelectedNode = nodCurrent
                 Exit Sub
 
-            ElseIf sServerPath.ToUpper.StartsWith(sTreePath) Then
+            ElseIf sServerPath.ToUpper.StartsWith(EndingSlash(sTreePath)) Then
 
                 ' We need to recurse to the next level. 
 

@@ -234,6 +234,105 @@ Public Class AdminJobsTests
     End Sub
 
     ''' <summary>
+    ''' Maintain: set to remove backups older than a number of days (1), a job's run removes its
+    ''' own older backup (file and record) and leaves another job's backup of the same age alone.
+    ''' </summary>
+    <Fact>
+    Public Sub DayCountRemovalRemovesOnlyTheJobsOwnOldBackups()
+        ShowMain()
+        Dim sName As String = cnLocal.Database & "_Aged"
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sOther As String = ""
+        Dim sId As String = ""
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                For Each sJob As String In {"Other", "Own"}
+                    frm.cmdNew.PerformClick()
+                    frm.txtDescription.Text = "Aged " & sJob
+                    frm.optBackupSelected.Checked = True
+                    frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+                    frm.tabsBackup.SelectedIndex = 1
+                    frm.txtFullPath.Text = "C:\tmp"
+                    frm.cboFileName1.Text = sName & sJob
+                    frm.txtRemoteDir.Text = "/tmp"
+                    frm.cmdSave.PerformClick()
+                    If sJob = "Other" Then sOther = frm.lblID.Text Else sId = frm.lblID.Text
+                    frm.cmdRunNow.PerformClick()
+                Next
+            End Using
+            ' Both runs made two days ago (no screen dates a run); then the second job removes
+            ' its backups older than a day, and runs again under another name
+            Scalar("UPDATE Backup_Logs SET Backup_Run_Date=@P0 WHERE Backup_UID=@P1 OR Backup_UID=@P2", Now.AddDays(-2), CInt(sOther), CInt(sId))
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                frm.tabsBackup.SelectedIndex = 1
+                frm.cboFileName1.Text = sName & "Again"
+                frm.tabsBackup.SelectedIndex = 6
+                frm.ckMaintainRemoveFiles.Checked = True
+                frm.optRemoveNumberofDaysOld.Checked = True
+                frm.udRemoveDays.Value = 1
+                frm.cmdSave.PerformClick()
+                frm.cmdRunNow.PerformClick()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Equal("Your backup completed successfully", lstMsgs.Last())
+        Assert.Single(IO.Directory.GetFiles("/tmp", sName & "Other_*.bak"))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Backup_Files WHERE Backup_UID=@P0", CInt(sOther))))
+        Assert.Empty(IO.Directory.GetFiles("/tmp", sName & "Own_*.bak"))
+        Assert.Single(IO.Directory.GetFiles("/tmp", sName & "Again_*.bak"))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Backup_Files WHERE Backup_UID=@P0", CInt(sId))))
+
+        DeleteLastBackupJob(sId)
+        DeleteLastBackupJob(sOther)
+    End Sub
+
+    ''' <summary>
+    ''' Where: a job whose backup folder has a sibling named as its start (..._Fold2 beside
+    ''' ..._Fold) reopens on its own folder, in the tree and in the path box.
+    ''' </summary>
+    <Fact>
+    Public Sub BackupFolderReopensBesideASiblingNamedAsItsStart()
+        ShowMain()
+        Dim sName As String = cnLocal.Database & "_Fold"
+        IO.Directory.CreateDirectory("/tmp/" & sName)
+        IO.Directory.CreateDirectory("/tmp/" & sName & "2")
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sId As String = ""
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdNew.PerformClick()
+                frm.txtDescription.Text = "Folder"
+                frm.optBackupSelected.Checked = True
+                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+                frm.tabsBackup.SelectedIndex = 1
+                frm.txtFullPath.Text = "C:\tmp\" & sName & "2"
+                frm.txtRemoteDir.Text = "/tmp/" & sName & "2"
+                frm.cmdSave.PerformClick()
+                sId = frm.lblID.Text
+            End Using
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdLast.PerformClick()
+                Assert.Equal(sId, frm.lblID.Text)
+                Assert.Equal("C:\tmp\" & sName & "2", frm.txtFullPath.Text)
+                Assert.Equal(sName & "2", frm.tvwFiles.SelectedNode.Text)
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Empty(lstMsgs)
+
+        DeleteLastBackupJob(sId)
+    End Sub
+
+    ''' <summary>
     ''' Backup, Notify tab, Test against a mail server that takes mail only after a login: the
     ''' test logs in with the account's user name and password, and the message is sent.
     ''' </summary>
