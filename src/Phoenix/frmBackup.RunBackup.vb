@@ -532,7 +532,7 @@ Partial Public Class frmBackup
                         Try
                             Using readr As SqlDataReader = cmd3.ExecuteReader()
                                 Do While readr.Read
-                                    If readr("Backup_File_Name").ToString <> "" Then
+                                    If readr("Backup_File_Name").ToString <> "" And Array.IndexOf(sBackups, readr("Backup_File_Name").ToString) < 0 And Array.IndexOf(sZipNames, readr("Backup_File_Name").ToString) < 0 Then
                                         If System.IO.File.Exists(EndingSlash(dr("RemoteFolder").ToString) & readr("Backup_File_Name").ToString) Then
                                             System.IO.File.Delete(EndingSlash(dr("RemoteFolder").ToString) & readr("Backup_File_Name").ToString)
                                         End If
@@ -598,7 +598,7 @@ Partial Public Class frmBackup
                             Try
                                 Using readr As SqlDataReader = cmd2.ExecuteReader()
                                     Do While readr.Read
-                                        If readr("Backup_File_Name").ToString <> "" Then
+                                        If readr("Backup_File_Name").ToString <> "" And Array.IndexOf(sBackups, readr("Backup_File_Name").ToString) < 0 And Array.IndexOf(sZipNames, readr("Backup_File_Name").ToString) < 0 Then
                                             If System.IO.File.Exists(EndingSlash(dr("RemoteFolder").ToString) & readr("Backup_File_Name").ToString) Then
                                                 System.IO.File.Delete(EndingSlash(dr("RemoteFolder").ToString) & readr("Backup_File_Name").ToString)
                                             End If

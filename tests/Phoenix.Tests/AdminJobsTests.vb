@@ -292,6 +292,52 @@ Public Class AdminJobsTests
     End Sub
 
     ''' <summary>
+    ''' Maintain: a job backing up to one fixed file name (no date in it), set to keep 1 copy,
+    ''' run twice: the older run's record goes, and the file the second run has just written stays.
+    ''' </summary>
+    <Fact>
+    Public Sub CopyCountRemovalKeepsTheFileThisRunWrote()
+        ShowMain()
+        Dim sName As String = cnLocal.Database & "_Fixed"
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sId As String = ""
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdNew.PerformClick()
+                frm.txtDescription.Text = "Fixed"
+                frm.optBackupSelected.Checked = True
+                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+                frm.tabsBackup.SelectedIndex = 1
+                frm.txtFullPath.Text = "C:\tmp"
+                frm.cboFileName1.Text = sName
+                frm.cboFileName2.Text = ""
+                frm.cboFileName3.Text = ""
+                frm.cboFileName4.Text = ""
+                frm.cboFileName5.Text = ""
+                frm.txtRemoteDir.Text = "/tmp"
+                frm.tabsBackup.SelectedIndex = 6
+                frm.ckMaintainRemoveFiles.Checked = True
+                frm.optRemoveNumberofCopies.Checked = True
+                frm.udRemoveCopies.Value = 1
+                frm.cmdSave.PerformClick()
+                sId = frm.lblID.Text
+                frm.cmdRunNow.PerformClick()
+                frm.cmdOK.PerformClick()
+                frm.cmdRunNow.PerformClick()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Equal("Your backup completed successfully", lstMsgs.Last())
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Backup_Files WHERE Backup_UID=@P0", CInt(sId))))
+        Assert.True(IO.File.Exists("/tmp/" & sName & ".bak"))
+
+        DeleteLastBackupJob(sId)
+    End Sub
+
+    ''' <summary>
     ''' Where: a job whose backup folder has a sibling named as its start (..._Fold2 beside
     ''' ..._Fold) reopens on its own folder, in the tree and in the path box.
     ''' </summary>
