@@ -379,6 +379,102 @@ Public Class AdminJobsTests
     End Sub
 
     ''' <summary>
+    ''' Backup with a plain FTP upload (Copy tab, FTP type FTP) to an FTP server that takes any
+    ''' login: Run now logs in, stores the backup file under its name, and succeeds.
+    ''' </summary>
+    <Fact>
+    Public Sub PlainFtpBackupUploadsTheFile()
+        ShowMain()
+        Dim sName As String = cnLocal.Database & "_Ftp"
+        Dim oListen As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListen.Start()
+        Dim dicStored As New Dictionary(Of String, Integer)
+        Dim thdServer As New Threading.Thread(Sub()
+                                                  Do  ' a connection that only checks the port comes first
+                                                      Using oClient As Net.Sockets.TcpClient = oListen.AcceptTcpClient(), oStream As Net.Sockets.NetworkStream = oClient.GetStream()
+                                                          Dim oReader As New IO.StreamReader(oStream)
+                                                          Dim oWriter As New IO.StreamWriter(oStream) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                          Dim oData As Net.Sockets.TcpListener = Nothing
+                                                          oWriter.WriteLine("220 ready")
+                                                          Do
+                                                              Dim sLine As String = oReader.ReadLine()
+                                                              If sLine Is Nothing Then Exit Do
+                                                              Dim sVerb As String = sLine.Split(" "c)(0).ToUpper()
+                                                              If sVerb = "USER" Then
+                                                                  oWriter.WriteLine("331 Password required")
+                                                              ElseIf sVerb = "PASS" Then
+                                                                  oWriter.WriteLine("230 Logged in")
+                                                              ElseIf sVerb = "PWD" Then
+                                                                  oWriter.WriteLine("257 ""/"" is the current directory")
+                                                              ElseIf sVerb = "SYST" Then
+                                                                  oWriter.WriteLine("215 UNIX Type: L8")
+                                                              ElseIf sVerb = "EPSV" Or sVerb = "PASV" Then
+                                                                  oData = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                                                                  oData.Start()
+                                                                  Dim iPort As Integer = CType(oData.LocalEndpoint, Net.IPEndPoint).Port
+                                                                  oWriter.WriteLine(If(sVerb = "EPSV", "229 Entering Extended Passive Mode (|||" & iPort & "|)", "227 Entering Passive Mode (127,0,0,1," & (iPort \ 256) & "," & (iPort Mod 256) & ")"))
+                                                              ElseIf sVerb = "STOR" Then
+                                                                  oWriter.WriteLine("150 Opening data connection")
+                                                                  Using oDataClient As Net.Sockets.TcpClient = oData.AcceptTcpClient(), ms As New IO.MemoryStream
+                                                                      oDataClient.GetStream().CopyTo(ms)
+                                                                      dicStored(sLine.Substring(5)) = CInt(ms.Length)
+                                                                  End Using
+                                                                  oData.Stop()
+                                                                  oWriter.WriteLine("226 Transfer complete")
+                                                              ElseIf sVerb = "NLST" Or sVerb = "LIST" Then
+                                                                  oWriter.WriteLine("150 Here comes the listing")
+                                                                  oData.AcceptTcpClient().Close()
+                                                                  oData.Stop()
+                                                                  oWriter.WriteLine("226 Listing sent")
+                                                              ElseIf sVerb = "QUIT" Then
+                                                                  oWriter.WriteLine("221 Bye")
+                                                                  Exit Do
+                                                              ElseIf sVerb = "FEAT" Or sVerb = "SIZE" Or sVerb = "MDTM" Or sVerb = "MLST" Then
+                                                                  oWriter.WriteLine("502 Not implemented")
+                                                              Else
+                                                                  oWriter.WriteLine("200 OK")
+                                                              End If
+                                                          Loop
+                                                      End Using
+                                                  Loop
+                                              End Sub) With {.IsBackground = True}
+        thdServer.Start()
+        Dim tmr As Timer = Nothing
+        Dim lstMsgs As List(Of String) = AnswerMessageBoxes(tmr)
+        Dim sId As String = ""
+        Try
+            Using frm As New frmBackup
+                frm.Show()
+                frm.cmdNew.PerformClick()
+                frm.txtDescription.Text = "Plain FTP"
+                frm.optBackupSelected.Checked = True
+                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+                frm.tabsBackup.SelectedIndex = 1
+                frm.txtFullPath.Text = "C:\tmp"
+                frm.cboFileName1.Text = sName
+                frm.txtRemoteDir.Text = "/tmp"
+                frm.tabsBackup.SelectedIndex = 4
+                frm.ckFTP.Checked = True
+                frm.cboFTPType.SelectedIndex = 0
+                frm.txtFTPAddress.Text = "127.0.0.1"
+                frm.txtFTPPort.Text = CType(oListen.LocalEndpoint, Net.IPEndPoint).Port.ToString
+                frm.txtFTPUser.Text = "phx"
+                frm.txtFTPPassword.Text = "ftp-pw"
+                frm.cmdSave.PerformClick()
+                sId = frm.lblID.Text
+                frm.cmdRunNow.PerformClick()
+            End Using
+        Finally
+            tmr.Dispose()
+        End Try
+        Assert.Equal("Your backup completed successfully", lstMsgs.Last())
+        Dim sFile As String = IO.Directory.GetFiles("/tmp", sName & "_*.bak").Single()
+        Assert.Equal(CInt(New IO.FileInfo(sFile).Length), dicStored(IO.Path.GetFileName(sFile)))
+
+        DeleteLastBackupJob(sId)
+    End Sub
+
+    ''' <summary>
     ''' Backup, Notify tab, Test against a mail server that takes mail only after a login: the
     ''' test logs in with the account's user name and password, and the message is sent.
     ''' </summary>
