@@ -129,14 +129,7 @@ Public Class AdminJobsTests
         Try
             Dim frm As New frmBackup
             frm.Show()
-            frm.cmdNew.PerformClick()
-            frm.txtDescription.Text = "Nightly"
-            frm.optBackupSelected.Checked = True
-            frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
-            frm.tabsBackup.SelectedIndex = 1
-            frm.txtFullPath.Text = "C:\tmp"
-            frm.cboFileName1.Text = cnLocal.Database
-            frm.txtRemoteDir.Text = "/tmp"
+            NewJobOfThisPractice(frm, "Nightly", cnLocal.Database)
             frm.ckFTP.Checked = True
             frm.cboFTPType.SelectedIndex = 1
             frm.txtFTPAddress.Text = "127.0.0.1"
@@ -188,6 +181,21 @@ Public Class AdminJobsTests
     End Sub
 
     ''' <summary>
+    ''' New on the backup screen: a job backing up this practice's database to /tmp (C:\tmp) under
+    ''' sFileName, its Where tab in front.
+    ''' </summary>
+    Private Sub NewJobOfThisPractice(frm As frmBackup, sDescription As String, sFileName As String)
+        frm.cmdNew.PerformClick()
+        frm.txtDescription.Text = sDescription
+        frm.optBackupSelected.Checked = True
+        frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
+        frm.tabsBackup.SelectedIndex = 1
+        frm.txtFullPath.Text = "C:\tmp"
+        frm.cboFileName1.Text = sFileName
+        frm.txtRemoteDir.Text = "/tmp"
+    End Sub
+
+    ''' <summary>
     ''' Backup with its zip encrypted (Compress: Encrypt the Zip file, the password typed twice):
     ''' Run now writes the zip under WinZip AES-256, and the password reads the backup back out.
     ''' </summary>
@@ -201,14 +209,7 @@ Public Class AdminJobsTests
         Try
             Using frm As New frmBackup
                 frm.Show()
-                frm.cmdNew.PerformClick()
-                frm.txtDescription.Text = "Sealed"
-                frm.optBackupSelected.Checked = True
-                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
-                frm.tabsBackup.SelectedIndex = 1
-                frm.txtFullPath.Text = "C:\tmp"
-                frm.cboFileName1.Text = sName
-                frm.txtRemoteDir.Text = "/tmp"
+                NewJobOfThisPractice(frm, "Sealed", sName)
                 frm.tabsBackup.SelectedIndex = 3
                 frm.ckCompress.Checked = True
                 frm.ckCompressEncryptZipFile.Checked = True
@@ -249,14 +250,7 @@ Public Class AdminJobsTests
             Using frm As New frmBackup
                 frm.Show()
                 For Each sJob As String In {"Other", "Own"}
-                    frm.cmdNew.PerformClick()
-                    frm.txtDescription.Text = "Aged " & sJob
-                    frm.optBackupSelected.Checked = True
-                    frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
-                    frm.tabsBackup.SelectedIndex = 1
-                    frm.txtFullPath.Text = "C:\tmp"
-                    frm.cboFileName1.Text = sName & sJob
-                    frm.txtRemoteDir.Text = "/tmp"
+                    NewJobOfThisPractice(frm, "Aged " & sJob, sName & sJob)
                     frm.cmdSave.PerformClick()
                     If sJob = "Other" Then sOther = frm.lblID.Text Else sId = frm.lblID.Text
                     frm.cmdRunNow.PerformClick()
@@ -445,14 +439,7 @@ Public Class AdminJobsTests
         Try
             Using frm As New frmBackup
                 frm.Show()
-                frm.cmdNew.PerformClick()
-                frm.txtDescription.Text = "Plain FTP"
-                frm.optBackupSelected.Checked = True
-                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
-                frm.tabsBackup.SelectedIndex = 1
-                frm.txtFullPath.Text = "C:\tmp"
-                frm.cboFileName1.Text = sName
-                frm.txtRemoteDir.Text = "/tmp"
+                NewJobOfThisPractice(frm, "Plain FTP", sName)
                 frm.tabsBackup.SelectedIndex = 4
                 frm.ckFTP.Checked = True
                 frm.cboFTPType.SelectedIndex = 0

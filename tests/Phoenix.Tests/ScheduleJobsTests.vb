@@ -209,16 +209,14 @@ Public Class ScheduleJobsTests
     End Sub
 
     ''' <summary>
-    ''' An appointment moved on a second schedule window (another workstation) and then dragged on
-    ''' the first one, which still shows its old time, cannot be saved there: the schedule says so
-    ''' instead of dropping the move silently.
+    ''' A schedule window showing the patient's 9:00 appointment in a new room, which a second
+    ''' schedule window (another workstation) has since moved to 10:00.
     ''' </summary>
-    <Fact>
-    Public Sub DragThatCannotBeSavedIsTold()
+    Private Function MovedOnAnotherWindow(sRoom As String, sPatient As String, ByRef iRoom As Integer, ByRef iPtUID As Integer) As frmSchedule
         TestDatabase.GrantAllRights()
-        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room W")
-        Dim iRoom As Integer = ResourceUID("Jobs Room W")
-        Dim iPtUID As Integer = NewPatient("Jobstwice")
+        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", sRoom)
+        iRoom = ResourceUID(sRoom)
+        iPtUID = NewPatient(sPatient)
         Dim frm As frmSchedule = OpenSchedule()
         MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoom).cmdSave.PerformClick()
         Using frmOther As New frmSchedule
@@ -227,6 +225,18 @@ Public Class ScheduleJobsTests
             MouseOnSlot(frmOther, "OnMouseDown", Today.AddHours(9), iRoom)
             MouseOnSlot(frmOther, "OnMouseUp", Today.AddHours(10), iRoom)
         End Using
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' An appointment moved on a second schedule window (another workstation) and then dragged on
+    ''' the first one, which still shows its old time, cannot be saved there: the schedule says so
+    ''' instead of dropping the move silently.
+    ''' </summary>
+    <Fact>
+    Public Sub DragThatCannotBeSavedIsTold()
+        Dim iRoom As Integer, iPtUID As Integer
+        Dim frm As frmSchedule = MovedOnAnotherWindow("Jobs Room W", "Jobstwice", iRoom, iPtUID)
 
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
@@ -248,18 +258,8 @@ Public Class ScheduleJobsTests
     ''' </summary>
     <Fact>
     Public Sub CutThatCannotBeSavedIsToldOnce()
-        TestDatabase.GrantAllRights()
-        AddRowOnGrid(Global.Phoenix.My.MyProject.Forms.frmMain2.cmdResources, "RESOURCE_NAME", "Jobs Room V")
-        Dim iRoom As Integer = ResourceUID("Jobs Room V")
-        Dim iPtUID As Integer = NewPatient("Jobscut")
-        Dim frm As frmSchedule = OpenSchedule()
-        MakeAppointment(frm, iPtUID, Today.AddHours(9), iRoom).cmdSave.PerformClick()
-        Using frmOther As New frmSchedule
-            frmOther.Show()
-            WaitFor(Function() frmOther.tmrRefresh.Enabled)
-            MouseOnSlot(frmOther, "OnMouseDown", Today.AddHours(9), iRoom)
-            MouseOnSlot(frmOther, "OnMouseUp", Today.AddHours(10), iRoom)
-        End Using
+        Dim iRoom As Integer, iPtUID As Integer
+        Dim frm As frmSchedule = MovedOnAnotherWindow("Jobs Room V", "Jobscut", iRoom, iPtUID)
 
         Dim tmr As Timer = Nothing
         Dim lstBoxes As List(Of String) = AnswerMessageBoxes(tmr)
