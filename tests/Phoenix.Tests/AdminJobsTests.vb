@@ -299,18 +299,11 @@ Public Class AdminJobsTests
         Try
             Using frm As New frmBackup
                 frm.Show()
-                frm.cmdNew.PerformClick()
-                frm.txtDescription.Text = "Fixed"
-                frm.optBackupSelected.Checked = True
-                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
-                frm.tabsBackup.SelectedIndex = 1
-                frm.txtFullPath.Text = "C:\tmp"
-                frm.cboFileName1.Text = sName
+                NewJobOfThisPractice(frm, "Fixed", sName)
                 frm.cboFileName2.Text = ""
                 frm.cboFileName3.Text = ""
                 frm.cboFileName4.Text = ""
                 frm.cboFileName5.Text = ""
-                frm.txtRemoteDir.Text = "/tmp"
                 frm.tabsBackup.SelectedIndex = 6
                 frm.ckMaintainRemoveFiles.Checked = True
                 frm.optRemoveNumberofCopies.Checked = True
