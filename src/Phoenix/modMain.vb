@@ -606,7 +606,7 @@ Module modMain
                 Using rdrFields As SqlDataReader = cmdFields.ExecuteReader
                     rdrFields.Read()
                     For iField = 0 To rdrFields.FieldCount - 1
-                        If rdrFields.GetName(iField).ToString <> "UID" Then strFieldList = strFieldList & rdrFields.GetName(iField).ToString & "|"
+                        strFieldList = strFieldList & rdrFields.GetName(iField).ToString & "|"
                     Next
                     rdrFields.Close()
                 End Using
@@ -624,7 +624,7 @@ Module modMain
                 Using rdrTemp As SqlDataReader = cmdTemp.ExecuteReader
                     rdrTemp.Read()
                     For iField = 0 To rdrTemp.FieldCount - 1
-                        If InStr(strFieldList, "|" & rdrTemp.GetName(iField).ToString & "|") > 0 Or rdrTemp.GetName(iField).ToString = "UID" Then strColumns = strColumns & QuoteSqlName(rdrTemp.GetName(iField).ToString) & ", "
+                        If InStr(strFieldList, "|" & rdrTemp.GetName(iField).ToString & "|") > 0 Then strColumns = strColumns & QuoteSqlName(rdrTemp.GetName(iField).ToString) & ", "
                     Next
                     rdrTemp.Close()
                 End Using
