@@ -192,10 +192,12 @@ Public Class frmSchedule
 
     Private Sub AdapterAppts_RowUpdated(sender As Object, e As System.Data.SqlClient.SqlRowUpdatedEventArgs)
         ' The generated insert command gives back no key, so the new identity is written into the
-        ' row's UID. Later updates and deletes of that row then address the stored record.
+        ' row's UID. @@IDENTITY is the last identity made on this connection, the adapter's, so it
+        ' is this insert's even when another user inserts an appointment at the same time. Later
+        ' updates and deletes of that row then address the stored record.
         If e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Insert Then
             Dim newApptUID As Integer = 0
-            Using cmdNewApptID As New SqlClient.SqlCommand("SELECT IDENT_CURRENT('tblAppointments')", cnLocal)
+            Using cmdNewApptID As New SqlClient.SqlCommand("SELECT @@IDENTITY", cnLocal)
                 newApptUID = Convert.ToInt32(cmdNewApptID.ExecuteScalar)
             End Using
             e.Row("UID") = newApptUID
