@@ -340,11 +340,7 @@ Public Class AdminJobsTests
         Try
             Using frm As New frmBackup
                 frm.Show()
-                frm.cmdNew.PerformClick()
-                frm.txtDescription.Text = "Folder"
-                frm.optBackupSelected.Checked = True
-                frm.lstDatabases.SetItemChecked(frm.lstDatabases.Items.IndexOf(cnLocal.Database), True)
-                frm.tabsBackup.SelectedIndex = 1
+                NewJobOfThisPractice(frm, "Folder", sName)
                 frm.txtFullPath.Text = "C:\tmp\" & sName & "2"
                 frm.txtRemoteDir.Text = "/tmp/" & sName & "2"
                 frm.cmdSave.PerformClick()
